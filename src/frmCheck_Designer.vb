@@ -1,0 +1,4 @@
+Partial Class frmCheck
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmEDISutakAddSimsa
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class frmEDISutakJungsan
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+End Class

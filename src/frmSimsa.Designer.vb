@@ -1,0 +1,52 @@
+Partial Class frmSimsa
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents pnlTitle As DevComponents.DotNetBar.PanelEx
+    Public WithEvents lblJumin As DevComponents.DotNetBar.LabelX
+    Public WithEvents lblPibo As DevComponents.DotNetBar.LabelX
+    Friend WithEvents pnlSButton As System.Windows.Forms.Panel
+    Friend WithEvents cmdExit As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents cmdOrder As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents btnButton1 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnButton2 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents btnButton3 As DevComponents.DotNetBar.ButtonItem
+    Public WithEvents cmdDelete As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents cmdPrint As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents cmdOk As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents cmdGumsaek As DevComponents.DotNetBar.ButtonX
+    Public WithEvents lblTitle As DevComponents.DotNetBar.LabelX
+    Friend WithEvents pnlLeft As System.Windows.Forms.Panel
+    Friend WithEvents txtSSuname As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSilyun As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSchart As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents sprMyungdan As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprMyungdan_외래 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_입원 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet3 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet4 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet5 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet6 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet7 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprMyungdan_Sheet8 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents txtSilyun1 As DevComponents.DotNetBar.Controls.TextBoxX
+    Public WithEvents sprMdsub As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprMdsub_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents PanelEx1 As DevComponents.DotNetBar.PanelEx
+    Friend WithEvents cmbListSearch As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents lblNonOkCnt As System.Windows.Forms.Label
+    Friend WithEvents lblOKCnt As System.Windows.Forms.Label
+    Friend WithEvents LabelX17 As DevComponents.DotNetBar.LabelX
+    Friend WithEvents sprChasu As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprChasu_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents pnlTop As System.Windows.Forms.Panel
+    Public WithEvents txtGigan As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents sprSk As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents sprSk_Sheet1 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents sprSk_Sheet2 As FarPoint.Win.Spread.SheetView
+    Friend WithEvents pnlTopL As System.Windows.Forms.Panel
+    Friend WithEvents pnlSanjea2 As System.Windows.Forms.Panel
+    Public WithEvents lblSanJeaMyung As DevComponents.DotNetBar.Controls.TextBoxX
+End Class

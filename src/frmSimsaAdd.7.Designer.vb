@@ -1,0 +1,52 @@
+Partial Class frmSimsaAdd
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    Friend WithEvents lblKigan As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtIlsu As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblIlsu As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmdMissCheck As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents cmdCheck As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents cmdDelete As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents lblDate As DevComponents.DotNetBar.LabelX
+    Friend WithEvents lblGyobu As DevComponents.DotNetBar.LabelX
+    Friend WithEvents cmdChamgo As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents txtIlyun As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtPiboname As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtBirthday As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtSuname As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtChart As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents lblAddChasu As DevComponents.DotNetBar.LabelX
+    Friend WithEvents txtJupsuno As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtGongsang As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtJongbl As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents txtJungno As DevComponents.DotNetBar.Controls.TextBoxX
+    Friend WithEvents cmdRefresh As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents cmbAddChasu As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents cmdCancel As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents mnubSimsa As DevComponents.DotNetBar.ContextMenuBar
+    Friend WithEvents mnuMenu As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDelete As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuMeonheo As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuChamgo As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuJabo As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDp01 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDp04 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDp05 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuDp06 As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents cmbYmd As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents cmbGyobu As DevComponents.DotNetBar.Controls.ComboBoxEx
+    Friend WithEvents mnuSkMenu As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents mnuSkMeonheo As DevComponents.DotNetBar.ButtonItem
+    Friend WithEvents chkDrugMangement As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents cmdCheckAll As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents chkHemo As DevComponents.DotNetBar.Controls.CheckBoxX
+    Friend WithEvents cmdCheckBatch As DevComponents.DotNetBar.ButtonX
+    Friend WithEvents popList As DevExpress.XtraBars.PopupMenu
+    Friend WithEvents mnuSelect As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents mnuDeSelect As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+End Class
