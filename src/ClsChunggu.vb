@@ -1,5 +1,5 @@
-Imports pelnodexModCommon
-Imports pelnodexVarSetup
+Imports cspModCommon
+Imports cspVarSetup
 
 ''' <summary>
 ''' Entry points that open the claim forms.

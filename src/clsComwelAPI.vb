@@ -1,8 +1,8 @@
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
-Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports cspModCommon
+Imports cspModCommon.modCommon
+Imports cspCalculateStructure.clsCalculateStructure
 Imports Newtonsoft.Json.Linq
-Imports pelnodexModCommon.clsComwelAPIModule
+Imports cspModCommon.clsComwelAPIModule
 
 ''' <summary>
 ''' Every call takes the auth key and PIN from BaseListData.산재API연동, plus SYoyangNo and

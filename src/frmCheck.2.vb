@@ -1,8 +1,8 @@
 Imports DevComponents.DotNetBar.Controls
 
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.csCombo
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModCommon.csCombo
+Imports cspModComSpread.modComSpread
 
 Partial Public Class frmCheck
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -93,12 +93,6 @@ Partial Public Class frmCheck
 
         End With
     End Sub
-
-    Private Function SqlText(value As String) As String
-        ' Doubles backslashes, because MySQL treats them as escapes inside quoted literals, and
-        ' doubles single quotes. For example, O'Neil\ becomes O''Neil\\.
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
 
     Private Sub chasuListLoad(Gubun As Integer)
 

@@ -1,8 +1,8 @@
 Option Strict Off
 Option Explicit On
 
-Imports pelnodexModCommon
-Imports pelnodexCalculateStructure
+Imports cspModCommon
+Imports cspCalculateStructure
 
 Partial Public Class frmCheck
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -2,9 +2,9 @@ Option Strict Off
 Option Explicit On
 
 Imports braneTec.modChunggu
-Imports pelnodexCalculateStructure.clsCalculateStructure
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModCommon
+Imports cspModComSpread
 
 Partial Public Class frmCheck
 
@@ -218,7 +218,7 @@ Partial Public Class frmCheck
 
         ' Index 0 is never filled. Patients start at index 1, which is why the later check tests
         ' UBound < 1.
-        Dim cclRz(0) As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord
+        Dim cclRz(0) As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord
 
         formEnabled(False)
 
@@ -278,7 +278,7 @@ Partial Public Class frmCheck
         ' The full date is passed as eight digits (yyyyMMdd), not only the year.
         wYear = Format(_frmChungGu.dtpMonth.Value, "yyyyMMdd")
 
-        DllReflection("pelnodexKicho.dll", "clsKicho").TongwonLoad(cUsrR, wYear)
+        DllReflection("cspKicho.dll", "clsKicho").TongwonLoad(cUsrR, wYear)
 
     End Sub
 
@@ -353,7 +353,7 @@ Partial Public Class frmCheck
         listUpdateCheck(deR)
     End Sub
 
-    Private Function giChartExist(odeR As modChunggu.DBEntri, occlR As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord, giDs As DataSet) As Boolean
+    Private Function giChartExist(odeR As modChunggu.DBEntri, occlR As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord, giDs As DataSet) As Boolean
 
         If giDs Is Nothing OrElse giDs.Tables.Count = 0 Then
             Return False
@@ -508,7 +508,7 @@ Partial Public Class frmCheck
 
     Private Sub listUpdateCheck(odeR As DBEntri)
         Dim i As Integer = 0
-        Dim occlR As New pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord
+        Dim occlR As New cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord
         Dim giDs As DataSet = Nothing
 
 
@@ -567,7 +567,7 @@ Partial Public Class frmCheck
         Return trR
     End Function
 
-    Private Function tongwonListRead(ByRef odeR As modChunggu.DBEntri, occlR As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord, ByRef ncclR() As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord) As Boolean
+    Private Function tongwonListRead(ByRef odeR As modChunggu.DBEntri, occlR As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord, ByRef ncclR() As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord) As Boolean
         Dim mySet As DataTable
         Dim strSql As String
         Dim trR As New tongwonRecord

@@ -1,7 +1,7 @@
 Imports braneTec.modChunggu
-Imports pelnodexModCommon
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon
+Imports cspModComRecord.modComRecord
+Imports cspModComSpread.modComSpread
 Imports FarPoint.Win.Spread
 Imports Newtonsoft.Json
 Public Class frmCheckHistoryList

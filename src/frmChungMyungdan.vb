@@ -1,12 +1,12 @@
-Imports pelnodexModCommon.CommFunction
-Imports pelnodexModComRecord
-Imports pelnodexModComSpread
+Imports cspModCommon.CommFunction
+Imports cspModComRecord
+Imports cspModComSpread
 Imports DevExpress.Utils
 Imports DevExpress.XtraBars
 Imports DevExpress.XtraEditors
 Imports DevExpress
-Imports pelnodexModels
-Imports pelnodexCalculateStructure
+Imports cspModels
+Imports cspCalculateStructure
 Imports FarPoint.Win.Spread.CellType
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _

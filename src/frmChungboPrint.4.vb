@@ -1,5 +1,5 @@
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
+Imports cspModCommon
+Imports cspModComSpread
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread.Model
@@ -138,7 +138,7 @@ Partial Public Class frmChungboPrint
 
             ' A combo value of "1" keeps gi_yulaek '0' and "2" keeps '9'. Any other value adds no
             ' filter.
-            Select Case pelnodexModCommon.csCombo.SelectedValue(cmbYulaek, 0)
+            Select Case cspModCommon.csCombo.SelectedValue(cmbYulaek, 0)
                 Case "1"
                     SQL = SQL & " And gi_yulaek = '0' "
                 Case "2"

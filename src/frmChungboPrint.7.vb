@@ -1,9 +1,9 @@
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.csCombo
+Imports cspModCommon.modCommon
+Imports cspModCommon.csCombo
 Imports System.Math
 Imports DevComponents.DotNetBar
 Imports MySql.Data
-Imports pelnodexModComSpread.modComSpread
+Imports cspModComSpread.modComSpread
 
 Partial Public Class frmChungboPrint
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -12,9 +12,6 @@ Partial Public Class frmChungboPrint
     ''' This escapes a value for use inside a quoted SQL string literal. Every call site wraps the
     ''' result in quotes.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As Object) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(Convert.ToString(value))
-    End Function
 
     ''' <summary>
     ''' Fills sprPrint with one row per gi claim for the chosen period and filters, then fills the
@@ -86,7 +83,7 @@ Partial Public Class frmChungboPrint
 
             ' "1" keeps gi_yulaek '0' and "2" keeps '9'. Any other value adds no filter, so both
             ' kinds are listed.
-            Dim yulaekGb As Object = pelnodexModCommon.csCombo.SelectedValue(cmbYulaek, 0)
+            Dim yulaekGb As Object = cspModCommon.csCombo.SelectedValue(cmbYulaek, 0)
 
             '# 20200507 추가 율액
             Select Case yulaekGb
@@ -97,7 +94,7 @@ Partial Public Class frmChungboPrint
             End Select
 
             SqlQuery = SqlQuery & " ORDER BY gi_chart "
-            GiTable = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, SqlQuery, deR.dbGDbName)
+            GiTable = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, SqlQuery, deR.dbGDbName)
         Catch ex As Exception
             ErrLog2(SqlQuery, False)
         End Try
@@ -310,7 +307,7 @@ Partial Public Class frmChungboPrint
                         SqlQuery = SqlQuery & " AND gs_week = '" & SqlText(deR.dbWeek) & "' "
                     End If
 
-                    gsTable2 = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, SqlQuery, deR.dbGDbName)
+                    gsTable2 = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, SqlQuery, deR.dbGDbName)
                 Catch ex
                     ErrLog2(SqlQuery, False)
                 End Try
@@ -383,7 +380,7 @@ Partial Public Class frmChungboPrint
         ' has no dbSde part.
         If _frmChungGu.Jogun(deR) = True Then
             If BoPrintJogun() Then
-                If pelnodexModCommon.modCommon.TableExist(pelnodexModCommon.modCommon.myCon, "gumsaek", deR.dbGDbName, "gi" & deR.dbSde & deR.dbGubun & deR.dbChasu & deR.dbYm, False) Then
+                If cspModCommon.modCommon.TableExist(cspModCommon.modCommon.myCon, "gumsaek", deR.dbGDbName, "gi" & deR.dbSde & deR.dbGubun & deR.dbChasu & deR.dbYm, False) Then
                     If _frmChungGu.optBohoKiho.CheckState = CheckState.Checked Or _frmChungGu.optJaboKiho.CheckState = CheckState.Checked Or _
                         _frmChungGu.OptSjKiho.CheckState = CheckState.Checked Or _frmChungGu.optNpKiho.CheckState = CheckState.Checked Or _
                         _frmChungGu.optBo.CheckState = CheckState.Checked Or _frmChungGu.optBOJaboLDRGKiho.CheckState = CheckState.Checked Or _

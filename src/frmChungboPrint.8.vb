@@ -4,13 +4,13 @@ Imports System.Drawing.Printing
 Imports System.Linq.Expressions
 Imports braneTec.modChunggu
 Imports FarPoint.Win.Spread
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexModels
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexDrawPrint
-Imports pelnodexRefInterface.ISelect
-Imports pelnodexControls
+Imports cspModCommon.modCommon
+Imports cspModComRecord.modComRecord
+Imports cspModels
+Imports cspModComSpread.modComSpread
+Imports cspDrawPrint
+Imports cspRefInterface.ISelect
+Imports cspControls
 Imports Newtonsoft.Json
 
 Partial Public Class frmChungboPrint

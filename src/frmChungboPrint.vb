@@ -1,17 +1,17 @@
 Imports System.IO.IsolatedStorage
-Imports pelnodexCalculateStructure.CopyRecord
-Imports pelnodexClass
-Imports pelnodexRefInterface.Common.RI001
-Imports pelnodexRefInterface.Common
+Imports cspCalculateStructure.CopyRecord
+Imports cspClass
+Imports cspRefInterface.Common.RI001
+Imports cspRefInterface.Common
 Imports DevComponents.DotNetBar
 Imports Newtonsoft.Json
 Imports System.Security.Cryptography
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement.ProgressBar
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement.TextBox
-Imports pelnodexModels.Chunggu
+Imports cspModels.Chunggu
 Imports braneTec.modChunggu
-Imports pelnodexRefInterface.Common.RI002
+Imports cspRefInterface.Common.RI002
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmChungboPrint
@@ -35,8 +35,8 @@ Partial Public Class frmChungboPrint
     Friend WithEvents btnOk As DevComponents.DotNetBar.ButtonX
     Friend WithEvents Label2 As System.Windows.Forms.Label
     Friend WithEvents Label1 As System.Windows.Forms.Label
-    Friend WithEvents txtEChart As pelnodexControls.txtChartH
-    Friend WithEvents txtSChart As pelnodexControls.txtChartH
+    Friend WithEvents txtEChart As cspControls.txtChartH
+    Friend WithEvents txtSChart As cspControls.txtChartH
     Friend WithEvents cmbCategory As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label

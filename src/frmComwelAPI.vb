@@ -1,7 +1,7 @@
 Imports FarPoint.Win.Spread
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
-Imports pelnodexCalculateStructure
+Imports cspModCommon
+Imports cspModComSpread
+Imports cspCalculateStructure
 
 Partial Public Class frmComwelAPI
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 #Region "Imports"
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 #End Region
 
 Partial Public Class frmDataMove

@@ -1,6 +1,6 @@
 #Region "Imports"
 Imports braneTec.modCalculate
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports Newtonsoft.Json
 
 #End Region

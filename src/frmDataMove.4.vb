@@ -1,6 +1,6 @@
 Option Explicit On
 Imports VB = Microsoft.VisualBasic
-Imports pelnodexModCommon
+Imports cspModCommon
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmDataMove

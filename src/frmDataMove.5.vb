@@ -1,6 +1,6 @@
 Option Explicit On
 
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports DevComponents.DotNetBar
 Imports FarPoint.Win
 Imports MySql.Data.MySqlClient
@@ -29,7 +29,7 @@ Partial Public Class frmDataMove
         Dim jRec As DataRow
         Dim iRec As DataRow()
 
-        Dim Jr As pelnodexCalculateStructure.clsCalculateStructure.jrRecord
+        Dim Jr As cspCalculateStructure.clsCalculateStructure.jrRecord
 
         Dim Cnt As Long
         Dim CurrCnt As Long
@@ -45,7 +45,7 @@ Partial Public Class frmDataMove
 
         Call DataDelete(Weibgu, Chart, Yuhyung, SDd, LDd, cJrTable, cJcTable, cjsTable, cJyTable, cKbTable, cJnTable, Cha)
 
-        Sql = " SELECT *, " & pelnodexModCommon.modCommon.Decryptsql("jr_jumin", "jrjumin") & " FROM " & JrTable & " "
+        Sql = " SELECT *, " & cspModCommon.modCommon.Decryptsql("jr_jumin", "jrjumin") & " FROM " & JrTable & " "
         Sql = Sql & vbCrLf & " WHERE jr_saup = '" & MovR.Saup & "' "
 
         Sql = Sql & vbCrLf & "  AND jr_weibgu = '" & Weibgu & "' "
@@ -66,7 +66,7 @@ Partial Public Class frmDataMove
         Sql = Sql & vbCrLf & "  AND jr_dc <> '1' "
         Sql = Sql & vbCrLf & "  ORDER BY jr_chart ASC, jr_yuhyung ASC, jr_ymd ASC "
 
-        strTable = pelnodexModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
+        strTable = cspModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
 
         If strTable.Rows.Count = 0 Then
             strTable = Nothing
@@ -97,7 +97,7 @@ Partial Public Class frmDataMove
             Sql1 = Sql1 & vbCrLf & "  AND jr_ymd = '" & Jr.Ymd & "' "
             Sql1 = Sql1 & vbCrLf & "  AND jr_dc <> '1' "
 
-            strTable1 = pelnodexModCommon.modCommon.My_SELECT(myCon, Sql1, MovR.dbJDbName)
+            strTable1 = cspModCommon.modCommon.My_SELECT(myCon, Sql1, MovR.dbJDbName)
 
             If strTable1.Rows.Count = 0 Then
                 strTable1.Dispose()
@@ -106,7 +106,7 @@ Partial Public Class frmDataMove
                 Sql1 = " SELECT jr_auto FROM " & cJrTable & " "
                 Sql1 = Sql1 & vbCrLf & "  WHERE jr_auto = " & Jr.Auto & " "
                 Sql1 = Sql1 & vbCrLf & "  AND jr_dc <> '1' "
-                strTable1 = pelnodexModCommon.modCommon.My_SELECT(myCon, Sql1, MovR.dbJDbName)
+                strTable1 = cspModCommon.modCommon.My_SELECT(myCon, Sql1, MovR.dbJDbName)
 
                 If strTable1.Rows.Count = 0 Then
                     Call InsertCjr(Jr, cJrTable, MovR.dbJDbName)
@@ -193,21 +193,21 @@ Partial Public Class frmDataMove
 
     End Sub
 
-    Private Sub DataMove_JN(Jr As pelnodexCalculateStructure.clsCalculateStructure.jrRecord, JnTable As String, cJnTable As String)
+    Private Sub DataMove_JN(Jr As cspCalculateStructure.clsCalculateStructure.jrRecord, JnTable As String, cJnTable As String)
 
         Dim strTable As DataTable
         Dim Sql As String
         Dim Sql1 As String
         Dim jRec As DataRow
 
-        Sql = " SELECT *, " & pelnodexModCommon.modCommon.Decryptsql("jn_jumin", "jnjumin") & " FROM " & JnTable & " "
+        Sql = " SELECT *, " & cspModCommon.modCommon.Decryptsql("jn_jumin", "jnjumin") & " FROM " & JnTable & " "
         Sql = Sql & vbCrLf & "  WHERE jn_saup = '" & Jr.Saup & "' "
         Sql = Sql & vbCrLf & "  AND jn_weibgu = '" & Jr.Weibgu & "' "
         Sql = Sql & vbCrLf & "  AND jn_chart = '" & Jr.Chart & "' "
         Sql = Sql & vbCrLf & "  AND jn_yuhyung = '" & Jr.Yuhyung & "' "
         Sql = Sql & vbCrLf & "  AND jn_jinchal = '" & Jr.Jinchal & "' "
 
-        strTable = pelnodexModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
+        strTable = cspModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
 
         If strTable.Rows.Count > 0 Then
             For Each jRec In strTable.Rows
@@ -219,14 +219,14 @@ Partial Public Class frmDataMove
                           "'" & SqlText(Jr.Chart) & "', '" & SqlText(Jr.Yuhyung) & "', '" & SqlText(Jr.Jinchal) & "', "
                 Sql1 = Sql1 & vbCrLf & " '" & SqlText(Trim(jRec.Item("jn_saupkiho") & "")) & "', " &
                           "'" & SqlText(Trim(jRec.Item("jn_suname") & "")) & "', " &
-                          pelnodexModCommon.modCommon.Encryptsql(DecryptValue(Trim(jRec.Item("jnjumin") & ""), Trim(jRec.Item("jn_enctype") & ""))) & ", "
+                          cspModCommon.modCommon.Encryptsql(DecryptValue(Trim(jRec.Item("jnjumin") & ""), Trim(jRec.Item("jn_enctype") & ""))) & ", "
                 Sql1 = Sql1 & vbCrLf & " '" & SqlText(Trim(jRec.Item("jn_Jungno") & "")) & "', " &
                           "'" & SqlText(Trim(jRec.Item("jn_piboname") & "")) & "', " &
                           "'" & SqlText(Trim(jRec.Item("jn_jongbl") & "")) & "', " &
                           "'" & SqlText(Trim(jRec.Item("jn_username") & "")) & "', " &
                           "'" & WSREC.Setup237 & "' ) "
 
-                Call pelnodexModCommon.modCommon.My_EXECUTE(myCon, Sql1, MovR.dbJDbName)
+                Call cspModCommon.modCommon.My_EXECUTE(myCon, Sql1, MovR.dbJDbName)
             Next
         End If
 
@@ -238,7 +238,7 @@ Partial Public Class frmDataMove
         Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(value, ""))
     End Function
 
-    Private Sub DataMove_KB(Jr As pelnodexCalculateStructure.clsCalculateStructure.jrRecord, KbTable As String, cKbTable As String)
+    Private Sub DataMove_KB(Jr As cspCalculateStructure.clsCalculateStructure.jrRecord, KbTable As String, cKbTable As String)
 
         Dim Sql As String
         Dim Sql1 As String
@@ -253,7 +253,7 @@ Partial Public Class frmDataMove
         Sql = Sql & vbCrLf & " AND kb_jinchal = '" & Jr.Jinchal & "' "
         Sql = Sql & vbCrLf & " AND kb_ymd = '" & Jr.Ymd & "' "
 
-        strTable = pelnodexModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
+        strTable = cspModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
 
         If strTable.Rows.Count > 0 Then
             For Each jRec In strTable.Rows
@@ -274,7 +274,7 @@ Partial Public Class frmDataMove
                           "'" & SqlText(Trim(jRec.Item("kb_etc4") & "")) & "', " &
                           "'" & SqlText(Trim(jRec.Item("kb_etc5") & "")) & "' ) "
 
-                Call pelnodexModCommon.modCommon.My_EXECUTE(myCon, Sql1, MovR.dbJDbName)
+                Call cspModCommon.modCommon.My_EXECUTE(myCon, Sql1, MovR.dbJDbName)
 
             Next
         End If
@@ -283,10 +283,10 @@ Partial Public Class frmDataMove
 
     End Sub
 
-    Private Sub DataMove_JY(Jr As pelnodexCalculateStructure.clsCalculateStructure.jrRecord, JyTable As String, CJyTable As String, Row As Integer)
+    Private Sub DataMove_JY(Jr As cspCalculateStructure.clsCalculateStructure.jrRecord, JyTable As String, CJyTable As String, Row As Integer)
 
-        Dim Jy As pelnodexCalculateStructure.clsCalculateStructure.jyRecord
-        Jy = New pelnodexCalculateStructure.clsCalculateStructure.jyRecord
+        Dim Jy As cspCalculateStructure.clsCalculateStructure.jyRecord
+        Jy = New cspCalculateStructure.clsCalculateStructure.jyRecord
 
         Dim Sql As String
         Dim strTable As DataTable
@@ -303,7 +303,7 @@ Partial Public Class frmDataMove
         Sql = Sql & vbCrLf & " AND jy_ymd = '" & Jr.Ymd & "' "
         Sql = Sql & vbCrLf & " AND jy_dc <> '1' "
         Sql = Sql & vbCrLf & " ORDER BY jy_dup DESC, jy_auto ASC "
-        strTable = pelnodexModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
+        strTable = cspModCommon.modCommon.My_SELECT(myCon, Sql, MovR.dbJDbName)
 
         ErrLog2(Sql, False)
 
@@ -329,7 +329,7 @@ Partial Public Class frmDataMove
                 Sql1 = Sql1 & vbCrLf & " AND jy_dc <> '1' "
                 Dim strTable1 As DataTable
 
-                strTable1 = pelnodexModCommon.modCommon.My_SELECT(myCon, Sql1, MovR.dbJDbName)
+                strTable1 = cspModCommon.modCommon.My_SELECT(myCon, Sql1, MovR.dbJDbName)
                 If strTable1.Rows.Count = 0 Then
                     If UCase(WKSREC(MovR.Saup).kSetup11) <> "Y" Then
                         Call InsertCjy(Jr, Jy, CJyTable, MovR.dbJDbName)

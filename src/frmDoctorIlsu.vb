@@ -1,5 +1,5 @@
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 ''' <summary>
 ''' Records per claim month, business unit and claim week how many days a chuna doctor (diIndex "1")
 ''' or home-care nurse (diIndex "2") worked.

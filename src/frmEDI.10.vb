@@ -1,21 +1,21 @@
 Option Strict Off
 Option Explicit On
 
-Imports pelnodexModels
-Imports pelnodexRefInterface
-Imports pelnodexControls
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComRecord
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexVarSetup.varSetup
-Imports pelnodexModComSpread
+Imports cspModels
+Imports cspRefInterface
+Imports cspControls
+Imports cspModCommon.modCommon
+Imports cspModComRecord
+Imports cspModComSpread.modComSpread
+Imports cspVarSetup.varSetup
+Imports cspModComSpread
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread
-Imports pelnodexCalculate.ModRefCalc
-Imports pelnodexCalculate.ModCalculate
-Imports pelnodexCalculateStructure.ModRefStructure
-Imports pelnodexDrawPrint
-Imports pelnodexRefInterface.enmGlobal
+Imports cspCalculate.ModRefCalc
+Imports cspCalculate.ModCalculate
+Imports cspCalculateStructure.ModRefStructure
+Imports cspDrawPrint
+Imports cspRefInterface.enmGlobal
 Imports System.Data.Common
 Imports DevExpress.XtraEditors
 

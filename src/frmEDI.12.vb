@@ -1,10 +1,10 @@
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports System.Net.Sockets
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexVarSetup.varSetup
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
+Imports cspModComRecord.modComRecord
+Imports cspVarSetup.varSetup
 Imports System.Drawing.Printing
 Imports System.Data.OleDb
 Imports MySql.Data.MySqlClient

@@ -8,10 +8,10 @@ Imports AxXtremeSuiteControls
 Imports System.Data.SqlClient
 Imports MySql.Data.MySqlClient
 
-Imports pelnodexModCommon
-Imports pelnodexVarSetup
-Imports pelnodexModComSpread
-Imports pelnodexModComRecord
+Imports cspModCommon
+Imports cspVarSetup
+Imports cspModComSpread
+Imports cspModComRecord
 Imports System.Net.NetworkInformation
 
 Partial Public Class frmEDI

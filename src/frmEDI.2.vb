@@ -1,12 +1,12 @@
-Imports pelnodexModCommon.modCommon
-Imports pelnodexVarSetup.varSetup
-Imports pelnodexModComRecord.modCOMRECORD
+Imports cspModCommon.modCommon
+Imports cspVarSetup.varSetup
+Imports cspModComRecord.modCOMRECORD
 Imports System.Data.OleDb
 Imports MySql.Data.MySqlClient
-Imports pelnodexControls.clsControls
+Imports cspControls.clsControls
 Imports ComPublic.clsPublic
 Imports DevExpress.Spreadsheet
-Imports pelnodexCalculate.Calculate
+Imports cspCalculate.Calculate
 Imports DevExpress.XtraRichEdit.Model
 Imports FarPoint.Win.Spread.Design
 Imports DevExpress.Utils

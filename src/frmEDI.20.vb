@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Globalization
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDI
     Inherits System.Windows.Forms.Form

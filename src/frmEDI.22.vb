@@ -165,9 +165,6 @@ Partial Public Class frmEDI
     ''' Nothing becomes an empty string. The result is only fit to sit inside a single-quoted SQL
     ''' literal, so numeric values are not passed through here.
     ''' </summary>
-    Private Function EscSql(value As String) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(value, ""))
-    End Function
 
     ''' <summary>
     ''' The directory value is concatenated directly, so it must already end with a path separator.

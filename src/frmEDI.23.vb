@@ -1,7 +1,7 @@
 Imports FarPoint.Win.Spread.CellType
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.modEDI
-Imports pelnodexModels.modelsEDI
+Imports cspModCommon.modCommon
+Imports cspModCommon.modEDI
+Imports cspModels.modelsEDI
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient
 

@@ -347,8 +347,4 @@ Partial Public Class frmEDI
         dt = Nothing
         Return ReturnVal
     End Function
-    Private Shared Function SqlStr(value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
 End Class

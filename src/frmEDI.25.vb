@@ -2,7 +2,7 @@ Imports FarPoint.Win.Spread
 Imports System.Data.SqlClient
 
 Imports DevExpress.XtraEditors
-Imports pelnodexModCommon
+Imports cspModCommon
 Imports MySql.Data.MySqlClient
 
 

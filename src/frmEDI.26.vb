@@ -295,10 +295,6 @@ Partial Public Class frmEDI
     ''' Returns "" for Nothing, and otherwise escapes quotes and backslashes for MySQL. The caller
     ''' must still wrap the result in single quotes.
     ''' </summary>
-    Private Shared Function SqlText(value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
 
 #End Region
 

@@ -29,9 +29,6 @@ Partial Public Class frmEDI
     ''' literal. MySQL treats a backslash as an escape character by default, so a trailing backslash
     ''' would otherwise swallow the closing quote.
     ''' </summary>
-    Private Function EdiSqlText(ByVal value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
 
     ''' <summary>
     ''' Stores one reduction-reason record in f1302. The first 30 columns are the key: claim round

@@ -1,7 +1,7 @@
-Imports pelnodexCalculate.pelnodexEDI.ediF130
-Imports pelnodexRefInterface.RefNo1Interface
-Imports pelnodexModels
-Imports pelnodexModCommon
+Imports cspCalculate.cspEDI.ediF130
+Imports cspRefInterface.RefNo1Interface
+Imports cspModels
+Imports cspModCommon
 
 Imports DevExpress.XtraEditors.Filtering.Templates
 

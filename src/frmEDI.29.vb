@@ -13,10 +13,10 @@ Imports FarPoint.Win.Spread.Model
 Imports DevComponents.Editors
 Imports DevComponents.Editors.DateTimeAdv
 Imports AxXtremeSuiteControls
-Imports pelnodexControls.pelnodexMsgCls
-Imports pelnodexModCommon
-Imports pelnodexModComRecord
-Imports pelnodexModComSpread
+Imports cspControls.cspMsgCls
+Imports cspModCommon
+Imports cspModComRecord
+Imports cspModComSpread
 
 Partial Public Class frmEDI
     Inherits System.Windows.Forms.Form

@@ -9,8 +9,8 @@ Imports braneTec.modChunggu
 Imports braneTec.frmEDI
 
 Imports ComPublic
-Imports pelnodexCalculateStructure
-Imports pelnodexModCommon
+Imports cspCalculateStructure
+Imports cspModCommon
 
 Partial Public Class frmEDI
     Inherits Form

@@ -2,13 +2,13 @@ Option Strict Off
 Option Explicit On
 
 Imports FarPoint.Win.Spread
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 
 Imports System.Drawing.Printing
 Imports System.Security.Cryptography
-Imports pelnodexModComSpread.ComSpread
+Imports cspModComSpread.ComSpread
 Imports System.IO
-Imports pelnodexModCommon.Base64Util
+Imports cspModCommon.Base64Util
 Imports System.Text
 Imports Newtonsoft.Json
 
@@ -27,10 +27,6 @@ Partial Public Class frmEDI
     ''' Nothing becomes an empty string so the quoted literal stays well formed. The escaping keeps
     ''' a quote or backslash inside file text from ending the SQL literal early.
     ''' </summary>
-    Private Shared Function SqlStr(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value)
-    End Function
 
 #Region "I030 결과 업로드"
     ''' <summary>
@@ -121,7 +117,7 @@ Partial Public Class frmEDI
                         sql = sql & " " & .Gensu & ", " & .SimsaGensu & ", " & .NotGensu & ", "
                         sql = sql & " " & .BoryuGensu & ", " & .DisGensu & ", " & .Chung & ", "
                         sql = sql & " " & .SimsaChung & ", " & .NotChung & ", " & .BoryuChung & ", "
-                        sql = sql & " " & .DisChung & ", " & .OkChung & ", '" & SqlStr(pelnodexModCommon.modCommon.GetStr(.Chamgo, Len(.Chamgo))) & "', "
+                        sql = sql & " " & .DisChung & ", " & .OkChung & ", '" & SqlStr(cspModCommon.modCommon.GetStr(.Chamgo, Len(.Chamgo))) & "', "
                         sql = sql & " '" & SqlStr(I0301Sinno) & "', '" & SqlStr(I0301Ilyun) & "', '" & SqlStr(I0301Area) & "', '" & SqlStr(I0301Cowork) & "' ) "
                         My_EXECUTE(myCon, sql, "")
                     End If
@@ -196,7 +192,7 @@ Partial Public Class frmEDI
                     If Trim(.JupsuNO) <> "" Then
                         sql = " REPLACE INTO i0303 VALUES ("
                         sql = sql & " '" & SqlStr(.JupsuNO) & "', '" & SqlStr(.SimsaChasu) & "', '" & SqlStr(.mIlyun) & "', "
-                        sql = sql & " " & .LineNO & ", '" & SqlStr(.Sayu) & "', '" & SqlStr(pelnodexModCommon.modCommon.GetStr(.Chamgo, Len(.Chamgo))) & "', "
+                        sql = sql & " " & .LineNO & ", '" & SqlStr(.Sayu) & "', '" & SqlStr(cspModCommon.modCommon.GetStr(.Chamgo, Len(.Chamgo))) & "', "
                         sql = sql & " " & .DisKumak & ", " & .DisIlto & ") "
                         My_EXECUTE(myCon, sql, "")
                     End If
@@ -243,7 +239,7 @@ Partial Public Class frmEDI
                     If Trim(.TongNo) <> "" Then
                         sql = " REPLACE INTO i0601 VALUES ("
                         sql = sql & " '" & SqlStr(.TongNo) & "', '" & SqlStr(.SeosikNO) & "', '" & SqlStr(.Yoyangkiho) & "', "
-                        sql = sql & " '" & SqlStr(.Damdang) & "', '" & SqlStr(pelnodexModCommon.modCommon.GetStr(.Chamjo, Len(.Chamjo))) & "' ) "
+                        sql = sql & " '" & SqlStr(.Damdang) & "', '" & SqlStr(cspModCommon.modCommon.GetStr(.Chamjo, Len(.Chamjo))) & "' ) "
                         My_EXECUTE(myCon, sql, "")
                     End If
                 End With
@@ -280,8 +276,8 @@ Partial Public Class frmEDI
                             ' LineNO is stored quoted exactly as read, without the numeric
                             ' normalisation used for I030.
                             sql = sql & " '" & SqlStr(.LineNO) & "', '" & SqlStr(.JojaeGubun) & "', '" & SqlStr(.InfoGubun) & "', "
-                            sql = sql & " '" & SqlStr(.SinPcode) & "', '" & SqlStr(.Pmyung) & "', '" & SqlStr(pelnodexModCommon.modCommon.GetStr(.InfoNeyong, Len(.InfoNeyong))) & "', "
-                            sql = sql & " '" & SqlStr(pelnodexModCommon.modCommon.GetStr(.Dataneyong, Len(.Dataneyong))) & "', '" & SqlStr(.GubiSu) & "' ) "
+                            sql = sql & " '" & SqlStr(.SinPcode) & "', '" & SqlStr(.Pmyung) & "', '" & SqlStr(cspModCommon.modCommon.GetStr(.InfoNeyong, Len(.InfoNeyong))) & "', "
+                            sql = sql & " '" & SqlStr(cspModCommon.modCommon.GetStr(.Dataneyong, Len(.Dataneyong))) & "', '" & SqlStr(.GubiSu) & "' ) "
                             My_EXECUTE(myCon, sql, "")
                         End If
                     End With

@@ -171,11 +171,6 @@ Partial Public Class frmEDI
         End If
     End Sub
 
-    Private Shared Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
-
     Private Function I020VersionSeek(ByVal JupsuNO As String, ByVal sChasu As String) As String
         Dim mSql As String
         Dim dt As DataTable

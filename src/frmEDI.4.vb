@@ -313,10 +313,5 @@ Partial Public Class frmEDI
         End If
     End Sub
 
-    Private Shared Function SqlText(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(value)
-    End Function
-
 
 End Class

@@ -1,4 +1,4 @@
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 
 Partial Public Class frmEDI
     Inherits System.Windows.Forms.Form

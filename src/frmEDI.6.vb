@@ -27,9 +27,6 @@ Partial Public Class frmEDI
     ''' Escapes text for use inside single-quoted MySQL literals. A Nothing value is sent as an
     ''' empty string.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
 
     ''' <summary>
     ''' Stores one consignment-amount record in f0205. The field layout depends on the version ID,

@@ -1,10 +1,10 @@
 Imports ComPublic.clsPublic
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports DevExpress.XtraEditors.XtraForm
 Imports DevExpress.XtraEditors
-Imports pelnodexModels
+Imports cspModels
 Imports DevExpress.Utils
-Imports pelnodexModComSpread
+Imports cspModComSpread
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmEDI
@@ -312,9 +312,5 @@ Partial Public Class frmEDI
     ''' Escapes a value for use inside a quoted MySQL string literal. It is only valid between
     ''' quotes, and Nothing becomes an empty string.
     ''' </summary>
-    Private Function SqlText(value As String) As String
-        If value Is Nothing Then Return ""
-        Return MySqlHelper.EscapeString(value)
-    End Function
 
 End Class

@@ -6,9 +6,9 @@ Imports ComFunction.WinDateTime
 Imports DevExpress.Doc
 Imports DevExpress.XtraSpreadsheet.Model
 Imports DevExpress.XtraSpreadsheet.Import
-Imports pelnodexSpread = pelnodexModComSpread.modComSpread
+Imports cspSpread = cspModComSpread.modComSpread
 Imports GrapeCity.Win.Spread.Chart
-Imports pelnodexCalculate.modCalculate
+Imports cspCalculate.modCalculate
 Imports GrapeCity.Win.Office.CalcEngine
 Imports DevExpress.XtraEditors.ItemSliderArrow
 Imports MySql.Data.MySqlClient
@@ -18,7 +18,7 @@ Imports System.Security.Cryptography
 Imports DevExpress.Utils.Taskbar.Core
 Imports System.Web.UI.WebControls
 Imports File = System.IO.File
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 
 
 Partial Public Class frmEDI

@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDI
     Inherits Form
@@ -469,9 +469,5 @@ Partial Public Class frmEDI
     ''' Nothing becomes an empty string. Backslashes are doubled and single quotes are doubled, so
     ''' a'b\c becomes a''b\\c inside a quoted SQL literal.
     ''' </summary>
-    Private Shared Function SqlStr(ByVal value As String) As String
-        If value Is Nothing Then Return ""
-        Return value.Replace("\", "\\").Replace("'", "''")
-    End Function
 
 End Class

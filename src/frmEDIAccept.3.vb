@@ -8,7 +8,7 @@ Imports FarPoint.Win.Spread.CellType
 Imports System.Runtime.InteropServices
 Imports FarPoint.Win
 Imports FarPoint.Win.Spread.Model
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDIAccept
     Inherits DevComponents.DotNetBar.OfficeForm

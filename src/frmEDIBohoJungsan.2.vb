@@ -3,8 +3,8 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win
 Imports FarPoint.Excel
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 Partial Public Class frmEDIBohoJungsan
     Inherits DevComponents.DotNetBar.OfficeForm
 
@@ -126,7 +126,7 @@ Partial Public Class frmEDIBohoJungsan
 
     Private Sub frmEDIBohoJungsan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        pelnodexModComSpread.modComSpread.SpreadSetCursor(Me)
+        cspModComSpread.modComSpread.SpreadSetCursor(Me)
         ' JupsuListLoad and btnPrint both strip "-" from this text, so the picker must keep
         ' showing yyyy-MM.
         dtpYm.Text = Format(Today, "yyyy-MM")
@@ -280,9 +280,6 @@ Partial Public Class frmEDIBohoJungsan
     ''' well as single quotes. Without that, a value ending in a backslash would escape the closing
     ''' quote. For example, a\'b becomes a\\''b.
     ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
 
 
 End Class

@@ -3,8 +3,8 @@ Option Explicit On
 
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 
 Partial Public Class frmEDIBohoJungsanPrint
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -18,9 +18,6 @@ Partial Public Class frmEDIBohoSimsa
     ''' backslash as an escape by default. For example, O'Brien\ becomes O''Brien\\ and stays one
     ''' literal.
     ''' </summary>
-    Private Function SqlText(value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
     Private Sub listLoad()
         ' Hyphens are removed so the picker text can match the first six characters of f0601_cnum.
         ' Rows are found only when the picker shows the year and month alone.

@@ -15,9 +15,6 @@ Partial Public Class frmEDIBohoSimsa
     ''' Escapes text for a single-quoted MySQL literal by doubling backslashes and single quotes, so
     ''' O'Neil\A becomes O''Neil\\A. Every value spliced into SQL on this form goes through here.
     ''' </summary>
-    Private Function SqlText(ByVal Value As String) As String
-        Return Replace(Replace(Value, "\", "\\"), "'", "''")
-    End Function
 
     Private Sub btnJaeCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnJaeCancel.Click
 

@@ -6,24 +6,24 @@ Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win.Spread.Design
 Imports FarPoint.Win
 
-Imports pelnodexCalculate.Calculation
+Imports cspCalculate.Calculation
 Imports ComPublic.AppInfo
 Imports ComPublic.ComFunction
 Imports ComPublic.HCode
-Imports pelnodexCalculate.SumToFro
+Imports cspCalculate.SumToFro
 Imports ComPublic.KeyPad
-Imports pelnodexModels
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.SpreadSub
-Imports pelnodexControls.UserClass
-Imports pelnodexDrawPrint
-Imports pelnodexModComRecord.ComFunctionForRecord
-Imports pelnodexVarSetup
+Imports cspModels
+Imports cspModCommon.modCommon
+Imports cspModComSpread.SpreadSub
+Imports cspControls.UserClass
+Imports cspDrawPrint
+Imports cspModComRecord.ComFunctionForRecord
+Imports cspVarSetup
 
 Imports Newtonsoft.Json
-Imports pelnodexCalculate
-Imports pelnodexCalculate.ComputeClass
-Imports pelnodexCalculate.PayBase
+Imports cspCalculate
+Imports cspCalculate.ComputeClass
+Imports cspCalculate.PayBase
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmEDIBohoSimsa

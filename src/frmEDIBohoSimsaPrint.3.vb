@@ -1,8 +1,8 @@
 Imports FarPoint.Excel
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 
 Partial Public Class frmEDIBohoSimsaPrint
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -6,7 +6,7 @@ Imports FarPoint.Excel
 Imports FarPoint.Win.Spread
 Imports DevComponents.DotNetBar
 Imports FarPoint.Win
-Imports pelnodexModCommon
+Imports cspModCommon
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmEDIBohumJungsan

@@ -1,5 +1,5 @@
 Imports System.Windows.Forms
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 

@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports pelnodexModCommon
+Imports cspModCommon
 
 
 Partial Public Class frmEDIBohumSimsa
@@ -564,9 +564,6 @@ Partial Public Class frmEDIBohumSimsa
     ''' Every text value in this form's SQL passes through here before it is placed inside single
     ''' quotes. Nothing becomes an empty string.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(value, ""))
-    End Function
 
 
     Private Sub sprF4SubClear()

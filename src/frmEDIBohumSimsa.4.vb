@@ -1,7 +1,7 @@
-Imports pelnodexCalculateStructure.clsCalculateStructure
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComRecord.modComRecord
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComRecord.modComRecord
 
 Partial Public Class frmEDIBohumSimsa
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -87,9 +87,6 @@ Partial Public Class frmEDIBohumSimsa
     ''' escaping. The result is only valid inside a single-quoted SQL literal, which is how every
     ''' caller here uses it.
     ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(value & "")
-    End Function
 
     ''' <summary>
     ''' Returns True only when the batch number stored for this receipt maps to a chasu row whose

@@ -1,7 +1,7 @@
 Imports CVB = Microsoft.VisualBasic
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDIBohumSimsa
     Inherits DevComponents.DotNetBar.OfficeForm

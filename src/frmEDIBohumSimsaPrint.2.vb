@@ -1,6 +1,6 @@
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDIBohumSimsaPrint
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDIBohumSimsaPrint
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -1,6 +1,6 @@
 Imports braneTec.modChunggu
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient
 

@@ -1,7 +1,7 @@
 Imports braneTec.modChunggu
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComRecord.modComRecord
+Imports cspModComSpread.modComSpread
 Partial Public Class frmEDIBohun
     Inherits DevComponents.DotNetBar.OfficeForm
 

@@ -1,6 +1,6 @@
 Imports System
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.modConverter
+Imports cspModCommon.modCommon
+Imports cspModCommon.modConverter
 Imports System.Data
 Imports DevComponents.DotNetBar
 Imports System.Windows.Forms
@@ -115,9 +115,6 @@ Partial Public Class frmEDICARResult
     ''' Escapes a value for use only inside single-quoted SQL literals. Nothing becomes an empty
     ''' string, so the concatenations below never receive a null.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
 
     ''' <summary>
     ''' Fills n3R from the first fee-item row matching the case in n2R and the line number already

@@ -1,6 +1,6 @@
 Imports braneTec.modChunggu
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 Public Class frmEDILineList
 
     Public deR As DBEntri

@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDIReady
     Inherits Form
@@ -45,7 +45,7 @@ Partial Public Class frmEDIReady
 
         Dim yYrow() As DataRow
 
-        Dim chasuData As pelnodexCalculateStructure.clsCalculateStructure.chasuRecord
+        Dim chasuData As cspCalculateStructure.clsCalculateStructure.chasuRecord
 
         Dim ncnt As Long
         Dim totalcnt As Long '누적 카운드 변수

@@ -4,8 +4,8 @@ Option Explicit On
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors
 Imports System.IO
-Imports pelnodexCalculateStructure.clsCalculateStructure
-Imports pelnodexModCommon
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModCommon
 
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Option Strict Off
 Option Explicit On
-Imports pelnodexModCommon
+Imports cspModCommon
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form
     ''' <summary>
@@ -44,7 +44,7 @@ Partial Public Class frmEDIReady
         Dim FLocal500 As System.IO.StreamWriter
         Dim FLocal620 As System.IO.StreamWriter
 
-        Dim chasuInfo As New pelnodexCalculateStructure.clsCalculateStructure.chasuRecord
+        Dim chasuInfo As New cspCalculateStructure.clsCalculateStructure.chasuRecord
 
         ediEnding = False
 

@@ -1,8 +1,8 @@
 Imports System.IO
 Imports System.Text
 Imports MySql.Data.MySqlClient
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon
+Imports cspModCommon.modCommon
 
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form
@@ -13,7 +13,7 @@ Partial Public Class frmEDIReady
     ''' and closed. If the API link is on, it also copies each file's text into chasuR.samR(1..7).
     ''' </summary>
     Private Sub V071SanjaeReady(ByVal Yoyangkiho As String, ByRef ediEnding As Boolean,
-                                ByRef chasuR As pelnodexCalculateStructure.clsCalculateStructure.chasuRecord)
+                                ByRef chasuR As cspCalculateStructure.clsCalculateStructure.chasuRecord)
         Dim sSql As String
         Dim sSql2 As String
         Dim gs_rs As DataTable

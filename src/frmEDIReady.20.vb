@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 Imports System.Text
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports System.IO
 
 Partial Public Class frmEDIReady
@@ -60,7 +60,7 @@ Partial Public Class frmEDIReady
         Dim M020_4_StreamWriter As StreamWriter
 
         '청구번호를 부여 받는다(%$^&@)
-        Dim COLR As pelnodexCalculateStructure.clsCalculateStructure.chasuRecord
+        Dim COLR As cspCalculateStructure.clsCalculateStructure.chasuRecord
         Dim NewChungNo As String = ChungNoSave(iClass, Chasu, COLR)
         Call ErrLog2("ChungNoSave==" & NewChungNo, False)
 

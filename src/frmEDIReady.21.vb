@@ -16,7 +16,7 @@ Imports DevExpress.XtraEditors.Filtering.Templates
 Imports System.Data
 Imports System.Windows.Forms
 Imports GrapeCity.Spreadsheet
-Imports pelnodexModCommon
+Imports cspModCommon
 
 
 Partial Public Class frmEDIReady

@@ -1,12 +1,12 @@
 Imports DevComponents.DotNetBar.Controls
 Imports FarPoint.Win.Spread
-Imports pelnodexModCommon
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexCalculate.clsCalculateFormula
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexVarSetup.varSetup
-Imports pelnodexModels.dbCare
-Imports pelnodexCalculateStructure
+Imports cspModCommon
+Imports cspModComRecord.modComRecord
+Imports cspCalculate.clsCalculateFormula
+Imports cspModComSpread.modComSpread
+Imports cspVarSetup.varSetup
+Imports cspModels.dbCare
+Imports cspCalculateStructure
 Imports FarPoint.Win
 Imports ComPublic.modComPublic
 Partial Public Class frmEDIReady

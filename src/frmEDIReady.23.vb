@@ -4,8 +4,8 @@ Option Explicit On
 Imports System.Data.OleDb
 Imports System.Drawing.Printing
 Imports System.IO
-Imports pelnodexCalculateStructure.clsCalculateStructure
-Imports pelnodexModCommon.modCommon
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModCommon.modCommon
 
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form

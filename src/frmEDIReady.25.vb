@@ -5,19 +5,19 @@ Imports System.IO
 Imports System.Text
 Imports System.Windows.Forms
 Imports System.Data.OleDb
-Imports pelnodexModels.Public_class
-Imports pelnodexCalculate
-Imports pelnodexCalculateStructure
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComRecord.ModComRecord
-Imports pelnodexModComSpread.ModComSpread
+Imports cspModels.Public_class
+Imports cspCalculate
+Imports cspCalculateStructure
+Imports cspModCommon
+Imports cspModCommon.modCommon
+Imports cspModComRecord.ModComRecord
+Imports cspModComSpread.ModComSpread
 Imports System.Data
 
 Imports System.Runtime.InteropServices.Marshal
 Imports System.Security.Permissions
 Imports System.Data.SqlClient
-Imports pelnodexModels
+Imports cspModels
 
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form

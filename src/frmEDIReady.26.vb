@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDIReady
     Inherits Form

@@ -7,8 +7,8 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports Newtonsoft
 Imports MySql.Data.MySqlClient
-Imports pelnodexModCommon.modCommon
-Imports pelnodexDrawPrint.modPrint
+Imports cspModCommon.modCommon
+Imports cspDrawPrint.modPrint
 
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form

@@ -1,6 +1,6 @@
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread.CellType.NumberCellType
-Imports pelnodexModCommon
+Imports cspModCommon
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmEDIReady

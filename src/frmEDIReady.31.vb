@@ -1,13 +1,13 @@
 Option Strict Off
 Option Explicit On
 Imports DevComponents.DotNetBar
-Imports pelnodexModCommon.modCommon
-Imports pelnodexVarSetup.modVariable
-Imports pelnodexVarSetup.modFunction
-Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports cspModCommon.modCommon
+Imports cspVarSetup.modVariable
+Imports cspVarSetup.modFunction
+Imports cspCalculateStructure.clsCalculateStructure
 Imports ComPublic.clsPublic
 Imports System.Math
-Imports pelnodexModComSpread.FarPointStyles
+Imports cspModComSpread.FarPointStyles
 Imports FarPoint.Win.Spread.CellType
 Imports System.Runtime.Remoting
 

@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Class frmEDIReady
     Inherits System.Windows.Forms.Form

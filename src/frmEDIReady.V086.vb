@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form
@@ -44,7 +44,7 @@ Partial Public Class frmEDIReady
         Dim strClaimno As String
 
         '2013년부터 적용	
-        Dim chasuRecord As New pelnodexCalculateStructure.clsCalculateStructure.chasuRecord
+        Dim chasuRecord As New cspCalculateStructure.clsCalculateStructure.chasuRecord
 
         ' This is reset first so that every early Exit Sub reports False.
         ediEnding = False

@@ -1,6 +1,6 @@
 Imports System.IO
 Imports braneTec.modChunggu
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form

@@ -63,7 +63,7 @@ Partial Public Class frmEDISutakAddSimsa
         wSql = wSql + " AND f0803_yeonno = '" & fR.YeonNO & "' "
         wSql = wSql + " AND f0803_jilyun = '" & fR.jIlyun & "' "
         wSql = wSql + " AND f0803_milyun = '" & fR.mIlyun & "' "
-        Tdt = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, wSql, pelnodexModCommon.modCommon.WSREC.DBDir)
+        Tdt = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, wSql, cspModCommon.modCommon.WSREC.DBDir)
 
         If Tdt.Rows.Count = 0 Then
             Tdt = Nothing : Exit Sub
@@ -141,7 +141,7 @@ Partial Public Class frmEDISutakAddSimsa
         '* 2013-04-08
         wSql = wSql & " ORDER BY f0804_gyobu ASC, f0804_julno ASC "
 
-        Tdt = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, wSql, pelnodexModCommon.modCommon.WSREC.DBDir)
+        Tdt = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, wSql, cspModCommon.modCommon.WSREC.DBDir)
 
         If Tdt.Rows.Count = 0 Then
             Tdt = Nothing : Exit Sub
@@ -156,7 +156,7 @@ Partial Public Class frmEDISutakAddSimsa
 
                 '-- 교부번호
                 If Trim(wgy) <> Trim(wData) Then
-                    .Cells(wRow, 0).Value = Format(pelnodexModCommon.modCommon.myVal(wData), "00000000-00000")
+                    .Cells(wRow, 0).Value = Format(cspModCommon.modCommon.myVal(wData), "00000000-00000")
                     wgy = Trim(wData)
                 End If
 
@@ -226,7 +226,7 @@ Partial Public Class frmEDISutakAddSimsa
         '* 2013-04-08
         wSql = wSql & " ORDER BY f0805_gyobu ASC, f0805_julno ASC "
 
-        Tdt = pelnodexModCommon.modCommon.My_SELECT(pelnodexModCommon.modCommon.myCon, wSql, pelnodexModCommon.modCommon.WSREC.DBDir)
+        Tdt = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, wSql, cspModCommon.modCommon.WSREC.DBDir)
 
         If Tdt.Rows.Count = 0 Then
             Tdt = Nothing : Exit Sub
@@ -241,7 +241,7 @@ Partial Public Class frmEDISutakAddSimsa
 
                 '-- 교부번호
                 If Trim(wgy) <> Trim(wData) Then
-                    .Cells(wRow, 0).Value = Format(pelnodexModCommon.modCommon.myVal(wData), "00000000-00000")
+                    .Cells(wRow, 0).Value = Format(cspModCommon.modCommon.myVal(wData), "00000000-00000")
                     wgy = Trim(wData)
                 End If
 
@@ -288,8 +288,8 @@ Partial Public Class frmEDISutakAddSimsa
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Dim wfrmPrint As frmEDISutakAddSimsaPrint
 
-        If pelnodexModCommon.modCommon.FormActing("frmEDISutakAddSimsaPrint", True) Then
-            pelnodexModCommon.modCommon.Msg("의료급여 정산심사내역서 출력은 이미 사용 중입니다.!!", MessageBoxButtons.OK, 1, "")
+        If cspModCommon.modCommon.FormActing("frmEDISutakAddSimsaPrint", True) Then
+            cspModCommon.modCommon.Msg("의료급여 정산심사내역서 출력은 이미 사용 중입니다.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
 
@@ -311,7 +311,7 @@ Partial Public Class frmEDISutakAddSimsa
 
     '' SPREAD LIST에서 Click발생시키는 Event
     Private Sub sprList_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprList.CellClick
-        If e.ColumnHeader Then pelnodexModComSpread.modComSpread.SpreadSort(sprList, e)
+        If e.ColumnHeader Then cspModComSpread.modComSpread.SpreadSort(sprList, e)
     End Sub
 
     '' SPREAD LIST에서 Click발생시키는 Event

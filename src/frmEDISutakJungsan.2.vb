@@ -1,5 +1,5 @@
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 
 Partial Public Class frmEDISutakJungsan
     Inherits DevComponents.DotNetBar.OfficeForm

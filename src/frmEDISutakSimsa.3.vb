@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmEDISutakSimsa

@@ -4,9 +4,9 @@ Imports COMMON.ComFunctions
 Imports COMMON.SpreadFn
 Imports COMMON.FileFn
 Imports COMMON.PrintFn
-Imports pelnodexCalculate.SsJungsanFn
-Imports pelnodexCalculate.pelnodexCalc
-Imports pelnodexCalculate.pelnodexCalcEtc
+Imports cspCalculate.SsJungsanFn
+Imports cspCalculate.cspCalc
+Imports cspCalculate.cspCalcEtc
 Imports FarPoint.Win
 Imports System.Drawing
 Imports System.Drawing.Printing
@@ -14,7 +14,7 @@ Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.ComplexBorder
 Imports FarPoint.Win.Spread.Model
 Imports fnt = FarPoint.Win.Spread.FontStyle
-Imports spd = braneTec.pelnodexGlobal.SpdName
+Imports spd = braneTec.cspGlobal.SpdName
 Imports pbs = COMMON.APP.Prop.Page.Base
 Imports spr = COMMON.APP.Actor.SpreadAct
 

@@ -1,5 +1,5 @@
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
+Imports cspModCommon
+Imports cspModComSpread
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports MySql.Data.MySqlClient

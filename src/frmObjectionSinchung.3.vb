@@ -1,6 +1,6 @@
-Imports pelnodexModComSpread
-Imports pelnodexModCommon
-Imports pelnodexModels.Cs2002
+Imports cspModComSpread
+Imports cspModCommon
+Imports cspModels.Cs2002
 Imports FarPoint
 
 Partial Public Class frmObjectionSinchung

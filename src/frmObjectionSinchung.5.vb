@@ -2,8 +2,8 @@ Option Strict Off
 Option Explicit On
 
 Imports FarPoint.Win.Spread
-Imports pelnodexControls
-Imports pelnodexModCommon
+Imports cspControls
+Imports cspModCommon
 Imports System.Linq
 Imports Newtonsoft.Json
 Imports FarPoint.Win.Spread.CellType
@@ -219,36 +219,36 @@ Partial Public Class frmObjectionSinchung
 
         With sv
 
-            If Trim(CStr(pelnodexModComSpread.CellX(sv, Row, "순번").Value)) = "" Then
+            If Trim(CStr(cspModComSpread.CellX(sv, Row, "순번").Value)) = "" Then
 
                 Return False
 
             Else
                 '순번
-                opsR.sCellDup = pelnodexModComSpread.CellX(sv, Row, "순번").Value
+                opsR.sCellDup = cspModComSpread.CellX(sv, Row, "순번").Value
                 '순서없는 순번 입력시 에러처리 On
                 If Trim(CStr(opsR.sCellDup)) = "" Then
                     Return False
                 End If
 
                 '명세서일련번호 
-                opsR.sCellMilyun = pelnodexModComSpread.CellX(sv, Row, "명세서일련번호").Value
+                opsR.sCellMilyun = cspModComSpread.CellX(sv, Row, "명세서일련번호").Value
                 '수진자성명
-                opsR.sCellSuname = pelnodexModComSpread.CellX(sv, Row, "수진자명").Value
+                opsR.sCellSuname = cspModComSpread.CellX(sv, Row, "수진자명").Value
                 '진료구분
-                opsR.sCellWeibgu = If(Trim(CStr(pelnodexModComSpread.CellX(sv, Row, "진료구분").Value)) = "입원", "1", "2")
+                opsR.sCellWeibgu = If(Trim(CStr(cspModComSpread.CellX(sv, Row, "진료구분").Value)) = "입원", "1", "2")
                 'I항금액
-                opsR.sCellKumak1 = If(IsNumeric(pelnodexModComSpread.CellX(sv, Row, "I항").Value), CDbl(pelnodexModComSpread.CellX(sv, Row, "I항").Value), 0)
+                opsR.sCellKumak1 = If(IsNumeric(cspModComSpread.CellX(sv, Row, "I항").Value), CDbl(cspModComSpread.CellX(sv, Row, "I항").Value), 0)
                 'II항금액
-                opsR.sCellKumak2 = If(IsNumeric(pelnodexModComSpread.CellX(sv, Row, "II항").Value), CDbl(pelnodexModComSpread.CellX(sv, Row, "II항").Value), 0)
+                opsR.sCellKumak2 = If(IsNumeric(cspModComSpread.CellX(sv, Row, "II항").Value), CDbl(cspModComSpread.CellX(sv, Row, "II항").Value), 0)
                 '줄번호
-                opsR.sCellJulNum = pelnodexModComSpread.CellX(sv, Row, "줄번호").Value
+                opsR.sCellJulNum = cspModComSpread.CellX(sv, Row, "줄번호").Value
                 ' The adjustment reason code is carried only in this path and ends up in op_etc1.
-                opsR.sCellSayuCode = pelnodexModComSpread.CellX(sv, Row, "조정사유").Value
+                opsR.sCellSayuCode = cspModComSpread.CellX(sv, Row, "조정사유").Value
                 '사유
-                opsR.sCellSayu = pelnodexModComSpread.CellX(sv, Row, "사유").Value
+                opsR.sCellSayu = cspModComSpread.CellX(sv, Row, "사유").Value
                 '선호출인경우
-                opsR.sCellChumbu = Strings.Left(CStr(pelnodexModComSpread.CellX(sv, Row, "첨부서류").Value), 1)
+                opsR.sCellChumbu = Strings.Left(CStr(cspModComSpread.CellX(sv, Row, "첨부서류").Value), 1)
                 opsR.beginLine = False
 
             End If
@@ -411,7 +411,7 @@ Partial Public Class frmObjectionSinchung
         ' Wraps text at a width of 300 for Gulim 9 pt. Each piece from SplitWidth becomes one
         ' line, joined with CRLF.
         Dim font = New Font("굴림", 9)
-        Dim textRet = pelnodexModCommon.CsString.SplitWidth(textValue, font, 300)
+        Dim textRet = cspModCommon.CsString.SplitWidth(textValue, font, 300)
         Return String.Join(vbCrLf, textRet)
     End Function
 
@@ -424,7 +424,7 @@ Partial Public Class frmObjectionSinchung
         ' This uses the same font and width as textWidthSlice but returns the pieces without
         ' joining them.
         Dim font = New Font("굴림", 9)
-        Return pelnodexModCommon.CsString.SplitWidth(textValue, font, 300).ToArray
+        Return cspModCommon.CsString.SplitWidth(textValue, font, 300).ToArray
     End Function
 
 End Class

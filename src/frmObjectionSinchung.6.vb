@@ -109,7 +109,7 @@ Partial Public Class frmObjectionSinchung
     ''' </summary>
     Private Sub ObjectionPrint(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
 
-        Dim PrtDr As New pelnodexDrawPrint.clsDrawPrint
+        Dim PrtDr As New cspDrawPrint.clsDrawPrint
         Dim i As Integer
         Dim j As Integer
         Dim itemY As Integer

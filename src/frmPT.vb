@@ -1,8 +1,8 @@
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModels
-Imports pelnodexControls
-Imports pelnodexModComSpread
-Imports pelnodexModComRecord
+Imports cspModCommon.modCommon
+Imports cspModels
+Imports cspControls
+Imports cspModComSpread
+Imports cspModComRecord
 
 Public Class frmPT
     Public ghType As String

@@ -1,5 +1,5 @@
 Imports MySql.Data.MySqlClient
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 
 ''' <summary>
 ''' Writes one claim batch as numbered report files into the send folder. Every file is written in

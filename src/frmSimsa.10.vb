@@ -236,7 +236,4 @@ Partial Public Class frmSimsa
     ''' This escapes a value for use inside a single-quoted SQL literal. Nothing becomes an empty
     ''' string through the &amp; "" concatenation.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As Object) As String
-        Return MySqlHelper.EscapeString(value & "")
-    End Function
 End Class

@@ -1,11 +1,11 @@
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread.CellType
 Imports DevExpress.XtraEditors
 Imports System.Data.OleDb
 Imports FarPoint.Win.Spread
 Imports braneTec.modChunggu
 Imports braneTec.modChunggu.modMain
-Imports pelnodexModComSpread.modSpread
+Imports cspModComSpread.modSpread
 Imports System.Windows.Forms.VisualStyles.VisualStyleElement
 Imports MySql.Data.MySqlClient
 

@@ -6,13 +6,13 @@ Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 
-Imports pelnodexCalculate.clsCalculate_Ju
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.modDbconExecute
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexModels.modGiModel
-Imports pelnodexModels.modJinryoModel
+Imports cspCalculate.clsCalculate_Ju
+Imports cspModCommon.modCommon
+Imports cspModCommon.modDbconExecute
+Imports cspModComSpread.modComSpread
+Imports cspModComRecord.modComRecord
+Imports cspModels.modGiModel
+Imports cspModels.modJinryoModel
 Imports braneTec.modChunggu
 
 Partial Public Class frmSimsa

@@ -1,8 +1,8 @@
 Option Explicit On
 
 Imports VB = Microsoft.VisualBasic
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form
@@ -367,8 +367,8 @@ GoteEnd:    ' 명단 위치 복원.
 
     End Sub
 
-    Private Function cclRecordSetting() As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord
-        Dim oclR As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord
+    Private Function cclRecordSetting() As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord
+        Dim oclR As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord
         oclR.Initialize()
         oclR.Saup = deR.dbSaup
         oclR.Weibgu = deR.dbWeibgu
@@ -406,7 +406,7 @@ GoteEnd:    ' 명단 위치 복원.
                 End If
             End If
             msgQuery += " LIMIT 1"
-            Dim cIch As pelnodexModels.Cs2002.Ich = DpQueryFirst(Of pelnodexModels.Cs2002.Ich)(myCon, msgQuery, Nothing, "cs2002")
+            Dim cIch As cspModels.Cs2002.Ich = DpQueryFirst(Of cspModels.Cs2002.Ich)(myCon, msgQuery, Nothing, "cs2002")
             If IsNothing(cIch) = False Then
                 oclR.Kwamok = cIch.Kwamok
             End If
@@ -428,8 +428,8 @@ GoteEnd:    ' 명단 위치 복원.
         cclRecordSetting = oclR
     End Function
 
-    Private Function batchListSetting(ByVal occlR As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord) As List(Of pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord)
-        Dim oclL As New List(Of pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord)
+    Private Function batchListSetting(ByVal occlR As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord) As List(Of cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord)
+        Dim oclL As New List(Of cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord)
         With sprMdsub.Sheets(0)
             For r As Integer = 0 To .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
                 With occlR
@@ -482,9 +482,9 @@ GoteEnd:    ' 명단 위치 복원.
         Dim saveRow As Integer = sprMyungdan.ActiveSheet.ActiveRowIndex
 
         SimsaClear("1") ' 거동돌아온후 심사완료 클릭시 화면깨끗,
-        Dim occlR As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord = cclRecordSetting()
+        Dim occlR As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord = cclRecordSetting()
         ' B 일경우 배치 심사 이후 자동으로 검색하기 때문에 체크를 한번 더해준다.
-        Dim oclTemp As New List(Of pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord)
+        Dim oclTemp As New List(Of cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord)
         ' Batch mode splits the re-check into one record per visit date. Yuhyung "08" always stays
         ' one record covering its range.
         If Trim(occlR.Weibgu) = "2" AndAlso Trim(gData.Yuhyung) <> "08" AndAlso isBatch Then
@@ -495,7 +495,7 @@ GoteEnd:    ' 명단 위치 복원.
         frmDetail2.cBar.Visible = True
         frmDetail2.cBar.IsRunning = True
 
-        For Each oclR As pelnodexCalculateStructure.clsCalculateStructure.checkSubjectListRecord In oclTemp
+        For Each oclR As cspCalculateStructure.clsCalculateStructure.checkSubjectListRecord In oclTemp
             errorTableCreate(deR)
             errorMessageSetting(deR.eclR)
 

@@ -1,20 +1,20 @@
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.modGlobal
-Imports pelnodexVarCollection
+Imports cspModCommon.modCommon
+Imports cspModCommon.modGlobal
+Imports cspVarCollection
 Imports FarPoint.Win.Spread
 Imports System.Drawing.Printing
 Imports FarPoint.Win.Spread.CellType
 Imports braneTec.modChunggu
 Imports braneTec.modChungguSk
 
-Imports pelnodexWinApiBase
-Imports pelnodexWinApiBase.modGlobal
-Imports pelnodexRFCDic.modRfcId
-Imports pelnodexModComSpread.modComSpread
+Imports cspWinApiBase
+Imports cspWinApiBase.modGlobal
+Imports cspRFCDic.modRfcId
+Imports cspModComSpread.modComSpread
 Imports DevComponents.DotNetBar
 Imports DevComponents
-Imports pelnodexModels
-Imports pelnodexWinApiBase.modAPI
+Imports cspModels
+Imports cspWinApiBase.modAPI
 
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form

@@ -3,14 +3,14 @@ Imports DevComponents.DotNetBar
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon
+Imports cspModCommon.modCommon
 
 Imports braneTec.modChunggu
 Imports braneTec.ModuleOther
 Imports braneTec.modOtherPublic
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexCalculate.modCalculate
+Imports cspModComSpread.modComSpread
+Imports cspCalculate.modCalculate
 
 Partial Public Class frmSimsa
 

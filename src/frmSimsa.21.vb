@@ -9,9 +9,6 @@ Partial Public Class frmSimsa
     ''' Escapes the value for use inside a single-quoted SQL literal. Nothing converts to an empty
     ''' string, so the filter compares with ''.
     ''' </summary>
-    Private Shared Function SqlText(value As Object) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(Convert.ToString(value))
-    End Function
     '-------------------------'
     '자 료 삭 제
     '-------------------------'

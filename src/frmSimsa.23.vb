@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form

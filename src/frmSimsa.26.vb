@@ -10,9 +10,6 @@ Partial Public Class frmSimsa
     ''' Every value placed in SQL text goes through here. Nothing becomes an empty string and quotes
     ''' are escaped, because each value sits inside single quotes.
     ''' </summary>
-    Private Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
 
     Private Function F0602Load(ByVal chungguNO As String, ByVal jupsuNO As String,
                                                ByVal mIlyun As String,

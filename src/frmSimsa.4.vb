@@ -1,14 +1,14 @@
 Imports System.Data.OleDb
 Imports FarPoint.Win.Spread
 Imports DevComponents.DotNetBar
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.Record
-Imports pelnodexModels.commonModels
-Imports pelnodexVarSetup.varSetup
+Imports cspModCommon.modCommon
+Imports cspModCommon.Record
+Imports cspModels.commonModels
+Imports cspVarSetup.varSetup
 Imports MySql.Data.MySqlClient
 Imports Newtonsoft.Json
-Imports pelnodexControls.ucInputBox
-Imports pelnodexDrawPrint
+Imports cspControls.ucInputBox
+Imports cspDrawPrint
 
 Imports Newtonsoft.Json.Linq
 Imports FarPoint.Win

@@ -1,7 +1,7 @@
 Imports braneTec.modChunggu
 Imports braneTec.modCommonSimsa
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexModCommon.modCommon
+Imports cspModComSpread.modComSpread
+Imports cspModCommon.modCommon
 Imports braneTec.modSimchk
 Imports braneTec.modSimsa
 Imports braneTec.modUtil

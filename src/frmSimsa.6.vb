@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports pelnodexModCommon
+Imports cspModCommon
 Imports braneTec.modChunggu
 
 Partial Public Class frmSimsa

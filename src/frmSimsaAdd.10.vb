@@ -1,4 +1,4 @@
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 
 Partial Public Class frmSimsaAdd
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -13,7 +13,7 @@ Partial Public Class frmSimsaAdd
         ' code is already in the grid, no master row exists, the code has been withdrawn, or the
         ' complete-code lookup is declined or finds nothing. It returns True only after
         ' gsSpreadInsert has run.
-        Dim s63 As New pelnodexCalculateStructure.clsCalculateStructure.gsRecord
+        Dim s63 As New cspCalculateStructure.clsCalculateStructure.gsRecord
         Dim Ymd As String
         Dim sql As String
         Dim dt As DataTable
@@ -100,7 +100,7 @@ Partial Public Class frmSimsaAdd
                 Exit Function
             Else
                 dt = Nothing
-                Call DllReflection("pelnodexSeek.dll", "clsSeek").SkSearch(WSREC, myCon, If(tHanbang, "H", "Y"), skCode, "", "완전코드", Ymd)
+                Call DllReflection("cspSeek.dll", "clsSeek").SkSearch(WSREC, myCon, If(tHanbang, "H", "Y"), skCode, "", "완전코드", Ymd)
                 ' skCode is read again after the search. A blank value ends the insert without
                 ' adding a row.
                 If Trim(skCode) = "" Then
@@ -192,7 +192,7 @@ Partial Public Class frmSimsaAdd
 
         ' Cells are overwritten only when the exchange reports success; otherwise the row keeps
         ' what the user typed. The oriental-medicine flag is true when dbYh is "H" in either case.
-        If DllReflection("pelnodexExchange.dll", "ClsExchange").LicenseExchange(myCon, ymd, tKind, tNum, MedicalConKind, MedicalConNum, cUsrR, UCase(deR.dbYh) = "H", honbounYn) Then
+        If DllReflection("cspExchange.dll", "ClsExchange").LicenseExchange(myCon, ymd, tKind, tNum, MedicalConKind, MedicalConNum, cUsrR, UCase(deR.dbYh) = "H", honbounYn) Then
             With sprSk.Sheets(0)
                 .Cells(i, .Columns("면허종류").Index).Value = Trim(MedicalConKind)
                 .Cells(i, .Columns("면허번호").Index).Value = Trim(MedicalConNum)

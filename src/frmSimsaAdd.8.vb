@@ -1,10 +1,10 @@
 Option Strict Off
 Option Explicit On
 
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModCommon.clsCalcModule
-Imports pelnodexModComSpread.modComSpread
-Imports pelnodexCalculateStructure.clsCalculateStructure
+Imports cspModCommon.modCommon
+Imports cspModCommon.clsCalcModule
+Imports cspModComSpread.modComSpread
+Imports cspCalculateStructure.clsCalculateStructure
 
 Partial Public Class frmSimsaAdd
 
@@ -130,7 +130,7 @@ Partial Public Class frmSimsaAdd
 
         ' The grid changes only when the exchange returns True. The last argument is True only for
         ' an "H" database.
-        If DllReflection("pelnodexExchange.dll", "ClsExchange").LicenseExchange(myCon, strDate, strGubun, strMedicalGwa, strBunyaCode, strLicenseNo, cUsrR, UCase(deR.dbYh) = "H", lMedicalKind) Then
+        If DllReflection("cspExchange.dll", "ClsExchange").LicenseExchange(myCon, strDate, strGubun, strMedicalGwa, strBunyaCode, strLicenseNo, cUsrR, UCase(deR.dbYh) = "H", lMedicalKind) Then
             With sprCode.Sheets(0)
                 .Cells(Row, .Columns("면허종류").Index).Value = Trim(strBunyaCode)
                 .Cells(Row, .Columns("면허번호").Index).Value = Trim(strLicenseNo)
@@ -244,7 +244,7 @@ Partial Public Class frmSimsaAdd
             Exit Sub
         End If
 
-        Call DllReflection("pelnodexSeek.dll", "clsSeek").dpSearch(WSREC, myCon, ysCode, dpGubun, returnString)
+        Call DllReflection("cspSeek.dll", "clsSeek").dpSearch(WSREC, myCon, ysCode, dpGubun, returnString)
 
         ' A blank search result means nothing is applied.
         If Trim(returnString) <> "" Then

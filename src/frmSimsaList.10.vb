@@ -19,9 +19,6 @@ Partial Public Class frmSimsaList
     ''' Escapes a value for use inside a single-quoted MySQL literal; Nothing becomes an empty
     ''' string. The result is only valid between quotes.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
 
     ''' <summary>
     ''' Adds one bill's amounts into the slTable row that has the same ten key fields, and creates

@@ -1,5 +1,5 @@
-Imports pelnodexModCommon
-Imports pelnodexModComSpread
+Imports cspModCommon
+Imports cspModComSpread
 Imports MySql.Data.MySqlClient
 
 Partial Public Class frmSimsaList

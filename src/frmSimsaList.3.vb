@@ -1,9 +1,9 @@
 Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win.Spread
 Imports DevComponents.DotNetBar
-Imports pelnodexDrawPrint.DrawPrintCls
+Imports cspDrawPrint.DrawPrintCls
 Imports FarPoint.Win.Spread.CellType
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmSimsaList
     Inherits DevComponents.DotNetBar.OfficeForm

@@ -7,9 +7,9 @@ Imports FarPoint.Win.Spread.CellType
 Imports System.Math
 Imports System.Runtime.InteropServices.Marshal
 Imports System.Collections.Generic
-Imports pelnodexModCommon.modCommon
-Imports pelnodexVarSetup.modVariables
-Imports pelnodexControls.cMessageDlg
+Imports cspModCommon.modCommon
+Imports cspVarSetup.modVariables
+Imports cspControls.cMessageDlg
 Partial Public Class frmSimsaList
     Inherits DevComponents.DotNetBar.OfficeForm
 

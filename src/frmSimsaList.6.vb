@@ -1,12 +1,12 @@
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon.modCommon
 Imports System.Runtime.InteropServices
-Imports pelnodexCalculate
-Imports pelnodexCalculateStructure
+Imports cspCalculate
+Imports cspCalculateStructure
 Imports braneTec.clsPublic
 Imports braneTec.modMain
 Imports FarPoint.Win.Spread
-Imports pelnodexDrawPrint.clsDrawPrint
-Imports pelnodexControls.clsControls
+Imports cspDrawPrint.clsDrawPrint
+Imports cspControls.clsControls
 Imports ComPublic.clsPublic
 
 Partial Public Class frmSimsaList

@@ -1,7 +1,7 @@
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient
-Imports pelnodexModels
-Imports pelnodexModCommon
+Imports cspModels
+Imports cspModCommon
 Partial Public Class frmSimsaList
     Inherits DevComponents.DotNetBar.OfficeForm
 
@@ -9,9 +9,6 @@ Partial Public Class frmSimsaList
     ''' Every quoted literal in the SQL built here goes through this escape. Nothing is treated as
     ''' an empty string.
     ''' </summary>
-    Private Shared Function SqlText(ByVal value As String) As String
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
 
     Private Function sebuJogunSql1(ByVal dbGubun As String, ByVal yuhyung As String) As String
         Dim strSql As String = ""

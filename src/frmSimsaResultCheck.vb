@@ -1,19 +1,19 @@
-Imports pelnodexCalculate
-Imports pelnodexModCommon.modCommon
-Imports pelnodexRefInterface.pelnodexRefSelect
+Imports cspCalculate
+Imports cspModCommon.modCommon
+Imports cspRefInterface.cspRefSelect
 Imports ComPublic.cCompub
-Imports pelnodexModCOmRecord.cRecFile
-Imports pelnodexModels
+Imports cspModCOmRecord.cRecFile
+Imports cspModels
 Imports braneTec.modChunggu
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win
 Imports Newtonsoft.Json
-Imports pelnodexModCOmSpread
-Imports pelnodexModComRecord
+Imports cspModCOmSpread
+Imports cspModComRecord
 
-Imports pelnodexCalculateStructure
-Imports pelnodexModCOmSpread.modComSpread
+Imports cspCalculateStructure
+Imports cspModCOmSpread.modComSpread
 
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form

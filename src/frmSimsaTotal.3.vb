@@ -1,4 +1,4 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Public Class frmSimsaTotal
     Inherits DevComponents.DotNetBar.OfficeForm

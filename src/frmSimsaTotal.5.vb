@@ -1,6 +1,6 @@
 Imports MySql.Data.MySqlClient
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
+Imports cspModCommon
+Imports cspModCommon.modCommon
 Imports braneTec.modChunggu
 
 Partial Public Class frmSimsaTotal

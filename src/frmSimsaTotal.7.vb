@@ -2,14 +2,14 @@ Imports FarPoint.Win
 Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 
-Imports pelnodexModCommon.modCommon
-Imports pelnodexVarSetup.VarSetup
-Imports pelnodexModComRecord.modComRecord
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspVarSetup.VarSetup
+Imports cspModComRecord.modComRecord
+Imports cspModComSpread.modComSpread
 
-Imports pelnodexModels
+Imports cspModels
 
-Imports pelnodexCalculateStructure.calculateStructure
+Imports cspCalculateStructure.calculateStructure
 
 
 Partial Public Class frmSimsaTotal

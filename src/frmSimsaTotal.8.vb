@@ -1,8 +1,8 @@
 Option Explicit On
 
 Imports FarPoint.Win.Spread.CellType
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 
 Partial Public Class frmSimsaTotal
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -349,7 +349,7 @@ Partial Public Class frmSimsaTotal
         Call TongChkGraphChecked(False)
         ' Graph exists only after TongGraph1 has loaded. The handlers that use Me.Graph rely on
         ' this.
-        Graph = New pelnodexModComSpread.SpreadGraphController(sprList_Sheet1)
+        Graph = New cspModComSpread.SpreadGraphController(sprList_Sheet1)
         Call SetCmbOptionItemAdd()
     End Sub
     Private Sub SetCmbOptionItemAdd()

@@ -1,11 +1,11 @@
-Imports pelnodexModCommon
-Imports pelnodexVarSetup.cltSetupItem
+Imports cspModCommon
+Imports cspVarSetup.cltSetupItem
 Imports DevComponents.DotNetBar
-Imports pelnodexCalculateStructure
+Imports cspCalculateStructure
 Imports DevComponents.Editors
 Imports FarPoint.Win.Spread
 Imports DevExpress
-Imports pelnodexControls
+Imports cspControls
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Public Class frmSimsaTotal
@@ -38,7 +38,7 @@ Partial Public Class frmSimsaTotal
     Friend WithEvents pnlTop As DevComponents.DotNetBar.PanelEx
     Friend WithEvents cmbSaup As DevComponents.DotNetBar.Controls.ComboBoxEx
     Friend WithEvents Bar As DevComponents.DotNetBar.Controls.ProgressBarX
-    Friend WithEvents TongGraph1 As pelnodexControls.TongGraph
+    Friend WithEvents TongGraph1 As cspControls.TongGraph
 
     Dim _frmChungGu As frmChungGu
     Dim stTable As String
@@ -52,7 +52,7 @@ Partial Public Class frmSimsaTotal
     ''' <summary>
     ''' Graph and s1Name stay Nothing until assigned, and FormLoad starts False.
     ''' </summary>
-    Dim Graph As pelnodexModComSpread.SpreadGraphController
+    Dim Graph As cspModComSpread.SpreadGraphController
     Dim s1Name() As String
 
     ''' <summary>

@@ -1,11 +1,11 @@
 Imports braneTec.modChunggu
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Module modCheck
-    Public Function gtStructureSetting(ByRef odeR As DBEntri, giR As pelnodexCalculateStructure.clsCalculateStructure.giRecord, dbYm As String, dbChunggu As String, dbBowanCheck As Boolean) As pelnodexCalculateStructure.clsCalculateStructure.gtRecord
+    Public Function gtStructureSetting(ByRef odeR As DBEntri, giR As cspCalculateStructure.clsCalculateStructure.giRecord, dbYm As String, dbChunggu As String, dbBowanCheck As Boolean) As cspCalculateStructure.clsCalculateStructure.gtRecord
         Dim Note As String
         Dim gRS As DataTable
-        Dim gtR As pelnodexCalculateStructure.clsCalculateStructure.gtRecord
+        Dim gtR As cspCalculateStructure.clsCalculateStructure.gtRecord
 
         gtR.Initialize()
 

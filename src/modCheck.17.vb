@@ -3,12 +3,12 @@ Option Explicit On
 
 Imports System.ComponentModel
 Imports System.Reflection
-Imports pelnodexCalculateStructure
-Imports pelnodexModCommon.modCommon
-Imports pelnodexModComSpread.modComSpread
+Imports cspCalculateStructure
+Imports cspModCommon.modCommon
+Imports cspModComSpread.modComSpread
 Imports ComPublic
 Imports UserResizeControl
-Imports pelnodexVarSetup.VarSetup
+Imports cspVarSetup.VarSetup
 
 Partial Module modCheck
     

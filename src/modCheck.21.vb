@@ -1,5 +1,5 @@
 Imports VB = Microsoft.VisualBasic
-Imports pelnodexCalculateStructure
+Imports cspCalculateStructure
 
 Partial Module modCheck
     Private Sub hSogaeAdd(ByRef odeR As DBEntri, ByRef trR() As clsCalculateStructure.treatmentRecord, ByVal Npyn As String, ByVal Weibgu As String, _
@@ -120,7 +120,7 @@ Partial Module modCheck
             trt = trR(ix)
 
             ' For example, cDanga 50 × Ilto 3 × Chongto 5 gives 750, rounded with RoundD.
-            Suik = pelnodexModCommon.modCommon.RoundD(trt.cDanga * trt.Ilto * trt.Chongto)
+            Suik = cspModCommon.modCommon.RoundD(trt.cDanga * trt.Ilto * trt.Chongto)
 
             trt.yCode = "BBBBBB"
             trt.ysMyung = "상한차액(" & trt.ysMyung & ")"

@@ -2,9 +2,9 @@ Option Strict Off
 Option Explicit On
 
 Imports MySql.Data.MySqlClient
-Imports pelnodexModCommon.modCommon
-Imports pelnodexCalculateStructure.clsCalculateStructure
-Imports pelnodexModCommon
+Imports cspModCommon.modCommon
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModCommon
 
 Partial Module modCheck
 	
@@ -170,13 +170,6 @@ Partial Module modCheck
 		cdR.pcR(insCount) = pcR
 		
 		Return True
-		
-	End Function
-	
-	Private Function escapeSqlValue(ByVal value As String) As String
-		
-		' Appending "" turns Nothing into an empty string before escaping.
-		Return MySqlHelper.EscapeString(value & "")
 		
 	End Function
 	

@@ -334,12 +334,6 @@ Partial Module modCheck
         End If
     End Sub
 
-    Private Function sqlText(ByVal value As String) As String
-        ' MySQL reads a backslash inside a quoted literal as an escape, so backslashes are doubled
-        ' as well as quotes. For example, O'Neil\ becomes O''Neil\\.
-        sqlText = Replace(Replace(value & "", "\", "\\"), "'", "''")
-    End Function
-
     Private Sub eelUpdateTable(ByVal eelR As exErrorListRecord, ByVal userID As String)
         Dim strQuery As String
         strQuery = " UPDATE exerrorlist SET "

@@ -6,7 +6,7 @@ Partial Module modCheck
     ''' through oJy. Later rules fill the category only while it is still empty, so earlier
     ''' assignments take priority.
     ''' </summary>
-    Private Function ackGubunSetting(ByVal clsCalculate As pelnodexCalculate.clsCalculate, ByRef ccR As checkCaculateRecord, ByRef adR As pelnodexCalculateStructure.clsCalculateStructure.calculateDateRecord, Optional ByRef oJy As String = "") As String
+    Private Function ackGubunSetting(ByVal clsCalculate As cspCalculate.clsCalculate, ByRef ccR As checkCaculateRecord, ByRef adR As cspCalculateStructure.clsCalculateStructure.calculateDateRecord, Optional ByRef oJy As String = "") As String
         With adR.totR
             clsCalculate.bonCalculateReady(adR, ccR.wjR, True, "0")
             If Trim(adR.jrR.Weibgu) = "2" And Trim(adR.jrR.Yuhyung) = "05" Then
@@ -69,7 +69,7 @@ Partial Module modCheck
     ''' Returns the summary slot for this category, Jy and status set, appending a fresh slot when
     ''' none matches. Slots start at 1.
     ''' </summary>
-    Private Function ayIndexSeek(ByRef ccR As checkCaculateRecord, ByVal ackGubun As String, ByVal Jy As String, ByVal oswR As pelnodexCalculateStructure.clsCalculateStructure.swRecord) As Integer
+    Private Function ayIndexSeek(ByRef ccR As checkCaculateRecord, ByVal ackGubun As String, ByVal Jy As String, ByVal oswR As cspCalculateStructure.clsCalculateStructure.swRecord) As Integer
         Dim i As Integer = 0
 
         Dim oLastIndex As Integer = 0
@@ -245,10 +245,10 @@ Partial Module modCheck
     End Function
 
     ' DRG(다이아) 세부 항목
-    Private Sub drgSebuInsert(ByRef trR() As pelnodexCalculateStructure.clsCalculateStructure.treatmentRecord, ByVal drgSebu As String, ByVal Ibymd As String)
+    Private Sub drgSebuInsert(ByRef trR() As cspCalculateStructure.clsCalculateStructure.treatmentRecord, ByVal drgSebu As String, ByVal Ibymd As String)
         Dim lineIndex As Integer = 0
         Dim hangmogIndex As Integer = 0
-        Dim tR As New pelnodexCalculateStructure.clsCalculateStructure.treatmentRecord
+        Dim tR As New cspCalculateStructure.clsCalculateStructure.treatmentRecord
         Dim drgSebuList() As String = Nothing
 
         drgSebuList = drgStringToArray(drgSebu)

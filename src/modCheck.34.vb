@@ -108,10 +108,6 @@ Partial Module modCheck
         End If
         sisulBigupSeek = rtMk
     End Function
-    Private Function sqlText(value As String) As String
-        ' Escapes for use inside a quoted literal. Nothing becomes an empty string.
-        Return MySqlHelper.EscapeString(If(value, ""))
-    End Function
     Private Function homeHospiceTimeSeek(timeIndex As Integer, timeLine As String) As String
         Dim aTo() As String = Split(timeLine, vbTab)
         ' The line must split into exactly five tab-separated fields, or "" is returned. A

@@ -329,7 +329,4 @@ Partial Module modCheck
     ''' Nothing becomes blank, and the result is escaped for use inside a single-quoted MySQL
     ''' literal.
     ''' </summary>
-    Private Function SqlLiteralText(ByVal value As String) As String
-        Return MySql.Data.MySqlClient.MySqlHelper.EscapeString(If(value, ""))
-    End Function
 End Module

@@ -76,9 +76,6 @@ Partial Module modCheck
     ''' Doubles backslashes and single quotes so the value stays inside a single-quoted MySQL
     ''' literal. Every value concatenated into the query above passes through here.
     ''' </summary>
-    Private Function sqlText(value As String) As String
-        Return Replace(Replace(value, "\", "\\"), "'", "''")
-    End Function
 
     Public Function partNameSeek(Part As String) As String
         ' The match ignores case. Any other code gives "", so callers get no side text.

@@ -1,8 +1,8 @@
-Imports pelnodexModCommon
+Imports cspModCommon
 
 Partial Module modCheck
     Private Function LDRGCheck2019(ByRef odeR As modChunggu.DBEntri, ByRef ccR As modCheck.checkCaculateRecord,
-                               jsR() As pelnodexCalculateStructure.clsCalculateStructure.jsRecord,
+                               jsR() As cspCalculateStructure.clsCalculateStructure.jsRecord,
                                ByRef errorCodes As String,
                                ByVal clsCalculate As Object,
                                Optional ByVal tHanbang As Boolean = False) As Boolean
@@ -165,7 +165,7 @@ Partial Module modCheck
     ''' Returns the first matching row's text and passes its date back through Spyymd. With no
     ''' match, both are empty. Rows with ldl_dc "1" are excluded.
     ''' </summary>
-    Private Function specifySeek(ByVal itR As pelnodexCalculateStructure.clsCalculateStructure.ittRecord,
+    Private Function specifySeek(ByVal itR As cspCalculateStructure.clsCalculateStructure.ittRecord,
                             ByVal Index As String,
                             ByRef Spyymd As String) As String
         '2020,10 폐렴 패혈증 체내출혈 기존 진찰소견출력 처리

@@ -1,11 +1,10 @@
 Imports FarPoint.Win.Spread
 
-Imports pelnodexModCommon
-Imports pelnodexModCommon.modCommon
-Imports pelnodexCalculateStructure
+Imports cspModCommon
+Imports cspModCommon.modCommon
+Imports cspCalculateStructure
 
 Partial Module modCheck
-    Private Property frmCheck As frmCheck
 
 
     ''' <summary>

@@ -504,6 +504,11 @@ Public Module modChunggu
         Dim errorTable As String
         Dim dbCategory As String
         Dim dbDRGNotRound As Boolean
+        Dim dbSChart As String
+        Dim dbEChart As String
+        Dim dbScahrtCheck As Boolean
+        Dim dbAEndCheck As Boolean
+        Dim dbAutoEndOkchk As String
 
         Dim cdsR As calculateDataSetRecord
 

@@ -1,14 +1,10 @@
 Imports braneTec
 Imports cspModCommon
 
-Namespace Global.cspSolriZo
 Partial Public Class frmDataMove
     Inherits System.Windows.Forms.Form
 
-    Public MovR As MoveRecord
 
-    Dim JcTable As String
-    Dim JsTable As String
     Private Sub DataMove_JS(ByVal Jr As cspCalculateStructure.clsCalculateStructure.jrRecord, ByVal JsTable As String, ByVal CJsTable As String, Optional Symd As String = "")
         Dim SELECTSql As String
         Dim SJsDt As DataTable
@@ -95,4 +91,3 @@ Partial Public Class frmDataMove
     End Sub
 
 End Class
-End Namespace

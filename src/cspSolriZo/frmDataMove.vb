@@ -2,7 +2,6 @@ Imports braneTec
 Imports cspModCommon
 Imports cspCalculateStructure.clsCalculateStructure
 
-Namespace Global.cspSolriZo
 Partial Public Class frmDataMove
     Inherits System.Windows.Forms.Form
 
@@ -147,4 +146,3 @@ Partial Public Class frmDataMove
     End Sub
 
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 Partial Class frmDetail2
     Inherits System.Windows.Forms.Form
 
@@ -829,4 +828,3 @@ Partial Class frmDetail2
     End Sub
 
 End Class
-End Namespace

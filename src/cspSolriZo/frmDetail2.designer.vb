@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 Partial Class frmDetail2
     Inherits System.Windows.Forms.Form
 
@@ -845,4 +844,3 @@ Partial Class frmDetail2
     End Sub
 
 End Class
-End Namespace

@@ -2,11 +2,9 @@ Imports braneTec
 Imports MySql.Data.MySqlClient
 Imports cspModCommon.modCommon
 
-Namespace Global.cspSolriZo
 Partial Public Class frmEDI
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents lblTitle As DevComponents.DotNetBar.LabelX
 
     ''' <summary>
     ''' Unlike their neighbours, f0702, f0703, f0802, f0803, f0902, f0903 and n0202 go through
@@ -154,4 +152,3 @@ Partial Public Class frmEDI
 
 
 End Class
-End Namespace

@@ -3,16 +3,11 @@ Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread
 Imports cspModCommon.modCommon
 
-Namespace Global.cspSolriZo
 Partial Public Class frmEDIAccept
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Friend WithEvents dtpYM As System.Windows.Forms.DateTimePicker
-    Friend WithEvents optJupsu As DevComponents.DotNetBar.Controls.CheckBoxX
-    Friend WithEvents sprPrint As FarPoint.Win.Spread.FpSpread
 
 #Region "'폼로드 변수"
-    Private FormLoad As Boolean
 #End Region
 
 
@@ -93,4 +88,3 @@ Partial Public Class frmEDIAccept
 
 End Class
 
-End Namespace

@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmEDICareAdmission
     Inherits DevComponents.DotNetBar.OfficeForm
@@ -280,4 +279,3 @@ Partial Class frmEDICareAdmission
     Friend WithEvents sprAdmissionList As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprAdmissionList_Sheet1 As FarPoint.Win.Spread.SheetView
 End Class
-End Namespace

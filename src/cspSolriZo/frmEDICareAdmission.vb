@@ -4,7 +4,6 @@ Imports MySql.Data.MySqlClient
 Imports cspModCommon.modCommon
 Imports cspModComSpread.modComSpread
 
-Namespace Global.cspSolriZo
 Public Class frmEDICareAdmission
     ''' <summary>
     ''' 의료급여 입원 진료 확인 리스트
@@ -117,4 +116,3 @@ Public Class frmEDICareAdmission
 
 
 End Class
-End Namespace

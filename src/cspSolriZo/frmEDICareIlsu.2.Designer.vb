@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 Partial Class frmEDICareIlsu
     Inherits DevComponents.DotNetBar.OfficeForm
 #Region "Windows Form Designer generated code "
@@ -869,4 +868,3 @@ Partial Class frmEDICareIlsu
     End Sub
 #End Region
 End Class
-End Namespace

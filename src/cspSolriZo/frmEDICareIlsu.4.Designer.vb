@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 Partial Class frmEDICareIlsu
     Inherits DevComponents.DotNetBar.OfficeForm
 
@@ -881,4 +880,3 @@ Partial Class frmEDICareIlsu
     End Sub
 
 End Class
-End Namespace

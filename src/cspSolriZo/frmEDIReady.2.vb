@@ -7,7 +7,6 @@ Imports ComPublic.CommandLog
 Imports cspModCommon.modCommon
 
 
-Namespace Global.cspSolriZo
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form
 
@@ -75,4 +74,3 @@ Partial Public Class frmEDIReady
     End Function
 
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
     Partial Public Class frmEDIReady
         Inherits System.Windows.Forms.Form
 
@@ -29,4 +28,3 @@ Namespace Global.cspSolriZo
             Return Str
         End Function
     End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmPtResultList
     Inherits System.Windows.Forms.Form
@@ -333,4 +332,3 @@ Partial Class frmPtResultList
     Friend WithEvents sprPtResult As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprPtResult_Sheet1 As FarPoint.Win.Spread.SheetView
 End Class
-End Namespace

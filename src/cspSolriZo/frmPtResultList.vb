@@ -2,7 +2,6 @@ Imports braneTec
 Imports cspModCommon
 Imports cspModComRecord
 
-Namespace Global.cspSolriZo
 Public Class frmPtResultList
 
 
@@ -156,4 +155,3 @@ Public Class frmPtResultList
     End Sub
 
 End Class
-End Namespace

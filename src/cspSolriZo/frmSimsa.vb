@@ -15,7 +15,6 @@ Imports System.Windows.Forms
 Imports DevExpress.Utils.CommonDialogs.Internal
 Imports System.Security.Cryptography
 
-Namespace Global.cspSolriZo
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form
 
@@ -23,7 +22,6 @@ Partial Public Class frmSimsa
     ''' Used only by the category 02, item 07/08 branch of gnRowSeekForJabo_Yang, so it has to be
     ''' set before that lookup can run.
     ''' </summary>
-    Private frmDetail_Y As frmDetail_Yang
 
 
     ''' <summary>
@@ -368,4 +366,3 @@ Partial Public Class frmSimsa
     End Function
 
 End Class
-End Namespace

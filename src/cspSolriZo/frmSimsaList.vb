@@ -3,18 +3,10 @@ Imports cspControls
 Imports cspModCommon
 Imports FarPoint.Win.Spread
 
-Namespace Global.cspSolriZo
 Partial Public Class frmSimsaList
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private slTable As String
-    Private srTable As String
-    Private SimList As List(Of Simsa)
 
-    Friend WithEvents sprList As FarPoint.Win.Spread.FpSpread
-    Friend WithEvents chkDup As DevComponents.DotNetBar.Controls.CheckBoxX
-    Friend WithEvents Bar As DevComponents.DotNetBar.Controls.ProgressBarX
-    Friend WithEvents TongGraph1 As cspControls.TongGraph
 
     ''' <summary>
     ''' 점검 진행
@@ -431,4 +423,3 @@ Partial Public Class frmSimsaList
     End Sub
 
 End Class
-End Namespace

@@ -6,7 +6,6 @@ Imports cspDrawPrint.clsDrawPrint
 Imports cspModComRecord
 Imports cspModels
 
-Namespace Global.cspSolriZo
 Partial Public Class frmSimsa
     Inherits Form
 
@@ -402,4 +401,3 @@ Partial Public Class frmSimsa
     End Sub
 
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Class frmWardActing
     Inherits System.Windows.Forms.Form
@@ -749,4 +748,3 @@ Partial Class frmWardActing
     Friend WithEvents sprWardActing As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprWardActing_Sheet1 As FarPoint.Win.Spread.SheetView
 End Class
-End Namespace

@@ -7,7 +7,6 @@ Imports cspCalculateStructure.clsCalculateStructure
 Imports cspModComSpread.modComSpread
 Imports FarPoint.Win.Spread.Model
 Imports MySql.Data.MySqlClient
-Namespace Global.cspSolriZo
 Public Class frmWardActing
     Public Symd, Eymd, Chart As String
     Public Sub firstSetting()
@@ -426,4 +425,3 @@ skip:
         End With
     End Sub
 End Class
-End Namespace

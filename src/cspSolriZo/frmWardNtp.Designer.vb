@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmWardNtp
     Inherits System.Windows.Forms.Form
@@ -250,4 +249,3 @@ Partial Class frmWardNtp
     Friend WithEvents sprWardNtp As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprWardNtp_Sheet1 As FarPoint.Win.Spread.SheetView
 End Class
-End Namespace

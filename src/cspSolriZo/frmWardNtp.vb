@@ -5,7 +5,6 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.CellType
 Imports MySql.Data.MySqlClient
 
-Namespace Global.cspSolriZo
 ''' <summary>
 ''' Shows one chart's nursing task records for a date range. Each date is a column block and each
 ''' task code is a row.
@@ -284,4 +283,3 @@ Public Class frmWardNtp
 
     End Sub
 End Class
-End Namespace

@@ -1,5 +1,4 @@
 Imports braneTec
-Namespace Global.cspSolriZo
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmXrayResultList
     Inherits System.Windows.Forms.Form
@@ -345,4 +344,3 @@ Partial Class frmXrayResultList
     Friend WithEvents sprXrayResult As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprXrayResult_Sheet1 As FarPoint.Win.Spread.SheetView
 End Class
-End Namespace

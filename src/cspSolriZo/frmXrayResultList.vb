@@ -2,7 +2,6 @@ Imports braneTec
 Imports cspModCommon.modCommon
 Imports cspModComRecord.modComRecord
 Imports MySql.Data.MySqlClient
-Namespace Global.cspSolriZo
 Public Class frmXrayResultList
     Public Symd As String
     Public Eymd As String
@@ -197,4 +196,3 @@ Public Class frmXrayResultList
         End If
     End Function
 End Class
-End Namespace

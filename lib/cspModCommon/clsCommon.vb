@@ -1,0 +1,188 @@
+' EMR 공용 클래스: 콤보 값, 글 나누기, 개별 접속, 기준정보, 청구 마감 상태, 로그·업로드, 그리드 코드 찾기 이벤트.
+Imports MySql.Data.MySqlClient
+Imports Newtonsoft.Json
+Imports cspVarSetup
+
+Namespace cspModCommon
+
+    ''' <summary>콤보 항목: 보이는 글자와 값 여러 개.</summary>
+    Public Class ComboItem
+        Public Property Text As String
+        Public Property Values As Object()
+        Public Overrides Function ToString() As String
+            Return Text
+        End Function
+    End Class
+
+    Public Module csCombo
+        Public Sub ItemsAdd(ByVal cmb As ComboBox, ByVal text As String, ParamArray ByVal values() As Object)
+            If values.Length = 1 AndAlso TypeOf values(0) Is Array Then values = CType(values(0), Array).Cast(Of Object).ToArray()
+            cmb.Items.Add(New ComboItem With {.Text = text, .Values = values})
+        End Sub
+
+        ''' <summary>고른 항목의 index 번째 값 / 그 값을 가진 항목을 고른다.</summary>
+        Public Property SelectedValue(ByVal cmb As ComboBox, Optional ByVal index As Integer = 0) As Object
+            Get
+                Dim it = TryCast(cmb.SelectedItem, ComboItem)
+                If it Is Nothing OrElse index >= it.Values.Length Then Return ""
+                Return it.Values(index)
+            End Get
+            Set(value As Object)
+                For i = 0 To cmb.Items.Count - 1
+                    Dim it = TryCast(cmb.Items(i), ComboItem)
+                    If it IsNot Nothing AndAlso index < it.Values.Length AndAlso CStr(it.Values(index) & "") = CStr(value & "") Then
+                        cmb.SelectedIndex = i
+                        Return
+                    End If
+                Next
+                cmb.SelectedIndex = -1
+            End Set
+        End Property
+    End Module
+
+    Public Class CsString
+        ''' <summary>글을 width 픽셀 폭에 맞게 줄로 나눈다 (줄바꿈은 그대로 나눈다).</summary>
+        Public Shared Function SplitWidth(ByVal text As String, ByVal font As Font, ByVal width As Integer) As List(Of String)
+            Dim lines As New List(Of String)
+            For Each para In (text & "").Replace(vbCrLf, vbLf).Split(CChar(vbLf))
+                Dim cur = ""
+                For Each ch In para
+                    If cur <> "" AndAlso TextRenderer.MeasureText(cur & ch, font).Width > width Then
+                        lines.Add(cur) : cur = ""
+                    End If
+                    cur &= ch
+                Next
+                lines.Add(cur)
+            Next
+            Return lines
+        End Function
+    End Class
+
+    ''' <summary>개별 접속 (설정 파일의 서버·사용자로 dbName 에 연결).</summary>
+    Public Class CsMaria
+        Implements IDisposable
+        Public ReadOnly Property Conn As MySqlConnection
+
+        Public Sub New(ByVal dbName As String)
+            Dim b As New MySqlConnectionStringBuilder(modCommon.ConnString) With {.Database = dbName}
+            Conn = New MySqlConnection(b.ConnectionString)
+            Conn.Open()
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Conn.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>기준정보 한 항목: 사용 여부와 값.</summary>
+    Public Class BaseListItem
+        Public 사용 As Boolean
+        Public 인증키 As String = ""
+        Public 핀코드 As String = ""
+    End Class
+
+    Public Class BaseList계산
+        Public 자보첩약오류제외, 외래치매검사1년 As Boolean
+    End Class
+
+    Public Class BaseList청구
+        Public 테스트 As Boolean
+    End Class
+
+    ''' <summary>baselist 표 (bl_gubun, bl_name, bl_value1, bl_value2) 의 내용. 행이 있으면 사용.</summary>
+    Public Class BaseListRecord
+        Public 계산 As New BaseList계산
+        Public 청구 As New BaseList청구
+        Public 산재API연동 As New BaseListItem
+        Public 최대일투 As New BaseListItem
+        Public 청구마감 As New BaseListItem
+        Public 점검표작성기준 As New BaseListItem
+    End Class
+
+    ''' <summary>기준정보 (baselist 표) 읽기·켜기·끄기.</summary>
+    Public Class clsBaseList
+        Public Shared Function Exists(ByVal gubun As String, ByVal name As String) As Boolean
+            Return modCommon.My_SELECT(modCommon.myCon, "SELECT 1 FROM baselist WHERE bl_gubun = @gubun AND bl_name = @name",
+                                       modCommon.WSREC.DBDir, New With {gubun, name}).Rows.Count > 0
+        End Function
+
+        Public Shared Sub Replace(ByVal gubun As String, ByVal name As String)
+            modCommon.My_EXECUTE(modCommon.myCon, "REPLACE INTO baselist (bl_gubun, bl_name, bl_value1, bl_value2) " &
+                                 "SELECT @gubun, @name, IFNULL(MAX(bl_value1), ''), IFNULL(MAX(bl_value2), '') FROM baselist WHERE bl_gubun = @gubun AND bl_name = @name",
+                                 modCommon.WSREC.DBDir, New With {gubun, name})
+            Load()
+        End Sub
+
+        Public Shared Sub Delete(ByVal gubun As String, ByVal name As String)
+            modCommon.My_EXECUTE(modCommon.myCon, "DELETE FROM baselist WHERE bl_gubun = @gubun AND bl_name = @name",
+                                 modCommon.WSREC.DBDir, New With {gubun, name})
+            Load()
+        End Sub
+
+        ''' <summary>BaseListData 를 다시 채운다 (구분 계산·청구·산재·점검).</summary>
+        Public Shared Sub Load()
+            Dim dt = modCommon.My_SELECT(modCommon.myCon, "SELECT bl_gubun, bl_name, bl_value1, bl_value2 FROM baselist", modCommon.WSREC.DBDir)
+            Dim d As New BaseListRecord
+            Dim item = Function(g As String, n As String) As BaseListItem
+                           Dim r = dt.Select($"bl_gubun = '{g}' AND bl_name = '{n}'")
+                           If r.Length = 0 Then Return New BaseListItem
+                           Return New BaseListItem With {.사용 = True, .인증키 = Trim(r(0)("bl_value1") & ""), .핀코드 = Trim(r(0)("bl_value2") & "")}
+                       End Function
+            d.계산.자보첩약오류제외 = item("계산", "자보첩약오류제외").사용
+            d.계산.외래치매검사1년 = item("계산", "외래치매검사1년").사용
+            d.청구.테스트 = item("청구", "테스트").사용
+            d.산재API연동 = item("산재", "산재API연동")
+            d.최대일투 = item("점검", "최대일투")
+            d.청구마감 = item("청구", "청구마감")
+            d.점검표작성기준 = item("점검", "점검표작성기준")
+            modCommon.BaseListData = d
+        End Sub
+    End Class
+
+    ''' <summary>환자별 청구 진행 상태 기록 (pstatus).</summary>
+    Public Class clsEnd
+        Public Shared Sub pStatusSave(ByVal gubun As String, ByVal chart As String, ByVal chk As Object, ByVal chungymd As String,
+                                      ByVal teymd As String, ByVal usrR As clsVarSetup.userRecord, ByVal saup As String)
+            modCommon.TableExist(modCommon.myCon, "", modCommon.WSREC.DBDir, "pstatus", True)
+            modCommon.My_EXECUTE(modCommon.myCon,
+                "REPLACE INTO pstatus (ps_gubun, ps_saup, ps_chart, ps_chungymd, ps_teymd, ps_status, ps_id, ps_time) " &
+                "VALUES (@gubun, @saup, @chart, @chungymd, @teymd, @chk, @id, NOW())", modCommon.WSREC.DBDir,
+                New With {gubun, saup, chart, chungymd, teymd, .chk = CStr(chk & ""), .id = usrR.ID & ""})
+        End Sub
+    End Class
+
+    ''' <summary>EMR 로그·업로드 (modCommon.Ref.CspLogs).</summary>
+    Public Class RefRecord
+        Public CspLogs As New CspLogsService
+    End Class
+
+    Public Class CspLogsService
+        ''' <summary>오류를 오류 기록 파일에 남긴다.</summary>
+        Public Function LoggingErrorAsync(ByVal ex As Exception) As Task
+            Return Task.Run(Sub() modCommon.ErrLog2(ex.ToString(), False))
+        End Function
+
+        ''' <summary>준비된 청구 한 건을 JSON 으로 chupload 표에 올린다. 실패는 onError 로 알린다.</summary>
+        Public Sub UploadCh(ByVal dto As Object, ByVal onError As Action(Of Exception))
+            Try
+                modCommon.TableExist(modCommon.myCon, "", modCommon.WSREC.DBDir, "chupload", True)
+                modCommon.My_EXECUTE(modCommon.myCon, "INSERT INTO chupload (cu_time, cu_id, cu_data) VALUES (NOW(), @id, @data)",
+                                     modCommon.WSREC.DBDir, New With {.id = modCommon.USERNAME, .data = JsonConvert.SerializeObject(dto)})
+            Catch ex As Exception
+                If onError IsNot Nothing Then onError(ex)
+            End Try
+        End Sub
+    End Class
+
+    ''' <summary>그리드 코드 입력 이벤트 (콤보 닫힘, Enter).</summary>
+    Public Class Event_SpreadCodeSearch
+        Public Structure DataStruct
+            Public sprRow As Integer
+            Public sprCol As Integer
+            Public Code As String
+        End Structure
+        Public Event SprComboCloseUp(ByVal e As DataStruct)
+        Public Event SprKeyEnter(ByVal e As DataStruct)
+    End Class
+
+End Namespace

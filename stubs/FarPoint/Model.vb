@@ -1,0 +1,762 @@
+' Stand-in for FarPoint Spread (not available here): the cell model (areas, rows, columns, cells).
+Imports System.Drawing
+Imports FarPoint.Win.Spread.CellType
+
+Namespace FarPoint.Win.Spread
+
+    ''' <summary>한 셀에 저장되는 값과 모양.</summary>
+    Friend Class CellData
+        Inherits StyleInfo
+        Public Value As Object
+        Public Tag As Object
+        Public Note As String
+        Public Formula As String = ""
+        Public RowSpan As Integer = 1
+        Public ColumnSpan As Integer = 1
+
+        Friend Function Clone() As CellData
+            Dim d = DirectCast(MemberwiseClone(), CellData)
+            Return d
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' 셀이 놓이는 영역 (데이터 영역 = SheetView, 열 머리글, 행 머리글, 열 바닥글).
+    ''' 셀 값은 행 객체에 들어 있으므로 행을 끼우거나 빼면 셀도 함께 움직인다.
+    ''' </summary>
+    Public MustInherit Class SheetArea
+        Friend sv As SheetView
+        Friend ownRows As New List(Of Row)
+        Friend ownCols As New List(Of Column)
+        Private ReadOnly cellsObj As Cells
+        Private ReadOnly rowsObj As Rows
+        Private ReadOnly colsObj As Columns
+
+        Public Property DefaultStyle As New NamedStyle
+        Public Property Visible As Boolean = True
+
+        Protected Sub New()
+            cellsObj = New Cells(Me)
+            rowsObj = New Rows(Me)
+            colsObj = New Columns(Me)
+        End Sub
+
+        ''' <summary>이 영역의 행 목록 (행 머리글은 시트의 행을 쓴다).</summary>
+        Friend Overridable ReadOnly Property RowList As List(Of Row)
+            Get
+                Return ownRows
+            End Get
+        End Property
+        ''' <summary>이 영역의 열 목록 (열 머리글/바닥글은 시트의 열을 쓴다).</summary>
+        Friend Overridable ReadOnly Property ColList As List(Of Column)
+            Get
+                Return ownCols
+            End Get
+        End Property
+        ''' <summary>행 객체 안의 셀 목록 번호 (0 = 시트의 열, 1 = 행 머리글의 열).</summary>
+        Friend Overridable ReadOnly Property Slot As Integer
+            Get
+                Return 0
+            End Get
+        End Property
+
+        Public ReadOnly Property Cells As Cells
+            Get
+                Return cellsObj
+            End Get
+        End Property
+        Public ReadOnly Property Rows As Rows
+            Get
+                Return rowsObj
+            End Get
+        End Property
+        Public ReadOnly Property Columns As Columns
+            Get
+                Return colsObj
+            End Get
+        End Property
+
+        Public Overridable Property RowCount As Integer
+            Get
+                Return RowList.Count
+            End Get
+            Set(value As Integer)
+                Resize(RowList, value, Function() New Row(Me))
+            End Set
+        End Property
+
+        Public Overridable Property ColumnCount As Integer
+            Get
+                Return ColList.Count
+            End Get
+            Set(value As Integer)
+                Resize(ColList, value, Function() New Column(Me))
+                TrimCells()
+            End Set
+        End Property
+
+        Friend Shared Sub Resize(Of T)(list As List(Of T), n As Integer, make As Func(Of T))
+            n = Math.Max(0, n)
+            If list.Count > n Then list.RemoveRange(n, list.Count - n)
+            Do While list.Count < n
+                list.Add(make())
+            Loop
+        End Sub
+
+        ''' <summary>열 수를 넘는 셀을 버린다.</summary>
+        Friend Sub TrimCells()
+            For Each r In RowList
+                Dim l = r.lists(Slot)
+                If l IsNot Nothing AndAlso l.Count > ColList.Count Then l.RemoveRange(ColList.Count, l.Count - ColList.Count)
+            Next
+        End Sub
+
+        Friend Function Data(r As Integer, c As Integer, create As Boolean) As CellData
+            If r < 0 OrElse c < 0 OrElse r >= RowList.Count OrElse c >= ColList.Count Then Return Nothing
+            Dim row = RowList(r)
+            Dim l = row.lists(Slot)
+            If l Is Nothing Then
+                If Not create Then Return Nothing
+                l = New List(Of CellData)
+                row.lists(Slot) = l
+            End If
+            If c >= l.Count Then
+                If Not create Then Return Nothing
+                Do While l.Count <= c
+                    l.Add(Nothing)
+                Loop
+            End If
+            If l(c) Is Nothing AndAlso create Then l(c) = New CellData
+            Return l(c)
+        End Function
+
+        Friend Sub ClearData(r As Integer, c As Integer)
+            If r < 0 OrElse r >= RowList.Count Then Return
+            Dim l = RowList(r).lists(Slot)
+            If l IsNot Nothing AndAlso c < l.Count Then l(c) = Nothing
+        End Sub
+
+        ''' <summary>셀이 실제로 보이는 모양: 셀 -> 행 -> 열 -> 기본값 순.</summary>
+        Friend Function Style(r As Integer, c As Integer) As StyleInfo
+            Dim e As New StyleInfo
+            Dim named = If(sv?.Owner Is Nothing, Nothing, sv.Owner.NamedStyles)
+            e.Take(Data(r, c, False), named)
+            If r >= 0 AndAlso r < RowList.Count AndAlso Not (TypeOf Me Is RowHeader) Then e.Take(RowList(r), named)
+            If c >= 0 AndAlso c < ColList.Count AndAlso Not (TypeOf Me Is ColumnHeader OrElse TypeOf Me Is ColumnFooter) Then e.Take(ColList(c), named)
+            e.Take(Rows.Default, named)
+            e.Take(Columns.Default, named)
+            e.Take(DefaultStyle, named)
+            If Me IsNot sv AndAlso sv IsNot Nothing AndAlso e.Font Is Nothing Then e.Font = sv.DefaultStyle.Font
+            Return e
+        End Function
+
+        Friend Function GetText(r As Integer, c As Integer) As String
+            Dim d = Data(r, c, False)
+            Dim ct = Style(r, c).CellType
+            Dim v = d?.Value
+            If ct Is Nothing Then
+                If v Is Nothing OrElse IsDBNull(v) Then Return ""
+                Return Convert.ToString(v)
+            End If
+            Return ct.Format(v)
+        End Function
+
+        Friend Function Normalize(r As Integer, c As Integer, value As Object) As Object
+            If TypeOf Style(r, c).CellType Is CheckBoxCellType AndAlso value IsNot Nothing AndAlso Not IsDBNull(value) AndAlso Not TypeOf value Is Boolean Then
+                Return CheckBoxCellType.ToBool(value)
+            End If
+            Return value
+        End Function
+
+        Friend Sub SetText(r As Integer, c As Integer, text As String)
+            Dim ct = Style(r, c).CellType
+            Dim d = Data(r, c, True)
+            If d IsNot Nothing Then d.Value = If(ct Is Nothing, text, ct.Parse(text))
+        End Sub
+
+        ''' <summary>열 머리글의 자동 글자 (A, B, ... 또는 1, 2, ...).</summary>
+        Friend Function AutoLabel(index As Integer, isColumn As Boolean) As String
+            If Not isColumn OrElse (sv IsNot Nothing AndAlso sv.ReferenceStyle = Model.ReferenceStyle.R1C1) Then Return CStr(index + 1)
+            Dim s = ""
+            Dim n = index + 1
+            Do While n > 0
+                Dim m = (n - 1) Mod 26
+                s = ChrW(65 + m) & s
+                n = (n - 1) \ 26
+            Loop
+            Return s
+        End Function
+    End Class
+
+    ''' <summary>열 머리글 (여러 줄 가능, 열은 시트와 공유).</summary>
+    Public Class ColumnHeader
+        Inherits SheetArea
+
+        Friend Sub New(sheet As SheetView)
+            sv = sheet
+            RowCount = 1
+        End Sub
+
+        Friend Overrides ReadOnly Property ColList As List(Of Column)
+            Get
+                Return sv.ownCols
+            End Get
+        End Property
+
+        Public Property AutoText As HeaderAutoText = HeaderAutoText.Letters
+        Public Property AutoSortIndex As Integer = -1
+    End Class
+
+    ''' <summary>열 바닥글 (Visible 이 기본 False).</summary>
+    Public Class ColumnFooter
+        Inherits SheetArea
+
+        Friend Sub New(sheet As SheetView)
+            sv = sheet
+            Visible = False
+            RowCount = 1
+        End Sub
+
+        Friend Overrides ReadOnly Property ColList As List(Of Column)
+            Get
+                Return sv.ownCols
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>행 머리글 (행은 시트와 공유).</summary>
+    Public Class RowHeader
+        Inherits SheetArea
+
+        Friend Sub New(sheet As SheetView)
+            sv = sheet
+            ColumnCount = 1
+            Columns.Default.Width = 35
+        End Sub
+
+        Friend Overrides ReadOnly Property RowList As List(Of Row)
+            Get
+                Return sv.ownRows
+            End Get
+        End Property
+        Friend Overrides ReadOnly Property Slot As Integer
+            Get
+                Return 1
+            End Get
+        End Property
+
+        Public Property AutoText As HeaderAutoText = HeaderAutoText.Numbers
+    End Class
+
+    Public Enum HeaderAutoText
+        Blank
+        Numbers
+        Letters
+    End Enum
+
+    ''' <summary>필터 줄 (모양 값만 보관).</summary>
+    Public Class FilterBar
+        Public Property DefaultStyle As New NamedStyle
+        Public Property Visible As Boolean
+    End Class
+
+    ''' <summary>한 행. 셀 값은 여기에 들어 있다 (lists(0) 데이터/머리글, lists(1) 행 머리글).</summary>
+    Public Class Row
+        Inherits StyleInfo
+        Friend ReadOnly area As SheetArea
+        Friend ReadOnly lists(1) As List(Of CellData)
+        Private heightValue As Single = -1
+
+        Public Property Tag As Object
+        Public Property Visible As Boolean = True
+        Public Property Resizable As Boolean = True
+
+        Friend Sub New(area As SheetArea)
+            Me.area = area
+        End Sub
+
+        Public ReadOnly Property Index As Integer
+            Get
+                Return area.RowList.IndexOf(Me)
+            End Get
+        End Property
+
+        Public Property Height As Single
+            Get
+                If heightValue >= 0 Then Return heightValue
+                If area IsNot Nothing AndAlso area.Rows.Default IsNot Me Then Return area.Rows.Default.Height
+                Return 20
+            End Get
+            Set(value As Single)
+                heightValue = value
+            End Set
+        End Property
+
+        Public Property StyleName As String
+            Get
+                Return Parent
+            End Get
+            Set(value As String)
+                Parent = value
+            End Set
+        End Property
+
+        ''' <summary>행 머리글 글자.</summary>
+        Public Property Label As String
+            Get
+                Dim i = Index
+                Dim rh = area.sv.RowHeader
+                Dim t = rh.GetText(i, rh.ColumnCount - 1)
+                Return If(t = "", area.AutoLabel(i, False), t)
+            End Get
+            Set(value As String)
+                Dim rh = area.sv.RowHeader
+                If rh.ColumnCount > 0 Then rh.Data(Index, rh.ColumnCount - 1, True).Value = value
+            End Set
+        End Property
+
+        ''' <summary>이 행을 지운다.</summary>
+        Public Sub Remove()
+            area.sv.RemoveRowsFrom(area, Index, 1)
+        End Sub
+
+        ''' <summary>이 행 앞에 새 행을 끼운다.</summary>
+        Public Sub Add()
+            area.sv.AddRowsTo(area, Index, 1)
+        End Sub
+
+        Public Function GetPreferredHeight() As Single
+            Return area.sv.GetPreferredRowHeight(Index)
+        End Function
+
+        Friend Function CloneFor(a As SheetArea) As Row
+            Dim r As New Row(a) With {.Tag = Tag, .Visible = Visible, .Resizable = Resizable, .heightValue = heightValue}
+            CopyStyleTo(r)
+            For k = 0 To 1
+                If lists(k) IsNot Nothing Then r.lists(k) = lists(k).ConvertAll(Function(d) If(d Is Nothing, Nothing, d.Clone()))
+            Next
+            Return r
+        End Function
+    End Class
+
+    ''' <summary>한 열.</summary>
+    Public Class Column
+        Inherits StyleInfo
+        Friend ReadOnly area As SheetArea
+        Private widthValue As Single = -1
+
+        Public Property Tag As Object
+        Public Property Visible As Boolean = True
+        Public Property Resizable As Boolean = True
+        Public Property DataField As String = ""
+        Public Property SortIndicator As Model.SortIndicator
+        Public Property AllowAutoSort As Boolean
+        Public Property AllowAutoFilter As Boolean
+        Public Property ShowSortIndicator As Boolean = True
+
+        Friend Sub New(area As SheetArea)
+            Me.area = area
+        End Sub
+
+        Public ReadOnly Property Index As Integer
+            Get
+                Return area.ColList.IndexOf(Me)
+            End Get
+        End Property
+
+        Public Property Width As Single
+            Get
+                If widthValue >= 0 Then Return widthValue
+                If area IsNot Nothing AndAlso area.Columns.Default IsNot Me Then Return area.Columns.Default.Width
+                Return 60
+            End Get
+            Set(value As Single)
+                widthValue = value
+            End Set
+        End Property
+
+        Public Property StyleName As String
+            Get
+                Return Parent
+            End Get
+            Set(value As String)
+                Parent = value
+            End Set
+        End Property
+
+        ''' <summary>열 머리글 (마지막 머리글 줄) 글자. 비어 있으면 자동 글자.</summary>
+        Public Property Label As String
+            Get
+                Dim i = Index
+                If i < 0 Then Return ""
+                If TypeOf area Is RowHeader Then Return ""
+                Dim ch = area.sv.ColumnHeader
+                Dim t = If(ch.RowCount > 0, ch.GetText(ch.RowCount - 1, i), "")
+                Return If(t = "", area.AutoLabel(i, True), t)
+            End Get
+            Set(value As String)
+                Dim i = Index
+                If i < 0 OrElse TypeOf area Is RowHeader Then Return
+                Dim ch = area.sv.ColumnHeader
+                If ch.RowCount > 0 Then ch.Data(ch.RowCount - 1, i, True).Value = value
+            End Set
+        End Property
+
+        Public Function GetPreferredWidth() As Single
+            Return area.sv.GetPreferredColumnWidth(Index)
+        End Function
+
+        Friend Function CloneFor(a As SheetArea) As Column
+            Dim c As New Column(a) With {.Tag = Tag, .Visible = Visible, .Resizable = Resizable, .DataField = DataField, .widthValue = widthValue}
+            CopyStyleTo(c)
+            Return c
+        End Function
+    End Class
+
+    Public Class Rows
+        Private ReadOnly a As SheetArea
+        Public ReadOnly Property [Default] As Row
+
+        Friend Sub New(area As SheetArea)
+            a = area
+            [Default] = New Row(area)
+        End Sub
+
+        Default Public ReadOnly Property Item(index As Integer) As Row
+            Get
+                Return a.RowList(index)
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(row As Integer, row2 As Integer) As Row
+            Get
+                Return a.RowList(row)
+            End Get
+        End Property
+
+        Public Function [Get](index As Integer) As Row
+            Return a.RowList(index)
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return a.RowList.Count
+            End Get
+        End Property
+
+        Public Sub Add(row As Integer, count As Integer)
+            a.sv.AddRowsTo(a, row, count)
+        End Sub
+        Public Sub Remove(row As Integer, count As Integer)
+            a.sv.RemoveRowsFrom(a, row, count)
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator(Of Row)
+            Return a.RowList.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Columns
+        Private ReadOnly a As SheetArea
+        Public ReadOnly Property [Default] As Column
+
+        Friend Sub New(area As SheetArea)
+            a = area
+            [Default] = New Column(area)
+        End Sub
+
+        Default Public ReadOnly Property Item(index As Integer) As Column
+            Get
+                Return a.ColList(index)
+            End Get
+        End Property
+        ''' <summary>머리글 글자(Label)로 찾는다. 없으면 Nothing.</summary>
+        Default Public ReadOnly Property Item(label As String) As Column
+            Get
+                For Each c In a.ColList
+                    If c.Label = label Then Return c
+                Next
+                Return Nothing
+            End Get
+        End Property
+
+        Public Function [Get](index As Integer) As Column
+            Return a.ColList(index)
+        End Function
+
+        Public ReadOnly Property Count As Integer
+            Get
+                Return a.ColList.Count
+            End Get
+        End Property
+
+        Public Sub Add(column As Integer, count As Integer)
+            a.sv.AddColumns(column, count)
+        End Sub
+        Public Sub Remove(column As Integer, count As Integer)
+            a.sv.RemoveColumns(column, count)
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator(Of Column)
+            Return a.ColList.ToList().GetEnumerator()
+        End Function
+    End Class
+
+    Public Class Cells
+        Private ReadOnly a As SheetArea
+
+        Friend Sub New(area As SheetArea)
+            a = area
+        End Sub
+
+        Default Public ReadOnly Property Item(row As Integer, column As Integer) As Cell
+            Get
+                Return New Cell(a, row, column, row, column)
+            End Get
+        End Property
+        Default Public ReadOnly Property Item(row As Integer, column As Integer, row2 As Integer, column2 As Integer) As Cell
+            Get
+                Return New Cell(a, row, column, row2, column2)
+            End Get
+        End Property
+
+        Public Function [Get](row As Integer, column As Integer) As Cell
+            Return New Cell(a, row, column, row, column)
+        End Function
+    End Class
+
+    ''' <summary>
+    ''' 셀 (또는 셀 범위) 을 가리키는 손잡이. 읽기는 첫 셀에서, 쓰기는 범위의 모든 셀에.
+    ''' </summary>
+    Public Class Cell
+        Friend ReadOnly a As SheetArea
+        Friend ReadOnly r1, c1, r2, c2 As Integer
+
+        Friend Sub New(area As SheetArea, row As Integer, column As Integer, row2 As Integer, column2 As Integer)
+            a = area
+            r1 = Math.Min(row, row2) : c1 = Math.Min(column, column2)
+            r2 = Math.Max(row, row2) : c2 = Math.Max(column, column2)
+        End Sub
+
+        Private ReadOnly Property D As CellData
+            Get
+                Return a.Data(r1, c1, False)
+            End Get
+        End Property
+
+        Private Sub ForEach(act As Action(Of CellData, Integer, Integer))
+            For r = Math.Max(r1, 0) To Math.Min(r2, a.RowCount - 1)
+                For c = Math.Max(c1, 0) To Math.Min(c2, a.ColumnCount - 1)
+                    act(a.Data(r, c, True), r, c)
+                Next
+            Next
+            a.sv?.Owner?.Invalidate()
+        End Sub
+
+        Public ReadOnly Property Row As Row
+            Get
+                Return a.RowList(r1)
+            End Get
+        End Property
+        Public ReadOnly Property Column As Column
+            Get
+                Return a.ColList(c1)
+            End Get
+        End Property
+
+        Public Property Value As Object
+            Get
+                Return D?.Value
+            End Get
+            Set(value As Object)
+                ForEach(Sub(x, r, c) x.Value = a.Normalize(r, c, value))
+            End Set
+        End Property
+
+        ''' <summary>셀 형식으로 값을 글자로 만든 것. 쓰면 셀 형식이 값으로 바꾼다.</summary>
+        Public Property Text As String
+            Get
+                Return a.GetText(r1, c1)
+            End Get
+            Set(value As String)
+                ForEach(Sub(x, r, c) a.SetText(r, c, value))
+            End Set
+        End Property
+
+        Public Property Tag As Object
+            Get
+                Return D?.Tag
+            End Get
+            Set(value As Object)
+                ForEach(Sub(x, r, c) x.Tag = value)
+            End Set
+        End Property
+
+        Public Property Note As String
+            Get
+                Return If(D?.Note, "")
+            End Get
+            Set(value As String)
+                ForEach(Sub(x, r, c) x.Note = value)
+            End Set
+        End Property
+
+        Public Property Formula As String
+            Get
+                Return If(D?.Formula, "")
+            End Get
+            Set(value As String)
+                ForEach(Sub(x, r, c) x.Formula = value)
+            End Set
+        End Property
+
+        Public Property CellType As BaseCellType
+            Get
+                Return a.Style(r1, c1).CellType
+            End Get
+            Set(value As BaseCellType)
+                ForEach(Sub(x, r, c) x.CellType = value)
+            End Set
+        End Property
+
+        Public Property Locked As Boolean
+            Get
+                Return a.Style(r1, c1).Locked
+            End Get
+            Set(value As Boolean)
+                ForEach(Sub(x, r, c) x.Locked = value)
+            End Set
+        End Property
+
+        Public Property BackColor As Color
+            Get
+                Return a.Style(r1, c1).BackColor
+            End Get
+            Set(value As Color)
+                ForEach(Sub(x, r, c) x.BackColor = value)
+            End Set
+        End Property
+
+        Public Property ForeColor As Color
+            Get
+                Return a.Style(r1, c1).ForeColor
+            End Get
+            Set(value As Color)
+                ForEach(Sub(x, r, c) x.ForeColor = value)
+            End Set
+        End Property
+
+        Public Property Font As Font
+            Get
+                Return a.Style(r1, c1).Font
+            End Get
+            Set(value As Font)
+                ForEach(Sub(x, r, c) x.Font = value)
+            End Set
+        End Property
+
+        Public Property HorizontalAlignment As CellHorizontalAlignment
+            Get
+                Return a.Style(r1, c1).HorizontalAlignment
+            End Get
+            Set(value As CellHorizontalAlignment)
+                ForEach(Sub(x, r, c) x.HorizontalAlignment = value)
+            End Set
+        End Property
+
+        Public Property VerticalAlignment As CellVerticalAlignment
+            Get
+                Return a.Style(r1, c1).VerticalAlignment
+            End Get
+            Set(value As CellVerticalAlignment)
+                ForEach(Sub(x, r, c) x.VerticalAlignment = value)
+            End Set
+        End Property
+
+        Public Property Border As Object
+            Get
+                Return a.Style(r1, c1).Border
+            End Get
+            Set(value As Object)
+                ForEach(Sub(x, r, c) x.Border = value)
+            End Set
+        End Property
+
+        Public Property StyleName As String
+            Get
+                Return D?.Parent
+            End Get
+            Set(value As String)
+                ForEach(Sub(x, r, c) x.Parent = value)
+            End Set
+        End Property
+
+        Public Property Renderer As Object
+            Get
+                Return D?.Renderer
+            End Get
+            Set(value As Object)
+                ForEach(Sub(x, r, c) x.Renderer = value)
+            End Set
+        End Property
+
+        Public Property NoteIndicatorColor As Color
+            Get
+                Return a.Style(r1, c1).NoteIndicatorColor
+            End Get
+            Set(value As Color)
+                ForEach(Sub(x, r, c) x.NoteIndicatorColor = value)
+            End Set
+        End Property
+
+        Public Property VisualStyles As VisualStyles
+            Get
+                Return If(D Is Nothing, VisualStyles.Auto, D.VisualStyles)
+            End Get
+            Set(value As VisualStyles)
+                ForEach(Sub(x, r, c) x.VisualStyles = value)
+            End Set
+        End Property
+
+        Public Property TextIndent As Integer
+            Get
+                Return If(D Is Nothing, 0, D.TextIndent)
+            End Get
+            Set(value As Integer)
+                ForEach(Sub(x, r, c) x.TextIndent = value)
+            End Set
+        End Property
+
+        Public Property TabStop As Boolean
+            Get
+                Return D Is Nothing OrElse D.TabStop
+            End Get
+            Set(value As Boolean)
+                ForEach(Sub(x, r, c) x.TabStop = value)
+            End Set
+        End Property
+
+        ''' <summary>합친 열 수 (첫 셀 기준).</summary>
+        Public Property ColumnSpan As Integer
+            Get
+                Return If(D Is Nothing, 1, D.ColumnSpan)
+            End Get
+            Set(value As Integer)
+                Dim x = a.Data(r1, c1, True)
+                If x IsNot Nothing Then x.ColumnSpan = Math.Max(1, value)
+                a.sv?.Owner?.Invalidate()
+            End Set
+        End Property
+
+        Public Property RowSpan As Integer
+            Get
+                Return If(D Is Nothing, 1, D.RowSpan)
+            End Get
+            Set(value As Integer)
+                Dim x = a.Data(r1, c1, True)
+                If x IsNot Nothing Then x.RowSpan = Math.Max(1, value)
+                a.sv?.Owner?.Invalidate()
+            End Set
+        End Property
+    End Class
+
+End Namespace

@@ -1,0 +1,121 @@
+' Stand-in for FarPoint Spread (not available here): FarPoint.Win drawing values (borders, pictures, alignment).
+Imports System.Drawing
+
+Namespace FarPoint.Win
+
+    Public Enum VisualStyles
+        Auto
+        Automatic
+        Inherit
+        [On]
+        Off
+        VisualStyleElement
+    End Enum
+
+    Public Enum RenderStyle
+        Normal
+        Stretch
+        StretchAndScale
+        Tile
+    End Enum
+
+    Public Enum HorizontalAlignment
+        NotSet
+        Left
+        Center
+        Right
+    End Enum
+
+    Public Enum VerticalAlignment
+        NotSet
+        Top
+        Center
+        Bottom
+    End Enum
+
+    Public Enum ButtonAlign
+        Left
+        Right
+    End Enum
+
+    Public Enum ComplexBorderSideStyle
+        None
+        Empty
+        Thin
+        ThinLine
+        ThinLineExtraWide
+        Medium
+        Solid
+        SolidExtraThick
+        DoubleLine
+    End Enum
+
+    ''' <summary>한 변의 선: 스타일, 색, 굵기.</summary>
+    Public Class ComplexBorderSide
+        Public Property Style As ComplexBorderSideStyle
+        Public Property Color As Color = Color.Black
+        Public Property Width As Integer = 1
+        Public Property DashStyle As Drawing2D.DashStyle = Drawing2D.DashStyle.Solid
+
+        Public Sub New(style As ComplexBorderSideStyle)
+            Me.Style = style
+            Width = If(style = ComplexBorderSideStyle.Medium, 2, If(style = ComplexBorderSideStyle.SolidExtraThick, 3, 1))
+        End Sub
+        Public Sub New(style As ComplexBorderSideStyle, color As Color)
+            Me.New(style)
+            Me.Color = color
+        End Sub
+        Public Sub New(color As Color, width As Integer, dash As Drawing2D.DashStyle)
+            Me.New(ComplexBorderSideStyle.Solid)
+            Me.Color = color : Me.Width = width : DashStyle = dash
+        End Sub
+        Public Sub New(color As Color, width As Integer)
+            Me.New(color, width, Drawing2D.DashStyle.Solid)
+        End Sub
+
+        Friend ReadOnly Property Visible As Boolean
+            Get
+                Return Style <> ComplexBorderSideStyle.None AndAlso Style <> ComplexBorderSideStyle.Empty
+            End Get
+        End Property
+    End Class
+
+    ''' <summary>셀 테두리 (네 변).</summary>
+    Public Class ComplexBorder
+        Public Property Left As ComplexBorderSide
+        Public Property Top As ComplexBorderSide
+        Public Property Right As ComplexBorderSide
+        Public Property Bottom As ComplexBorderSide
+
+        Public Sub New(side As ComplexBorderSide)
+            Me.New(side, side, side, side)
+        End Sub
+        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide)
+            Me.Left = left : Me.Top = top : Me.Right = right : Me.Bottom = bottom
+        End Sub
+        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide, inner As ComplexBorderSide)
+            Me.New(left, top, right, bottom)
+        End Sub
+        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide, innerH As ComplexBorderSide, innerV As ComplexBorderSide)
+            Me.New(left, top, right, bottom)
+        End Sub
+    End Class
+
+    ''' <summary>배경/체크 그림.</summary>
+    Public Class Picture
+        Public Property Image As Image
+        Public Property Style As RenderStyle
+        Public Property TransparencyColor As Color
+        Public Property TransparencyTolerance As Integer
+        Public Property AlignHorz As HorizontalAlignment
+        Public Property AlignVert As VerticalAlignment
+
+        Public Sub New()
+        End Sub
+        Public Sub New(image As Image, style As RenderStyle, transparencyColor As Color, tolerance As Integer, alignHorz As HorizontalAlignment, alignVert As VerticalAlignment)
+            Me.Image = image : Me.Style = style : Me.TransparencyColor = transparencyColor
+            TransparencyTolerance = tolerance : AlignHorz = alignHorz : AlignVert = alignVert
+        End Sub
+    End Class
+
+End Namespace
