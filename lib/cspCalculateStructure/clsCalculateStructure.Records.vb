@@ -246,7 +246,7 @@ Namespace cspCalculateStructure
                 MedIlsu = 0
                 mediRePrescribe = ""
                 msg4SpecialCode = ""
-                ReDim Naewonil(31)
+                naewonilSetting()
                 Nbhaesu = 0
                 notAddIlsu = False
                 NpChongto = 0
@@ -749,7 +749,7 @@ Namespace cspCalculateStructure
             Public aChong As Double
             Public achongKumak As Double
             Public ackGubun As String
-            Public Age As Integer
+            Public Age As String
             Public balhangHaesu As Integer
             Public bChong As Double
             Public bChung As Double
@@ -884,7 +884,7 @@ Namespace cspCalculateStructure
                 aChong = 0
                 achongKumak = 0
                 ackGubun = ""
-                Age = 0
+                Age = ""
                 balhangHaesu = 0
                 bChong = 0
                 bChung = 0
@@ -1029,7 +1029,7 @@ Namespace cspCalculateStructure
             Public drgGubun As String
             Public drgIndex As String
             Public drgNotItem As String
-            Public drgPer As String
+            Public drgPer As Double
             Public drugMargin As Double
             Public Dup As Integer
             Public ehCode As String
@@ -1102,7 +1102,7 @@ Namespace cspCalculateStructure
                 drgGubun = ""
                 drgIndex = ""
                 drgNotItem = ""
-                drgPer = ""
+                drgPer = 0
                 drugMargin = 0
                 Dup = 0
                 ehCode = ""
@@ -1236,131 +1236,131 @@ Namespace cspCalculateStructure
         End Structure
 
         Partial Public Structure gtRecord
-            Public aChong As String
-            Public aChongKumak As String
-            Public aekBon As String
-            Public aekChong As String
-            Public aekChung As String
-            Public aekCnt As String
-            Public aekIlsu As String
-            Public aekKikum As String
-            Public aekToyak As String
-            Public bChong As String
-            Public bChung As String
-            Public bhBonKumak As String
-            Public chaChung As String
-            Public chaJisu As String
-            Public chongIlsu As String
-            Public chongKumak As String
+            Public aChong As Double
+            Public aChongKumak As Double
+            Public aekBon As Double
+            Public aekChong As Double
+            Public aekChung As Double
+            Public aekCnt As Integer
+            Public aekIlsu As Integer
+            Public aekKikum As Double
+            Public aekToyak As Double
+            Public bChong As Double
+            Public bChung As Double
+            Public bhBonKumak As Double
+            Public chaChung As Double
+            Public chaJisu As Double
+            Public chongIlsu As Integer
+            Public chongKumak As Double
             Public Chunggu As String
-            Public dayHaesu As String
-            Public disJinChong As String
-            Public disJinHaesu As String
-            Public doctorCnt As String
-            Public jinChong As String
-            Public jinHaesu As String
-            Public Jiwon As String
-            Public noonBon As String
-            Public noonChong As String
-            Public noonChung As String
-            Public noonCnt As String
-            Public noonIlsu As String
-            Public noonKikum As String
-            Public noonToyak As String
-            Public oldBon As String
-            Public oldChong As String
-            Public oldChung As String
-            Public oldCnt As String
-            Public oldIlsu As String
-            Public oldKikum As String
-            Public oldToyak As String
-            Public pbChungKumak As String
-            Public pBonKumak As String
-            Public pChongKumak As String
-            Public pChungKumak As String
-            Public recordCnt As String
-            Public sanBon As String
-            Public sanChong As String
-            Public sanChung As String
-            Public sanCnt As String
-            Public Sang As String
-            Public sanIlsu As String
-            Public sanKikum As String
-            Public sanToyak As String
+            Public dayHaesu As Integer
+            Public disJinChong As Double
+            Public disJinHaesu As Integer
+            Public doctorCnt As Integer
+            Public jinChong As Double
+            Public jinHaesu As Integer
+            Public Jiwon As Double
+            Public noonBon As Double
+            Public noonChong As Double
+            Public noonChung As Double
+            Public noonCnt As Integer
+            Public noonIlsu As Integer
+            Public noonKikum As Double
+            Public noonToyak As Double
+            Public oldBon As Double
+            Public oldChong As Double
+            Public oldChung As Double
+            Public oldCnt As Integer
+            Public oldIlsu As Integer
+            Public oldKikum As Double
+            Public oldToyak As Double
+            Public pbChungKumak As Double
+            Public pBonKumak As Double
+            Public pChongKumak As Double
+            Public pChungKumak As Double
+            Public recordCnt As Integer
+            Public sanBon As Double
+            Public sanChong As Double
+            Public sanChung As Double
+            Public sanCnt As Integer
+            Public Sang As Double
+            Public sanIlsu As Integer
+            Public sanKikum As Double
+            Public sanToyak As Double
             Public Saupkiho As String
             Public Section As String
-            Public silIlsu As String
+            Public silIlsu As Integer
             Public Week As String
-            Public yulBon As String
-            Public yulChong As String
-            Public yulChung As String
-            Public yulCnt As String
-            Public yulIlsu As String
-            Public yulKikum As String
-            Public yulToyak As String
+            Public yulBon As Double
+            Public yulChong As Double
+            Public yulChung As Double
+            Public yulCnt As Integer
+            Public yulIlsu As Integer
+            Public yulKikum As Double
+            Public yulToyak As Double
             Public Sub Initialize()
-                aChong = ""
-                aChongKumak = ""
-                aekBon = ""
-                aekChong = ""
-                aekChung = ""
-                aekCnt = ""
-                aekIlsu = ""
-                aekKikum = ""
-                aekToyak = ""
-                bChong = ""
-                bChung = ""
-                bhBonKumak = ""
-                chaChung = ""
-                chaJisu = ""
-                chongIlsu = ""
-                chongKumak = ""
+                aChong = 0
+                aChongKumak = 0
+                aekBon = 0
+                aekChong = 0
+                aekChung = 0
+                aekCnt = 0
+                aekIlsu = 0
+                aekKikum = 0
+                aekToyak = 0
+                bChong = 0
+                bChung = 0
+                bhBonKumak = 0
+                chaChung = 0
+                chaJisu = 0
+                chongIlsu = 0
+                chongKumak = 0
                 Chunggu = ""
-                dayHaesu = ""
-                disJinChong = ""
-                disJinHaesu = ""
-                doctorCnt = ""
-                jinChong = ""
-                jinHaesu = ""
-                Jiwon = ""
-                noonBon = ""
-                noonChong = ""
-                noonChung = ""
-                noonCnt = ""
-                noonIlsu = ""
-                noonKikum = ""
-                noonToyak = ""
-                oldBon = ""
-                oldChong = ""
-                oldChung = ""
-                oldCnt = ""
-                oldIlsu = ""
-                oldKikum = ""
-                oldToyak = ""
-                pbChungKumak = ""
-                pBonKumak = ""
-                pChongKumak = ""
-                pChungKumak = ""
-                recordCnt = ""
-                sanBon = ""
-                sanChong = ""
-                sanChung = ""
-                sanCnt = ""
-                Sang = ""
-                sanIlsu = ""
-                sanKikum = ""
-                sanToyak = ""
+                dayHaesu = 0
+                disJinChong = 0
+                disJinHaesu = 0
+                doctorCnt = 0
+                jinChong = 0
+                jinHaesu = 0
+                Jiwon = 0
+                noonBon = 0
+                noonChong = 0
+                noonChung = 0
+                noonCnt = 0
+                noonIlsu = 0
+                noonKikum = 0
+                noonToyak = 0
+                oldBon = 0
+                oldChong = 0
+                oldChung = 0
+                oldCnt = 0
+                oldIlsu = 0
+                oldKikum = 0
+                oldToyak = 0
+                pbChungKumak = 0
+                pBonKumak = 0
+                pChongKumak = 0
+                pChungKumak = 0
+                recordCnt = 0
+                sanBon = 0
+                sanChong = 0
+                sanChung = 0
+                sanCnt = 0
+                Sang = 0
+                sanIlsu = 0
+                sanKikum = 0
+                sanToyak = 0
                 Saupkiho = ""
                 Section = ""
-                silIlsu = ""
+                silIlsu = 0
                 Week = ""
-                yulBon = ""
-                yulChong = ""
-                yulChung = ""
-                yulCnt = ""
-                yulIlsu = ""
-                yulKikum = ""
-                yulToyak = ""
+                yulBon = 0
+                yulChong = 0
+                yulChung = 0
+                yulCnt = 0
+                yulIlsu = 0
+                yulKikum = 0
+                yulToyak = 0
             End Sub
         End Structure
 
@@ -1439,8 +1439,8 @@ Namespace cspCalculateStructure
         End Structure
 
         Partial Public Structure ichRecord
-            Public Auto As String
-            Public bonKumak As String
+            Public Auto As Double
+            Public bonKumak As Double
             Public Chart As String
             Public Endymd As String
             Public Etc1 As String
@@ -1459,7 +1459,7 @@ Namespace cspCalculateStructure
             Public Etc9 As String
             Public Gubun As String
             Public Ibymd As String
-            Public itAuto As String
+            Public itAuto As Double
             Public Jabo As String
             Public Kwamok As String
             Public Sang As String
@@ -1467,11 +1467,11 @@ Namespace cspCalculateStructure
             Public simChk As String
             Public Startymd As String
             Public TeTime As String
-            Public ToyakIlsu As String
+            Public ToyakIlsu As Integer
             Public Yuhyung As String
             Public Sub Initialize()
-                Auto = ""
-                bonKumak = ""
+                Auto = 0
+                bonKumak = 0
                 Chart = ""
                 Endymd = ""
                 Etc1 = ""
@@ -1490,7 +1490,7 @@ Namespace cspCalculateStructure
                 Etc9 = ""
                 Gubun = ""
                 Ibymd = ""
-                itAuto = ""
+                itAuto = 0
                 Jabo = ""
                 Kwamok = ""
                 Sang = ""
@@ -1498,7 +1498,7 @@ Namespace cspCalculateStructure
                 simChk = ""
                 Startymd = ""
                 TeTime = ""
-                ToyakIlsu = ""
+                ToyakIlsu = 0
                 Yuhyung = ""
             End Sub
         End Structure
@@ -1572,7 +1572,7 @@ Namespace cspCalculateStructure
             Public Chart As String
             Public chGubun As String
             Public Dd As String
-            Public Dup As String
+            Public Dup As Integer
             Public Etc1 As String
             Public Etc2 As String
             Public Etc3 As String
@@ -1594,7 +1594,7 @@ Namespace cspCalculateStructure
                 Chart = ""
                 chGubun = ""
                 Dd = ""
-                Dup = ""
+                Dup = 0
                 Etc1 = ""
                 Etc2 = ""
                 Etc3 = ""
@@ -1681,7 +1681,7 @@ Namespace cspCalculateStructure
             Public Etc7 As String
             Public Etc8 As String
             Public Etc9 As String
-            Public Gigan As String
+            Public Gigan As Double
             Public Gongdong As String
             Public Gongje As String
             Public Gongsang As String
@@ -1719,7 +1719,7 @@ Namespace cspCalculateStructure
             Public teChongto As Double
             Public Time As String
             Public Toyak As Double
-            Public trustExist As String
+            Public trustExist As Boolean
             Public upCert As String
             Public upDate As String
             Public upUser As String
@@ -1781,7 +1781,7 @@ Namespace cspCalculateStructure
                 Etc7 = ""
                 Etc8 = ""
                 Etc9 = ""
-                Gigan = ""
+                Gigan = 0
                 Gongdong = ""
                 Gongje = ""
                 Gongsang = ""
@@ -1819,7 +1819,7 @@ Namespace cspCalculateStructure
                 teChongto = 0
                 Time = ""
                 Toyak = 0
-                trustExist = ""
+                trustExist = False
                 upCert = ""
                 upDate = ""
                 upUser = ""

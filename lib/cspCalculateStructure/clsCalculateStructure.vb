@@ -69,6 +69,17 @@ Namespace cspCalculateStructure
             End Sub
         End Structure
 
+        Partial Public Structure ayRecord
+            ''' <summary>Naewonil(1..31)을 "0"(내원 없음)으로, 0번은 빈 값으로 둔다 (Join 하면 날짜 자리마다 한 글자).</summary>
+            Private Sub naewonilSetting()
+                ReDim Naewonil(31)
+                Naewonil(0) = ""
+                For i As Integer = 1 To 31
+                    Naewonil(i) = "0"
+                Next
+            End Sub
+        End Structure
+
         Partial Public Structure calculateDataSetRecord
             ''' <summary>진료 자료를 담을 빈 DataSet을 만든다 (표가 없으면 호출부는 DB에서 읽는다).</summary>
             Public Sub DSCreate()

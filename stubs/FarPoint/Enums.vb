@@ -266,11 +266,14 @@ Namespace FarPoint.Win.Spread
         Private ReadOnly map As New Dictionary(Of Keystroke, Object)
         Private parentMap As InputMap
 
-        Public ReadOnly Property Parent As InputMap
+        Public Property Parent As InputMap
             Get
                 If parentMap Is Nothing Then parentMap = New InputMap
                 Return parentMap
             End Get
+            Set(value As InputMap)
+                parentMap = value
+            End Set
         End Property
 
         Public Sub Put(key As Keystroke, action As Object)

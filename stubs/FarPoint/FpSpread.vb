@@ -26,6 +26,7 @@ Namespace FarPoint.Win.Spread
         Private tipCell As Point = New Point(-1, -1)
         Private syncing As Boolean
         Private printGrid As Boolean = True
+        Private layoutDirty As Boolean = True
 
         ' ---- 이벤트 ----
         Public Event CellClick As EventHandler(Of CellClickEventArgs)
@@ -78,7 +79,7 @@ Namespace FarPoint.Win.Spread
         Public Sub New()
             sheetsObj = New SheetViewCollection(Me)
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.UserPaint Or
-                     ControlStyles.Selectable Or ControlStyles.ResizeRedraw, True)
+                     ControlStyles.Selectable Or ControlStyles.ResizeRedraw Or ControlStyles.SupportsTransparentBackColor, True)
             BackColor = SystemColors.Window
             vbar.Visible = False : hbar.Visible = False
             Controls.Add(vbar) : Controls.Add(hbar)
@@ -212,6 +213,7 @@ Namespace FarPoint.Win.Spread
         Private Sub EnsureVisible(r As Integer, c As Integer)
             Dim s = ActiveSheet
             If s Is Nothing Then Return
+            If layoutDirty Then layoutDirty = False : SyncBars()
             Dim top = s.topRow, left = s.leftCol
             If r >= s.FrozenRowCount AndAlso r < top Then top = r
             If c >= s.FrozenColumnCount AndAlso c < left Then left = c
@@ -289,9 +291,7 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>행/열 수나 크기가 바뀌었을 때: 스크롤바를 다시 맞추고 다시 그린다.</summary>
         Friend Sub LayoutChanged()
-            If IsDisposed Then Return
-            SyncBars()
-            PlaceEditor()
+            layoutDirty = True
             Invalidate()
         End Sub
 
@@ -329,6 +329,11 @@ Namespace FarPoint.Win.Spread
         ' ---- 그리기 ----
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            If layoutDirty Then
+                layoutDirty = False
+                SyncBars()
+                PlaceEditor()
+            End If
             Dim s = ActiveSheet
             If s Is Nothing Then e.Graphics.Clear(SystemColors.AppWorkspace) : Return
             e.Graphics.Clear(s.GrayAreaBackColor)
@@ -756,9 +761,11 @@ Namespace FarPoint.Win.Spread
             c = Math.Max(0, Math.Min(c, s.ColumnCount - 1))
             StopCellEditing()
             If r <> s.actRow OrElse c <> s.actCol Then
-                Dim la As New LeaveCellEventArgs(s, s.actRow, s.actCol, r, c)
-                RaiseEvent LeaveCell(Me, la)
-                If la.Cancel Then Return False
+                If s.actRow >= 0 AndAlso s.actCol >= 0 Then
+                    Dim la As New LeaveCellEventArgs(s, s.actRow, s.actCol, r, c)
+                    RaiseEvent LeaveCell(Me, la)
+                    If la.Cancel Then Return False
+                End If
                 s.actRow = r : s.actCol = c
                 RaiseEvent EnterCell(Me, New EnterCellEventArgs(s, r, c))
             End If
@@ -799,7 +806,7 @@ Namespace FarPoint.Win.Spread
             Dim s = ActiveSheet
             If s Is Nothing OrElse editor IsNot Nothing OrElse s.RowCount = 0 OrElse s.ColumnCount = 0 Then Return
             Dim r = s.actRow, c = s.actCol
-            If Not CanEdit(s, r, c) Then Return
+            If r < 0 OrElse c < 0 OrElse Not CanEdit(s, r, c) Then Return
             Dim st = s.Style(r, c)
             EnsureVisible(r, c)
             editRow = r : editCol = c
@@ -864,7 +871,7 @@ Namespace FarPoint.Win.Spread
             If commit AndAlso s IsNot Nothing Then s.SetText(editRow, editCol, ed.Text)
             Dim hadFocus = ed.ContainsFocus
             Controls.Remove(ed)
-            ed.Dispose()
+            If IsHandleCreated Then BeginInvoke(New Action(AddressOf ed.Dispose)) Else ed.Dispose()
             If hadFocus Then Focus()
             Invalidate()
             RaiseEvent EditModeOff(Me, EventArgs.Empty)
@@ -915,7 +922,7 @@ Namespace FarPoint.Win.Spread
             Select Case keyData And Keys.KeyCode
                 Case Keys.Enter
                     If multiline AndAlso (keyData And Keys.Shift) <> 0 Then Return False
-                Case Keys.Tab, Keys.Escape, Keys.Up, Keys.Down, Keys.F2
+                Case Keys.Tab, Keys.Escape, Keys.Up, Keys.Down, Keys.Insert, Keys.F1 To Keys.F12
                 Case Else
                     Return False
             End Select
@@ -929,16 +936,23 @@ Namespace FarPoint.Win.Spread
         ''' <summary>DialogKey, KeyDown 이벤트를 올린 뒤 (처리되지 않았으면) 입력표의 동작을 한다.</summary>
         Private Function ProcessKey(keyData As Keys, fromEditor As Boolean) As Boolean
             Dim kc = keyData And Keys.KeyCode
-            If IsNavKey(keyData) OrElse kc = Keys.Delete OrElse kc = Keys.Insert OrElse (kc >= Keys.F1 AndAlso kc <= Keys.F12) Then
+            Dim s = ActiveSheet
+            If s Is Nothing Then Return False
+            Dim before = New Point(s.actCol, s.actRow)
+            If fromEditor Then
+                ' 편집 중의 키는 DialogKey 로 온다. Enter/Tab/위/아래는 값을 먼저 셀에 넣는다.
+                If kc = Keys.Enter OrElse kc = Keys.Tab OrElse kc = Keys.Up OrElse kc = Keys.Down Then StopCellEditing()
                 Dim dk As New DialogKeyEventArgs(keyData)
                 RaiseEvent DialogKey(Me, dk)
                 If dk.Handled Then Return True
-            End If
-            If Not fromEditor Then
+            Else
+                ' 편집 중이 아니면 KeyDown 으로 온다.
                 Dim ke As New KeyEventArgs(keyData)
                 MyBase.OnKeyDown(ke)
                 If ke.Handled Then Return True
             End If
+            ' 처리기가 활성 셀을 스스로 옮겼으면 기본 이동은 하지 않는다.
+            If ActiveSheet IsNot s OrElse before <> New Point(s.actCol, s.actRow) Then Return True
             Dim act = FindAction(keyData, fromEditor)
             If act Is Nothing Then Return False
             DoAction(CType(act, SpreadActions))
@@ -1081,12 +1095,15 @@ Namespace FarPoint.Win.Spread
 
         Private Shared Function SelectedRanges(s As SheetView) As List(Of CellRange)
             If s.selections.Count > 0 Then Return s.selections.ToList()
+            If s.actRow < 0 OrElse s.actCol < 0 Then Return New List(Of CellRange)
             Return New List(Of CellRange) From {New CellRange(s.actRow, s.actCol, 1, 1)}
         End Function
 
         Private Sub CopySelection()
             Dim s = ActiveSheet
-            Dim rg = SelectedRanges(s)(0)
+            Dim ranges = SelectedRanges(s)
+            If ranges.Count = 0 Then Return
+            Dim rg = ranges(0)
             Dim sb As New System.Text.StringBuilder
             For r = Math.Max(0, rg.Row) To If(rg.Row < 0, s.RowCount, rg.Row + rg.RowCount) - 1
                 Dim cells As New List(Of String)
@@ -1116,7 +1133,7 @@ Namespace FarPoint.Win.Spread
             MyBase.OnKeyPress(e)
             If e.Handled OrElse Char.IsControl(e.KeyChar) OrElse editor IsNot Nothing Then Return
             Dim s = ActiveSheet
-            If s Is Nothing OrElse s.RowCount = 0 OrElse Not CanEdit(s, s.actRow, s.actCol) Then Return
+            If s Is Nothing OrElse s.actRow < 0 OrElse s.actCol < 0 OrElse Not CanEdit(s, s.actRow, s.actCol) Then Return
             Dim ct = s.Style(s.actRow, s.actCol).CellType
             If TypeOf ct Is CheckBoxCellType Then
                 If e.KeyChar = " "c Then ClickCell(s, s.actRow, s.actCol)

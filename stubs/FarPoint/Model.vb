@@ -146,6 +146,7 @@ Namespace FarPoint.Win.Spread
             e.Take(Rows.Default, named)
             e.Take(Columns.Default, named)
             e.Take(DefaultStyle, named)
+            If named IsNot Nothing AndAlso Not String.IsNullOrEmpty(sv.DefaultStyleName) Then e.Take(named(sv.DefaultStyleName), named)
             If Me IsNot sv AndAlso sv IsNot Nothing AndAlso e.Font Is Nothing Then e.Font = sv.DefaultStyle.Font
             Return e
         End Function
@@ -268,7 +269,17 @@ Namespace FarPoint.Win.Spread
         Private heightValue As Single = -1
 
         Public Property Tag As Object
-        Public Property Visible As Boolean = True
+        Private visibleValue As Boolean = True
+
+        Public Overridable Property Visible As Boolean
+            Get
+                Return visibleValue
+            End Get
+            Set(value As Boolean)
+                visibleValue = value
+                area?.sv?.Owner?.LayoutChanged()
+            End Set
+        End Property
         Public Property Resizable As Boolean = True
 
         Friend Sub New(area As SheetArea)
@@ -289,6 +300,7 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(value As Single)
                 heightValue = value
+                area?.sv?.Owner?.LayoutChanged()
             End Set
         End Property
 
@@ -330,7 +342,7 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Friend Function CloneFor(a As SheetArea) As Row
-            Dim r As New Row(a) With {.Tag = Tag, .Visible = Visible, .Resizable = Resizable, .heightValue = heightValue}
+            Dim r As New Row(a) With {.Tag = Tag, .visibleValue = visibleValue, .Resizable = Resizable, .heightValue = heightValue}
             CopyStyleTo(r)
             For k = 0 To 1
                 If lists(k) IsNot Nothing Then r.lists(k) = lists(k).ConvertAll(Function(d) If(d Is Nothing, Nothing, d.Clone()))
@@ -346,7 +358,17 @@ Namespace FarPoint.Win.Spread
         Private widthValue As Single = -1
 
         Public Property Tag As Object
-        Public Property Visible As Boolean = True
+        Private visibleValue As Boolean = True
+
+        Public Overridable Property Visible As Boolean
+            Get
+                Return visibleValue
+            End Get
+            Set(value As Boolean)
+                visibleValue = value
+                area?.sv?.Owner?.LayoutChanged()
+            End Set
+        End Property
         Public Property Resizable As Boolean = True
         Public Property DataField As String = ""
         Public Property SortIndicator As Model.SortIndicator
@@ -364,7 +386,7 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        Public Property Width As Single
+        Public Overridable Property Width As Single
             Get
                 If widthValue >= 0 Then Return widthValue
                 If area IsNot Nothing AndAlso area.Columns.Default IsNot Me Then Return area.Columns.Default.Width
@@ -372,6 +394,7 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(value As Single)
                 widthValue = value
+                area?.sv?.Owner?.LayoutChanged()
             End Set
         End Property
 
@@ -390,9 +413,13 @@ Namespace FarPoint.Win.Spread
                 Dim i = Index
                 If i < 0 Then Return ""
                 If TypeOf area Is RowHeader Then Return ""
+                ' 마지막 머리글 줄의 글자, 비어 있으면 위 줄 (여러 줄을 합친 머리글).
                 Dim ch = area.sv.ColumnHeader
-                Dim t = If(ch.RowCount > 0, ch.GetText(ch.RowCount - 1, i), "")
-                Return If(t = "", area.AutoLabel(i, True), t)
+                For hr = ch.RowCount - 1 To 0 Step -1
+                    Dim t = ch.GetText(hr, i)
+                    If t <> "" Then Return t
+                Next
+                Return area.AutoLabel(i, True)
             End Get
             Set(value As String)
                 Dim i = Index
@@ -407,10 +434,57 @@ Namespace FarPoint.Win.Spread
         End Function
 
         Friend Function CloneFor(a As SheetArea) As Column
-            Dim c As New Column(a) With {.Tag = Tag, .Visible = Visible, .Resizable = Resizable, .DataField = DataField, .widthValue = widthValue}
+            Dim c As New Column(a) With {.Tag = Tag, .visibleValue = visibleValue, .Resizable = Resizable, .DataField = DataField, .widthValue = widthValue}
             CopyStyleTo(c)
             Return c
         End Function
+    End Class
+
+    ''' <summary>Rows(a, b): 여러 행을 한꺼번에.</summary>
+    Friend Class RowRange
+        Inherits Row
+        Private ReadOnly items As List(Of Row)
+        Friend Sub New(area As SheetArea, items As List(Of Row))
+            MyBase.New(area)
+            Me.items = items
+        End Sub
+        Public Overrides Property Visible As Boolean
+            Get
+                Return items.Count = 0 OrElse items(0).Visible
+            End Get
+            Set(value As Boolean)
+                items.ForEach(Sub(r) r.Visible = value)
+                area.sv.Owner?.LayoutChanged()
+            End Set
+        End Property
+    End Class
+
+    ''' <summary>Columns(a, b): 여러 열을 한꺼번에.</summary>
+    Friend Class ColumnRange
+        Inherits Column
+        Private ReadOnly items As List(Of Column)
+        Friend Sub New(area As SheetArea, items As List(Of Column))
+            MyBase.New(area)
+            Me.items = items
+        End Sub
+        Public Overrides Property Visible As Boolean
+            Get
+                Return items.Count = 0 OrElse items(0).Visible
+            End Get
+            Set(value As Boolean)
+                items.ForEach(Sub(c) c.Visible = value)
+                area.sv.Owner?.LayoutChanged()
+            End Set
+        End Property
+        Public Overrides Property Width As Single
+            Get
+                Return If(items.Count = 0, 0, items(0).Width)
+            End Get
+            Set(value As Single)
+                items.ForEach(Sub(c) c.Width = value)
+                area.sv.Owner?.LayoutChanged()
+            End Set
+        End Property
     End Class
 
     Public Class Rows
@@ -427,9 +501,10 @@ Namespace FarPoint.Win.Spread
                 Return a.RowList(index)
             End Get
         End Property
+        ''' <summary>row 부터 row2 까지 (Visible 을 쓰면 모두에).</summary>
         Default Public ReadOnly Property Item(row As Integer, row2 As Integer) As Row
             Get
-                Return a.RowList(row)
+                Return New RowRange(a, a.RowList.GetRange(row, row2 - row + 1))
             End Get
         End Property
 
@@ -437,10 +512,13 @@ Namespace FarPoint.Win.Spread
             Return a.RowList(index)
         End Function
 
-        Public ReadOnly Property Count As Integer
+        Public Property Count As Integer
             Get
                 Return a.RowList.Count
             End Get
+            Set(value As Integer)
+                a.RowCount = value
+            End Set
         End Property
 
         Public Sub Add(row As Integer, count As Integer)
@@ -479,14 +557,24 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>column 부터 column2 까지 (Visible, Width 를 쓰면 모두에).</summary>
+        Default Public ReadOnly Property Item(column As Integer, column2 As Integer) As Column
+            Get
+                Return New ColumnRange(a, a.ColList.GetRange(column, column2 - column + 1))
+            End Get
+        End Property
+
         Public Function [Get](index As Integer) As Column
             Return a.ColList(index)
         End Function
 
-        Public ReadOnly Property Count As Integer
+        Public Property Count As Integer
             Get
                 Return a.ColList.Count
             End Get
+            Set(value As Integer)
+                a.ColumnCount = value
+            End Set
         End Property
 
         Public Sub Add(column As Integer, count As Integer)

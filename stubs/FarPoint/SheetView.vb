@@ -236,9 +236,10 @@ Namespace FarPoint.Win.Spread
 
         ' ---- 활성 셀과 선택 ----
 
+        ''' <summary>활성 행 (-1 이면 활성 셀 없음; 행이 없으면 -1).</summary>
         Public Property ActiveRowIndex As Integer
             Get
-                Return actRow
+                Return If(RowCount = 0, -1, actRow)
             End Get
             Set(value As Integer)
                 SetActiveCell(value, actCol)
@@ -256,18 +257,18 @@ Namespace FarPoint.Win.Spread
 
         Public ReadOnly Property ActiveCell As Cell
             Get
-                If RowCount = 0 OrElse ColumnCount = 0 Then Return Nothing
+                If actRow < 0 OrElse actRow >= RowCount OrElse actCol < 0 OrElse actCol >= ColumnCount Then Return Nothing
                 Return New Cell(Me, actRow, actCol, actRow, actCol)
             End Get
         End Property
         Public ReadOnly Property ActiveRow As Row
             Get
-                Return If(actRow < RowCount, ownRows(actRow), Nothing)
+                Return If(actRow >= 0 AndAlso actRow < RowCount, ownRows(actRow), Nothing)
             End Get
         End Property
         Public ReadOnly Property ActiveColumn As Column
             Get
-                Return If(actCol < ColumnCount, ownCols(actCol), Nothing)
+                Return If(actCol >= 0 AndAlso actCol < ColumnCount, ownCols(actCol), Nothing)
             End Get
         End Property
 
@@ -277,8 +278,8 @@ Namespace FarPoint.Win.Spread
 
         Public Sub SetActiveCell(row As Integer, column As Integer, clearSelection As Boolean)
             Owner?.StopCellEditing()
-            actRow = Math.Max(0, Math.Min(row, RowCount - 1))
-            actCol = Math.Max(0, Math.Min(column, ColumnCount - 1))
+            actRow = Math.Max(-1, Math.Min(row, RowCount - 1))
+            actCol = Math.Max(-1, Math.Min(column, ColumnCount - 1))
             If clearSelection Then selections.Clear()
             Owner?.Invalidate()
         End Sub

@@ -39,15 +39,15 @@ Namespace FarPoint.Win
     End Enum
 
     Public Enum ComplexBorderSideStyle
-        None
-        Empty
-        Thin
-        ThinLine
-        ThinLineExtraWide
-        Medium
-        Solid
-        SolidExtraThick
-        DoubleLine
+        None = 0
+        ThinLine = 1
+        Medium = 2
+        Thin = 3
+        Solid = 4
+        SolidExtraThick = 5
+        DoubleLine = 6
+        ThinLineExtraWide = 7
+        Empty = 8
     End Enum
 
     ''' <summary>한 변의 선: 스타일, 색, 굵기.</summary>
@@ -72,6 +72,9 @@ Namespace FarPoint.Win
         Public Sub New(color As Color, width As Integer)
             Me.New(color, width, Drawing2D.DashStyle.Solid)
         End Sub
+        Public Sub New(color As Color)
+            Me.New(color, 1, Drawing2D.DashStyle.Solid)
+        End Sub
 
         Friend ReadOnly Property Visible As Boolean
             Get
@@ -93,12 +96,15 @@ Namespace FarPoint.Win
         Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide)
             Me.Left = left : Me.Top = top : Me.Right = right : Me.Bottom = bottom
         End Sub
-        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide, inner As ComplexBorderSide)
+        ''' <summary>네 변과 대각선 (대각선은 값만 보관).</summary>
+        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide, diagonal As ComplexBorderSide, diagonalUp As Boolean, diagonalDown As Boolean)
             Me.New(left, top, right, bottom)
+            Me.Diagonal = diagonal : Me.DiagonalUp = diagonalUp : Me.DiagonalDown = diagonalDown
         End Sub
-        Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide, innerH As ComplexBorderSide, innerV As ComplexBorderSide)
-            Me.New(left, top, right, bottom)
-        End Sub
+
+        Public Property Diagonal As ComplexBorderSide
+        Public Property DiagonalUp As Boolean
+        Public Property DiagonalDown As Boolean
     End Class
 
     ''' <summary>배경/체크 그림.</summary>

@@ -57,7 +57,18 @@ Namespace GrapeCity.Win.Spread.InputMan.CellType
         Public Shadows ReadOnly Property Items As ListItemCollection
         Public ReadOnly Property ListColumns As New ListColumnCollection
         Public ReadOnly Property DropDown As DropDown
+        Private mMaxHeight As Integer
+
+        ' 펼친 목록의 최대 높이(픽셀) -> 한 번에 보이는 항목 수 (MaxDrop).
         Public Property DropDownMaxHeight As Integer
+            Get
+                Return mMaxHeight
+            End Get
+            Set(value As Integer)
+                mMaxHeight = value
+                MaxDrop = Math.Max(1, value \ (SystemFonts.DefaultFont.Height + 2))
+            End Set
+        End Property
 
         Public Sub New()
             Items = New ListItemCollection(Sub(list) MyBase.Items = list)

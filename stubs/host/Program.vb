@@ -1,0 +1,51 @@
+' Stand-in for the EMR host program (the real EMR loads this module; it cannot be had here).
+' It does only the host's part: reads the settings file (config/braneTec.ini, pointing at this machine),
+' opens the connection and fills the globals through the library's loaders, then calls the clsChunggu
+' entry that its command line names and runs the message loop until the last form closes.
+'   braneTecHost.exe [chunggu|op|resimsa|selfsingo] [settings.ini] [userID]
+Imports System.IO
+Imports braneTec
+Imports cspModCommon.modCommon
+
+Public Module Program
+
+    <STAThread>
+    Public Sub Main(ByVal args() As String)
+        Application.EnableVisualStyles()
+        Dim entry As String = If(args.Length > 0, args(0).ToLower, "chunggu")
+        Dim appPath As String = AppDomain.CurrentDomain.BaseDirectory
+        Dim ini As String = If(args.Length > 1, args(1), FindSettings(appPath))
+        Dim userID As String = If(args.Length > 2, args(2), "admin")
+
+        SettingsLoad(ini)
+        Dim usrR = UserLoad(userID)
+        Dim chunggu As New clsChunggu
+        Select Case entry
+            Case "op" : chunggu.OpResimsa_Load("0")
+            Case "resimsa" : chunggu.OpResimsa_Load("1")
+            Case "selfsingo" : chunggu.SelfSingoStart()
+            Case Else : chunggu.ChungguStart(appPath, usrR)
+        End Select
+        Application.Run(New LastFormContext)
+    End Sub
+
+    ''' <summary>실행 폴더에서 위로 올라가며 config/braneTec.ini 를 찾는다.</summary>
+    Private Function FindSettings(ByVal dir As String) As String
+        Dim d As New DirectoryInfo(dir)
+        Do While d IsNot Nothing
+            Dim f = Path.Combine(d.FullName, "config", "braneTec.ini")
+            If File.Exists(f) Then Return f
+            d = d.Parent
+        Loop
+        Throw New FileNotFoundException("config/braneTec.ini")
+    End Function
+
+    ''' <summary>열린 폼이 모두 닫히면 메시지 루프를 끝낸다.</summary>
+    Private Class LastFormContext
+        Inherits ApplicationContext
+        Private WithEvents tmr As New Timer With {.Interval = 500, .Enabled = True}
+        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+            If Application.OpenForms.Count = 0 Then tmr.Stop() : ExitThread()
+        End Sub
+    End Class
+End Module
