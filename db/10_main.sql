@@ -1150,3 +1150,41 @@ CREATE TABLE IF NOT EXISTS `dementiaresultlist` (
   `drl_dc` VARCHAR(80) NULL DEFAULT ''
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
+
+-- 병동 기록 (화면심사 결과 탭: 간호기록, 활력징후, 필요시 투약, 식이 이력)
+CREATE TABLE IF NOT EXISTS `ns` (
+  `ns_chart` VARCHAR(40) NULL DEFAULT '', `ns_ymd` VARCHAR(40) NULL DEFAULT '', `ns_time` VARCHAR(40) NULL DEFAULT '',
+  `ns_focus` VARCHAR(80) NULL DEFAULT '', `ns_content` TEXT NULL, `ns_nurse` VARCHAR(80) NULL DEFAULT '',
+  `ns_dc` VARCHAR(40) NULL DEFAULT '', KEY (`ns_chart`, `ns_ymd`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS `vital` (
+  `vs_chart` VARCHAR(40) NULL DEFAULT '', `vs_ymd` VARCHAR(40) NULL DEFAULT '', `vs_time` VARCHAR(40) NULL DEFAULT '',
+  `vs_sbp` VARCHAR(40) NULL DEFAULT '', `vs_dbp` VARCHAR(40) NULL DEFAULT '', `vs_pulse` VARCHAR(40) NULL DEFAULT '',
+  `vs_resp` VARCHAR(40) NULL DEFAULT '', `vs_temp` VARCHAR(40) NULL DEFAULT '', `vs_spo2` VARCHAR(40) NULL DEFAULT '',
+  `vs_nurse` VARCHAR(80) NULL DEFAULT '', `vs_dc` VARCHAR(40) NULL DEFAULT '', KEY (`vs_chart`, `vs_ymd`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS `ntpr` (
+  `ntpr_chart` VARCHAR(40) NULL DEFAULT '', `ntpr_ymd` VARCHAR(40) NULL DEFAULT '', `ntpr_time` VARCHAR(40) NULL DEFAULT '',
+  `ntpr_yscode` VARCHAR(40) NULL DEFAULT '', `ntpr_myung` VARCHAR(80) NULL DEFAULT '', `ntpr_qty` VARCHAR(40) NULL DEFAULT '',
+  `ntpr_reason` VARCHAR(80) NULL DEFAULT '', `ntpr_result` VARCHAR(80) NULL DEFAULT '', `ntpr_nurse` VARCHAR(80) NULL DEFAULT '',
+  `ntpr_dc` VARCHAR(40) NULL DEFAULT '', KEY (`ntpr_chart`, `ntpr_ymd`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS `foodhistory` (
+  `fh_chart` VARCHAR(40) NULL DEFAULT '', `fh_ymd` VARCHAR(40) NULL DEFAULT '', `fh_meal` VARCHAR(40) NULL DEFAULT '',
+  `fh_code` VARCHAR(40) NULL DEFAULT '', `fh_myung` VARCHAR(80) NULL DEFAULT '', `fh_gubun` VARCHAR(40) NULL DEFAULT '',
+  `fh_chamgo` VARCHAR(80) NULL DEFAULT '', `fh_dc` VARCHAR(40) NULL DEFAULT '', KEY (`fh_chart`, `fh_ymd`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+-- 라이브러리(cspModCommon)가 읽는 표: 사용자, 코드 이름, 점수당 단가
+CREATE TABLE IF NOT EXISTS `users` (
+  `us_id` VARCHAR(40) NOT NULL, `us_name` VARCHAR(80) NULL DEFAULT '', `us_part` VARCHAR(40) NULL DEFAULT '',
+  `us_aprint` VARCHAR(40) NULL DEFAULT '', PRIMARY KEY (`us_id`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS `codemyung` (
+  `cm_kind` VARCHAR(40) NOT NULL, `cm_code` VARCHAR(40) NOT NULL, `cm_name` VARCHAR(200) NULL DEFAULT '',
+  PRIMARY KEY (`cm_kind`, `cm_code`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+CREATE TABLE IF NOT EXISTS `jumdanga` (
+  `jd_yuhyung` VARCHAR(40) NOT NULL, `jd_symd` VARCHAR(40) NOT NULL, `jd_danga` DOUBLE NULL DEFAULT 0,
+  PRIMARY KEY (`jd_yuhyung`, `jd_symd`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;

@@ -73,7 +73,7 @@ Public Class frmChamgoInsert
             tEymd = gData.Teymd
         Else
             tEymd = IIf(Trim(gData.Yuhyung) = "08", gData.Chungymd, gData.Inymd)
-            tEymd = Left(tEymd, 6) & "01"
+            tEymd = Strings.Left(tEymd, 6) & "01"
             tEymd = Mid(tEymd, 1, 6) & NalsuGaesan2(Val(Mid(tEymd, 1, 4)), Val(Mid(tEymd, 5, 2)))
 
             tSymd = Format(DateAdd("m", -1, Dtrim(tEymd)), "yyyyMMdd")
@@ -162,7 +162,7 @@ Public Class frmChamgoInsert
         Dim spCode As String = ""
 
         If Not e.RowHeader Then
-            spCode = Left(cmbChamgo.Text, 5)
+            spCode = Strings.Left(cmbChamgo.Text, 5)
             With sprCode.ActiveSheet
                 chamgo = Trim(.Cells(e.Row, .Columns("참고사항").Index).Value)
             End With
@@ -258,9 +258,9 @@ Public Class frmChamgoInsert
             End If
 
             If UCase(Trim(WSREC.Setup4)) = "Y" Then
-                tlYmd = "cjc" & Left(tYmd, 6)
+                tlYmd = "cjc" & Strings.Left(tYmd, 6)
             Else
-                tlYmd = "jc" & Left(tYmd, 6)
+                tlYmd = "jc" & Strings.Left(tYmd, 6)
             End If
 
 
@@ -339,7 +339,7 @@ Public Class frmChamgoInsert
         Dim spCode As String = ""
 
         If formLoaded = True Then
-            spCode = Left(Me.cmbChamgo.Text, 5)
+            spCode = Strings.Left(Me.cmbChamgo.Text, 5)
 
             If Trim(spCode) <> "" Then
                 InfoDisplay(spCode)
@@ -733,7 +733,7 @@ Public Class frmChamgoInsert
 
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
 
-        rspCode = Left(Me.cmbChamgo.Text, 5)
+        rspCode = Strings.Left(Me.cmbChamgo.Text, 5)
 
         If Trim(rspCode) = "" Then
             Msg("참고구분을 선택하세요.!!", MessageBoxButtons.OK, 1, "")
@@ -826,14 +826,14 @@ Public Class frmChamgoInsert
 
         If UCase(WSREC.Setup4) = "Y" Then
             dbJDBName = IIf(UCase(deR.dbYh) = "Y", "hchung", "chung")
-            jcTable = "cjc" & Left(jcR.ymd, 6)
-            jrTable = "cjr" & Left(jcR.ymd, 6)
-            jyTable = "cjy" & Left(jcR.ymd, 6)
+            jcTable = "cjc" & Strings.Left(jcR.ymd, 6)
+            jrTable = "cjr" & Strings.Left(jcR.ymd, 6)
+            jyTable = "cjy" & Strings.Left(jcR.ymd, 6)
         Else
             dbJDBName = IIf(UCase(deR.dbYh) = "Y", "hjinryo", "jinryo")
-            jcTable = "jc" & Left(jcR.ymd, 6)
-            jrTable = "jr" & Left(jcR.ymd, 6)
-            jyTable = "jy" & Left(jcR.ymd, 6)
+            jcTable = "jc" & Strings.Left(jcR.ymd, 6)
+            jrTable = "jr" & Strings.Left(jcR.ymd, 6)
+            jyTable = "jy" & Strings.Left(jcR.ymd, 6)
         End If
 
         If TableExist(myCon, dbJDBName, deR.dbJDbName, jrTable, False) = False Then
@@ -949,10 +949,10 @@ Public Class frmChamgoInsert
 
         If UCase(WSREC.Setup4) = "Y" Then
             dbJDBName = IIf(UCase(deR.dbYh) = "Y", "hchung", "chung")
-            jcTable = "cjc" & Left(Ymd, 6)
+            jcTable = "cjc" & Strings.Left(Ymd, 6)
         Else
             dbJDBName = IIf(UCase(deR.dbYh) = "Y", "hjinryo", "jinryo")
-            jcTable = "jc" & Left(Ymd, 6)
+            jcTable = "jc" & Strings.Left(Ymd, 6)
         End If
 
         If TableExist(myCon, dbJDBName, deR.dbJDbName, jcTable, False) = False Then

@@ -408,7 +408,7 @@ Partial Public Class frmCheck
                     End If
                     addQuery = addQuery & " AND ch_gubun > '0' "
                     If UCase(WSREC.Setup238) = "Y" Then
-                        If Left(WSREC.Setup239, 6) < Trim(dbYm) Then
+                        If Strings.Left(WSREC.Setup239, 6) < Trim(dbYm) Then
                             If Trim(dbYm) < "201109" Then
                                 addQuery = addQuery & " AND it_etc2 <> '1' "
                             Else
@@ -454,7 +454,7 @@ Partial Public Class frmCheck
                     End If
                     addQuery = addQuery & " AND Left(ch_etc2 , 1) <> '9' "
                     If UCase(WSREC.Setup238) = "Y" Then
-                        If Left(WSREC.Setup239, 6) < Trim(dbYm) Then
+                        If Strings.Left(WSREC.Setup239, 6) < Trim(dbYm) Then
                             If Trim(dbYm) < "201109" Then
                                 addQuery = addQuery & " AND it_etc2 <> '1' "
                             Else
@@ -504,7 +504,7 @@ Partial Public Class frmCheck
                     End If
                     addQuery = addQuery & " AND Left(ch_etc2 , 1) <> '9' "
                     If UCase(WSREC.Setup238) = "Y" Then
-                        If Left(WSREC.Setup239, 6) < Trim(dbYm) Then
+                        If Strings.Left(WSREC.Setup239, 6) < Trim(dbYm) Then
                             If Trim(dbYm) < "201109" Then
                                 addQuery = addQuery & " AND it_etc2 <> '1' "
                             Else
@@ -610,7 +610,7 @@ Partial Public Class frmCheck
 
                     DT = My_SELECT(myCon, addQuery)
                 ElseIf UCase(dbGubun) = "W" Then '완화의료수가
-                    If Left(WSREC.Setup239, 6) >= Trim(dbYm) Then
+                    If Strings.Left(WSREC.Setup239, 6) >= Trim(dbYm) Then
                         Msg("완화의료수가 적용월이 아닙니다.!!")
                         Exit Sub
                     End If
@@ -745,7 +745,7 @@ Partial Public Class frmCheck
                     End If
                     addQuery = addQuery & " AND ch_yuhyung < '05' "
                     If UCase(WSREC.Setup238) = "Y" Then
-                        If Left(WSREC.Setup239, 6) < Trim(dbYm) Then
+                        If Strings.Left(WSREC.Setup239, 6) < Trim(dbYm) Then
                             If Trim(dbYm) < "201109" Then
                                 addQuery = addQuery & " AND it_etc2 <> '1' "
                             End If
@@ -787,7 +787,7 @@ Partial Public Class frmCheck
                     End If
                     addQuery = addQuery & " AND ch_yuhyung < '05' "
                     If UCase(WSREC.Setup238) = "Y" Then
-                        If Left(WSREC.Setup239, 6) < Trim(dbYm) Then
+                        If Strings.Left(WSREC.Setup239, 6) < Trim(dbYm) Then
                             If Trim(dbYm) < "201109" Then
                                 addQuery = addQuery & " AND it_etc2 <> '1' "
                             End If
@@ -835,7 +835,7 @@ Partial Public Class frmCheck
                     End If
                     addQuery = addQuery & " AND it_gongsang = '7' "
                     If UCase(WSREC.Setup238) = "Y" Then
-                        If Left(WSREC.Setup239, 6) < Trim(dbYm) Then
+                        If Strings.Left(WSREC.Setup239, 6) < Trim(dbYm) Then
                             If Trim(dbYm) < "201109" Then
                                 addQuery = addQuery & " AND it_etc2 <> '1' "
                             Else
@@ -928,7 +928,7 @@ Partial Public Class frmCheck
                         addQuery = addQuery & " AND it_gongsang <> '7' "
                         addQuery = addQuery & " AND Left(ch_etc2 , 1) <> '9' "
                         If UCase(WSREC.Setup238) = "Y" Then
-                            If Left(WSREC.Setup239, 6) < Trim(dbYm) Then
+                            If Strings.Left(WSREC.Setup239, 6) < Trim(dbYm) Then
                                 If Trim(dbYm) < "201109" Then
                                     addQuery = addQuery & " AND it_etc2 <> '1' "
                                 Else

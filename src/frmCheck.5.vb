@@ -209,7 +209,7 @@ Partial Public Class frmCheck
 
             ' Only charts whose Eymd month (its first 6 characters) equals dbYm are checked.
             ' Others show a message but still advance the progress.
-            If Trim(odeR.dbYm) <> Left(cclR(i).Eymd, 6) Then
+            If Trim(odeR.dbYm) <> Strings.Left(cclR(i).Eymd, 6) Then
                 MsgBox("해당건(" & cclR(i).Chart & "-" & cclR(i).Suname & ")은 해당월의 청구건이 아닙니다.!!", MsgBoxStyle.Information, "가 나 정 보 (주)")
                 GoTo loopEnd
             End If
@@ -373,8 +373,8 @@ loopEnd:
                 ldate = Trim(CStr(.Cells(e.Row, .Columns("접수번호").Index).Value))
                 w__symd = Replace(Trim(CStr(.Cells(e.Row, .Columns("시작일자").Index).Value)), "-", "")
                 w__eymd = Replace(Trim(CStr(.Cells(e.Row, .Columns("종료일자").Index).Value)), "-", "")
-                howon = Left(CStr(.Cells(e.Row, .Columns("yuhyung").Index).Value), 2)
-                ldate = Left(CStr(.Cells(e.Row, .Columns("week").Index).Value), 1)
+                howon = Strings.Left(CStr(.Cells(e.Row, .Columns("yuhyung").Index).Value), 2)
+                ldate = Strings.Left(CStr(.Cells(e.Row, .Columns("week").Index).Value), 1)
 
                 With _frmChungGu
                     .txtChasu.Text = chasu

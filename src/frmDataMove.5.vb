@@ -135,7 +135,7 @@ Partial Public Class frmDataMove
 
             '진찰일 jung
             Call Transaction(myCon, Sub()
-                                        Call DataMove(Jr)
+                                        Call DataMove_JC(Jr, JcTable, cJcTable)
                                     End Sub, True)
 
             '진찰일 자보 검토
@@ -159,19 +159,19 @@ Partial Public Class frmDataMove
 
                     If Trim(Cha1) <> Trim(Cha) Then
                         Call Transaction(myCon, Sub()
-                                                    Call DataMove_JC(Jr, cJcTable, cjsTable, MovR, Startymd1)
+                                                    Call DataMove_JS(Jr, JsTable, cjsTable, Startymd1)
                                                 End Sub, True)
                         Cha1 = Trim(Cha)
                     End If
                 Else
                     Call Transaction(myCon, Sub()
-                                                Call DataMove_JC(Jr, cJcTable, cjsTable, MovR)
+                                                Call DataMove_JS(Jr, JsTable, cjsTable)
                                             End Sub, True)
                 End If
             End If
 
             Call Transaction(myCon, Sub()
-                                        Call DataMove_JB(Jr)
+                                        Call DataMove_KB(Jr, KbTable, cKbTable)
                                     End Sub, True)
 
             '진료비

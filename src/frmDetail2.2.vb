@@ -105,7 +105,7 @@ Partial Public Class frmDetail2
                         ' compares strings, so "10" fails while "4" passes.
                         If (UCase(ys) = "GN" And (Trim(SubCode) = "03" Or Trim(SubCode) = "04") And Trim(code) >= "3" Or
                             UCase(ys) = "GE") AndAlso
-                           (UCase(Left(clientSetupRead("0002", "84"), 1)) = "Y" Or
+                           (UCase(Strings.Left(clientSetupRead("0002", "84"), 1)) = "Y" Or
                             Val(WSREC.Setup111) > 0) Then mnuMediInfo.Visible = True
 
                         If UCase(ys) = "GE" Then

@@ -179,7 +179,7 @@ Public Class frmDocIlsu
 
         diR.Initialize()
 
-        diR.Saup = Left(cmbSaup.Text, 2)
+        diR.Saup = Strings.Left(cmbSaup.Text, 2)
 
         If IsNumeric(diR.Saup) = False Then
             Msg("사업자코드 입력이 잘 못되었습니다.!!", MessageBoxButtons.OK, 1, "")
@@ -190,7 +190,7 @@ Public Class frmDocIlsu
 
         diR.Ym = Format(dtpYm.Value, "yyyyMM")
 
-        diR.Week = Left(cmbWeek.Text, 1)
+        diR.Week = Strings.Left(cmbWeek.Text, 1)
 
         Select Case Trim(diR.Week)
             Case "0", "1", "2", "3", "4", "5", "6"
@@ -198,7 +198,7 @@ Public Class frmDocIlsu
                 diR.Week = ""
         End Select
 
-        diR.Jinchal = Left(cmbJinchal.Text, 2)
+        diR.Jinchal = Strings.Left(cmbJinchal.Text, 2)
 
         If Trim(diR.Jinchal) = "" Then
             Return False
@@ -244,7 +244,7 @@ Public Class frmDocIlsu
         Dim MIdx As Integer = 0
 
         cmpDir = WSREC.MisDir & Saup
-        YmTableName = "jr" & Left(Ym, 6)
+        YmTableName = "jr" & Strings.Left(Ym, 6)
 
         On Error GoTo Err_Renamed
 
@@ -353,7 +353,7 @@ Err_Renamed:
 
         diR.Ym = Format(dtpYm.Value, "yyyyMM")
 
-        diR.Week = Left(cmbWeek.Text, 1)
+        diR.Week = Strings.Left(cmbWeek.Text, 1)
 
         Select Case Trim(diR.Week)
             Case "0", "1", "2", "3", "4", "5", "6"
@@ -361,7 +361,7 @@ Err_Renamed:
                 diR.Week = ""
         End Select
 
-        diR.Jinchal = Left(cmbJinchal.Text, 2)
+        diR.Jinchal = Strings.Left(cmbJinchal.Text, 2)
 
         If Trim(diR.Jinchal) = "" Then
             Msg("진료실을 선택하세요.!!", MessageBoxButtons.OK, 1, "")
@@ -425,7 +425,7 @@ Err_Renamed:
 
         diR.Ym = Format(dtpYm.Value, "yyyyMM")
 
-        diR.Week = Left(cmbWeek.Text, 1)
+        diR.Week = Strings.Left(cmbWeek.Text, 1)
 
         Select Case Trim(diR.Week)
             Case "0", "1", "2", "3", "4", "5", "6"
@@ -433,7 +433,7 @@ Err_Renamed:
                 diR.Week = ""
         End Select
 
-        diR.Jinchal = Left(cmbJinchal.Text, 2)
+        diR.Jinchal = Strings.Left(cmbJinchal.Text, 2)
 
         If Trim(diR.Jinchal) = "" Then
             Msg("진료실을 선택하세요.!!", MessageBoxButtons.OK, 1, "")
@@ -447,7 +447,7 @@ Err_Renamed:
             Return False
         End If
 
-        If MsgBox(Left(diR.Ym, 4) & "년 " & Mid(diR.Ym, 5, 2) & "월 차등지수관련등록 내용을 삭제하시겠습니까?", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo, "가 온 시 스 템 (주)") = MsgBoxResult.No Then
+        If MsgBox(Strings.Left(diR.Ym, 4) & "년 " & Mid(diR.Ym, 5, 2) & "월 차등지수관련등록 내용을 삭제하시겠습니까?", MsgBoxStyle.DefaultButton2 + MsgBoxStyle.YesNo, "가 온 시 스 템 (주)") = MsgBoxResult.No Then
             Return False
         End If
 
@@ -489,7 +489,7 @@ Err_Renamed:
             Ym = Replace(Trim(.Cells(e.Row, .Columns("년월").Index).Text), "-", "")
             saup = Trim(.Cells(e.Row, .Columns("사업").Index).Text)
             DanwiID = Trim(.Cells(e.Row, .Columns("단위").Index).Text)
-            Jinchal = Left(.Cells(e.Row, .Columns("진료실").Index).Text, 2)
+            Jinchal = Strings.Left(.Cells(e.Row, .Columns("진료실").Index).Text, 2)
             doctorNO = Trim(.Cells(e.Row, .Columns("면허번호").Index).Text)
 
         End With
@@ -526,7 +526,7 @@ Err_Renamed:
 
         End With
 
-        Saup = Left(cmbSaup.Text, 2)
+        Saup = Strings.Left(cmbSaup.Text, 2)
 
         If Val(Saup) < 1 Then Exit Sub
 
@@ -770,7 +770,7 @@ Err_Renamed:
         Dim StrMeonheo As String = ""
         Dim StrJumin As String = ""
 
-        Jinchal = Left(cmbJinchal.Text, 2)
+        Jinchal = Strings.Left(cmbJinchal.Text, 2)
         Ymd = Format(dtpYm.Value, "yyyyMM") & "31"
 
         doctorNameSeekOne(Jinchal, Ymd, StrMeonheo, StrJumin)

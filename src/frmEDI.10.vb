@@ -196,8 +196,8 @@ Partial Public Class frmEDI
                 Htoyak = Trim(HMid(LineRec, 67, 9)) '환산약량 (9)
                 Ilto = Trim(HMid(LineRec, 76, 7)) '일토상 (7)
                 Chongto = Trim(HMid(LineRec, 83, 3)) '총토 (3)
-                Kumak = Trim(HMid(LineRec, 85, 10)) '대체화학류 (10)
-                BigoEtc = Trim(HMid(LineRec, 95, 1750)) '비고 (1750)
+                Kumak = Trim(HMid(LineRec, 86, 10)) '대체화학류 (10)
+                BigoEtc = Trim(HMid(LineRec, 96, 1750)) '비고 (1750)
 
                 If IsNumeric(Danga) Then
                     Danga = SosuGaesan(Danga, 10, 2)

@@ -159,7 +159,7 @@ Partial Class frmEDI
                         .chungKumak = Trim(HMid(strTemp, 48, 10))
                         ' Older layouts have no month column, so Ym is taken from the first six
                         ' characters of ChNum.
-                        .Ym = Left(.ChNum, 6)
+                        .Ym = Strings.Left(.ChNum, 6)
                         .Chunggu = ""
                 End Select
 

@@ -75,7 +75,7 @@ Partial Public Class frmEDI
                     m.Jupymd = m.Tongjiymd
                     ' Ym is the first six characters of the prefixed claim number, the same width
                     ' as the 6-character Ym field in the 070 layout.
-                    m.Ym = Left(m.ChungguNO, 6)
+                    m.Ym = Strings.Left(m.ChungguNO, 6)
 
                     If IsNumeric(m.Gensu) Then m.Gensu = CLng(m.Gensu) Else m.Gensu = 0
                     If IsNumeric(m.Chung) Then m.Chung = CDbl(m.Chung) Else m.Chung = 0

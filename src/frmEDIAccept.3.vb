@@ -113,7 +113,7 @@ Partial Public Class frmEDIAccept
             Junsong = Replace(.Cells(e.Row, 10).Text, "-", "")
             ' Only the first character of the displayed send type is used as the key.
             ' SinGubunSeek's text must therefore start with the stored code.
-            SingBn = Left(.Cells(e.Row, 11).Text, 1)
+            SingBn = Strings.Left(.Cells(e.Row, 11).Text, 1)
             SutakKiho = Trim(.Cells(e.Row, 12).Text)
             GunSu = Trim(.Cells(e.Row, 13).Text)
             Chung = Trim(.Cells(e.Row, 14).Text)
@@ -186,10 +186,10 @@ Partial Public Class frmEDIAccept
                     ' A single space rather than "" is kept here, so the code cell reads "AB -  ".
                     Str2 = " "
                 ElseIf Len(Sayu) = 5 Then
-                    onestr = Left(Sayu, 2)
+                    onestr = Strings.Left(Sayu, 2)
                     Str2 = Mid(Sayu, 4, 2)
                 Else
-                    onestr = Left(Sayu, 2)
+                    onestr = Strings.Left(Sayu, 2)
                     Str2 = " "
                 End If
                 ' The serial is zero-padded to five digits, e.g. 7 becomes "00007".
@@ -277,7 +277,7 @@ Partial Public Class frmEDIAccept
                 JupsuNO = Trim(row.Item("f0102_ym") & "")
                 ' If no treatment month is stored, the claim number's first six characters are
                 ' used, which is the same prefix the claim-date filter compares.
-                If Trim(JupsuNO) = "" Then JupsuNO = Left(ChungguNO, 6)
+                If Trim(JupsuNO) = "" Then JupsuNO = Strings.Left(ChungguNO, 6)
                 Chunggu = Trim(row.Item("f0102_chunggu") & "")
                 ' An empty claim type is treated as "0" before lookup.
                 If Trim(Chunggu) = "" Then Chunggu = "0"
@@ -467,9 +467,9 @@ Partial Public Class frmEDIAccept
                 If Len(BSayu) = 6 Then
                     Sayu1 = Mid(BSayu, 5, 2) : Sayu2 = ""
                 ElseIf Len(BSayu) = 5 Then
-                    Sayu1 = Left(BSayu, 2) : Sayu2 = Mid(BSayu, 4, 2)
+                    Sayu1 = Strings.Left(BSayu, 2) : Sayu2 = Mid(BSayu, 4, 2)
                 Else
-                    Sayu1 = Left(BSayu, 2) : Sayu2 = ""
+                    Sayu1 = Strings.Left(BSayu, 2) : Sayu2 = ""
                 End If
                 Bigo = Trim(DT.Rows(0).Item("f0103_bigo") & "")
                 If Trim(Bigo) = "" Then Bigo = " "

@@ -58,12 +58,12 @@ Partial Public Class frmEDIBohumSimsaPrint
             ' Each record fills exactly one row, so the row count is the record count.
             .RowCount = NRowCount
             For Each dataRow As DataRow In dataTable.Rows
-                LsSChasu = Trim(CType(dataRow.Item("f0208_schasu") & "", String))
-                Dim LsJupsu As String = Trim(CType(dataRow.Item("f0208_jupnum") & "", String))
-                Dim LsNHIMcNum As String = Trim(CType(dataRow.Item("f0208_mcnum") & "", String))
-                Dim LsChilyun As String = Trim(CType(dataRow.Item("f0208_chilyun") & "", String))
-                Dim LsCNum As String = Trim(CType(dataRow.Item("f0208_cnum") & "", String))
-                Dim LsMilyun As String = Trim(CType(dataRow.Item("f0208_milyun") & "", String))
+                LsSChasu = Trim(CType(dataRow.Item("f0209_schasu") & "", String))
+                Dim LsJupsu As String = Trim(CType(dataRow.Item("f0209_jupnum") & "", String))
+                Dim LsNHIMcNum As String = Trim(CType(dataRow.Item("f0209_mcnum") & "", String))
+                Dim LsChilyun As String = Trim(CType(dataRow.Item("f0209_chilyun") & "", String))
+                Dim LsCNum As String = Trim(CType(dataRow.Item("f0209_cnum") & "", String))
+                Dim LsMilyun As String = Trim(CType(dataRow.Item("f0209_milyun") & "", String))
                 Dim LsGyobun As String = Trim(CType(dataRow.Item("f0209_gyobu") & "", String))
                 LsCheckKey1 = LsSChasu & LsJupsu & LsNHIMcNum & LsChilyun & LsCNum & LsMilyun & LsGyobun
 
@@ -75,7 +75,7 @@ Partial Public Class frmEDIBohumSimsaPrint
                     .Cells(Row, 0).Text = LsJupsu
                     .Cells(Row, 1).Text = LsNHIMcNum
                     .Cells(Row, 2).Text = LsChilyun
-                    .Cells(Row, 3).Text = CType(dataRow.Item("f0602_suname"), String)
+                    .Cells(Row, 3).Text = CType(dataRow.Item("f0202_suname"), String)
                     .Cells(Row, 4).Text = LsMilyun
                     ' Val("12") gives 00000000-00012, and 13 digits split 8-5.
                     .Cells(Row, 5).Text = Format(Val(LsGyobun), "00000000-00000")
@@ -83,11 +83,11 @@ Partial Public Class frmEDIBohumSimsaPrint
                     strChk = Trim(LsCheckKey1)
                 End If
 
-                .Cells(Row, 6).Text = Trim(CType(dataRow.Item("f0608_julnum") & "", String))
-                .Cells(Row, 7).Text = Trim(CType(dataRow.Item("f0608_sayu") & "", String))
+                .Cells(Row, 6).Text = Trim(CType(dataRow.Item("f0209_julnum") & "", String))
+                .Cells(Row, 7).Text = Trim(CType(dataRow.Item("f0209_sayu") & "", String))
                 ' 15000 shows as 15,000. Zero shows as an empty cell.
-                .Cells(Row, 8).Text = Format(Val(dataRow.Item("f0608_haesu")), "#,###")
-                .Cells(Row, 9).Text = Trim(CType(dataRow.Item("f0608_bigo") & "", String))
+                .Cells(Row, 8).Text = Format(Val(dataRow.Item("f0209_haesu")), "#,###")
+                .Cells(Row, 9).Text = Trim(CType(dataRow.Item("f0209_bigo") & "", String))
 
                 ' Adds 10% to the preferred height.
                 .Rows(Row).Height = .GetPreferredRowHeight(Row) * 1.1
@@ -114,7 +114,7 @@ Partial Public Class frmEDIBohumSimsaPrint
 
         ' Only the first two characters of the condition text matter. Any other prefix exits
         ' without exporting.
-        Select Case Trim(Left(cmbJogun.Text, 2))
+        Select Case Trim(Strings.Left(cmbJogun.Text, 2))
             Case "01" : strTitle = "(총합계)"
             Case "02" : strTitle = "(명단)"
             Case "03" : strTitle = "(내역)"

@@ -158,7 +158,7 @@ Partial Public Class frmEDIBohun
       AND cl_weibgu = '1'
       AND cl_gubun = '{3}' 
       AND cl_yuhyung = '{4}'
-      ORDER BY cl_gubun, cl_chasu ", gKwangnum, SqlLiteral(ich.Saup), SqlLiteral(Left(ich.EndYmd, 6)), SqlLiteral(deR.dbGubun), SqlLiteral(ich.Yuhyung))
+      ORDER BY cl_gubun, cl_chasu ", gKwangnum, SqlLiteral(ich.Saup), SqlLiteral(Strings.Left(ich.EndYmd, 6)), SqlLiteral(deR.dbGubun), SqlLiteral(ich.Yuhyung))
 
         Dim rsChasuList = DpQuery(Of ChasuList)(myCon, wSql, Nothing, "cs2002")
 

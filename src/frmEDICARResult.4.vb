@@ -288,7 +288,7 @@ Partial Public Class frmEDICARResult
         ' The label holds a two-character code followed by the displayed value. The code goes to
         ' the print form's JaboKiho property and the trimmed remainder goes to its text box, so
         ' "XY 123" gives "XY" and "123".
-        iJaboKiho = Left(lblJaboKiho.Text, 2)
+        iJaboKiho = Strings.Left(lblJaboKiho.Text, 2)
         vJaboKiho = Trim(Mid(lblJaboKiho.Text, 3))
         vSChasu = Trim(lblSChasu.Text)
         vYoyangKiho = Trim(lblYoyangKiho.Text)

@@ -49,7 +49,7 @@ Partial Public Class frmEDICareIlsu
         Dim tmpYymm1 As String = deR.dbYm & "01"
         ' Left(…, 4) and Mid(…, 5, 2) split dbYm into year and month, so a value that is not six
         ' digits makes CInt or New Date throw.
-        Dim tmpYymm2 As String = deR.dbYm & NalsuGaesan(New Date(CInt(Left(deR.dbYm, 4)), CInt(Mid(deR.dbYm, 5, 2)), CInt("01")))
+        Dim tmpYymm2 As String = deR.dbYm & NalsuGaesan(New Date(CInt(Strings.Left(deR.dbYm, 4)), CInt(Mid(deR.dbYm, 5, 2)), CInt("01")))
 
         cmbSaup.Text = deR.dbSaup & " 사업자"
         ' Val turns "20240301" into 20240301, Format makes it "2024-03-01", and CDate parses that

@@ -148,7 +148,7 @@ Public Class frmEDICostComputation
     ''' </summary>
     Private Sub Clear()
         Dim wSaup As String
-        wSaup = Left(cmbSaup.Text, 2)
+        wSaup = Strings.Left(cmbSaup.Text, 2)
         If Not IsNumeric(wSaup) Then
             wSaup = "01"
         End If
@@ -476,7 +476,7 @@ Public Class frmEDICostComputation
         Dim result As C1002Record
         eCol = 0
         With sprLineList.Sheets(0)
-            result.codeGubun = UCase(Left(.Cells(Row, 0).Value, 1))
+            result.codeGubun = UCase(Strings.Left(.Cells(Row, 0).Value, 1))
             ' Only the first letter is kept, so the combo items must keep their code as the first
             ' character. Only A and B pass here.
             Select Case UCase(result.codeGubun)
@@ -487,7 +487,7 @@ Public Class frmEDICostComputation
                     eCol = 0
                     Return result
             End Select
-            result.jinryoGubun = UCase(Left(.Cells(Row, 1).Value, 1))
+            result.jinryoGubun = UCase(Strings.Left(.Cells(Row, 1).Value, 1))
             Select Case UCase(result.jinryoGubun)
                 Case "1", "2", "9"
                 Case Else
@@ -540,7 +540,7 @@ Public Class frmEDICostComputation
             End If
 
             ' Anything other than Y, including an empty cell, is stored as N.
-            result.attachFile = UCase(Left(.Cells(Row, 7).Value, 1))
+            result.attachFile = UCase(Strings.Left(.Cells(Row, 7).Value, 1))
             If Trim(result.attachFile) <> "Y" Then
                 result.attachFile = "N"
             End If
@@ -565,7 +565,7 @@ Public Class frmEDICostComputation
             End If
         End With
         Dim wSaup As String
-        wSaup = Left(cmbSaup.Text, 2)
+        wSaup = Strings.Left(cmbSaup.Text, 2)
         If Not IsNumeric(wSaup) Then
             modCommon.Msg("사업자를 선택하세요.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub

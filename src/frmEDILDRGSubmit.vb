@@ -366,7 +366,7 @@ Public Class frmEDILDRGSubmit
         Dim SQL As String
         SQL = " SELECT ldl_etc1 FROM ltcdrglist "
         SQL = SQL & vbCrLf & " WHERE ldl_saup = '" & SqlText(Saup) & "' "
-        SQL = SQL & vbCrLf & " AND strings.left(ldl_startymd, 6) = '" & SqlText(Ym) & "' "
+        SQL = SQL & vbCrLf & " AND LEFT(ldl_startymd, 6) = '" & SqlText(Ym) & "' "
         SQL = SQL & vbCrLf & " AND ldl_etc1 = " & Ilyun & " "
         SQL = SQL & vbCrLf & " AND ldl_dc <> '1' "
         SQL = SQL & vbCrLf & " LIMIT 1 "

@@ -341,7 +341,7 @@ Partial Public Class frmEDIReady
                 Case "L"
                     Chung1.SeunginNo = WKSREC(dbSaup).kSetup13
                 Case "W"
-                    Chung1.SeunginNo = dbWDRGLicense
+                    Chung1.SeunginNo = deR.dbWDRGLicense
                 Case Else
                     Chung1.SeunginNo = WKSREC(dbSaup).kSetup3
             End Select

@@ -60,7 +60,7 @@ Partial Public Class frmEDIReady
         ' chungnoSave goes into every record's claim number as dbYm followed by four digits. For
         ' example, "7" gives the six-character year-month followed by "0007", 10 characters in
         ' all.
-        chungnoSave = ChungNoSave("05", "", chasuData)
+        chungnoSave = Me.ChungNoSave("05", "", chasuData)
         ErrLog2("ChungNoSave==" & chungnoSave, False)
 
         If UCase(deR.dbGubun) = "T" Then

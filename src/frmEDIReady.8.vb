@@ -373,9 +373,9 @@ Partial Public Class frmEDIReady
             End If
 
             If IlyunAdd("07", Saupkiho) Then
-                modCommon.ErrLog2("ChungNoSave", False)
+                ErrLog2("ChungNoSave", False)
                 S = ChungNoSave("07", Saupkiho, Nothing)
-                modCommon.ErrLog2("ChungNoSave==" & S, False)
+                ErrLog2("ChungNoSave==" & S, False)
 
                 Dim GunsuChk As String = GunsuCheck("07", Saupkiho)
                 If Strings.Left(GunsuChk, 1) = "N" Then

@@ -76,7 +76,7 @@ Partial Public Class frmEDIReady
 
         '수진자총괄표 생성
         WK_File4 = EDISendDir & "C010"
-        stWrite4 = New StreamWriter(WK_File4, False, Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        stWrite4 = New StreamWriter(WK_File4, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
         szLine = ""
 
         RecV010.Version = "010" : szLine = szLine & HLeft(RecV010.Version, 3)
@@ -155,10 +155,10 @@ Partial Public Class frmEDIReady
         WK_File3 = EDISendDir & "C110.3"
         WK_File4 = EDISendDir & "C110.4"
 
-        stWrite = New StreamWriter(WK_File1, False, Text.Encoding.GetEncoding("ks_c_5601-1987"))
-        stWrite2 = New StreamWriter(WK_File2, False, Text.Encoding.GetEncoding("ks_c_5601-1987"))
-        stWrite3 = New StreamWriter(WK_File3, False, Text.Encoding.GetEncoding("ks_c_5601-1987"))
-        stWrite4 = New StreamWriter(WK_File4, False, Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        stWrite = New StreamWriter(WK_File1, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        stWrite2 = New StreamWriter(WK_File2, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        stWrite3 = New StreamWriter(WK_File3, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        stWrite4 = New StreamWriter(WK_File4, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
 
         Loop_Count = 0
         For Each drGi As DataRow In WK_Table3.Rows

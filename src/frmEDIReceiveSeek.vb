@@ -108,7 +108,7 @@ Public Class frmEDIReceiveSeek
                     .Cells(i, 2).Value = Trim(rRow("f0202_jupnum") & "")
                     ' Example: "123456D012" shows as "123456-0012", and "1234560345" as
                     ' "123456-0345".
-                    .Cells(i, 3).Value = Left(Trim(rRow("f0202_cnum") & ""), 6) & "-" & Format(suupgbn, "0000")
+                    .Cells(i, 3).Value = Strings.Left(Trim(rRow("f0202_cnum") & ""), 6) & "-" & Format(suupgbn, "0000")
 
                     ImsiStr = Trim(vIihang)
                     Select Case Trim(ImsiStr)
@@ -186,7 +186,7 @@ Public Class frmEDIReceiveSeek
                         .Cells(i, 0).Value = Trim(rRow("f0601_schasu") & "")
                         .Cells(i, 1).Value = Format(modCommon.myVal(Trim(rRow("f0601_tymd") & "")), "####-##-##")
                         .Cells(i, 2).Value = Trim(rRow("f0602_jupnum") & "")
-                        .Cells(i, 3).Value = Left(Trim(rRow("f0602_cnum") & ""), 6) & "-" & Format(suupgbn, "0000")
+                        .Cells(i, 3).Value = Strings.Left(Trim(rRow("f0602_cnum") & ""), 6) & "-" & Format(suupgbn, "0000")
 
                         ImsiStr = Trim(rRow("f0602_jinyuhyung") & "")
                         Select Case ImsiStr

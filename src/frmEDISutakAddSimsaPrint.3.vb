@@ -344,7 +344,7 @@ Partial Public Class frmEDISutakAddSimsaPrint
         ElseIf nBtnName = btnExcel.Name Then
             ' The Excel title adds the year from the first four characters of pYm and the month
             ' from characters five and six.
-            WPreTitle += " " & Left(pYm, 4) & "년 " & Mid(pYm, 5, 2) & "월"
+            WPreTitle += " " & Strings.Left(pYm, 4) & "년 " & Mid(pYm, 5, 2) & "월"
             '[CSP-7782] 일단, 원본 데이터만 출력하도록 처리한다.
             SaveExcel(WPreTitle, sprJungsan, True)
         End If

@@ -311,7 +311,7 @@ Partial Public Class frmEDI
     ''' Returns the stored format version of the first row matching all four keys, or "" when
     ''' there is none.
     ''' </summary>
-    Private Function F040VersionCheck(jChasu As String, Tymd As String, JupsuNO As String, chIlyun As String, Optional ChungguNO As String = "") As String
+    Private Function F040VersionCheck(jChasu As String, Tymd As String, JupsuNO As String, chIlyun As String, Optional ByRef ChungguNO As String = "") As String
         Dim strSql As String
 
         strSql = " SELECT * FROM f0401 "
@@ -329,7 +329,6 @@ Partial Public Class frmEDI
             ChungguNO = ""
         Else
             Dim Rows() As DataRow = RecList.Select
-            ' ChungguNO is passed by value, so these assignments stay inside this function.
             ChungguNO = Trim(Rows(0)("f0401_chungguno") & "")
 
             F040VersionCheck = Trim(Rows(0)("f0401_version") & "")

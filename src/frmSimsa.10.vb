@@ -1,6 +1,7 @@
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread
 Imports MySql.Data.MySqlClient
+Imports cspModCommon.modCommon
 
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form

@@ -256,8 +256,8 @@ Partial Public Class frmSimsa
 
          ' The type code is the first two characters of column 13, and the week is the first
          ' character of column 14.
-         yuhyung = Left(ss.Cells(i, 13).Value, 2)
-         Week = Left(ss.Cells(i, 14).Value, 1)
+         yuhyung = Strings.Left(ss.Cells(i, 13).Value, 2)
+         Week = Strings.Left(ss.Cells(i, 14).Value, 1)
          ss = Nothing
 
          ' Jogun must fill deX first, because the file name below is built from its sde, gubun and

@@ -26,7 +26,7 @@ Partial Public Class frmSimsa
     End Sub
 
 
-    Private Sub txtSilyun1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtSilyun1_Enter(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSilyun1.Enter
 
         Me.txtSilyun1.SelectionStart = 0
         Me.txtSilyun1.SelectionLength = Len(Me.txtSilyun1.Text)
@@ -35,7 +35,7 @@ Partial Public Class frmSimsa
 
     End Sub
 
-    Private Sub txtSilyun1_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs)
+    Private Sub txtSilyun1_KeyDown(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyEventArgs) Handles txtSilyun1.KeyDown
 
         Dim KeyCode As System.Windows.Forms.Keys = eventArgs.KeyCode
         Dim RtnCode As String = ""
@@ -60,7 +60,7 @@ Partial Public Class frmSimsa
 
     End Sub
 
-    Private Sub txtSilyun1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs)
+    Private Sub txtSilyun1_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtSilyun1.Leave
 
         Me.txtSilyun1.Text = ""
         Me.txtSilyun1.Visible = False

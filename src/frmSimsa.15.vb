@@ -1,7 +1,7 @@
 Option Strict Off
 Option Explicit On
 
-Imports cspChungGu.frmSimsa.DetailHang
+Imports braneTec.frmSimsa.DetailHang
 Imports cspModComSpread.modComSpread
 Imports cspModCommon.modCommon
 Imports cspModCommon.clsCalcModule

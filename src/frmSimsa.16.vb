@@ -293,7 +293,7 @@ Partial Public Class frmSimsa
             ' Splits after six characters, e.g. "9001011234567" becomes "900101-1234567". With
             ' seven or fewer characters, Mid returns little or nothing, so only a trailing dash or
             ' a short tail follows.
-            cell = .GetCellFromTag(Nothing, "환자주민번호") : If cell IsNot Nothing Then cell.Value = Left(lblJumin.Text, 6) & "-" & Mid(lblJumin.Text, 7)
+            cell = .GetCellFromTag(Nothing, "환자주민번호") : If cell IsNot Nothing Then cell.Value = Strings.Left(lblJumin.Text, 6) & "-" & Mid(lblJumin.Text, 7)
             cell = .GetCellFromTag(Nothing, "기호") : If cell IsNot Nothing Then cell.Value = WKSREC(deR.dbSaup).Yoyangno
             cell = .GetCellFromTag(Nothing, "명칭") : If cell IsNot Nothing Then cell.Value = WKSREC(deR.dbSaup).Sangho
             cell = .GetCellFromTag(Nothing, "사고접수번호") : If cell IsNot Nothing Then cell.Value = lblacceptNo.Text
@@ -378,7 +378,7 @@ Partial Public Class frmSimsa
             cell = .GetCellFromTag(Nothing, "수진자성명") : If cell IsNot Nothing Then cell.Value = lblSuname.Text
             cell = .GetCellFromTag(Nothing, "종별") : If cell IsNot Nothing Then cell.Value = lblJong.Text
             cell = .GetCellFromTag(Nothing, "보장시설") : If cell IsNot Nothing Then cell.Value = lblJungno.Text
-            cell = .GetCellFromTag(Nothing, "주민등록번호") : If cell IsNot Nothing Then cell.Value = Left(lblJumin.Text, 6) & "-" & Mid(lblJumin.Text, 7)
+            cell = .GetCellFromTag(Nothing, "주민등록번호") : If cell IsNot Nothing Then cell.Value = Strings.Left(lblJumin.Text, 6) & "-" & Mid(lblJumin.Text, 7)
             cell = .GetCellFromTag(Nothing, "기호") : If cell IsNot Nothing Then cell.Value = WKSREC(deR.dbSaup).Yoyangno
             cell = .GetCellFromTag(Nothing, "명칭") : If cell IsNot Nothing Then cell.Value = WKSREC(deR.dbSaup).Sangho
         End With

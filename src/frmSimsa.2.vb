@@ -41,7 +41,7 @@ Partial Public Class frmSimsa
                                     ' the ten characters starting at position 3 go to
                                     ' beforeCheckBatchUpdate, and a shorter payload passes
                                     ' whatever is there.
-                                    strGubun = UCase(Left(lpCopy.IpData, 1))
+                                    strGubun = UCase(Strings.Left(lpCopy.IpData, 1))
 
                                     If strGubun = "A" Then
                                         strMsg = Mid(lpCopy.IpData, 3, 10)

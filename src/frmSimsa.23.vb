@@ -427,7 +427,7 @@ Partial Public Class frmSimsa
             ' the year comes from the first four characters and the month from characters five and
             ' six. For "202402" this gives s1 "20240201" and s2 "202402" followed by
             ' NalsuGaesan2(2024, 2).
-            s2 = deR.dbYm & NalsuGaesan2(Val(Left(deR.dbYm, 4)), Val(Mid(deR.dbYm, 5, 2)))
+            s2 = deR.dbYm & NalsuGaesan2(Val(Strings.Left(deR.dbYm, 4)), Val(Mid(deR.dbYm, 5, 2)))
         End If
 
         ' s1 and s2 are passed as the start and end of the period the viewer shows for this chart.

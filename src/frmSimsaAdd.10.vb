@@ -227,10 +227,10 @@ Partial Public Class frmSimsaAdd
             With sprSk.Sheets(0)
                 Kwamok = .Columns("과목").Index
 
-                For Each row As DataRow In dt.Rows
+                For Each dr As DataRow In dt.Rows
                     ' Items show the third and fourth characters of kt_code, so "1601" appears as
                     ' "01   name".
-                    itemList.Add(Mid(Trim(row.Item("kt_code") & ""), 3, 2) & "   " & Trim(row.Item("kt_myung") & ""))
+                    itemList.Add(Mid(Trim(dr.Item("kt_code") & ""), 3, 2) & "   " & Trim(dr.Item("kt_myung") & ""))
                 Next
 
                 [cType].Items = itemList.ToArray
@@ -274,10 +274,10 @@ Partial Public Class frmSimsaAdd
         If dt.Rows.Count > 0 Then
             cnt = dt.Rows.Count
             With sprSk.Sheets(0)
-                For Each row As DataRow In dt.Rows
+                For Each dr As DataRow In dt.Rows
                     ' The "06" prefix is dropped from the display, so "06AB12" appears as "AB12
                     ' name".
-                    itemList.Add(Mid(Trim(row.Item("br_code") & ""), 3) & "   " & Trim(row.Item("br_myung") & ""))
+                    itemList.Add(Mid(Trim(dr.Item("br_code") & ""), 3) & "   " & Trim(dr.Item("br_myung") & ""))
                 Next
 
                 [cType].Items = itemList.ToArray
@@ -326,8 +326,8 @@ Partial Public Class frmSimsaAdd
 
         With sprSk.Sheets(0)
 
-            For Each row As DataRow In dt.Rows
-                itemList.Add(Trim(row.Item("vis_vcode") & "") & "   " & Trim(row.Item("vis_vmyung") & ""))
+            For Each dr As DataRow In dt.Rows
+                itemList.Add(Trim(dr.Item("vis_vcode") & "") & "   " & Trim(dr.Item("vis_vmyung") & ""))
             Next
 
             [cType].Items = itemList.ToArray

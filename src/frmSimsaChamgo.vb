@@ -74,7 +74,7 @@ Public Class frmSimsaChamgo
             Else
                 ' Otherwise the period is the month of Inymd. For example, 20240315 gives
                 ' 20240301, and the end keeps 202403 with its day from NalsuGaesan2(2024, 3).
-                xSymd = Left(scR.giR.Inymd, 6) & "01"
+                xSymd = Strings.Left(scR.giR.Inymd, 6) & "01"
                 xEymd = Mid(xSymd, 1, 6) & NalsuGaesan2(Val(Mid(xSymd, 1, 4)), Val(Mid(xSymd, 5, 2)))
             End If
         End If
@@ -165,7 +165,7 @@ Public Class frmSimsaChamgo
         Dim retCode As String = ""
         Dim retCnt As String = ""
         If e.RowHeader = True Then Exit Sub
-        retCode = Left(cmbChamgo.Text, 5)
+        retCode = Strings.Left(cmbChamgo.Text, 5)
         With sprCode.ActiveSheet
             retCnt = Trim(.Cells(e.Row, .Columns("참고사항").Index).Value)
         End With
@@ -344,7 +344,7 @@ Public Class frmSimsaChamgo
         Dim spCode As String = ""
         ' Ignores changes raised while firstSetting fills the combo.
         If formLoaded = False Then Exit Sub
-        spCode = Left(cmbChamgo.Text, 5)
+        spCode = Strings.Left(cmbChamgo.Text, 5)
         If Trim(spCode) = "" Then Exit Sub
         Call InfoDisplay(spCode)
 
@@ -732,7 +732,7 @@ Public Class frmSimsaChamgo
     End Sub
     Private Sub cmdAdd_Click(sender As Object, e As EventArgs) Handles cmdAdd.Click
         ' Uses the same five-character code rule as the combo items.
-        rspCode = Left(cmbChamgo.Text, 5)
+        rspCode = Strings.Left(cmbChamgo.Text, 5)
         If Trim(rspCode) = "" Then
             Call Msg("참고구분을 선택하세요.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub

@@ -494,7 +494,7 @@ Partial Public Class frmSimsaList
         End With
     End Sub
 
-    Private Sub cmbSaup_Leave(sender As Object, e As EventArgs)
+    Private Sub cmbSaup_Leave(sender As Object, e As EventArgs) Handles cmbSaup.Leave
         ' A business unit code must be present and numeric. On failure the text is cleared and
         ' focus returns to the combo.
         If Len(cmbSaup.SelectedValue) < 1 Then

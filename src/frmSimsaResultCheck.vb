@@ -468,7 +468,7 @@ nextBun:
 
     End Sub
 
-    Partial Private Structure DetailHang
+    Partial Friend Structure DetailHang
         Public Shared Hang1_1 As String()
         Public Shared HangKita As String()
     End Structure

@@ -234,7 +234,7 @@ Partial Public Class frmSimsaTotal
 
     End Sub
 
-    Private Sub cmbSaup_Leave(sender As Object, e As EventArgs)
+    Private Sub cmbSaup_Leave(sender As Object, e As EventArgs) Handles cmbSaup.Leave
 
         ' Empty text is rejected and focus is forced back to the combo until a code is entered.
         If Len(cmbSaup.Text) < 1 Then

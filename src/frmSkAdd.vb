@@ -110,7 +110,7 @@ Public Class frmSkAdd
             '진료실
             spreadReadRow.Jinchal = Trim(.Cells(Row, .Columns("진찰실").Index).Text)
 
-            If Left(Trim(reInIndex), 1) = "1" Then
+            If Strings.Left(Trim(reInIndex), 1) = "1" Then
                 If Trim(gData.Ibymd) = Trim(spreadReadRow.Gymd) Then
                     spreadReadRow.reIn = "1"
                 End If
@@ -448,7 +448,7 @@ Public Class frmSkAdd
       AND table_name  LIKE '{1}%' 
       AND RIGHT(table_name , 6) >= '{2}' 
       AND RIGHT(table_name , 6) <= '{3}'
-      ORDER BY table_name DESC ", dbPrefix, tbPrefix, Left(Symd, 6), Left(Eymd, 6))
+      ORDER BY table_name DESC ", dbPrefix, tbPrefix, Strings.Left(Symd, 6), Strings.Left(Eymd, 6))
 
         dtJs = My_SELECT(myCon, sqlString)
 
@@ -813,7 +813,7 @@ Public Class frmSkAdd
 
             If deR.Rows.Count = 0 Then
                 deR = Nothing
-                sk = Left(sk, Len(sk) - 1)
+                sk = Strings.Left(sk, Len(sk) - 1)
             Else
                 Exit While
             End If

@@ -11,9 +11,9 @@ Partial Module modCheck
     ''' Builds a new record from one row and never modifies the row. Every column named below must
     ''' exist in the row's table, or the DataRow indexer throws ArgumentException.
     ''' </summary>
-    Public Function giReadFromRs(dR As DataRow) As clsCalculateStructure.giRecord
+    Public Function giReadFromRs(dR As DataRow) As cspCalculateStructure.clsCalculateStructure.giRecord
         
-        giReadFromRs = New clsCalculateStructure.giRecord
+        giReadFromRs = New cspCalculateStructure.clsCalculateStructure.giRecord
         ' Initialize runs before any field is assigned, so whatever it sets cannot overwrite
         ' values read from the row.
         Call giReadFromRs.Initialize()

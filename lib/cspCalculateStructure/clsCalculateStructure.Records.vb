@@ -55,6 +55,9 @@ Namespace cspCalculateStructure
             Public docJinchal As String
             Public docKind As String
             Public docMeonheo As String
+            Public drgCode As String
+            Public drgExceptionIndex As String
+            Public drgLensExist As Boolean
             Public drgSebu As String
             Public dsR() As diseaseRecord
             Public Eymd As String
@@ -65,6 +68,7 @@ Namespace cspCalculateStructure
             Public herbsDisease As String
             Public herbsTestWork As String
             Public highRiskPregnant As String
+            Public hkR(,) As hangmokRecord ' 항목(hCode 01..19)·목(mCode 01..05)별 횟수
             Public hyupjinYn As String
             Public Ilsu As Integer
             Public InjIlsu As Integer
@@ -85,6 +89,9 @@ Namespace cspCalculateStructure
             Public Jy As String
             Public kbysR As kibonRecord
             Public lastImjongDate As String
+            Public Machijumin As String
+            Public Machiname As String
+            Public Machino As String
             Public mansugAdded As String
             Public MedIlsu As Integer
             Public mediRePrescribe As String
@@ -212,6 +219,9 @@ Namespace cspCalculateStructure
                 docJinchal = ""
                 docKind = ""
                 docMeonheo = ""
+                drgCode = ""
+                drgExceptionIndex = ""
+                drgLensExist = False
                 drgSebu = ""
                 ReDim dsR(0)
                 Eymd = ""
@@ -222,6 +232,7 @@ Namespace cspCalculateStructure
                 herbsDisease = ""
                 herbsTestWork = ""
                 highRiskPregnant = ""
+                ReDim hkR(19, 5)
                 hyupjinYn = ""
                 Ilsu = 0
                 InjIlsu = 0
@@ -242,6 +253,9 @@ Namespace cspCalculateStructure
                 Jy = ""
                 kbysR.Initialize()
                 lastImjongDate = ""
+                Machijumin = ""
+                Machiname = ""
+                Machino = ""
                 mansugAdded = ""
                 MedIlsu = 0
                 mediRePrescribe = ""
@@ -815,6 +829,7 @@ Namespace cspCalculateStructure
             Public Etc8 As String
             Public Etc9 As String
             Public FIbymd As String
+            Public gajungIndex As String
             Public Gasankum As Double
             Public Gasanyul As Double
             Public Gongjechk As String
@@ -950,6 +965,7 @@ Namespace cspCalculateStructure
                 Etc8 = ""
                 Etc9 = ""
                 FIbymd = ""
+                gajungIndex = ""
                 Gasankum = 0
                 Gasanyul = 0
                 Gongjechk = ""
@@ -1431,6 +1447,13 @@ Namespace cspCalculateStructure
             End Sub
         End Structure
 
+        Partial Public Structure hangmokRecord
+            Public Haesu As Integer
+            Public Sub Initialize()
+                Haesu = 0
+            End Sub
+        End Structure
+
         Partial Public Structure hinfoRecord
             Public hinfoResClinic As String
             Public Sub Initialize()
@@ -1510,6 +1533,7 @@ Namespace cspCalculateStructure
 
         Partial Public Structure ittRecord
             Public Chart As String
+            Public chAuto As Double
             Public Chungymd As String
             Public DaebulKumak As Double
             Public docJinchal As String
@@ -1520,9 +1544,15 @@ Namespace cspCalculateStructure
             Public Ibload As String
             Public Ibwonilsu As Integer
             Public Ibymd As String
+            Public IbYuhyung As String
             Public It10 As String
+            Public It14 As String
+            Public It15 As Double
             Public It17 As String
             Public It20 As String
+            Public It21 As String
+            Public It4 As String
+            Public It5 As String
             Public It6 As String
             Public It7 As String
             Public It9 As String
@@ -1530,14 +1560,20 @@ Namespace cspCalculateStructure
             Public itTeymd As String
             Public Jaboyn As String
             Public Kwamok As String
+            Public lastRoom As String
             Public reInIndex As String
             Public sjTending As String
             Public spyGubun As String
+            Public TeStay As String
+            Public Tetime As String
             Public Teymd As String
+            Public TeYuhyung As String
             Public vCode As String
+            Public wdrgFirstDate As String
             Public Yuhyung As String
             Public Sub Initialize()
                 Chart = ""
+                chAuto = 0
                 Chungymd = ""
                 DaebulKumak = 0
                 docJinchal = ""
@@ -1548,9 +1584,15 @@ Namespace cspCalculateStructure
                 Ibload = ""
                 Ibwonilsu = 0
                 Ibymd = ""
+                IbYuhyung = ""
                 It10 = ""
+                It14 = ""
+                It15 = 0
                 It17 = ""
                 It20 = ""
+                It21 = ""
+                It4 = ""
+                It5 = ""
                 It6 = ""
                 It7 = ""
                 It9 = ""
@@ -1558,11 +1600,16 @@ Namespace cspCalculateStructure
                 itTeymd = ""
                 Jaboyn = ""
                 Kwamok = ""
+                lastRoom = ""
                 reInIndex = ""
                 sjTending = ""
                 spyGubun = ""
+                TeStay = ""
+                Tetime = ""
                 Teymd = ""
+                TeYuhyung = ""
                 vCode = ""
+                wdrgFirstDate = ""
                 Yuhyung = ""
             End Sub
         End Structure
@@ -2684,6 +2731,7 @@ Namespace cspCalculateStructure
         Partial Public Structure totalRecord
             Public ackGubun As String
             Public admSpecialCode As String
+            Public allChongKumak As Double
             Public bonGubun As String
             Public bonKumak As Double
             Public boSikdae As Double
@@ -2713,6 +2761,7 @@ Namespace cspCalculateStructure
             Public exceptionKumak As Double
             Public exemptKumak As Double
             Public gasanSikdae As Double
+            Public ghKumak As Double
             Public herbsBonPercent As Double
             Public herbsChongKumak As Double
             Public hideTuberKumak As Double
@@ -2758,6 +2807,7 @@ Namespace cspCalculateStructure
             Public Sub Initialize()
                 ackGubun = ""
                 admSpecialCode = ""
+                allChongKumak = 0
                 bonGubun = ""
                 bonKumak = 0
                 boSikdae = 0
@@ -2787,6 +2837,7 @@ Namespace cspCalculateStructure
                 exceptionKumak = 0
                 exemptKumak = 0
                 gasanSikdae = 0
+                ghKumak = 0
                 herbsBonPercent = 0
                 herbsChongKumak = 0
                 hideTuberKumak = 0
@@ -3039,26 +3090,46 @@ Namespace cspCalculateStructure
 
         Partial Public Structure wjtRecord
             Public BirthDay As String
+            Public Chymd As String
             Public Jongbl As String
             Public Jumin As String
+            Public Jungno As String
+            Public Piboname As String
+            Public Sagoymd As String
+            Public SaupKiho As String
             Public Sex As String
+            Public SisulKiho As String
             Public Suname As String
+            Public Sungkiho As String
+            Public Upchemyung As String
             Public Wj12 As String
             Public Wj13 As String
             Public Wj15 As String
             Public Wj16 As String
             Public Wj17 As String
+            Public Wj2 As String
+            Public Wj3 As String
             Public Sub Initialize()
                 BirthDay = ""
+                Chymd = ""
                 Jongbl = ""
                 Jumin = ""
+                Jungno = ""
+                Piboname = ""
+                Sagoymd = ""
+                SaupKiho = ""
                 Sex = ""
+                SisulKiho = ""
                 Suname = ""
+                Sungkiho = ""
+                Upchemyung = ""
                 Wj12 = ""
                 Wj13 = ""
                 Wj15 = ""
                 Wj16 = ""
                 Wj17 = ""
+                Wj2 = ""
+                Wj3 = ""
             End Sub
         End Structure
 

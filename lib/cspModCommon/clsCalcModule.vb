@@ -42,6 +42,24 @@ Namespace cspModCommon
                                      chart, ibymd, chungymd)))
         End Function
 
+        ''' <summary>
+        ''' 보훈 감면액: Sw13 "S" 는 본인부담의 90%, "Y" 는 60% (10원 미만 절사) 를 exemptKumak 로.
+        ''' 감면 환자("Y") 이고 apply 면 그만큼을 본인부담(pBonKumak) 에서 빼 청구(pBChungKumak) 로 옮긴다.
+        ''' </summary>
+        Public Sub 보훈감면환자계산(ByVal sw13 As String, ByVal 감면환자 As String, ByRef bonKumak As Double, ByRef hyBonKumak As Double,
+                                ByRef covidBonKumak As Double, ByRef jiwonKumak As Double, ByVal bChung As Double,
+                                ByRef pBonKumak As Double, ByRef pBChungKumak As Double, ByRef exemptKumak As Double,
+                                Optional ByVal apply As Boolean = True)
+            Dim rate = If(UCase(Trim(sw13)) = "S", 0.9, If(UCase(Trim(sw13)) = "Y", 0.6, 0))
+            exemptKumak = modCommon.RoundD(bonKumak * rate, 1, True, "-")
+            pBonKumak = bonKumak
+            pBChungKumak = bChung
+            If apply AndAlso UCase(Trim(감면환자)) = "Y" Then
+                pBonKumak = bonKumak - exemptKumak
+                pBChungKumak = bChung + exemptKumak
+            End If
+        End Sub
+
         Private Function IchValue(ByVal sql As String, ByVal chart As String, ByVal ibymd As String, ByVal ymd As String) As String
             Dim dt = modCommon.My_SELECT(modCommon.myCon, sql, "cs2002", New With {chart, ibymd, ymd})
             Return Trim(dt.Rows(0)(0) & "")

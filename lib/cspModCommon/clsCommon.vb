@@ -14,32 +14,6 @@ Namespace cspModCommon
         End Function
     End Class
 
-    Public Module csCombo
-        Public Sub ItemsAdd(ByVal cmb As ComboBox, ByVal text As String, ParamArray ByVal values() As Object)
-            If values.Length = 1 AndAlso TypeOf values(0) Is Array Then values = CType(values(0), Array).Cast(Of Object).ToArray()
-            cmb.Items.Add(New ComboItem With {.Text = text, .Values = values})
-        End Sub
-
-        ''' <summary>고른 항목의 index 번째 값 / 그 값을 가진 항목을 고른다.</summary>
-        Public Property SelectedValue(ByVal cmb As ComboBox, Optional ByVal index As Integer = 0) As Object
-            Get
-                Dim it = TryCast(cmb.SelectedItem, ComboItem)
-                If it Is Nothing OrElse index >= it.Values.Length Then Return ""
-                Return it.Values(index)
-            End Get
-            Set(value As Object)
-                For i = 0 To cmb.Items.Count - 1
-                    Dim it = TryCast(cmb.Items(i), ComboItem)
-                    If it IsNot Nothing AndAlso index < it.Values.Length AndAlso CStr(it.Values(index) & "") = CStr(value & "") Then
-                        cmb.SelectedIndex = i
-                        Return
-                    End If
-                Next
-                cmb.SelectedIndex = -1
-            End Set
-        End Property
-    End Module
-
     Public Class CsString
         ''' <summary>글을 width 픽셀 폭에 맞게 줄로 나눈다 (줄바꿈은 그대로 나눈다).</summary>
         Public Shared Function SplitWidth(ByVal text As String, ByVal font As Font, ByVal width As Integer) As List(Of String)
@@ -107,8 +81,8 @@ Namespace cspModCommon
         End Function
 
         Public Shared Sub Replace(ByVal gubun As String, ByVal name As String)
-            modCommon.My_EXECUTE(modCommon.myCon, "REPLACE INTO baselist (bl_gubun, bl_name, bl_value1, bl_value2) " &
-                                 "SELECT @gubun, @name, IFNULL(MAX(bl_value1), ''), IFNULL(MAX(bl_value2), '') FROM baselist WHERE bl_gubun = @gubun AND bl_name = @name",
+            If Exists(gubun, name) Then Return
+            modCommon.My_EXECUTE(modCommon.myCon, "INSERT INTO baselist (bl_gubun, bl_name) VALUES (@gubun, @name)",
                                  modCommon.WSREC.DBDir, New With {gubun, name})
             Load()
         End Sub
@@ -121,6 +95,7 @@ Namespace cspModCommon
 
         ''' <summary>BaseListData 를 다시 채운다 (구분 계산·청구·산재·점검).</summary>
         Public Shared Sub Load()
+            modCommon.TableExist(modCommon.myCon, "", modCommon.WSREC.DBDir, "baselist", True)
             Dim dt = modCommon.My_SELECT(modCommon.myCon, "SELECT bl_gubun, bl_name, bl_value1, bl_value2 FROM baselist", modCommon.WSREC.DBDir)
             Dim d As New BaseListRecord
             Dim item = Function(g As String, n As String) As BaseListItem
@@ -145,7 +120,8 @@ Namespace cspModCommon
                                       ByVal teymd As String, ByVal usrR As clsVarSetup.userRecord, ByVal saup As String)
             modCommon.TableExist(modCommon.myCon, "", modCommon.WSREC.DBDir, "pstatus", True)
             modCommon.My_EXECUTE(modCommon.myCon,
-                "REPLACE INTO pstatus (ps_gubun, ps_saup, ps_chart, ps_chungymd, ps_teymd, ps_status, ps_id, ps_time) " &
+                "DELETE FROM pstatus WHERE ps_gubun = @gubun AND ps_saup = @saup AND ps_chart = @chart AND ps_chungymd = @chungymd; " &
+                "INSERT INTO pstatus (ps_gubun, ps_saup, ps_chart, ps_chungymd, ps_teymd, ps_status, ps_id, ps_time) " &
                 "VALUES (@gubun, @saup, @chart, @chungymd, @teymd, @chk, @id, NOW())", modCommon.WSREC.DBDir,
                 New With {gubun, saup, chart, chungymd, teymd, .chk = CStr(chk & ""), .id = usrR.ID & ""})
         End Sub

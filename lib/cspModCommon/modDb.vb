@@ -16,7 +16,7 @@ Namespace cspModCommon
             End If
         End Sub
 
-        Public Function My_SELECT(ByVal con As IDbConnection, ByVal sql As String, ByVal dbName As String,
+        Public Function My_SELECT(ByVal con As IDbConnection, ByVal sql As String, Optional ByVal dbName As String = "",
                                   Optional ByVal prm As Object = Nothing) As DataTable
             UseDb(con, dbName)
             Dim dt As New DataTable
@@ -38,7 +38,7 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>실행하고 영향받은 행 수를 돌려준다.</summary>
-        Public Function My_EXECUTE(ByVal con As IDbConnection, ByVal sql As String, ByVal dbName As String,
+        Public Function My_EXECUTE(ByVal con As IDbConnection, ByVal sql As String, Optional ByVal dbName As String = "",
                                    Optional ByVal prm As Object = Nothing) As Integer
             UseDb(con, dbName)
             Return con.Execute(sql, prm)
@@ -95,23 +95,26 @@ Namespace cspModCommon
 
         ''' <summary>
         ''' 필요할 때 만드는 표 (없을 때만). 구조는 표 이름의 글자 부분(gi·jr·f0101...) 으로 TableDDL 에서 고른다.
-        ''' 모든 열은 기본값이 있는 문자열(금액·수량은 DOUBLE), *_auto 는 자동번호.
+        ''' 열은 기본값 '' 인 문자열(# 금액·수량은 DOUBLE, * 긴 글은 TEXT), 첫 *_auto 는 자동번호.
         ''' </summary>
         Public Sub TableCreate(ByVal con As MySqlConnection, ByVal kind As String, ByVal dbName As String, ByVal table As String)
             table = Trim(table).ToLower()
             Dim key = TableKey(table)
             Dim cols As String = Nothing
             If Not TableDDL.TryGetValue(key, cols) Then Throw New ArgumentException("TableCreate: 구조가 없는 표 " & table)
+            ' 열이 많은 표는 행 크기 한도(65535 바이트) 때문에 문자열을 TEXT 로 한다.
+            Dim cs = cols.Split(","c)
+            Dim str = If(cs.Length > 60, " TEXT DEFAULT ''", " VARCHAR(255) DEFAULT ''")
             Dim defs As New List(Of String)
-            For Each c In cols.Split(","c)
+            For Each c In cs
                 If c.EndsWith("_auto") AndAlso defs.Count = 0 Then
                     defs.Add(c & " BIGINT NOT NULL AUTO_INCREMENT PRIMARY KEY")
                 ElseIf c.StartsWith("#") Then
-                    defs.Add(c.Substring(1) & " DOUBLE NOT NULL DEFAULT 0")
+                    defs.Add(c.Substring(1) & " DOUBLE DEFAULT 0")
                 ElseIf c.StartsWith("*") Then
-                    defs.Add(c.Substring(1) & " TEXT NULL")
+                    defs.Add(c.Substring(1) & " TEXT")
                 Else
-                    defs.Add(c & " VARCHAR(255) NOT NULL DEFAULT ''")
+                    defs.Add(c & str)
                 End If
             Next
             My_EXECUTE(con, $"CREATE TABLE IF NOT EXISTS `{table}` ({String.Join(", ", defs)}) DEFAULT CHARSET=utf8mb4", dbName)
@@ -121,7 +124,14 @@ Namespace cspModCommon
         Private Function TableKey(ByVal table As String) As String
             If TableDDL.ContainsKey(table) Then Return table
             Dim m = Text.RegularExpressions.Regex.Match(table, "^(cjr|cjc|cjs|cjy|cjn|ckb|jr|jc|js|jy|ji|jn|kb|ch|la|gi|gc|gs|gn|ge|gy|gt)")
-            Return If(m.Success, m.Value, table)
+            If Not m.Success Then Return table
+            ' 청구 사본(c...) 과 입원 처방(ji) 은 본 표와 같은 열을 쓴다.
+            Select Case m.Value
+                Case "ji" : Return "jy"
+                Case "cjr", "cjc", "cjs", "cjy", "cjn" : Return m.Value.Substring(1)
+                Case "ckb" : Return "kb"
+                Case Else : Return m.Value
+            End Select
         End Function
 
         ' ── 주민번호 암호화: MariaDB AES_ENCRYPT/AES_DECRYPT, 키는 설정 파일 [Crypt] Key ──

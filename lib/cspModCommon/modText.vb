@@ -90,6 +90,21 @@ Namespace cspModCommon
             Return RoundD(value)
         End Function
 
+        ''' <summary>RoundD 와 같다 (자리·원 단위·방식을 주는 꼴).</summary>
+        Public Function Round(ByVal value As Double, ByVal digits As Integer, ByVal wonUnit As Boolean, ByVal mode As String) As Double
+            Return RoundD(value, digits, wonUnit, mode)
+        End Function
+
+        ''' <summary>16진 글자("424D...") 를 바이트로.</summary>
+        Public Function Hex_To_Bytes(ByVal hex As String) As Byte()
+            Dim h = (hex & "").Trim()
+            Dim b(h.Length \ 2 - 1) As Byte
+            For i = 0 To b.Length - 1
+                b(i) = Convert.ToByte(h.Substring(i * 2, 2), 16)
+            Next
+            Return b
+        End Function
+
         ''' <summary>코드 정리 (앞뒤 공백 제거, 대문자).</summary>
         Public Function NumFormat(ByVal code As Object) As String
             Return UCase(Trim(If(code Is Nothing OrElse IsDBNull(code), "", CStr(code))))

@@ -13,6 +13,33 @@ Namespace cspModCommon
 
     Partial Public Module modCommon
 
+        ''' <summary>ComboItem 콤보 (항목마다 값 여러 개). modCommon 안에 두어 cspModCommon.csCombo 로도 부른다.</summary>
+        Public NotInheritable Class csCombo
+            Public Shared Sub ItemsAdd(ByVal cmb As ComboBox, ByVal text As String, ParamArray ByVal values() As Object)
+                If values.Length = 1 AndAlso TypeOf values(0) Is Array Then values = CType(values(0), Array).Cast(Of Object).ToArray()
+                cmb.Items.Add(New ComboItem With {.Text = text, .Values = values})
+            End Sub
+
+            ''' <summary>고른 항목의 index 번째 값 ("" 이면 없음).</summary>
+            Public Shared Function SelectedValue(ByVal cmb As ComboBox, Optional ByVal index As Integer = 0) As Object
+                Dim it = TryCast(cmb.SelectedItem, ComboItem)
+                If it Is Nothing OrElse index >= it.Values.Length Then Return ""
+                Return it.Values(index)
+            End Function
+
+            ''' <summary>index 번째 값이 value 인 항목을 고른다 (없으면 선택 없음).</summary>
+            Public Shared Sub set_SelectedValue(ByVal cmb As ComboBox, ByVal index As Integer, ByVal value As Object)
+                For i = 0 To cmb.Items.Count - 1
+                    Dim it = TryCast(cmb.Items(i), ComboItem)
+                    If it IsNot Nothing AndAlso index < it.Values.Length AndAlso CStr(it.Values(index) & "") = CStr(value & "") Then
+                        cmb.SelectedIndex = i
+                        Return
+                    End If
+                Next
+                cmb.SelectedIndex = -1
+            End Sub
+        End Class
+
         Public Function Msg(ByVal text As String, Optional ByVal buttons As MessageBoxButtons = MessageBoxButtons.OK,
                             Optional ByVal icon As MsgIcon = MsgIcon.Information, Optional ByVal title As String = "") As DialogResult
             Dim ic = {MessageBoxIcon.Information, MessageBoxIcon.Question, MessageBoxIcon.Exclamation, MessageBoxIcon.Error}
@@ -151,6 +178,78 @@ Namespace cspModCommon
             Next
             Msg("찾는 내용이 없습니다.", MessageBoxButtons.OK, MsgIcon.Information)
         End Sub
+
+        ''' <summary>오래 걸리는 일이 도는 동안 호스트(EMR) 의 자동 로그아웃이 보여 줄 안내 (일이 시작할 때 넣고 끝나면 뺀다).</summary>
+        Public LogoutTimerMessageList As New List(Of String)
+
+        ''' <summary>창 메시지를 처리하며 ms 밀리초 동안 양보한다 (그 사이 취소 단추 등이 돈다).</summary>
+        Public Sub DoEvents(Optional ByVal ms As Integer = 0)
+            Dim sw = Stopwatch.StartNew()
+            Do
+                Application.DoEvents()
+                If sw.ElapsedMilliseconds >= ms Then Exit Do
+                Threading.Thread.Sleep(1)
+            Loop
+        End Sub
+
+        ''' <summary>그림 파일 바이트(BMP, PNG ...) 를 Image 로.</summary>
+        Public Function ImgLoad(ByVal bytes As Byte()) As Image
+            Using ms As New MemoryStream(bytes)
+                Using img = Image.FromStream(ms)
+                    Return New Bitmap(img)
+                End Using
+            End Using
+        End Function
+
+        ''' <summary>ctrl 과 그 안의 이름 있는 컨트롤 크기를 "이름|너비|높이" 로 새 목록 col 에 담는다.</summary>
+        Public Sub ControlsSize_MakeCollection(ByVal ctrl As Control, ByRef col As Specialized.StringCollection)
+            Dim list As New Specialized.StringCollection
+            Dim add As Action(Of Control) = Nothing
+            add = Sub(c)
+                      If c.Name <> "" Then list.Add(c.Name & "|" & c.Width & "|" & c.Height)
+                      For Each ch As Control In c.Controls
+                          add(ch)
+                      Next
+                  End Sub
+            add(ctrl)
+            col = list
+        End Sub
+
+        ''' <summary>ControlsSize_MakeCollection 으로 담은 크기를 form 과 같은 이름의 컨트롤에 되돌린다 (col 이 없으면 그대로).</summary>
+        Public Sub ControlsSize_Load(ByVal form As Control, ByVal col As Specialized.StringCollection)
+            If col Is Nothing Then Return
+            For Each item In col
+                Dim p = item.Split("|"c)
+                If p.Length < 3 Then Continue For
+                Dim found = If(p(0) = form.Name, {form}, form.Controls.Find(p(0), True))
+                If found.Length > 0 Then found(0).Size = New Size(CInt(Val(p(1))), CInt(Val(p(2))))
+            Next
+        End Sub
     End Module
+
+    ''' <summary>
+    ''' Stand-in: 의무기록(EMR 차트) 열람기는 호스트 EMR 에 딸린 것이라 여기에는 없다. 권한은 사용자의 출력 권한
+    ''' (users.us_aprint "1") 으로 보고, 열람기를 부르면 EMR 에서 열라고 알린다.
+    ''' </summary>
+    Public Class cls열람
+        Public Enum Auth
+            출력
+        End Enum
+
+        ''' <summary>사용자 userID 가 menu 의 auth 권한을 가졌는지 (출력: us_aprint "1").</summary>
+        Public Shared Function AuthCheck(ByVal userID As String, ByVal menu As String, ByVal auth As Auth) As Boolean
+            Dim dt = modCommon.My_SELECT(modCommon.myCon, "SELECT us_aprint FROM users WHERE us_id = @id", modCommon.WSREC.DBDir,
+                                         New With {.id = userID & ""})
+            Return dt.Rows.Count > 0 AndAlso Trim(dt.Rows(0)(0) & "") = "1"
+        End Function
+
+        ''' <summary>차트 열람기: 이 환경에는 없으므로 사용자가 열 때에만 알린다 (차트를 읽을 때 따라 부르는 호출은 할 일이 없다).</summary>
+        Public Shared Sub EMRViewerLoad(ByVal usr As cspVarSetup.clsVarSetup.userRecord, ByVal chart As String, ByVal gubun As String,
+                                        ByVal isChartLoading As Boolean, ByVal symd As String, ByVal eymd As String)
+            If isChartLoading Then Return
+            modCommon.Msg("의무기록 열람기는 EMR 에 딸린 것이라 이 청구 프로그램에서는 열 수 없습니다." & vbCrLf &
+                          "EMR 에서 차트 " & chart & " 를 여십시오.", MessageBoxButtons.OK, MsgIcon.Information)
+        End Sub
+    End Class
 
 End Namespace

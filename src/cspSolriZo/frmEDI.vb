@@ -146,7 +146,7 @@ Partial Public Class frmEDI
     End Sub
 
 
-    Private Sub Form_Unload(ByVal Cancel As Integer)
+    Private Sub Form_Unload(ByVal sender As Object, ByVal e As FormClosedEventArgs) Handles MyBase.FormClosed
         Call SamFileRead()
     End Sub
 

@@ -68,10 +68,10 @@ Public Class frmXrayResultList
                 ' The charge rows live in one table per month, named "ch" plus the first six
                 ' characters of Ymd. Orders come sorted by gd_ymd, so TableCreate runs once per
                 ' month change, not once per order.
-                ch1 = "ch" + Left(gSr.Ymd, 6)
-                If Trim(BefoCh1) <> Left(gSr.Ymd, 6) Then
+                ch1 = "ch" + Strings.Left(gSr.Ymd, 6)
+                If Trim(BefoCh1) <> Strings.Left(gSr.Ymd, 6) Then
                     TableCreate(myCon, "support", WSREC.DBDir, ch1)
-                    BefoCh1 = Left(gSr.Ymd, 6)
+                    BefoCh1 = Strings.Left(gSr.Ymd, 6)
                 End If
 
                 sSql2 = " SELECT * FROM " & ch1 & " "

@@ -291,6 +291,12 @@ Namespace FarPoint.Win.Spread
                 Return area.RowList.IndexOf(Me)
             End Get
         End Property
+        ''' <summary>범위의 마지막 행 (한 행이면 Index).</summary>
+        Public ReadOnly Property Index2 As Integer
+            Get
+                Return Index
+            End Get
+        End Property
 
         Public Property Height As Single
             Get
@@ -505,6 +511,13 @@ Namespace FarPoint.Win.Spread
         Default Public ReadOnly Property Item(row As Integer, row2 As Integer) As Row
             Get
                 Return New RowRange(a, a.RowList.GetRange(row, row2 - row + 1))
+            End Get
+        End Property
+
+        ''' <summary>행 머리글 글자(Label)로 찾는다. 없으면 Nothing.</summary>
+        Default Public ReadOnly Property Item(label As String) As Row
+            Get
+                Return a.RowList.FirstOrDefault(Function(r) r.Label = label)
             End Get
         End Property
 

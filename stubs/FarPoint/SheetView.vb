@@ -483,6 +483,13 @@ Namespace FarPoint.Win.Spread
             Me.owner = owner
         End Sub
 
+        ''' <summary>시트 이름(SheetName)으로 찾는다. 없으면 Nothing.</summary>
+        Default Public Overloads ReadOnly Property Item(name As String) As SheetView
+            Get
+                Return Me.FirstOrDefault(Function(sv) sv.SheetName = name)
+            End Get
+        End Property
+
         Public Sub AddRange(sheets As SheetView())
             For Each s In sheets
                 Add(s)

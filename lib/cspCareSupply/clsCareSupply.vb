@@ -1,0 +1,90 @@
+' Stand-in for the medical-aid eligibility service (의료급여 자격조회/진료확인, not available here):
+' it answers only from local tables in the main database (caresupply, careapproval) and otherwise says
+' "not available" (False). The service address and keys (Setup158/159/160/62/63) are accepted and not used.
+Imports System.Data
+Imports cspModCommon.modCommon
+
+Namespace cspCareSupply
+
+    Public Class clsCareSupply
+
+        ' 자격: 주민번호와 적용기간(cs_symd ~ cs_eymd, 빈 종료일은 계속). 등록정보는 쉼표로 나눈 목록.
+        Private Const QualifyDdl As String = "CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, " &
+            "cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', " &
+            "cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))"
+        ' 진료확인번호: 주민번호·청구시작일별로 발급된 번호
+        Private Const ApprovalDdl As String = "CREATE TABLE IF NOT EXISTS careapproval (ca_jumin VARCHAR(20) NOT NULL, ca_chymd VARCHAR(8) NOT NULL, " &
+            "ca_admnumber VARCHAR(30) NOT NULL, PRIMARY KEY (ca_jumin, ca_chymd))"
+
+        ''' <summary>
+        ''' 자격조회(메시지1): Ymd에 적용되는 수진자 자격을 돌려준다. 자료가 없으면 "조회불가"로 False.
+        ''' </summary>
+        Public Function SendMessage1In(ByVal con As IDbConnection, ByVal Url As String, ByVal Yoyangno As String, ByVal Jumin As String,
+                                       ByVal Suname As String, ByVal Ymd As String, ByVal Jinchal As String, ByVal motherJumin As String,
+                                       ByVal motherName As String, ByVal Key1 As String, ByVal Key2 As String, ByVal Key3 As String, ByVal Key4 As String,
+                                       ByRef Yuhyung As String, ByRef Jongbl As String, ByRef Saupkiho As String, ByRef Gongsang As String,
+                                       ByRef Chymd As String, ByRef Symd As String, ByRef Eymd As String, ByRef Resymd As String,
+                                       ByRef resGubun As String, ByRef disRegPrsonText As String) As Boolean
+            My_EXECUTE(con, QualifyDdl, WSREC.DBDir)
+            ' 신생아는 어머니 자격으로 조회한다
+            Dim who As String = If(Trim(motherJumin) <> "", Trim(motherJumin), Trim(Jumin))
+            Dim dt As DataTable = My_SELECT(con, "SELECT * FROM caresupply WHERE cs_jumin = @Jumin AND cs_symd <= @Ymd " &
+                                            "AND (cs_eymd = '' OR cs_eymd >= @Ymd) ORDER BY cs_symd DESC LIMIT 1", WSREC.DBDir,
+                                            New With {.Jumin = who, .Ymd = Trim(Ymd)})
+            Resymd = Format(Now, "yyyyMMdd")
+            If dt.Rows.Count = 0 Then
+                resGubun = "9"
+                disRegPrsonText = "조회불가"
+                Return False
+            End If
+            Dim r As DataRow = dt.Rows(0)
+            Yuhyung = r("cs_yuhyung") & "" : Jongbl = r("cs_jongbl") & "" : Saupkiho = r("cs_saupkiho") & ""
+            Gongsang = r("cs_gongsang") & "" : Chymd = r("cs_chymd") & "" : Symd = r("cs_symd") & "" : Eymd = r("cs_eymd") & ""
+            disRegPrsonText = r("cs_disregprson") & ""
+            resGubun = "0"
+            Return True
+        End Function
+
+        ''' <summary>
+        ''' 진료확인 요청(메시지3): 청구분의 진료확인번호(admNumber)를 돌려준다. 발급된 번호가 없으면 False.
+        ''' </summary>
+        Public Function SendMessage3In(ByVal con As IDbConnection, ByVal Url As String, ByVal Auto As Double, ByVal Saup As String,
+                                       ByVal Weibgu As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Ibymd As String,
+                                       ByVal Chymd As String, ByVal Teymd As String, ByVal Jabo As String, ByVal CalDate As String,
+                                       ByVal Yoyangkiho As String, ByVal Jumin As String, ByVal Suname As String, ByVal Ilsu As Integer,
+                                       ByVal toyakIlsu As Integer, ByVal bonKumak As Double, ByVal dmdKumak As Double, ByVal chungKumak As Double,
+                                       ByVal skCode As String, ByVal disNumber As String, ByVal Key1 As String, ByVal Key2 As String,
+                                       ByVal Key3 As String, ByVal Key4 As String, ByRef admNumber As String,
+                                       Optional ByRef resGubun As String = "", Optional ByRef resMessage As String = "",
+                                       Optional ByVal Kwamok As String = "", Optional ByVal inGubun As String = "",
+                                       Optional ByVal GyobuYN As String = "", Optional ByVal admProgram As String = "") As Boolean
+            Return ApprovalSeek(con, Jumin, Chymd, admNumber, resGubun, resMessage)
+        End Function
+
+        ''' <summary>
+        ''' 진료확인 취소·변경(메시지5): 그 진료확인번호가 발급되어 있으면 True.
+        ''' </summary>
+        Public Function SendMessage5In(ByVal con As IDbConnection, ByVal Url As String, ByVal Auto As Double, ByVal Chymd As String,
+                                       ByVal admNumber As String, ByVal Yoyangkiho As String, ByVal Jumin As String, ByVal Suname As String,
+                                       ByVal Key1 As String, ByVal Key2 As String, ByVal Key3 As String, ByVal Key4 As String) As Boolean
+            Dim found As String = ""
+            Return ApprovalSeek(con, Jumin, Chymd, found, "", "") AndAlso found = Trim(admNumber)
+        End Function
+
+        Private Function ApprovalSeek(ByVal con As IDbConnection, ByVal Jumin As String, ByVal Chymd As String, ByRef admNumber As String,
+                                      ByRef resGubun As String, ByRef resMessage As String) As Boolean
+            My_EXECUTE(con, ApprovalDdl, WSREC.DBDir)
+            Dim dt As DataTable = My_SELECT(con, "SELECT ca_admnumber FROM careapproval WHERE ca_jumin = @Jumin AND ca_chymd = @Chymd",
+                                            WSREC.DBDir, New With {.Jumin = Trim(Jumin), .Chymd = Trim(Chymd)})
+            If dt.Rows.Count = 0 Then
+                resGubun = "9" : resMessage = "의료급여 진료확인 서비스를 사용할 수 없습니다."
+                Return False
+            End If
+            admNumber = dt.Rows(0)("ca_admnumber") & ""
+            resGubun = "0" : resMessage = ""
+            Return True
+        End Function
+
+    End Class
+
+End Namespace

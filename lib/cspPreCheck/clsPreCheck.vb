@@ -1,0 +1,57 @@
+' 청구 사전점검 결과 보기 (DllReflection("cspPreCheck.dll", ...) 으로 늦게 불린다).
+' 점검 사이트별: 1 스마트점검(smartcheckbase), 2 착오점검(pcheckrslt), 3 ROI 점검(roicheckresult). 결과 표는 주 DB(WSREC.DBDir).
+Imports cspModCommon.modCommon
+
+Namespace cspPreCheck
+
+    Friend Module modPreCheck
+        ''' <summary>점검 내용을 한 줄 한 항목의 읽기 전용 표로 보여 준다.</summary>
+        Friend Sub DetailShow(ByVal Title As String, ByVal dt As DataTable)
+            If dt.Rows.Count = 0 Then
+                Msg(Title & " : 점검 내용이 없습니다.", MessageBoxButtons.OK, 1, "")
+                Exit Sub
+            End If
+            Using f As New Form With {.Text = Title, .Size = New Size(760, 420), .StartPosition = FormStartPosition.CenterScreen}
+                f.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dt, .ReadOnly = True, .AllowUserToAddRows = False,
+                                                       .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells,
+                                                       .DefaultCellStyle = New DataGridViewCellStyle With {.WrapMode = DataGridViewTriState.True}})
+                f.ShowDialog()
+            End Using
+        End Sub
+    End Module
+
+    ''' <summary>스마트점검: 오류(과제) 코드의 기준 (구분·그룹·유형·기간·선정사유·개선방안).</summary>
+    Public Class clsSmartCheck
+        Public Sub smartCheckResultDetail(ByVal usrR As Object, ByVal TaskID As String)
+            DetailShow("스마트점검 상세 (" & TaskID & ")",
+                       My_SELECT(myCon, " SELECT scb_sgbn AS 구분, scb_group AS 그룹, scb_gubun AS 유형, scb_code AS 코드, " &
+                                        " scb_symd AS 시작일자, scb_eymd AS 종료일자, scb_reason AS 선정사유, scb_plan AS 개선방안 " &
+                                        " FROM smartcheckbase WHERE scb_taskid = @TaskID ORDER BY scb_symd DESC ", WSREC.DBDir,
+                                 New With {.TaskID = Trim(TaskID)}))
+        End Sub
+    End Class
+
+    ''' <summary>착오점검: 점검ID·메세지번호의 내용 (pHandle·pIndex 는 점검 프로그램 창 번호, 여기서는 쓰지 않는다).</summary>
+    Public Class clsPreCheck
+        Public Sub preCheckResultDetail(ByVal usrR As Object, ByVal pHandle As Integer, ByVal pIndex As Integer, ByVal RuleID As String,
+                                        ByVal MessageNo As String, ByVal Ymd As String)
+            DetailShow("사전점검 상세 (" & RuleID & " / " & MessageNo & ", 기준일자 " & Ymd & ")",
+                       My_SELECT(myCon, " SELECT DISTINCT ck_id AS 점검ID, msg_numb AS 메세지번호, msg_lvl AS 레벨, msg_desc AS 메세지설명 " &
+                                        " FROM pcheckrslt WHERE ck_id = @RuleID AND msg_numb = @MessageNo ", WSREC.DBDir,
+                                 New With {.RuleID = Trim(RuleID), .MessageNo = Trim(MessageNo)}))
+        End Sub
+    End Class
+
+    ''' <summary>ROI 점검: 메세지 코드의 조정 내역 (이 사업장 청구번호들 중 같은 코드).</summary>
+    Public Class clsROICheck
+        Public Sub ROICheckResultDetail(ByVal usrR As Object, ByVal msgCode As String, ByVal msgName As String, ByVal Ymd As String,
+                                       ByVal Saup As String)
+            DetailShow("ROI 점검 상세 (" & msgCode & " " & msgName & ")",
+                       My_SELECT(myCon, " SELECT rcr_chungno AS 청구번호, rcr_ilyun AS 일련번호, rcr_lineno AS 줄번호, rcr_ycode AS 코드, " &
+                                        " rcr_msgname AS 메세지, rcr_comment AS 설명, rcr_completion AS 조치 " &
+                                        " FROM roicheckresult WHERE rcr_msgcode = @Code ORDER BY rcr_chungno DESC, rcr_ilyun ", WSREC.DBDir,
+                                 New With {.Code = Trim(msgCode)}))
+        End Sub
+    End Class
+
+End Namespace

@@ -1,0 +1,132 @@
+Option Strict Off
+Option Explicit On
+
+Imports cspModCommon
+Imports cspModCommon.modCommon
+
+Partial Public Class frmCheck
+    Inherits DevComponents.DotNetBar.OfficeForm
+
+    ''' <summary>검색이력 한 줄의 조건: 현재 청구조건(deR)과 청구 화면의 선택 옵션.</summary>
+    Private Sub checkHistoryRecordSetting(ByRef chisR As checkHistoryRecord)
+        chisR.Initialize()
+        With deR
+            chisR.Week = .dbWeek : chisR.Ym = .dbYm : chisR.Sde = .dbSde : chisR.Weibgu = .dbWeibgu : chisR.Gubun = .dbGubun
+            chisR.Chasu = .dbChasu : chisR.Chunggu = CStr(.dbChunggu) : chisR.Saup = .dbSaup
+            chisR.Yuhyung = If(Trim(.dbSYuhyung) = Trim(.dbEYuhyung), .dbSYuhyung, .dbSYuhyung & "-" & .dbEYuhyung)
+            chisR.Symd = .dbSymd : chisR.Eymd = .dbEymd : chisR.sChart = .dbStartChart : chisR.eChart = .dbEndChart
+        End With
+        With _frmChungGu
+            chisR.juminChk = If(.chkNotJumin.Checked, "1", "0")
+            chisR.simChk = If(.chkNotEnd.Checked, "1", "0")
+            chisR.delChk = If(.chkDelete.Checked, "1", "0")
+            chisR.skChk = If(.chkNotSk.Checked, "1", "0")
+        End With
+        chisR.Ymd = Format(Now, "yyyyMMdd")
+    End Sub
+
+    ''' <summary>방금 넣은 검색이력의 일련번호.</summary>
+    Private Function gumAutoSeek(ByVal historyTable As String) As Double
+        Return myVal(My_SELECT(myCon, " SELECT IFNULL(MAX(gum_auto), 0) AS gum_auto FROM " & historyTable & " ", WSREC.DBDir).Rows(0)("gum_auto"))
+    End Function
+
+    ''' <summary>검색이 끝난 청구를 차수리스트에 올린다 (명세서가 만들어진 유형마다 한 줄).</summary>
+    Private Sub chasuListInsert(ByRef odeR As modChunggu.DBEntri)
+        Dim dt As DataTable = My_SELECT(myCon, " SELECT DISTINCT gi_yuhyung FROM gi" & odeR.dbGFile &
+                                               " WHERE gi_week = @dbWeek AND gi_saup = @dbSaup AND gi_weibgu = @dbWeibgu AND gi_ym = @dbYm ",
+                                        odeR.dbGDbName, New With {odeR.dbWeek, odeR.dbSaup, odeR.dbWeibgu, odeR.dbYm})
+        For Each dR As DataRow In dt.Rows
+            chasuListTableInsert(odeR.dbYh, odeR.dbSaup, odeR.dbYm, odeR.dbWeibgu, odeR.dbSde, odeR.dbGubun, odeR.dbChasu, dR("gi_yuhyung") & "",
+                                 odeR.dbWeek, CStr(odeR.dbChunggu), odeR.dbSymd, odeR.dbEymd, "", "", False, False)
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' 작업대상 검증: 보완청구는 구차수가 있어야 하고, 같은 차수가 다른 청구구분으로 이미 등록돼 있으면 검색하지 않는다.
+    ''' </summary>
+    Private Function clChungGuCheck(ByVal odeR As modChunggu.DBEntri, ByVal Chunggu As String) As Boolean
+        If Trim(odeR.dbChasu) < "1" Then
+            Msg("청구차수를 확인하세요.!!", MessageBoxButtons.OK, 1, "") : Return False
+        End If
+        If Trim(Chunggu) = "1" And Trim(odeR.dbOldChasu) = "" Then
+            Msg("보완청구의 구차수를 확인하세요.!!", MessageBoxButtons.OK, 1, "") : Return False
+        End If
+        Dim dt As DataTable = My_SELECT(myCon, " SELECT cl_chunggu FROM chasulist WHERE cl_yh = @Yh AND cl_saup = @dbSaup AND cl_ym = @dbYm " &
+                                               " AND cl_weibgu = @dbWeibgu AND cl_sde = @dbSde AND cl_gubun = @dbGubun AND cl_chasu = @dbChasu " &
+                                               " AND cl_week = @dbWeek AND cl_chunggu <> @Chunggu AND cl_dc <> '1' ", WSREC.DBDir,
+                                        New With {.Yh = If(UCase(odeR.dbYh) = "H", "1", "0"), odeR.dbSaup, odeR.dbYm, odeR.dbWeibgu, odeR.dbSde,
+                                                  odeR.dbGubun, odeR.dbChasu, odeR.dbWeek, Chunggu})
+        If dt.Rows.Count > 0 Then
+            Msg(odeR.dbChasu & "차는 이미 다른 청구구분으로 등록된 차수입니다.!!", MessageBoxButtons.OK, 1, "") : Return False
+        End If
+        Return True
+    End Function
+
+    ''' <summary>이 청구(deR)가 이미 준비작업(EDI 청구서 작성, chasu)까지 끝났으면 True.</summary>
+    Private Function ChasuCheck() As Boolean
+        If Not TableExist(myCon, "", WSREC.DBDir, "chasu", False) Then Return False
+        Return My_SELECT(myCon, " SELECT chasu_chasu FROM chasu WHERE chasu_ym = @dbYm AND chasu_sde = @dbSde AND chasu_gubun = @dbGubun " &
+                                " AND chasu_chasu = @dbChasu AND chasu_week = @dbWeek AND chasu_saup = @dbSaup AND chasu_weibgu = @dbWeibgu ",
+                         WSREC.DBDir, New With {deR.dbYm, deR.dbSde, deR.dbGubun, deR.dbChasu, deR.dbWeek, deR.dbSaup, deR.dbWeibgu}).Rows.Count > 0
+    End Function
+
+    ''' <summary>이 달의 의사 근무일수(docilsu, 차등지수용)가 등록돼 있으면 True.</summary>
+    Private Function docIlsuSeek() As Boolean
+        TableExist(myCon, "", WSREC.DBDir, "docilsu", True)
+        Return My_SELECT(myCon, " SELECT di_jinchal FROM docilsu WHERE di_index = '0' AND di_saup = @dbSaup AND di_ym = @dbYm " &
+                                " AND di_week = @dbWeek AND di_weibgu IN ( '', '2' ) ", WSREC.DBDir,
+                         New With {deR.dbSaup, deR.dbYm, deR.dbWeek}).Rows.Count > 0
+    End Function
+
+    ''' <summary>의사 근무일수 등록 화면.</summary>
+    Private Sub docIlsuAddShow()
+        Dim frmA As New frmDocIlsu
+        frmA.Hanbang = (UCase(deR.dbYh) = "H")
+        frmA.firstSetting(deR.dbYm, deR.dbWeek)
+        frmA.ShowDialog()
+        frmA.Dispose()
+    End Sub
+
+    ''' <summary>
+    ''' 한방 외래 차등지수: 이 달 의사 1인 1일 평균 진찰횟수(명세서 내원일수 합 / 의사 근무일수 합)로 차등지수를 정하고
+    ''' (75건 이하 100%, 100건 이하 90%, 150건 이하 75%, 그 위 50%), 깎이는 청구액을 gi_chachungkum과 gt에 적는다.
+    ''' </summary>
+    Private Sub chajisuStart()
+        Dim cjR As New modCheck.chajisuRecord
+        cjR.Initialize()
+        Dim prm = New With {deR.dbSaup, deR.dbYm, deR.dbWeek}
+        Dim di As DataTable = My_SELECT(myCon, " SELECT COUNT(*) AS cnt, IFNULL(SUM(di_jinilsu), 0) AS ilsu, IFNULL(SUM(di_movesu), 0) AS movesu FROM docilsu " &
+                                               " WHERE di_index = '0' AND di_saup = @dbSaup AND di_ym = @dbYm AND di_week = @dbWeek AND di_weibgu IN ( '', '2' ) ",
+                                        WSREC.DBDir, prm)
+        cjR.doctorCnt = CInt(myVal(di.Rows(0)("cnt")))
+        cjR.workingIlsu = CInt(myVal(di.Rows(0)("ilsu")))
+        cjR.moveIlsu = CInt(myVal(di.Rows(0)("movesu")))
+        If cjR.workingIlsu < 1 Then Exit Sub
+
+        Dim gi As DataTable = My_SELECT(myCon, " SELECT IFNULL(SUM(gi_ilsu), 0) AS haesu, IFNULL(SUM(gi_chung), 0) AS chung FROM gi" & deR.dbGFile &
+                                               " WHERE gi_saup = @dbSaup AND gi_ym = @dbYm AND gi_week = @dbWeek AND gi_weibgu = '2' ",
+                                        deR.dbGDbName, prm)
+        cjR.jinHaesu = CInt(myVal(gi.Rows(0)("haesu")))
+        cjR.jinKumak = myVal(gi.Rows(0)("chung"))
+        cjR.monthIlsu = Date.DaysInMonth(CInt(Strings.Left(deR.dbYm, 4)), CInt(Mid(deR.dbYm, 5, 2)))
+        cjR.monthTotWorkingilsu = cjR.workingIlsu
+        cjR.dayAverJinhaesu = RoundD(cjR.jinHaesu / cjR.workingIlsu, 2, False)
+        Select Case cjR.dayAverJinhaesu
+            Case Is <= 75 : cjR.chaJisu = 1
+            Case Is <= 100 : cjR.chaJisu = 0.9
+            Case Is <= 150 : cjR.chaJisu = 0.75
+            Case Else : cjR.chaJisu = 0.5
+        End Select
+        cjR.Chachung = RoundD(cjR.jinKumak * (1 - cjR.chaJisu), 1, True, "-")
+
+        My_EXECUTE(myCon, " UPDATE gi" & deR.dbGFile & " SET gi_chachungkum = FLOOR(gi_chung * (1 - @chaJisu) / 10) * 10 " &
+                          " WHERE gi_saup = @dbSaup AND gi_ym = @dbYm AND gi_week = @dbWeek AND gi_weibgu = '2' ", deR.dbGDbName,
+                   New With {cjR.chaJisu, deR.dbSaup, deR.dbYm, deR.dbWeek})
+        My_EXECUTE(myCon, " UPDATE gt" & deR.dbGFile & " SET gt_doctorcnt = @doctorCnt, gt_sililsu = @workingIlsu, gt_chongilsu = @monthIlsu, " &
+                          " gt_dayhaesu = @dayAverJinhaesu, gt_chajisu = @jisu, gt_chachung = @Chachung, gt_jinhaesu = @jinHaesu " &
+                          " WHERE gt_saup = @dbSaup AND gt_weibgu = '2' ", deR.dbGDbName,
+                   New With {cjR.doctorCnt, cjR.workingIlsu, cjR.monthIlsu, cjR.dayAverJinhaesu, .jisu = CInt(cjR.chaJisu * 100), cjR.Chachung,
+                             cjR.jinHaesu, deR.dbSaup})
+    End Sub
+
+End Class

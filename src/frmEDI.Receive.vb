@@ -1,0 +1,235 @@
+Option Strict Off
+Option Explicit On
+
+Imports cspModCommon
+
+Partial Public Class frmEDI
+
+#Region "F010 접수증 (F010.1 머리, F010.2 접수/반송, F010.3 반송사유)"
+    ''' <summary>
+    ''' N010FileRead 와 같은 순서: 머리(F010.1)가 읽혀야 나머지를 읽고, 끝에 접수번호를 차수·명세서에 넣는다.
+    ''' </summary>
+    Private Sub F010FileRead()
+        acpR = Nothing
+        ReDim acpR(0)
+        If samFileLoad(Trim(edR.EDIAcceptDIR) & "F010.1", "F0101") = False Then Exit Sub
+        samFileLoad(Trim(edR.EDIAcceptDIR) & "F010.2", "F0102")
+        samFileLoad(Trim(edR.EDIAcceptDIR) & "F010.3", "F0103")
+        Call jupsuUpdate()
+    End Sub
+
+    ''' <summary>
+    ''' 머리: 버전(3) 신청구분(1) 접수일자(8) 서식번호(4) 요양기관기호(8) 참고(3500).
+    ''' (자보 N0101 010 판에서 자보기호를 뺀 자리)
+    ''' </summary>
+    Private Sub F0101Save(ByVal LineRec As String)
+        If Trim(LineRec) = "" Then Exit Sub
+        My_EXECUTE(myCon, " REPLACE INTO f0101 ( f0101_version, f0101_singubun, f0101_jupymd, f0101_seosik, f0101_yoyangnum, f0101_chamgo ) " &
+                   " VALUES ( @Version, @SinGubun, @Jupymd, @Seosik, @Yoyangnum, @Chamgo ) ", WSREC.DBDir,
+                   New With {.Version = Trim(HLeft(LineRec, 3)), .SinGubun = Trim(HMid(LineRec, 4, 1)), .Jupymd = Trim(HMid(LineRec, 5, 8)),
+                             .Seosik = Trim(HMid(LineRec, 13, 4)), .Yoyangnum = Trim(HMid(LineRec, 17, 8)), .Chamgo = GetStr(HMid(LineRec, 25, 3500))})
+    End Sub
+
+    ''' <summary>
+    ''' 청구 한 건의 접수(7AT)/반송(7ET): 자리는 ReadToF0102Record 가 판(버전)에 따라 자른다.
+    ''' 요양기관기호는 머리에서 가져오고, 접수번호는 acpR 에 모아 jupsuUpdate 가 넣는다.
+    ''' </summary>
+    Private Sub F0102Save(ByVal LineRec As String)
+        If Trim(LineRec) = "" Then Exit Sub
+        Dim ks = System.Text.Encoding.GetEncoding("ks_c_5601-1987")
+        Dim r As F0102 = ReadToF0102Record(New IO.StreamReader(New IO.MemoryStream(ks.GetBytes(LineRec)), ks))(0)
+        Dim Yoyangnum As String = ""
+        If Trim(F010VersionCheck(r.Jupymd, r.SinGubun, Yoyangnum)) = "" Then Exit Sub
+
+        Call acpRecordSetting("F010", r.Gubun, r.ChNum, r.jupNum, r.BoJongGubun, Yoyangnum, r.Jupymd)
+
+        My_EXECUTE(myCon, " REPLACE INTO f0102 ( f0102_singubun, f0102_jupymd, f0102_gubun, f0102_jupnum, f0102_bojonggubun, f0102_chnum, f0102_sutakkiho, " &
+                   " f0102_jupgubun, f0102_gunsu, f0102_chungkumak, f0102_ym, f0102_chunggu, f0102_yoyangnum ) " &
+                   " VALUES ( @SinGubun, @Jupymd, @Gubun, @jupNum, @BoJongGubun, @ChNum, @SutakKiho, @Jupgubun, @Gunsu, @chungKumak, @Ym, @Chunggu, @Yoyangnum ) ", WSREC.DBDir,
+                   New With {r.SinGubun, r.Jupymd, r.Gubun, r.jupNum, r.BoJongGubun, r.ChNum, r.SutakKiho, r.Jupgubun, .Gunsu = myVal(r.Gensu),
+                             .chungKumak = myVal(r.chungKumak), r.Ym, r.Chunggu, Yoyangnum})
+    End Sub
+
+    ''' <summary>
+    ''' 반송사유: 신청구분(1) 접수일자(8) 청구번호(12) 일련번호(5) 사유(70) 비고(35). (N0103 010 판과 같은 자리)
+    ''' </summary>
+    Private Sub F0103Save(ByVal LineRec As String)
+        If Trim(LineRec) = "" Then Exit Sub
+        Dim Ilyun As String = Trim(HMid(LineRec, 22, 5))
+        If IsNumeric(Ilyun) Then Ilyun = Format(Val(Ilyun), "00000")
+        My_EXECUTE(myCon, " REPLACE INTO f0103 ( f0103_singubun, f0103_jupymd, f0103_chnum, f0103_ilyun, f0103_bsayu, f0103_bigo ) " &
+                   " VALUES ( @SinGubun, @Jupymd, @ChNum, @Ilyun, @BSayu, @Bigo ) ", WSREC.DBDir,
+                   New With {.SinGubun = Trim(HLeft(LineRec, 1)), .Jupymd = Trim(HMid(LineRec, 2, 8)), .ChNum = Trim(HMid(LineRec, 10, 12)), Ilyun,
+                             .BSayu = Trim(HMid(LineRec, 27, 70)), .Bigo = GetStr(HMid(LineRec, 97, 35))})
+    End Sub
+
+    ''' <summary>
+    ''' 접수일자·신청구분의 머리(f0101)에 적힌 판. 없으면 "" (Yoyangnum 도 ""), 있으면 Yoyangnum 에 요양기관기호.
+    ''' </summary>
+    Private Function F010VersionCheck(ByVal Jupymd As String, ByVal SinGubun As String, Optional ByRef Yoyangnum As String = "") As String
+        Dim dt As DataTable = My_SELECT(myCon, " SELECT f0101_version, f0101_yoyangnum FROM f0101 WHERE f0101_jupymd = @Jupymd AND f0101_singubun = @SinGubun ",
+                                        "", New With {Jupymd, SinGubun})
+        Yoyangnum = ""
+        If dt.Rows.Count = 0 Then Return ""
+        Yoyangnum = Trim(dt.Rows(0)("f0101_yoyangnum") & "")
+        Return Trim(dt.Rows(0)("f0101_version") & "")
+    End Function
+
+    ''' <summary>접수증 한 건을 acpR 끝에 붙인다 (acpR(0) 은 비워 둔다).</summary>
+    Private Sub acpRecordSetting(ByVal Seosik As String, ByVal acGubun As String, ByVal ChungguNO As String, ByVal JupsuNO As String,
+                                 ByVal boGubun As String, ByVal Yoyangkiho As String, ByVal jupsuDate As String)
+        Dim n As Integer = UBound(acpR) + 1
+        ReDim Preserve acpR(n)
+        acpR(n).Initialize()
+        acpR(n).Seosik = Seosik : acpR(n).acGubun = acGubun : acpR(n).ChungguNO = ChungguNO : acpR(n).JupsuNO = JupsuNO
+        acpR(n).boGubun = boGubun : acpR(n).Yoyangkiho = Yoyangkiho : acpR(n).jupsuDate = jupsuDate
+    End Sub
+
+    ''' <summary>
+    ''' 접수된 청구의 접수번호·접수일자를 그 청구번호의 차수(chasu)에, 접수번호를 그 차수 명세서(gi)에 넣는다.
+    ''' 청구번호로 차수를 못 찾으면 넘어간다.
+    ''' </summary>
+    Private Sub JupsuSave(ByVal ChungguNO As String, ByVal JupsuNO As String, ByVal boGubun As String, ByVal Yoyangkiho As String, ByVal jupsuDate As String)
+        Dim TbName, Saup, Weibgu, dbGubun, dbWeek, Hanbang, Ym, Sde, Chasu As String
+        If ChasuChk(ChungguNO, TbName, Saup, Weibgu, dbGubun, dbWeek, Hanbang, Ym, Sde, Chasu) = False Then Exit Sub
+        Dim ChungNo As Integer = CInt(Mid(ChungguNO, If(IsNumeric(Mid(ChungguNO, 7)), 7, 8)))
+
+        My_EXECUTE(myCon, " UPDATE chasu SET chasu_acnumber = @JupsuNO, chasu_acddate = @jupsuDate WHERE chasu_ym = @Ym AND chasu_chungno = @ChungNo ",
+                   WSREC.DBDir, New With {JupsuNO, jupsuDate, Ym, ChungNo})
+        My_EXECUTE(myCon, " UPDATE " & EDIResultDBNmsetting(Weibgu, Saup, Hanbang) & "." & TbName & " SET gi_jupsuno = @JupsuNO " &
+                   " WHERE gi_week = @dbWeek AND gi_saup = @Saup AND gi_weibgu = @Weibgu ", WSREC.DBDir, New With {JupsuNO, dbWeek, Saup, Weibgu})
+    End Sub
+#End Region
+
+#Region "F020 보험 / F060 의료급여 심사결과통보서"
+    Private Sub F020FileRead()
+        Call SimsaFileRead("F020", 9)
+    End Sub
+
+    Private Sub F060FileRead()
+        Call SimsaFileRead("F060", 8)
+    End Sub
+
+    ''' <summary>
+    ''' F040FileRead 와 같은 순서: 머리(.1)가 읽혀야 .2 부터 .Last 까지 읽는다 (F0201..F0209, F0601..F0608).
+    ''' </summary>
+    Private Sub SimsaFileRead(ByVal Seosik As String, ByVal Last As Integer)
+        Dim Kind As String = Microsoft.VisualBasic.Left(Seosik, 3)
+        If samFileLoad(Trim(edR.EDIAcceptDIR) & Seosik & ".1", Kind & "01") = False Then Exit Sub
+        For i As Integer = 2 To Last
+            samFileLoad(Trim(edR.EDIAcceptDIR) & Seosik & "." & i, Kind & Format(i, "00"))
+        Next
+    End Sub
+
+    Private Sub F0201Save(ByVal LineRec As String)
+        Call SimsaHeadSave("f0201", LineRec)
+    End Sub
+
+    Private Sub F0601Save(ByVal LineRec As String)
+        Call SimsaHeadSave("f0601", LineRec)
+    End Sub
+
+    ''' <summary>
+    ''' 심사결과 머리: 버전(3) 심사차수(8) 서식번호(4) 통보일자(8) 요양기관기호(8) 지원코드(2), 061 부터는 이어서
+    ''' 접수번호(7) 명세서번호(5) 청구일련(3) 청구번호(10) 진료기간(16) 보장구분(1) 담당팀·조·자(35씩) 전화(20),
+    ''' 끝에 참고(1750). 060 까지는 그 값들이 계속레코드(F0202/F0602)에 있어 비워 두고, 계속레코드가 채운다.
+    ''' </summary>
+    Private Sub SimsaHeadSave(ByVal Tbl As String, ByVal LineRec As String)
+        If Trim(LineRec) = "" Then Exit Sub
+        Dim Cols() As String = {"version", "schasu", "snum", "tymd", "yoyangnum", "jiwoncode", "jupnum", "mcnum", "chilyun", "cnum",
+                                "gigan", "bojonggubun", "damdangtim", "damdangjo", "damdangname", "tel", "chamgo"}
+        Dim Wid() As Integer = {3, 8, 4, 8, 8, 2, 7, 5, 3, 10, 16, 1, 35, 35, 35, 20, 1750}
+        Dim Old As Boolean = Trim(HLeft(LineRec, 3)) <= "060"
+        Dim prm As New Dictionary(Of String, Object)
+        Dim Pos As Integer = 1
+        For i As Integer = 0 To Cols.Length - 1
+            If Old AndAlso i >= 6 AndAlso i <= 15 Then prm(Cols(i)) = "" : Continue For
+            prm(Cols(i)) = Trim(HMid(LineRec, Pos, Wid(i)))
+            Pos += Wid(i)
+        Next
+        prm("chamgo") = GetStr(prm("chamgo"))
+        My_EXECUTE(myCon, " REPLACE INTO " & Tbl & " ( " & String.Join(", ", Cols.Select(Function(c) Tbl & "_" & c)) & " ) " &
+                   " VALUES ( " & String.Join(", ", Cols.Select(Function(c) "@" & c)) & " ) ", WSREC.DBDir, New Dapper.DynamicParameters(prm))
+    End Sub
+
+    Private Function F020VersionCheck(ByVal sChasu As String, ByVal JupNum As String) As String
+        Return SimsaVersionCheck("f0201", sChasu, JupNum)
+    End Function
+
+    Private Function F060VersionCheck(ByVal sChasu As String, ByVal JupNum As String) As String
+        Return SimsaVersionCheck("f0601", sChasu, JupNum)
+    End Function
+
+    ''' <summary>
+    ''' 심사차수의 그 접수번호 머리, 없으면 접수번호가 아직 빈 머리(060 까지: 계속레코드가 채운다)의 판. 없으면 "".
+    ''' </summary>
+    Private Function SimsaVersionCheck(ByVal Tbl As String, ByVal sChasu As String, ByVal JupNum As String) As String
+        Dim dt As DataTable = My_SELECT(myCon, " SELECT " & Tbl & "_version FROM " & Tbl & " WHERE " & Tbl & "_schasu = @sChasu " &
+                                        " AND ( " & Tbl & "_jupnum = @JupNum OR " & Tbl & "_jupnum = '' ) ORDER BY " & Tbl & "_jupnum DESC LIMIT 1 ",
+                                        "", New With {sChasu, JupNum})
+        If dt.Rows.Count = 0 Then Return ""
+        Return Trim(dt.Rows(0)(0) & "")
+    End Function
+
+    ''' <summary>
+    ''' 조정 약제 내역 (F0607Save 와 같은 자리): 단가 폭이 091 부터 12, 089 는 10. Dup 은 같은 줄 열쇠의 순번.
+    ''' </summary>
+    Private Sub F0208Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
+        Dim sChasu As String = Trim(HLeft(LineRec, 8))
+        Dim JupNum As String = Trim(HMid(LineRec, 9, 7))
+        Dim W As Integer
+        Select Case Trim(F020VersionCheck(sChasu, JupNum))
+            Case Is >= "091" : W = 12
+            Case "089" : W = 10
+            Case Else : Exit Sub
+        End Select
+
+        Dim McNum As String = Trim(HMid(LineRec, 16, 5)), Chilyun As String = Trim(HMid(LineRec, 21, 3)), CNum As String = Trim(HMid(LineRec, 24, 10))
+        Dim Milyun As String = Trim(HMid(LineRec, 34, 5)), Julnum As String = Trim(HMid(LineRec, 39, 4))
+        Dim Sayu As String = Trim(HMid(LineRec, 43, 3)), Ycode As String = Trim(HMid(LineRec, 46, 9))
+        Dim Danga As String = Trim(HMid(LineRec, 55, W)), Htoyak As String = Trim(HMid(LineRec, 55 + W, 9)), Ilto As String = Trim(HMid(LineRec, 64 + W, 7))
+        Dim Chongto As String = Trim(HMid(LineRec, 71 + W, 3)), Kumak As String = Trim(HMid(LineRec, 74 + W, 10)), Bigo As String = GetStr(HMid(LineRec, 84 + W, 1750))
+
+        If IsNumeric(Danga) Then Danga = SosuGaesan(Danga, W - 2, 2)
+        If IsNumeric(Htoyak) Then Htoyak = SosuGaesan(Htoyak, 5, 4)
+        If IsNumeric(Ilto) Then Ilto = SosuGaesan(Ilto, 5, 2)
+        If IsNumeric(Milyun) Then Milyun = Format(Val(Milyun), "00000")
+
+        Dim SqlKey As String = sChasu & JupNum & McNum & Chilyun & CNum & Milyun & Julnum
+        If Trim(svKey) <> Trim(SqlKey) Then Dup = 0 : svKey = SqlKey
+        Dup = Dup + 1
+
+        My_EXECUTE(myCon, " REPLACE INTO f0208 ( f0208_schasu, f0208_jupnum, f0208_mcnum, f0208_chilyun, f0208_cnum, f0208_milyun, f0208_julnum, f0208_dup, " &
+                   " f0208_sayu, f0208_ycode, f0208_danga, f0208_htoyak, f0208_ilto, f0208_chongto, f0208_kumak, f0208_bigo ) " &
+                   " VALUES ( @sChasu, @JupNum, @McNum, @Chilyun, @CNum, @Milyun, @Julnum, @Dup, @Sayu, @Ycode, @Danga, @Htoyak, @Ilto, @Chongto, @Kumak, @Bigo ) ",
+                   WSREC.DBDir, New With {sChasu, JupNum, McNum, Chilyun, CNum, Milyun, .Julnum = myVal(Julnum), Dup, Sayu, Ycode, .Danga = myVal(Danga),
+                                          .Htoyak = myVal(Htoyak), .Ilto = myVal(Ilto), .Chongto = myVal(Chongto), .Kumak = myVal(Kumak), Bigo})
+    End Sub
+
+    ''' <summary>
+    ''' 조정 교부번호별 내역 (F0608Save 와 같은 자리, 089 부터): 교부번호(13) 줄번호(4) 사유(3) 횟수(9) 비고(1750).
+    ''' </summary>
+    Private Sub F0209Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
+        Dim sChasu As String = Trim(HLeft(LineRec, 8))
+        Dim JupNum As String = Trim(HMid(LineRec, 9, 7))
+        If Trim(F020VersionCheck(sChasu, JupNum)) < "089" Then Exit Sub
+
+        Dim McNum As String = Trim(HMid(LineRec, 16, 5)), Chilyun As String = Trim(HMid(LineRec, 21, 3)), CNum As String = Trim(HMid(LineRec, 24, 10))
+        Dim Milyun As String = Trim(HMid(LineRec, 34, 5)), Gyobu As String = Trim(HMid(LineRec, 39, 13)), Julnum As String = Trim(HMid(LineRec, 52, 4))
+        Dim Sayu As String = Trim(HMid(LineRec, 56, 3)), Haesu As String = Trim(HMid(LineRec, 59, 9)), Bigo As String = GetStr(HMid(LineRec, 68, 1750))
+
+        If IsNumeric(Haesu) Then Haesu = SosuGaesan(Haesu, 5, 4)
+        If IsNumeric(Milyun) Then Milyun = Format(Val(Milyun), "00000")
+
+        Dim SqlKey As String = sChasu & JupNum & McNum & Chilyun & CNum & Milyun & Gyobu & Julnum
+        If Trim(svKey) <> Trim(SqlKey) Then Dup = 0 : svKey = SqlKey
+        Dup = Dup + 1
+
+        My_EXECUTE(myCon, " REPLACE INTO f0209 ( f0209_schasu, f0209_jupnum, f0209_mcnum, f0209_chilyun, f0209_cnum, f0209_milyun, f0209_gyobu, f0209_julnum, " &
+                   " f0209_dup, f0209_sayu, f0209_haesu, f0209_bigo ) " &
+                   " VALUES ( @sChasu, @JupNum, @McNum, @Chilyun, @CNum, @Milyun, @Gyobu, @Julnum, @Dup, @Sayu, @Haesu, @Bigo ) ",
+                   WSREC.DBDir, New With {sChasu, JupNum, McNum, Chilyun, CNum, Milyun, Gyobu, .Julnum = myVal(Julnum), Dup, Sayu, .Haesu = myVal(Haesu), Bigo})
+    End Sub
+#End Region
+
+End Class

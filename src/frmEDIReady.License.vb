@@ -1,0 +1,29 @@
+Imports System.Data.Odbc
+Imports cspModCommon.modCommon
+
+Partial Public Class frmEDIReady
+    ''' <summary>
+    ''' 제작사 서버(CPM)에 등록된 청구프로그램 승인번호 중 청구월(Ym)에 적용되는 것(pl_etc1 = 적용 시작월)을
+    ''' 이 병원의 programlicense 에 옮겨 적는다. 서버에 접속하지 못하면 아무것도 적지 않는다 (licenseSeek 이 그대로 막는다).
+    ''' </summary>
+    Private Sub licenseAdd(ByVal Ym As String)
+        Dim ODBC_myCon As OdbcConnection = Nothing
+        If UCase(Strings.Left(ServerConnect(ODBC_myCon, "3306", ""), 1)) <> "Y" Then Exit Sub
+
+        Try
+            ODBC_myCon.ChangeDatabase("CPM")
+            Dim cmd As New OdbcCommand("SELECT pl_yh, pl_local, pl_gubun, pl_version, pl_license, pl_etc1, pl_etc2, pl_etc3 FROM programlicense WHERE pl_etc1 <= ?", ODBC_myCon)
+            cmd.Parameters.AddWithValue("ym", Ym)
+            Dim dt As New DataTable
+            Dim da As New OdbcDataAdapter(cmd)
+            da.Fill(dt)
+            For Each r As DataRow In dt.Rows
+                plTableAdd(r("pl_yh") & "", r("pl_local") & "", r("pl_gubun") & "", r("pl_version") & "", r("pl_license") & "", r("pl_etc1") & "", r("pl_etc2") & "", r("pl_etc3") & "")
+            Next
+        Catch ex As Exception
+            ErrLog2("licenseAdd " & ex.Message, False)
+        Finally
+            If ODBC_myCon.State = ConnectionState.Open Then ODBC_myCon.Close()
+        End Try
+    End Sub
+End Class

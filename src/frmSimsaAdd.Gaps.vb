@@ -1,0 +1,174 @@
+Option Strict Off
+Option Explicit On
+
+Imports FarPoint.Win.Spread
+Imports cspCalculateStructure.clsCalculateStructure
+Imports cspModCommon.modCommon
+
+Partial Public Class frmSimsaAdd
+
+    ''' <summary>KeyDownEvent가 활성 시트를 담아 쓰는 그릇.</summary>
+    Private Class al
+        Public hz As SheetView
+    End Class
+
+    ' 코드검색(frmYscodes)에서 고른 코드와 그 코드가 들어갈 줄
+    Public YakCodeString As String
+    Private seekRow As Integer
+
+    ''' <summary>
+    ''' 명단(기본/가회계)의 한 줄을 불러온다: 화면을 비우고 gi를 읽은 뒤 상병·진료내역·조제내역·참고사항을 채운다.
+    ''' addList(가회계명단)이면 Dup는 보지 않고 참고사항은 모두 읽는다.
+    ''' </summary>
+    Private Function listDoubleClicked(ByVal sprObj As FpSpread, ByVal Sheet As Integer, ByVal Row As Integer, ByVal gFile As String, ByVal addList As Boolean) As Boolean
+        If Row < 0 Then Return False
+        Dim v = Function(col As String) Trim(sprObj.Sheets(Sheet).Cells(Row, sprObj.Sheets(Sheet).Columns(col).Index).Value & "")
+
+        addClear()
+        If v("차트번호") = "" Then Return False
+        If Not giDataLoad(gFile, v("차트번호"), v("유형"), v("ackGubun"), v("Inymd"), Val(v("Dup")), addList,
+                          v("입원일자"), v("시작일자"), v("종료일자"), v("협진"), v("특정기호")) Then Return False
+
+        giKumakDisplay(scR.giR, addList)
+        gsDataLoad(gFile, scR.giR)
+        gnDataLoad(gFile, scR.giR)
+        geDataLoad(gFile, scR.giR)
+        gcDataLoad(gFile, scR.giR, addList)
+        gyobuComboSet(gFile, scR.giR)
+        spreadFocus()
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' 수가코드 한 줄을 넣는다. 조제내역(sprGyobu)에서 입력중이면 그 그리드, 아니면 진료내역(sprCode)의 Row 줄에 쓴다.
+    ''' Ilto/Chongto/Haesu가 0이면 1, Danga가 0이면 기준일 단가, Symd가 비면 선택한 내원일, Ymd는 변경일자.
+    ''' notMessage면 사용중지·중복 안내를, notSelect면 예비급여 선택을 묻지 않고, Gasan이면 가산(금액1)으로 계산한다.
+    ''' 같은 날 같은 코드가 이미 있으면 넣지 않는다 (dupAllow면 넣는다).
+    ''' </summary>
+    Private Function ysCodeInsert(ByVal Row As Integer, ByVal ysCode As String, ByVal Yuhyung As String,
+                                  Optional ByVal tHanbang As Boolean = False, Optional ByVal notMessage As Boolean = False,
+                                  Optional ByVal notSelect As Boolean = False, Optional ByVal Gasan As Boolean = False,
+                                  Optional ByVal Ilto As Double = 0, Optional ByVal Chongto As Double = 0, Optional ByVal Haesu As Integer = 0,
+                                  Optional ByVal Danga As Double = 0, Optional ByVal Symd As String = "", Optional ByVal Ymd As String = "",
+                                  Optional ByVal dupAllow As Boolean = False) As Boolean
+        Dim gnR As New gnRecord
+        Dim notJumsu As String = ""
+        Dim Gyobu As Boolean = sprGyobu.ContainsFocus
+        Dim sprObj As FpSpread = If(Gyobu, sprGyobu, sprCode)
+
+        If Trim(Symd) = "" Then Symd = Replace(cmbYmd.Text, "-", "")
+        If Trim(Symd) = "" Then
+            Msg("해당 내원일이 선택되지 않았습니다.!!!", MessageBoxButtons.OK, 1, "")
+            Return False
+        End If
+        If Not ysRepSeek(ysCode, Symd, tHanbang, notMessage) Then Return False
+        If Not ysCodeRead(gnR, ysCode, Symd, tHanbang) Then Return False
+
+        If Not dupAllow Then
+            With sprObj.Sheets(0)
+                For i As Integer = 0 To .GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+                    If i <> Row AndAlso UCase(Trim(.Cells(i, .Columns("코드").Index).Text)) = UCase(gnR.ysCode) AndAlso
+                       Replace(.Cells(i, .Columns(If(Gyobu, "교부일자", "진료일자")).Index).Text, "-", "") = Symd Then
+                        If Not notMessage Then Msg("이미 등록된 코드입니다.!!!", MessageBoxButtons.OK, 1, "")
+                        Return False
+                    End If
+                Next
+            End With
+        End If
+
+        If Danga = 0 Then Danga = jkDangaSeek(gnR.ysCode, Symd, Yuhyung, notJumsu, gnR.Etc6, tHanbang)
+        gnR.Danga = Danga
+        gnR.Etc6 = selectMessage(gnR.ysCode, gnR.Myung, gnR.Etc6, If(notSelect, "1", "0"), "")
+        gnR.Gu = gnR.Etc6
+        If Gasan Then gnR.Gasangu = "1"
+        gnR.Ilto = If(Ilto = 0, 1, Ilto)
+        gnR.Chongto = If(Chongto = 0, 1, Chongto)
+        gnR.Haesu = If(Haesu = 0, 1, Haesu)
+        gnR.Toyak = gnR.Ilto / gnR.Haesu
+        gnR.Kumak = RoundD(gnR.Ilto * gnR.Chongto * gnR.Danga, 0, False, "")
+        If Trim(gnR.Gasangu) = "1" Then gnR.Kumak1 = gnR.Kumak Else gnR.Kumak2 = gnR.Kumak
+        gnR.Symd = Symd
+        gnR.Ymd = Ymd
+
+        If Gyobu Then
+            Dim geR As New geRecord
+            geR.Initialize()
+            geR.ysCode = gnR.ysCode : geR.ysMyung = gnR.Myung : geR.yCode = gnR.yCode : geR.Yakgu = gnR.Yakgu
+            geR.Gu = gnR.Etc6 : geR.Ilto = gnR.Toyak : geR.Haesu = gnR.Haesu : geR.Chongto = gnR.Chongto
+            geR.Gyobu = Val(cmbGyobu.Text) : geR.Ymd = Symd : geR.Jkymd = gnR.Jkymd
+            ' 입력중인 줄(명칭 없음)은 비우고 그 자리에 쓴다
+            With sprGyobu.Sheets(0)
+                If Trim(.Cells(Row, .Columns("명칭").Index).Text) = "" Then .ClearRange(Row, 0, 1, .ColumnCount, True)
+            End With
+            geSpreadInsert(geR)
+        Else
+            gnSpreadInsert(gnR, Row)
+            guComboAdd(Row)
+            guChangeSetting(Row, gnR.Etc6)
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' 코드검색 창을 열어 고른 코드를 Row 줄부터 넣는다 (Read_YakCode로 돌아온다). Gyobu면 조제내역에
+    ''' 들어가도록 그 그리드에 포커스를 둔다.
+    ''' </summary>
+    Private Sub ysCodeSeek(ByVal Row As Integer, ByVal Gyobu As Boolean)
+        seekRow = Row
+        If Gyobu Then sprGyobu.Focus() Else sprCode.Focus()
+        Using f As New ComPublic.frmYscodes
+            f.mUsrR = cUsrR
+            f.Hanbang = UCase(deR.dbYh) = "H"
+            f.Weibgu = scR.giR.Weibgu
+            f.Ymd = If(Trim(scR.giR.Weibgu) = "1", scR.giR.Chymd, scR.giR.Inymd)
+            f.PGName = "심사추가"
+            f.Saup = scR.giR.Saup
+            f.Public_Main = Me
+            f.Tab_Click()
+            f.ShowDialog(Me)
+        End Using
+    End Sub
+
+    Public Sub Read_YakCode()
+        Dim ysCode As String = Trim(Split(YakCodeString & "", vbTab)(0))
+        If ysCode = "" Then Exit Sub
+        If ysCodeInsert(seekRow, ysCode, scR.giR.Yuhyung, UCase(deR.dbYh) = "H") Then seekRow += 1
+    End Sub
+
+    ''' <summary>상병 검색(cspSeek)에서 고른 상병을 Row 줄에 넣는다.</summary>
+    Private Sub skCodeSeek(ByVal Row As Integer)
+        Dim skCode As String = ""
+        Dim tHanbang As Boolean = UCase(deR.dbYh) = "H"
+        Dim Ymd As String = Replace(cmbYmd.Text, "-", "")
+        DllReflection("cspSeek.dll", "clsSeek").SkSearch(WSREC, myCon, If(tHanbang, "H", "Y"), skCode, "", "", Ymd)
+        skCode = Replace(Trim(skCode), ".", "")
+        If skCode = "" Then Exit Sub
+        With sprSk.Sheets(0)
+            .Cells(Row, .Columns("상병코드").Index).Value = skCode
+            If Not skCodeInsert(Row, skCode, scR.giR.Yuhyung, tHanbang) Then .Cells(Row, .Columns("상병코드").Index).Text = ""
+        End With
+    End Sub
+
+    ' 진료내역 오른쪽 클릭: 코드가 있으면 메뉴, 빈 줄이면 코드검색
+    Private Sub sprCode_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs) Handles sprCode.CellClick
+        mnubSimsa.SetContextMenuEx(sprCode, Nothing)
+        If e.ColumnHeader OrElse e.Button <> MouseButtons.Right Then Exit Sub
+
+        With sprCode.ActiveSheet
+            If Trim(.Cells(e.Row, .Columns("코드").Index).Text) = "" Then
+                ysCodeSeek(e.Row, False)
+                Exit Sub
+            End If
+            Dim Bun As String = Trim(.Cells(e.Row, .Columns("약수가항코드").Index).Text)
+            Dim Mok As String = Trim(.Cells(e.Row, .Columns("약수가목코드").Index).Text)
+            ' 면허번호변경은 2013.07 이후 검체·영상·정신·재활 항목만
+            mnuMeonheo.Visible = Trim(deR.dbYm) >= "201307" AndAlso
+                ((Bun = "01" AndAlso "10,14,15,20,21,24,25,33,34,50".Split(","c).Contains(Mok)) OrElse
+                 (Bun = "05" AndAlso Mok = "16") OrElse ((Bun = "06" OrElse Bun = "07") AndAlso Mok = "12") OrElse
+                 (Bun = "09" AndAlso Mok = "31"))
+            mnuJabo.Visible = Trim(scR.giR.Yuhyung) = "07"
+        End With
+        mnubSimsa.SetContextMenuEx(sprCode, mnuMenu)
+    End Sub
+
+End Class
