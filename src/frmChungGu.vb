@@ -257,6 +257,7 @@ Partial Public Class frmChungGu
 
     ''' <summary>청구월의 다음 청구번호 (chasu 테이블의 최대 청구번호 + 1).</summary>
     Public Function ChungNoRead() As String
+        TableExist(myCon, "", WSREC.DBDir, "chasu", True)
         Return CStr(DpQuerySingle(Of Long)(myCon, "SELECT IFNULL(MAX(chasu_chungno), 0) + 1 FROM chasu WHERE chasu_ym = @Ym",
                                            New With {.Ym = Format(dtpMonth.Value, "yyyyMM")}, WSREC.DBDir))
     End Function
@@ -285,6 +286,7 @@ Partial Public Class frmChungGu
                AND cl_sde = @Sde AND cl_gubun = @Gubun AND cl_dc <> '1'"
         If Gubun = 4 Then sql &= " AND NOT (cl_chunggu = '2' AND cl_etc3 = '1')"
         sql &= " ORDER BY cl_chasu, cl_yuhyung, cl_week"
+        TableExist(myCon, "", WSREC.DBDir, "chasulist", True)
         Dim dt = My_SELECT(myCon, sql, WSREC.DBDir, New With {.Yh = If(jr.dbYh = "H", "1", "0"), .Saup = jr.dbSaup, .Ym = jr.dbYm,
                                                              .Weibgu = jr.dbWeibgu, .Sde = jr.dbSde, .Gubun = jr.dbGubun})
         ' 잠금은 체크박스 열이므로 Boolean으로 바꾼다.

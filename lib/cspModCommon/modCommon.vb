@@ -89,7 +89,7 @@ Namespace cspModCommon
             Dim names = {"", "Yoyangno", "SYoyangNo", "SaupNo", "SangHo", "Daepyo", "ChungName", "ChungJuminNo",
                          "Boho", "TelNo", "Address", "PostNo", "EdiID", "EdiAcceptID"}
             For i = 0 To UBound(WKSREC)
-                Dim boxed As Object = New clsVarSetup.KwaSuRec
+                Dim boxed As ValueType = New clsVarSetup.KwaSuRec
                 Dim saup = Format(i, "00")
                 Dim rows = setup.Select($"su_kwamok = '{saup}'")
                 For Each f In GetType(clsVarSetup.KwaSuRec).GetFields()
