@@ -521,7 +521,9 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>-1 은 모든 행 (기본 행).</summary>
         Public Function [Get](index As Integer) As Row
+            If index = -1 Then Return [Default]
             Return a.RowList(index)
         End Function
 
@@ -577,7 +579,9 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
+        ''' <summary>-1 은 모든 열 (기본 열).</summary>
         Public Function [Get](index As Integer) As Column
+            If index = -1 Then Return [Default]
             Return a.ColList(index)
         End Function
 

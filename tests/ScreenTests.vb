@@ -1,0 +1,44 @@
+Imports braneTec
+Imports cspModCommon.modCommon
+Imports Xunit
+
+''' <summary>메인 청구 화면의 단추마다 그 업무 화면이 열린다.</summary>
+<Collection("db")>
+Public Class ScreenTests
+
+    <Theory>
+    <InlineData("btnCheck", "frmCheck")>
+    <InlineData("btnEDIReady", "frmEDIReady")>
+    <InlineData("btnChungboPrint", "frmChungboPrint")>
+    <InlineData("btnChungHyunHyang", "frmChungHyunHyang")>
+    <InlineData("btnChungHyunHyangDetail", "frmChungHyunHyangDetail")>
+    <InlineData("btnDataMove", "frmDataMove")>
+    <InlineData("btnList", "frmList")>
+    <InlineData("btnEDIBohun", "frmEDIBohun")>
+    <InlineData("btnComwelAPI", "frmComwelAPI")>
+    <InlineData("btnDocIlsu", "frmDocIlsu")>
+    Public Sub Each_button_opens_its_screen(button As String, screen As String)
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        AddHandler Application.ThreadException, onError
+        Dim main As New frmChungGu
+        Using New MessageCloser
+            main.Show()
+            Application.DoEvents()
+            Ctl(Of CheckBox)(main, "optBohum").Checked = True
+            ' 청구검색을 한 번 돌린 것처럼 이 조건의 청구 표들이 있다.
+            Dim deR As New modChunggu.DBEntri
+            Assert.True(main.Jogun(deR))
+            My_EXECUTE(myCon, $"CALL make_claim_tables('{deR.dbGDbName}', '{deR.dbGFile}')", WSREC.DBDir)
+            Ctl(Of Button)(main, button).PerformClick()
+            Application.DoEvents()
+            RemoveHandler Application.ThreadException, onError
+            Assert.True(errors.Count = 0, String.Join(vbLf, errors))
+            Dim opened = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = screen)
+            Assert.NotNull(opened)
+            Assert.True(opened.Visible)
+            opened.Close()
+        End Using
+        main.Close()
+    End Sub
+End Class
