@@ -1,3 +1,5 @@
+Imports cspModCommon.modCommon
+
 Partial Public Class frmCheck
     ' 이 화면의 코드는 청구 조건(deR)의 값을 조건 이름 그대로 읽는다.
     Private ReadOnly Property dbEYuhyung As String
@@ -20,9 +22,11 @@ Partial Public Class frmCheck
             Return deR.dbGubun
         End Get
     End Property
+    ' 진료 표 이름: 청구조건(Jogun)은 채우지 않으므로 청구월로 정한다 (jinryoTableSetting과 같이 Setup4면 청구용 사본 cjr).
     Private ReadOnly Property dbJr As String
         Get
-            Return deR.dbJr
+            If Trim(deR.dbJr & "") <> "" Then Return deR.dbJr
+            Return If(UCase(Trim(WSREC.Setup4)) = "Y", "cjr", "jr") & deR.dbYm
         End Get
     End Property
     Private ReadOnly Property dbSYuhyung As String

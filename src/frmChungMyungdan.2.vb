@@ -13,6 +13,9 @@ Partial Public Class frmChungMyungdan
     Private Sub frmChungMyungdan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SpreadSetCursor(Me)
         Call sprMyungdanSheetVisible(0)
+        ' 입원/외래는 메인 화면의 선택을 따른다 (입원일 때만 자격조회 단추).
+        AddHandler _frmChungGu.optIb.CheckedChanged, AddressOf weibguChanged
+        weibguChanged(Nothing, Nothing)
 
         ' Sheet 1 is the inpatient sheet. These columns stay loaded but hidden.
         With Me.sprMyungdan.Sheets(CShort(1))
@@ -26,6 +29,12 @@ Partial Public Class frmChungMyungdan
             ' The 자료 column is shown only when Setup4 is "Y", ignoring case and spaces.
             If UCase(Trim(WSREC.Setup4)) <> "Y" Then .Columns(.Columns("자료").index).Visible = False
         End With
+    End Sub
+    Private Sub weibguChanged(sender As Object, e As EventArgs)
+        If _frmChungGu.optIb.Checked Then optIbClick() Else optWeClick()
+    End Sub
+    Private Sub frmChungMyungdan_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler _frmChungGu.optIb.CheckedChanged, AddressOf weibguChanged
     End Sub
     Private Sub sprMyungdanSheetVisible(ByVal Idx As Integer)
         Dim i As Integer

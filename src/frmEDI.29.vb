@@ -281,7 +281,7 @@ Partial Public Class frmEDI
         vAcIndex = Trim(HLeft(LineRec, 1))
         vAcDate = Trim(HMid(LineRec, 2, 8))
 
-        If Len(LineRec) < 138 Then
+        If HLen(LineRec) < 138 Then
             vChungGuno = Trim(HMid(LineRec, 10, 12))
             strVersion = N0102VersionCheck(vAcIndex, vAcDate, vChungGuno, vJaboKiho)
 

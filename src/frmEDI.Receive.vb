@@ -131,7 +131,7 @@ Partial Public Class frmEDI
 
     ''' <summary>
     ''' 심사결과 머리: 버전(3) 심사차수(8) 서식번호(4) 통보일자(8) 요양기관기호(8) 지원코드(2), 061 부터는 이어서
-    ''' 접수번호(7) 명세서번호(5) 청구일련(3) 청구번호(10) 진료기간(16) 보장구분(1) 담당팀·조·자(35씩) 전화(20),
+    ''' 접수번호(7) 명세서번호(5) 청구일련(3) 청구번호(10) 진료기간(16) 보장구분(1, 보험만) 담당팀·조·자(35씩) 전화(20),
     ''' 끝에 참고(1750). 060 까지는 그 값들이 계속레코드(F0202/F0602)에 있어 비워 두고, 계속레코드가 채운다.
     ''' </summary>
     Private Sub SimsaHeadSave(ByVal Tbl As String, ByVal LineRec As String)
@@ -139,17 +139,20 @@ Partial Public Class frmEDI
         Dim Cols() As String = {"version", "schasu", "snum", "tymd", "yoyangnum", "jiwoncode", "jupnum", "mcnum", "chilyun", "cnum",
                                 "gigan", "bojonggubun", "damdangtim", "damdangjo", "damdangname", "tel", "chamgo"}
         Dim Wid() As Integer = {3, 8, 4, 8, 8, 2, 7, 5, 3, 10, 16, 1, 35, 35, 35, 20, 1750}
+        ' 의료급여(f0601) 머리에는 보장구분이 없다 (명세서 F0602 에 있다).
+        If Tbl = "f0601" Then Cols(11) = "" : Wid(11) = 0
         Dim Old As Boolean = Trim(HLeft(LineRec, 3)) <= "060"
         Dim prm As New Dictionary(Of String, Object)
         Dim Pos As Integer = 1
         For i As Integer = 0 To Cols.Length - 1
+            If Cols(i) = "" Then Continue For
             If Old AndAlso i >= 6 AndAlso i <= 15 Then prm(Cols(i)) = "" : Continue For
             prm(Cols(i)) = Trim(HMid(LineRec, Pos, Wid(i)))
             Pos += Wid(i)
         Next
         prm("chamgo") = GetStr(prm("chamgo"))
-        My_EXECUTE(myCon, " REPLACE INTO " & Tbl & " ( " & String.Join(", ", Cols.Select(Function(c) Tbl & "_" & c)) & " ) " &
-                   " VALUES ( " & String.Join(", ", Cols.Select(Function(c) "@" & c)) & " ) ", WSREC.DBDir, New Dapper.DynamicParameters(prm))
+        My_EXECUTE(myCon, " REPLACE INTO " & Tbl & " ( " & String.Join(", ", prm.Keys.Select(Function(c) Tbl & "_" & c)) & " ) " &
+                   " VALUES ( " & String.Join(", ", prm.Keys.Select(Function(c) "@" & c)) & " ) ", WSREC.DBDir, New Dapper.DynamicParameters(prm))
     End Sub
 
     Private Function F020VersionCheck(ByVal sChasu As String, ByVal JupNum As String) As String

@@ -232,12 +232,12 @@ Partial Public Class frmEDIBohun
     Private Sub directoryCheck(ByVal Ym As String)
         Dim tmpStr As String
 
-        ' Windows paths ignore case, so "BohunList" here is the same folder as "bohunlist" in the
-        ' export path. Existing folders are left as they are.
-        tmpStr = BasePath & "\BohunList"
+        ' The same folder name as in the export path (case matters off Windows). Existing folders
+        ' are left as they are.
+        tmpStr = BasePath & "\bohunlist"
         If System.IO.Directory.Exists(tmpStr) = False Then System.IO.Directory.CreateDirectory(tmpStr)
 
-        tmpStr = BasePath & "\BohunList\" & Ym
+        tmpStr = BasePath & "\bohunlist\" & Ym
         If System.IO.Directory.Exists(tmpStr) = False Then System.IO.Directory.CreateDirectory(tmpStr)
     End Sub
 

@@ -116,10 +116,8 @@ Partial Public Class frmEDIReady
             Exit Sub
         End If
 
-        ' 260 is MessageBoxButtons.YesNo (4) plus the value of MessageBoxDefaultButton.Button2
-        ' (256), so one value carries both the buttons and the default. Only an explicit No
-        ' cancels.
-        If Msg(NameHan & "번 " & NameEng & "님의  검색자료를 삭제하시겠습니까?", CType(260, MessageBoxButtons), WSREC.HosName, "") = DialogResult.No Then
+        ' Only an explicit No cancels.
+        If Msg(NameHan & "번 " & NameEng & "님의  검색자료를 삭제하시겠습니까?", MessageBoxButtons.YesNo, 1, WSREC.HosName) = DialogResult.No Then
             Exit Sub
         End If
 

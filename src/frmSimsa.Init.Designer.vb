@@ -2035,6 +2035,7 @@ Partial Class frmSimsa
         Me.Name = "frmSimsa"
         Me.Text = "화면심사"
         Me.ResumeLayout(False)
+        Me.PerformLayout()
     End Sub
 
 End Class

@@ -30,6 +30,7 @@ Partial Module modCheck
         ccR.cclR = cclR
         ccR.Symd = cclR.Symd
         ccR.Eymd = cclR.Eymd
+        ccR.kbysR = clsCalculate.kibonRead(cclR.Saup, cclR.Symd, cclR.Yuhyung, UCase(odeR.dbYh) = "H")
         jinryoTableSetting(odeR, ccR.cclR, odeR.dbYm)
 
         If Not keepPrev Then
@@ -117,6 +118,9 @@ Partial Module modCheck
         r.Simsa = dR("jr_simsa") & "" : r.Np = dR("jr_np") & "" : r.Vcode = dR("jr_vcode") & "" : r.birthDay = dR("jr_birthday") & ""
         r.skCode = dR("jr_skcode") & "" : r.skKwamok = dR("jr_skkwamok") & "" : r.herbs = dR("jr_herbs") & ""
         If Trim(r.Dd) = "" Then r.Dd = Right(r.Ymd, 2)
+        ' 그날 진찰의의 면허(명세서 주상병·진료의 면허번호)
+        r.docJinchal = r.Jinchal
+        JinchalCheck2(r.Jinchal, r.Ymd, r.docKind, r.docMeonheo, r.jinchalName, "")
         Return r
     End Function
 
@@ -191,12 +195,19 @@ Partial Module modCheck
         End Sub
     End Class
 
-    ''' <summary>명세서의 계산 줄(trR)을 명세서 총액(totR)으로 모은다. bonCalculate가 이 총액을 본인부담/청구로 나눈다.</summary>
+    ''' <summary>
+    ''' 명세서의 계산 줄(trR)을 명세서 총액(totR)으로 모은다. 날마다 합친 줄(총투가 늘어난 줄)은 금액을 수량대로 다시 낸다.
+    ''' bonCalculate가 이 총액을 본인부담/청구로 나눈다.
+    ''' </summary>
     Private Function bonCalculateReady(ByRef odeR As DBEntri, ByRef giR As giRecord, ByRef iR As ayRecord, ByVal wjR As wjtRecord,
                                        ByVal itR As ittRecord, ByVal clsCalculate As Object) As Boolean
         Dim yakKumak As Double = iR.Yakkum
         iR.totR.Initialize()
         For i As Integer = 1 To UBound(iR.trR)
+            If iR.trR(i).Danga <> 0 Then
+                iR.trR(i).Kumak = cspCalculate.clsCalculate.trKumak(iR.trR(i))
+                If Trim(iR.trR(i).Gasan) = "2" Then iR.trR(i).Kumak2 = iR.trR(i).Kumak Else iR.trR(i).Kumak1 = iR.trR(i).Kumak
+            End If
             iR.totR.chongKumak += iR.trR(i).Kumak
         Next
         iR.totR.yakKumak = yakKumak

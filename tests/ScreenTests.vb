@@ -8,6 +8,8 @@ Public Class ScreenTests
 
     <Theory>
     <InlineData("btnCheck", "frmCheck")>
+    <InlineData("btnSimsa", "frmSimsa")>
+    <InlineData("btnChungMyungdan", "frmChungMyungdan")>
     <InlineData("btnEDIReady", "frmEDIReady")>
     <InlineData("btnChungboPrint", "frmChungboPrint")>
     <InlineData("btnChungHyunHyang", "frmChungHyunHyang")>

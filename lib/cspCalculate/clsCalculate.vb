@@ -10,6 +10,12 @@ Imports cspModCommon.modCommon
 Namespace cspCalculate
     Public Class clsCalculate
 
+        ''' <summary>계산 엔진에 연결과 병원(WSREC)·사업장(WKSREC) 설정을 넘긴다. 한방 여부는 계산마다 따로 받는다.</summary>
+        Public Sub dllSetting(ByVal con As MySql.Data.MySqlClient.MySqlConnection, ByVal oWSREC As cspVarSetup.VarSetup.WSRECORD,
+                              ByVal oWKSREC() As cspVarSetup.clsVarSetup.KwaSuRec, ByVal Hanbang As Boolean, ByVal b1 As Boolean, ByVal b2 As Boolean)
+            myCon = con : WSREC = oWSREC : WKSREC = oWKSREC
+        End Sub
+
         ''' <summary>하루 진료(adR.jyR)를 계산 줄(adR.trR)로 옮기고 총액을 모은다. 진료 기본값(한방, 나이)도 채운다.</summary>
         Public Sub bonCalculateReady(ByRef adR As calculateDateRecord, ByVal wjR As wjtRecord, ByVal checkMode As Boolean, ByVal reGubun As String)
             If adR.jyR Is Nothing Then ReDim adR.jyR(0)
@@ -28,14 +34,38 @@ Namespace cspCalculate
                 tr.Gumsaymd = jy.Gumsaymd : tr.Changeymd = jy.Changeymd : tr.extendCode = jy.Extendcode
                 tr.dpGubun = jy.dpGubun : tr.Yakgu = jy.Yakgu : tr.Junyong = jy.JGubun : tr.Key = jy.Key
                 tr.docKind = jy.docKind : tr.docMeonheo = jy.docMeonheo : tr.tewonYak = jy.TewonYak
-                tr.Kumak = jy.Kumak
-                If tr.Kumak = 0 Then tr.Kumak = RoundD(tr.Danga * If(tr.Ilto = 0, 1, tr.Ilto) * If(tr.Haesu = 0, 1, tr.Haesu) * tr.Chongto, 0, True, "+")
+                tr.Kumak = jy.Kumak : tr.inOut = "Z" ' Z: 명세서(gn)에 쓰는 원내 진료 줄
+                If tr.Kumak = 0 Then tr.Kumak = trKumak(tr)
+                ' 가산 구분 1: 명세서 줄 금액은 Kumak1 (가산 금액 Kumak2는 이 계산에 없다)
+                tr.Gasan = "1" : tr.Kumak1 = tr.Kumak
                 adR.trR(i) = tr
                 adR.totR.chongKumak += tr.Kumak
                 ' 약제(투약 03, 주사 04)는 약제비에도 모은다
                 If Trim(tr.hCode) = "03" Or Trim(tr.hCode) = "04" Then adR.totR.yakKumak += tr.Kumak
             Next
         End Sub
+
+        ''' <summary>
+        ''' 기본요율(kibon): 사업장·양한방의 항목 번호별 요율 중 기준일(Symd)까지 시작한 값. 유형을 적은 행이 공통('') 행보다,
+        ''' 늦게 시작한 행이 먼저 시작한 행보다 앞선다.
+        ''' </summary>
+        Public Function kibonRead(ByVal Saup As String, ByVal Symd As String, ByVal Yuhyung As String, ByVal Hanbang As Boolean) As kibonRecord
+            Dim r As New kibonRecord
+            r.Initialize()
+            Dim dt As DataTable = My_SELECT(myCon, " SELECT ki_no, ki_value FROM kibon WHERE ki_saup = @Saup AND ki_yh = @Yh AND ki_yuhyung IN ( '', @Yuhyung ) " &
+                                                   " AND ki_symd <= @Symd ORDER BY ki_yuhyung ASC, ki_symd ASC ", WSREC.DBDir,
+                                            New With {Saup, .Yh = If(Hanbang, "H", "Y"), Yuhyung, Symd})
+            For Each dR As DataRow In dt.Rows
+                Dim no As Integer = CInt(myVal(dR("ki_no")))
+                If no >= 0 AndAlso no <= UBound(r.KiYs) Then r.KiYs(no) = myVal(dR("ki_value"))
+            Next
+            Return r
+        End Function
+
+        ''' <summary>진료 줄의 금액: 단가 x 1회량(일투) x 횟수 x 총투(일수). 비어 있는 수량은 1로 본다.</summary>
+        Public Shared Function trKumak(ByVal tr As treatmentRecord) As Double
+            Return RoundD(tr.Danga * If(tr.Ilto = 0, 1, tr.Ilto) * If(tr.Haesu = 0, 1, tr.Haesu) * If(tr.Chongto = 0, 1, tr.Chongto), 0, True, "+")
+        End Function
 
         ''' <summary>하루 총액을 본인부담과 청구액으로 나누고 승인구분(ackGubun)과 진료구분(Jy)을 정한다.</summary>
         Public Sub bonCalculate(ByRef totR As totalRecord, ByRef swR As swRecord, ByVal kbysR As kibonRecord, ByVal wjR As wjtRecord, ByVal itR As ittRecord,

@@ -140,10 +140,13 @@ Namespace cspModCommon
 
         ''' <summary>준비된 청구 한 건을 JSON 으로 chupload 표에 올린다. 실패는 onError 로 알린다.</summary>
         Public Sub UploadCh(ByVal dto As Object, ByVal onError As Action(Of Exception))
+            ' 백그라운드 작업(APISendService)에서 불리므로 화면이 쓰는 myCon 이 아닌 제 연결로 올린다.
             Try
-                modCommon.TableExist(modCommon.myCon, "", modCommon.WSREC.DBDir, "chupload", True)
-                modCommon.My_EXECUTE(modCommon.myCon, "INSERT INTO chupload (cu_time, cu_id, cu_data) VALUES (NOW(), @id, @data)",
-                                     modCommon.WSREC.DBDir, New With {.id = modCommon.USERNAME, .data = JsonConvert.SerializeObject(dto)})
+                Using db As New CsMaria(modCommon.WSREC.DBDir)
+                    modCommon.TableExist(db.Conn, "", modCommon.WSREC.DBDir, "chupload", True)
+                    modCommon.My_EXECUTE(db.Conn, "INSERT INTO chupload (cu_time, cu_id, cu_data) VALUES (NOW(), @id, @data)",
+                                         modCommon.WSREC.DBDir, New With {.id = modCommon.USERNAME, .data = JsonConvert.SerializeObject(dto)})
+                End Using
             Catch ex As Exception
                 If onError IsNot Nothing Then onError(ex)
             End Try

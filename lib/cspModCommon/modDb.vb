@@ -8,12 +8,18 @@ Namespace cspModCommon
 
     Partial Public Module modCommon
 
-        ''' <summary>dbName 이 있으면 그 DB 를 현재 DB 로 하고, 닫혀 있으면 연다.</summary>
+        ''' <summary>dbName 의 DB 를 현재 DB 로 하고 (비면 연결의 기본 DB), 닫혀 있으면 연다.</summary>
         Private Sub UseDb(ByVal con As IDbConnection, ByVal dbName As String)
             If con.State <> ConnectionState.Open Then con.Open()
+            If Trim(dbName & "") = "" Then dbName = New MySqlConnectionStringBuilder(con.ConnectionString).Database
             If Trim(dbName & "") <> "" AndAlso Not String.Equals(con.Database, Trim(dbName), StringComparison.OrdinalIgnoreCase) Then
                 con.ChangeDatabase(Trim(dbName))
             End If
+        End Sub
+
+        ''' <summary>cspModels 의 행 모델이면 머리 붙은 열(gi_chart)을 속성(Chart)에 잇는다.</summary>
+        Private Sub MapModel(ByVal t As Type)
+            If t.Assembly Is GetType(cspModels.RowMap).Assembly Then cspModels.RowMap.Use(t)
         End Sub
 
         Public Function My_SELECT(ByVal con As IDbConnection, ByVal sql As String, Optional ByVal dbName As String = "",
@@ -47,18 +53,21 @@ Namespace cspModCommon
         Public Function DpQuery(Of T)(ByVal con As IDbConnection, ByVal sql As String, Optional ByVal prm As Object = Nothing,
                                       Optional ByVal dbName As String = "") As IEnumerable(Of T)
             UseDb(con, dbName)
+            MapModel(GetType(T))
             Return con.Query(Of T)(sql, prm)
         End Function
 
         Public Function DpQueryFirst(Of T)(ByVal con As IDbConnection, ByVal sql As String, Optional ByVal prm As Object = Nothing,
                                            Optional ByVal dbName As String = "") As T
             UseDb(con, dbName)
+            MapModel(GetType(T))
             Return con.QueryFirstOrDefault(Of T)(sql, prm)
         End Function
 
         Public Function DpQuerySingle(Of T)(ByVal con As IDbConnection, ByVal sql As String, Optional ByVal prm As Object = Nothing,
                                             Optional ByVal dbName As String = "") As T
             UseDb(con, dbName)
+            MapModel(GetType(T))
             Return con.QuerySingleOrDefault(Of T)(sql, prm)
         End Function
 

@@ -7,6 +7,7 @@ Namespace cspModels
     ''' <summary>"gi_chart" 같은 열을 Chart 속성에, 머리 없는 열(gijumin, code)은 같은 이름 속성에 잇는다.</summary>
     Public Module RowMap
         Public Sub Use(t As Type)
+            If TypeOf SqlMapper.GetTypeMap(t) Is CustomPropertyTypeMap Then Return
             SqlMapper.SetTypeMap(t, New CustomPropertyTypeMap(t, AddressOf colProperty))
         End Sub
 

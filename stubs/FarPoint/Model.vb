@@ -562,13 +562,13 @@ Namespace FarPoint.Win.Spread
                 Return a.ColList(index)
             End Get
         End Property
-        ''' <summary>머리글 글자(Label)로 찾는다. 없으면 Nothing.</summary>
+        ''' <summary>머리글 글자(Label)로, 없으면 열의 Tag 로 찾는다 (여러 줄 머리글). 둘 다 없으면 Nothing.</summary>
         Default Public ReadOnly Property Item(label As String) As Column
             Get
                 For Each c In a.ColList
                     If c.Label = label Then Return c
                 Next
-                Return Nothing
+                Return a.ColList.FirstOrDefault(Function(c) TypeOf c.Tag Is String AndAlso CStr(c.Tag) = label)
             End Get
         End Property
 

@@ -12,6 +12,8 @@ Public Module Program
     <STAThread>
     Public Sub Main(ByVal args() As String)
         Application.EnableVisualStyles()
+        ' EMR 이 도는 PC 는 한국어 Windows: 날짜 입력(yyyy-MM-dd) 이 그 문화권 형식을 따른다.
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
         Dim entry As String = If(args.Length > 0, args(0).ToLower, "chunggu")
         Dim appPath As String = AppDomain.CurrentDomain.BaseDirectory
         Dim ini As String = If(args.Length > 1, args(1), FindSettings(appPath))

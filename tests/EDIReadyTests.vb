@@ -1,0 +1,238 @@
+Imports System.IO
+Imports System.Reflection
+Imports System.Text
+Imports braneTec
+Imports cspModCommon.modCommon
+Imports Xunit
+
+''' <summary>
+''' EDI 준비작업 (frmEDIReady): 청구 자료(gi/gs/gn...)로 심평원 송신 파일을 만든다.
+''' 계약(ASDate)·승인번호(licenseSeek) 검사는 그대로 막으므로, 파일 만들기는 검사를 통과한 뒤 프로그램이 부르는 코드를 바로 부른다.
+''' </summary>
+<Collection("db")>
+Public Class EDIReadyTests
+    Private Shared ReadOnly KSC As Encoding = Encoding.GetEncoding("ks_c_5601-1987")
+
+    ''' <summary>
+    ''' 메인 화면에서 외래(또는 입원) · 건강보험 · 1차 · 2026년 11월을 고르고 EDI 준비 단추로 화면을 열어 body 를 돌린 뒤
+    ''' 열린 화면을 모두 닫는다. 이 조건의 청구 표와 차수 행은 비운 채로 시작하고 끝에 다시 비운다.
+    ''' </summary>
+    Private Shared Sub WithReady(inpatient As Boolean, body As Action(Of frmChungGu, frmEDIReady, MessageCloser))
+        Dim main As New frmChungGu
+        Dim d As New modChunggu.DBEntri
+        Dim clear = Sub()
+                        For Each t In {"gi", "gn", "gs", "gc", "ge", "gt"}
+                            My_EXECUTE(myCon, $"DELETE FROM {t}{d.dbGFile}", d.dbGDbName)
+                        Next
+                        My_EXECUTE(myCon, "DELETE FROM chasu WHERE chasu_ym = '202611'", WSREC.DBDir)
+                    End Sub
+        Using closer As New MessageCloser
+            Try
+                main.Show()
+                Application.DoEvents()
+                Ctl(Of ComboBox)(main, "cmbSaup").SelectedValue = "01"
+                Ctl(Of DateTimePicker)(main, "dtpMonth").Value = New Date(2026, 11, 1)
+                Ctl(Of CheckBox)(main, If(inpatient, "optIb", "optWe")).Checked = True
+                Ctl(Of CheckBox)(main, "optBohum").Checked = True
+                Ctl(Of TextBox)(main, "txtChasu").Text = "1"
+                Ctl(Of TextBox)(main, "txtTitle").Text = "11월 청구"
+                Ctl(Of TextBox)(main, "txtChungguNo").Text = ""
+                Assert.True(main.Jogun(d))
+                My_EXECUTE(myCon, $"CALL make_claim_tables('{d.dbGDbName}', '{d.dbGFile}')", WSREC.DBDir)
+                TableExist(myCon, "", WSREC.DBDir, "chasu", True)
+                clear()
+                Ctl(Of Button)(main, "btnEDIReady").PerformClick()
+                Application.DoEvents()
+                ' 사이트ID 는 사업장 설정(EDI 수신 ID)에서 오지만 여기서는 사용자가 적는다.
+                Ctl(Of TextBox)(main, "txtSiteID").Text = "10100001"
+                body(main, Application.OpenForms.OfType(Of frmEDIReady)().Single(), closer)
+            Finally
+                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot main).ToList()
+                    f.Close()
+                Next
+                main.Close()
+                If d.dbGFile IsNot Nothing Then clear()
+            End Try
+        End Using
+    End Sub
+
+    ''' <summary>한 환자의 청구 자료: 명세서(gi), 상병(gs), 진료내역(gn).</summary>
+    Private Shared Sub OnePatient(d As modChunggu.DBEntri)
+        Dim k = $"'{d.dbWeek}', '0', '{d.dbSaup}', '{d.dbWeibgu}', 'C0001', '04', '{If(d.dbWeibgu = "1", "2", "1")}', '20261105'"
+        My_EXECUTE(myCon, $"INSERT INTO gi{d.dbGFile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup,
+                    gi_jy, gi_yulaek, gi_sutak, gi_saupkiho, gi_jungno, gi_piboname, gi_suname, gi_jumin, gi_ilsu, gi_kigan, gi_chymd,
+                    gi_chong, gi_bon, gi_chung, gi_chongkumak)
+                   VALUES ({k}, 1, '9', '0', '40', '12345678901', '5-12345', '김보험', '홍길동', '8001011234567', 1, 1, '20261105',
+                    15000, 4500, 10500, 15000)", d.dbGDbName)
+        My_EXECUTE(myCon, $"INSERT INTO gs{d.dbGFile} (gs_week, gs_section, gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_ackgubun, gs_inymd, gs_gidup, gs_dup,
+                    gs_skgubun, gs_skcode, gs_kwamok, gs_ymd)
+                   VALUES ({k}, 1, 1, '1', 'J00.0', '01', '20261105')", d.dbGDbName)
+        My_EXECUTE(myCon, $"INSERT INTO gn{d.dbGFile} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup,
+                    gn_hcode, gn_ehcode, gn_emcode, gn_yakgu, gn_ycode, gn_danga, gn_ilto, gn_haesu, gn_toyak, gn_chongto, gn_kumak, gn_ymd)
+                   VALUES ({k}, 1, 1, '01', '01', '01', '1', 'AA154', 15000, 1, 1, 1, 1, 15000, '20261105')", d.dbGDbName)
+    End Sub
+
+    Private Shared Function CallPrivate(f As Object, name As String, ParamArray args As Object()) As Object()
+        f.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
+        Return args
+    End Function
+
+    ''' <summary>파일의 레코드(줄)를 바이트 그대로 나눈다.</summary>
+    Private Shared Function Records(file As String) As List(Of Byte())
+        Dim all = IO.File.ReadAllBytes(file), list As New List(Of Byte()), st = 0
+        For i = 0 To all.Length - 1
+            If all(i) = 10 Then
+                Dim en = If(i > st AndAlso all(i - 1) = 13, i - 1, i)
+                list.Add(all.Skip(st).Take(en - st).ToArray())
+                st = i + 1
+            End If
+        Next
+        Return list
+    End Function
+
+    Private Shared Function Field(rec As Byte(), start As Integer, len As Integer) As String
+        Return KSC.GetString(rec, start, len)
+    End Function
+
+    Private Shared Sub ClickItem(item As DevComponents.DotNetBar.BaseItem)
+        GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(item, Nothing)
+    End Sub
+
+    Private Shared Function Item(f As frmEDIReady, name As String) As DevComponents.DotNetBar.BaseItem
+        Return CType(GetType(frmEDIReady).GetField("_" & name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), DevComponents.DotNetBar.BaseItem)
+    End Function
+
+    Private Shared Function Count(d As modChunggu.DBEntri, table As String) As Integer
+        Return CInt(My_SELECT(myCon, $"SELECT COUNT(*) FROM {table}{d.dbGFile}", d.dbGDbName).Rows(0)(0))
+    End Function
+
+    <Fact>
+    Public Sub V090Ready_writes_the_H010_header_and_the_patient_records()
+        WithReady(False,
+            Sub(main, f, closer)
+                ' 계약·승인번호 검사를 통과했을 때 프로그램이 하는 일: 청구 조건을 채우고 송신 폴더를 정한 뒤 파일을 만든다.
+                Assert.True(main.EDIReadyJogun(f.deR, True, False))
+                OnePatient(f.deR)
+                Assert.True(modChunggu.EDIDirSeek(f.deR.dbYm, "08"))
+                Dim args = CallPrivate(f, "V090Ready", "091", "12345678", False)
+                Assert.True(CBool(args(2)))
+
+                Dim file = Path.Combine(modChunggu.EDISendDir, "2026110001.ghp")
+                Assert.True(IO.File.Exists(file), file)
+                Dim recs = Records(file)
+                Dim h = recs(0)
+                Assert.Equal("0910912026110001H010123456781", Field(h, 0, 29))
+                Assert.Equal("4 01 2", Field(h, 29, 6))
+                Assert.Equal("202611000001000000015000000000004500", Field(h, 35, 36))
+
+                Dim a = recs(1)
+                Assert.Equal("202611000100001AH02112345678", Field(a, 0, 28))
+                Assert.Equal("12345678901", Field(a, 28, 11))
+                Assert.Equal("홍길동" & Space(14), Field(a, 105, 20))
+                Assert.Equal("8001011234567", Field(a, 125, 13))
+                Assert.Equal("202611000100001B1J000  ", Field(recs(2), 0, 23))
+                Assert.Equal("202611000100001C01010001" & "1" & "AA154    " & "000001500000", Field(recs(3), 0, 46))
+                ' 청구번호는 차수 테이블에 남는다.
+                Dim ch = My_SELECT(myCon, "SELECT chasu_chungno FROM chasu WHERE chasu_ym = '202611'", WSREC.DBDir)
+                Assert.Equal(1, ch.Rows.Count)
+                Assert.Equal("1", ch.Rows(0)(0).ToString())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_is_refused_without_an_approval_number_in_programlicense()
+        WithReady(False,
+            Sub(main, f, closer)
+                OnePatient(f.deR)
+                Dim sendDir = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "HIRAEDI", "SEND")
+                If Directory.Exists(sendDir) Then Array.ForEach(Directory.GetFiles(sendDir), AddressOf IO.File.Delete)
+                Assert.Equal(0, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM programlicense WHERE pl_version = '091'", WSREC.DBDir).Rows(0)(0)))
+
+                Ctl(Of Button)(f, "btnReady").PerformClick()
+                Application.DoEvents()
+
+                Assert.True(closer.Count >= 1)
+                Assert.True(Not Directory.Exists(sendDir) OrElse Directory.GetFiles(sendDir).Length = 0)
+                Assert.Equal(0, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasu WHERE chasu_ym = '202611'", WSREC.DBDir).Rows(0)(0)))
+                Assert.Equal("", My_SELECT(myCon, "SELECT gi_ilyun FROM gi" & f.deR.dbGFile, f.deR.dbGDbName).Rows(0)(0).ToString())
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Split_claim_list_shows_a_patient_and_delete_removes_it_from_the_run()
+        WithReady(True,
+            Sub(main, f, closer)
+                Dim d = f.deR
+                OnePatient(d)
+                My_EXECUTE(myCon, $"UPDATE gi{d.dbGFile} SET gi_chunggu = '3'", d.dbGDbName)
+                My_EXECUTE(myCon, $"INSERT INTO gt{d.dbGFile} (gt_week, gt_saup, gt_weibgu, gt_sutak, gt_saupkiho, gt_yulcnt, gt_yulchong, gt_yulbon, gt_yulchung)
+                           VALUES ('{d.dbWeek}', '01', '1', '40', '0', 2, 25000, 7500, 17500)", d.dbGDbName)
+
+                Ctl(Of Button)(f, "btnDivide").PerformClick()
+                Dim sheet = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprMyungdan").Sheets(0)
+                Assert.Equal("C0001", sheet.Cells(0, sheet.Columns("차트번호").Index).Text)
+                Assert.Equal("홍길동", sheet.Cells(0, sheet.Columns("성명").Index).Text)
+
+                sheet.SetActiveCell(0, 0)
+                ClickItem(Item(f, "btnReadyDel"))
+                Assert.Equal(0, Count(d, "gi"))
+                Assert.Equal(0, Count(d, "gs"))
+                Assert.Equal(0, Count(d, "gn"))
+                Dim gt = My_SELECT(myCon, $"SELECT gt_yulcnt, gt_yulchong, gt_yulchung FROM gt{d.dbGFile}", d.dbGDbName).Rows(0)
+                Assert.Equal("1 10000 7000", $"{gt(0)} {gt(1)} {gt(2)}")
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Batch_list_locks_and_unlocks_a_run()
+        WithReady(False,
+            Sub(main, f, closer)
+                TableExist(myCon, "", WSREC.DBDir, "chasulist", True)
+                My_EXECUTE(myCon, "DELETE FROM chasulist WHERE cl_ym = '202611'", WSREC.DBDir)
+                My_EXECUTE(myCon, $"INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu, cl_dc, cl_lock)
+                           VALUES ('0', '01', '202611', '2', 'e', '{f.deR.dbGubun}', '1', '04', '{f.deR.dbWeek}', '0', '', 0)", WSREC.DBDir)
+                Try
+                    Assert.True(f.EDIReadyChasuListLoad())
+                    Dim sheet = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprChasu").Sheets(0)
+                    Dim lockOf = Function() CInt(My_SELECT(myCon, "SELECT cl_lock FROM chasulist WHERE cl_ym = '202611'", WSREC.DBDir).Rows(0)(0))
+                    sheet.SetActiveCell(0, 1)
+                    ClickItem(Item(f, "btnChungLock"))
+                    Assert.Equal(1, lockOf())
+                    Assert.Equal(True, sheet.Cells(0, 0).Value)
+                    sheet.SetActiveCell(0, 1)
+                    ClickItem(Item(f, "btnChungLockCancel"))
+                    Assert.Equal(0, lockOf())
+                Finally
+                    My_EXECUTE(myCon, "DELETE FROM chasulist WHERE cl_ym = '202611'", WSREC.DBDir)
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Home_nurse_days_are_saved_for_the_claim_month()
+        TableExist(myCon, "", WSREC.DBDir, "docilsu", True)
+        My_EXECUTE(myCon, "DELETE FROM docilsu WHERE di_ym = '202611'", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM employee WHERE emp_code = 'N30'", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO employee (emp_code, emp_meonheo, emp_name, emp_bcode, emp_ymd, emp_eymd)
+                   VALUES ('N30', '12345', '간호사', '30', '20200101', '20991231')", WSREC.DBDir)
+        ' EDI 준비 화면의 가정간호 단추(btnGajung)가 여는 것과 같다: 가정전문간호사 근무일수 (diIndex 2).
+        Dim f As New frmDoctorIlsu With {.diIndex = "2"}
+        Using New MessageCloser
+            Try
+                Assert.True(f.firstSetting("202611", "0", "2"))
+                f.Show()
+                Application.DoEvents()
+                Assert.Equal("12345", Ctl(Of Control)(f, "txtDoctorNO").Text)
+                Ctl(Of Control)(f, "txtJinilsu").Text = "20"
+                Ctl(Of Button)(f, "cmdSave").PerformClick()
+                Dim r = My_SELECT(myCon, "SELECT di_index, di_saup, di_week, di_jinchal, di_doctorno, di_jinilsu FROM docilsu WHERE di_ym = '202611'", WSREC.DBDir)
+                Assert.Equal(1, r.Rows.Count)
+                Assert.Equal("2 01 0 N30 12345 20", String.Join(" ", r.Rows(0).ItemArray.Select(Function(v) Trim(v & ""))))
+            Finally
+                f.Close()
+                My_EXECUTE(myCon, "DELETE FROM docilsu WHERE di_ym = '202611'", WSREC.DBDir)
+                My_EXECUTE(myCon, "DELETE FROM employee WHERE emp_code = 'N30'", WSREC.DBDir)
+            End Try
+        End Using
+    End Sub
+End Class

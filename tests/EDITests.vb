@@ -1,0 +1,358 @@
+Imports System.IO
+Imports braneTec
+Imports cspModCommon.modCommon
+Imports FarPoint.Win.Spread
+Imports Xunit
+
+''' <summary>
+''' EDI 송수신 (frmEDI): 메인 화면의 EDI 메뉴 코드로 송신 폴더 옮기기, 받은 SAM 파일(KS C 5601 고정폭) 읽기, 결과 화면.
+''' 받은 파일은 이 달 접수분으로 만든다 (결과 화면들이 이 달을 연다). 청구번호 yyyyMM8801, 접수번호 88000xx.
+''' </summary>
+<Collection("db")>
+Public Class EDITests
+    Private Shared ReadOnly KS As Text.Encoding = Text.Encoding.GetEncoding("ks_c_5601-1987")
+    Private Shared ReadOnly Ym As String = Format(Today, "yyyyMM")
+    Private Shared ReadOnly Ymd As String = Format(Today, "yyyyMMdd")
+    Private Shared ReadOnly ChungguNo As String = Ym & "8801"
+    Private Shared ReadOnly GFile As String = "eb1" & Ym
+
+    ''' <summary>받은 파일 폴더 (설정 EdiAcceptDir, 프로그램 폴더 기준).</summary>
+    Private Shared ReadOnly Property RecvDir As String
+        Get
+            Dim d = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "HIRAEDI", "RECEIVE")
+            Directory.CreateDirectory(d)
+            Return d
+        End Get
+    End Property
+
+    ''' <summary>고정폭 필드들을 KS C 5601 바이트 폭으로 채워 한 줄로 붙인다 (값, 폭, 값, 폭 ...).</summary>
+    Private Shared Function Rec(ParamArray f() As Object) As String
+        Dim sb As New Text.StringBuilder
+        For i = 0 To f.Length - 1 Step 2
+            Dim s = CStr(f(i))
+            sb.Append(s).Append(" "c, CInt(f(i + 1)) - KS.GetByteCount(s))
+        Next
+        Return sb.ToString()
+    End Function
+
+    Private Shared Sub WriteSam(name As String, ParamArray lines() As String)
+        File.WriteAllLines(Path.Combine(RecvDir, name), lines, KS)
+    End Sub
+
+    Private Shared Function Rows(sql As String) As DataTable
+        Return My_SELECT(myCon, sql, WSREC.DBDir)
+    End Function
+
+    Private Shared Sub Cleanup()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"chasu", "f0101", "f0102", "f0103", "f0201", "f0202", "f0601", "f0602", "n0101", "n0102", "n0103"})
+        My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM f0101 WHERE f0101_chamgo LIKE '%EDITEST%'", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM f0102 WHERE f0102_jupnum LIKE '88000%'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DELETE FROM f0103 WHERE f0103_chnum = '{ChungguNo}'", WSREC.DBDir)
+        For Each t In {"f0201", "f0601"}
+            My_EXECUTE(myCon, $"DELETE FROM {t} WHERE {t}_chamgo LIKE '%EDITEST%'", WSREC.DBDir)
+        Next
+        For Each t In {"f0202", "f0602"}
+            My_EXECUTE(myCon, $"DELETE FROM {t} WHERE {t}_jupnum LIKE '88000%'", WSREC.DBDir)
+        Next
+        My_EXECUTE(myCon, "DELETE FROM n0101 WHERE n0101_acnumber LIKE '88000%'", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM n0102 WHERE n0102_acnumber LIKE '88000%'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DELETE FROM n0103 WHERE n0103_chungguno = '{ChungguNo}'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DROP TABLE IF EXISTS gi{GFile}", "gdisk01")
+        For Each f In Directory.GetFiles(RecvDir)
+            File.Delete(f)
+        Next
+    End Sub
+
+    ''' <summary>외래 건강보험 1차 청구 (청구번호 yyyyMM8801) 와 그 명세서 한 건.</summary>
+    Private Shared Sub MakeClaim()
+        Cleanup()
+        My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han, chasu_week)
+            VALUES ('{Ym}', 8801, '01', '2', 'b', 'e', '1', 'N', '0')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_saup, gi_weibgu, gi_week, gi_chart, gi_yuhyung, gi_ilyun) VALUES ('01', '2', '0', '00000888', '04', '00001')", "gdisk01")
+    End Sub
+
+    ''' <summary>메인 화면을 열고 받을 기관(심평원/자보)을 고른다.</summary>
+    Private Shared Function OpenMain(Optional jabo As Boolean = False) As frmChungGu
+        Dim f As New frmChungGu
+        f.Show()
+        Application.DoEvents()
+        Ctl(Of CheckBox)(f, "optEDIHira").Checked = Not jabo
+        Ctl(Of CheckBox)(f, "OptEDIJabo").Checked = jabo
+        Return f
+    End Function
+
+    ''' <summary>EDI 메뉴의 그 코드 항목을 누른다 (메뉴가 펼친 항목의 Click).</summary>
+    Private Shared Sub EDIMenu(main As frmChungGu, code As Long)
+        Dim btn = Ctl(Of DevComponents.DotNetBar.ButtonX)(main, If(code >= 9000, "btnEDISanjae", "btnEDI"))
+        Dim it = btn.SubItems("mnu" & code)
+        GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(it, Nothing)
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Opened(name As String) As Form
+        Return Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = name)
+    End Function
+
+    Private Shared Sub CloseAll(main As frmChungGu)
+        For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot main).ToList()
+            f.Close()
+        Next
+        main.Close()
+    End Sub
+
+    ''' <summary>F010 접수증: 머리·접수·반송사유를 f0101..f0103 에, 접수번호를 차수와 명세서에 넣고 접수증 화면에 보인다.</summary>
+    <Fact>
+    Public Sub Receipt_F010_is_read_into_f010_tables_and_the_claim_batch()
+        MakeClaim()
+        WriteSam("F010.1", Rec("061", 3, "1", 1, Ymd, 8, "F010", 4, "12345678", 8, "EDITEST 접수증", 100))
+        WriteSam("F010.2", Rec("1", 1, Ymd, 8, "7AT", 3, "8800001", 7, "4", 1, ChungguNo, 12, "", 8, "1", 1, "000001", 6, "0000012345", 10))
+        WriteSam("F010.3", Rec("1", 1, Ymd, 8, ChungguNo, 12, "1", 5, "주민번호 오류", 70, "비고", 35))
+        Dim main = OpenMain()
+        Using New MessageCloser
+            EDIMenu(main, 3401)
+            Dim f0102 = Rows("SELECT * FROM f0102 WHERE f0102_jupnum = '8800001'")
+            Assert.Equal(1, f0102.Rows.Count)
+            Assert.Equal(ChungguNo, f0102.Rows(0)("f0102_chnum"))
+            Assert.Equal("12345678", f0102.Rows(0)("f0102_yoyangnum"))
+            Assert.Equal(12345.0, CDbl(f0102.Rows(0)("f0102_chungkumak")))
+            Assert.Equal("주민번호 오류", Rows($"SELECT f0103_bsayu FROM f0103 WHERE f0103_chnum = '{ChungguNo}'").Rows(0)(0))
+            Dim ch = Rows($"SELECT chasu_acnumber, chasu_acddate FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801").Rows(0)
+            Assert.Equal("8800001", ch("chasu_acnumber"))
+            Assert.Equal(Ymd, ch("chasu_acddate"))
+            Assert.Equal("8800001", My_SELECT(myCon, $"SELECT gi_jupsuno FROM gi{GFile}", "gdisk01").Rows(0)(0))
+            Assert.False(File.Exists(Path.Combine(RecvDir, "F010.2")))
+            Dim acc = Opened("frmEDIAccept")
+            Assert.NotNull(acc)
+            Dim spr = Ctl(Of FpSpread)(acc, "sprF2").Sheets(0)
+            Assert.Contains("8800001", Enumerable.Range(0, spr.RowCount).Select(Function(r) Enumerable.Range(0, spr.ColumnCount).Select(Function(c) spr.Cells(r, c).Text)).SelectMany(Function(x) x))
+        End Using
+        CloseAll(main)
+        Cleanup()
+    End Sub
+    ''' <summary>0 으로 채운 n 개의 금액(10 자리).</summary>
+    Private Shared Function Zeros(n As Integer) As String
+        Return String.Concat(Enumerable.Repeat("0000000000", n))
+    End Function
+
+    ''' <summary>
+    ''' 심사결과통보서 (092 판): 머리(.1)를 f0201/f0601 에, 명세서(.2)를 f0202/f0602 에 넣고 그 코드의 심사결과 화면에 보인다.
+    ''' </summary>
+    <Theory>
+    <InlineData("F020", 3402, "frmEDIBohumSimsa")>
+    <InlineData("F060", 3403, "frmEDIBohoSimsa")>
+    Public Sub Review_result_is_read_and_shown_by_its_menu_code(seosik As String, code As Long, screen As String)
+        MakeClaim()
+        Dim t = "f0" & Mid(seosik, 3, 1) & "0"
+        Dim key = Rec("2026A001", 8, "8800002", 7, "00001", 5, "001", 3, ChungguNo, 10, "00001", 5, "홍길동", 20)
+        WriteSam(seosik & ".1", Rec("092", 3, "2026A001", 8, seosik, 4, Ymd, 8, "12345678", 8, "01", 2, "8800002", 7, "00001", 5, "001", 3,
+                                    ChungguNo, 10, Ymd & Ymd, 16, If(seosik = "F020", "4", ""), If(seosik = "F020", 1, 0), "심사1팀", 35, "1조", 35, "김담당", 35, "0331234567", 20, "EDITEST", 20))
+        If seosik = "F020" Then
+            ' 사업장기호(11) 본인환급..(8x10) 진료형태(2) 공상(1) 증번호(20) 청구 금액(22x10, 셋째 총액) 구분(1) 심사 금액(22x10) 횟수·일수
+            WriteSam("F020.2", key & Rec("12345678901", 11) & Zeros(8) & Rec("2", 2, "0", 1, "", 20) & Zeros(2) & "0000020000" & Zeros(19) & "1" & Zeros(22) &
+                     Rec("01", 2, "00", 2, "00", 2, "00", 2, "001", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
+        Else
+            ' 사업장기호(8) 세대주(20) 보장(1) 진료형태(2) 주민(13) 공상(1) 유형(2) 내역(35) 본인구분(4) 청구 금액(18x10, 첫째 총액) 구분(1) 심사 금액(29x10)
+            WriteSam("F060.2", key & Rec("12345678", 8, "홍부모", 20, "1", 1, "2", 2, "", 13, "0", 1, "05", 2, "", 35, "M001", 4) & "0000020000" & Zeros(17) & "1" & Zeros(29) &
+                     Rec("001", 3, "000", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
+        End If
+        Dim main = OpenMain()
+        Using New MessageCloser
+            EDIMenu(main, code)
+            Dim head = Rows($"SELECT * FROM {t}1 WHERE {t}1_schasu = '2026A001' AND {t}1_chamgo LIKE '%EDITEST%'")
+            Assert.Equal(1, head.Rows.Count)
+            Assert.Equal("8800002", head.Rows(0)($"{t}1_jupnum"))
+            Assert.Equal(ChungguNo, head.Rows(0)($"{t}1_cnum"))
+            Assert.Equal(Ymd, head.Rows(0)($"{t}1_tymd"))
+            Dim det = Rows($"SELECT * FROM {t}2 WHERE {t}2_jupnum = '8800002'")
+            Assert.Equal(1, det.Rows.Count)
+            Assert.Equal("홍길동", det.Rows(0)($"{t}2_suname"))
+            Assert.Equal(20000.0, CDbl(det.Rows(0)($"{t}2_cchongkumak")))
+            Dim f = Opened(screen)
+            Assert.NotNull(f)
+            Dim spr = Ctl(Of FpSpread)(f, "sprF1").Sheets(0)
+            Assert.Equal(1, spr.RowCount)
+            Assert.Equal("8800002", spr.Cells(0, 0).Text)
+        End Using
+        CloseAll(main)
+        Cleanup()
+    End Sub
+    ''' <summary>자보 N010 접수증 (011 판): n0101..n0103 에 넣고, 접수번호를 차수에 넣고, 자보 접수증 화면에 보인다.</summary>
+    <Fact>
+    Public Sub Car_insurance_receipt_N010_is_read_into_n010_tables()
+        MakeClaim()
+        WriteSam("N010.1", Rec("011", 3, "1", 1, Ymd, 8, "N010", 4, "12345678", 8, "8800003", 7, ChungguNo, 12, "EDITEST", 20))
+        WriteSam("N010.2", Rec("1", 1, Ymd, 8, "7AT", 3, "8800003", 7, "4", 1, ChungguNo, 12, "10", 2, "12345678", 8, "1", 1, "000001", 6, "000000054321", 12, Ym, 6, "0", 1))
+        WriteSam("N010.3", Rec("1", 1, Ymd, 8, "8800003", 7, ChungguNo, 12, "00001", 5, "보험사 확인 필요", 70, "", 35))
+        Dim main = OpenMain(jabo:=True)
+        Using New MessageCloser
+            EDIMenu(main, 5401)
+            Dim n1 = Rows("SELECT * FROM n0101 WHERE n0101_acnumber = '8800003'")
+            Assert.Equal(1, n1.Rows.Count)
+            Assert.Equal("10", n1.Rows(0)("n0101_jabokiho"))
+            Dim n2 = Rows("SELECT * FROM n0102 WHERE n0102_acnumber = '8800003'")
+            Assert.Equal(1, n2.Rows.Count)
+            Assert.Equal(54321.0, CDbl(n2.Rows(0)("n0102_chungkumak")))
+            Assert.Equal("보험사 확인 필요", Rows($"SELECT n0103_sayu FROM n0103 WHERE n0103_chungguno = '{ChungguNo}'").Rows(0)(0))
+            Assert.Equal("8800003", Rows($"SELECT chasu_acnumber FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801").Rows(0)(0))
+            Dim f = Opened("frmEDICARAccept")
+            Assert.NotNull(f)
+            Dim spr = Ctl(Of FpSpread)(f, "sprN2").Sheets(0)
+            Assert.Contains("8800003", Enumerable.Range(0, spr.RowCount).SelectMany(Function(r) Enumerable.Range(0, spr.ColumnCount).Select(Function(c) spr.Cells(r, c).Text)))
+        End Using
+        CloseAll(main)
+        Cleanup()
+    End Sub
+    ''' <summary>송신 폴더가 설정(EdiSendDir)의 임시 VAN 폴더를 가리키게 하고 SAM 파일 둘과 남을 파일 하나를 만든다.</summary>
+    Private Shared Function SendSetup(ByRef samDir As String, ByRef sendDir As String) As String
+        samDir = Path.Combine(BasePath, "HIRAEDI", "SEND")
+        Dim kt = Path.Combine(Path.GetTempPath(), "editest_kt")
+        If Directory.Exists(kt) Then Directory.Delete(kt, True)
+        sendDir = Path.Combine(kt, "TR", "GEN_IN")
+        Directory.CreateDirectory(sendDir)
+        Directory.CreateDirectory(samDir)
+        File.WriteAllText(Path.Combine(sendDir, "old.txt"), "지난 송신")
+        File.WriteAllText(Path.Combine(samDir, "H010EDITEST.1"), "H010", KS)
+        File.WriteAllText(Path.Combine(samDir, "K020EDITEST.1"), "K020", KS)
+        File.WriteAllText(Path.Combine(samDir, "keep.txt"), "keep")
+        WSREC.EdiSendDir = kt & "\TR\GEN_IN\"
+        Return kt
+    End Function
+
+    Private Shared Sub SendCleanup(samDir As String, kt As String)
+        For Each f In Directory.GetFiles(samDir, "*EDITEST.1", SearchOption.AllDirectories).Concat({Path.Combine(samDir, "keep.txt")})
+            File.Delete(f)
+        Next
+        Directory.Delete(kt, True)
+    End Sub
+
+    ''' <summary>
+    ''' 변환(3101, VAN): SAM 파일을 송신 폴더로 옮기고(전 송신분은 지운다) backup\yyyyMM 에 사본을 남긴 뒤
+    ''' 설정의 EDI 폴더에 있는 변환 프로그램(ui\bin\sndmap.exe, 여기서는 인수를 적는 대역 스크립트)을 띄운다.
+    ''' </summary>
+    <Fact>
+    Public Sub Convert_3101_moves_the_SAM_files_to_the_send_folder_and_starts_the_client()
+        Dim samDir = "", sendDir = ""
+        Dim saved = WSREC.EdiSendDir
+        Dim kt = SendSetup(samDir, sendDir)
+        Dim client = Path.Combine(kt, "ui", "bin", "sndmap.exe"), ran = Path.Combine(kt, "ran.txt")
+        Directory.CreateDirectory(Path.GetDirectoryName(client))
+        File.WriteAllText(client, "#!/bin/sh" & vbLf & "echo started > '" & ran & "'" & vbLf)
+        Process.Start("chmod", "+x """ & client & """").WaitForExit()
+        Dim main = OpenMain()
+        Try
+            Using closer As New MessageCloser
+                EDIMenu(main, 3101)
+                Assert.Equal({"H010EDITEST.1", "K020EDITEST.1"}, Directory.GetFiles(sendDir).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x))
+                Assert.False(File.Exists(Path.Combine(samDir, "H010EDITEST.1")))
+                Assert.True(File.Exists(Path.Combine(samDir, "keep.txt")))
+                Assert.Equal(2, Directory.GetFiles(Path.Combine(samDir, "backup", Format(Today, "yyyyMM")), "*EDITEST.1").Length)
+                Dim t0 = Now
+                Do Until File.Exists(ran) OrElse (Now - t0).TotalSeconds > 5
+                    Threading.Thread.Sleep(50)
+                Loop
+                Assert.True(File.Exists(ran))
+                Assert.Equal(0, closer.Count)
+            End Using
+        Finally
+            WSREC.EdiSendDir = saved
+            CloseAll(main)
+            SendCleanup(samDir, kt)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' EDI 프로그램이 없는 기계: 송신(3103, VAN 폴더는 있고 sendui.exe 가 없다)과 자보 변환(5101, 심평원 프로그램 폴더가 없다)은
+    ''' 알리기만 하고, SAM 파일은 그대로 둔다.
+    ''' </summary>
+    <Theory>
+    <InlineData(3103)>
+    <InlineData(5101)>
+    Public Sub Send_menu_without_its_EDI_program_only_tells_the_user(code As Long)
+        Dim samDir = "", sendDir = ""
+        Dim saved = WSREC.EdiSendDir
+        Dim kt = SendSetup(samDir, sendDir)
+        Dim main = OpenMain()
+        Try
+            Using closer As New MessageCloser
+                EDIMenu(main, code)
+                Assert.Equal(1, closer.Count)
+                Assert.True(File.Exists(Path.Combine(samDir, "H010EDITEST.1")))
+                Assert.True(File.Exists(Path.Combine(sendDir, "old.txt")))
+            End Using
+        Finally
+            WSREC.EdiSendDir = saved
+            CloseAll(main)
+            SendCleanup(samDir, kt)
+        End Try
+    End Sub
+    ''' <summary>EDI 메뉴의 결과 화면 코드마다 (받은 파일을 읽은 뒤) 그 화면이 오류 없이 열린다.</summary>
+    <Theory>
+    <InlineData(3301, "frmEDIJaeryo")>
+    <InlineData(3405, "frmEDISutakSimsa")>
+    <InlineData(3406, "frmEDISutakAddSimsa")>
+    <InlineData(3601, "frmEDIBohumJungsan")>
+    <InlineData(3602, "frmEDIBohoJungsan")>
+    <InlineData(3603, "frmEDISutakJungsan")>
+    <InlineData(3701, "frmEDIDecisionReport")>
+    <InlineData(5301, "frmEDIJaeryo")>
+    <InlineData(5303, "frmEDICostComputation")>
+    <InlineData(5402, "frmEDICARResult")>
+    <InlineData(5403, "frmEDICARDecision")>
+    Public Sub Each_viewer_code_opens_its_screen(code As Long, screen As String)
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        AddHandler Application.ThreadException, onError
+        Dim main = OpenMain()
+        Try
+            Using New MessageCloser
+                EDIMenu(main, code)
+                Application.DoEvents()
+                Assert.True(errors.Count = 0, String.Join(vbLf, errors))
+                Dim f = Opened(screen)
+                Assert.NotNull(f)
+                Assert.True(f.Visible)
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, onError
+            CloseAll(main)
+        End Try
+    End Sub
+    ''' <summary>폼의 단추(ButtonX 든 메뉴 항목이든)를 누른다.</summary>
+    Private Shared Sub Press(f As Form, name As String)
+        Dim b = f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
+        If TypeOf b Is Button Then
+            CType(b, Button).PerformClick()
+        Else
+            GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, Nothing)
+        End If
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>결과 화면의 출력 단추가 그 출력 화면을 연다.</summary>
+    <Theory>
+    <InlineData(3405, "frmEDISutakSimsa", "frmEDISutakSimsaPrint")>
+    <InlineData(3406, "frmEDISutakAddSimsa", "frmEDISutakAddSimsaPrint")>
+    <InlineData(3601, "frmEDIBohumJungsan", "frmEDIBohumJungsanPrint")>
+    <InlineData(3602, "frmEDIBohoJungsan", "frmEDIBohoJungsanPrint")>
+    <InlineData(3603, "frmEDISutakJungsan", "frmEDISutakJungsanPrint")>
+    <InlineData(3701, "frmEDIDecisionReport", "frmEDIDecisionReportPrint")>
+    Public Sub Each_viewer_opens_its_print_screen(code As Long, screen As String, print As String)
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        AddHandler Application.ThreadException, onError
+        Dim main = OpenMain()
+        Try
+            Using New MessageCloser
+                EDIMenu(main, code)
+                Press(Opened(screen), "btnPrint")
+                Assert.True(errors.Count = 0, String.Join(vbLf, errors))
+                Assert.NotNull(Opened(print))
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, onError
+            CloseAll(main)
+        End Try
+    End Sub
+End Class

@@ -1,0 +1,398 @@
+Imports braneTec
+Imports cspModCommon.modCommon
+Imports FarPoint.Win.Spread
+Imports Xunit
+
+''' <summary>청구명단 · 청구서 출력 · 청구현황 · 보훈 명단 · 처방자료이동 · 추가청구: 메인 화면의 단추로 열어 돌린다.</summary>
+<Collection("db")>
+Public Class ListTests
+
+    ''' <summary>메인 화면을 2026년 11월 · 사업자 01 · 건강보험 · 1차 조건으로 연다 (ib: 입원).</summary>
+    Private Shared Function OpenMain(Optional ib As Boolean = False, Optional month As Integer = 11) As frmChungGu
+        cUsrR = UserLoad("tester")  ' 호스트가 넘기는 사용자
+        Dim f As New frmChungGu
+        f.Show()
+        Application.DoEvents()
+        Ctl(Of ComboBox)(f, "cmbSaup").SelectedValue = "01"
+        Ctl(Of DateTimePicker)(f, "dtpMonth").Value = New Date(2026, month, 1)
+        Ctl(Of CheckBox)(f, If(ib, "optIb", "optWe")).Checked = True
+        Ctl(Of CheckBox)(f, "optBohum").Checked = True
+        Ctl(Of ComboBox)(f, "cmbYuhyung").SelectedValue = "04"
+        Ctl(Of TextBox)(f, "txtChasu").Text = "1"
+        Return f
+    End Function
+
+    ''' <summary>메인 화면의 단추를 눌러 열린 화면.</summary>
+    Private Shared Function OpenScreen(Of T As Form)(main As frmChungGu, button As String) As T
+        Ctl(Of Button)(main, button).PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of T)().Single()
+    End Function
+
+    Private Shared Sub Click(f As Control, button As String)
+        Ctl(Of Button)(f, button).PerformClick()
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Sub Sql(text As String, Optional db As String = "cs2002")
+        My_EXECUTE(myCon, text, db)
+    End Sub
+
+    <Fact>
+    Public Sub ChungMyungdan_lists_the_outpatient_days_of_each_chart()
+        Sql("CALL make_month_tables('jinryo01', '202611')")
+        Sql("DELETE FROM jr202611 WHERE jr_chart IN ('7001', '7002')", "jinryo01")
+        Sql("DELETE FROM wj WHERE wj_chart IN ('7001', '7002')")
+        Sql("INSERT INTO wj (wj_chart, wj_csuname) VALUES ('7001', '김하나'), ('7002', '이둘')")
+        Sql("INSERT INTO jr202611 (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_dd, jr_ymd, jr_chojae, jr_dc, jr_etc20, jr_simsa) VALUES
+             ('01', '2', '7001', '04', '03', '20261103', '1', '0', '1', '1'),
+             ('01', '2', '7001', '04', '10', '20261110', '2', '0', '1', '0'),
+             ('01', '2', '7002', '04', '05', '20261105', '1', '0', '1', '1'),
+             ('01', '2', '7002', '05', '06', '20261106', '1', '0', '1', '1'),
+             ('01', '1', '7002', '04', '07', '20261107', '1', '0', '1', '1')", "jinryo01")
+        Dim main = OpenMain()
+        Using New MessageCloser
+            Dim f = OpenScreen(Of frmChungMyungdan)(main, "btnChungMyungdan")
+            Assert.True(f.Visible)
+            Click(f, "btnMyungDanSearch")
+            Dim sh = f.sprMyungdan.Sheets(0)
+            Assert.Equal(2, sh.RowCount)
+            Assert.Equal("00007001", sh.Cells(0, sh.Columns("차트번호").Index).Text)
+            Assert.NotNull(sh.Cells(0, 3 + 5).Value)
+            Assert.NotNull(sh.Cells(0, 10 + 5).Value)
+            Assert.Null(sh.Cells(0, 5 + 5).Value)
+            Assert.Equal("이둘", sh.Cells(1, sh.Columns("수진자명").Index).Text)
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE FROM jr202611 WHERE jr_chart IN ('7001', '7002')", "jinryo01")
+        Sql("DELETE FROM wj WHERE wj_chart IN ('7001', '7002')")
+    End Sub
+
+    ''' <summary>폼의 비공개 처리기(격자 이벤트 등)를 부른다.</summary>
+    Private Shared Sub Handler(f As Object, name As String, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>T 가 모달로 뜨면 look 으로 살펴본 뒤 닫는다.</summary>
+    Private Class DialogWatcher(Of T As Form)
+        Implements IDisposable
+        Private WithEvents tmr As New Timer With {.Interval = 100}
+        Private ReadOnly look As Action(Of T)
+        Public Seen As Integer
+        Public Sub New(look As Action(Of T))
+            Me.look = look
+            tmr.Start()
+        End Sub
+        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+            For Each f In Application.OpenForms.OfType(Of T)().ToList()
+                If f.Modal Then Seen += 1 : look(f) : f.Close()
+            Next
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmr.Stop() : tmr.Dispose()
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ChungMyungdan_checks_each_inpatient_stay_against_the_eligibility_service()
+        Dim keep = {WSREC.Setup62, WSREC.Setup63, WSREC.Setup159, WSREC.Setup160}
+        WSREC.Setup62 = "H1" : WSREC.Setup63 = "pw" : WSREC.Setup159 = "127.0.0.1" : WSREC.Setup160 = "8001011234567"
+        Sql("CALL make_month_tables('jinryo01', '202611')")
+        Sql("DELETE a, b FROM it a JOIN ich b ON b.ch_itauto = a.it_auto WHERE a.it_chart = '7101'")
+        Sql("DELETE FROM wj WHERE wj_chart = '7101'")
+        Sql("DELETE FROM bh WHERE bh_chart = '7101'")
+        Sql("CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))")
+        Sql("DELETE FROM caresupply WHERE cs_jumin = '5001011234567'")
+        Sql("INSERT INTO it (it_chart, it_jumin, it_fymd, it_ibymd, it_jinchal, it_gongsang) VALUES ('7101', '5001011234567', '20261020', '20261020', '01', '0')")
+        Sql("INSERT INTO ich (ch_itauto, ch_chart, ch_saup, ch_yuhyung, ch_startymd, ch_endymd, ch_kwamok, ch_gubun, ch_etc2)
+             SELECT it_auto, '7101', '01', '05', '20261101', '20261115', '01', '2', '1' FROM it WHERE it_chart = '7101'")
+        Sql("INSERT INTO wj (wj_chart, wj_csuname) VALUES ('7101', '박입원')")
+        Sql("INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd, bh_saupkiho) VALUES ('7101', '05', '20260101', '31100')")
+        ' 시작일에는 급여 1종, 종료일에는 건강보험으로 바뀐 자격
+        Sql("INSERT INTO caresupply VALUES ('5001011234567', '20260101', '20261109', '05', '1', '31100', '', '20260101', '희귀,중증'),
+                                           ('5001011234567', '20261110', '', '04', '1', '31100', '', '20261110', '')")
+        Dim main = OpenMain(ib:=True)
+        Ctl(Of ComboBox)(main, "cmbYuhyung").SelectedValue = "05"
+        Using cl As New MessageCloser
+            Dim f = OpenScreen(Of frmChungMyungdan)(main, "btnChungMyungdan")
+            Click(f, "btnJaguk")
+            Dim sh = f.sprMyungdan.Sheets(1)
+            Assert.Equal(1, sh.RowCount)
+            Dim cell = Function(col As String) sh.Cells(0, sh.Columns(col).Index)
+            Assert.Equal("박입원", cell("수진자명").Text)
+            Assert.Equal("05", cell("유형2").Text)
+            Assert.Equal("04", cell("유형3").Text)
+            Assert.Equal("1", cell("변경").Text)
+            ' 세부내역 단추: 두 일자의 자격 등록정보를 보인다.
+            Dim lines As New List(Of String)
+            Using New DialogWatcher(Of frmChungQualifyInfo)(Sub(q) lines.AddRange(Ctl(Of ListBox)(q, "lstStart").Items.Cast(Of String)))
+                Handler(f, "sprMyungdan_CellClick", New CellClickEventArgs(sh, 0, sh.Columns("세부내역").Index, 0, 0, MouseButtons.Left, False, False))
+            End Using
+            Assert.Equal({"희귀", "중증"}, lines)
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE a, b FROM it a JOIN ich b ON b.ch_itauto = a.it_auto WHERE a.it_chart = '7101'")
+        Sql("DELETE FROM wj WHERE wj_chart = '7101'")
+        Sql("DELETE FROM bh WHERE bh_chart = '7101'")
+        Sql("DELETE FROM caresupply WHERE cs_jumin = '5001011234567'")
+        WSREC.Setup62 = keep(0) : WSREC.Setup63 = keep(1) : WSREC.Setup159 = keep(2) : WSREC.Setup160 = keep(3)
+    End Sub
+
+    <Fact>
+    Public Sub EDIBohun_lists_the_veterans_of_a_claim_run_and_saves_it_to_Excel()
+        Sql("CALL make_claim_tables('gdisk01', 'eb1202611')")
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7201', '7202', '7203')", "gdisk01")
+        Dim main = OpenMain()
+        Using New MessageCloser
+            Dim f = OpenScreen(Of frmEDIBohun)(main, "btnEDIBohun")
+            Ctl(Of DateTimePicker)(f, "dtpMonth").Value = New Date(2026, 11, 1)
+            Ctl(Of CheckBox)(f, "optWe").Checked = True
+            Ctl(Of CheckBox)(f, "optBohum").Checked = True
+            Ctl(Of TextBox)(f, "txtChasu").Text = "1"
+            Dim week = Ctl(Of ComboBox)(f, "cmbWeek").SelectedValue & ""
+            ' 보훈 감면(gi_etc6) 대상 둘 중 국비(gi_etc21 '1')는 1번 시트에 오지 않고, 비대상은 빠진다.
+            Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_suname, gi_jumin, gi_inymd, gi_dup, gi_etc6, gi_etc7, gi_etc21, gi_etc8, gi_ilsu, gi_chong, gi_bon, gi_chung) VALUES
+                 ('{week}', '01', '2', '04', '7201', '최보훈', '5001011234567', '20261103', 1, '1', 'B-77', '0', '3000', 2, 40000, 12000, 28000),
+                 ('{week}', '01', '2', '04', '7202', '국비', '5001011234568', '20261104', 1, '1', 'B-78', '1', '0', 1, 10000, 3000, 7000),
+                 ('{week}', '01', '2', '04', '7203', '일반', '5001011234569', '20261105', 1, '', '', '0', '0', 1, 10000, 3000, 7000)", "gdisk01")
+            Click(f, "cmdSearch")
+            ' 요양기호가 3으로 시작하지 않는 기관은 두 번째 시트에 보인다.
+            Dim sh = CType(f.Controls.Find("sprList", True).Single(), FpSpread).ActiveSheet
+            Assert.Equal("보훈감면리스트 ", sh.SheetName)
+            Assert.Equal(1, sh.RowCount)
+            Assert.Equal("최보훈", sh.Cells(0, sh.Columns("수진자명").Index).Text)
+            Assert.Equal("무공수훈자", sh.Cells(0, sh.Columns("대상구분").Index).Text)
+            Assert.Equal("40,000", sh.Cells(0, sh.Columns("총진료비").Index).Text)
+            Assert.Equal("3,000", sh.Cells(0, sh.Columns("보훈병원청구액").Index).Text)
+
+            Dim file = BasePath & "\bohunlist\202611\보훈감면환자리스트" & WKSREC("01").Yoyangno & "0121.xls"
+            If IO.File.Exists(file) Then IO.File.Delete(file)
+            Click(f, "cmdExcel")
+            Assert.True(IO.File.Exists(file))
+            Assert.Contains("최보훈", IO.File.ReadAllText(file))
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7201', '7202', '7203')", "gdisk01")
+    End Sub
+
+    <Fact>
+    Public Sub ChungboPrint_lists_the_claims_of_the_run_with_a_subtotal()
+        Sql("CALL make_claim_tables('gdisk01', 'eb1202611')")
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7301', '7302', '7303')", "gdisk01")
+        Sql("DELETE FROM gseb1202611 WHERE gs_chart IN ('7301', '7302', '7303')", "gdisk01")
+        Dim main = OpenMain()
+        Using New MessageCloser
+            Ctl(Of CheckBox)(main, "optBoBoho").Checked = True
+            Dim week = Ctl(Of ComboBox)(main, "cmbWeek").SelectedValue & ""
+            ' 급여분(gi_sutak 50) 둘과 보험분(gi_sutak 40) 하나
+            Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_suname, gi_inymd, gi_dup, gi_sutak, gi_jongbl, gi_yulaek, gi_ilsu, gi_chong, gi_bon, gi_chung) VALUES
+                 ('{week}', '01', '2', '05', '7302', '둘째', '20261104', 1, '50', '2', '9', 1, 20000, 3000, 17000),
+                 ('{week}', '01', '2', '05', '7301', '첫째', '20261103', 1, '50', '1', '0', 2, 30000, 0, 30000),
+                 ('{week}', '01', '2', '04', '7303', '보험', '20261105', 1, '40', '', '0', 1, 10000, 3000, 7000)", "gdisk01")
+            Sql($"INSERT INTO gseb1202611 (gs_week, gs_saup, gs_weibgu, gs_yuhyung, gs_chart, gs_inymd, gs_gidup, gs_dup, gs_sutak, gs_yulaek, gs_skcode, gs_etc1, gs_etc2) VALUES
+                 ('{week}', '01', '2', '05', '7301', '20261103', 1, 1, '50', '0', 'J00', '1', '12345')", "gdisk01")
+            Dim f = OpenScreen(Of frmChungboPrint)(main, "btnChungboPrint")
+            Click(f, "btnOk")
+            Dim sh = Ctl(Of FpSpread)(f, "sprPrint").Sheets(0)
+            Assert.Equal(3, sh.RowCount)
+            Assert.Equal({"7301", "1종", "첫째", "30,000", "J00", "12345", "정액"},
+                         {sh.Cells(0, 0).Text, sh.Cells(0, 1).Text, sh.Cells(0, 2).Text, sh.Cells(0, 8).Text, sh.Cells(0, 19).Text,
+                          sh.Cells(0, sh.Columns("면허번호").Index).Text, sh.Cells(0, sh.Columns("정율/정액").Index).Text})
+            Assert.Equal("정율", sh.Cells(1, sh.Columns("정율/정액").Index).Text)
+            Assert.Equal({"2", "50,000", "3,000", "47,000"}, {sh.Cells(2, 3).Text, sh.Cells(2, 8).Text, sh.Cells(2, 9).Text, sh.Cells(2, 10).Text})
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7301', '7302', '7303')", "gdisk01")
+        Sql("DELETE FROM gseb1202611 WHERE gs_chart IN ('7301', '7302', '7303')", "gdisk01")
+    End Sub
+
+    <Fact>
+    Public Sub ChungHyunHyang_fills_the_claim_cover_sheet_from_the_run()
+        Sql("CALL make_claim_tables('gdisk01', 'eb1202611')")
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7401', '7402', '7403')", "gdisk01")
+        Dim main = OpenMain()
+        Using New MessageCloser
+            Dim week = Ctl(Of ComboBox)(main, "cmbWeek").SelectedValue & ""
+            Sql("DELETE FROM chasulist WHERE cl_ym = '202611' AND cl_saup = '01'")
+            Sql($"INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_dc, cl_jupsuno)
+                  VALUES ('0', '01', '202611', '2', 'e', 'b', '1', '04', '{week}', '0', '2611-0042')")
+            ' 보험(수탁 40) 두 건, 급여(50) 한 건: 보험만 센다.
+            Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_inymd, gi_dup, gi_sutak, gi_chong, gi_bon, gi_chung) VALUES
+                 ('{week}', '01', '2', '04', '7401', '20261103', 1, '40', 30000, 9000, 21000),
+                 ('{week}', '01', '2', '04', '7402', '20261104', 1, '40', 15000, 4500, 10500),
+                 ('{week}', '01', '2', '05', '7403', '20261105', 1, '50', 10000, 0, 10000)", "gdisk01")
+            Dim f = OpenScreen(Of frmChungHyunHyang)(main, "btnChungHyunHyang")
+            Click(f, "btnSearch")
+            Dim sh = Ctl(Of FpSpread)(f, "sprGT").Sheets(0)
+            Assert.Equal({"2026", "11", "12345678"}, {sh.Cells(0, 10).Text, sh.Cells(0, 15).Text, sh.Cells(1, 6).Text})
+            Assert.Equal({"보험", "외래", "2", "22,500", "45,000", "13,500", "31,500"},
+                         {sh.Cells(6, 0).Text, sh.Cells(6, 3).Text, sh.Cells(6, 6).Text, sh.Cells(6, 8).Text, sh.Cells(6, 11).Text, sh.Cells(6, 15).Text, sh.Cells(6, 25).Text})
+            Assert.Equal("", sh.Cells(7, 0).Text)
+            Assert.Equal("2611-0042", sh.Cells(1, 44).Text)
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7401', '7402', '7403')", "gdisk01")
+        Sql("DELETE FROM chasulist WHERE cl_ym = '202611' AND cl_saup = '01'")
+    End Sub
+
+    <Fact>
+    Public Sub ChungHyunHyangDetail_lists_each_run_of_the_month_with_subtotals()
+        Sql("CALL make_claim_tables('gdisk01', 'eb1202611')")
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7501', '7502', '7503')", "gdisk01")
+        Dim main = OpenMain()
+        Using New MessageCloser
+            Dim week = Ctl(Of ComboBox)(main, "cmbWeek").SelectedValue & ""
+            Sql("DELETE FROM chasulist WHERE cl_ym = '202611'")
+            Sql($"INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_dc, cl_chunggu, cl_jupsuno) VALUES
+                  ('0', '01', '202611', '2', 'e', 'b', '1', '04', '{week}', '0', '0', '2611-0042'),
+                  ('0', '01', '202611', '2', 'e', 'b', '1', '05', '{week}', '0', '0', '2611-0043'),
+                  ('0', '01', '202611', '2', 'e', 'b', '1', '04', '{week}', '1', '0', '삭제된 차수')")
+            Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_inymd, gi_dup, gi_sutak, gi_chong, gi_bon, gi_chung) VALUES
+                 ('{week}', '01', '2', '04', '7501', '20261103', 1, '40', 30000, 9000, 21000),
+                 ('{week}', '01', '2', '04', '7502', '20261104', 1, '40', 15000, 4500, 10500),
+                 ('{week}', '01', '2', '05', '7503', '20261105', 1, '50', 10000, 0, 10000)", "gdisk01")
+            Dim f = OpenScreen(Of frmChungHyunHyangDetail)(main, "btnChungHyunHyangDetail")
+            Click(f, "btnSearch")
+            Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(0)
+            ' 차수 둘, 유형 · 외래 · 사업자 · 양방 소계, 합계
+            Assert.Equal(7, sh.RowCount)
+            Dim col = Function(r As Integer, c As String) sh.Cells(r, sh.Columns(c).Index).Text
+            Assert.Equal({"2611-0042", "2", "45,000"}, {col(0, "접수증"), col(0, "건수"), col(0, "요양급여비용총액")})
+            Assert.Equal({"2611-0043", "1", "10,000"}, {col(1, "접수증"), col(1, "건수"), col(1, "청구액")})
+            Assert.Equal({"3", "55,000", "41,500"}, {col(6, "건수"), col(6, "요양급여비용총액"), col(6, "청구액")})
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7501', '7502', '7503')", "gdisk01")
+        Sql("DELETE FROM chasulist WHERE cl_ym = '202611'")
+    End Sub
+
+    <Fact>
+    Public Sub DataMove_copies_the_checked_patients_orders_into_the_claim_copies()
+        ' 메인 화면의 기간을 날짜 글자(yyyy-MM-dd)로 읽는다: EMR 의 PC 처럼 한국어 문화권
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
+        Sql("CALL make_month_tables('jinryo01', '202611')")
+        Dim del = Sub()
+                      For Each t In {"jr", "cjr"}
+                          Sql($"DELETE FROM {t}202611 WHERE jr_chart IN ('00007601', '00007602')", "jinryo01")
+                      Next
+                      For Each t In {"jy", "cjy"}
+                          Sql($"DELETE FROM {t}202611 WHERE jy_chart IN ('00007601', '00007602')", "jinryo01")
+                      Next
+                  End Sub
+        del()
+        Sql("INSERT INTO jr202611 (jr_saup, jr_weibgu, jr_chart, jr_suname, jr_yuhyung, jr_jinchal, jr_dd, jr_ymd, jr_chojae, jr_dc, jr_chong) VALUES
+             ('01', '2', '00007601', '한이동', '04', '01', '03', '20261103', '1', '0', 15000),
+             ('01', '2', '00007601', '한이동', '04', '01', '10', '20261110', '2', '0', 9000),
+             ('01', '2', '00007602', '안이동', '04', '01', '05', '20261105', '1', '0', 12000)", "jinryo01")
+        Sql("INSERT INTO jy202611 (jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_ymd, jy_dup, jy_yscode, jy_dc) VALUES
+             ('01', '2', '00007601', '04', '01', '20261103', '1', 'AA154', '0'),
+             ('01', '2', '00007601', '04', '01', '20261103', '2', '643301', '0'),
+             ('01', '2', '00007602', '04', '01', '20261105', '1', 'AA154', '0')", "jinryo01")
+        ' 처방의 수량 · 금액 칸은 EMR 이 숫자로 채운다.
+        Sql("UPDATE jy202611 SET jy_mcauto = 0, jy_danga = 1500, jy_jumsu = 0, jy_ilto = 1, jy_haesu = 1, jy_chongto = 1, jy_htoyak = 0, jy_gyobu = 0,
+             jy_kumak = 1500, jy_rilto = 0, jy_milto = 0, jy_lilto = 0, jy_dilto = 0, jy_bilto = 0, jy_orderchongto = 1, jy_oilto = 1, jy_ohaesu = 1,
+             jy_ochongto = 1 WHERE jy_chart IN ('00007601', '00007602')", "jinryo01")
+        Dim main = OpenMain()
+        Ctl(Of DateTimePicker)(main, "dtpSymd").Value = New Date(2026, 11, 1)
+        Ctl(Of DateTimePicker)(main, "dtpEymd").Value = New Date(2026, 11, 30)
+        Using New MessageCloser
+            Dim f = OpenScreen(Of frmDataMove)(main, "btnDataMove")
+            Dim sh = Ctl(Of FpSpread)(f, "sprDataMove").Sheets(1)
+            Dim charts = Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text).ToList()
+            Assert.Equal({"00007601", "00007602"}, charts.Where(Function(c) c.StartsWith("000076")))
+            ' 한이동만 골라 옮긴다.
+            sh.Cells(charts.IndexOf("00007601"), sh.Columns("C").Index).Value = True
+            Click(f, "btnOk")
+            Dim moved = My_SELECT(myCon, "SELECT jr_chart, jr_ymd, jr_chong FROM cjr202611 WHERE jr_chart LIKE '000076%' ORDER BY jr_ymd", "jinryo01")
+            Assert.Equal({"20261103", "20261110"}, moved.Rows.Cast(Of DataRow).Select(Function(r) r("jr_ymd").ToString()))
+            Assert.Equal(15000L, CLng(moved.Rows(0)("jr_chong")))
+            Dim codes = My_SELECT(myCon, "SELECT jy_yscode FROM cjy202611 WHERE jy_chart LIKE '000076%' ORDER BY jy_dup", "jinryo01")
+            Assert.Equal({"AA154", "643301"}, codes.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            f.Close()
+        End Using
+        main.Close()
+        del()
+    End Sub
+
+    ''' <summary>2026년 10월 외래 건강보험 1차: 차수 한 줄, 환자 둘의 명세서(진찰료 한 줄, 상병 하나).</summary>
+    Private Shared Sub MakeRun(week As String)
+        Sql("CALL make_claim_tables('gdisk01', 'eb1202610')")
+        Sql("CALL make_claim_tables('gdisk01', 'ebA202610')")
+        ClearRun()
+        Sql($"INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu, cl_symd, cl_eymd, cl_etc3, cl_lock, cl_dc)
+              VALUES ('0', '01', '202610', '2', 'e', 'b', '1', '04', '{week}', '0', '20261001', '20261031', '0', '0', '0')")
+        For Each c In {"7801", "7802"}
+            Sql($"INSERT INTO gieb1202610 (gi_week, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_suname, gi_jumin, gi_ilsu, gi_naewonil, gi_chong, gi_bon, gi_chung, gi_ilyun, gi_chymd, gi_teymd, gi_yulaek)
+                  VALUES ('{week}', '01', '2', '{c}', '04', '0', '20261005', 1, '추가{c}', '8001011234567', 1, '05', 12000, 3600, 8400, '{c}', '20261005', '20261005', '0')", "gdisk01")
+            Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
+                  VALUES ('{week}', '01', '2', '{c}', '04', '0', '20261005', 1, 1, 'AA154', '재진진찰료', '01', 'AA154', 12000, 1, 1, 12000, '20261005', '20261005', 1)", "gdisk01")
+            Sql($"INSERT INTO gseb1202610 (gs_week, gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_ackgubun, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_ymd)
+                  VALUES ('{week}', '01', '2', '{c}', '04', '0', '20261005', 1, 1, 'J00', '20261005')", "gdisk01")
+        Next
+    End Sub
+
+    Private Shared Sub ClearRun()
+        Sql("DELETE FROM chasulist WHERE cl_ym = '202610' AND cl_saup = '01'")
+        For Each f In {"eb1202610", "ebA202610"}
+            For Each t In {"gi", "gn", "gs", "gc", "ge", "gy", "gt"}
+                Sql($"DELETE FROM {t}{f}", "gdisk01")
+            Next
+        Next
+    End Sub
+
+    ''' <summary>화면심사를 열고 차수 목록의 첫 줄에서 추가청구(frmSimsaAdd)를 연다.</summary>
+    Private Shared Function OpenSimsaAdd(main As frmChungGu) As frmSimsaAdd
+        Dim deR As New modChunggu.DBEntri
+        Assert.True(main.Jogun(deR))
+        MakeRun(deR.dbWeek)
+        Ctl(Of Button)(main, "btnSimsa").PerformClick()
+        Application.DoEvents()
+        Dim simsa = Application.OpenForms.OfType(Of frmSimsa)().Single()
+        Ctl(Of FpSpread)(simsa, "sprChasu").Sheets(0).ActiveRowIndex = 0
+        Handler(simsa, "mnuAddChunggu_Click", EventArgs.Empty)
+        Return Application.OpenForms.OfType(Of frmSimsaAdd)().Single()
+    End Function
+
+    Private Shared Sub CloseSimsa(main As frmChungGu)
+        For Each s In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.Name.StartsWith("frmSimsa")).ToList()
+            s.Close()
+        Next
+        main.Close()
+        ClearRun()
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_saves_a_patients_statement_into_the_additional_claim_run()
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            Assert.Equal({"7801", "7802"}, Enumerable.Range(0, base.RowCount).Select(Function(r) base.Cells(r, base.Columns("차트번호").Index).Text))
+            ' 둘째 환자를 불러 진료내역을 보고, 일련번호 · 접수번호를 넣어 추가청구로 저장한다.
+            Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 1, 1, 0, 0, MouseButtons.Left, False, False))
+            Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
+            Assert.Equal("AA154", code.Cells(0, code.Columns("코드").Index).Text.Trim())
+            Ctl(Of Control)(f, "txtIlyun").Text = "7802"
+            Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
+            Using New DialogWatcher(Of Form)(Sub(m) Console.WriteLine("DBG " & m.GetType().Name & " " & String.Join("|", m.Controls.Cast(Of Control).Select(Function(c) c.Text)) & m.Text))
+            Click(f, "cmdCheck")
+            End Using
+            Dim gi = My_SELECT(myCon, "SELECT gi_chart, gi_okchk, gi_etc3, gi_chong FROM giebA202610", "gdisk01")
+            Assert.Equal(1, gi.Rows.Count)
+            Assert.Equal({"7802", "1", "2610001"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & ""})
+            Assert.Equal("AA154", My_SELECT(myCon, "SELECT gn_yscode FROM gnebA202610", "gdisk01").Rows(0)(0) & "")
+            Assert.Equal(1, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasulist WHERE cl_ym = '202610' AND cl_chasu = 'A' AND cl_dc <> '1'").Rows(0)(0)))
+            ' 저장한 명세서는 추가청구 명단에 보인다.
+            Dim added = Ctl(Of FpSpread)(f, "sprListOfAdd").Sheets(0)
+            Assert.Equal("7802", added.Cells(0, added.Columns("차트번호").Index).Text)
+        End Using
+        CloseSimsa(main)
+    End Sub
+End Class

@@ -1,0 +1,301 @@
+Imports braneTec
+Imports cspModCommon.modCommon
+Imports FarPoint.Win.Spread
+Imports Xunit
+
+''' <summary>심사결과 통계(frmSimsaList, frmSimsaTotal): 받은 심사결과(f01xx/f02xx)로 test DB 의 결과표를 다시 만든다.</summary>
+<Collection("db")>
+Public Class SimsaStatTests
+    Private Const Ym = "202503"
+    Private Const GFile = "eb1202503"
+
+    Public Sub New()
+        KoreanCulture()
+    End Sub
+
+    ''' <summary>EMR 이 도는 PC 처럼 한국어 문화권 (날짜 입력 yyyy-MM-dd): 호스트가 정하는 것.</summary>
+    Public Shared Sub KoreanCulture()
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
+    End Sub
+
+    ''' <summary>2025년 3월 외래 건강보험 1차 (청구번호 2025030907, 접수번호 9900001): 환자 1명, 조정 1줄.</summary>
+    Public Shared Sub MakeReviewRows()
+        Cleanup()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"chasu", "ed", "f0102", "f0202", "f0203", "n0102", "n0202", "n0203"})
+        My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han, chasu_week, chasu_ymd)
+            VALUES ('{Ym}', 907, '01', '2', 'b', 'e', 1, 'N', '0', '20250410')", WSREC.DBDir)
+        My_EXECUTE(myCon, "REPLACE INTO ed (ed_site, ed_code, ed_gubun, ed_myung) VALUES ('0', 'A', 'A', '의학적 타당성 없음')", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO f0102 (f0102_jupnum, f0102_chnum, f0102_gubun, f0102_bojonggubun, f0102_jupgubun, f0102_chunggu)
+            VALUES ('9900001', '2025030907', '7AT', '4', '2', '1')", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO f0202 (f0202_jupnum, f0202_cnum, f0202_milyun, f0202_mcnum, f0202_chilyun, f0202_suname, f0202_saupkiho,
+            f0202_cchongkumak, f0202_cchungkumak, f0202_cboninkumak, f0202_schongkumak, f0202_sbokumak, f0202_sboninkumak, f0202_jo1kumak)
+            VALUES ('9900001', '2025030907', '00001', '0000000001', '0001', '홍길동', '12345678', 20000, 14000, 6000, 19000, 13000, 6000, 1000)", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO f0203 (f0203_jupnum, f0203_mcnum, f0203_chilyun, f0203_milyun, f0203_julnum, f0203_sayu, f0203_jokumak)
+            VALUES ('9900001', '0000000001', '0001', '00001', 1, 'A1', 1000)", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_dup, gi_ilyun, gi_jumin, gi_naewonil, gi_enctype)
+            VALUES ('01', '2', '00000777', '04', '0', 1, '00001', '', '9000000000000000000000000000000', '')", "gdisk01")
+        My_EXECUTE(myCon, $"INSERT INTO gn{GFile} (gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_gidup, gn_dup, gn_yscode, gn_ycode, gn_myung, gn_hcode, gn_mcode, gn_danga, gn_kumak, gn_gasangu)
+            VALUES ('01', '2', '00000777', '04', '0', 1, '1', 'AA154', 'AA154', '재진진찰료', '01', '01', 1000, 1000, '1')", "gdisk01")
+    End Sub
+
+    Public Shared Sub Cleanup()
+        For Each t In {"f0102", "f0202", "f0203"}
+            If TableExist(myCon, "", WSREC.DBDir, t) Then My_EXECUTE(myCon, $"DELETE FROM {t} WHERE {t}_jupnum = '9900001'", WSREC.DBDir)
+        Next
+        If TableExist(myCon, "", WSREC.DBDir, "chasu") Then My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 907", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DROP TABLE IF EXISTS gi{GFile}, gn{GFile}", "gdisk01")
+    End Sub
+
+    <Fact>
+    Public Sub SimsaList_rebuilds_the_result_tables_from_the_received_review()
+        MakeReviewRows()
+        Using New MessageCloser
+            Dim f As New frmSimsaList
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Dim chasu = Ctl(Of FpSpread)(f, "sprChasu").Sheets(0)
+            Assert.Equal(1, chasu.RowCount)
+            Assert.Equal("9900001", chasu.Cells(0, chasu.Columns("접수번호").Index).Text)
+
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+
+            Dim sl = My_SELECT(myCon, "SELECT sl_chart, sl_chong, sl_rchong, sl_jupsuno FROM simlist" & COMNAME, "test")
+            Assert.Equal(1, sl.Rows.Count)
+            Assert.Equal("00000777", sl.Rows(0)("sl_chart"))
+            Assert.Equal(20000.0, CDbl(sl.Rows(0)("sl_chong")))
+            Dim sr = My_SELECT(myCon, "SELECT sr_yscode, sr_sayu, sr_jojung, sr_sayumyung FROM simrlt" & COMNAME, "test")
+            Assert.Equal(1, sr.Rows.Count)
+            Assert.Equal("AA154", sr.Rows(0)("sr_yscode"))
+            Assert.Equal("A", sr.Rows(0)("sr_sayu"))
+            Assert.Equal(1000.0, CDbl(sr.Rows(0)("sr_jojung")))
+            Assert.Equal("의학적 타당성 없음", sr.Rows(0)("sr_sayumyung"))
+            Assert.True(Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount > 0)
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
+
+    <Fact>
+    Public Sub SimsaTotal_totals_the_claimed_and_reviewed_amounts_by_type()
+        MakeReviewRows()
+        My_EXECUTE(myCon, $"UPDATE gi{GFile} SET gi_week = '0', gi_chong = 20000, gi_chung = 14000, gi_bon = 6000", "gdisk01")
+        Using New MessageCloser
+            Dim f As New frmSimsaTotal
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Dim chasu = Ctl(Of FpSpread)(f, "sprChasu").Sheets(0)
+            Assert.Equal(1, chasu.RowCount)
+
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+
+            Dim st = My_SELECT(myCon, "SELECT st_gubun, st_yuhyung, st_chong, st_chung, st_rchong, st_rchung, st_count FROM simtotal" & COMNAME, "test")
+            Assert.Equal(1, st.Rows.Count)
+            Assert.Equal("1", st.Rows(0)("st_gubun"))
+            Assert.Equal(14000.0, CDbl(st.Rows(0)("st_chung")))
+            Assert.Equal(19000.0, CDbl(st.Rows(0)("st_rchong")))
+            Assert.Equal(13000.0, CDbl(st.Rows(0)("st_rchung")))
+            Assert.True(Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount > 0)
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
+End Class
+
+''' <summary>산재 API (frmComwelAPI + clsComwelAPI): 사전점검 결과 조회, 접수 등록. 서버는 설정 [Comwel] ApiUrl 의 대역 서버.</summary>
+<Collection("db")>
+Public Class ComwelTests
+
+    ''' <summary>산재 1차 (청구번호 202503 0908) 를 사전점검에 보낸 상태를 만든다 (EDI 준비가 하는 일).</summary>
+    Private Shared Function SendCheck(Optional han As String = "N") As String
+        Dim c As New cspCalculateStructure.clsCalculateStructure.chasuRecord
+        c.Initialize()
+        c.Ym = "202503" : c.Gubun = "S" : c.chungNo = 908 : c.Saup = "01" : c.Han = han
+        For i = 1 To 7
+            c.samR(i).Name = "M0" & i : c.samR(i).Content = "명세서 " & i
+        Next
+        Assert.True(braneTec.clsComwelAPI.check_Jinryobi_API(c))
+        Return My_SELECT(myCon, "SELECT chasu_sndnumber FROM chasu WHERE chasu_ym = '202503' AND chasu_chungno = 908", WSREC.DBDir).Rows(0)(0).ToString()
+    End Function
+
+    <Fact>
+    Public Sub ComwelAPI_lists_the_check_results_and_registers_the_receipt()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"chasu", "baselist"})
+        My_EXECUTE(myCon, "DELETE FROM chasu WHERE chasu_ym = '202503' AND chasu_chungno = 908", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han) VALUES ('202503', 908, '01', '2', 'S', 'e', 1, 'N')", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM baselist WHERE bl_gubun = '산재'; INSERT INTO baselist (bl_gubun, bl_name, bl_value1, bl_value2) VALUES ('산재', '산재API연동', 'KEY1', '1234')", WSREC.DBDir)
+        cspModCommon.clsBaseList.Load()
+        My_EXECUTE(myCon, "DELETE FROM doctor WHERE doctor_code = 'D901'; INSERT INTO doctor (doctor_saup, doctor_code, doctor_name) VALUES ('01', 'D901', '김의사')", WSREC.DBDir)
+        cUsrR = UserLoad("tester")
+        Using server As New Comwel.ComwelServer(IniValue("Comwel", "ApiUrl")), closer As New MessageCloser
+            Dim sndNo = SendCheck()
+            Assert.NotEqual("", sndNo)
+
+            Dim main As New frmChungGu
+            main.Show()
+            Ctl(Of Button)(main, "btnComwelAPI").PerformClick()
+            Application.DoEvents()
+            Dim f = Application.OpenForms.OfType(Of frmComwelAPI)().Single()
+            Ctl(Of DevExpress.XtraEditors.SimpleButton)(f, "btnSeek").PerformClick()
+            Dim spr = Ctl(Of FpSpread)(f, "spr사전점검결과")
+            Dim s = spr.Sheets(0)
+            Assert.Equal(1, s.RowCount)
+            Assert.Equal(sndNo, s.Cells(0, s.Columns("전송번호").Index).Text)
+            Assert.Equal("정상", s.Cells(0, s.Columns("상태").Index).Text)
+            Assert.Equal("202503" & "0908", s.Cells(0, s.Columns("청구번호").Index).Text)
+
+            ' 줄의 [접수] 단추
+            f.GetType().GetMethod("spr사전점검결과_ButtonClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                Invoke(f, {spr, New EditorNotifyEventArgs(s, Nothing, 0, s.Columns("접수").Index)})
+            Dim ac = My_SELECT(myCon, "SELECT chasu_api, chasu_acnumber, chasu_acduser FROM chasu WHERE chasu_ym = '202503' AND chasu_chungno = 908", WSREC.DBDir).Rows(0)
+            Assert.Equal("2", ac("chasu_api"))
+            Assert.Equal(server.Store.Single().JeopsuNo, ac("chasu_acnumber"))
+            Assert.Equal("tester", ac("chasu_acduser"))
+            Assert.Equal(0, closer.Count)
+            f.Close()
+            main.Close()
+        End Using
+        My_EXECUTE(myCon, "DELETE FROM chasu WHERE chasu_ym = '202503' AND chasu_chungno = 908; DELETE FROM doctor WHERE doctor_code = 'D901'", WSREC.DBDir)
+    End Sub
+End Class
+
+''' <summary>준비된 청구를 Ref.CspLogs.UploadCh 로 올린다 (EDI 준비가 부르는 frmEDIReady.sendAPIChunggu -> APISendService).</summary>
+<Collection("db")>
+Public Class ApiUploadTests
+
+    <Fact>
+    Public Sub SendAPIChunggu_uploads_each_prepared_claim_with_its_items()
+        Const GFile = "sb1202503"
+        My_EXECUTE(myCon, $"DROP TABLE IF EXISTS gi{GFile}, gn{GFile}, gs{GFile}, gc{GFile}, ge{GFile}, gy{GFile}, gt{GFile}", "gdisk01")
+        My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
+        TableCreate(myCon, "", WSREC.DBDir, "chupload")
+        My_EXECUTE(myCon, "DELETE FROM chupload WHERE cu_data LIKE '%00000888%'", WSREC.DBDir)
+        Dim key = "'0', '01', '2', '00000888', '04', '0', '20250310', 1"
+        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_week, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_jumin) VALUES ({key}, {Encryptsql("8501011234567")});
+            INSERT INTO gn{GFile} (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_ycode, gn_myung, gn_yakgu) VALUES ({key}, '1', 'AA154', '재진진찰료', '1'), ({key}, '2', 'X0001', '빠지는 줄', '0');
+            INSERT INTO gs{GFile} (gs_week, gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_ackgubun, gs_inymd, gs_gidup, gs_dup, gs_skcode) VALUES ({key}, '1', 'J00')", "gdisk01")
+
+        frmEDIReady.sendAPIChunggu("gdisk01", GFile, False, "0", "04")
+
+        Dim dt As DataTable = Nothing
+        For i = 1 To 100
+            dt = My_SELECT(myCon, "SELECT cu_data FROM chupload WHERE cu_data LIKE '%00000888%'", WSREC.DBDir)
+            If dt.Rows.Count > 0 Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.Equal(1, dt.Rows.Count)
+        Dim ch = Newtonsoft.Json.Linq.JObject.Parse(dt.Rows(0)(0).ToString())
+        Assert.Equal("b", ch("Gubun").ToString())
+        Assert.Equal("1", ch("Chasu").ToString())
+        Assert.Equal("20250310", ch("Symd").ToString())
+        Assert.Equal("M", ch("Info")("Sex").ToString())
+        Assert.Equal("19850101", ch("Info")("Birthday").ToString())
+        Assert.Equal({"AA154"}, ch("Jy").Select(Function(j) j("Ycode").ToString()).ToArray())
+        Assert.Equal("J00", ch("Sk")(0)("Code").ToString())
+        My_EXECUTE(myCon, "DELETE FROM chupload WHERE cu_data LIKE '%00000888%'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DROP TABLE IF EXISTS gi{GFile}, gn{GFile}, gs{GFile}, gc{GFile}, ge{GFile}, gy{GFile}, gt{GFile}", "gdisk01")
+    End Sub
+End Class
+
+''' <summary>이의신청 · 재심사 (clsChunggu.OpResimsa_Load -> frmObjectionSinchung): 신청서 등록과 취소.</summary>
+<Collection("db")>
+Public Class ObjectionTests
+
+    <Theory>
+    <InlineData("0", "op", 0)>
+    <InlineData("1", "resimsa", 1)>
+    Public Sub OpResimsa_saves_the_request_and_cancels_it(gubun As String, table As String, sheet As Integer)
+        TableCreate(myCon, "", WSREC.DBDir, table)
+        Using closer As New MessageCloser
+            Call New clsChunggu().OpResimsa_Load(gubun)
+            Application.DoEvents()
+            Dim f = Application.OpenForms.OfType(Of frmObjectionSinchung)().Single()
+            Dim s = Ctl(Of FpSpread)(f, "Spr").Sheets(sheet)
+            Dim cell = Function(tag As String) s.GetCellFromTag(Nothing, tag)
+            Dim num = cell("문서번호").Text
+            Assert.Equal(8, num.Length)
+            cell("접수번호").Value = "9900002"
+            Dim r = cell("순번").Row.Index + 2
+            s.Cells(r, 0).Value = 1
+            s.Cells(r, 1).Value = "00001"
+            s.Cells(r, 2).Value = "홍길동"
+            s.Cells(r, 5).Value = "외래"
+            s.Cells(r, 7).Value = "1,500"
+            s.Cells(r, 9).Value = "검사 필요성 인정 요청"
+
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnSave").PerformClick()
+            Dim saved = My_SELECT(myCon, $"SELECT op_jupnum, op_milyun, op_suname, op_weibgu, op_kumak1, op_saup FROM {table} WHERE op_num = '{num}'", WSREC.DBDir)
+            Assert.Equal(1, saved.Rows.Count)
+            Assert.Equal("9900002", saved.Rows(0)("op_jupnum"))
+            Assert.Equal("홍길동", saved.Rows(0)("op_suname"))
+            Assert.Equal("01", saved.Rows(0)("op_saup"))
+            ' 저장 뒤 새 신청서는 다음 번호로 시작한다.
+            Assert.Equal(Format(Val(num) + 1, "00000000"), cell("문서번호").Text)
+
+            cell("문서번호").Value = num
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnDel").PerformClick()
+            Assert.Equal(0, My_SELECT(myCon, $"SELECT * FROM {table} WHERE op_num = '{num}'", WSREC.DBDir).Rows.Count)
+            f.Close()
+        End Using
+    End Sub
+End Class
+
+''' <summary>자체조제 신고 (clsChunggu.SelfSingoStart -> frmSelfSingo, 전송 파일은 frmSend).</summary>
+<Collection("db")>
+Public Class SelfSingoTests
+
+    <Fact>
+    Public Sub SelfSingo_saves_the_report_and_frmSend_writes_the_H070_files()
+        SimsaStatTests.KoreanCulture()
+        My_EXECUTE(myCon, "DELETE FROM doctor WHERE doctor_code = 'D901'; INSERT INTO doctor (doctor_saup, doctor_code, doctor_name) VALUES ('01', 'D901', '김의사')", WSREC.DBDir)
+        Using closer As New MessageCloser
+            Call New clsChunggu().SelfSingoStart()
+            Application.DoEvents()
+            Dim f = Application.OpenForms.OfType(Of frmSelfSingo)().Single()
+            Dim sinNum = Ctl(Of Control)(f, "TxtSinYmd").Text & Ctl(Of Control)(f, "TxtSInNum").Text
+            Ctl(Of Control)(f, "TxtDamdang").Text = "이약사"
+            Ctl(Of Control)(f, "btnRowAdd").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "btnRowAdd"), Nothing)
+            Dim s = Ctl(Of FpSpread)(f, "sprUseYs").Sheets(0)
+            Dim put = Sub(col As String, v As Object) s.Cells(0, s.Columns(col).Index).Value = v
+            put("조제구분", "1. 자체조제") : put("형태", "2. 산제") : put("구분", "1. 의약품") : put("구입사업장기호", "1234567890")
+            put("구입상호명", "한빛약품") : put("사용코드", "A01") : put("전산코드", "641100010") : put("약품명", "아스피린정")
+            put("가격적용일", "20250301") : put("단위", "T") : put("사용분량", "2") : put("분량당단위", "T") : put("청구가", 120)
+
+            Ctl(Of Control)(f, "CmdSave").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "CmdSave"), Nothing)
+            Assert.Equal(0, closer.Count)
+            Dim h1 = My_SELECT(myCon, $"SELECT h0701_snum, h0701_damdangname, h0701_chonggunsu FROM h0701 WHERE h0701_sinnum = '{sinNum}'", WSREC.DBDir)
+            Assert.Equal("H070", h1.Rows(0)("h0701_snum"))
+            Assert.Equal("이약사", h1.Rows(0)("h0701_damdangname"))
+            Assert.Equal("1", h1.Rows(0)("h0701_chonggunsu").ToString())
+            Dim h2 = My_SELECT(myCon, $"SELECT h0702_julnum, h0702_jojegubun, h0702_pummyung, h0702_chymd, h0703_saupnum, h0703_sangho, h0703_ycode FROM h0702 JOIN h0703 ON h0703_sinnum = h0702_sinnum AND h0703_julnum = h0702_julnum WHERE h0702_sinnum = '{sinNum}'", WSREC.DBDir)
+            Assert.Equal("001", h2.Rows(0)("h0702_julnum"))
+            Assert.Equal("1", h2.Rows(0)("h0702_jojegubun"))
+            Assert.Equal("아스피린정", h2.Rows(0)("h0702_pummyung"))
+            Assert.Equal("20250301", h2.Rows(0)("h0702_chymd"))
+            Assert.Equal("1234567890", h2.Rows(0)("h0703_saupnum"))
+            Assert.Equal("641100010", h2.Rows(0)("h0703_ycode"))
+
+            ' 전송: 신고번호를 불러 frmSend 로 파일을 만든다.
+            Ctl(Of Control)(f, "TxtSinYmd").Text = Left(sinNum, 8)
+            Ctl(Of Control)(f, "TxtSInNum").Text = Mid(sinNum, 9)
+            Ctl(Of Control)(f, "CmdTr").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "CmdTr"), Nothing)
+            Application.DoEvents()
+            Dim snd = Application.OpenForms.OfType(Of frmSend)().Single()
+            Ctl(Of Control)(snd, "txtTitle").Text = "자체조제 신고"
+            Ctl(Of Control)(snd, "btnMake").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(snd, "btnMake"), Nothing)
+            Dim h070 = IO.Path.Combine(BasePath, "HIRAEDI", "SEND", "H070.1")
+            Assert.True(IO.File.Exists(h070), h070)
+            Assert.StartsWith(sinNum & "H070", IO.File.ReadAllText(h070, Text.Encoding.GetEncoding("ks_c_5601-1987")))
+            snd.Close()
+            f.Dispose()
+        End Using
+        My_EXECUTE(myCon, "DELETE FROM h0701 WHERE h0701_damdangname = '이약사'; DELETE FROM h0702 WHERE h0702_pummyung = '아스피린정'; DELETE FROM h0703 WHERE h0703_sangho = '한빛약품'; DELETE FROM doctor WHERE doctor_code = 'D901'", WSREC.DBDir)
+    End Sub
+End Class
