@@ -46,7 +46,7 @@ Partial Module modSimsa
         scR.swR.vsCode = specialCode
         scR.swR.vCode = vCode
         scR.swR.Tusukyn = If(specialExistOnSimsa(scR.gsR, Weibgu, scR.Symd, "V001"), "Y", "N")
-        scR.swR.Nai = scR.giR.Age
+        scR.swR.Nai = CInt(Val(scR.giR.Age))
         scR.swR.Hanbang = scR.Hanbang
     End Sub
 

@@ -87,7 +87,7 @@ Public Class ListTests
         End Sub
         Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
             For Each f In Application.OpenForms.OfType(Of T)().ToList()
-                If f.Modal Then Seen += 1 : look(f) : f.Close()
+                If f.Modal Then Seen += 1 : look(f) : If Not f.IsDisposed Then f.Close()
             Next
         End Sub
         Public Sub Dispose() Implements IDisposable.Dispose
@@ -333,8 +333,8 @@ Public Class ListTests
                   VALUES ('{week}', '01', '2', '{c}', '04', '0', '20261005', 1, '추가{c}', '8001011234567', 1, '05', 12000, 3600, 8400, '{c}', '20261005', '20261005', '0')", "gdisk01")
             Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
                   VALUES ('{week}', '01', '2', '{c}', '04', '0', '20261005', 1, 1, 'AA154', '재진진찰료', '01', 'AA154', 12000, 1, 1, 12000, '20261005', '20261005', 1)", "gdisk01")
-            Sql($"INSERT INTO gseb1202610 (gs_week, gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_ackgubun, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_ymd)
-                  VALUES ('{week}', '01', '2', '{c}', '04', '0', '20261005', 1, 1, 'J00', '20261005')", "gdisk01")
+            Sql($"INSERT INTO gseb1202610 (gs_week, gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_ackgubun, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_ymd, gs_kwamok, gs_result, gs_etc1, gs_etc2)
+                  VALUES ('{week}', '01', '2', '{c}', '04', '0', '20261005', 1, 1, 'J00', '20261005', '01', '1', '1', '12345')", "gdisk01")
         Next
     End Sub
 
@@ -381,12 +381,10 @@ Public Class ListTests
             Assert.Equal("AA154", code.Cells(0, code.Columns("코드").Index).Text.Trim())
             Ctl(Of Control)(f, "txtIlyun").Text = "7802"
             Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
-            Using New DialogWatcher(Of Form)(Sub(m) Console.WriteLine("DBG " & m.GetType().Name & " " & String.Join("|", m.Controls.Cast(Of Control).Select(Function(c) c.Text)) & m.Text))
             Click(f, "cmdCheck")
-            End Using
             Dim gi = My_SELECT(myCon, "SELECT gi_chart, gi_okchk, gi_etc3, gi_chong FROM giebA202610", "gdisk01")
             Assert.Equal(1, gi.Rows.Count)
-            Assert.Equal({"7802", "1", "2610001"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & ""})
+            Assert.Equal({"7802", "1", "2610001", "12000"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & "", gi.Rows(0)("gi_chong") & ""})
             Assert.Equal("AA154", My_SELECT(myCon, "SELECT gn_yscode FROM gnebA202610", "gdisk01").Rows(0)(0) & "")
             Assert.Equal(1, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasulist WHERE cl_ym = '202610' AND cl_chasu = 'A' AND cl_dc <> '1'").Rows(0)(0)))
             ' 저장한 명세서는 추가청구 명단에 보인다.
@@ -394,5 +392,125 @@ Public Class ListTests
             Assert.Equal("7802", added.Cells(0, added.Columns("차트번호").Index).Text)
         End Using
         CloseSimsa(main)
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_saves_all_drug_management_patients_with_the_AL010_fee()
+        Dim codes = "('AL010', 'T643301')"
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode, ys_etc2) VALUES ('AL010', '0', '0102', ''), ('T643301', '3', '0301', '1')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '마약류관리료', '3000', '0')")
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            ' 두 환자 모두 마약관리 대상 약(ys_etc2 1)을 처방받았다 (7일, 3일).
+            Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_yakgu, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
+                  SELECT gi_week, '01', '2', gi_chart, '04', '0', '20261005', 1, 2, 'T643301', '마약', '03', 'T643301', '3', 100, 1, IF(gi_chart = '7801', 7, 3), 700, '20261005', '20261005', 1 FROM gieb1202610", "gdisk01")
+            Ctl(Of CheckBox)(f, "chkDrugMangement").Checked = True
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            Assert.Equal(2, base.RowCount)
+            Click(f, "cmdCheckAll")
+            Assert.Equal("7801,7802", My_SELECT(myCon, "SELECT GROUP_CONCAT(gi_chart ORDER BY gi_chart) FROM giebA202610", "gdisk01").Rows(0)(0) & "")
+            ' 실시료 · 시행료 두 줄, 총투는 그 약의 가장 긴 총투
+            Dim al = My_SELECT(myCon, "SELECT gn_chart, gn_chongto, gn_kumak FROM gnebA202610 WHERE gn_yscode = 'AL010' ORDER BY gn_chart", "gdisk01")
+            Assert.Equal({"7801", "7801", "7802", "7802"}, al.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            Assert.Equal({7.0, 21000.0, 3.0, 9000.0}, {CDbl(al.Rows(0)(1)), CDbl(al.Rows(0)(2)), CDbl(al.Rows(2)(1)), CDbl(al.Rows(2)(2))})
+        End Using
+        CloseSimsa(main)
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_deletes_a_statement_of_the_additional_claim_run()
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            ' 추가청구 A차에 이미 저장된 두 명세서
+            For Each t In {"gi", "gn", "gs"}
+                Sql($"INSERT INTO {t}ebA202610 SELECT * FROM {t}eb1202610", "gdisk01")
+            Next
+            Click(f, "cmdRefresh")
+            Dim added = Ctl(Of FpSpread)(f, "sprListOfAdd").Sheets(0)
+            Assert.Equal(2, added.RowCount)
+            Handler(f, "sprListOfAdd_CellDoubleClick", New CellClickEventArgs(added, 0, 1, 0, 0, MouseButtons.Left, False, False))
+            Click(f, "cmdDelete")
+            For Each t In {"gi", "gn", "gs"}
+                Assert.Equal("7802", My_SELECT(myCon, $"SELECT GROUP_CONCAT({t}_chart) FROM {t}ebA202610", "gdisk01").Rows(0)(0) & "")
+            Next
+            Assert.Equal(1, added.RowCount)
+        End Using
+        CloseSimsa(main)
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_batch_saves_the_checked_patients_with_the_entered_code()
+        Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
+        Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '0', '0102')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '마약류관리료', '3000', '0')")
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            For r = 0 To 1
+                base.Cells(r, base.Columns("C").Index).Value = True
+            Next
+            ' 일괄입력 창에 코드를 넣고 확인한다.
+            Using New DialogWatcher(Of frmSimsaAddBatch)(
+                Sub(b)
+                    Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
+                    sh.Cells(0, 1).Text = "AL010"
+                    sh.SetActiveCell(0, 1)
+                    Handler(b, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
+                    Ctl(Of Button)(b, "btnOk").PerformClick()
+                End Sub)
+                Click(f, "cmdCheckBatch")
+            End Using
+            Dim al = My_SELECT(myCon, "SELECT gn_chart, gn_kumak FROM gnebA202610 WHERE gn_yscode = 'AL010' ORDER BY gn_chart", "gdisk01")
+            Assert.Equal({"7801", "7802"}, al.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            Assert.Equal(3000.0, CDbl(al.Rows(0)(1)))
+            Assert.Equal("7801,7802", My_SELECT(myCon, "SELECT GROUP_CONCAT(gi_chart ORDER BY gi_chart) FROM giebA202610", "gdisk01").Rows(0)(0) & "")
+        End Using
+        CloseSimsa(main)
+        Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
+        Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
+    End Sub
+
+    <Fact>
+    Public Sub SimsaInputCode_adds_the_chosen_code_to_the_statement()
+        Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
+        Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '3', '0102')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '마약류관리료', '3000', '0')")
+        Dim main = OpenMain(month:=10)
+        Dim deR As New modChunggu.DBEntri
+        Assert.True(main.Jogun(deR))
+        MakeRun(deR.dbWeek)
+        Dim scR As New cspCalculateStructure.clsCalculateStructure.simsaCheckRecord
+        ' 화면심사에서 보고 있는 명세서
+        scR.giR.Initialize()
+        With scR.giR
+            .Week = deR.dbWeek : .Saup = "01" : .Weibgu = "2" : .Chart = "7801" : .Yuhyung = "04" : .ackGubun = "0"
+            .Inymd = "20261005" : .Chymd = "20261005" : .Dup = 1
+        End With
+        Using New MessageCloser
+            Dim f As New frmSimsaInputCode With {.deR = deR, .scR = scR}
+            f.Show()
+            Application.DoEvents()
+            ' 코드검색에서 고른 코드 (코드 · 명칭 · 구분을 탭으로)
+            f.YakCodeString = "AL010" & vbTab & "마약류관리료" & vbTab & "0"
+            f.Read_YakCode()
+            Click(f, "cmdAdd")
+            Assert.True(f.codeAdded)
+            Dim gn = My_SELECT(myCon, "SELECT gn_dup, gn_kumak FROM gneb1202610 WHERE gn_chart = '7801' AND gn_yscode = 'AL010'", "gdisk01")
+            Assert.Equal(1, gn.Rows.Count)
+            Assert.Equal({2.0, 3000.0}, {CDbl(gn.Rows(0)(0)), CDbl(gn.Rows(0)(1))})
+        End Using
+        main.Close()
+        ClearRun()
+        Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
+        Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
     End Sub
 End Class

@@ -27,10 +27,18 @@ Namespace cspModCommon
             UseDb(con, dbName)
             Dim dt As New DataTable
             Using rd = con.ExecuteReader(sql, prm)
-                dt.Load(rd)
+                ' DataTable.Load 는 기본키 열로 행을 합쳐 버리므로, 어댑터처럼 읽은 행을 그대로 담는다.
+                Call New ReaderAdapter().FillFrom(dt, rd)
             End Using
             Return dt
         End Function
+
+        Private Class ReaderAdapter
+            Inherits System.Data.Common.DataAdapter
+            Public Function FillFrom(ByVal dt As DataTable, ByVal rd As IDataReader) As Integer
+                Return Fill(dt, rd)
+            End Function
+        End Class
 
         ''' <summary>여러 SELECT 결과를 DataSet 으로 (표 이름 tableName, tableName1, ...).</summary>
         Public Function My_SELECT_dS(ByVal con As MySqlConnection, ByVal sql As String, ByVal dbName As String,

@@ -3,6 +3,7 @@
 ' opens the connection and fills the globals through the library's loaders, then calls the clsChunggu
 ' entry that its command line names and runs the message loop until the last form closes.
 '   braneTecHost.exe [chunggu|op|resimsa|selfsingo] [settings.ini] [userID]
+' It also starts the Comwel API stand-in server (stubs/ComwelServer) when the settings point it at this machine.
 Imports System.IO
 Imports braneTec
 Imports cspModCommon.modCommon
@@ -17,9 +18,13 @@ Public Module Program
         Dim entry As String = If(args.Length > 0, args(0).ToLower, "chunggu")
         Dim appPath As String = AppDomain.CurrentDomain.BaseDirectory
         Dim ini As String = If(args.Length > 1, args(1), FindSettings(appPath))
-        Dim userID As String = If(args.Length > 2, args(2), "admin")
+        Dim userID As String = If(args.Length > 2, args(2), "")
 
         SettingsLoad(ini)
+        If userID = "" Then userID = IniValue("User", "ID", "admin")
+        ' 산재 API 대역 서버 (stubs/ComwelServer): 설정 주소가 이 기계를 가리키면 함께 띄운다.
+        Dim comwelUrl = IniValue("Comwel", "ApiUrl")
+        Dim comwel = If(comwelUrl.StartsWith("http://127.0.0.1"), New Comwel.ComwelServer(comwelUrl), Nothing)
         Dim usrR = UserLoad(userID)
         Dim chunggu As New clsChunggu
         Select Case entry
