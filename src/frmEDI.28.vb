@@ -1,4 +1,4 @@
-Imports cspCalculate.cspEDI.ediF130
+﻿Imports cspCalculate.cspEDI.ediF130
 Imports cspRefInterface.RefNo1Interface
 Imports cspModels
 Imports cspModCommon
@@ -325,7 +325,9 @@ Partial Public Class frmEDI
                 objEdiJ.Show()
 
             Case 5303
-                Dim objEdiJ As frmEDICostComputation = New frmEDICostComputation()
+                Dim objEdiJ As frmEDICostComputation = New frmEDICostComputation With {
+                    .Seosik = "C100"
+                }
                 objEdiJ.firstSetting()
                 objEdiJ.Show()
             Case 5304

@@ -257,13 +257,14 @@ Partial Module modCheck
         Return drgCodeSeek(Chart, Ibymd) <> ""
     End Function
 
-    ''' <summary>제외오류목록(exerrorlist)에 이 환자·오류가 있으면 True.</summary>
+    ''' <summary>제외오류목록(exerrorlist)에 이 환자·오류의 (취소되지 않은) 제외가 있으면 True, 그 일련번호를 Auto 에 준다.</summary>
     Public Function eelExist(ByVal Chart As String, ByVal Yuhyung As String, ByVal errorCode As String,
-                             Optional ByVal Auto As Double = 0, Optional ByVal ysCode As String = "") As Boolean
-        Dim sql As String = " SELECT eel_auto FROM exerrorlist WHERE eel_chart = @Chart AND eel_yuhyung = @Yuhyung AND eel_errorcode = @errorCode "
-        If Auto > 0 Then sql &= " AND eel_auto <> @Auto "
+                             Optional ByRef Auto As Double = 0, Optional ByVal ysCode As String = "") As Boolean
+        Dim sql As String = " SELECT eel_auto FROM exerrorlist WHERE eel_chart = @Chart AND eel_yuhyung = @Yuhyung AND eel_errorcode = @errorCode AND eel_dc <> '1' "
         If Trim(ysCode) <> "" Then sql &= " AND eel_yscode = @ysCode "
-        Return My_SELECT(myCon, sql, WSREC.DBDir, New With {Chart, Yuhyung, errorCode, Auto, ysCode}).Rows.Count > 0
+        Dim dt As DataTable = My_SELECT(myCon, sql, WSREC.DBDir, New With {Chart, Yuhyung, errorCode, ysCode})
+        If dt.Rows.Count > 0 Then Auto = myVal(dt.Rows(0)("eel_auto"))
+        Return dt.Rows.Count > 0
     End Function
 
     ''' <summary>이 청구(유형)의 차수가 잠겨 있으면 True.</summary>

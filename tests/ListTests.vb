@@ -38,6 +38,31 @@ Public Class ListTests
         My_EXECUTE(myCon, text, db)
     End Sub
 
+    ''' <summary>폼의 비공개 처리기(격자 이벤트 등)를 부른다.</summary>
+    Private Shared Sub Handler(f As Object, name As String, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>T 가 모달로 뜨면 look 으로 살펴본 뒤 닫는다.</summary>
+    Private Class DialogWatcher(Of T As Form)
+        Implements IDisposable
+        Private WithEvents tmr As New Timer With {.Interval = 100}
+        Private ReadOnly look As Action(Of T)
+        Public Sub New(look As Action(Of T))
+            Me.look = look
+            tmr.Start()
+        End Sub
+        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+            For Each f In Application.OpenForms.OfType(Of T)().ToList()
+                If f.Modal Then look(f) : If Not f.IsDisposed Then f.Close()
+            Next
+        End Sub
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmr.Stop() : tmr.Dispose()
+        End Sub
+    End Class
+
     <Fact>
     Public Sub ChungMyungdan_lists_the_outpatient_days_of_each_chart()
         Sql("CALL make_month_tables('jinryo01', '202611')")
@@ -52,12 +77,14 @@ Public Class ListTests
              ('01', '1', '7002', '04', '07', '20261107', '1', '0', '1', '1')", "jinryo01")
         Dim main = OpenMain()
         Using New MessageCloser
+            ' 외래 · 건강보험: 7002 의 급여(05)와 입원 진료는 빠진다.
             Dim f = OpenScreen(Of frmChungMyungdan)(main, "btnChungMyungdan")
             Assert.True(f.Visible)
             Click(f, "btnMyungDanSearch")
             Dim sh = f.sprMyungdan.Sheets(0)
             Assert.Equal(2, sh.RowCount)
             Assert.Equal("00007001", sh.Cells(0, sh.Columns("차트번호").Index).Text)
+            ' 날짜 칸은 1일이 6번째 열: 3일 · 10일에 표시
             Assert.NotNull(sh.Cells(0, 3 + 5).Value)
             Assert.NotNull(sh.Cells(0, 10 + 5).Value)
             Assert.Null(sh.Cells(0, 5 + 5).Value)
@@ -69,73 +96,48 @@ Public Class ListTests
         Sql("DELETE FROM wj WHERE wj_chart IN ('7001', '7002')")
     End Sub
 
-    ''' <summary>폼의 비공개 처리기(격자 이벤트 등)를 부른다.</summary>
-    Private Shared Sub Handler(f As Object, name As String, e As EventArgs)
-        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
-        Application.DoEvents()
-    End Sub
-
-    ''' <summary>T 가 모달로 뜨면 look 으로 살펴본 뒤 닫는다.</summary>
-    Private Class DialogWatcher(Of T As Form)
-        Implements IDisposable
-        Private WithEvents tmr As New Timer With {.Interval = 100}
-        Private ReadOnly look As Action(Of T)
-        Public Seen As Integer
-        Public Sub New(look As Action(Of T))
-            Me.look = look
-            tmr.Start()
-        End Sub
-        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
-            For Each f In Application.OpenForms.OfType(Of T)().ToList()
-                If f.Modal Then Seen += 1 : look(f) : If Not f.IsDisposed Then f.Close()
-            Next
-        End Sub
-        Public Sub Dispose() Implements IDisposable.Dispose
-            tmr.Stop() : tmr.Dispose()
-        End Sub
-    End Class
-
     <Fact>
     Public Sub ChungMyungdan_checks_each_inpatient_stay_against_the_eligibility_service()
         Dim keep = {WSREC.Setup62, WSREC.Setup63, WSREC.Setup159, WSREC.Setup160}
         WSREC.Setup62 = "H1" : WSREC.Setup63 = "pw" : WSREC.Setup159 = "127.0.0.1" : WSREC.Setup160 = "8001011234567"
         Sql("CALL make_month_tables('jinryo01', '202611')")
-        Sql("DELETE a, b FROM it a JOIN ich b ON b.ch_itauto = a.it_auto WHERE a.it_chart = '7101'")
-        Sql("DELETE FROM wj WHERE wj_chart = '7101'")
+        Sql("DELETE a, b FROM it a JOIN ich b ON b.ch_itauto = a.it_auto WHERE a.it_chart IN ('7101', '7102')")
+        Sql("DELETE FROM wj WHERE wj_chart IN ('7101', '7102')")
         Sql("DELETE FROM bh WHERE bh_chart = '7101'")
         Sql("CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))")
         Sql("DELETE FROM caresupply WHERE cs_jumin = '5001011234567'")
-        Sql("INSERT INTO it (it_chart, it_jumin, it_fymd, it_ibymd, it_jinchal, it_gongsang) VALUES ('7101', '5001011234567', '20261020', '20261020', '01', '0')")
+        ' 7102 는 자격 자료가 없어 조회가 실패한다.
+        Sql("INSERT INTO it (it_chart, it_jumin, it_fymd, it_ibymd, it_jinchal, it_gongsang) VALUES
+             ('7101', '5001011234567', '20261020', '20261020', '01', '0'), ('7102', '6001011234567', '20261021', '20261021', '01', '0')")
         Sql("INSERT INTO ich (ch_itauto, ch_chart, ch_saup, ch_yuhyung, ch_startymd, ch_endymd, ch_kwamok, ch_gubun, ch_etc2)
-             SELECT it_auto, '7101', '01', '05', '20261101', '20261115', '01', '2', '1' FROM it WHERE it_chart = '7101'")
-        Sql("INSERT INTO wj (wj_chart, wj_csuname) VALUES ('7101', '박입원')")
+             SELECT it_auto, it_chart, '01', '05', '20261101', '20261115', '01', '2', '1' FROM it WHERE it_chart IN ('7101', '7102')")
+        Sql("INSERT INTO wj (wj_chart, wj_csuname) VALUES ('7101', '박입원'), ('7102', '조회불가')")
         Sql("INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd, bh_saupkiho) VALUES ('7101', '05', '20260101', '31100')")
         ' 시작일에는 급여 1종, 종료일에는 건강보험으로 바뀐 자격
         Sql("INSERT INTO caresupply VALUES ('5001011234567', '20260101', '20261109', '05', '1', '31100', '', '20260101', '희귀,중증'),
                                            ('5001011234567', '20261110', '', '04', '1', '31100', '', '20261110', '')")
         Dim main = OpenMain(ib:=True)
         Ctl(Of ComboBox)(main, "cmbYuhyung").SelectedValue = "05"
-        Using cl As New MessageCloser
+        Using New MessageCloser
             Dim f = OpenScreen(Of frmChungMyungdan)(main, "btnChungMyungdan")
             Click(f, "btnJaguk")
             Dim sh = f.sprMyungdan.Sheets(1)
-            Assert.Equal(1, sh.RowCount)
-            Dim cell = Function(col As String) sh.Cells(0, sh.Columns(col).Index)
-            Assert.Equal("박입원", cell("수진자명").Text)
-            Assert.Equal("05", cell("유형2").Text)
-            Assert.Equal("04", cell("유형3").Text)
-            Assert.Equal("1", cell("변경").Text)
+            Assert.Equal(2, sh.RowCount)
+            Dim row = Function(name As String) Enumerable.Range(0, 2).Single(Function(r) sh.Cells(r, sh.Columns("수진자명").Index).Text = name)
+            Dim cell = Function(name As String, col As String) sh.Cells(row(name), sh.Columns(col).Index).Text
+            Assert.Equal({"05", "04", "1"}, {cell("박입원", "유형2"), cell("박입원", "유형3"), cell("박입원", "변경")})
+            Assert.Equal({"", "1"}, {cell("조회불가", "유형2"), cell("조회불가", "변경")})
             ' 세부내역 단추: 두 일자의 자격 등록정보를 보인다.
             Dim lines As New List(Of String)
             Using New DialogWatcher(Of frmChungQualifyInfo)(Sub(q) lines.AddRange(Ctl(Of ListBox)(q, "lstStart").Items.Cast(Of String)))
-                Handler(f, "sprMyungdan_CellClick", New CellClickEventArgs(sh, 0, sh.Columns("세부내역").Index, 0, 0, MouseButtons.Left, False, False))
+                Handler(f, "sprMyungdan_CellClick", New CellClickEventArgs(sh, row("박입원"), sh.Columns("세부내역").Index, 0, 0, MouseButtons.Left, False, False))
             End Using
             Assert.Equal({"희귀", "중증"}, lines)
             f.Close()
         End Using
         main.Close()
-        Sql("DELETE a, b FROM it a JOIN ich b ON b.ch_itauto = a.it_auto WHERE a.it_chart = '7101'")
-        Sql("DELETE FROM wj WHERE wj_chart = '7101'")
+        Sql("DELETE a, b FROM it a JOIN ich b ON b.ch_itauto = a.it_auto WHERE a.it_chart IN ('7101', '7102')")
+        Sql("DELETE FROM wj WHERE wj_chart IN ('7101', '7102')")
         Sql("DELETE FROM bh WHERE bh_chart = '7101'")
         Sql("DELETE FROM caresupply WHERE cs_jumin = '5001011234567'")
         WSREC.Setup62 = keep(0) : WSREC.Setup63 = keep(1) : WSREC.Setup159 = keep(2) : WSREC.Setup160 = keep(3)
@@ -512,5 +514,37 @@ Public Class ListTests
         ClearRun()
         Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
         Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
+    End Sub
+
+    <Fact>
+    Public Sub SimsaChamgo_adds_a_remark_that_the_additional_claim_saves()
+        Sql("DELETE FROM br WHERE br_code = '07MX999'")
+        Sql("DELETE FROM so WHERE so_code = 'T9001'")
+        Sql("INSERT INTO br (br_code, br_myung) VALUES ('07MX999', '기타내역')")
+        Sql("INSERT INTO so (so_code, so_myung, so_gubun) VALUES ('T9001', '누락분 추가청구', '5')")
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 0, 1, 0, 0, MouseButtons.Left, False, False))
+            Click(f, "cmdChamgo")
+            Dim c = Application.OpenForms.OfType(Of frmSimsaChamgo)().Single()
+            Dim cmb = Ctl(Of ComboBox)(c, "cmbChamgo")
+            cmb.SelectedIndex = cmb.FindString("MX999")
+            ' 자주 쓰는 참고사항을 더블클릭해 넣고 추가한다.
+            Dim phrases = Ctl(Of FpSpread)(c, "sprCode").ActiveSheet
+            Dim row = Enumerable.Range(0, phrases.RowCount).First(Function(r) phrases.Cells(r, phrases.Columns("코드").Index).Text = "T9001")
+            Handler(c, "sprCode_CellDoubleClick", New CellClickEventArgs(phrases, row, 1, 0, 0, MouseButtons.Left, False, False))
+            Click(c, "cmdAdd")
+            Ctl(Of Control)(f, "txtIlyun").Text = "7801"
+            Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
+            Click(f, "cmdCheck")
+            Dim gc = My_SELECT(myCon, "SELECT gc_spgubun, gc_spcode, gc_chamgo FROM gcebA202610 WHERE gc_chart = '7801' AND gc_spcode = 'MX999'", "gdisk01")
+            Assert.Equal(1, gc.Rows.Count)
+            Assert.Equal({"1", "누락분 추가청구"}, {gc.Rows(0)(0) & "", gc.Rows(0)(2) & ""})
+        End Using
+        CloseSimsa(main)
+        Sql("DELETE FROM br WHERE br_code = '07MX999'")
+        Sql("DELETE FROM so WHERE so_code = 'T9001'")
     End Sub
 End Class
