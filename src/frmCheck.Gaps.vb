@@ -33,8 +33,8 @@ Partial Public Class frmCheck
     ''' <summary>검색이 끝난 청구를 차수리스트에 올린다 (명세서가 만들어진 유형마다 한 줄).</summary>
     Private Sub chasuListInsert(ByRef odeR As modChunggu.DBEntri)
         Dim dt As DataTable = My_SELECT(myCon, " SELECT DISTINCT gi_yuhyung FROM gi" & odeR.dbGFile &
-                                               " WHERE gi_week = @dbWeek AND gi_saup = @dbSaup AND gi_weibgu = @dbWeibgu AND gi_ym = @dbYm ",
-                                        odeR.dbGDbName, New With {odeR.dbWeek, odeR.dbSaup, odeR.dbWeibgu, odeR.dbYm})
+                                               " WHERE gi_week = @dbWeek AND gi_saup = @dbSaup AND gi_weibgu = @dbWeibgu ",
+                                        odeR.dbGDbName, New With {odeR.dbWeek, odeR.dbSaup, odeR.dbWeibgu})
         For Each dR As DataRow In dt.Rows
             chasuListTableInsert(odeR.dbYh, odeR.dbSaup, odeR.dbYm, odeR.dbWeibgu, odeR.dbSde, odeR.dbGubun, odeR.dbChasu, dR("gi_yuhyung") & "",
                                  odeR.dbWeek, CStr(odeR.dbChunggu), odeR.dbSymd, odeR.dbEymd, "", "", False, False)
@@ -104,7 +104,7 @@ Partial Public Class frmCheck
         If cjR.workingIlsu < 1 Then Exit Sub
 
         Dim gi As DataTable = My_SELECT(myCon, " SELECT IFNULL(SUM(gi_ilsu), 0) AS haesu, IFNULL(SUM(gi_chung), 0) AS chung FROM gi" & deR.dbGFile &
-                                               " WHERE gi_saup = @dbSaup AND gi_ym = @dbYm AND gi_week = @dbWeek AND gi_weibgu = '2' ",
+                                               " WHERE gi_saup = @dbSaup AND gi_week = @dbWeek AND gi_weibgu = '2' ",
                                         deR.dbGDbName, prm)
         cjR.jinHaesu = CInt(myVal(gi.Rows(0)("haesu")))
         cjR.jinKumak = myVal(gi.Rows(0)("chung"))
@@ -120,8 +120,8 @@ Partial Public Class frmCheck
         cjR.Chachung = RoundD(cjR.jinKumak * (1 - cjR.chaJisu), 1, True, "-")
 
         My_EXECUTE(myCon, " UPDATE gi" & deR.dbGFile & " SET gi_chachungkum = FLOOR(gi_chung * (1 - @chaJisu) / 10) * 10 " &
-                          " WHERE gi_saup = @dbSaup AND gi_ym = @dbYm AND gi_week = @dbWeek AND gi_weibgu = '2' ", deR.dbGDbName,
-                   New With {cjR.chaJisu, deR.dbSaup, deR.dbYm, deR.dbWeek})
+                          " WHERE gi_saup = @dbSaup AND gi_week = @dbWeek AND gi_weibgu = '2' ", deR.dbGDbName,
+                   New With {cjR.chaJisu, deR.dbSaup, deR.dbWeek})
         My_EXECUTE(myCon, " UPDATE gt" & deR.dbGFile & " SET gt_doctorcnt = @doctorCnt, gt_sililsu = @workingIlsu, gt_chongilsu = @monthIlsu, " &
                           " gt_dayhaesu = @dayAverJinhaesu, gt_chajisu = @jisu, gt_chachung = @Chachung, gt_jinhaesu = @jinHaesu " &
                           " WHERE gt_saup = @dbSaup AND gt_weibgu = '2' ", deR.dbGDbName,

@@ -403,7 +403,7 @@ Partial Public Class frmEDI
         End Select
     End Sub
 
-    Private Function N020VersionCheck(ByVal sChasu As String, ByVal acNumber As String, ByVal cIlyun As String, Optional ByVal jaboKiho As String = "", Optional ByVal Yoyangkiho As String = "") As String
+    Private Function N020VersionCheck(ByVal sChasu As String, ByVal acNumber As String, ByVal cIlyun As String, Optional ByRef jaboKiho As String = "", Optional ByRef Yoyangkiho As String = "") As String
         Dim vBuff As String
         Dim vData As DataTable
         Dim vRes() As DataRow

@@ -193,11 +193,11 @@ Partial Public Class frmEDI
                 Case "N1103"
                     N1103Save(sdata)
 
-                Case "N1301"
+                Case "N1301", "N1501"
                     N1301Save(sdata)
-                Case "N1302"
+                Case "N1302", "N1502"
                     N1302Save(sdata)
-                Case "N1303"
+                Case "N1303", "N1503"
                     N1303Save(sdata)
 
             End Select

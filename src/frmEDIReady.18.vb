@@ -185,8 +185,8 @@ Partial Public Class frmEDIReady
                     M0101_braneTec.M0101SF(1).Chung = RSet(gtR(0)("gtChung"), 12)
                 Else
                     M0101_braneTec.M0101SF(2).HyungTae = "2"
-                    M0101_braneTec.M0101SF(2).Gensu = HLeft(gtR(0)("gtcnt"), 6)
-                    M0101_braneTec.M0101SF(2).Chung = HLeft(gtR(0)("gtChung"), 12)
+                    M0101_braneTec.M0101SF(2).Gensu = RSet(gtR(0)("gtcnt"), 6)
+                    M0101_braneTec.M0101SF(2).Chung = RSet(gtR(0)("gtChung"), 12)
                 End If
 
                 For lCc = 1 To 6 'V070 본리 Ver
@@ -674,7 +674,7 @@ Partial Public Class frmEDIReady
 
                             '2009.01.07 수정 - 빈칸추가
                             M0203_braneTec.Gasan = Trim(sanrow("gn_gasangu") & "")
-                            sWork &= HLeft(M0203_braneTec.Gasan, 1, True)
+                            sWork &= HLeft(M0203_braneTec.Gasan, 1)
 
                             ' Versions are compared as strings, which works only while they stay
                             ' three zero-padded digits. From "072" on, unit price has 10 integer

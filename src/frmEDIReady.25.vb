@@ -314,7 +314,7 @@ Partial Public Class frmEDIReady
 
                         .skMyung = Trim(dRow1("gs_etc3") & "")
                         If Trim(.skMyung) = "" Then
-                            .skMyung = GetStr(HLeft(Trim(dRow1("skmyung") & ""), 70, False), 0)
+                            .skMyung = GetStr(HLeft(SkMyungSeek(.skCode, .Skymd), 70, False), 0)
                         End If
 
                         SBEqualCheck = False

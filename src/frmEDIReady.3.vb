@@ -395,6 +395,8 @@ End Sub
             Call ReadyFormSetting_we()
 
         End If
+        ' 청구유형별 단추 (산재는 careilsu 도 만든다)
+        Call ButtonSet()
 
     End Sub
 End Class

@@ -1,5 +1,6 @@
 Imports System.Reflection
 Imports braneTec
+Imports cspModCommon
 Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread
 Imports Xunit
@@ -11,7 +12,7 @@ Imports Xunit
 <Collection("db")>
 Public Class CheckScreensTests
 
-    Private Const Ym As String = "202609"
+    Private Const Ym As String = "202607"
     Private Const Chart As String = "90000057"
 
     ''' <summary>외래 건강보험 환자 한 명의 진료 (진찰료 + 약, 상병 하나)를 날짜마다 넣는다 (db: 한방은 mis01).</summary>
@@ -41,30 +42,38 @@ Public Class CheckScreensTests
         Next
         My_EXECUTE(myCon, "DELETE FROM kibon WHERE ki_saup = '01' AND ki_symd = '20000101'", WSREC.DBDir)
         My_EXECUTE(myCon, $"DELETE FROM exerrorlist WHERE eel_chart = '{Chart}'", WSREC.DBDir)
+        If TableExist(myCon, "", "test", ErrorTable(), False) Then My_EXECUTE(myCon, $"DELETE FROM {ErrorTable()} WHERE err_chart = '{Chart}'", "test")
+        My_EXECUTE(myCon, $"DELETE FROM chasulist WHERE cl_saup = '01' AND cl_ym = '{Ym}'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DELETE FROM gumhis WHERE gum_ym = '{Ym}'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DELETE FROM hgumhis WHERE gum_ym = '{Ym}'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DELETE FROM docilsu WHERE di_saup = '01' AND di_ym = '{Ym}'", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM doctor WHERE doctor_code = '01' AND doctor_name = '김한의'", WSREC.DBDir)
         For Each db In {"gdisk01", "hgdisk01"}
-            For Each t In {"gi", "gn", "gs", "gc", "ge", "gy"}
-                If TableExist(myCon, "", db, $"{t}eb1{Ym}", False) Then My_EXECUTE(myCon, $"DELETE FROM {t}eb1{Ym} WHERE {t}_chart = '{Chart}'", db)
+            For Each f In {"eb1", "eb2"}
+                For Each t In {"gi", "gn", "gs", "gc", "ge", "gy"}
+                    If TableExist(myCon, "", db, $"{t}{f}{Ym}", False) Then My_EXECUTE(myCon, $"DELETE FROM {t}{f}{Ym} WHERE {t}_chart IN ('{Chart}', '90000058')", db)
+                Next
+                If TableExist(myCon, "", db, $"gt{f}{Ym}", False) Then My_EXECUTE(myCon, $"DELETE FROM gt{f}{Ym} WHERE gt_saup = '01'", db)
             Next
-            If TableExist(myCon, "", db, $"gteb1{Ym}", False) Then My_EXECUTE(myCon, $"DELETE FROM gteb1{Ym} WHERE gt_saup = '01'", db)
         Next
     End Sub
 
     ''' <summary>
-    ''' 메인 화면에서 외래 · 건강보험 · 1차 · 2026년 9월로 청구검색을 열고, 이 환자의 줄만 골라 검색을 돌린 뒤 body 를 부른다.
+    ''' 메인 화면에서 외래 · 건강보험 · 1차 · 2026년 7월로 청구검색을 열고, 이 환자의 줄만 골라 검색을 돌린 뒤 body 를 부른다.
     ''' 끝나면 연 화면을 모두 닫는다.
     ''' </summary>
-    Private Shared Sub WithCheck(body As Action(Of frmChungGu, frmCheck), Optional han As Boolean = False, Optional runCheck As Boolean = True)
+    Private Shared Sub WithCheck(body As Action(Of frmChungGu, frmCheck), Optional han As Boolean = False, Optional runCheck As Boolean = True, Optional onlyDay As String = "")
         cUsrR = UserLoad("tester")
         Dim errors As New List(Of Exception)
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
         AddHandler Application.ThreadException, onError
         Dim main As New frmChungGu
-        Try
-            Using New MessageCloser
+        Using New MessageCloser
+            Try
                 main.Show()
                 Application.DoEvents()
                 Ctl(Of ComboBox)(main, "cmbSaup").SelectedValue = "01"
-                Ctl(Of DateTimePicker)(main, "dtpMonth").Value = New Date(2026, 9, 1)
+                Ctl(Of DateTimePicker)(main, "dtpMonth").Value = New Date(2026, 7, 1)
                 Ctl(Of CheckBox)(main, "optWe").Checked = True
                 Ctl(Of CheckBox)(main, "chkHan").Checked = han
                 Ctl(Of CheckBox)(main, "chkYang").Checked = Not han
@@ -73,24 +82,29 @@ Public Class CheckScreensTests
                 Ctl(Of Button)(main, "btnCheck").PerformClick()
                 Application.DoEvents()
                 Dim chk = Application.OpenForms.OfType(Of frmCheck)().Single()
-                If runCheck Then
-                    Dim sheet = Ctl(Of FpSpread)(chk, "sprChart").ActiveSheet
-                    For r = 0 To sheet.RowCount - 1
-                        sheet.Cells(r, sheet.Columns("C").Index).Value = sheet.Cells(r, sheet.Columns("차트번호").Index).Text = Chart
-                    Next
-                    Ctl(Of Button)(chk, "cmdStart").PerformClick()
-                    Application.DoEvents()
-                End If
+                If runCheck Then StartCheck(chk, onlyDay)
                 body(main, chk)
-            End Using
-        Finally
-            RemoveHandler Application.ThreadException, onError
-            For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot main).ToList()
-                f.Close()
-            Next
-            main.Close()
-        End Try
+            Finally
+                RemoveHandler Application.ThreadException, onError
+                For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot main).ToList()
+                    f.Close()
+                Next
+                main.subFormIng = False
+                main.Close()
+            End Try
+        End Using
         Assert.True(errors.Count = 0, String.Join(vbLf, errors))
+    End Sub
+
+    ''' <summary>청구검색 화면에서 이 환자의 줄(onlyDay 로 끝나는 날짜만)을 골라 검색을 돌린다.</summary>
+    Private Shared Sub StartCheck(chk As frmCheck, Optional onlyDay As String = "")
+        Dim sheet = Ctl(Of FpSpread)(chk, "sprChart").ActiveSheet
+        For r = 0 To sheet.RowCount - 1
+            sheet.Cells(r, sheet.Columns("C").Index).Value = sheet.Cells(r, sheet.Columns("차트번호").Index).Text = Chart AndAlso
+                sheet.Cells(r, sheet.Columns("입원일자").Index).Text.EndsWith(onlyDay)
+        Next
+        Ctl(Of Button)(chk, "cmdStart").PerformClick()
+        Application.DoEvents()
     End Sub
 
     ''' <summary>화면의 (Private) 메서드를 부른다.</summary>
@@ -158,7 +172,7 @@ Public Class CheckScreensTests
                           Dim sh = Ctl(Of FpSpread)(f, "sprError").ActiveSheet
                           Dim row = Enumerable.Range(0, sh.RowCount).Single(Function(r) sh.Cells(r, 0).Text = Chart)
                           Assert.Equal("120", sh.Cells(row, sh.Columns("에러코드").Index).Text)
-                          Assert.Equal("2026-09-05", sh.Cells(row, sh.Columns("진료일자").Index).Text)
+                          Assert.Equal("2026-07-05", sh.Cells(row, sh.Columns("진료일자").Index).Text)
                           ' 제외 / 제외취소 (오른쪽 메뉴: 같은 오류코드의 줄 모두)
                           sh.ActiveRowIndex = row
                           Dim menu = Field(Of ContextMenuStrip)(f, "ctmsMenu")
@@ -172,10 +186,218 @@ Public Class CheckScreensTests
                           My_EXECUTE(myCon, $"UPDATE js{Ym} SET js_docmeonheo = '12345' WHERE js_chart = '{Chart}'", "jinryo01")
                           Invoke(f, "sprError_CellDoubleClick", f, Click(sh, row, 0))
                           Assert.Empty(Lines("test", "err_errorcode", $"FROM {ErrorTable()} WHERE err_chart = '{Chart}'"))
-                          Assert.Equal({"20260905|18000"}, Lines("gdisk01", "gi_inymd, gi_chongkumak", $"FROM gieb1{Ym} WHERE gi_chart = '{Chart}'"))
+                          Assert.Equal({"20260705|18000"}, Lines("gdisk01", "gi_inymd, gi_chongkumak", $"FROM gieb1{Ym} WHERE gi_chart = '{Chart}'"))
                           Assert.False(Enumerable.Range(0, sh.RowCount).Any(Function(r) sh.Cells(r, 0).Text = Chart))
+                          ' 치료재료 확인 목록: err_index B 의 줄만, 확인코드(C)로 바꾸면 빈 목록
+                          My_EXECUTE(myCon, $"INSERT INTO {ErrorTable()} (err_index, err_saup, err_weibgu, err_chart, err_yuhyung, err_errorcode, err_errorname, err_ymd, err_jy, err_yscode, err_ycode) " &
+                                            $" VALUES ('B', '01', '2', '{Chart}', '04', '150', '재료 확인', '{Ym}05', '1', 'M0001', 'M0001')", "test")
+                          f.Close()
+                          Invoke(chk, "btiJaeryo_Click", chk, EventArgs.Empty)
+                          Dim b = Application.OpenForms.OfType(Of frmCheckErrorList)().Single()
+                          Dim bs = Ctl(Of FpSpread)(b, "sprError").ActiveSheet
+                          Assert.Equal({"150"}, Enumerable.Range(0, bs.RowCount).Where(Function(r) bs.Cells(r, 0).Text = Chart).Select(Function(r) bs.Cells(r, bs.Columns("에러코드").Index).Text).ToArray())
+                          Ctl(Of DevComponents.DotNetBar.Controls.CheckBoxX)(b, "optWhakin").Checked = True
+                          Invoke(b, "optJaeryo_Click", b, EventArgs.Empty)
+                          Assert.False(Enumerable.Range(0, bs.RowCount).Any(Function(r) bs.Cells(r, 0).Text = Chart))
                       End Sub)
         Finally
+            ClearPatient()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Excluded_error_list_cancels_an_exclusion()
+        ClearPatient()
+        My_EXECUTE(myCon, "INSERT INTO exerrorlist (eel_chart, eel_yuhyung, eel_suname, eel_errorcode, eel_errorname, eel_dc, eel_inuser, eel_indate) " &
+                          $" VALUES ('{Chart}', '04', '홍길동', '73', '오류', '0', 'tester', '20260701093000')", WSREC.DBDir)
+        Try
+            WithCheck(Sub(main, chk)
+                          Invoke(chk, "btnExErrorList_Click", chk, EventArgs.Empty)
+                          Dim f = Application.OpenForms.OfType(Of frmCheckExErrorList)().Single()
+                          Invoke(f, "cmdStart_Click", f, EventArgs.Empty)
+                          Dim sh = Ctl(Of FpSpread)(f, "sprExList").ActiveSheet
+                          Dim row = Enumerable.Range(0, sh.RowCount).Single(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text = Chart)
+                          Assert.Equal("2026-07-01 09:30:00", sh.Cells(row, sh.Columns("일시").Index).Text)
+                          sh.Cells(row, sh.Columns("제외취소").Index).Value = True
+                          Invoke(f, "cmdSave_Click", f, EventArgs.Empty)
+                          Assert.Equal({"1|tester"}, Lines(WSREC.DBDir, "eel_dc, eel_dcuser", $"FROM exerrorlist WHERE eel_chart = '{Chart}'"))
+                          Assert.False(Enumerable.Range(0, sh.RowCount).Any(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text = Chart))
+                      End Sub, runCheck:=False)
+        Finally
+            ClearPatient()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub History_list_shows_the_check_run()
+        MakeOutpatient("jinryo01", "05")
+        Try
+            WithCheck(Sub(main, chk)
+                          OnDialog(Function(x) TypeOf x Is frmCheckHistoryList,
+                                   Sub(f)
+                                       Dim sh = Ctl(Of FpSpread)(f, "sprList").ActiveSheet
+                                       Dim row = Enumerable.Range(0, sh.RowCount).Single(Function(r) sh.Cells(r, sh.Columns("검색차트").Index).Text = $"{Chart}-04")
+                                       Assert.Equal("외래", sh.Cells(row, sh.Columns("구분").Index).Text)
+                                       Assert.Equal("1", sh.Cells(row, sh.Columns("진행건수").Index).Text)
+                                       Assert.Equal("0", sh.Cells(row, sh.Columns("에러건수").Index).Text)
+                                   End Sub,
+                                   Sub() Invoke(chk, "cmdCheckHistoryList_Click", chk, EventArgs.Empty))
+                      End Sub)
+        Finally
+            ClearPatient()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Miss_list_checks_the_visits_left_out()
+        MakeOutpatient("jinryo01", "05", "12")
+        Try
+            WithCheck(Sub(main, chk)
+                          Invoke(chk, "cmdMissCheck_Click", chk, EventArgs.Empty)
+                          Dim f = Application.OpenForms.OfType(Of frmCheckMissList)().Single()
+                          Dim list = Ctl(Of FpSpread)(f, "sprCheckList").ActiveSheet
+                          ' 검색이 끝난 5일은 빠지고 12일만 남는다
+                          Dim rows = Enumerable.Range(0, list.RowCount).Where(Function(r) list.Cells(r, list.Columns("차트번호").Index).Text = Chart).ToList()
+                          Assert.Equal({"2026-07-12"}, rows.Select(Function(r) list.Cells(r, list.Columns("입원일자").Index).Text).ToArray())
+                          Invoke(f, "sprCheckList_CellDoubleClick", f, Click(list, rows(0), 0))
+                          Invoke(f, "sprCheckList_CellDoubleClick", f, Click(list, rows(0), 0))
+                          Assert.Equal(1, Ctl(Of FpSpread)(f, "sprMissList").ActiveSheet.RowCount)
+                          Invoke(f, "cmdStart_Click", f, EventArgs.Empty)
+                          Assert.Equal({"20260705|1", "20260712|2"}, Lines("gdisk01", "gi_inymd, gi_dup", $"FROM gieb1{Ym} WHERE gi_chart = '{Chart}' ORDER BY gi_inymd"))
+                      End Sub, onlyDay:="05")
+        Finally
+            ClearPatient()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Open_time_saves_the_opening_time_of_a_day()
+        My_EXECUTE(myCon, $"DELETE FROM gh WHERE gh_saup = '99' AND gh_ymd LIKE '{Ym}%'", WSREC.DBDir)
+        Try
+            WithCheck(Sub(main, chk)
+                          OnDialog(Function(x) TypeOf x Is frmOpenTime,
+                                   Sub(f)
+                                       Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpYmd").Value = New Date(2026, 7, 10)
+                                       Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpTime").Value = New Date(2026, 7, 10, 9, 30, 0)
+                                       Ctl(Of DevComponents.DotNetBar.Controls.CheckBoxX)(f, "chkJisu").Checked = True
+                                       Invoke(f, "cmdSave_Click", f, EventArgs.Empty)
+                                       Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(0)
+                                       Assert.Equal(1, sh.RowCount)
+                                       Assert.Equal("09:30", sh.Cells(0, sh.Columns("개문시각").Index).Text)
+                                   End Sub,
+                                   Sub() Invoke(chk, "cmdOpenTime_Click", chk, EventArgs.Empty))
+                      End Sub, runCheck:=False)
+            Assert.Equal({"20260710|0930|1"}, Lines(WSREC.DBDir, "gh_ymd, gh_doctor, gh_movesu", $"FROM gh WHERE gh_saup = '99' AND gh_ymd LIKE '{Ym}%'"))
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM gh WHERE gh_saup = '99' AND gh_ymd LIKE '{Ym}%'", WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Tongwon_periods_are_saved_for_the_year()
+        My_EXECUTE(myCon, $"DELETE FROM tr WHERE tr_chart = '{Chart}'", WSREC.DBDir)
+        Try
+            WithCheck(Sub(main, chk)
+                          OnDialog(Function(x) x.Text = "2026년 통원기간 관리",
+                                   Sub(f)
+                                       Dim grid = f.Controls.OfType(Of DataGridView)().Single()
+                                       CType(grid.DataSource, DataTable).Rows.Add("01", "08", Chart, "20260701", "20260731", "", "")
+                                       f.Controls.OfType(Of Button)().Single().PerformClick()
+                                   End Sub,
+                                   Sub() Invoke(chk, "cmdTongwon_Click", chk, EventArgs.Empty))
+                      End Sub, runCheck:=False)
+            Assert.Equal({"01|08|20260701|20260731|tester"}, Lines(WSREC.DBDir, "tr_saup, tr_yuhyung, tr_startymd, tr_endymd, tr_username", $"FROM tr WHERE tr_chart = '{Chart}'"))
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM tr WHERE tr_chart = '{Chart}'", WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Options_popup_keeps_the_check_options()
+        WithCheck(Sub(main, chk)
+                      Dim limit = Field(Of DevComponents.DotNetBar.CheckBoxItem)(chk, "chkLimit")
+                      Dim was = clsBaseList.Exists("GUM", "상한제분리")
+                      Try
+                          Invoke(chk, "cmdEtc_PopupOpen", chk, EventArgs.Empty)
+                          Assert.Equal(was, limit.Checked)
+                          limit.Checked = Not was
+                          Assert.Equal(Not was, clsBaseList.Exists("GUM", "상한제분리"))
+                          Invoke(chk, "cmdEtc_PopupOpen", chk, EventArgs.Empty)
+                          Assert.Equal(Not was, limit.Checked)
+                      Finally
+                          limit.Checked = was
+                      End Try
+                  End Sub, runCheck:=False)
+    End Sub
+    ''' <summary>
+    ''' 한방 외래: 의사 근무일수가 없으면 검색이 근무일수 화면을 띄우고, 저장한 근무일수로 차등지수를 매긴다
+    ''' (다른 환자 명세서 199일 + 이 환자 1일 = 200 / 근무 2일 = 하루 100건, 90%).
+    ''' </summary>
+    <Fact>
+    Public Sub Hanbang_check_asks_the_doctors_working_days_and_applies_the_index()
+        MakeOutpatient("mis01", "05")
+        My_EXECUTE(myCon, "INSERT INTO doctor (doctor_saup, doctor_code, doctor_name, doctor_jungji, doctor_ymd, doctor_kwamok, doctor_meonheo, doctor_etc2, doctor_kind) " &
+                          " VALUES ('01', '01', '김한의', '', '20000101', '80', '54321', '19700101', '1')", WSREC.DBDir)
+        ' 사업장 01 을 한방 사업장으로 (kSetup11 = su_no 111)
+        My_EXECUTE(myCon, "REPLACE INTO setup (su_kwamok, su_no, su_value) VALUES ('01', '111', 'Y')", WSREC.DBDir)
+        SettingsLoad(DbFixture.FindIni())
+        My_EXECUTE(myCon, $"CALL make_claim_tables('hgdisk01', 'eb1{Ym}')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gieb1{Ym} (gi_week, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_inymd, gi_dup, gi_ym, gi_ilsu, gi_chung) " &
+                          $" VALUES ('0', '01', '2', '90000058', '04', '{Ym}01', 1, '{Ym}', 199, 100000)", "hgdisk01")
+        Try
+            WithCheck(Sub(main, chk)
+                          OnDialog(Function(x) TypeOf x Is frmDocIlsu,
+                                   Sub(f)
+                                       Assert.Equal("54321", Ctl(Of TextBox)(f, "txtDoctorNO").Text)
+                                       Assert.Equal("1", Ctl(Of TextBox)(f, "txtJinilsu").Text)
+                                       Ctl(Of TextBox)(f, "txtJinilsu").Text = "2"
+                                       Invoke(f, "cmdSave_Click", f, EventArgs.Empty)
+                                   End Sub,
+                                   Sub() StartCheck(chk))
+                      End Sub, han:=True, runCheck:=False)
+            Assert.Equal({"01|54321|19700101|2"}, Lines(WSREC.DBDir, "di_jinchal, di_doctorno, di_doctorjumin, di_jinilsu", $"FROM docilsu WHERE di_saup = '01' AND di_ym = '{Ym}'"))
+            Dim gi = My_SELECT(myCon, $"SELECT gi_chung, gi_chachungkum FROM gieb1{Ym} WHERE gi_chart = '{Chart}'", "hgdisk01").Rows.Cast(Of DataRow).Single()
+            Assert.True(CDbl(gi("gi_chung")) > 0)
+            Assert.Equal(Math.Floor(CDbl(gi("gi_chung")) * 0.1 / 10) * 10, CDbl(gi("gi_chachungkum")))
+            Assert.Equal({"1|2|200|90"}, Lines("hgdisk01", "gt_doctorcnt, gt_sililsu, gt_jinhaesu, gt_chajisu", $"FROM gteb1{Ym} WHERE gt_saup = '01' AND gt_weibgu = '2'"))
+        Finally
+            My_EXECUTE(myCon, "DELETE FROM setup WHERE su_kwamok = '01' AND su_no = '111'", WSREC.DBDir)
+            SettingsLoad(DbFixture.FindIni())
+            ClearPatient()
+        End Try
+    End Sub
+    ''' <summary>
+    ''' 보완청구: 차수 목록에서 1차를 골라 보완검색을 열면, 1차 명세서(구차수 표) 중 접수번호와 보완사유가 있는 것을
+    ''' 사유 이름과 함께 보이고, 다시 검색할 목록으로 (한 번만) 옮긴다.
+    ''' </summary>
+    <Fact>
+    Public Sub Modify_list_shows_the_returned_statements_of_the_old_batch()
+        MakeOutpatient("jinryo01", "05")
+        My_EXECUTE(myCon, "DELETE FROM ed WHERE ed_site = '0' AND ed_code = '91'", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO ed (ed_site, ed_index, ed_gubun, ed_code, ed_sebucode, ed_myung) VALUES ('0', '0', 'A', '91', '01', '상병 보완')", WSREC.DBDir)
+        Try
+            WithCheck(Sub(main, chk)
+                          My_EXECUTE(myCon, $"UPDATE gieb1{Ym} SET gi_jupsuno = 'R1', gi_sayu = '9101' WHERE gi_chart = '{Chart}'", "gdisk01")
+                          Ctl(Of TextBox)(main, "txtChasu").Text = "2"
+                          Dim chasu = Ctl(Of FpSpread)(chk, "sprChasu").ActiveSheet
+                          chasu.ActiveRowIndex = Enumerable.Range(0, chasu.RowCount).Single(Function(r) chasu.Cells(r, 1).Text = "1")
+                          OnDialog(Function(x) TypeOf x Is frmCheckModifyList,
+                                   Sub(f)
+                                       Dim list = Ctl(Of FpSpread)(f, "sprCheckList").ActiveSheet
+                                       Assert.Equal(1, list.RowCount)
+                                       Assert.Equal("9101 상병 보완", list.Cells(0, list.Columns("보완사유").Index).Text)
+                                       Invoke(f, "mnuMoveAll_Click", f, EventArgs.Empty)
+                                       Invoke(f, "mnuMoveAll_Click", f, EventArgs.Empty)
+                                       Dim moved = Ctl(Of FpSpread)(f, "sprModifyList").ActiveSheet
+                                       Assert.Equal(1, moved.RowCount)
+                                       Assert.Equal({Chart, "R1", "20260705"}, {"차트번호", "접수번호", "진료일자"}.Select(Function(c) moved.Cells(0, moved.Columns(c).Index).Text).ToArray())
+                                       ' (다시 검색 단추 cmdStart 는 모달 창을 숨기고 닫은 뒤 DoEvents 를 돌리는데, Mono 에서는 그러면
+                                       '  ShowDialog 가 돌아오지 않는다: 여기서는 부르지 않는다)
+                                   End Sub,
+                                   Sub() Invoke(chk, "mnuModifyCheck_Click", chk, EventArgs.Empty))
+                      End Sub)
+        Finally
+            My_EXECUTE(myCon, "DELETE FROM ed WHERE ed_site = '0' AND ed_code = '91'", WSREC.DBDir)
             ClearPatient()
         End Try
     End Sub

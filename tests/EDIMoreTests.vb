@@ -97,7 +97,7 @@ Public Class EDIMoreTests
         Implements IDisposable
         Private WithEvents tmr As New Timer With {.Interval = 100}
         Private ReadOnly name As String, act As Action(Of Form)
-        Public Seen As Integer
+        Private ReadOnly shown As New List(Of Form)
         Public Failure As Exception
         Public Sub New(name As String, act As Action(Of Form))
             Me.name = name : Me.act = act
@@ -107,7 +107,7 @@ Public Class EDIMoreTests
             Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso x.GetType().Name = name)
             If f Is Nothing Then Exit Sub
             tmr.Stop()
-            Seen += 1
+            shown.Add(f)
             Try
                 act(f)
             Catch ex As Exception
@@ -115,8 +115,16 @@ Public Class EDIMoreTests
             End Try
             If Not f.IsDisposed Then f.Close()
         End Sub
+        Public ReadOnly Property Seen As Integer
+            Get
+                Return shown.Count
+            End Get
+        End Property
+        ''' <summary>ShowDialog 로 닫힌 폼은 스스로 버려지지 않으므로 여기서 버린다.</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
             tmr.Stop() : tmr.Dispose()
+            shown.ForEach(Sub(f) f.Dispose())
+            If Seen = 0 Then Throw New Exception("모달 폼이 뜨지 않았다: " & name)
             If Failure IsNot Nothing Then Throw New Exception("모달 폼 " & name, Failure)
         End Sub
     End Class
@@ -176,6 +184,9 @@ Public Class EDIMoreTests
         Finally
             CloseAll(main)
             Sql("DELETE FROM h0602 WHERE h0602_sinnum IN (SELECT h0601_sinnum FROM h0601 WHERE h0601_damdangname = 'EDIMORE담당'); DELETE FROM h0601 WHERE h0601_damdangname = 'EDIMORE담당'")
+            For Each n In {"H060.1", "H060.2", "H060.3", "medlog.enc"}
+                File.Delete(Path.Combine(BasePath, "HIRAEDI", "SEND", n))
+            Next
             DoctorRow(False)
         End Try
     End Sub
@@ -213,5 +224,238 @@ Public Class EDIMoreTests
             Sql("DELETE FROM c1002 WHERE c1002_sinnum IN (SELECT c1001_sinnum FROM c1001 WHERE c1001_damdangname = 'EDIMORE담당'); DELETE FROM c1001 WHERE c1001_damdangname = 'EDIMORE담당'")
             DoctorRow(False)
         End Try
+    End Sub
+
+    ''' <summary>받은 파일 폴더를 비우고 접수번호 77000xx 의 결과 행을 지운다.</summary>
+    Private Shared Sub ReceiveCleanup(ParamArray tables() As String)
+        For Each t In tables
+            If Not TableExist(myCon, "", WSREC.DBDir, t) Then TableCreate(myCon, "", WSREC.DBDir, t)
+            Dim col = Rows($"SELECT column_name FROM information_schema.columns WHERE table_schema = 'cs2002' AND table_name = '{t}' AND column_name IN ('{t}_jupsuno', '{t}_jupnum', '{t}_acnumber')").Rows
+            If col.Count > 0 Then Sql($"DELETE FROM {t} WHERE {col(0)(0)} LIKE '77000%'")
+        Next
+        For Each f In Directory.GetFiles(RecvDir)
+            File.Delete(f)
+        Next
+    End Sub
+
+    ''' <summary>EDI 메뉴 코드로 받은 파일을 읽고 그 화면을 연 뒤 check 로 살핀다. 화면 오류(ThreadException)는 실패다.</summary>
+    Private Shared Sub RunViewer(code As Long, screen As String, check As Action(Of Form), Optional hira As Boolean = True, Optional jabo As Boolean = False, Optional sanjae As Boolean = False)
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        AddHandler Application.ThreadException, onError
+        Dim main = OpenMain(hira, jabo, sanjae)
+        Try
+            Using New MessageCloser
+                EDIMenu(main, code)
+                Dim f = Opened(screen)
+                Assert.NotNull(f)
+                check(f)
+                Assert.True(errors.Count = 0, String.Join(vbLf, errors))
+            End Using
+        Finally
+            RemoveHandler Application.ThreadException, onError
+            CloseAll(main)
+        End Try
+    End Sub
+
+    Private Shared Sub DoubleClick(f As Form, grid As String, method As String, row As Integer)
+        Dim sh = Ctl(Of FpSpread)(f, grid).Sheets(0)
+        sh.ActiveRowIndex = row
+        Handler(f, method, New CellClickEventArgs(sh, row, 0, 0, 0, MouseButtons.Left, False, False))
+    End Sub
+
+    Private Shared Function Zeros(n As Integer) As String
+        Return String.Concat(Enumerable.Repeat("0000000000", n))
+    End Function
+
+    ''' <summary>
+    ''' 요양급여비용 결정서 F130 (085 판): 머리(.1)·결정 내역(.2, 공문 정보를 머리에 채운다)·환자별(.3)을
+    ''' f1301..f1303 에 넣고, 3701 화면이 이 달 목록을 보이고 두 번 누르면 내역을, 출력 화면이 총합계를 보인다.
+    ''' </summary>
+    <Fact>
+    Public Sub DecisionReport_F130_is_read_shown_and_listed_for_print()
+        ReceiveCleanup("f1301", "f1302", "f1303")
+        Dim key = Rec("2026B001", 8, Ymd, 8, "F130", 4, "7700001", 7, "001", 3)
+        WriteSam("F130.1", Rec("085", 3) & key & Rec("12345678", 8, "테스트의원", 50, "01", 2, "S0000001", 8, Ym & "8801", 10, "4", 1, "김통보", 33, "EDIMORE", 350))
+        WriteSam("F130.2", key & Rec("0000000001", 10, "심사-123", 60, Ymd, 8, "심사1부", 35, "이담당", 35, "0331234567", 20, "000000015000", 12, "과잉 청구", 350, "비고", 20))
+        WriteSam("F130.3", key & Rec("0000000001", 10, "00001", 5, "홍길동", 20, "0000015000", 10) & Zeros(6) & Rec("환자 비고", 20))
+        RunViewer(3701, "frmEDIDecisionReport",
+                  Sub(f)
+                      Dim h = Rows("SELECT * FROM f1301 WHERE f1301_jupsuno = '7700001'").Rows
+                      Assert.Equal(1, h.Count)
+                      Assert.Equal("085", h(0)("f1301_version"))
+                      Assert.Equal("테스트의원", h(0)("f1301_yoyangname"))
+                      Assert.Equal("이담당", h(0)("f1301_damdangja"))
+                      Assert.Equal("EDIMORE", h(0)("f1301_chamgo"))
+                      Assert.Equal(15000.0, CDbl(Rows("SELECT f1302_kumak FROM f1302 WHERE f1302_jupsuno = '7700001'").Rows(0)(0)))
+                      Assert.Equal(15000.0, CDbl(Rows("SELECT f1303_kumak FROM f1303 WHERE f1303_jupsuno = '7700001'").Rows(0)(0)))
+                      Dim list = Ctl(Of FpSpread)(f, "sprJungsanList").Sheets(0)
+                      Dim r = Enumerable.Range(0, list.RowCount).Single(Function(i) list.Cells(i, 1).Text = "7700001")
+                      DoubleClick(f, "sprJungsanList", "sprJungsanList_CellDoubleClick", r)
+                      Assert.Equal("15,000", Ctl(Of Control)(f, "lblKumak").Text)
+                      Assert.Equal("건강보험", Ctl(Of Control)(f, "lblBojongGubun").Text)
+                      Assert.Equal("홍길동", Ctl(Of FpSpread)(f, "spr").Sheets(0).Cells(0, 1).Text)
+                      Click(f, "btnPrint")
+                      Dim p = Opened("frmEDIDecisionReportPrint")
+                      Click(p, "btnStart")
+                      Assert.Contains("7700001", AllText(Ctl(Of FpSpread)(p, "sprJungsan").Sheets(0)))
+                  End Sub)
+        ReceiveCleanup("f1301", "f1302", "f1303")
+    End Sub
+
+    ''' <summary>
+    ''' 자보 심사결과통보서 N020 (020 판): 머리·명세서·조정 내역·심결현황을 n0201..n0204 에 넣고(자보기호는 머리의 것을
+    ''' 잇는다), 5402 화면이 목록 → 명세서 → 환자 → 조정 줄을 보이고, 출력 화면이 심결현황과 조정 내역을 보인다.
+    ''' </summary>
+    <Fact>
+    Public Sub CarResult_N020_is_read_and_shown_down_to_the_adjusted_lines_and_printed()
+        ReceiveCleanup("n0201", "n0202", "n0203", "n0204", "n0205", "n0206")
+        Dim key = Rec("2026C001", 8, "7700010", 7, "00001", 5, "001", 3, Ym & "8801", 10)
+        WriteSam("N020.1", Rec("020", 3, "10", 2, "2026C001", 8, "N020", 4, Ymd, 8, "12345678", 8, "7700010", 7, "00001", 5, "001", 3, Ym & "8801", 10,
+                               Ymd & Ymd, 16, "1", 1, "한빛손보", 35, "보상부", 35, "김보상", 35, "0212345678", 20, "EDIMORE", 20))
+        ' 명세서: 열쇠(33) 명세일련(5) 접수번호(30) 성명(20) ... 끝의 346 에 자보기호(2)
+        WriteSam("N020.2", Rec(key & Rec("00001", 5, "A0001", 30, "홍길동", 20, "", 11, "01", 2) & Zeros(4) & "0000050000" & Zeros(6), 345) & Rec("10", 2, "", 17, "비고", 10))
+        ' 조정 내역: 열쇠(33) 명세일련(5) 줄번호(4) 코드(9) 금액들
+        WriteSam("N020.3", key & Rec("00001", 5, "0001", 4, "AA154", 9) & Zeros(7) & Rec("조정 비고", 20))
+        ' 심결현황: 열쇠(33) 빈칸(1) 건수(6) 금액(12 x 4) ... 386 에 자보기호(2)
+        WriteSam("N020.4", Rec(key & Rec("", 1, "000001", 6, "000000000000", 12, "000000050000", 12, "000000010000", 12, "000000040000", 12), 385) & "10")
+        RunViewer(5402, "frmEDICARResult",
+                  Sub(f)
+                      For Each t In {"n0202", "n0203", "n0204"}
+                          Assert.Equal(t & " 10", t & " " & Rows($"SELECT {t}_jabokiho FROM {t} WHERE {t}_acnumber = '7700010'").Rows(0)(0))
+                      Next
+                      Dim list = Ctl(Of FpSpread)(f, "sprSList").Sheets(0)
+                      Dim r = Enumerable.Range(0, list.RowCount).Single(Function(i) list.Cells(i, 2).Text = "7700010")
+                      Handler(f, "sprSList_CellDoubleClick", New CellClickEventArgs(list, r, 0, 0, 0, MouseButtons.Left, False, False))
+                      Assert.Equal("N020", Ctl(Of Control)(f, "lblSeosik").Text)
+                      Dim pat = Ctl(Of FpSpread)(f, "sprList").Sheets(0)
+                      Assert.Equal(1, pat.RowCount)
+                      Assert.Equal("00001", pat.Cells(0, 1).Text)
+                      Handler(f, "sprList_CellDoubleClick", New CellClickEventArgs(pat, 0, 1, 0, 0, MouseButtons.Left, False, False))
+                      Assert.Equal(1, Ctl(Of FpSpread)(f, "sprN0203").Sheets(0).RowCount)
+                      Click(f, "btnPrint")
+                      Dim p = Opened("frmEDICARResultPrint")
+                      Assert.Equal("7700010", Ctl(Of Control)(p, "txtAcNumber").Text)
+                      Click(p, "btnStart")
+                      Assert.Contains("50,000", AllText(Ctl(Of FpSpread)(p, "sprList").Sheets(0)))
+                  End Sub, hira:=False, jabo:=True)
+        ReceiveCleanup("n0201", "n0202", "n0203", "n0204", "n0205", "n0206")
+    End Sub
+
+    ''' <summary>폼의 단추(ButtonX 든 메뉴 항목이든)를 누른다.</summary>
+    Private Shared Sub Press(f As Form, name As String)
+        Dim b = f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
+        If TypeOf b Is Button Then
+            CType(b, Button).PerformClick()
+        Else
+            GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, Nothing)
+        End If
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>
+    ''' 심사결과 화면(3402 보험 / 3403 의료급여)에서 통보서 한 건을 고른 뒤: 명단 단추가 모달 수신명단(frmEDIReceiveList)에
+    ''' 그 접수번호의 환자를 보이고, 출력 단추가 그 통보서로 모달 출력 화면을 연다.
+    ''' (출력 화면의 찾기가 여는 frmEDIReceiveSeek 는 닫힐 때 스스로 버려져 Mono 의 모달 루프가 돌아오지 않아 여기서 몰지 않는다.)
+    ''' </summary>
+    <Theory>
+    <InlineData("F020", 3402, "frmEDIBohumSimsa", "frmEDIBohumSimsaPrint")>
+    <InlineData("F060", 3403, "frmEDIBohoSimsa", "frmEDIBohoSimsaPrint")>
+    Public Sub Review_result_opens_its_modal_list_and_print_screens(seosik As String, code As Long, screen As String, print As String)
+        Dim t = "f0" & Mid(seosik, 3, 1) & "0"
+        ReceiveCleanup(t & "1", t & "2")
+        Dim chungguNo = Ym & "8801"
+        Dim key = Rec("2026A077", 8, "7700020", 7, "00001", 5, "001", 3, chungguNo, 10, "00001", 5, "홍길동", 20)
+        WriteSam(seosik & ".1", Rec("092", 3, "2026A077", 8, seosik, 4, Ymd, 8, "12345678", 8, "01", 2, "7700020", 7, "00001", 5, "001", 3,
+                                    chungguNo, 10, Ymd & Ymd, 16, If(seosik = "F020", "4", ""), If(seosik = "F020", 1, 0), "심사1팀", 35, "1조", 35, "김담당", 35, "0331234567", 20, "EDIMORE", 20))
+        If seosik = "F020" Then
+            WriteSam("F020.2", key & Rec("12345678901", 11) & Zeros(8) & Rec("2", 2, "0", 1, "", 20) & Zeros(2) & "0000020000" & Zeros(19) & "1" & Zeros(22) &
+                     Rec("01", 2, "00", 2, "00", 2, "00", 2, "001", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
+        Else
+            WriteSam("F060.2", key & Rec("12345678", 8, "홍부모", 20, "1", 1, "2", 2, "", 13, "0", 1, "05", 2, "", 35, "M001", 4) & "0000020000" & Zeros(17) & "1" & Zeros(29) &
+                     Rec("001", 3, "000", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
+        End If
+        RunViewer(code, screen,
+                  Sub(f)
+                      Dim list = Ctl(Of FpSpread)(f, "sprF1").Sheets(0)
+                      Dim r = Enumerable.Range(0, list.RowCount).Single(Function(i) list.Cells(i, 0).Text = "7700020")
+                      Handler(f, "sprF1_CellDoubleClick", New CellClickEventArgs(list, r, 0, 0, 0, MouseButtons.Left, False, False))
+                      Assert.Equal("2026A077", Ctl(Of Control)(f, "lblSChasu").Text)
+                      Dim names As String() = Nothing
+                      Using New ModalDriver("frmEDIReceiveList", Sub(l) names = AllText(Ctl(Of FpSpread)(l, "spr").Sheets(0)).ToArray())
+                          Press(f, "cmdButton1")
+                      End Using
+                      Assert.Contains("홍길동", names)
+                      Application.DoEvents()
+                      Assert.Null(Opened("frmEDIReceiveList"))
+                      Dim shown As String = Nothing
+                      Using New ModalDriver(print, Sub(p) shown = Ctl(Of Control)(p, "lblJupsuNum").Text)
+                          Press(f, "cmdButton5")
+                      End Using
+                      Assert.Equal("7700020", shown)
+                  End Sub)
+        ReceiveCleanup(t & "1", t & "2")
+    End Sub
+
+    ''' <summary>
+    ''' 자보 결정서 N130(5403) / N150(5404) (020 판): 머리·결정 내역·환자별 조정을 n1301..n1303 에 넣고(자보기호는 머리의 것),
+    ''' 화면이 이 달 목록에서 고른 통보서의 금액과 환자를 보이며, 출력 화면이 결정 내역을 보인다.
+    ''' </summary>
+    <Theory>
+    <InlineData("N130", 5403)>
+    <InlineData("N150", 5404)>
+    Public Sub CarDecision_is_read_shown_and_printed(seosik As String, code As Long)
+        ReceiveCleanup("n1301", "n1302", "n1303")
+        Dim key = Rec("2026D001", 8, Ymd, 8, seosik, 4, "7700040", 7, "001", 3)
+        WriteSam(seosik & ".1", Rec("020", 3, "10", 30) & key.Substring(0, 20) & Rec("7700040", 7, "001", 3, "12345678", 8, "테스트의원", 50, "2026C001", 8, Ym & "8801", 10, "1", 1, "김통보", 35, "EDIMORE", 50))
+        WriteSam(seosik & ".2", key & Rec("0000000001", 10, "보상-1", 60, Ymd, 8, "보상부", 35, "김보상", 35, "0212345678", 20, "000000030000", 12, "000000005000", 12, "000000001000", 12, "인정", 350, "비고", 10))
+        WriteSam(seosik & ".3", key & Rec("0000000001", 10, "00001", 5, "A0001", 30, "홍길동", 20, "0000030000", 10) & Zeros(4) & Rec("조정 사유", 1750, "10", 2))
+        RunViewer(code, "frmEDICARDecision",
+                  Sub(f)
+                      Assert.Equal("10", Rows("SELECT n1302_jabokiho FROM n1302 WHERE n1302_acnumber = '7700040'").Rows(0)(0))
+                      Assert.Equal("홍길동", Rows("SELECT n1303_suname FROM n1303 WHERE n1303_acnumber = '7700040'").Rows(0)(0))
+                      Dim list = Ctl(Of FpSpread)(f, "sprJList").Sheets(0)
+                      Dim r = Enumerable.Range(0, list.RowCount).Single(Function(i) list.Cells(i, 2).Text = "7700040")
+                      Handler(f, "sprJList_CellDoubleClick", New CellClickEventArgs(list, r, 0, 0, 0, MouseButtons.Left, False, False))
+                      Assert.Equal("30,000", Ctl(Of Control)(f, "lblJChongKumak").Text)
+                      Assert.Equal(1, Ctl(Of FpSpread)(f, "sprN1303").Sheets(0).RowCount)
+                      Press(f, "btnPrint")
+                      Dim p = Opened("frmEDICARDecisionPrint")
+                      Press(p, "btnSearch")
+                      Assert.Contains("30,000", AllText(Ctl(Of FpSpread)(p, "sprList").Sheets(0)))
+                  End Sub, hira:=False, jabo:=True)
+        ReceiveCleanup("n1301", "n1302", "n1303")
+    End Sub
+
+    ''' <summary>
+    ''' 접수증 메뉴(3401)가 부르는 SamFileRead 는 심평원의 나머지 통보서 머리(F040 교육청·F050·F070·F080·F090)와
+    ''' 산재 접수증(I010, 070 판: 접수번호는 15 자리의 끝 7 자리)도 읽어 그 표에 넣는다.
+    ''' </summary>
+    <Theory>
+    <InlineData("F040.1", "f0401")>
+    <InlineData("F050.1", "f0501")>
+    <InlineData("F070.1", "f0701")>
+    <InlineData("F080.1", "f0801")>
+    <InlineData("F090.1", "f0901")>
+    <InlineData("I010", "i010")>
+    Public Sub Accept_menu_reads_the_other_notice_heads_into_their_tables(file As String, table As String)
+        ReceiveCleanup(table)
+        Dim chungguNo = Ym & "8801"
+        Select Case Left(file, 4)
+            Case "F090"
+                WriteSam(file, Rec("070", 3, "S0000001", 8, Ymd, 8, "7700030", 7, "001", 3, "F090", 4, "12345678", 8, "01", 2, "00001", 5, chungguNo, 10, Left(Ym, 4), 4, "1", 1, "심사부", 35))
+            Case "I010"
+                WriteSam(file, Rec("070", 3, "1", 1, chungguNo, 10, "1", 1, "I010", 4, "1234567", 7, Ymd, 8, "00000000" & "7700030", 15, Ymd, 8, Ym, 6, "0", 1, "000001", 6, "0000012345", 10, "", 4, "EDIMORE", 20))
+            Case Else
+                WriteSam(file, Rec("070", 3, "2026E001", 8, Ymd, 8, "7700030", 7, "001", 3, Left(file, 4), 4, "12345678", 8, "01", 2, "S0000001", 8, chungguNo, 12, "00001", 5, "1", 1, "4", 1))
+        End Select
+        RunViewer(3401, "frmEDIAccept",
+                  Sub(f)
+                      Dim r = Rows($"SELECT {table}_chungguno FROM {table} WHERE {table}_jupsuno = '7700030'").Rows
+                      Assert.Equal(1, r.Count)
+                      Assert.Equal(chungguNo, Trim(r(0)(0)))
+                      Assert.False(IO.File.Exists(Path.Combine(RecvDir, file)))
+                  End Sub, hira:=file.StartsWith("F"), sanjae:=file.StartsWith("I"))
+        ReceiveCleanup(table)
     End Sub
 End Class

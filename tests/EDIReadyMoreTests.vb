@@ -27,6 +27,8 @@ Public Class EDIReadyMoreTests
                             My_EXECUTE(myCon, $"DELETE FROM {t}{d.dbGFile}", d.dbGDbName)
                         Next
                         My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}'", WSREC.DBDir)
+                        My_EXECUTE(myCon, $"DELETE FROM gh WHERE gh_ymd LIKE '{Ym}%'", WSREC.DBDir)
+                        My_EXECUTE(myCon, "DELETE FROM sk WHERE sk_etc1 = 'edimore'", WSREC.DBDir)
                     End Sub
         Using New MessageLog
             Try
@@ -70,7 +72,8 @@ Public Class EDIReadyMoreTests
     ''' 한 환자(C0001 홍길동)의 청구 자료: 명세서(gi), 상병(gs), 진료내역(gn), 처방(ge), 청구서 합계(gt).
     ''' yuhyung 04 보험 / 05 급여 / 07 자보 / 08 산재, sutak 은 청구서 구분(40 보험, 50 급여, 70 자보, 80 산재).
     ''' </summary>
-    Private Shared Sub Patient(d As modChunggu.DBEntri, yuhyung As String, sutak As String, Optional saupkiho As String = "0")
+    Private Shared Sub Patient(d As modChunggu.DBEntri, yuhyung As String, sutak As String, Optional saupkiho As String = "0", Optional ver As String = "",
+                               Optional doctorDays As Boolean = True)
         Dim k = $"'{d.dbWeek}', '0', '{d.dbSaup}', '{d.dbWeibgu}', 'C0001', '{yuhyung}', '{If(d.dbWeibgu = "1", "2", "1")}', '20261005'"
         My_EXECUTE(myCon, $"INSERT INTO gi{d.dbGFile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup,
                     gi_jy, gi_yulaek, gi_sutak, gi_saupkiho, gi_jungno, gi_piboname, gi_suname, gi_jumin, gi_ilsu, gi_kigan, gi_chymd, gi_ibymd,
@@ -83,8 +86,12 @@ Public Class EDIReadyMoreTests
         My_EXECUTE(myCon, $"INSERT INTO gn{d.dbGFile} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup,
                     gn_hcode, gn_mcode, gn_ehcode, gn_emcode, gn_yakgu, gn_ycode, gn_yscode, gn_myung, gn_danga, gn_ilto, gn_haesu, gn_toyak, gn_chongto, gn_kumak, gn_ymd, gn_saupkiho)
                    VALUES ({k}, 1, 1, '01', '01', '01', '01', '1', 'AA154', 'AA154', '초진진찰료', 15000, 1, 1, 1, 1, 15000, '20261005', '{saupkiho}')", d.dbGDbName)
-        My_EXECUTE(myCon, $"INSERT INTO gt{d.dbGFile} (gt_week, gt_saup, gt_weibgu, gt_sutak, gt_saupkiho, gt_yulcnt, gt_yulchong, gt_yulbon, gt_yulchung, gt_chongkumak)
-                   VALUES ('{d.dbWeek}', '{d.dbSaup}', '{d.dbWeibgu}', '{sutak}', '{saupkiho}', 1, 15000, 4500, 10500, 15000)", d.dbGDbName)
+        My_EXECUTE(myCon, $"INSERT INTO gt{d.dbGFile} (gt_week, gt_saup, gt_weibgu, gt_sutak, gt_saupkiho, gt_yulcnt, gt_yulchong, gt_yulbon, gt_yulchung, gt_chongkumak, gt_version)
+                   VALUES ('{d.dbWeek}', '{d.dbSaup}', '{d.dbWeibgu}', '{sutak}', '{saupkiho}', 1, 15000, 4500, 10500, 15000, '{ver}')", d.dbGDbName)
+        ' 상병명 (산재 M020.2 에 적힌다)
+        My_EXECUTE(myCon, "INSERT INTO sk (sk_kormyung, sk_code, sk_ymd, sk_chcode, sk_etc1) VALUES ('급성 비인두염', 'J00.0', '20200101', 'J000', 'edimore')", WSREC.DBDir)
+        ' 한의사 토·공휴일 근무(gh_movesu 5)와 자보 진료의사 근무일(8)
+        If doctorDays Then My_EXECUTE(myCon, $"INSERT INTO gh (gh_saup, gh_ymd, gh_doctor, gh_movesu) VALUES ('{d.dbSaup}', '{Ym}03', '1', '5'), ('{d.dbSaup}', '{Ym}05', '1', '8')", WSREC.DBDir)
     End Sub
 
     ''' <summary>화면의 Private 메서드를 부르고 (ByRef 인자가 돌아온) 인자 배열을 돌려준다.</summary>
@@ -114,45 +121,179 @@ Public Class EDIReadyMoreTests
         Return Path.Combine(modChunggu.EDISendDir, name)
     End Function
 
-    <Theory>
-    <InlineData("optNpboho", True, False, "V090NpReady", "091", "50")>
-    <InlineData("optTusuk", False, False, "V090NpReady", "091", "50")>
-    <InlineData("optDrg", True, False, "V092DrgReady", "092", "40")>
-    <InlineData("optBohum", False, False, "V087Ready", "087", "40")>
-    <InlineData("optTusuk", False, False, "V087NpReady", "087", "50")>
-    <InlineData("optDrg", True, False, "V087DrgReady", "087", "40")>
-    <InlineData("optJabo", False, False, "V020JaboReady", "020", "70")>
-    <InlineData("optJabo", False, False, "V010JaboReady", "010", "70")>
-    <InlineData("optSanjae", False, False, "V071SanjaeReady", "071", "80")>
-    <InlineData("optSanjae", False, False, "V070SanjaeReady", "070", "80")>
-    <InlineData("optBohum", False, True, "V087Ready_Han", "091", "40")>
-    <InlineData("optBohum", False, True, "V561Ready_Han", "091", "40")>
-    <InlineData("optJabo", False, True, "V020JaboReady_Han", "020", "70")>
-    <InlineData("optJabo", False, True, "V010JaboReady_Han", "010", "70")>
-    <InlineData("optSanjae", False, True, "V071SanjaeReady_Han", "071", "80")>
-    Public Sub Probe(opt As String, inpatient As Boolean, han As Boolean, method As String, ver As String, sutak As String)
+    ''' <summary>
+    ''' 파일 만들기를 부르고(인자: SAMVersion, 요양기호 12345678, ediEnding, 산재는 chasuRecord) 끝까지 갔는지(ediEnding) 돌려준다.
+    ''' </summary>
+    Private Shared Function Build(f As frmEDIReady, method As String, ver As String) As Boolean
+        Dim m = GetType(frmEDIReady).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic)
+        Dim args = m.GetParameters().Select(Function(p) If(p.Name = "SAMVersion", CObj(ver), If(p.Name = "Yoyangkiho", CObj("12345678"),
+                      If(p.ParameterType.GetElementType() Is GetType(Boolean), CObj(False), Activator.CreateInstance(p.ParameterType.GetElementType()))))).ToArray()
+        m.Invoke(f, args)
+        Return CBool(args(Array.FindIndex(m.GetParameters(), Function(p) p.Name = "ediEnding")))
+    End Function
+
+    ''' <summary>
+    ''' 한 환자로 파일을 만들고, 머리 레코드(청구번호·서식·요양기호)와 환자 레코드의 성명·주민번호 자리를 바이트로 확인한다.
+    ''' </summary>
+    Private Shared Sub BuildOne(opt As String, inpatient As Boolean, han As Boolean, method As String, ver As String, sutak As String,
+                                headFile As String, head As String, patFile As String, patRec As Integer, nameAt As Integer, juminAt As Integer)
         WithKind(opt, inpatient, han,
             Sub(main, f)
-                Dim d = f.deR
-                Patient(d, d.dbSYuhyung, sutak, If(sutak = "70", "0100001", "0"))
-                Dim m = f.GetType().GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic)
-                Dim args = m.GetParameters().Select(Function(p) If(p.Name = "SAMVersion", CObj(ver), If(p.Name = "Yoyangkiho", CObj("12345678"),
-                              If(p.ParameterType.GetElementType() Is GetType(Boolean), CObj(False), Activator.CreateInstance(p.ParameterType.GetElementType()))))).ToArray()
-                Dim s As New StringBuilder
+                Patient(f.deR, f.deR.dbSYuhyung, sutak, If(sutak = "70", "0100001", "0"), ver)
+                Assert.True(Build(f, method, ver), String.Join(" / ", MessageLog.Texts))
+                Assert.Equal(head, Field(Records(SendFile(headFile))(0), 0, KSC.GetByteCount(head)))
+                Dim a = Records(SendFile(patFile))(patRec)
+                Assert.Equal("홍길동" & Space(14), Field(a, nameAt, 20))
+                Assert.Equal("8001011234567", Field(a, juminAt, 13))
+                ' 청구번호는 차수 테이블에 남는다.
+                Assert.Equal("1", My_SELECT(myCon, $"SELECT chasu_chungno FROM chasu WHERE chasu_ym = '{Ym}'", WSREC.DBDir).Rows(0)(0).ToString())
+            End Sub)
+    End Sub
+
+    ''' <summary>의료급여 정액(정신과·투석), DRG, 그리고 옛 판(V087) 건강보험: H010 머리와 내역 파일.</summary>
+    <Theory>
+    <InlineData("optNpboho", True, "V090NpReady", "091", "50", "H010", "0910912026100001H011123456781", "H040.1", 0, 108, 128)>
+    <InlineData("optTusuk", False, "V090NpReady", "091", "50", "H010", "0910912026100001H011123456781  05 H", "H040.1", 0, 108, 128)>
+    <InlineData("optDrg", True, "V092DrgReady", "092", "40", "H010", "092092202610D001H010123456781", "D020.1", 0, 113, 133)>
+    <InlineData("optBohum", False, "V087Ready", "087", "40", "2026100001.ghp", "0910912026100001H010123456781", "2026100001.ghp", 1, 105, 125)>
+    <InlineData("optTusuk", False, "V087NpReady", "087", "50", "H010", "0870872026100001H011123456781", "H040.1", 0, 108, 128)>
+    <InlineData("optDrg", True, "V087DrgReady", "087", "40", "H010", "087087202610D001H010123456781", "D020.1", 0, 95, 115)>
+    Public Sub Medical_aid_DRG_and_V087_files_carry_the_claim_and_the_patient(opt As String, inpatient As Boolean, method As String, ver As String, sutak As String,
+                                                                            headFile As String, head As String, patFile As String, patRec As Integer, nameAt As Integer, juminAt As Integer)
+        BuildOne(opt, inpatient, False, method, ver, sutak, headFile, head, patFile, patRec, nameAt, juminAt)
+    End Sub
+
+    ''' <summary>자보: C010 머리와 C110 (양방은 한 .car 파일, 한방은 C110.1~4).</summary>
+    <Theory>
+    <InlineData(False, "V020JaboReady", "020", "202610000199.car", "020020  2026100001C01012345678", "202610000199.car", 1, 99, 119)>
+    <InlineData(False, "V010JaboReady", "010", "20261000010100001.car", "010010012026100001C01012345678", "20261000010100001.car", 1, 99, 119)>
+    <InlineData(True, "V020JaboReady_Han", "020", "C010", "020020  2026100001C01012345678", "C110.1", 0, 97, 117)>
+    <InlineData(True, "V010JaboReady_Han", "010", "C010", "010010012026100001C01012345678", "C110.1", 0, 97, 117)>
+    Public Sub Car_insurance_files_carry_the_claim_and_the_patient(han As Boolean, method As String, ver As String,
+                                                                 headFile As String, head As String, patFile As String, patRec As Integer, nameAt As Integer, juminAt As Integer)
+        BuildOne("optJabo", False, han, method, ver, "70", headFile, head, patFile, patRec, nameAt, juminAt)
+    End Sub
+
+    ''' <summary>한방 건강보험: H010 머리와 K020 내역 (한의사 토·공휴일 근무가 있어야 만든다).</summary>
+    <Theory>
+    <InlineData("V087Ready_Han", "0910912026100001H010123456781")>
+    <InlineData("V561Ready_Han", "5615612026100001H010123456781")>
+    Public Sub Hanbang_files_carry_the_claim_and_the_patient(method As String, head As String)
+        BuildOne("optBohum", False, True, method, "091", "40", "H010", head, "K020.1", 0, 104, 124)
+    End Sub
+
+    ''' <summary>
+    ''' 산재 M010/M020 (양방) 과 M010/M021 (한방). 외래 건수·금액은 다른 칸처럼 오른쪽 정렬(2번 칸),
+    ''' 진료내역(M020.3)의 산정구분은 비어도 한 칸을 차지한다. 한방은 상병명을 sk 에서 찾는다.
+    ''' </summary>
+    <Theory>
+    <InlineData(False, "M020.1")>
+    <InlineData(True, "M021.1")>
+    Public Sub Industrial_accident_files_carry_the_claim_and_the_patient(han As Boolean, patFile As String)
+        BuildOne("optSanjae", False, han, If(han, "V071SanjaeReady_Han", "V071SanjaeReady"), "071", "80", "M010.1",
+                 "0720722026100001M1101234567210", patFile, 0, 52, 112)
+        If han Then Return
+        WithKind("optSanjae", False, False,
+            Sub(main, f)
+                Patient(f.deR, "08", "80")
+                Assert.True(Build(f, "V071SanjaeReady", "071"))
+                Dim h = Records(SendFile("M010.1"))(0)
+                Assert.Equal("1     0           0" & "2     1       10500", Field(h, 44, 38))
+                Assert.Equal("000001500000", Field(Records(SendFile("M020.3"))(0), 120, 12))
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' ShowDialog 로 열리는 화면: open 을 부르기 전에 타이머를 걸어 열린 T 를 찾아 act 를 하고 닫는다.
+    ''' </summary>
+    Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T), open As Action)
+        Dim found = False, err As Exception = Nothing
+        Using tmr As New Timer With {.Interval = 50}
+            AddHandler tmr.Tick, Sub()
+                                     Dim f = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Visible)
+                                     If f Is Nothing Then Return
+                                     tmr.Stop()
+                                     found = True
+                                     Try
+                                         act(f)
+                                     Catch ex As Exception
+                                         err = ex
+                                     Finally
+                                         f.Close()
+                                     End Try
+                                 End Sub
+            tmr.Start()
+            open()
+        End Using
+        Assert.True(found, GetType(T).Name & " 이 열리지 않았습니다.")
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    ''' <summary>
+    ''' 산재 입원: 준비 화면의 간병 단추(cmdCareIlsu)로 간병 병상·인원을 월별로 적으면 산재 M010.2 (요양실적 산출내역)에 나온다.
+    ''' </summary>
+    <Fact>
+    Public Sub Care_beds_entered_on_the_care_screen_go_into_M010_2()
+        Dim culture = Threading.Thread.CurrentThread.CurrentCulture
+        ' 호스트처럼 한국어 날짜 형식 (간병 화면은 날짜를 문자열로 바꿔 저장한다)
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
+        Try
+            WithKind("optSanjae", True, False,
+                Sub(main, f)
+                    My_EXECUTE(myCon, $"DELETE FROM careilsu WHERE ci_key = '{Ym}'", WSREC.DBDir)
+                    Dim btn = Ctl(Of Button)(f, "cmdCareIlsu")
+                    Assert.True(btn.Visible)
+                    OnDialog(Of frmEDICareIlsu)(
+                        Sub(c)
+                            Ctl(Of DateTimePicker)(c, "dtpSymd").Value = New Date(2026, 10, 1)
+                            Ctl(Of DateTimePicker)(c, "dtpEymd").Value = New Date(2026, 10, 31)
+                            Ctl(Of ComboBox)(c, "cmbNurseGrade").SelectedIndex = 0
+                            Ctl(Of ComboBox)(c, "cmbCarePercent").SelectedIndex = 0
+                            Ctl(Of Control)(c, "txtBedCount").Text = "10"
+                            Ctl(Of Control)(c, "txtPersons").Text = "2"
+                            Ctl(Of Button)(c, "btnSave").PerformClick()
+                        End Sub, AddressOf btn.PerformClick)
+                    Try
+                        Patient(f.deR, "08", "80")
+                        Assert.True(Build(f, "V071SanjaeReady", "071"), String.Join(" / ", MessageLog.Texts))
+                        Dim r = Records(SendFile("M010.2"))(0)
+                        Assert.Equal("2026100001" & "2026100120261031" & "1" & "1" & "0010" & "0002", Field(r, 0, 36))
+                    Finally
+                        My_EXECUTE(myCon, $"DELETE FROM careilsu WHERE ci_key = '{Ym}'", WSREC.DBDir)
+                    End Try
+                End Sub)
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = culture
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' 한방 외래: 준비 화면의 한의사 근무현황 단추(cmdGh, 5)가 연 화면에서 토요일 근무 한의사를 적으면
+    ''' 한방 파일(V087Ready_Han)이 그 근무로 만들어진다.
+    ''' </summary>
+    <Fact>
+    Public Sub Doctor_saturday_work_from_the_PT_screen_lets_the_hanbang_file_build()
+        WithKind("optBohum", False, True,
+            Sub(main, f)
+                My_EXECUTE(myCon, "INSERT INTO doctor (doctor_saup, doctor_code, doctor_name, doctor_jungji, doctor_ymd, doctor_kwamok) VALUES ('01', 'EDIM', '한의사', '', '20200101', '80')", WSREC.DBDir)
                 Try
-                    m.Invoke(f, args)
-                Catch ex As Exception
-                    s.AppendLine(ex.ToString())
+                    Dim btn = Ctl(Of Button)(f, "cmdGh")
+                    Assert.Equal("5", btn.Tag.ToString())
+                    btn.PerformClick()
+                    Application.DoEvents()
+                    Dim pt = Application.OpenForms.OfType(Of frmPT)().Single()
+                    Ctl(Of Control)(pt, "txtYmd").Text = "2026-10-03"
+                    Ctl(Of Control)(pt, "txtInwon").Text = "1"
+                    Ctl(Of Button)(pt, "cmdSave").PerformClick()
+                    pt.Close()
+                    Assert.Equal("1 5", String.Join(" ", My_SELECT(myCon, $"SELECT gh_doctor, gh_movesu FROM gh WHERE gh_ymd = '{Ym}03'", WSREC.DBDir).Rows(0).ItemArray))
+
+                    Patient(f.deR, "04", "40", doctorDays:=False)
+                    Assert.True(Build(f, "V087Ready_Han", "091"), String.Join(" / ", MessageLog.Texts))
+                    Assert.True(File.Exists(SendFile("K020.1")))
+                Finally
+                    My_EXECUTE(myCon, "DELETE FROM doctor WHERE doctor_code = 'EDIM'", WSREC.DBDir)
                 End Try
-                s.AppendLine($"{method} rtn={String.Join(",", args.Select(Function(a) a.ToString()))}")
-                s.AppendLine("MSG: " & String.Join(" / ", MessageLog.Texts))
-                For Each x In Directory.GetFiles(modChunggu.EDISendDir)
-                    s.AppendLine("== " & Path.GetFileName(x))
-                    For Each r In Records(x)
-                        s.AppendLine(r.Length & "|" & KSC.GetString(r).Replace(Chr(0), "@"))
-                    Next
-                Next
-                IO.File.WriteAllText($"/tmp/probe_{method}_{opt}.txt", s.ToString())
             End Sub)
     End Sub
 End Class

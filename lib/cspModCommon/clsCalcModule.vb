@@ -20,7 +20,7 @@ Namespace cspModCommon
                                     Optional ByVal kind As Integer = 0, Optional ByVal hanbang As Boolean = False) As Double
             Dim dt = modCommon.My_SELECT(modCommon.myCon,
                 "SELECT jd_danga FROM jumdanga WHERE jd_yuhyung = @yuhyung AND jd_symd <= @ymd ORDER BY jd_symd DESC LIMIT 1",
-                modCommon.WSREC.DBDir, New With {yuhyung, .ymd = modCommon.Dtrim(ymd)})
+                modCommon.WSREC.DBDir, New With {yuhyung, .ymd = GetOnlyNumber(ymd)})
             Return If(dt.Rows.Count = 0, 0, modCommon.myVal(dt.Rows(0)(0)))
         End Function
 

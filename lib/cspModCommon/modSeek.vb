@@ -11,7 +11,7 @@ Namespace cspModCommon
         Private Function DoctorRow(ByVal con As IDbConnection, ByVal jinchal As String, ByVal ymd As String) As DataRow
             Dim dt = My_SELECT(con, "SELECT * FROM doctor WHERE doctor_code = @jinchal AND doctor_ymd <= @ymd " &
                                "AND (IFNULL(doctor_jungji, '') = '' OR doctor_jungji >= @ymd) ORDER BY doctor_ymd DESC LIMIT 1",
-                               WSREC.DBDir, New With {.jinchal = Trim(jinchal & ""), .ymd = Dtrim(ymd)})
+                               WSREC.DBDir, New With {.jinchal = Trim(jinchal & ""), .ymd = GetOnlyNumber(ymd)})
             Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0))
         End Function
 
@@ -52,7 +52,7 @@ Namespace cspModCommon
 
         ''' <summary>진찰의 콤보: ymd(날짜 글자) 에 쓰이는 진찰의 "코드 이름" (값 코드). addAll 이면 맨 앞에 "00 전체".</summary>
         Public Sub ComboJinchalSet(ByVal ymd As String, ByVal cmb As ComboBox, ByVal addAll As Boolean)
-            Dim d = If(IsDate(ymd), Format(CDate(ymd), "yyyyMMdd"), Dtrim(ymd))
+            Dim d = If(IsDate(ymd), Format(CDate(ymd), "yyyyMMdd"), GetOnlyNumber(ymd))
             Dim dt = My_SELECT(myCon, "SELECT CONCAT(doctor_code, ' ', MAX(doctor_name)) AS name, doctor_code AS code FROM doctor " &
                                "WHERE doctor_ymd <= @d AND (IFNULL(doctor_jungji, '') = '' OR doctor_jungji >= @d) " &
                                "GROUP BY doctor_code ORDER BY doctor_code", WSREC.DBDir, New With {d})
@@ -130,7 +130,7 @@ Namespace cspModCommon
         Public Function dpDangaSeek(ByVal code As String, ByVal ymd As String, ByVal codeGubun As String, ByVal gasanGubun As String,
                                     ByVal dpYoyangKiho As String, ByVal myDanga As Double, ByVal dpGubun As String, ByVal dpCode As String) As Double
             Dim dt = My_SELECT(myCon, "SELECT jk_bodanga FROM jk WHERE jk_code = @code AND jk_ymd <= @ymd ORDER BY jk_ymd DESC LIMIT 1",
-                               WSREC.DBDir, New With {.code = Trim(code & ""), .ymd = Dtrim(ymd)})
+                               WSREC.DBDir, New With {.code = Trim(code & ""), .ymd = GetOnlyNumber(ymd)})
             If dt.Rows.Count = 0 OrElse Not IsNumeric(Trim(dt.Rows(0)(0) & "")) Then Return myDanga
             Return CDbl(Trim(dt.Rows(0)(0) & ""))
         End Function
@@ -198,7 +198,7 @@ Namespace cspModCommon
         ''' 부르는 쪽은 "1" 일 때 이름도 맞춘다.
         ''' </summary>
         Public Function BabyCheck(ByVal jumin As String, ByVal ymd As String) As String
-            Dim j = Dtrim(jumin)
+            Dim j = GetOnlyNumber(jumin)
             Return If(j.Length = 13 AndAlso j.Substring(7) = "000000", "1", "0")
         End Function
     End Module

@@ -64,9 +64,13 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>날짜 글자에서 구분자(- / . 공백) 를 뺀다: "2024-01-05" → "20240105".</summary>
+        ''' <summary>화면에 보일 날짜: yyyyMMdd 는 yyyy-MM-dd, yyyyMM 은 yyyy-MM. 그 밖은 앞뒤 공백만 뺀다.</summary>
         Public Function Dtrim(ByVal s As Object) As String
-            Dim t = If(s Is Nothing OrElse IsDBNull(s), "", CStr(s))
-            Return t.Replace("-", "").Replace("/", "").Replace(".", "").Replace(":", "").Replace(" ", "").Trim()
+            Dim t = If(s Is Nothing OrElse IsDBNull(s), "", CStr(s)).Trim()
+            Dim d = GetOnlyNumber(t)
+            If d.Length = 8 AndAlso d.Length >= t.Length - 2 Then Return d.Substring(0, 4) & "-" & d.Substring(4, 2) & "-" & d.Substring(6, 2)
+            If d.Length = 6 AndAlso d.Length >= t.Length - 1 Then Return d.Substring(0, 4) & "-" & d.Substring(4, 2)
+            Return t
         End Function
 
         ''' <summary>
@@ -119,13 +123,13 @@ Namespace cspModCommon
         ''' 기준일(yyyyMMdd) 의 만 나이 (글자, 세 자리). 주민번호 7번째 자리로 출생 세기와 성별(M/F) 을 정한다.
         ''' </summary>
         Public Function NaiGaesan2(ByVal ymd As String, ByVal jumin As String, ByRef sex As String) As String
-            Dim j = Dtrim(jumin)
+            Dim j = GetOnlyNumber(jumin)
             If j.Length < 7 OrElse Not IsNumeric(j.Substring(0, 7)) Then sex = "" : Return "000"
             Dim g = CInt(j.Substring(6, 1))
             Dim century = If(g = 9 OrElse g = 0, 1800, If(g <= 2 OrElse g = 5 OrElse g = 6, 1900, 2000))
             sex = If(g Mod 2 = 1, "M", "F")
             Dim birth = (century + CInt(j.Substring(0, 2))) * 10000 + CInt(j.Substring(2, 4))
-            Dim age = Math.Max(0, (CInt(Val(Dtrim(ymd))) - birth) \ 10000)
+            Dim age = Math.Max(0, (CInt(Val(GetOnlyNumber(ymd))) - birth) \ 10000)
             Return Format(age, "000")
         End Function
     End Module

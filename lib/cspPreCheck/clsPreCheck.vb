@@ -12,9 +12,11 @@ Namespace cspPreCheck
                 Exit Sub
             End If
             Using f As New Form With {.Text = Title, .Size = New Size(760, 420), .StartPosition = FormStartPosition.CenterScreen}
-                f.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dt, .ReadOnly = True, .AllowUserToAddRows = False,
-                                                       .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells,
-                                                       .DefaultCellStyle = New DataGridViewCellStyle With {.WrapMode = DataGridViewTriState.True}})
+                Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dt, .ReadOnly = True, .AllowUserToAddRows = False,
+                                                   .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
+                ' 기본 칸 모양을 바꾸기만 한다 (새 모양으로 갈면 글꼴이 비어 그리지 못한다)
+                grid.DefaultCellStyle.WrapMode = DataGridViewTriState.True
+                f.Controls.Add(grid)
                 f.ShowDialog()
             End Using
         End Sub

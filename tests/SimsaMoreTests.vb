@@ -1,0 +1,455 @@
+Imports braneTec
+Imports cspModCommon.modCommon
+Imports FarPoint.Win.Spread
+Imports Xunit
+
+''' <summary>화면심사(frmSimsa)의 딸린 화면: 결과 탭, 상병 추가, 명단처리, 수가 이력, 참고사항, 심사결과, 사전점검, 대불금. (명세서 출력·PDF 는 양식 파일이 없어 시험하지 않는다.)</summary>
+<Collection("db")>
+Public Class SimsaMoreTests
+
+    Private Const Ym As String = "202607"
+    Private Const Ymd As String = Ym & "05"
+    Private Const GFile As String = "eb2" & Ym
+    Private Const C As String = "T930001"
+
+    ''' <summary>외래 건강보험 2차의 차수 한 줄과 명세서 하나(진찰료 한 줄, 주상병 T93J00: 면허 1-12345).</summary>
+    Private Shared Sub MakeClaims(week As String)
+        My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
+        ClearClaims()
+        TableExist(myCon, "", WSREC.DBDir, "chasulist", True)
+        My_EXECUTE(myCon, "INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu, cl_symd, cl_eymd, cl_etc3, cl_lock, cl_dc, cl_inuser, cl_indate) " &
+                          $" VALUES ('0', '01', '{Ym}', '2', 'e', 'b', '2', '04', '{week}', '0', '{Ym}01', '{Ym}31', '0', '0', '0', 'tester', NOW())", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_suname, gi_piboname, gi_jungno, gi_jumin, " &
+                          " gi_ilsu, gi_naewonil, gi_chong, gi_bon, gi_chung, gi_chongkumak, gi_ilyun, gi_okchk, gi_chymd, gi_teymd, gi_jy, gi_yulaek, gi_sutak) " &
+                          $" VALUES ('{week}', '', '01', '2', '{C}', '04', '000', '{Ymd}', 1, '환자1', '환자1', '12345678901', '8001011234561', " &
+                          $" 1, '05', 12000, 3600, 8400, 12000, '00001', '0', '{Ymd}', '{Ymd}', '1', '9', '40')", "gdisk01")
+        My_EXECUTE(myCon, $"INSERT INTO gn{GFile} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_haesu, gn_yakgu, gn_kumak1, gn_kumak2) " &
+                          $" VALUES ('{week}', '', '01', '2', '{C}', '04', '000', '{Ymd}', 1, 1, 'AA154', '재진진찰료', '01', 'AA154', 12000, 1, 1, 12000, '{Ymd}', 1, '1', 12000, 0)", "gdisk01")
+        My_EXECUTE(myCon, $"INSERT INTO gs{GFile} (gs_week, gs_section, gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_ackgubun, gs_inymd, gs_gidup, gs_dup, gs_skcode, gs_kwamok, gs_ymd, gs_skgubun, gs_etc1, gs_etc2) " &
+                          $" VALUES ('{week}', '', '01', '2', '{C}', '04', '000', '{Ymd}', 1, 1, 'T93J00', '01', '{Ymd}', '1', '1', '12345')", "gdisk01")
+    End Sub
+
+    Private Shared Sub ClearClaims()
+        My_EXECUTE(myCon, $"DELETE FROM chasulist WHERE cl_ym = '{Ym}' AND cl_saup = '01' AND cl_weibgu = '2' AND cl_gubun = 'b' AND cl_chasu = '2'", WSREC.DBDir)
+        For Each t In {"gi", "gn", "gs", "gc", "ge", "gy"}
+            My_EXECUTE(myCon, $"DELETE FROM {t}{GFile} WHERE {t}_chart = '{C}'", "gdisk01")
+        Next
+    End Sub
+
+    ''' <summary>메인 화면에서 외래 · 건강보험 · 2차 · 2026년 7월을 고르고 화면심사를 열어 환자의 명세서를 연다.</summary>
+    Private Shared Function OpenSimsa(main As frmChungGu, prepare As Action) As frmSimsa
+        main.Show()
+        Application.DoEvents()
+        Ctl(Of ComboBox)(main, "cmbSaup").SelectedValue = "01"
+        Ctl(Of DateTimePicker)(main, "dtpMonth").Value = New Date(2026, 7, 1)
+        Ctl(Of CheckBox)(main, "optWe").Checked = True
+        Ctl(Of CheckBox)(main, "optBohum").Checked = True
+        Ctl(Of TextBox)(main, "txtChasu").Text = "2"
+        Dim deR As New modChunggu.DBEntri
+        Assert.True(main.Jogun(deR))
+        MakeClaims(deR.dbWeek)
+        prepare?.Invoke()
+        Ctl(Of Button)(main, "btnSimsa").PerformClick()
+        Application.DoEvents()
+        Dim f = Application.OpenForms.OfType(Of frmSimsa)().Single()
+        Dim chasu = Ctl(Of FpSpread)(f, "sprChasu")
+        Handler(f, "sprChasu_CellDoubleClick", chasu, Click(chasu.Sheets(0), 0, 1))
+        Dim md = Ctl(Of FpSpread)(f, "sprMyungdan")
+        md.ActiveSheet.ActiveRowIndex = 0
+        Handler(f, "sprMyungdan_CellDoubleClick", md, Click(md.ActiveSheet, 0, 1))
+        Dim days = Ctl(Of FpSpread)(f, "sprMdsub")
+        days.Sheets(0).ActiveRowIndex = 0
+        Handler(f, "sprMdsub_CellDoubleClick", days, Click(days.Sheets(0), 0, 1))
+        Assert.Equal(C, Ctl(Of Control)(f, "lblChart").Text)
+        Return f
+    End Function
+
+    ''' <summary>폼의 비공개 처리기를 부른다.</summary>
+    Private Shared Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {sender, e})
+        Application.DoEvents()
+    End Sub
+
+    Private Shared Function Click(sheet As SheetView, row As Integer, col As Integer) As CellClickEventArgs
+        Return New CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
+    End Function
+
+    ''' <summary>디자이너의 WithEvents 항목(메뉴 단추 등)을 이름으로.</summary>
+    Private Shared Function Item(f As Object, name As String) As Object
+        Return f.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
+    End Function
+
+    Private Shared Function Column(sheet As SheetView, col As Integer) As String()
+        Return Enumerable.Range(0, sheet.RowCount).Select(Function(r) sheet.Cells(r, col).Text).ToArray()
+    End Function
+
+    ''' <summary>
+    ''' 모달 창(ShowDialog)을 다루는 타이머: 이름이 formName 인 창이 뜨면 act 를 한 번 돌린다 (act 가 창을 닫는다).
+    ''' 같은 스레드의 WinForms 타이머는 모달 루프 안에서도 돈다.
+    ''' </summary>
+    Private Class DialogDriver
+        Implements IDisposable
+        Private WithEvents tmr As New Timer With {.Interval = 100}
+        Private ReadOnly formName As String
+        Private ReadOnly act As Action(Of Form)
+        Private dialog As Form
+        Public Done As Boolean
+        Public Failure As Exception
+
+        Public Sub New(formName As String, act As Action(Of Form))
+            Me.formName = formName
+            Me.act = act
+            tmr.Start()
+        End Sub
+
+        Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
+            If Done Then Return
+            Dim f = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.GetType().Name = formName AndAlso x.Visible)
+            If f Is Nothing Then Return
+            Done = True
+            tmr.Stop()
+            dialog = f
+            Try
+                act(f)
+            Catch ex As Exception
+                Failure = ex
+            Finally
+                If f.Visible Then f.Close()
+            End Try
+        End Sub
+
+        ''' <summary>모달 창은 닫아도 버려지지 않으므로 여기서 버린다 (종료자에서 버리면 Mono 가 멈춘다).</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
+            tmr.Stop()
+            tmr.Dispose()
+            dialog?.Dispose()
+        End Sub
+    End Class
+
+    ''' <summary>행을 만들고 (prepare 로 명세서를 고친 뒤) 화면을 열어 body 를 돌린 뒤 닫고 지운다. ThreadException 으로 넘어온 예외가 없어야 한다.</summary>
+    Private Shared Sub Run(body As Action(Of frmSimsa), Optional prepare As Action = Nothing)
+        Dim errors As New List(Of Exception)
+        Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
+        AddHandler Application.ThreadException, onError
+        Dim main As New frmChungGu
+        Try
+            Using New MessageCloser
+                body(OpenSimsa(main, prepare))
+            End Using
+        Finally
+            For Each f In Application.OpenForms.OfType(Of frmSimsa)().ToList()
+                f.Close()
+            Next
+            RemoveHandler Application.ThreadException, onError
+            main.Close()
+            ClearClaims()
+        End Try
+        Assert.True(errors.Count = 0, String.Join(vbLf, errors))
+    End Sub
+
+#Region "결과 탭"
+    ''' <summary>환자의 검사·방사선·물리치료 처방과 결과, 판독, 간호기록, 활력징후, 간호업무, PRN, 투약, 식이.</summary>
+    Private Shared Sub MakeResults()
+        ClearResults()
+        TableCreate(myCon, "support", WSREC.DBDir, "ch" & Ym)
+        My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
+        For Each g In {New With {.Gubun = "03", .Auto = 930003, .Code = "C3800"}, New With {.Gubun = "04", .Auto = 930004, .Code = "MM010"}, New With {.Gubun = "05", .Auto = 930005, .Code = "G2101"}}
+            My_EXECUTE(myCon, $"INSERT INTO gd{g.Gubun} (gd_auto, gd_jrauto, gd_saup, gd_chart, gd_gubun, gd_ymd, gd_dc, gd_weibgu, gd_yuhyung, gd_sebugubun) VALUES ({g.Auto}, 1, '01', '{C}', '{g.Gubun}', '{Ymd}', '', '2', '04', '1')", WSREC.DBDir)
+            My_EXECUTE(myCon, $"INSERT INTO ch{Ym} (ch_gdauto, ch_jrauto, ch_chart, ch_ymd, ch_gubun, ch_sebugubun, ch_mcodegubun, ch_dc, ch_dup1, ch_yscode, ch_myung, ch_chk, ch_gumymd, ch_ilto, ch_chongto) " &
+                              $" VALUES ({g.Auto}, 1, '{C}', '{Ymd}', '{g.Gubun}', '1', 'J', '', '1', '{g.Code}', '결과{g.Gubun}', '1', '{Ymd}', 1, 1)", WSREC.DBDir)
+        Next
+        My_EXECUTE(myCon, $"INSERT INTO gd09 (gd_auto, gd_jrauto, gd_saup, gd_chart, gd_gubun, gd_ymd, gd_dc, gd_weibgu) VALUES (930009, 1, '01', '{C}', '09', '{Ymd}', '', '2')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO breport (bre_saup, bre_chart, bre_ymd, bre_dc, bre_num, bre_weibgu, bre_balhangymd, bre_yscode, bre_myung, bre_result, bre_docname) VALUES ('01', '{C}', '{Ymd}', '', '1', '2', '{Ymd}', 'HA471', '흉부', '이상 없음', '판독의')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO ns (ns_chart, ns_ymd, ns_time, ns_focus, ns_content, ns_nurse, ns_dc) VALUES ('{C}', '{Ymd}', '0900', '통증', '진통제 투여', '간호사1', '')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO vital (vs_chart, vs_ymd, vs_time, vs_sbp, vs_dbp, vs_pulse, vs_resp, vs_temp, vs_spo2, vs_nurse, vs_dc) VALUES ('{C}', '{Ymd}', '0900', '120', '80', '72', '18', '36.5', '98', '간호사1', '')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO ntpr (ntpr_chart, ntpr_ymd, ntpr_time, ntpr_yscode, ntpr_myung, ntpr_qty, ntpr_reason, ntpr_result, ntpr_nurse, ntpr_dc) VALUES ('{C}', '{Ymd}', '1300', 'T93PRN', '타이레놀', '1', '발열', '호전', '간호사1', '')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO foodhistory (fh_chart, fh_ymd, fh_meal, fh_code, fh_myung, fh_gubun, fh_chamgo, fh_dc) VALUES ('{C}', '{Ymd}', '1', 'F01', '일반식', '', '', '')", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO ntpcode (ntpc_section, ntpc_sectionname, ntpc_dup, ntpc_code, ntpc_myung, ntpc_count) VALUES ('T93', '체위', 1, 'T93A', '체위변경', 1)", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO ntp (ntp_auto, ntp_ymd, ntp_shift, ntp_nurse, ntp_chart) VALUES (930001, '{Ymd}', 'D', '간호사1', '{C}')", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO ntps (ntps_ntpauto, ntps_shift, ntps_dup, ntps_check, ntps_time) VALUES (930001, 'D', 1, '1', '0900')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO jy{Ym} (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_ymd, jy_dup, jy_yscode, jy_myung, jy_gu, jy_hcode, jy_ilto, jy_haesu, jy_chongto, jy_htoyak, jy_bilto, jy_dc) " &
+                          $" VALUES (1, '01', '1', '{C}', '04', '{Ymd}', 1, '643900010', '타이레놀정', '', '02', 1, 3, 1, 0, 0, '')", "jinryo01")
+    End Sub
+
+    Private Shared Sub ClearResults()
+        For Each t In {"gd03", "gd04", "gd05", "gd09"}
+            My_EXECUTE(myCon, $"DELETE FROM {t} WHERE gd_chart = '{C}'", WSREC.DBDir)
+        Next
+        If TableExist(myCon, "", WSREC.DBDir, "ch" & Ym) Then My_EXECUTE(myCon, $"DELETE FROM ch{Ym} WHERE ch_chart = '{C}'", WSREC.DBDir)
+        For Each t In {"breport|bre", "ns|ns", "vital|vs", "ntpr|ntpr", "foodhistory|fh", "ntp|ntp"}
+            Dim p = t.Split("|"c)
+            My_EXECUTE(myCon, $"DELETE FROM {p(0)} WHERE {p(1)}_chart = '{C}'", WSREC.DBDir)
+        Next
+        My_EXECUTE(myCon, "DELETE FROM ntps WHERE ntps_ntpauto = 930001", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM ntpcode WHERE ntpc_section = 'T93'", WSREC.DBDir)
+        If TableExist(myCon, "", "jinryo01", "jy" & Ym) Then My_EXECUTE(myCon, $"DELETE FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01")
+    End Sub
+
+    ''' <summary>진료내역 탭을 고르면 그 탭의 결과 화면이 이 환자·기간의 행을 보인다.</summary>
+    <Theory>
+    <InlineData(1, "sprLabResult1", 2, "C3800")>
+    <InlineData(2, "sprXrayResult", 5, "G2101")>
+    <InlineData(3, "sprPandokResult", 6, "이상 없음")>
+    <InlineData(4, "sprPtResult", 3, "MM010")>
+    <InlineData(6, "sprWardNs", 3, "진통제 투여")>
+    <InlineData(7, "sprWardVital", 2, "120/80")>
+    <InlineData(8, "sprWardNtp", 1, "간호사1")>
+    <InlineData(9, "sprWardNtpr", 3, "타이레놀")>
+    <InlineData(10, "sprWardActing", 1, "643900010")>
+    <InlineData(11, "sprFoodHistory", 3, "일반식")>
+    Public Sub Simsa_result_tab_shows_the_patients_rows(tab As Integer, grid As String, col As Integer, expected As String)
+        MakeResults()
+        Try
+            Run(Sub(f)
+                    Ctl(Of DevComponents.DotNetBar.SuperTabControl)(f, "sTabNaeyok").SelectedTabIndex = tab
+                    Application.DoEvents()
+                    Dim sheet = Ctl(Of FpSpread)(f, grid).ActiveSheet
+                    Assert.Contains(expected, Column(sheet, col))
+                End Sub)
+        Finally
+            ClearResults()
+        End Try
+    End Sub
+#End Region
+
+#Region "상병 추가"
+    ''' <summary>진료기록: 7월 5일 재진진찰료 12000원, 상병 T93J00 (주상병, 면허 12345). 상병 마스터 T93J00, T93J20.</summary>
+    Private Shared Sub MakeTreatment()
+        My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
+        My_EXECUTE(myCon, "REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 30)", WSREC.DBDir)
+        ClearTreatment()
+        My_EXECUTE(myCon, "INSERT INTO sk (sk_code, sk_kormyung, sk_kwamok, sk_ymd) VALUES ('T93J00', '급성 비인두염', '01', '20000101'), ('T93J20', '급성 기관지염', '01', '20000101')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO jr{Ym} (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_dd, jr_ymd, jr_chojae, jr_jy, jr_chong, jr_bon, jr_chung, " &
+                          " jr_suname, jr_jumin, jr_sex, jr_age, jr_kwamok, jr_birthday, jr_jungno, jr_piboname) " &
+                          $" VALUES ('01', '2', '{C}', '04', '01', '05', '{Ymd}', 'A', '1', 12000, 3600, 8400, '환자1', '8001011234561', '1', 46, '01', '19800101', '12345678901', '환자1')", "jinryo01")
+        Dim auto = My_SELECT(myCon, $"SELECT MAX(jr_auto) FROM jr{Ym}", "jinryo01").Rows(0)(0)
+        My_EXECUTE(myCon, $"INSERT INTO jy{Ym} (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_dd, jy_ymd, jy_dup, jy_yscode, jy_myung, jy_hcode, jy_danga, jy_ilto, jy_haesu, jy_chongto) VALUES " &
+                          $" ({auto}, '01', '2', '{C}', '04', '01', '05', '{Ymd}', '1', 'AA154', '재진진찰료', '01', '12000', '1', '1', '1')", "jinryo01")
+        My_EXECUTE(myCon, $"INSERT INTO js{Ym} (js_jrauto, js_saup, js_weibgu, js_chart, js_yuhyung, js_jinchal, js_dd, js_ymd, js_dup, js_skcode, js_kwamok, js_dockind, js_docmeonheo, js_etc1) VALUES " &
+                          $" ({auto}, '01', '2', '{C}', '04', '01', '05', '{Ymd}', '1', 'T93J00', '01', '1', '12345', '1')", "jinryo01")
+    End Sub
+
+    Private Shared Sub ClearTreatment()
+        For Each t In {"jr", "jy", "js"}
+            My_EXECUTE(myCon, $"DELETE FROM {t}{Ym} WHERE {t}_chart = '{C}'", "jinryo01")
+        Next
+        My_EXECUTE(myCon, $"DELETE FROM dd WHERE dd_chart = '{C}'", WSREC.DBDir)
+        My_EXECUTE(myCon, "DELETE FROM sk WHERE sk_code LIKE 'T93%'", WSREC.DBDir)
+    End Sub
+
+    Private Shared Function Codes(sql As String, db As String) As String()
+        Dim dt = My_SELECT(myCon, sql, db)
+        Return Enumerable.Range(0, dt.Rows.Count).Select(Function(i) CStr(dt.Rows(i)(0) & "")).ToArray()
+    End Function
+
+    ''' <summary>상병 칸을 더블클릭해 상병 추가 창에서 상병을 더하고 저장하면, 진료기록과 (재점검한) 명세서에 그 상병이 든다.</summary>
+    <Fact>
+    Public Sub Simsa_adds_a_diagnosis_and_rechecks()
+        MakeTreatment()
+        Try
+            Run(Sub(f)
+                    Dim sk = Ctl(Of FpSpread)(f, "sprSk")
+                    Using d As New DialogDriver("frmSkAdd",
+                                                Sub(dlg)
+                                                    Dim add = Ctl(Of FpSpread)(dlg, "sprSKAdd")
+                                                    Dim sh = add.Sheets(0)
+                                                    Assert.Equal("T93J00", sh.Cells(0, sh.Columns("상병코드").Index).Text)
+                                                    sh.Cells(1, sh.Columns("상병코드").Index).Text = "T93J20"
+                                                    sh.SetActiveCell(1, 0)
+                                                    Handler(dlg, "sprSKAdd_DialogKey", add, New DialogKeyEventArgs(Keys.Enter))
+                                                    Assert.Equal("급성 기관지염", sh.Cells(1, sh.Columns("상병명칭").Index).Text)
+                                                    Handler(dlg, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                End Sub)
+                        Handler(f, "sprSk_CellDoubleClick", sk, Click(sk.Sheets(0), 0, 1))
+                        Assert.True(d.Done)
+                        Assert.Null(d.Failure)
+                    End Using
+                    Assert.Equal({"T93J00", "T93J20"}, Codes($"SELECT js_skcode FROM js{Ym} WHERE js_chart = '{C}' ORDER BY js_dup", "jinryo01"))
+                    Assert.Equal({"T93J00", "T93J20"}, Codes($"SELECT gs_skcode FROM gs{GFile} WHERE gs_chart = '{C}' ORDER BY gs_dup", "gdisk01"))
+                End Sub)
+        Finally
+            ClearTreatment()
+        End Try
+    End Sub
+#End Region
+
+#Region "명단처리 · 수가 이력 · 참고사항"
+    Private Shared Function Detail(f As frmSimsa) As Form
+        Return Ctl(Of Form)(f, "frmDetail2")
+    End Function
+
+    Private Shared Function Gi(col As String) As String
+        Return My_SELECT(myCon, $"SELECT {col} FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01").Rows(0)(0) & ""
+    End Function
+
+    ''' <summary>명단처리: 수납된 금액을 넣으면 명세서의 본인부담금이 그 금액이 된다.</summary>
+    <Fact>
+    Public Sub Simsa_exchange_sets_the_paid_share()
+        Run(Sub(f)
+                Using d As New DialogDriver("frmChungExchange",
+                                            Sub(dlg)
+                                                Assert.Equal("3,600", Ctl(Of Control)(dlg, "txtBon").Text)
+                                                Ctl(Of Control)(dlg, "txtSunap").Text = "3000"
+                                                Handler(dlg, "btnOk_Click", Nothing, EventArgs.Empty)
+                                            End Sub)
+                    Handler(f, "mnuExchange_Click", Nothing, EventArgs.Empty)
+                    Assert.True(d.Done)
+                    Assert.Null(d.Failure)
+                End Using
+                Assert.Equal("3000", Gi("gi_bon"))
+            End Sub)
+    End Sub
+
+    ''' <summary>수가 줄을 더블클릭하면 그 코드의 날짜별 이력(gy)이 뜨고, 일투를 고쳐 저장하면 진료기록(jy)이 바뀐다.</summary>
+    <Fact>
+    Public Sub Simsa_code_history_edits_the_treatment_record()
+        MakeTreatment()
+        Try
+            Run(Sub(f)
+                    Dim jyAuto = My_SELECT(myCon, $"SELECT jy_auto FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01").Rows(0)(0)
+                    My_EXECUTE(myCon, $"INSERT INTO gy{GFile} (gy_week, gy_saup, gy_weibgu, gy_chart, gy_yuhyung, gy_ackgubun, gy_inymd, gy_gidup, gy_ymd, gy_jinchal, gy_dup, gy_yscode, gy_ycode, gy_ilto, gy_haesu, gy_chongto, gy_yulaek, gy_etc1) " &
+                                      $" SELECT gi_week, '01', '2', '{C}', '04', '000', '{Ymd}', 1, '{Ymd}', '01', 1, 'AA154', 'AA154', 1, 1, 1, gi_yulaek, '{jyAuto}' FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01")
+                    Dim ys = Ctl(Of FpSpread)(Detail(f), "sprYs")
+                    Using d As New DialogDriver("frmYsHis",
+                                                Sub(dlg)
+                                                    Dim sh = Ctl(Of FpSpread)(dlg, "sprYsHis").Sheets(0)
+                                                    Assert.Equal(1, sh.RowCount)
+                                                    sh.Cells(0, sh.Columns("일투").Index).Text = "2"
+                                                    Handler(dlg, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                End Sub)
+                        Handler(Detail(f), "sprYs_CellDoubleClick", ys, Click(ys.Sheets(0), 1, 1))
+                        Assert.True(d.Done)
+                        Assert.Null(d.Failure)
+                    End Using
+                    Assert.Equal(2.0, CDbl(My_SELECT(myCon, $"SELECT jy_ilto FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01").Rows(0)(0)))
+                End Sub)
+        Finally
+            ClearTreatment()
+        End Try
+    End Sub
+
+    ''' <summary>참고사항 입력: 참고구분과 내용을 넣고 추가하면 진료기록의 참고사항(jc)에 든다.</summary>
+    <Fact>
+    Public Sub Simsa_adds_a_remark_to_the_treatment_record()
+        MakeTreatment()
+        My_EXECUTE(myCon, "REPLACE INTO br (br_code, br_myung) VALUES ('07T9301', '시험 참고')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Handler(Detail(f), "mnuChamgo_Click", Nothing, EventArgs.Empty)
+                    Dim ci = Application.OpenForms.OfType(Of frmChamgoInsert)().Single()
+                    Try
+                        Dim cmb = Ctl(Of ComboBox)(ci, "cmbChamgo")
+                        cmb.SelectedIndex = cmb.Items.Cast(Of Object)().ToList().FindIndex(Function(x) CStr(x).StartsWith("T9301"))
+                        Ctl(Of Control)(ci, "txtChamgo").Text = "타 병원 검사 결과 참고"
+                        Handler(ci, "cmdAdd_Click", Nothing, EventArgs.Empty)
+                    Finally
+                        ci.Close()
+                    End Try
+                    Dim jc = My_SELECT(myCon, $"SELECT jc_spcode, jc_chamgo, jc_spgubun FROM jc{Ym} WHERE jc_chart = '{C}'", "jinryo01")
+                    Assert.Equal(1, jc.Rows.Count)
+                    Assert.Equal("T9301|타 병원 검사 결과 참고|1", String.Join("|", jc.Rows(0).ItemArray))
+                End Sub)
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM jc{Ym} WHERE jc_chart = '{C}'", "jinryo01")
+            My_EXECUTE(myCon, "DELETE FROM br WHERE br_code = '07T9301'", WSREC.DBDir)
+            ClearTreatment()
+        End Try
+    End Sub
+
+    ''' <summary>명세서의 참고사항 줄(GC)에서 참고사항 변경: 새 내용이 명세서 참고사항(gc)에 든다.</summary>
+    <Fact>
+    Public Sub Simsa_changes_a_claim_remark()
+        Run(Sub(f)
+                My_EXECUTE(myCon, $"INSERT INTO gc{GFile} (gc_week, gc_saup, gc_weibgu, gc_chart, gc_yuhyung, gc_ackgubun, gc_inymd, gc_gidup, gc_dup, gc_spgubun, gc_spcode, gc_chamgo) " &
+                                  $" SELECT gi_week, '01', '2', '{C}', '04', '000', '{Ymd}', 1, 1, '1', 'MT001', '원래 내용' FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01")
+                Dim days = Ctl(Of FpSpread)(f, "sprMdsub")
+                Handler(f, "sprMdsub_CellDoubleClick", days, Click(days.Sheets(0), 0, 1))
+                Dim sh = Ctl(Of FpSpread)(Detail(f), "sprYs").Sheets(0)
+                Dim row = Enumerable.Range(0, sh.RowCount).Single(Function(r) sh.Cells(r, sh.Columns("구분").Index).Text = "GC")
+                sh.ActiveRowIndex = row
+                Using d As New DialogDriver("frmChungChamgoChange",
+                                            Sub(dlg)
+                                                Assert.Equal("원래 내용", Ctl(Of Control)(dlg, "txtChamgo").Text)
+                                                Ctl(Of Control)(dlg, "txtChamgo").Text = "바뀐 내용"
+                                                Handler(dlg, "btnOk_Click", Nothing, EventArgs.Empty)
+                                            End Sub)
+                    Handler(Detail(f), "mnuChamgoChang_Click", Nothing, EventArgs.Empty)
+                    Assert.True(d.Done)
+                    Assert.Null(d.Failure)
+                End Using
+                Assert.Equal("바뀐 내용", My_SELECT(myCon, $"SELECT gc_chamgo FROM gc{GFile} WHERE gc_chart = '{C}'", "gdisk01").Rows(0)(0))
+                Assert.Equal("바뀐 내용", sh.Cells(row, sh.Columns("준용코드").Index).Text)
+            End Sub)
+    End Sub
+#End Region
+
+#Region "심사결과 · 사전점검 · 대불금"
+    ''' <summary>접수번호가 있는 명세서를 열면 심사결과(f0102 청구번호 → f0202 조정 금액, f0203 조정 내역)가 보인다.</summary>
+    <Fact>
+    Public Sub Simsa_shows_the_review_result_of_the_statement()
+        Const Jup As String = "T93J0001"
+        Const Cnum As String = "T930000001"
+        TableCreate(myCon, "", WSREC.DBDir, {"f0102", "f0202", "f0203"})
+        Dim clear = Sub()
+                        My_EXECUTE(myCon, $"DELETE FROM f0102 WHERE f0102_jupnum = '{Jup}'", WSREC.DBDir)
+                        My_EXECUTE(myCon, $"DELETE FROM f0202 WHERE f0202_jupnum = '{Jup}'", WSREC.DBDir)
+                        My_EXECUTE(myCon, $"DELETE FROM f0203 WHERE f0203_jupnum = '{Jup}'", WSREC.DBDir)
+                    End Sub
+        clear()
+        My_EXECUTE(myCon, $"INSERT INTO f0102 (f0102_jupnum, f0102_ym, f0102_chnum) VALUES ('{Jup}', '{Ym}', '{Cnum}')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO f0202 (f0202_cnum, f0202_jupnum, f0202_milyun, f0202_schasu, f0202_mcnum, f0202_chilyun, f0202_bonhwankumak, f0202_bigo) VALUES ('{Cnum}', '{Jup}', '00001', '1', 'M1', '00001', 1200, '재진 산정 조정')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO f0203 (f0203_schasu, f0203_jupnum, f0203_mcnum, f0203_chilyun, f0203_cnum, f0203_milyun, f0203_julnum, f0203_ycode, f0203_jokumak, f0203_ilto, f0203_chongto, f0203_htoyak) VALUES ('1', '{Jup}', 'M1', '00001', '{Cnum}', '00001', '0001', 'AA154', 4000, 1, 1, '0')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Assert.Equal("1,200", Ctl(Of Control)(f, "lblBonMinus").Text)
+                    Assert.Equal("재진 산정 조정", Ctl(Of Control)(f, "txtResultChamgo").Text)
+                    Dim sh = Ctl(Of FpSpread)(f, "sprResultList").Sheets(0)
+                    Assert.Equal("AA154|4,000", sh.Cells(0, 5).Text & "|" & sh.Cells(0, 7).Text)
+                End Sub, Sub() My_EXECUTE(myCon, $"UPDATE gi{GFile} SET gi_jupsuno = '{Jup}' WHERE gi_chart = '{C}'", "gdisk01"))
+        Finally
+            clear()
+        End Try
+    End Sub
+
+    ''' <summary>사전점검(착오점검, 사이트 2): 명세서를 열면 점검 결과가 보이고, 그 줄을 더블클릭하면 cspPreCheck 가 점검 내용을 보인다.</summary>
+    <Fact>
+    Public Sub Simsa_shows_the_precheck_results_and_their_detail()
+        Dim using0 = WSREC.preCheckUsing, site0 = WSREC.preCheckSite
+        WSREC.preCheckUsing = True
+        WSREC.preCheckSite = "2"
+        TableCreate(myCon, "", WSREC.DBDir, "pcheckrslt")
+        My_EXECUTE(myCon, $"DELETE FROM pcheckrslt WHERE cl_no = '{Ym}0000'", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO pcheckrslt (cl_no, dtl_seq, dtl_cls, ord_no, line_no, ck_id, msg_numb, msg_desc, msg_lvl) " &
+                          $" VALUES ('{Ym}0000', '7', '3', '1', '1', 'T93R1', 'T93M1', '같은 날 재진료 중복', '1')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Dim spr = Ctl(Of FpSpread)(Detail(f), "sprSmartCheck")
+                    Dim sh = spr.Sheets(0)
+                    Assert.Equal(1, sh.RowCount)
+                    Assert.Equal("T93M1|같은 날 재진료 중복", sh.Cells(0, sh.Columns("오류코드").Index).Text & "|" & sh.Cells(0, sh.Columns("오류메세지").Index).Text)
+                    Dim shown As Integer = -1
+                    Using d As New DialogDriver("Form", Sub(dlg) shown = dlg.Controls.OfType(Of DataGridView)().Single().RowCount)
+                        Handler(Detail(f), "sprSmartCheck_CellDoubleClick", spr, Click(sh, 0, 1))
+                        Assert.True(d.Done)
+                        Assert.Null(d.Failure)
+                    End Using
+                    Assert.Equal(1, shown)
+                End Sub, Sub() My_EXECUTE(myCon, $"UPDATE gi{GFile} SET gi_nextilyun = '7' WHERE gi_chart = '{C}'", "gdisk01"))
+        Finally
+            WSREC.preCheckUsing = using0
+            WSREC.preCheckSite = site0
+            My_EXECUTE(myCon, $"DELETE FROM pcheckrslt WHERE cl_no = '{Ym}0000'", WSREC.DBDir)
+        End Try
+    End Sub
+
+    ''' <summary>대불금: 본인부담금에서 빼서 청구액으로 옮긴다 (진료비 총액은 그대로).</summary>
+    <Fact>
+    Public Sub Simsa_advance_payment_moves_the_amount_from_the_patient_share_to_the_claim()
+        Run(Sub(f)
+                f.GetType().GetMethod("DaeBulSave", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {1000.0})
+                Assert.Equal("1000|2600|9400|12000", String.Join("|", Gi("gi_daebulkum"), Gi("gi_bon"), Gi("gi_chung"), Gi("gi_chong")))
+            End Sub)
+    End Sub
+#End Region
+
+End Class
