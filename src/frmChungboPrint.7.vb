@@ -9,11 +9,6 @@ Partial Public Class frmChungboPrint
     Inherits DevComponents.DotNetBar.OfficeForm
 
     ''' <summary>
-    ''' This escapes a value for use inside a quoted SQL string literal. Every call site wraps the
-    ''' result in quotes.
-    ''' </summary>
-
-    ''' <summary>
     ''' Fills sprPrint with one row per gi claim for the chosen period and filters, then fills the
     ''' licence columns from the gs table and leaves the totals to ChongGaePrint.
     ''' </summary>

@@ -162,11 +162,6 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' Nothing becomes an empty string. The result is only fit to sit inside a single-quoted SQL
-    ''' literal, so numeric values are not passed through here.
-    ''' </summary>
-
-    ''' <summary>
     ''' The directory value is concatenated directly, so it must already end with a path separator.
     ''' </summary>
     Private Sub F080FileRead()

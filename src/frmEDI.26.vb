@@ -291,11 +291,6 @@ Partial Public Class frmEDI
         End If
     End Sub
 
-    ''' <summary>
-    ''' Returns "" for Nothing, and otherwise escapes quotes and backslashes for MySQL. The caller
-    ''' must still wrap the result in single quotes.
-    ''' </summary>
-
 #End Region
 
 

@@ -25,12 +25,6 @@ Partial Public Class frmEDI
     Inherits Form
 
     ''' <summary>
-    ''' Doubles backslashes and single quotes so the value can sit inside a quoted MySQL string
-    ''' literal. MySQL treats a backslash as an escape character by default, so a trailing backslash
-    ''' would otherwise swallow the closing quote.
-    ''' </summary>
-
-    ''' <summary>
     ''' Stores one reduction-reason record in f1302. The first 30 columns are the key: claim round
     ''' (8), date (8), form (4), receipt number (7) and the last 3 columns.
     ''' </summary>

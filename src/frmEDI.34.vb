@@ -23,11 +23,6 @@ Imports FarPoint.PDF
 Partial Public Class frmEDI
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Nothing becomes an empty string so the quoted literal stays well formed. The escaping keeps
-    ''' a quote or backslash inside file text from ending the SQL literal early.
-    ''' </summary>
-
 #Region "I030 결과 업로드"
     ''' <summary>
     ''' Handles I030.1, I030.2 and I030.3 independently. Any of them may be missing, and each one

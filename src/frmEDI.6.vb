@@ -24,11 +24,6 @@ Partial Public Class frmEDI
 #Region "공통함수"
 
     ''' <summary>
-    ''' Escapes text for use inside single-quoted MySQL literals. A Nothing value is sent as an
-    ''' empty string.
-    ''' </summary>
-
-    ''' <summary>
     ''' Stores one consignment-amount record in f0205. The field layout depends on the version ID,
     ''' which is looked up from the claim round (first 8 characters) and the receipt number (next
     ''' 7).

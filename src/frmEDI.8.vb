@@ -308,9 +308,4 @@ Partial Public Class frmEDI
         My_EXECUTE(myCon, ex, WSREC.DBDir)
     End Sub
 
-    ''' <summary>
-    ''' Escapes a value for use inside a quoted MySQL string literal. It is only valid between
-    ''' quotes, and Nothing becomes an empty string.
-    ''' </summary>
-
 End Class

@@ -465,9 +465,4 @@ Partial Public Class frmEDI
         End If
     End Function
 
-    ''' <summary>
-    ''' Nothing becomes an empty string. Backslashes are doubled and single quotes are doubled, so
-    ''' a'b\c becomes a''b\\c inside a quoted SQL literal.
-    ''' </summary>
-
 End Class

@@ -275,11 +275,5 @@ Partial Public Class frmEDIBohoJungsan
 
     End Function
 
-    ''' <summary>
-    ''' MySQL treats a backslash inside a quoted literal as an escape, so backslashes are doubled as
-    ''' well as single quotes. Without that, a value ending in a backslash would escape the closing
-    ''' quote. For example, a\'b becomes a\\''b.
-    ''' </summary>
-
 
 End Class

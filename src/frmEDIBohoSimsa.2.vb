@@ -13,11 +13,6 @@ Partial Public Class frmEDIBohoSimsa
         _frmChungGu = frmChungGu
     End Sub
     Private FormLoad As Boolean = False
-    ''' <summary>
-    ''' Backslashes are doubled before quotes are doubled, because MySQL string literals treat a
-    ''' backslash as an escape by default. For example, O'Brien\ becomes O''Brien\\ and stays one
-    ''' literal.
-    ''' </summary>
     Private Sub listLoad()
         ' Hyphens are removed so the picker text can match the first six characters of f0601_cnum.
         ' Rows are found only when the picker shows the year and month alone.

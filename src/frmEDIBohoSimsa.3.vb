@@ -11,11 +11,6 @@ Imports cspVarSetup
 Partial Public Class frmEDIBohoSimsa
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    ''' <summary>
-    ''' Escapes text for a single-quoted MySQL literal by doubling backslashes and single quotes, so
-    ''' O'Neil\A becomes O''Neil\\A. Every value spliced into SQL on this form goes through here.
-    ''' </summary>
-
     Private Sub btnJaeCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnJaeCancel.Click
 
         Dim JupNum As String

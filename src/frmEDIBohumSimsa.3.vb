@@ -560,11 +560,6 @@ Partial Public Class frmEDIBohumSimsa
     End Sub
 
 
-    ''' <summary>
-    ''' Every text value in this form's SQL passes through here before it is placed inside single
-    ''' quotes. Nothing becomes an empty string.
-    ''' </summary>
-
 
     Private Sub sprF4SubClear()
         lblF4Sub1.Text = ""

@@ -83,12 +83,6 @@ Partial Public Class frmEDIBohumSimsa
     End Sub
 
     ''' <summary>
-    ''' Doubles as a null guard: appending "" turns Nothing or DBNull into an empty string before
-    ''' escaping. The result is only valid inside a single-quoted SQL literal, which is how every
-    ''' caller here uses it.
-    ''' </summary>
-
-    ''' <summary>
     ''' Returns True only when the batch number stored for this receipt maps to a chasu row whose
     ''' chasu_han is "Y". A missing f0102 row, a missing chasu row or any other chasu_han value all
     ''' give False.

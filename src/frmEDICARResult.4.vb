@@ -112,11 +112,6 @@ Partial Public Class frmEDICARResult
 
 
     ''' <summary>
-    ''' Escapes a value for use only inside single-quoted SQL literals. Nothing becomes an empty
-    ''' string, so the concatenations below never receive a null.
-    ''' </summary>
-
-    ''' <summary>
     ''' Fills n3R from the first fee-item row matching the case in n2R and the line number already
     ''' set in n3R.LineNo. The caller must set LineNo before calling. When no row matches, n3R keeps
     ''' the values it came in with.

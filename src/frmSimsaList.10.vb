@@ -16,11 +16,6 @@ Partial Public Class frmSimsaList
     Inherits OfficeForm
 
     ''' <summary>
-    ''' Escapes a value for use inside a single-quoted MySQL literal; Nothing becomes an empty
-    ''' string. The result is only valid between quotes.
-    ''' </summary>
-
-    ''' <summary>
     ''' Adds one bill's amounts into the slTable row that has the same ten key fields, and creates
     ''' that row when none exists. Because the amounts are added rather than set, processing the
     ''' same bill twice doubles its totals. The descriptive columns, such as name, insurer fields

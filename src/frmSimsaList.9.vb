@@ -5,11 +5,6 @@ Imports cspModCommon
 Partial Public Class frmSimsaList
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    ''' <summary>
-    ''' Every quoted literal in the SQL built here goes through this escape. Nothing is treated as
-    ''' an empty string.
-    ''' </summary>
-
     Private Function sebuJogunSql1(ByVal dbGubun As String, ByVal yuhyung As String) As String
         Dim strSql As String = ""
 
