@@ -54,16 +54,16 @@ Namespace ComPublic
         Public Sub Tab_Click()
             Dim ys As String = If(Hanbang, "hys", "ys"), yj As String = If(Hanbang, "hyj", "yj")
             Dim baseYmd As String = If(Trim(Ymd) = "", Format(Now, "yyyyMMdd"), Trim(Ymd))
-            Dim seek As String = MySql.Data.MySqlClient.MySqlHelper.EscapeString(Trim(txtSeek.Text))
+            Dim seek As String = Trim(txtSeek.Text)
             Dim yakgu As String = Kinds(Math.Max(0, tabKind.SelectedIndex))(1)
             Dim sql As String = " SELECT y.ys_code, j.jk_ycode, j.jk_kormyung, y.ys_danwi, j.jk_bodanga FROM " & ys & " y, " & yj & " j " &
                 " WHERE y.ys_code = j.ys_code AND LEFT(y.ys_code, 3) <> 'ZZZ' " &
-                " AND j.jk_ymd = (SELECT MAX(k.jk_ymd) FROM " & yj & " k WHERE k.ys_code = y.ys_code AND k.jk_ymd <= '" & baseYmd & "') "
+                " AND j.jk_ymd = (SELECT MAX(k.jk_ymd) FROM " & yj & " k WHERE k.ys_code = y.ys_code AND k.jk_ymd <= @baseYmd) "
             If yakgu <> "" Then sql &= " AND y.ys_yakgu IN (" & yakgu & ") "
-            If seek <> "" Then sql &= " AND (y.ys_code LIKE '" & seek & "%' OR j.jk_ycode LIKE '" & seek & "%' OR j.jk_kormyung LIKE '%" & seek & "%') "
+            If seek <> "" Then sql &= " AND (y.ys_code LIKE CONCAT(@seek, '%') OR j.jk_ycode LIKE CONCAT(@seek, '%') OR j.jk_kormyung LIKE CONCAT('%', @seek, '%')) "
             sql &= " ORDER BY y.ys_code "
 
-            Dim dt As DataTable = My_SELECT(myCon, sql, WSREC.DBDir)
+            Dim dt As DataTable = My_SELECT(myCon, sql, WSREC.DBDir, New With {baseYmd, seek})
             lvCode.BeginUpdate()
             lvCode.Items.Clear()
             For Each dr As DataRow In dt.Rows

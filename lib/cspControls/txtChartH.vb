@@ -20,12 +20,11 @@ Namespace cspControls
 
         ''' <summary>청구 DB 의 gi 표에서 해당 월·입원외래·유형의 환자(차트, 이름)를 읽는다.</summary>
         Public Sub GiListSearch_Base(dbName As String, giTable As String, ym As String, weibgu As String, yuhyung As String)
-            Dim esc = Function(s As String) MySql.Data.MySqlClient.MySqlHelper.EscapeString(Trim(s))
             Dim sql As String = " SELECT gi_chart, MAX(gi_suname) AS gi_suname FROM " & giTable &
-                                " WHERE gi_ym = '" & esc(ym) & "' AND gi_weibgu = '" & esc(weibgu) & "' "
-            If Trim(yuhyung) <> "" Then sql &= " AND gi_yuhyung = '" & esc(yuhyung) & "' "
+                                " WHERE gi_ym = @ym AND gi_weibgu = @weibgu "
+            If Trim(yuhyung) <> "" Then sql &= " AND gi_yuhyung = @yuhyung "
             sql &= " GROUP BY gi_chart ORDER BY gi_chart "
-            giList = My_SELECT(myCon, sql, dbName)
+            giList = My_SELECT(myCon, sql, dbName, New With {.ym = Trim(ym), .weibgu = Trim(weibgu), .yuhyung = Trim(yuhyung)})
 
             Dim src As New AutoCompleteStringCollection
             For Each dr As DataRow In giList.Rows

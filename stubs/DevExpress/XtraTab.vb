@@ -6,15 +6,6 @@ Namespace DevExpress.XtraTab
     Public Class XtraTabControl
         Inherits TabControl
 
-        Public Property SelectedTabPage As XtraTabPage
-            Get
-                Return TryCast(SelectedTab, XtraTabPage)
-            End Get
-            Set(value As XtraTabPage)
-                SelectedTab = value
-            End Set
-        End Property
-
         Public Property SelectedTabPageIndex As Integer
             Get
                 Return SelectedIndex
