@@ -1,7 +1,7 @@
 Imports cspModCommon.modCommon
 
 Partial Public Class frmCheck
-    ' 이 화면의 코드는 청구 조건(deR)의 값을 조건 이름 그대로 읽는다.
+    ' This screen's code reads the claim conditions (deR) by their own names.
     Private ReadOnly Property dbEYuhyung As String
         Get
             Return deR.dbEYuhyung
@@ -22,7 +22,7 @@ Partial Public Class frmCheck
             Return deR.dbGubun
         End Get
     End Property
-    ' 진료 표 이름: 청구조건(Jogun)은 채우지 않으므로 청구월로 정한다 (jinryoTableSetting과 같이 Setup4면 청구용 사본 cjr).
+    ' Treatment table name: Jogun does not fill it, so it follows the claim month (with Setup4 the claim copy cjr, as in jinryoTableSetting).
     Private ReadOnly Property dbJr As String
         Get
             If Trim(deR.dbJr & "") <> "" Then Return deR.dbJr

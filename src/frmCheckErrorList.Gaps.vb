@@ -5,7 +5,7 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmCheckErrorList
 
-    ''' <summary>오류 줄을 두 번 누르면 그 환자만 다시 검색한다: 이 환자의 오류를 지우고 검색해 새 오류를 적고 목록을 다시 읽는다.</summary>
+    ''' <summary>A double-click on an error line searches that patient again: clears the patient's errors, searches, writes the new errors and reloads the list.</summary>
     Private Sub errorHandle(ByVal etR As errorTableRecord)
         If MsgBox(etR.Chart & " " & etR.Suname & " 환자를 다시 검색하시겠습니까?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 

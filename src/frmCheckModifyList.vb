@@ -396,7 +396,7 @@ Public Class frmCheckModifyList
                     .dbChunggu = "0"
                 End If
                 .dbBowanCheck = True
-                .dbOFile = .dbSde & .dbGubun & .dbOldChasu & .dbYm  ' 구차수 청구 표
+                .dbOFile = .dbSde & .dbGubun & .dbOldChasu & .dbYm  ' Old round claim table
             End With
         End If
 

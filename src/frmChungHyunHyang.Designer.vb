@@ -1,8 +1,8 @@
 Partial Class frmChungHyunHyang
 
-    '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
-    ' sprGT 시트 0 은 청구서 총괄 양식이다: 0~4행 요양기관 정보, 5행 머리글, 6~15행 종별 금액,
-    ' 30행 청구일자, 32행 대표자. 접수번호 칸은 행 머리글과 열 이름 "접수번호" 로 찾는다.
+    'NOTE: The following procedure is required by the Windows Form Designer
+    ' Sheet 0 of sprGT is the claim cover sheet: rows 0-4 institution, row 5 headers, rows 6-15 amounts per kind,
+    ' row 30 claim date, row 32 representative. The receipt number cell is found by row header and column name "접수번호".
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlTitle = New DevComponents.DotNetBar.PanelEx()
@@ -100,7 +100,7 @@ Partial Class frmChungHyunHyang
             .Cells.Get(0, 17).Value = "월분"
             .AddSpanCell(0, 17, 1, 2)
             .AddSpanCell(0, 34, 1, 6)
-            ' 1~4행: 왼쪽 (0열 제목, 6열 값), 오른쪽 (30열 제목, 34열 값)
+            ' Rows 1-4: left (title in column 0, value in 6), right (title in 30, value in 34)
             .Cells.Get(1, 0).Value = "요양기관기호"
             .Cells.Get(2, 0).Value = "주소"
             .Cells.Get(3, 0).Value = "요양기관담당자"
@@ -124,7 +124,7 @@ Partial Class frmChungHyunHyang
             For r As Integer = 2 To 4
                 .AddSpanCell(r, 6, 1, 24)
             Next
-            ' 5행 머리글과 6~15행 금액: 열 시작 번호마다 한 칸씩 합친다.
+            ' Row 5 headers and rows 6-15 amounts: one cell spanned per column start.
             Dim starts() As Integer = {0, 3, 6, 8, 11, 15, 19, 22, 25, 30, 34, 38, 42, 45, 48, 51, 54, 57, 60, 63}
             Dim heads() As String = {"구분", "입원/외래", "건수", "건당진료비", "요양급여비용총액", "본인일부부담금",
                 "지원금", "장애인의료비", "청구액", "차상위청구액", "전체총액", "보훈청구액", "100/100총액",

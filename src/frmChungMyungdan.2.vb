@@ -13,7 +13,7 @@ Partial Public Class frmChungMyungdan
     Private Sub frmChungMyungdan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SpreadSetCursor(Me)
         Call sprMyungdanSheetVisible(0)
-        ' 입원/외래는 메인 화면의 선택을 따른다 (입원일 때만 자격조회 단추).
+        ' Inpatient/outpatient follows the main screen (the eligibility button only for inpatients).
         AddHandler _frmChungGu.optIb.CheckedChanged, AddressOf weibguChanged
         weibguChanged(Nothing, Nothing)
 

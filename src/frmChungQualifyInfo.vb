@@ -2,7 +2,7 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' 명단(입원) 세부내역: 청구시작일·청구종료일에 조회한 의료급여 자격의 등록정보(쉼표로 나뉜 목록)를 보인다.
+''' Roster (inpatient) details: shows the registration text (comma-separated) of the medical-aid eligibility checked on the claim start and end dates.
 ''' </summary>
 Public Class frmChungQualifyInfo
 

@@ -1,8 +1,8 @@
 Partial Class frmChungboPrint
 
-    '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
-    ' sprPrint 열: 0 차트번호 ... 28 입내원일자는 코드가 열 번호로 쓰고, 구분/보험100/100총액/면허종류/
-    ' 면허번호/정율/정액은 열 이름으로 찾는다.
+    'NOTE: The following procedure is required by the Windows Form Designer
+    ' sprPrint columns: the code writes 0 chart number ... 28 visit dates by number, and finds "구분", "보험100/100총액",
+    ' "면허종류", "면허번호" and "정율/정액" by column name.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlTitle = New DevComponents.DotNetBar.PanelEx()

@@ -1,8 +1,8 @@
 Partial Class frmDetail_Han
 
-    '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
-    ' 시트 0 보험, 1 급여, 2 자보, 3 산재. 코드가 행/열 번호로 값을 쓰는 칸마다 왼쪽에 제목을 둔다
-    ' ("행,열,제목": 값 열 1·2·4 의 제목은 0열, 값 열 6·7 의 제목은 5열). 산재 시트는 Tag 로 찾는다.
+    'NOTE: The following procedure is required by the Windows Form Designer
+    ' Sheets 0 insurance, 1 medical aid, 2 auto insurance, 3 industrial accident. Each cell the code writes by row/column has a title on its left
+    ' ("row,column,title": value columns 1, 2, 4 have titles in column 0, value columns 6, 7 in column 5). The industrial accident sheet is found by Tag.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.sprDetail = New FarPoint.Win.Spread.FpSpread()

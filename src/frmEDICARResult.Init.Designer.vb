@@ -1,9 +1,9 @@
 Partial Class frmEDICARResult
 
-    '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
-    ' 왼쪽: 통보서 목록 (sprSList). 오른쪽 위: 통보서 (n0201) 항목과 건수/금액 (sprN0204),
-    ' 가운데: 명세서 목록 (sprList), 아래: 명세서 (n0202) 항목, 금액 (sprN0202), 진료내역 (sprN0203),
-    ' 일당정액 (sprN0205), 서류발행 (sprN0206).
+    'NOTE: The following procedure is required by the Windows Form Designer
+    ' Left: notice list (sprSList). Top right: notice (n0201) items and counts/amounts (sprN0204),
+    ' middle: statement list (sprList), bottom: statement (n0202) items, amounts (sprN0202), treatment details (sprN0203),
+    ' daily fixed fees (sprN0205), issued documents (sprN0206).
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlTop = New DevComponents.DotNetBar.PanelEx()
@@ -139,7 +139,7 @@ Partial Class frmEDICARResult
         Me.btnExit.TabIndex = 4
         Me.btnExit.Text = "닫기"
         '
-        'pnlLeft, sprSList: 보험사, 통보일자, 접수번호, 청구일련번호, 청구번호, 심사차수, 자보기호
+        'pnlLeft, sprSList: insurer, notice date, receipt number, claim serial number, claim number, review round, auto insurance code
         '
         Me.pnlLeft.Controls.Add(Me.sprSList)
         Me.pnlLeft.Dock = System.Windows.Forms.DockStyle.Left
@@ -178,7 +178,7 @@ Partial Class frmEDICARResult
         Me.PanelEx1.Size = New System.Drawing.Size(1266, 856)
         Me.PanelEx1.TabIndex = 3
         '
-        ' 제목 칸 (90) 과 값 칸 (150) 을 세 줄씩 놓는다. 값 칸은 흰 바탕.
+        ' Title cells (90) and value cells (150), three rows each. Value cells are white.
         Dim place As Action(Of Control, String, String, Integer, Integer, Integer) =
             Sub(ctl As Control, name As String, text As String, x As Integer, y As Integer, w As Integer)
                 ctl.Name = name
@@ -216,7 +216,7 @@ Partial Class frmEDICARResult
         Me.txtChamgo.Size = New System.Drawing.Size(642, 60)
         Me.txtChamgo.TabIndex = 0
         '
-        'sprN0204: 0열/2열 제목, 1열 (청구, 보류) 와 3열 (심사, 조정) 값
+        'sprN0204: titles in columns 0/2, values in column 1 (claimed, held) and 3 (reviewed, adjusted)
         '
         Me.sprN0204.Location = New System.Drawing.Point(750, 4)
         Me.sprN0204.Name = "sprN0204"
@@ -224,7 +224,7 @@ Partial Class frmEDICARResult
         Me.sprN0204.TabIndex = 1
         Me.sprN0204.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprN0204_Sheet1})
         '
-        'sprList: 보험사, 명세서일련번호, 수진자명, 접수번호, 주민등록번호, 자보기호, 심사차수, 접수번호, 청구일련번호
+        'sprList: insurer, statement serial number, patient name, receipt number, resident number, auto insurance code, review round, receipt number, claim serial number
         '
         Me.sprList.Location = New System.Drawing.Point(4, 252)
         Me.sprList.Name = "sprList"
@@ -252,7 +252,7 @@ Partial Class frmEDICARResult
         Me.txtBigo.Size = New System.Drawing.Size(642, 108)
         Me.txtBigo.TabIndex = 4
         '
-        'sprN0202: 0열/2열 제목, 1열 (청구) 과 3열 (심사) 값
+        'sprN0202: titles in columns 0/2, values in column 1 (claimed) and 3 (reviewed)
         '
         Me.sprN0202.Location = New System.Drawing.Point(750, 436)
         Me.sprN0202.Name = "sprN0202"
@@ -260,7 +260,7 @@ Partial Class frmEDICARResult
         Me.sprN0202.TabIndex = 5
         Me.sprN0202.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprN0202_Sheet1})
         '
-        'sprN0203 (진료내역), sprN0205 (일당정액), sprN0206 (서류발행)
+        'sprN0203 (treatment details), sprN0205 (daily fixed fees), sprN0206 (issued documents)
         '
         Me.sprN0203.Location = New System.Drawing.Point(4, 628)
         Me.sprN0203.Name = "sprN0203"
@@ -278,7 +278,7 @@ Partial Class frmEDICARResult
         Me.sprN0206.TabIndex = 8
         Me.sprN0206.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprN0206_0})
         '
-        ' 시트 열 이름
+        ' Sheet column names
         '
         Dim label As Action(Of FarPoint.Win.Spread.SheetView, String, String()) =
             Sub(sv As FarPoint.Win.Spread.SheetView, name As String, names As String())

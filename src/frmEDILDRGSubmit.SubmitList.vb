@@ -2,9 +2,9 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmEDILDRGSubmit
     ''' <summary>
-    ''' 청구 자료(dt: gi 행)의 환자마다 이 달(Ym) 환자평가표(ltcdrglist)를 읽어 제출 목록(시트 0)을 채운다.
-    ''' 14열은 파일에 그대로 쓰는 제출 줄이고, 15열은 평가표의 유형이다. 오류는 test.ldrgerror 에 적고 오류 시트로 보인다.
-    ''' 환자분류 수가코드는 평가표에 함께 저장된 값(ldl_etc3)이다.
+    ''' For each patient of the claim data (dt: gi rows) reads this month's (Ym) patient assessment (ltcdrglist) and fills the submit list (sheet 0).
+    ''' Column 14 is the submit line written to the file as it is, column 15 the assessment's type. Errors go to test.ldrgerror and show on the error sheet.
+    ''' The patient group fee code is the value stored with the assessment (ldl_etc3).
     ''' </summary>
     Public Sub SubmitList(ByVal dt As DataTable, ByVal Saup As String, ByVal Ym As String, ByVal tYuhyung As String)
         Dim patList As PatientList = Nothing
@@ -55,7 +55,7 @@ Partial Public Class frmEDILDRGSubmit
                     .Cells(r, 11).Value = patList.ysCode
                     .Cells(r, 12).Value = ysMyung
                     .Cells(r, 13).Value = danga
-                    ' 제출 줄: 요양기호, 인적사항, 평가일자, 평가항목(A~K) 순의 고정 길이 (KS C 5601 바이트 기준).
+                    ' Submit line: fixed width in the order institution code, patient, assessment date, assessment items (A~K) (KS C 5601 bytes).
                     With patList
                         sprIbList.Sheets(0).Cells(r, 14).Value = HLeft(yoyangkiho, 8) & HLeft(.Suname, 20) & HLeft(.Jumin, 13) & HLeft(.FIbymd, 8) &
                             HLeft(.Startymd, 8) & HLeft(.Gubun, 1) & HLeft(.Ymd, 8) & HLeft(.Stay, 1) & HLeft(.Career, 1) &
@@ -82,7 +82,7 @@ Partial Public Class frmEDILDRGSubmit
         ErrorAdd(p.Saup, p.Chart, p.Yuhyung, p.Ibymd, p.Startymd, p.Suname, p.Jumin, p.Byungsil, Code, Name)
     End Sub
 
-    ''' <summary>평가표 한 건에 오류 하나만 남긴다 (먼저 찾은 오류).</summary>
+    ''' <summary>Keeps one error per assessment (the first one found).</summary>
     Private Sub ErrorAdd(Saup As String, Chart As String, Yuhyung As String, Ibymd As String, Startymd As String,
                          Suname As String, Jumin As String, Byungsil As String, Code As String, Name As String)
         My_EXECUTE(myCon, " INSERT IGNORE INTO ldrgerror ( le_saup, le_chart, le_yuhyung, le_ibymd, le_startymd, le_suname, le_jumin, le_byungsil, le_code, le_name ) " &

@@ -395,7 +395,7 @@ End Sub
             Call ReadyFormSetting_we()
 
         End If
-        ' 청구유형별 단추 (산재는 careilsu 도 만든다)
+        ' A button per claim type (industrial accident also makes careilsu)
         Call ButtonSet()
 
     End Sub

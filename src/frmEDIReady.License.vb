@@ -3,8 +3,8 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmEDIReady
     ''' <summary>
-    ''' 제작사 서버(CPM)에 등록된 청구프로그램 승인번호 중 청구월(Ym)에 적용되는 것(pl_etc1 = 적용 시작월)을
-    ''' 이 병원의 programlicense 에 옮겨 적는다. 서버에 접속하지 못하면 아무것도 적지 않는다 (licenseSeek 이 그대로 막는다).
+    ''' Copies the claim program approval number registered on the maker's server (CPM) that applies to the claim month (Ym) (pl_etc1 = first month)
+    ''' into this hospital's programlicense. Without a connection to the server nothing is written (licenseSeek still refuses).
     ''' </summary>
     Private Sub licenseAdd(ByVal Ym As String)
         Dim ODBC_myCon As OdbcConnection = Nothing

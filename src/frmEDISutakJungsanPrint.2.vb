@@ -23,8 +23,8 @@ Partial Public Class frmEDISutakJungsanPrint
     End Sub
 
     ''' <summary>
-    ''' 통보월(dtpYm)의 정산심사 통보(f0703~f0705)를 고른 목록의 시트에 채운다. 줄 열쇠는 정산화면(frmEDISutakJungsan)과 같다.
-    ''' 칸 목록은 "열이름|서식" (서식이 없으면 글자 그대로).
+    ''' Fills the chosen list's sheet with the settlement review notices (f0703~f0705) of the notice month (dtpYm). Line keys are those of the settlement screen (frmEDISutakJungsan).
+    ''' A cell list is "column name|format" (without a format the text as it is).
     ''' </summary>
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         Dim Ym As String = Format(dtpYm.Value, "yyyyMM")
@@ -74,7 +74,7 @@ Partial Public Class frmEDISutakJungsanPrint
         End With
     End Sub
 
-    ''' <summary>출력은 보고 있는 시트를 가로 한 장 폭으로, 엑셀은 전체를 저장한다.</summary>
+    ''' <summary>Printing fits the sheet in view to one landscape page width; Excel saves them all.</summary>
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click, btnExcel.Click
         If sprJungsan.ActiveSheet.GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) < 0 Then
             Msg("출력할 자료가 없습니다", MessageBoxButtons.OK, 1, "")

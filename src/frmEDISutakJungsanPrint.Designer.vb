@@ -1,6 +1,6 @@
 Partial Public Class frmEDISutakJungsanPrint
 
-    '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
+    'NOTE: The following procedure is required by the Windows Form Designer
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.pnlTop = New DevComponents.DotNetBar.PanelEx()

@@ -4,7 +4,7 @@ Option Explicit On
 Partial Public Class frmEDISutakSimsa
 
     ''' <summary>
-    ''' 이의신청(op) 작업 묶음: SQL 과 그 결과표를 들고, ir 은 op 의 다음 이의신청 번호를 준다.
+    ''' Objection (op) work set: holds the SQL and its result table; ir gives the next objection number of op.
     ''' </summary>
     Private Class ap
         Public SQL As String

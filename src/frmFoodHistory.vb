@@ -1,8 +1,8 @@
 Imports cspModCommon.modCommon
 
 ''' <summary>
-''' 한 환자의 식이내역(foodhistory: 끼니별 식이)을 기간 안에서 보여 준다.
-''' 정렬은 명단 오름차순 설정(WSREC.listAscending)을 따른다 (병동처치와 같다).
+''' Shows one patient's diet history (foodhistory: diet per meal) within the period.
+''' The order follows the list ascending setting (WSREC.listAscending), as ward treatments do.
 ''' </summary>
 Public Class frmFoodHistory
 
@@ -10,7 +10,7 @@ Public Class frmFoodHistory
     Public Eymd As String
     Public Chart As String
 
-    ''' <summary>embedded: 다른 화면(화면심사 탭)에 올려 쓸 때 True, 제목 줄을 감춘다.</summary>
+    ''' <summary>embedded: True when placed on another screen (a screen review tab); hides the title bar.</summary>
     Public Sub firstSetting(ByVal embedded As Boolean)
         lblTitle.Visible = Not embedded
         Call ComNameSeek()

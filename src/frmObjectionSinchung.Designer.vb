@@ -1,8 +1,8 @@
 Partial Class frmObjectionSinchung
 
-    '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
-    ' 시트 0 은 이의신청서(op), 시트 1 은 재심사조정청구서(resimsa) 양식이다. 코드는 셀 Tag
-    ' (문서번호, 사업자, 순번, 기준 ...), 행 머리글 (내역위, 내역아래), 열 이름 (순번, I항 ...) 으로 찾는다.
+    'NOTE: The following procedure is required by the Windows Form Designer
+    ' Sheet 0 is the objection form (op), sheet 1 the re-review adjustment claim form (resimsa). The code finds cells by Tag
+    ' ("문서번호", "사업자", "순번", "기준" ...), row header ("내역위", "내역아래") and column name ("순번", "I항" ...).
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -41,7 +41,7 @@ Partial Class frmObjectionSinchung
         Me.ContextMenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
-        'Pnl1 (버튼 줄)
+        'Pnl1 (button row)
         '
         Me.Pnl1.Controls.Add(Me.BtnExit)
         Me.Pnl1.Controls.Add(Me.BtnClear)
@@ -91,7 +91,7 @@ Partial Class frmObjectionSinchung
         Me.BtnExit.TabIndex = 5
         Me.BtnExit.Text = "닫기"
         '
-        'Pnl2 (문서 목록과 검색)
+        'Pnl2 (document list and search)
         '
         Me.Pnl2.Controls.Add(Me.SprReq)
         Me.Pnl2.Controls.Add(Me.BtnType)
@@ -133,7 +133,7 @@ Partial Class frmObjectionSinchung
         Me.BtnType.TabIndex = 3
         Me.BtnType.Text = "조회"
         '
-        'SprReq: 문서번호, 접수번호, 묶음번호, 심사차수, 통보일자 (DataQuery 가 열 번호로 쓴다)
+        'SprReq: document number, receipt number, batch number, review round, notice date (DataQuery uses column numbers)
         '
         Me.SprReq.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.SprReq.Location = New System.Drawing.Point(4, 40)
@@ -157,7 +157,7 @@ Partial Class frmObjectionSinchung
         Me.SprReq_Sheet1.Columns.Get(4).Label = "통보일자"
         Me.SprReq_Sheet1.Columns.Get(4).Width = 70
         '
-        'PnlReq (설명)
+        'PnlReq (description)
         '
         Me.PnlReq.Controls.Add(Me.TxtReq)
         Me.PnlReq.Controls.Add(Me.TxtCode)
@@ -207,8 +207,8 @@ Partial Class frmObjectionSinchung
         Me.Spr.TabIndex = 2
         Me.Spr.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.Spr_Sheet1, Me.Spr_Sheet2})
         '
-        'Spr_Sheet1: 이의신청서 (열 0 순번, 1 명세서일련번호, 2-4 수진자명, 5-6 진료구분, 7 1항, 8 2항,
-        '            9-20 사유, 21 첨부서류, 22 줄번호, 23 교부번호)
+        'Spr_Sheet1: objection form (column 0 number, 1 statement serial number, 2-4 patient name, 5-6 treatment kind, 7 item 1, 8 item 2,
+        '            9-20 reason, 21 attachments, 22 line number, 23 issue number)
         '
         Dim chkDansun As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
         Dim chkMedical As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
@@ -289,7 +289,7 @@ Partial Class frmObjectionSinchung
             .AddSpanCell(5, 12, 1, 2)
             .Cells.Get(5, 14).Tag = "통보일자"
             .AddSpanCell(5, 14, 1, 5)
-            ' 내역 머리글 두 줄: 순번 줄과 1항/2항 줄. 내역은 순번 + 2 행부터 기준 행 위까지.
+            ' Two detail header rows: the number row and the item 1/item 2 row. Details run from number + 2 down to above the base row.
             .Cells.Get(6, 0).Value = "순번"
             .Cells.Get(6, 0).Tag = "순번"
             .AddSpanCell(6, 0, 2, 1)
@@ -349,8 +349,8 @@ Partial Class frmObjectionSinchung
             .AddSpanCell(14, 0, 1, 24)
         End With
         '
-        'Spr_Sheet2: 재심사조정청구서 (열 0 순번, 1 명세서일련번호, 2-4 수진자명, 5-6 진료구분, 7 I항,
-        '            8 II항, 9 줄번호, 10 조정사유, 11-24 사유, 25 첨부서류)
+        'Spr_Sheet2: re-review adjustment claim form (column 0 number, 1 statement serial number, 2-4 patient name, 5-6 treatment kind, 7 item I,
+        '            8 item II, 9 line number, 10 adjustment reason, 11-24 reason, 25 attachments)
         '
         Dim chkDansun2 As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
         Dim chkMedical2 As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
@@ -431,7 +431,7 @@ Partial Class frmObjectionSinchung
             .AddSpanCell(4, 11, 1, 3)
             .Cells.Get(4, 14).Tag = "통보일자"
             .AddSpanCell(4, 14, 1, 5)
-            ' 내역 머리글: 순번 줄 + 행 머리글 "내역위" 줄. 내역은 그 아래부터 "내역아래"(기준) 행 위까지.
+            ' Detail header: the number row + the row with row header "내역위". Details run below it down to above the "내역아래" (base) row.
             .Cells.Get(6, 0).Value = "순번"
             .Cells.Get(6, 0).Tag = "순번"
             .AddSpanCell(6, 0, 2, 1)

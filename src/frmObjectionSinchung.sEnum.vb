@@ -3,7 +3,7 @@ Option Explicit On
 
 Partial Public Class frmObjectionSinchung
 
-    ''' <summary>이의신청(op) 시트 명세 줄의 열 번호 (RowAdd의 병합·셀형식, 자료 표시와 같은 자리).</summary>
+    ''' <summary>Column numbers of a statement line on the objection (op) sheet (same places for RowAdd's spans and cell types and for the data).</summary>
     Private Enum sEnum
         순번 = 0
         명세서일련번호 = 1

@@ -1,12 +1,12 @@
 Partial Public Class frmSimsa
 
     ''' <summary>
-    ''' 명세서 출력 항목: 출력 양식(cspChungGu명세서_*.xml)과 상세 화면(frmDetail_Yang/Han.sprDetail)의 같은 Tag 칸끼리
-    ''' 값을 옮길 때 쓰는 Tag 목록. 항(項) 순서대로 모으면 양식의 항목 순서가 된다.
-    ''' 양방(Hang*), 한방(H_Hang*); 자보는 *_07, 산재는 *_08 (산재 상세의 Tag 와 같다).
+    ''' Statement print items: Tag lists used to copy values between cells of the same Tag on the print form (cspChungGu명세서_*.xml) and
+    ''' the detail screen (frmDetail_Yang/Han.sprDetail). Taken in item order they give the item order of the form.
+    ''' Western (Hang*), oriental (H_Hang*); auto insurance *_07, industrial accident *_08 (the same as the Tags of the industrial accident detail).
     ''' </summary>
     Partial Structure DetailHang
-        '양방: 1 진찰료 ~ 10 CT·MRI 등, L 선별급여, S 정액, T 완화, A~W 기타 항, 금액 줄
+        'Western: 1 consultation ~ 10 CT, MRI etc., L selective benefit, S fixed fee, T palliative, A~W other items, amount rows
         Public Shared Hang1 As String() = {"진찰료_1", "진찰료_2"}
         Public Shared Hang1_2 As String() = {"입원료_1", "입원료_2", "식대_1", "식대_2"}
         Public Shared Hang2 As String() = {"투약조제행위료_1", "투약조제행위료_2", "투약조제약품비_1", "투약조제약품비_2"}
@@ -30,14 +30,14 @@ Partial Public Class frmSimsa
         Public Shared Kumak_04_1 As String() = {"지원금", "장기본인부담금", "대불금"}
         Public Shared Kumak_04_2 As String() = {"처방전발행횟수", "지원금", "대불금"}
         Public Shared Kumak_05 As String() = {"1소계", "2소계", "가산율", "가산금", "총액", "본인부담금", "장기본인부담금", "청구액", "대불금"}
-        '한방: 1 진찰료 ~ 5 침·구·부항 등
+        'Oriental: 1 consultation ~ 5 acupuncture, moxibustion, cupping etc.
         Public Shared H_Hang1 As String() = {"진찰료_1", "진찰료_2"}
         Public Shared H_Hang1_2 As String() = {"입원료_1", "입원료_2", "식대_1", "식대_2"}
         Public Shared H_Hang2 As String() = {"투약조제행위료_1", "투약조제행위료_2", "투약조제약품비_1", "투약조제약품비_2"}
         Public Shared H_Hang3 As String() = {"검사료_1", "검사료_2"}
         Public Shared H_Hang4 As String() = {"침술료_1", "침술료_2", "구술료_1", "구술료_2", "부항술료_1", "부항술료_2"}
         Public Shared H_Hang5 As String() = {"한방물리요법료_1", "한방물리요법료_2", "약침술료_1", "약침술료_2"}
-        '자보
+        'Auto insurance
         Public Shared Hang1_07 As String() = {"진찰료_1", "입원료_1", "식대_1"}
         Public Shared Hang3_07 As String() = {"주사행위료_1", "주사약품비_1"}
         Public Shared Hang4_07 As String() = {"마취료_1"}
@@ -54,7 +54,7 @@ Partial Public Class frmSimsa
         Public Shared H_Hang4_07 As String() = {"침술료_1", "구술료_1", "부항술료_1"}
         Public Shared H_Hang5_07 As String() = {"한방물리요법료_1", "약침술료_1"}
         Public Shared H_Kumak_07 As String() = {"1소계", "2소계", "가산율", "가산금", "총액", "본인부담금", "청구액"}
-        '산재: 상세 화면 산재 시트의 Tag (1+2+3 소계, 4 소계, 가산율, 가산금, 4 소계+가산금, 총계)
+        'Industrial accident: Tags of the industrial accident sheet of the detail screen (1+2+3 subtotal, 4 subtotal, rate, add-on, 4 subtotal + add-on, total)
         Public Shared Hang1_08 As String() = {"진찰료_1", "입원료_1", "식대_1"}
         Public Shared Hang3_08 As String() = {"3소계123_1", "4소계1"}
         Public Shared Hang4_08 As String() = {"가산율", "가산금1", "4소계+가산액1", "총계1"}
@@ -63,7 +63,7 @@ Partial Public Class frmSimsa
         Public Shared H_Hang4_08 As String() = {"가산율", "가산금1", "4소계+가산액1", "총계1"}
     End Structure
 
-    ''' <summary>상병 진료결과 코드의 이름 (상병 편집의 결과 목록과 같다): 산재 1 치유 ... 7 특진, 그 밖 1 계속 ... 9 퇴원(종결).</summary>
+    ''' <summary>Name of a diagnosis result code (as in the result list of the diagnosis editor): industrial accident 1 "치유" ... 7 "특진", others 1 "계속" ... 9 "퇴원(종결)".</summary>
     Private Function getSkResultName(ByVal Result As String, ByVal Yuhyung As String) As String
         Dim names As String() = If(Trim(Yuhyung) = "08",
                                    {"", "치유", "사망", "전원", "중지", "계속", "요양중사망", "특진", "", ""},

@@ -1,5 +1,5 @@
 Partial Public Class frmSimsa
-    ' 이 화면의 코드는 청구 조건(deR)의 값을 조건 이름 그대로 읽는다.
+    ' This screen's code reads the claim conditions (deR) by their own names.
     Private ReadOnly Property dbGDbName As String
         Get
             Return deR.dbGDbName

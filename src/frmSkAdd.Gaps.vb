@@ -2,9 +2,9 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmSkAdd
     ''' <summary>
-    ''' 상병코드를 상병 마스터(skTbl: sk / hsk)에서 찾아 sprSKAdd 의 Row 줄에 넣는다: 명칭, 부위(Part),
-    ''' 과목(주어진 것, 없으면 진찰실 과목, 없으면 마스터 과목), 개시일(내원 첫날), 진찰실.
-    ''' 면허는 spreadInsertRow 가 첫 상병의 면허로 채운다. 없는 코드면 알리고 False.
+    ''' Looks the diagnosis code up in the diagnosis master (skTbl: sk / hsk) and fills line Row of sprSKAdd: name, site (Part),
+    ''' subject (the one given, else the room's subject, else the master's), start date (first visit day), room.
+    ''' spreadInsertRow fills the licence with that of the first diagnosis. Tells the user and returns False for an unknown code.
     ''' </summary>
     Private Function skInsert(ByVal skCode As String, ByVal Row As Integer, ByVal skKwamok As String, ByVal Part As String) As Boolean
         skCode = Replace(Trim(skCode), ".", "").ToUpper

@@ -1,8 +1,8 @@
 Imports cspModCommon.modCommon
 
 ''' <summary>
-''' 한 환자의 간호기록(ns)을 기간 안에서 날짜·시간 순으로 보여 준다.
-''' 정렬은 명단 오름차순 설정(WSREC.listAscending)을 따른다 (병동처치와 같다).
+''' Shows one patient's nursing notes (ns) within the period by date and time.
+''' The order follows the list ascending setting (WSREC.listAscending), as ward treatments do.
 ''' </summary>
 Public Class frmWardNs
 

@@ -2,7 +2,7 @@
 Partial Class frmWardNtpr
     Inherits System.Windows.Forms.Form
 
-    'Form은 Dispose를 재정의하여 구성 요소 목록을 정리합니다.
+    'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
@@ -14,7 +14,7 @@ Partial Class frmWardNtpr
         End Try
     End Sub
 
-    'Windows Form 디자이너에 필요합니다.
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerStepThrough()> _

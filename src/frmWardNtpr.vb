@@ -1,8 +1,8 @@
 Imports cspModCommon.modCommon
 
 ''' <summary>
-''' 한 환자의 PRN(필요시) 투약기록(ntpr)을 기간 안에서 보여 준다.
-''' 정렬은 명단 오름차순 설정(WSREC.listAscending)을 따른다 (병동처치와 같다).
+''' Shows one patient's PRN (as needed) medication records (ntpr) within the period.
+''' The order follows the list ascending setting (WSREC.listAscending), as ward treatments do.
 ''' </summary>
 Public Class frmWardNtpr
 

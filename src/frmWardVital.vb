@@ -1,8 +1,8 @@
 Imports cspModCommon.modCommon
 
 ''' <summary>
-''' 한 환자의 활력징후(vital: 혈압·맥박·호흡·체온·산소포화도)를 기간 안에서 보여 준다.
-''' 정렬은 명단 오름차순 설정(WSREC.listAscending)을 따른다 (병동처치와 같다).
+''' Shows one patient's vital signs (vital: blood pressure, pulse, respiration, temperature, oxygen saturation) within the period.
+''' The order follows the list ascending setting (WSREC.listAscending), as ward treatments do.
 ''' </summary>
 Public Class frmWardVital
 

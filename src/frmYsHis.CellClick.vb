@@ -2,7 +2,7 @@ Imports FarPoint.Win.Spread
 
 Partial Public Class frmYsHis
     ''' <summary>
-    ''' 급여구분(G) 칸을 누르면 그 칸을 급여구분 콤보로 바꾸어 펼친다 (닫으면 ComboCloseUp 이 글자 칸으로 되돌린다).
+    ''' A click on a benefit kind (G) cell turns it into a benefit kind combo and drops it down (ComboCloseUp turns it back into a text cell).
     ''' </summary>
     Private Sub sprYsHis_CellClick(sender As Object, e As CellClickEventArgs) Handles sprYsHis.CellClick
         If e.ColumnHeader OrElse e.RowHeader OrElse e.Button <> MouseButtons.Left Then Exit Sub

@@ -2,9 +2,9 @@ Imports cspModCommon.modCommon
 
 Partial Module modChunggu
     ''' <summary>
-    ''' 차수리스트(chasulist)에 청구 차수 한 줄을 등록한다. 같은 키(양한·사업장·년월·외입·sde·구분·차수·유형·주차·청구)의
-    ''' 줄이 이미 있으면 새로 넣지 않는다: exExist(명세서 테이블에서 다시 만들 때)면 그대로 두고, 아니면 기간과 수정자만 고친다.
-    ''' AChasu(추가청구 차수)가 있으면 그 차수로 등록하고, addChunggu 면 추가청구(cl_etc3 = '1')로 표시한다.
+    ''' Registers one claim round line in chasulist. When a line with the same key (western/oriental, site, year-month, in/out, sde, gubun,
+    ''' round, type, week, claim) exists, none is added: with exExist (rebuilt from the statement tables) it stays, otherwise only its period and editor change.
+    ''' With AChasu (additional claim round) that round is registered; addChunggu marks it as an additional claim (cl_etc3 = '1').
     ''' </summary>
     Public Sub chasuListTableInsert(ByVal Yh As String, ByVal Saup As String, ByVal Ym As String, ByVal Weibgu As String,
                                     ByVal Sde As String, ByVal Gubun As String, ByVal Chasu As String, ByVal Yuhyung As String,

@@ -1,7 +1,7 @@
 Partial Module modChunggu
     ''' <summary>
-    ''' EDI 프로그램(exam.exe, examsnd.exe ...)을 인수와 창 모양을 주어 실행한다. 끝나기를 기다리지 않는다.
-    ''' 프로그램이 없거나 실행할 수 없으면 오류 기록에 남기고 알린 뒤 돌아간다.
+    ''' Starts an EDI program (exam.exe, examsnd.exe ...) with arguments and window style. Does not wait for it to end.
+    ''' When the program is missing or cannot start, logs the error, tells the user and returns.
     ''' </summary>
     Public Sub ProcStart(ByVal fileName As String, ByVal args As String, Optional ByVal windowStyle As ProcessWindowStyle = ProcessWindowStyle.Normal)
         Try

@@ -6,27 +6,27 @@ Imports cspModCommon.modCommon
 Namespace ComPublic
 
     ''' <summary>
-    ''' 수가·약품·재료 코드 고르기. 탭(전체/행위/약품/재료)과 검색어(코드, 청구코드, 명칭)로 기준일자(Ymd)의
-    ''' 단가와 함께 코드를 보이고, 두 번 누르거나 Enter 로 고른 코드를 Public_Main 에 넘긴다
-    ''' (YakCodeString = 코드 Tab 청구코드 Tab 명칭 Tab 단가, 그리고 Read_YakCode 호출).
+    ''' Picks a fee, drug or material code. Lists the codes of the chosen tab (all/procedure/drug/material) that match
+    ''' the search text (code, claim code, name) with their price on Ymd; a double-click or Enter hands the chosen code
+    ''' to Public_Main (YakCodeString = code Tab claim code Tab name Tab price, then Read_YakCode).
     ''' </summary>
     Public Class frmYscodes
         Inherits Form
 
         Public mUsrR As cspVarSetup.clsVarSetup.userRecord
-        Public Hanbang As Boolean            ' True 면 한방 코드표 (hys/hyj)
+        Public Hanbang As Boolean            ' True for the oriental medicine code tables (hys/hyj)
         Public Weibgu As String = ""
         Public Jinchal As String = ""
-        Public Ymd As String = ""             ' 단가 기준일자 yyyyMMdd
+        Public Ymd As String = ""             ' Price date yyyyMMdd
         Public PGName As String = ""
         Public Saup As String = ""
-        Public Public_Main As Object          ' YakCodeString 과 Read_YakCode 를 가진 폼
+        Public Public_Main As Object          ' Form that has YakCodeString and Read_YakCode
 
         Private ReadOnly tabKind As New TabControl With {.Dock = DockStyle.Top, .Height = 24}
         Private ReadOnly txtSeek As New TextBox With {.Dock = DockStyle.Top}
         Private ReadOnly lvCode As New ListView With {.Dock = DockStyle.Fill, .View = View.Details, .FullRowSelect = True, .GridLines = True, .HideSelection = False, .MultiSelect = False}
 
-        ' 탭 글자와 ys_yakgu 조건
+        ' Tab text and ys_yakgu condition
         Private Shared ReadOnly Kinds As String()() = {
             New String() {"전체", ""}, New String() {"행위", "'1','2'"}, New String() {"약품", "'3','4','5','6'"}, New String() {"재료", "'8'"}}
 
@@ -50,7 +50,7 @@ Namespace ComPublic
             AddHandler lvCode.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then CodeSelect()
         End Sub
 
-        ''' <summary>지금 탭과 검색어로 코드 목록을 다시 읽는다.</summary>
+        ''' <summary>Reloads the code list for the current tab and search text.</summary>
         Public Sub Tab_Click()
             Dim ys As String = If(Hanbang, "hys", "ys"), yj As String = If(Hanbang, "hyj", "yj")
             Dim baseYmd As String = If(Trim(Ymd) = "", Format(Now, "yyyyMMdd"), Trim(Ymd))

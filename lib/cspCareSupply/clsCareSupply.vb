@@ -1,4 +1,4 @@
-' Stand-in for the medical-aid eligibility service (의료급여 자격조회/진료확인, not available here):
+' Stand-in for the medical-aid eligibility service (eligibility check and treatment confirmation, not available here):
 ' it answers only from local tables in the main database (caresupply, careapproval) and otherwise says
 ' "not available" (False). The service address and keys (Setup158/159/160/62/63) are accepted and not used.
 Imports System.Data
@@ -8,16 +8,16 @@ Namespace cspCareSupply
 
     Public Class clsCareSupply
 
-        ' 자격: 주민번호와 적용기간(cs_symd ~ cs_eymd, 빈 종료일은 계속). 등록정보는 쉼표로 나눈 목록.
+        ' Eligibility: resident number and period (cs_symd ~ cs_eymd, a blank end date runs on). The registration text is a comma-separated list.
         Private Const QualifyDdl As String = "CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, " &
             "cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', " &
             "cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))"
-        ' 진료확인번호: 주민번호·청구시작일별로 발급된 번호
+        ' Treatment confirmation number issued per resident number and claim start date
         Private Const ApprovalDdl As String = "CREATE TABLE IF NOT EXISTS careapproval (ca_jumin VARCHAR(20) NOT NULL, ca_chymd VARCHAR(8) NOT NULL, " &
             "ca_admnumber VARCHAR(30) NOT NULL, PRIMARY KEY (ca_jumin, ca_chymd))"
 
         ''' <summary>
-        ''' 자격조회(메시지1): Ymd에 적용되는 수진자 자격을 돌려준다. 자료가 없으면 "조회불가"로 False.
+        ''' Eligibility check (message 1): returns the patient's eligibility on Ymd. Without a row, False with "조회불가".
         ''' </summary>
         Public Function SendMessage1In(ByVal con As IDbConnection, ByVal Url As String, ByVal Yoyangno As String, ByVal Jumin As String,
                                        ByVal Suname As String, ByVal Ymd As String, ByVal Jinchal As String, ByVal motherJumin As String,
@@ -26,7 +26,7 @@ Namespace cspCareSupply
                                        ByRef Chymd As String, ByRef Symd As String, ByRef Eymd As String, ByRef Resymd As String,
                                        ByRef resGubun As String, ByRef disRegPrsonText As String) As Boolean
             My_EXECUTE(con, QualifyDdl, WSREC.DBDir)
-            ' 신생아는 어머니 자격으로 조회한다
+            ' A newborn is looked up under the mother's eligibility
             Dim who As String = If(Trim(motherJumin) <> "", Trim(motherJumin), Trim(Jumin))
             Dim dt As DataTable = My_SELECT(con, "SELECT * FROM caresupply WHERE cs_jumin = @Jumin AND cs_symd <= @Ymd " &
                                             "AND (cs_eymd = '' OR cs_eymd >= @Ymd) ORDER BY cs_symd DESC LIMIT 1", WSREC.DBDir,
@@ -46,7 +46,7 @@ Namespace cspCareSupply
         End Function
 
         ''' <summary>
-        ''' 진료확인 요청(메시지3): 청구분의 진료확인번호(admNumber)를 돌려준다. 발급된 번호가 없으면 False.
+        ''' Treatment confirmation (message 3): returns the confirmation number (admNumber) of the claim. False when none was issued.
         ''' </summary>
         Public Function SendMessage3In(ByVal con As IDbConnection, ByVal Url As String, ByVal Auto As Double, ByVal Saup As String,
                                        ByVal Weibgu As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Ibymd As String,
@@ -62,7 +62,7 @@ Namespace cspCareSupply
         End Function
 
         ''' <summary>
-        ''' 진료확인 취소·변경(메시지5): 그 진료확인번호가 발급되어 있으면 True.
+        ''' Cancel or change of a confirmation (message 5): True when that confirmation number was issued.
         ''' </summary>
         Public Function SendMessage5In(ByVal con As IDbConnection, ByVal Url As String, ByVal Auto As Double, ByVal Chymd As String,
                                        ByVal admNumber As String, ByVal Yoyangkiho As String, ByVal Jumin As String, ByVal Suname As String,

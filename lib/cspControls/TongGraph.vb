@@ -4,18 +4,18 @@ Imports System.Windows.Forms
 Namespace cspControls
 
     ''' <summary>
-    ''' 통계 화면의 그래프 조건 막대: 그래프 체크, 구분 콤보(진료실/월년도), 명칭 콤보, 값 체크목록,
-    ''' 상위 건수, 그래프 종류. 고른 값은 이벤트의 sender 로 넘기고, 그리기는 화면이 한다.
+    ''' Graph option bar of the statistics screens: graph check, group combo (room/month-year), name combo, value check list,
+    ''' top count and graph kind. The chosen value goes out as the event's sender; the screen draws the graph.
     ''' </summary>
     Public Class TongGraph
         Inherits UserControl
 
-        Public Event chkGraphChecked(sender As Object, e As EventArgs)        ' sender = 체크 여부 (Boolean)
-        Public Event cmbGubunSelect(sender As Object, e As EventArgs)         ' sender = 고른 구분 글자
-        Public Event cmbGraphMyungSelect(sender As Object, e As EventArgs)    ' sender = 고른 명칭 글자
-        Public Event cmkGraphValueCheckList(sender As Object, e As EventArgs) ' sender = 체크된 값 이름들 (String())
-        Public Event cmbOptionSeries(sender As Object, e As EventArgs)        ' sender = 그래프 종류 글자
-        Public Event KeyDownValue(sender As Object)                           ' sender = 상위 건수 글자 (Enter)
+        Public Event chkGraphChecked(sender As Object, e As EventArgs)        ' sender = checked (Boolean)
+        Public Event cmbGubunSelect(sender As Object, e As EventArgs)         ' sender = chosen group text
+        Public Event cmbGraphMyungSelect(sender As Object, e As EventArgs)    ' sender = chosen name text
+        Public Event cmkGraphValueCheckList(sender As Object, e As EventArgs) ' sender = checked value names (String())
+        Public Event cmbOptionSeries(sender As Object, e As EventArgs)        ' sender = graph kind text
+        Public Event KeyDownValue(sender As Object)                           ' sender = top count text (Enter)
 
         Private Const CmkEmpty As String = "값 선택"
         Private ReadOnly chkGraph As New CheckBox With {.Text = "그래프", .Location = New Point(3, 3), .Size = New Size(72, 22)}
@@ -45,7 +45,7 @@ Namespace cspControls
             AddHandler txtValue.KeyDown, Sub(s, e) If e.KeyCode = Keys.Enter Then RaiseEvent KeyDownValue(txtValue.Text)
         End Sub
 
-        ' 값 목록의 한 줄: 보이는 글자와 체크하면 넘기는 값 이름들
+        ' One line of the value list: its text and the value names it passes when checked
         Private Class ValueItem
             Public Text As String
             Public Values As String()
@@ -55,7 +55,7 @@ Namespace cspControls
         End Class
 
         Private Sub lstValue_ItemCheck(sender As Object, e As ItemCheckEventArgs)
-            ' ItemCheck 는 체크가 바뀌기 전에 오므로 바뀔 상태를 넣어 목록을 만든다
+            ' ItemCheck comes before the check changes, so the list is built with the new state
             Dim names As New List(Of String), texts As New List(Of String)
             For i As Integer = 0 To lstValue.Items.Count - 1
                 Dim isOn As Boolean = If(i = e.Index, e.NewValue = CheckState.Checked, lstValue.GetItemChecked(i))
@@ -69,7 +69,7 @@ Namespace cspControls
             RaiseEvent cmkGraphValueCheckList(names.ToArray(), EventArgs.Empty)
         End Sub
 
-        ''' <summary>상위 건수 칸, 명칭 콤보, 값 목록, 그래프 종류, 구분 콤보를 보이거나 숨긴다.</summary>
+        ''' <summary>Shows or hides the top count box, name combo, value list, graph kind and group combo.</summary>
         Public Sub SetDesignVisible(ctl As TongGraph, txtVisible As Boolean, myungVisible As Boolean, valueVisible As Boolean,
                                     optionVisible As Boolean, gubunVisible As Boolean)
             ctl.pnlTxt.Visible = txtVisible
@@ -79,7 +79,7 @@ Namespace cspControls
             ctl.cmbGubun.Visible = gubunVisible
         End Sub
 
-        ''' <summary>그래프 체크를 보이거나 숨긴다. 숨기면 체크도 푼다.</summary>
+        ''' <summary>Shows or hides the graph check. Hiding it also unchecks it.</summary>
         Public Sub chkGraphVisible(visible As Boolean)
             chkGraph.Visible = visible
             If Not visible Then chkGraph.Checked = False
@@ -97,7 +97,7 @@ Namespace cspControls
             cmbOption.Location = New Point(x, y)
         End Sub
 
-        ' ---- 구분 콤보 ----
+        ' ---- Group combo ----
         Public Sub cmbGubunItemAdd(items As String())
             cmbGubun.Items.Clear()
             cmbGubun.Items.AddRange(items)
@@ -116,7 +116,7 @@ Namespace cspControls
             Return cmbGubun.Visible
         End Function
 
-        ' ---- 명칭 콤보 ----
+        ' ---- Name combo ----
         Public Sub cmbMyungItemClear()
             cmbMyung.Items.Clear()
         End Sub
@@ -134,7 +134,7 @@ Namespace cspControls
             Return cmbMyung.Text
         End Function
 
-        ' ---- 값 체크목록 ----
+        ' ---- Value check list ----
         Public Sub cmkGraphItemAdd(text As String, ParamArray values As String())
             For Each it As ValueItem In lstValue.Items
                 If it.Text = text Then Return
@@ -151,7 +151,7 @@ Namespace cspControls
             Return cmkValue.Text
         End Function
 
-        ' ---- 그래프 종류 ----
+        ' ---- Graph kind ----
         Public Sub cmbOptionItemAdd(ParamArray items As String())
             cmbOption.Items.Clear()
             cmbOption.Items.AddRange(items)
@@ -161,12 +161,12 @@ Namespace cspControls
             cmbOption.SelectedItem = text
         End Sub
 
-        ' ---- 상위 건수 ----
+        ' ---- Top count ----
         Public Function GetTxt() As String
             Return txtValue.Text
         End Function
 
-        ' ---- 디자이너가 정하는 처음 상태 ----
+        ' ---- Initial state set by the designer ----
         Public Property SharedChkChecked As Boolean
             Get
                 Return chkGraph.Checked

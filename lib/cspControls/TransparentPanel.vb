@@ -2,7 +2,7 @@ Imports System.Windows.Forms
 
 Namespace cspControls
 
-    ''' <summary>배경을 칠하지 않아 뒤의 컨트롤이 비쳐 보이는 패널.</summary>
+    ''' <summary>A panel that paints no background, so the controls behind it show through.</summary>
     Public Class TransparentPanel
         Inherits Panel
 
@@ -15,7 +15,7 @@ Namespace cspControls
         End Property
 
         Protected Overrides Sub OnPaintBackground(e As PaintEventArgs)
-            ' 배경은 그리지 않는다
+            ' The background is not painted
         End Sub
     End Class
 

@@ -5,8 +5,8 @@ Imports cspModCommon.modCommon
 Namespace cspControls
 
     ''' <summary>
-    ''' 차트번호 입력칸. GiListSearch_Base 로 청구 명세서(gi 표)의 환자 목록을 읽어 차트번호·이름 자동완성을 걸고,
-    ''' GetChart 는 입력한 차트번호(8자리) 또는 이름에 맞는 환자의 차트번호를 돌려준다.
+    ''' Chart number box. GiListSearch_Base reads the patients of the claim statements (gi table) for chart number and
+    ''' name completion; GetChart returns the chart number typed (8 digits) or that of the patient whose name was typed.
     ''' </summary>
     Public Class txtChartH
         Inherits TextBox
@@ -18,7 +18,7 @@ Namespace cspControls
             AutoCompleteSource = AutoCompleteSource.CustomSource
         End Sub
 
-        ''' <summary>청구 DB 의 gi 표에서 해당 월·입원외래·유형의 환자(차트, 이름)를 읽는다.</summary>
+        ''' <summary>Reads the patients (chart, name) of the gi table for the month, inpatient/outpatient and type.</summary>
         Public Sub GiListSearch_Base(dbName As String, giTable As String, ym As String, weibgu As String, yuhyung As String)
             Dim sql As String = " SELECT gi_chart, MAX(gi_suname) AS gi_suname FROM " & giTable &
                                 " WHERE gi_ym = @ym AND gi_weibgu = @weibgu "
@@ -33,7 +33,7 @@ Namespace cspControls
             AutoCompleteCustomSource = src
         End Sub
 
-        ''' <summary>입력한 차트번호 (숫자는 8자리로 채움), 이름이면 목록에서 찾은 차트번호, 비었으면 "".</summary>
+        ''' <summary>The chart number typed (digits padded to 8), the chart number found for a name, or "" when blank.</summary>
         Public ReadOnly Property GetChart As String
             Get
                 Dim t As String = Trim(Text)

@@ -1,4 +1,4 @@
-' 면허번호 변경 (cspExchange.dll, DllReflection 으로 불린다): 진료일에 근무 중인 진료자 중 하나를 골라 면허종류/면허번호를 바꾼다.
+' Licence number change (cspExchange.dll, called through DllReflection): picks one of the practitioners on duty on the day and swaps the licence kind and number.
 Imports System.Drawing
 Imports System.Windows.Forms
 Imports cspModCommon.modCommon
@@ -9,9 +9,9 @@ Namespace cspExchange
     Public Class ClsExchange
 
         ''' <summary>
-        ''' Ymd(yyyyMMdd)에 근무 중인 진료자(doctor) 목록을 보여 주고, 고른 진료자의 면허종류와 면허번호를
-        ''' newKind / newLicense 로 돌려준다. 한방이면 한방 과목(80 이상), 아니면 그 밖의 과목만.
-        ''' onlyKind 가 있으면 그 면허종류만 보인다. 고르지 않고 닫으면 False.
+        ''' Lists the practitioners (doctor) on duty on Ymd (yyyyMMdd) and returns the chosen one's licence kind and number
+        ''' in newKind / newLicense. Oriental medicine shows oriental subjects (80 and up), otherwise the other subjects only.
+        ''' With onlyKind only that licence kind is shown. False when closed without a choice.
         ''' </summary>
         Public Function LicenseExchange(ByVal con As IDbConnection, ByVal Ymd As String, ByVal Kind As String, ByVal License As String,
                                         ByRef newKind As String, ByRef newLicense As String, ByVal usr As userRecord,
@@ -38,7 +38,7 @@ Namespace cspExchange
                 frm.AcceptButton = btnOk
                 AddHandler grid.CellDoubleClick, Sub(s, e) If e.RowIndex >= 0 Then frm.DialogResult = DialogResult.OK
                 AddHandler frm.Shown, Sub()
-                                          ' 지금 면허(종류, 번호)의 진료자에 커서를 둔다.
+                                          ' Put the cursor on the practitioner of the current licence (kind, number).
                                           For Each r As DataGridViewRow In grid.Rows
                                               If Trim(r.Cells("doctor_kind").Value & "") = Trim(Kind) AndAlso Trim(r.Cells("doctor_meonheo").Value & "") = Trim(License) Then
                                                   grid.CurrentCell = r.Cells(0)

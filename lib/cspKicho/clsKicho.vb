@@ -4,13 +4,13 @@ Option Explicit On
 Imports System.Windows.Forms
 Imports cspModCommon.modCommon
 
-' EMR 기초자료 모듈 (DllReflection("cspKicho.dll", "clsKicho")로 불린다). 청구검색이 부르는 통원기간(tr) 관리만 둔다.
+' EMR base data module (called through DllReflection("cspKicho.dll", "clsKicho")). Holds only the outpatient periods (tr) that claim search calls.
 Namespace cspKicho
     Public Class clsKicho
 
         ''' <summary>
-        ''' 산재 통원기간(tr) 관리 창: wYear(yyyyMMdd)의 해에 끝나는 통원기간을 보여 주고, 고친 목록을 저장하면
-        ''' 그 해의 통원기간을 목록 그대로 다시 쓴다 (청구검색이 산재 외래를 이 기간별로 나눈다).
+        ''' Industrial accident outpatient period (tr) window: shows the periods ending in the year of wYear (yyyyMMdd); saving
+        ''' rewrites that year's periods as listed (claim search splits industrial accident outpatients by these periods).
         ''' </summary>
         Public Sub TongwonLoad(ByVal usrR As cspVarSetup.clsVarSetup.userRecord, ByVal wYear As String)
             Dim Yyyy As String = Left(Trim(wYear), 4)

@@ -1,12 +1,12 @@
-' 공통 레코드: 처방(gd), 결과(ch), 검사 세부결과(la) 한 행을 구조체로 읽는 함수와 합계 행 출력.
+' Shared records: reads one order (gd), result (ch) or lab detail (la) row into a structure, and writes total rows.
 Imports FarPoint.Win.Spread
 
 Namespace cspModComRecord
     Public Module modComRecord
-        ''' <summary>약품 코드 작업 변수 (수탁 심사 출력에서 행마다 바뀐다)</summary>
+        ''' <summary>Drug code work variable (changes per row in the commissioned review printout)</summary>
         Public YCODE As String = ""
 
-        ''' <summary>처방 (gd 테이블) 한 행</summary>
+        ''' <summary>One order row (gd table)</summary>
         Public Structure gdRecord
             Public Auto As Double
             Public jrAuto As Double
@@ -23,7 +23,7 @@ Namespace cspModComRecord
             Public Chamgo As String
         End Structure
 
-        ''' <summary>처방별 결과 (ch 테이블) 한 행</summary>
+        ''' <summary>One result row per order (ch table)</summary>
         Public Structure chRecord
             Public Auto As Double
             Public jrAuto As Double
@@ -47,7 +47,7 @@ Namespace cspModComRecord
             Public Username As String
         End Structure
 
-        ''' <summary>검사 세부결과 (la 테이블) 한 행</summary>
+        ''' <summary>One lab detail row (la table)</summary>
         Public Structure laRecord
             Public subCode As String
             Public subMyung As String
@@ -62,7 +62,7 @@ Namespace cspModComRecord
             Public Etc3 As String
         End Structure
 
-        ' 열이 없거나 NULL이면 "" (숫자 열은 Val로 0)
+        ' A missing or NULL column gives "" (Val gives 0 for numeric columns)
         Private Function rowText(dR As DataRow, col As String) As String
             If Not dR.Table.Columns.Contains(col) OrElse IsDBNull(dR(col)) Then Return ""
             Return Trim(dR(col).ToString())
@@ -128,8 +128,8 @@ Namespace cspModComRecord
         End Function
 
         ''' <summary>
-        ''' 합계 행 하나를 쓴다: 제목은 약품명 칸(7), 투여량 합은 8, 금액 합은 9번 칸.
-        ''' 단계(1 제약회사, 2 심사차수, 3 총합)마다 바탕색이 다르다. 행이 모자라면 늘린다.
+        ''' Writes one total row: the title in the drug name cell (7), the dose total in 8, the amount total in 9.
+        ''' Each level (1 maker, 2 review round, 3 grand total) has its own back colour. Adds rows when short.
         ''' </summary>
         Public Sub ST_Tot(Sv As SheetView, iRow As Integer, Level As Integer, Title As String, Ilto As Single, Kumak As Double)
             If Sv.RowCount <= iRow Then Sv.RowCount = iRow + 1

@@ -5,15 +5,15 @@ Imports FarPoint.Win.Spread
 Namespace cspModComSpread
 
     ''' <summary>
-    ''' 통계 그리드 위의 그래프. YSeriesAdd 로 항목(가로축)마다 계열 값을 모으고, YPlotAreaAdd 로 축 이름과 제목을,
-    ''' ChartAdd 로 그리드(시트의 FpSpread) 아래쪽 절반에 그래프를 그린다. SetSheetHeaderVisible 로 보이거나 숨긴다.
+    ''' Graph over a statistics grid. YSeriesAdd collects series values per category (x axis), YPlotAreaAdd sets axis
+    ''' names and title, ChartAdd draws the graph over the lower half of the grid (the sheet's FpSpread); SetSheetHeaderVisible shows or hides it.
     ''' </summary>
     Public Class SpreadGraphController
 
         Public Enum KindOfSeries
-            Bar            ' 계열을 쌓은 막대
+            Bar            ' Stacked series
             Line
-            ClusteredBar   ' 계열을 나란히 놓은 막대
+            ClusteredBar   ' Series side by side
             Point
             Area
             ClusterBar = ClusteredBar
@@ -33,7 +33,7 @@ Namespace cspModComSpread
             chart.Visible = False
         End Sub
 
-        ''' <summary>그래프를 올릴 시트를 바꾼다.</summary>
+        ''' <summary>Changes the sheet that carries the graph.</summary>
         Public Sub SetSheetView(sheet As SheetView)
             Me.sheet = sheet
             If chart.Visible Then ChartAdd()
@@ -44,7 +44,7 @@ Namespace cspModComSpread
             chart.Invalidate()
         End Sub
 
-        ''' <summary>모은 값과 제목을 비운다.</summary>
+        ''' <summary>Clears the collected values and titles.</summary>
         Public Sub Clear()
             categories.Clear()
             series.Clear()
@@ -52,7 +52,7 @@ Namespace cspModComSpread
             chart.Invalidate()
         End Sub
 
-        ''' <summary>항목(category)의 계열(seriesName) 값을 더한다 (같은 항목·계열이면 바꾼다).</summary>
+        ''' <summary>Adds a series (seriesName) value to a category (replaces it for the same category and series).</summary>
         Public Sub YSeriesAdd(category As String, value As Single, seriesName As String)
             If Not categories.Contains(category) Then categories.Add(category)
             Dim s = series.Find(Function(x) x.Key = seriesName)
@@ -63,13 +63,13 @@ Namespace cspModComSpread
             s.Value(category) = value
         End Sub
 
-        ''' <summary>가로축 이름과 그래프 제목.</summary>
+        ''' <summary>X axis name and graph title.</summary>
         Public Sub YPlotAreaAdd(name As String, title As String)
             axisName = name
             Me.title = title
         End Sub
 
-        ''' <summary>그래프를 시트의 그리드 위에 올려 보인다.</summary>
+        ''' <summary>Shows the graph over the sheet's grid.</summary>
         Public Sub ChartAdd()
             Dim spr As FpSpread = sheet?.Parent
             If spr Is Nothing Then Return
@@ -81,13 +81,13 @@ Namespace cspModComSpread
             chart.Invalidate()
         End Sub
 
-        ''' <summary>그래프를 보이거나 숨긴다.</summary>
+        ''' <summary>Shows or hides the graph.</summary>
         Public Sub SetSheetHeaderVisible(visible As Boolean)
             If visible AndAlso chart.Parent Is Nothing Then ChartAdd()
             chart.Visible = visible AndAlso chart.Parent IsNot Nothing
         End Sub
 
-        ' ---- 그리기 ----
+        ' ---- Drawing ----
         Private Class GraphPanel
             Inherits Control
             Public Owner As SpreadGraphController
@@ -117,7 +117,7 @@ Namespace cspModComSpread
             g.DrawString(axisName, f, Brushes.DimGray, bounds.Width \ 2, bounds.Height - 18)
             If categories.Count = 0 OrElse series.Count = 0 Then Return
 
-            ' 범례
+            ' Legend
             Dim lx As Integer = bounds.Width - 130
             For i As Integer = 0 To series.Count - 1
                 Using b As New SolidBrush(Palette(i Mod Palette.Length))
@@ -126,7 +126,7 @@ Namespace cspModComSpread
                 g.DrawString(series(i).Key, f, Brushes.Black, lx + 14, 5 + i * 16)
             Next
 
-            ' 값 범위 (쌓은 막대는 항목별 합)
+            ' Value range (stacked bars use the category sums)
             Dim vals = Function(s As Integer, c As String) As Single
                            Dim v As Single = 0
                            series(s).Value.TryGetValue(c, v)
@@ -174,7 +174,7 @@ Namespace cspModComSpread
                                 g.FillRectangle(b, x0 + slot * 0.1F + w * s, Math.Min(yOf(v), yOf(0)), w, Math.Abs(yOf(0) - yOf(v)))
                             End Using
                         Case Else
-                            If ci > 0 Then Continue For ' 선·점·영역은 계열마다 한 번에 그린다
+                            If ci > 0 Then Continue For ' Lines, points and areas draw each series in one go
                             Dim sIdx As Integer = s
                             Dim pts = categories.Select(Function(c, i) New PointF(plot.Left + slot * (i + 0.5F), yOf(vals(sIdx, c)))).ToArray()
                             Using p As New Pen(col, 2), b As New SolidBrush(Color.FromArgb(110, col)), sb As New SolidBrush(col)

@@ -9,12 +9,12 @@ Imports cspModCommon.modCommon
 
 Namespace cspModComSpread
 
-    ''' <summary>그리드(FpSpread) 공통 도우미: 셀 찾기, 병합, 테두리, 정렬, 찾기, 엑셀 저장, 인쇄.</summary>
+    ''' <summary>Shared grid (FpSpread) helpers: find cells, span, borders, alignment, search, Excel save, print.</summary>
     Public Module modComSpread
 
         ''' <summary>
-        ''' 행(번호 또는 행 머리글 글자)과 열(번호 또는 열 머리글 글자/Tag)로 셀을 찾는다.
-        ''' 글자가 어느 머리글에도 없으면 Nothing.
+        ''' Finds a cell by row (number or row header text) and column (number or column header text/Tag).
+        ''' Nothing when the text is in no header.
         ''' </summary>
         <Extension>
         Public Function CellX(sheet As SheetView, row As Object, column As Object) As Cell
@@ -35,7 +35,7 @@ Namespace cspModComSpread
             Return sheet.Cells(r, c)
         End Function
 
-        ' 열 머리글 (어느 머리글 줄이든) 글자나 열 Tag 가 label 인 열 번호, 없으면 -1
+        ' Number of the column whose header text (in any header row) or Tag is label, or -1
         Private Function ColumnOf(sheet As SheetView, label As String) As Integer
             For c As Integer = 0 To sheet.ColumnCount - 1
                 If sheet.Columns(c).Label = label OrElse Convert.ToString(sheet.Columns(c).Tag) = label Then Return c
@@ -46,7 +46,7 @@ Namespace cspModComSpread
             Return -1
         End Function
 
-        ''' <summary>폼 안의 모든 그리드에 화살표 커서를 건다 (커서가 글자를 가리지 않게).</summary>
+        ''' <summary>Sets the arrow cursor on every grid of the form (so the cursor does not hide the text).</summary>
         Public Sub SpreadSetCursor(owner As Control)
             For Each ctl As Control In owner.Controls
                 If TypeOf ctl Is FpSpread Then ctl.Cursor = Cursors.Arrow
@@ -54,7 +54,7 @@ Namespace cspModComSpread
             Next
         End Sub
 
-        ''' <summary>저장할 곳을 물어 그리드를 엑셀(.xls) 파일로 저장한다. withHeaders 면 열 머리글도 쓴다.</summary>
+        ''' <summary>Asks where to save and saves the grid as an Excel (.xls) file; withHeaders writes the column headers too.</summary>
         Public Function SaveExcel(fileName As String, spr As FpSpread, Optional withHeaders As Boolean = True) As Boolean
             Using dlg As New SaveFileDialog With {.Filter = "Excel 파일 (*.xls)|*.xls|모든 파일 (*.*)|*.*", .FileName = If(Path.HasExtension(fileName), fileName, fileName & ".xls")}
                 If dlg.ShowDialog() <> DialogResult.OK Then Return False
@@ -69,12 +69,12 @@ Namespace cspModComSpread
             End Using
         End Function
 
-        ''' <summary>셀을 병합한다 (행, 열, 행 수, 열 수).</summary>
+        ''' <summary>Spans cells (row, column, row count, column count).</summary>
         Public Sub AddSpanCells(sheet As SheetView, row As Integer, column As Integer, rowCount As Integer, columnCount As Integer)
             sheet.AddSpanCell(row, column, rowCount, columnCount)
         End Sub
 
-        ''' <summary>셀을 병합하고 값, 글꼴(Nothing 이면 그대로), 정렬을 넣는다.</summary>
+        ''' <summary>Spans cells and sets value, font (Nothing keeps it) and alignment.</summary>
         Public Sub AddSpanSet(sheet As SheetView, row As Integer, column As Integer, rowCount As Integer, columnCount As Integer,
                               value As Object, font As Font, hAlign As CellHorizontalAlignment, vAlign As CellVerticalAlignment)
             sheet.AddSpanCell(row, column, rowCount, columnCount)
@@ -87,8 +87,8 @@ Namespace cspModComSpread
         End Sub
 
         ''' <summary>
-        ''' 범위(r1, c1 ~ r2, c2)의 셀마다 고른 변(왼쪽, 위, 오른쪽, 아래)에 선을 긋는다.
-        ''' 선이 Nothing 이면 얇은 검은 선, 고르지 않은 변은 그대로 둔다.
+        ''' Draws a line on the chosen sides (left, top, right, bottom) of every cell in the range (r1, c1 ~ r2, c2).
+        ''' A Nothing line is a thin black one; sides not chosen stay as they are.
         ''' </summary>
         Public Sub BorderSet(sheet As SheetView, r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer, side As ComplexBorderSide,
                              left As Boolean, top As Boolean, right As Boolean, bottom As Boolean)
@@ -103,8 +103,8 @@ Namespace cspModComSpread
         End Sub
 
         ''' <summary>
-        ''' 검색칸(ctl)을 그리드의 열 머리글 위에 그 열 크기로 올려 놓는다.
-        ''' headerRow 가 0 이상이면 그 머리글 줄에만, -1 이면 머리글 전체 높이로.
+        ''' Puts the search box (ctl) over the grid's column header at that column's size.
+        ''' A headerRow of 0 or more covers that header row only, -1 the whole header height.
         ''' </summary>
         Public Sub SprHeader_Ctrl(spr As FpSpread, column As Integer, ctl As Control, sheetIndex As Integer, Optional headerRow As Integer = -1)
             Dim sv As SheetView = spr.Sheets(sheetIndex)
@@ -128,8 +128,8 @@ Namespace cspModComSpread
         End Sub
 
         ''' <summary>
-        ''' 지금 시트의 한 열에서 글자를 찾아 그 행으로 간다. exact 면 같은 글자만, 아니면 포함하는 글자.
-        ''' fromNext 면 지금 행 다음부터 찾는다. 찾으면 True.
+        ''' Finds text in one column of the current sheet and goes to its row: exact matches equal text, otherwise containing text.
+        ''' fromNext starts after the current row. True when found.
         ''' </summary>
         Public Function SpreadSeek(spr As FpSpread, column As Integer, text As String, Optional exact As Boolean = False, Optional fromNext As Boolean = False) As Boolean
             Dim sv As SheetView = spr.ActiveSheet
@@ -148,7 +148,7 @@ Namespace cspModComSpread
             Return False
         End Function
 
-        ''' <summary>열 머리글을 누르면 그 열로 정렬한다 (누를 때마다 오름/내림 바꿈).</summary>
+        ''' <summary>A click on a column header sorts by that column (each click toggles ascending/descending).</summary>
         Public Sub SpreadSort(spr As FpSpread, e As CellClickEventArgs)
             If Not e.ColumnHeader OrElse e.Column < 0 Then Return
             Dim sv As SheetView = spr.ActiveSheet
@@ -159,13 +159,13 @@ Namespace cspModComSpread
             sv.SortRows(e.Column, ascending, True)
         End Sub
 
-        ''' <summary>오른쪽 단추로 누른 데이터 셀을 활성 셀로 만든다 (오른쪽 메뉴가 그 행에 듣게).</summary>
+        ''' <summary>A right click makes the data cell the active cell (so the context menu acts on that row).</summary>
         Public Sub SetActiveCell_RClick(spr As FpSpread, e As CellClickEventArgs)
             If e.Button <> MouseButtons.Right OrElse e.ColumnHeader OrElse e.RowHeader OrElse e.Row < 0 Then Return
             spr.ActiveSheet.SetActiveCell(e.Row, Math.Max(0, e.Column))
         End Sub
 
-        ''' <summary>시트에 셀 두 개 이상을 덮는 블록 선택이 있으면 True.</summary>
+        ''' <summary>True when the sheet has a block selection of two or more cells.</summary>
         Public Function IsBlockedSpread(spr As FpSpread, sheetIndex As Integer) As Boolean
             For Each cr As CellRange In spr.Sheets(sheetIndex).GetSelections()
                 If cr.Row < 0 OrElse cr.Column < 0 OrElse cr.RowCount > 1 OrElse cr.ColumnCount > 1 Then Return True
@@ -173,7 +173,7 @@ Namespace cspModComSpread
             Return False
         End Function
 
-        ''' <summary>선택된 블록들이 덮는 행 번호 (겹치지 않게, 오름차순).</summary>
+        ''' <summary>Row numbers covered by the selected blocks (no repeats, ascending).</summary>
         Public Function GetSelectionRowList(sheet As SheetView) As List(Of Integer)
             Dim rows As New SortedSet(Of Integer)
             For Each cr As CellRange In sheet.GetSelections()
@@ -186,7 +186,7 @@ Namespace cspModComSpread
             Return rows.ToList()
         End Function
 
-        ''' <summary>시트를 인쇄한다 (sheetIndex 가 -1 이면 지금 시트). 인쇄 오류는 알림으로 보이고 넘어간다.</summary>
+        ''' <summary>Prints the sheet (sheetIndex -1 is the current sheet). Print errors are shown and passed over.</summary>
         <Extension>
         Public Sub SafePrint(owner As FpSpread, spr As FpSpread, Optional sheetIndex As Integer = -1)
             Try

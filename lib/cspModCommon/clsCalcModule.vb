@@ -1,21 +1,21 @@
-' EMR 공용 계산 도움 함수 (입원 기간, 점수당 단가, 코드 이름, SAM 파일) 와 산재 API 송신.
+' Shared EMR calculation helpers (admission periods, unit price per point, code names, SAM files) and the industrial accident API send.
 Imports System.IO
 Imports System.Net
 
 Namespace cspModCommon
 
     Public Module clsCalcModule
-        ''' <summary>SAM 파일 내용 (KS C 5601).</summary>
+        ''' <summary>SAM file contents (KS C 5601).</summary>
         Public Function samfileToString(ByVal fileName As String) As String
             Return File.ReadAllText(fileName, modCommon.KSC)
         End Function
 
-        ''' <summary>급여제한 구분 코드의 이름 (codemyung 종류 "급여제한").</summary>
+        ''' <summary>Name of a benefit restriction code (codemyung kind "급여제한").</summary>
         Public Function getResGubunName(ByVal code As String) As String
             Return modCommon.CodeMyungSeek("급여제한", Trim(code & ""))
         End Function
 
-        ''' <summary>유형·날짜의 점수당 단가 (jumdanga: jd_yuhyung, jd_symd, jd_danga, 가장 가까운 이전 시작일).</summary>
+        ''' <summary>Unit price per point for the type and date (jumdanga: jd_yuhyung, jd_symd, jd_danga, latest start date not after it).</summary>
         Public Function getJumdanga(ByVal saup As String, ByVal ymd As String, ByVal yuhyung As String,
                                     Optional ByVal kind As Integer = 0, Optional ByVal hanbang As Boolean = False) As Double
             Dim dt = modCommon.My_SELECT(modCommon.myCon,
@@ -24,18 +24,18 @@ Namespace cspModCommon
             Return If(dt.Rows.Count = 0, 0, modCommon.myVal(dt.Rows(0)(0)))
         End Function
 
-        ''' <summary>입원(ibymd) 의 마지막 기간 종료일 (ich).</summary>
+        ''' <summary>End date of the last period of the admission (ibymd) (ich).</summary>
         Public Function teymdSeek(ByVal chart As String, ByVal ibymd As String) As String
             Return IchValue("SELECT IFNULL(MAX(ch_endymd), '') FROM ich WHERE ch_chart = @chart AND ch_ibymd = @ibymd", chart, ibymd, "")
         End Function
 
-        ''' <summary>청구일(chungymd) 이 든 입원 기간의 시작일 (ich).</summary>
+        ''' <summary>Start date of the admission period that holds the claim date (chungymd) (ich).</summary>
         Public Function spStartymdSeek(ByVal chart As String, ByVal ibymd As String, ByVal chungymd As String) As String
             Return IchValue("SELECT IFNULL(MAX(ch_startymd), '') FROM ich WHERE ch_chart = @chart AND ch_ibymd = @ibymd AND ch_startymd <= @ymd",
                             chart, ibymd, chungymd)
         End Function
 
-        ''' <summary>같은 입원에서 청구일까지의 기간 순번 (1부터, ich).</summary>
+        ''' <summary>Number of the period in the same admission up to the claim date (from 1, ich).</summary>
         Public Function reIbwonIndexSeek(ByVal chart As String, ByVal ibymd As String, ByVal teymd As String, ByVal chungymd As String,
                                          ByVal claimTeymd As String, ByVal yuhyung As String) As Integer
             Return CInt(Val(IchValue("SELECT COUNT(*) FROM ich WHERE ch_chart = @chart AND ch_ibymd = @ibymd AND ch_startymd <= @ymd",
@@ -43,8 +43,8 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' 보훈 감면액: Sw13 "S" 는 본인부담의 90%, "Y" 는 60% (10원 미만 절사) 를 exemptKumak 로.
-        ''' 감면 환자("Y") 이고 apply 면 그만큼을 본인부담(pBonKumak) 에서 빼 청구(pBChungKumak) 로 옮긴다.
+        ''' Veterans' reduction: Sw13 "S" is 90% of the patient share, "Y" 60% (below 10 won cut off), into exemptKumak.
+        ''' For a reduced patient ("Y") with apply, that amount moves from the patient share (pBonKumak) to the claim (pBChungKumak).
         ''' </summary>
         Public Sub 보훈감면환자계산(ByVal sw13 As String, ByVal 감면환자 As String, ByRef bonKumak As Double, ByRef hyBonKumak As Double,
                                 ByRef covidBonKumak As Double, ByRef jiwonKumak As Double, ByVal bChung As Double,
@@ -66,11 +66,11 @@ Namespace cspModCommon
         End Function
     End Module
 
-    ''' <summary>산재(근로복지공단) 청구 API: 주소는 설정 파일 [Comwel] ApiUrl.</summary>
+    ''' <summary>Industrial accident (Comwel) claims API: the address is [Comwel] ApiUrl in the settings file.</summary>
     Public Module clsComwelAPIModule
         ''' <summary>
-        ''' apiPath 로 params(JSON) 를 보낸다. 인증키·핀코드·요양기관번호·사업자번호는 머리글로.
-        ''' 응답 본문은 rtnMessage. HTTP 성공이면 True.
+        ''' Sends params (JSON) to apiPath, with the auth key, PIN, institution number and business number as headers.
+        ''' The response body goes to rtnMessage. True on HTTP success.
         ''' </summary>
         Public Function comwelAPISend(ByVal apiPath As String, ByVal authKey As String, ByVal pinCode As String, ByVal yoyangNo As String,
                                       ByVal saupNo As String, ByVal params As String, ByRef rtnMessage As String) As Boolean

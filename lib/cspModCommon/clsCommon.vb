@@ -1,11 +1,11 @@
-' EMR 공용 클래스: 콤보 값, 글 나누기, 개별 접속, 기준정보, 청구 마감 상태, 로그·업로드, 그리드 코드 찾기 이벤트.
+' Shared EMR classes: combo values, text wrapping, separate connections, base list, claim closing state, logs and upload, grid code events.
 Imports MySql.Data.MySqlClient
 Imports Newtonsoft.Json
 Imports cspVarSetup
 
 Namespace cspModCommon
 
-    ''' <summary>콤보 항목: 보이는 글자와 값 여러 개.</summary>
+    ''' <summary>Combo item: shown text and several values.</summary>
     Public Class ComboItem
         Public Property Text As String
         Public Property Values As Object()
@@ -15,7 +15,7 @@ Namespace cspModCommon
     End Class
 
     Public Class CsString
-        ''' <summary>글을 width 픽셀 폭에 맞게 줄로 나눈다 (줄바꿈은 그대로 나눈다).</summary>
+        ''' <summary>Splits text into lines that fit width pixels (line breaks also split).</summary>
         Public Shared Function SplitWidth(ByVal text As String, ByVal font As Font, ByVal width As Integer) As List(Of String)
             Dim lines As New List(Of String)
             For Each para In (text & "").Replace(vbCrLf, vbLf).Split(CChar(vbLf))
@@ -32,7 +32,7 @@ Namespace cspModCommon
         End Function
     End Class
 
-    ''' <summary>개별 접속 (설정 파일의 서버·사용자로 dbName 에 연결).</summary>
+    ''' <summary>Separate connection (to dbName with the server and user of the settings file).</summary>
     Public Class CsMaria
         Implements IDisposable
         Public ReadOnly Property Conn As MySqlConnection
@@ -48,7 +48,7 @@ Namespace cspModCommon
         End Sub
     End Class
 
-    ''' <summary>기준정보 한 항목: 사용 여부와 값.</summary>
+    ''' <summary>One base list item: in use or not, and its values.</summary>
     Public Class BaseListItem
         Public 사용 As Boolean
         Public 인증키 As String = ""
@@ -63,7 +63,7 @@ Namespace cspModCommon
         Public 테스트 As Boolean
     End Class
 
-    ''' <summary>baselist 표 (bl_gubun, bl_name, bl_value1, bl_value2) 의 내용. 행이 있으면 사용.</summary>
+    ''' <summary>Contents of the baselist table (bl_gubun, bl_name, bl_value1, bl_value2). In use when a row exists.</summary>
     Public Class BaseListRecord
         Public 계산 As New BaseList계산
         Public 청구 As New BaseList청구
@@ -73,7 +73,7 @@ Namespace cspModCommon
         Public 점검표작성기준 As New BaseListItem
     End Class
 
-    ''' <summary>기준정보 (baselist 표) 읽기·켜기·끄기.</summary>
+    ''' <summary>Reads, turns on and turns off base list items (baselist table).</summary>
     Public Class clsBaseList
         Public Shared Function Exists(ByVal gubun As String, ByVal name As String) As Boolean
             Return modCommon.My_SELECT(modCommon.myCon, "SELECT 1 FROM baselist WHERE bl_gubun = @gubun AND bl_name = @name",
@@ -93,7 +93,7 @@ Namespace cspModCommon
             Load()
         End Sub
 
-        ''' <summary>BaseListData 를 다시 채운다 (구분 계산·청구·산재·점검).</summary>
+        ''' <summary>Refills BaseListData (gubun calculation, claims, industrial accident, checks).</summary>
         Public Shared Sub Load()
             modCommon.TableExist(modCommon.myCon, "", modCommon.WSREC.DBDir, "baselist", True)
             Dim dt = modCommon.My_SELECT(modCommon.myCon, "SELECT bl_gubun, bl_name, bl_value1, bl_value2 FROM baselist", modCommon.WSREC.DBDir)
@@ -114,7 +114,7 @@ Namespace cspModCommon
         End Sub
     End Class
 
-    ''' <summary>환자별 청구 진행 상태 기록 (pstatus).</summary>
+    ''' <summary>Claim progress state per patient (pstatus).</summary>
     Public Class clsEnd
         Public Shared Sub pStatusSave(ByVal gubun As String, ByVal chart As String, ByVal chk As Object, ByVal chungymd As String,
                                       ByVal teymd As String, ByVal usrR As clsVarSetup.userRecord, ByVal saup As String)
@@ -127,20 +127,20 @@ Namespace cspModCommon
         End Sub
     End Class
 
-    ''' <summary>EMR 로그·업로드 (modCommon.Ref.CspLogs).</summary>
+    ''' <summary>EMR logs and upload (modCommon.Ref.CspLogs).</summary>
     Public Class RefRecord
         Public CspLogs As New CspLogsService
     End Class
 
     Public Class CspLogsService
-        ''' <summary>오류를 오류 기록 파일에 남긴다.</summary>
+        ''' <summary>Writes the error to the error log file.</summary>
         Public Function LoggingErrorAsync(ByVal ex As Exception) As Task
             Return Task.Run(Sub() modCommon.ErrLog2(ex.ToString(), False))
         End Function
 
-        ''' <summary>준비된 청구 한 건을 JSON 으로 chupload 표에 올린다. 실패는 onError 로 알린다.</summary>
+        ''' <summary>Uploads one prepared claim as JSON into the chupload table. Failures go to onError.</summary>
         Public Sub UploadCh(ByVal dto As Object, ByVal onError As Action(Of Exception))
-            ' 백그라운드 작업(APISendService)에서 불리므로 화면이 쓰는 myCon 이 아닌 제 연결로 올린다.
+            ' Called from a background task (APISendService), so it uploads on its own connection, not the screens' myCon.
             Try
                 Using db As New CsMaria(modCommon.WSREC.DBDir)
                     modCommon.TableExist(db.Conn, "", modCommon.WSREC.DBDir, "chupload", True)
@@ -153,7 +153,7 @@ Namespace cspModCommon
         End Sub
     End Class
 
-    ''' <summary>그리드 코드 입력 이벤트 (콤보 닫힘, Enter).</summary>
+    ''' <summary>Grid code entry events (combo closed, Enter).</summary>
     Public Class Event_SpreadCodeSearch
         Public Structure DataStruct
             Public sprRow As Integer

@@ -1,4 +1,4 @@
-' EMR 공용 모듈 (설정·접속·세션 레코드): 호스트는 SettingsLoad(ini 경로) 를 부른 다음 UserLoad(사용자ID) 를 부른다.
+' Shared EMR module (settings, connection, session records): the host calls SettingsLoad(ini path), then UserLoad(user ID).
 Imports System.IO
 Imports MySql.Data.MySqlClient
 Imports cspVarSetup
@@ -16,10 +16,10 @@ Namespace cspModCommon
         Public BaseListData As New BaseListRecord
         Public Ref As New RefRecord
 
-        ''' <summary>설정 파일 [섹션] → (키 → 값)</summary>
+        ''' <summary>Settings file [section] -> (key -> value)</summary>
         Friend Ini As New Dictionary(Of String, Dictionary(Of String, String))(StringComparer.OrdinalIgnoreCase)
 
-        ''' <summary>BaseListData 와 같은 기준정보 (점검용 이름).</summary>
+        ''' <summary>Base list items like BaseListData (names used by the checks).</summary>
         Public ReadOnly Property BaseListR As BaseListRecord
             Get
                 Return BaseListData
@@ -34,8 +34,8 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' 설정 파일을 읽고 myCon 을 열고, WSREC(setup '00' 행 + 설정 파일), WKSREC(setup 사업장 행),
-        ''' 기준정보(baselist) 를 채운다.
+        ''' Reads the settings file, opens myCon and fills WSREC (setup '00' rows + settings file), WKSREC (setup site rows)
+        ''' and the base list (baselist).
         ''' </summary>
         Public Sub SettingsLoad(ByVal iniPath As String)
             Ini.Clear()
@@ -65,7 +65,7 @@ Namespace cspModCommon
             myCon = New MySqlConnection(ConnString)
             myCon.Open()
 
-            ' 모든 문자열 필드를 "" 로 시작한 다음 setup 테이블, 설정 파일 순으로 덮어쓴다.
+            ' Every string field starts as "", then the setup table and the settings file write over it in that order.
             Dim setup = My_SELECT(myCon, "SELECT su_kwamok, su_no, su_value FROM setup", IniValue("DB", "DBDir"))
             For Each f In GetType(WSRECORD).GetFields()
                 If f.FieldType Is GetType(String) Then f.SetValue(WSREC, "")
@@ -85,7 +85,7 @@ Namespace cspModCommon
                 Next
             Next
 
-            ' 사업장: su_kwamok '01'..'99'. 이름 있는 항목은 su_no 001~014, kSetupN 은 su_no 100+N.
+            ' Sites: su_kwamok '01'..'99'. Named items are su_no 001~014, kSetupN is su_no 100+N.
             Dim names = {"", "Yoyangno", "SYoyangNo", "SaupNo", "SangHo", "Daepyo", "ChungName", "ChungJuminNo",
                          "Boho", "TelNo", "Address", "PostNo", "EdiID", "EdiAcceptID"}
             For i = 0 To UBound(WKSREC)
@@ -109,7 +109,7 @@ Namespace cspModCommon
 
         Friend ConnString As String = ""
 
-        ''' <summary>사용자 정보 (users 테이블) 를 읽어 돌려주고 USERNAME 을 정한다.</summary>
+        ''' <summary>Reads and returns the user (users table) and sets USERNAME.</summary>
         Public Function UserLoad(ByVal userID As String) As clsVarSetup.userRecord
             Dim u As New clsVarSetup.userRecord With {.ID = userID, .Name = "", .Part = "", .aPrint = ""}
             Dim dt = My_SELECT(myCon, "SELECT * FROM users WHERE us_id = @id", WSREC.DBDir, New With {.id = userID})
@@ -122,7 +122,7 @@ Namespace cspModCommon
             Return u
         End Function
 
-        ''' <summary>로그인 기록을 남기고 그 번호(ll_auto) 를 돌려준다.</summary>
+        ''' <summary>Writes a login record and returns its number (ll_auto).</summary>
         Public Function LoginLogInsert(ByVal usrR As clsVarSetup.userRecord, ByVal menu As String) As Long
             TableExist(myCon, "", WSREC.DBDir, "loginlog", True)
             My_EXECUTE(myCon, "INSERT INTO loginlog (ll_id, ll_name, ll_menu, ll_comname, ll_login) VALUES (@id, @name, @menu, @com, NOW())",
@@ -130,7 +130,7 @@ Namespace cspModCommon
             Return CLng(My_SELECT(myCon, "SELECT LAST_INSERT_ID()", WSREC.DBDir).Rows(0)(0))
         End Function
 
-        ''' <summary>코드의 이름 (codemyung: cm_kind, cm_code, cm_name). 없으면 "".</summary>
+        ''' <summary>Name of a code (codemyung: cm_kind, cm_code, cm_name), or "".</summary>
         Public Function CodeMyungSeek(ByVal kind As String, ByVal code As String, Optional ByVal withCode As Boolean = False,
                                       Optional ByVal sep As String = "", Optional ByVal nameOnly As Boolean = False) As String
             Dim dt = My_SELECT(myCon, "SELECT cm_name FROM codemyung WHERE cm_kind = @kind AND cm_code = @code",

@@ -1,13 +1,13 @@
-' EMR 공용 모듈 (이름·코드 찾기): 진찰의(doctor·bsh), 사업장(jh·bh), 용법(br), 기준코드(dp), 단가(jk), EDI 항목코드.
+' Shared EMR module (name and code lookups): practitioners (doctor, bsh), workplaces (jh, bh), usage (br), base codes (dp), prices (jk), EDI item codes.
 Imports MySql.Data.MySqlClient
 
 Namespace cspModCommon
 
     Partial Public Module modCommon
 
-        ' ── 진찰의: doctor 표는 진찰코드(doctor_code) 마다 적용일(doctor_ymd)·중지일(doctor_jungji) 이 있다 ──
+        ' -- Practitioners: the doctor table has a start date (doctor_ymd) and stop date (doctor_jungji) per code (doctor_code) --
 
-        ''' <summary>ymd 에 쓰이는 진찰의 행 (중지일이 없거나 중지일 이후가 아닌 가장 늦은 적용일). 없으면 Nothing.</summary>
+        ''' <summary>Practitioner row in use on ymd (latest start date, no stop date or stop date not before ymd), or Nothing.</summary>
         Private Function DoctorRow(ByVal con As IDbConnection, ByVal jinchal As String, ByVal ymd As String) As DataRow
             Dim dt = My_SELECT(con, "SELECT * FROM doctor WHERE doctor_code = @jinchal AND doctor_ymd <= @ymd " &
                                "AND (IFNULL(doctor_jungji, '') = '' OR doctor_jungji >= @ymd) ORDER BY doctor_ymd DESC LIMIT 1",
@@ -15,7 +15,7 @@ Namespace cspModCommon
             Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0))
         End Function
 
-        ''' <summary>진찰의의 면허종류·면허번호·이름·주민번호(doctor_etc2) 를 돌려준다. 없으면 모두 "" 이고 False.</summary>
+        ''' <summary>Returns the practitioner's licence kind, licence number, name and resident number (doctor_etc2); all "" and False when none.</summary>
         Public Function JinchalCheck2(ByVal jinchal As String, ByVal ymd As String, ByRef docKind As String, ByRef meonheo As String,
                                       ByRef doctorName As String, ByRef doctorJumin As String) As Boolean
             Dim r = DoctorRow(myCon, jinchal, ymd)
@@ -26,7 +26,7 @@ Namespace cspModCommon
             Return r IsNot Nothing
         End Function
 
-        ''' <summary>진찰의 이름 (meonheo 에 면허번호). 없으면 "".</summary>
+        ''' <summary>Practitioner name (licence number in meonheo), or "".</summary>
         Public Function jinchalMyungSeek(ByVal jinchal As String, ByVal ymd As String, Optional ByRef meonheo As String = "") As String
             Dim name = ""
             JinchalCheck2(jinchal, ymd, "", meonheo, name, "")
@@ -37,20 +37,20 @@ Namespace cspModCommon
             Return jinchalMyungSeek(jinchal, ymd)
         End Function
 
-        ''' <summary>진찰의의 진료과목 (doctor_kwamok). 없으면 "".</summary>
+        ''' <summary>Practitioner subject (doctor_kwamok), or "".</summary>
         Public Function KwamokSeek(ByVal con As IDbConnection, ByVal jinchal As String, ByVal ymd As String) As String
             Dim r = DoctorRow(con, jinchal, ymd)
             Return If(r Is Nothing, "", Trim(r("doctor_kwamok") & ""))
         End Function
 
-        ''' <summary>입원 중 ymd 의 담당 진찰의: bsh 에서 그날까지의 마지막 변경 (취소 bsh_dc '1' 제외). 없으면 "".</summary>
+        ''' <summary>Practitioner in charge of an inpatient on ymd: last change up to that day in bsh (cancelled bsh_dc '1' left out), or "".</summary>
         Public Function bshJinchalSeek(ByVal con As IDbConnection, ByVal chart As String, ByVal ibymd As String, ByVal ymd As String) As String
             Dim dt = My_SELECT(con, "SELECT bsh_jinchal FROM bsh WHERE bsh_chart = @chart AND bsh_ibymd = @ibymd AND bsh_ymd <= @ymd " &
                                "AND IFNULL(bsh_dc, '') <> '1' ORDER BY bsh_ymd DESC LIMIT 1", WSREC.DBDir, New With {chart, ibymd, ymd})
             Return If(dt.Rows.Count = 0, "", Trim(dt.Rows(0)(0) & ""))
         End Function
 
-        ''' <summary>진찰의 콤보: ymd(날짜 글자) 에 쓰이는 진찰의 "코드 이름" (값 코드). addAll 이면 맨 앞에 "00 전체".</summary>
+        ''' <summary>Practitioner combo: "code name" (value code) of those in use on ymd (date text); addAll puts "00 전체" first.</summary>
         Public Sub ComboJinchalSet(ByVal ymd As String, ByVal cmb As ComboBox, ByVal addAll As Boolean)
             Dim d = If(IsDate(ymd), Format(CDate(ymd), "yyyyMMdd"), GetOnlyNumber(ymd))
             Dim dt = My_SELECT(myCon, "SELECT CONCAT(doctor_code, ' ', MAX(doctor_name)) AS name, doctor_code AS code FROM doctor " &
@@ -63,16 +63,16 @@ Namespace cspModCommon
             If cmb.Items.Count > 0 Then cmb.SelectedIndex = 0
         End Sub
 
-        ' ── 사업장·용법 ──
+        ' -- Workplaces and usage --
 
-        ''' <summary>사업장기호의 사업장명 (jh). 없으면 "".</summary>
+        ''' <summary>Workplace name of a workplace code (jh), or "".</summary>
         Public Function SaupkihoNameSeek(ByVal con As IDbConnection, ByVal saupkiho As String, Optional ByVal dbName As String = "") As String
             Dim dt = My_SELECT(con, "SELECT jh_saupmyung FROM jh WHERE jh_saupkiho = @saupkiho LIMIT 1",
                                If(dbName = "", WSREC.DBDir, dbName), New With {.saupkiho = Trim(saupkiho & "")})
             Return If(dt.Rows.Count = 0, "", Trim(dt.Rows(0)(0) & ""))
         End Function
 
-        ''' <summary>실제 사업장명: jh 에 없으면 산재 사업장(bh 의 업체명, 가장 최근 것).</summary>
+        ''' <summary>Actual workplace name: when not in jh, the industrial accident workplace (company name in bh, the latest).</summary>
         Public Function SaupkihoNameSeek2(ByVal con As IDbConnection, ByVal saupkiho As String, Optional ByVal dbName As String = "") As String
             Dim name = SaupkihoNameSeek(con, saupkiho, dbName)
             If name <> "" Then Return name
@@ -82,7 +82,7 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' br 표의 이름: br_code 는 구분(두 자리) 과 코드를 붙인 것 (예: "09" + 자보 보험사 기호). withCode 면 "코드 이름".
+        ''' Name in the br table: br_code joins the group (two digits) and the code (e.g. "09" + auto insurer code). withCode gives "code name".
         ''' </summary>
         Public Function YongbupNameSeek(ByVal con As IDbConnection, ByVal gubun As String, ByVal code As String,
                                         Optional ByVal dbName As String = "", Optional ByVal withCode As Boolean = False) As String
@@ -92,21 +92,21 @@ Namespace cspModCommon
             Return If(withCode, Trim(code & "") & " " & name, name)
         End Function
 
-        ''' <summary>br_code(구분+코드) 그대로의 이름.</summary>
+        ''' <summary>Name of a br_code (group + code) as it is.</summary>
         Public Function brMyungSeek(ByVal brCode As String, Optional ByVal withCode As Boolean = False) As String
             Return YongbupNameSeek(myCon, Left(Trim(brCode & ""), 2), Mid(Trim(brCode & ""), 3), "", withCode)
         End Function
 
-        ''' <summary>진료·청구 이력(dd) 표 이름: 한방이면 hdd.</summary>
+        ''' <summary>Treatment and claim history table (dd): hdd for oriental medicine.</summary>
         Public Function HistoryTableNameSeek(ByVal chart As String, ByVal hanbang As Boolean) As String
             Return If(hanbang, "hdd", "dd")
         End Function
 
-        ' ── 기준코드(dp): 위탁기관 등. dp_chamgo 는 두 자리씩 붙인 가산율(%), dp_yoyangkiho 는 그 기관의 요양기관기호 ──
+        ' -- Base codes (dp): consignment institutions and the like. dp_chamgo holds rates (%) two digits each, dp_yoyangkiho that institution's number --
 
         ''' <summary>
-        ''' 기준코드의 가산율(%) 과 요양기관기호(yoyangkiho). 구분 01 은 첫 두 자리, 04~06 은 유형별 자리
-        ''' (04 1-2, 05 3-4, 06 5-6, 07 7-8, 08 9-10), 그 밖은 dp_chamgo 전체. 코드가 없으면 0 (yoyangkiho 는 그대로).
+        ''' Rate (%) and institution number (yoyangkiho) of a base code. Group 01 takes the first two digits, 04~06 the digits of the type
+        ''' (04 1-2, 05 3-4, 06 5-6, 07 7-8, 08 9-10), others all of dp_chamgo. 0 when the code is missing (yoyangkiho unchanged).
         ''' </summary>
         Public Function dpGasanyulSeek(ByVal dpGubun As String, ByVal dpCode As String, ByVal ymd As String, ByVal yuhyung As String,
                                        ByRef yoyangkiho As String) As Integer
@@ -125,7 +125,7 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' 위탁 줄의 단가: 코드(ys/jk) 의 진료일 기준 보험단가(jk_bodanga). 단가표에 없으면 지금 단가(myDanga) 그대로.
+        ''' Price of a consignment line: the insurance price (jk_bodanga) of the code (ys/jk) on the treatment date, or the current price (myDanga) when not in the price table.
         ''' </summary>
         Public Function dpDangaSeek(ByVal code As String, ByVal ymd As String, ByVal codeGubun As String, ByVal gasanGubun As String,
                                     ByVal dpYoyangKiho As String, ByVal myDanga As Double, ByVal dpGubun As String, ByVal dpCode As String) As Double
@@ -135,11 +135,11 @@ Namespace cspModCommon
             Return CDbl(Trim(dt.Rows(0)(0) & ""))
         End Function
 
-        ' ── EDI 항/목 코드 ──
+        ' -- EDI item codes --
 
         ''' <summary>
-        ''' 명세서의 EDI 항/목: 급여구분 gu 가 100/100(3) 이면 항 U, 선별급여(A 100/50, B 100/80, D 100/30, E 100/90) 면
-        ''' 그 글자이고, 목은 코드구분(yakgu) 으로 행위 01·약제(3·4·5) 02·치료재료(8) 03. 그 밖은 약수가 항/목 그대로.
+        ''' EDI item of a statement: benefit kind gu 100/100 (3) gives item U, selective benefit (A 100/50, B 100/80, D 100/30, E 100/90)
+        ''' that letter; the sub-item by code kind (yakgu) is procedure 01, drug (3, 4, 5) 02, material (8) 03. Otherwise the fee item as it is.
         ''' </summary>
         Private Sub EDIHangMok(ByVal hCode As String, ByVal mCode As String, ByVal gu As String, ByVal yakgu As String,
                                ByRef ehCode As String, ByRef emCode As String)
@@ -158,8 +158,8 @@ Namespace cspModCommon
         End Sub
 
         ''' <summary>
-        ''' 진료내역 한 줄의 EDI 항/목(ehCode/emCode) 을 약수가 항/목(hCode/mCode) 과 급여구분(gu)·코드구분(yakgu) 으로 정한다.
-        ''' 뒤의 인자(예정·스위치 값들) 는 이 규칙에 쓰이지 않는다.
+        ''' Sets the EDI item (ehCode/emCode) of a treatment line from the fee item (hCode/mCode), benefit kind (gu) and code kind (yakgu).
+        ''' The later arguments (planned and switch values) are not used by this rule.
         ''' </summary>
         Public Sub hmCodeSeek(ByVal sde As String, ByVal symd As String, ByVal yuhyung As String, ByVal gongsang As String,
                               ByRef hCode As String, ByRef mCode As String, ByRef ehCode As String, ByRef emCode As String,
@@ -169,7 +169,7 @@ Namespace cspModCommon
             EDIHangMok(hCode, mCode, gu, yakgu, ehCode, emCode)
         End Sub
 
-        ''' <summary>한방 명세서의 EDI 항/목 (규칙은 hmCodeSeek 과 같다).</summary>
+        ''' <summary>EDI item of an oriental medicine statement (same rule as hmCodeSeek).</summary>
         Public Sub hmCodeSeekH(ByVal sde As String, ByVal symd As String, ByVal yuhyung As String, ByVal gongsang As String,
                                ByRef hCode As String, ByRef mCode As String, ByRef ehCode As String, ByRef emCode As String,
                                ByVal n1 As Double, ByVal n2 As Double, ByVal n3 As Double, ByVal n4 As Double, ByVal flag As String,
@@ -178,7 +178,7 @@ Namespace cspModCommon
             EDIHangMok(hCode, mCode, gu, yakgu, ehCode, emCode)
         End Sub
 
-        ''' <summary>자보 명세서의 EDI 항/목: 항/목(hang/mok) 과 급여구분(gu) 으로 hmCodeSeek 과 같은 규칙.</summary>
+        ''' <summary>EDI item of a auto insurance statement: item (hang/mok) and benefit kind (gu), same rule as hmCodeSeek.</summary>
         Public Sub EDIJaboHMCodeSeek(ByVal sde As String, ByVal yuhyung As String, ByVal gongsang As String,
                                      ByRef hang As String, ByRef mok As String, ByRef ediHang As String, ByRef ediMok As String,
                                      ByVal n1 As Double, ByVal n2 As Double, ByVal n3 As Double, ByVal n4 As Double, ByVal flag As String,
@@ -194,8 +194,8 @@ Namespace cspModCommon
         End Sub
 
         ''' <summary>
-        ''' 주민번호 미부여 신생아(뒤 여섯 자리가 모두 0 인 임시번호) 이면 "1", 아니면 "0". 같은 번호를 여럿이 쓰므로
-        ''' 부르는 쪽은 "1" 일 때 이름도 맞춘다.
+        ''' "1" for a newborn without a resident number (temporary number whose last six digits are all 0), otherwise "0". Several patients
+        ''' share such a number, so callers also match the name on "1".
         ''' </summary>
         Public Function BabyCheck(ByVal jumin As String, ByVal ymd As String) As String
             Dim j = GetOnlyNumber(jumin)

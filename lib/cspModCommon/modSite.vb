@@ -1,23 +1,23 @@
-' EMR 공용 모듈 (사업장 콤보, 나이·날 수, 설정 쓰기, 이 컴퓨터의 설정).
+' Shared EMR module (site combo, age and day counts, settings write, this computer's settings).
 Imports System.IO
 
 Namespace cspModCommon
 
     Partial Public Module modCommon
-        ''' <summary>프로그램 폴더 (BasePath 와 같다).</summary>
+        ''' <summary>Program folder (same as BasePath).</summary>
         Public ReadOnly Property APPPATH As String
             Get
                 Return BasePath
             End Get
         End Property
 
-        ''' <summary>사업장 콤보 (pnl 은 사업장이 하나뿐이면 숨긴다). hanbang 이면 한방(kSetup11 "Y") 사업장만.</summary>
+        ''' <summary>Site combo (pnl is hidden when there is only one site). hanbang lists only oriental medicine sites (kSetup11 "Y").</summary>
         Public Sub ComboSaupSet1(ByVal cmb As ComboBox, ByVal pnl As Control, ByVal hanbang As Boolean)
             ComboSaupSet3(cmb, False, hanbang)
             If pnl IsNot Nothing Then pnl.Visible = cmb.Items.Count > 1
         End Sub
 
-        ''' <summary>사업장 콤보: addAll 이면 맨 앞에 "00 전체", hanbang 이면 한방 사업장만.</summary>
+        ''' <summary>Site combo: addAll puts "00 전체" first, hanbang lists only oriental medicine sites.</summary>
         Public Sub ComboSaupSet3(ByVal cmb As ComboBox, ByVal addAll As Boolean, ByVal hanbang As Boolean)
             ComboSaupSet(cmb)
             Dim dt = CType(cmb.DataSource, DataTable)
@@ -28,17 +28,17 @@ Namespace cspModCommon
             If cmb.Items.Count > 0 Then cmb.SelectedIndex = 0
         End Sub
 
-        ''' <summary>만 나이 (세 자리 글자).</summary>
+        ''' <summary>Age in full years (three characters).</summary>
         Public Function NaiGaesan(ByVal ymd As String, ByVal jumin As String) As String
             Return NaiGaesan2(ymd, jumin, "")
         End Function
 
-        ''' <summary>그 날짜가 든 달의 날 수.</summary>
+        ''' <summary>Number of days in the month of that date.</summary>
         Public Function NalsuGaesan(ByVal d As Date) As Integer
             Return Date.DaysInMonth(d.Year, d.Month)
         End Function
 
-        ''' <summary>INI 형식 파일의 [section] key 값을 쓴다 (없으면 만든다).</summary>
+        ''' <summary>Writes [section] key in an INI file (adding it when missing).</summary>
         Public Sub IniFile_Write(ByVal fileName As String, ByVal section As String, ByVal key As String, ByVal value As String)
             Dim lines = If(File.Exists(fileName), File.ReadAllLines(fileName).ToList(), New List(Of String))
             Dim sec = lines.FindIndex(Function(l) l.Trim().Equals("[" & section & "]", StringComparison.OrdinalIgnoreCase))
@@ -57,7 +57,7 @@ Namespace cspModCommon
             File.WriteAllLines(fileName, lines)
         End Sub
 
-        ''' <summary>이 컴퓨터(COMNAME) 의 설정 값 (clientsetup).</summary>
+        ''' <summary>Setting value of this computer (COMNAME) (clientsetup).</summary>
         Public Function clientSetupRead(ByVal kwamok As String, ByVal no As String) As String
             TableExist(myCon, "", WSREC.DBDir, "clientsetup", True)
             Dim dt = My_SELECT(myCon, "SELECT cls_value FROM clientsetup WHERE cls_comname = @com AND cls_kwamok = @kwamok AND cls_no = @no",

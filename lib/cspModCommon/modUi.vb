@@ -1,4 +1,4 @@
-' EMR 공용 모듈 (화면): 메시지, 오류 기록, 진행 창, 한글 입력, 콤보, 폼 찾기, DLL 불러오기.
+' Shared EMR module (screens): messages, error log, progress window, Korean input, combos, form lookup, DLL loading.
 Imports System.IO
 Imports System.Reflection
 
@@ -13,21 +13,21 @@ Namespace cspModCommon
 
     Partial Public Module modCommon
 
-        ''' <summary>ComboItem 콤보 (항목마다 값 여러 개). modCommon 안에 두어 cspModCommon.csCombo 로도 부른다.</summary>
+        ''' <summary>ComboItem combo (several values per item). Kept in modCommon so it is also cspModCommon.csCombo.</summary>
         Public NotInheritable Class csCombo
             Public Shared Sub ItemsAdd(ByVal cmb As ComboBox, ByVal text As String, ParamArray ByVal values() As Object)
                 If values.Length = 1 AndAlso TypeOf values(0) Is Array Then values = CType(values(0), Array).Cast(Of Object).ToArray()
                 cmb.Items.Add(New ComboItem With {.Text = text, .Values = values})
             End Sub
 
-            ''' <summary>고른 항목의 index 번째 값 ("" 이면 없음).</summary>
+            ''' <summary>Value number index of the chosen item ("" when none).</summary>
             Public Shared Function SelectedValue(ByVal cmb As ComboBox, Optional ByVal index As Integer = 0) As Object
                 Dim it = TryCast(cmb.SelectedItem, ComboItem)
                 If it Is Nothing OrElse index >= it.Values.Length Then Return ""
                 Return it.Values(index)
             End Function
 
-            ''' <summary>index 번째 값이 value 인 항목을 고른다 (없으면 선택 없음).</summary>
+            ''' <summary>Chooses the item whose value number index is value (no selection when none).</summary>
             Public Shared Sub set_SelectedValue(ByVal cmb As ComboBox, ByVal index As Integer, ByVal value As Object)
                 For i = 0 To cmb.Items.Count - 1
                     Dim it = TryCast(cmb.Items(i), ComboItem)
@@ -46,7 +46,7 @@ Namespace cspModCommon
             Return MessageBox.Show(text, If(title = "", WSREC.HosName & "", title), buttons, ic(Math.Min(Math.Max(CInt(icon), 0), 3)))
         End Function
 
-        ''' <summary>오류를 BasePath\Log\ErrLog_yyyyMMdd.txt 에 덧붙이고, show 면 알린다.</summary>
+        ''' <summary>Appends the error to BasePath\Log\ErrLog_yyyyMMdd.txt and shows it when show.</summary>
         Public Sub ErrLog2(ByVal text As String, Optional ByVal show As Boolean = False)
             Try
                 Dim dir = Path.Combine(If(BasePath = "", AppDomain.CurrentDomain.BaseDirectory, BasePath), "Log")
@@ -58,7 +58,7 @@ Namespace cspModCommon
             If show Then Msg(text, MessageBoxButtons.OK, MsgIcon.Exclamation)
         End Sub
 
-        ' ── 진행 창 ──
+        ' -- Progress window --
         Private barForm As Form, bar As ProgressBar, barLabel As Label
 
         Public Sub BarShow(ByVal owner As Control, ByVal text As String)
@@ -90,24 +90,24 @@ Namespace cspModCommon
             barForm = Nothing
         End Sub
 
-        ''' <summary>영문 입력으로.</summary>
+        ''' <summary>Switches to English input.</summary>
         Public Sub HanOff(ByVal ctl As Control)
             ctl.ImeMode = ImeMode.Alpha
         End Sub
 
-        ''' <summary>한글 입력으로.</summary>
+        ''' <summary>Switches to Korean input.</summary>
         Public Sub HanOn(ByVal ctl As Control)
             ctl.ImeMode = ImeMode.Hangul
         End Sub
 
-        ''' <summary>들어갈 때 글자를 모두 고른다.</summary>
+        ''' <summary>Selects all the text on entry.</summary>
         Public Sub TxtSelectALL(ParamArray ByVal boxes() As Control)
             For Each b In boxes
                 AddHandler b.Enter, Sub(s, e) CType(s, Control).BeginInvoke(New Action(Sub() If TypeOf s Is TextBoxBase Then CType(s, TextBoxBase).SelectAll()))
             Next
         End Sub
 
-        ''' <summary>이름이 formName 인 폼이 열려 있으면 True (activate 면 앞으로).</summary>
+        ''' <summary>True when a form named formName is open (activate brings it to the front).</summary>
         Public Function FormActing(ByVal formName As String, Optional ByVal activate As Boolean = False) As Boolean
             For Each f As Form In Application.OpenForms
                 If String.Equals(f.Name, formName, StringComparison.OrdinalIgnoreCase) Then
@@ -118,19 +118,19 @@ Namespace cspModCommon
             Return False
         End Function
 
-        ''' <summary>파일을 연결된 프로그램으로 연다. wait 면 끝날 때까지 기다린다.</summary>
+        ''' <summary>Opens the file with its associated program; wait waits until it ends.</summary>
         Public Sub ProcessStart(ByVal fileName As String, Optional ByVal wait As Boolean = False)
             Dim p = Process.Start(New ProcessStartInfo(fileName) With {.UseShellExecute = True})
             If wait AndAlso p IsNot Nothing Then p.WaitForExit()
         End Sub
 
-        ''' <summary>컴퓨터 이름을 다시 읽는다.</summary>
+        ''' <summary>Reads the computer name again.</summary>
         Public Sub ComNameSeek()
             COMNAME = Environment.MachineName
         End Sub
 
         ''' <summary>
-        ''' 프로그램 폴더의 어셈블리 fileName 을 불러 className 이름의 형식을 만들어 돌려준다 (늦은 바인딩용).
+        ''' Loads the assembly fileName from the program folder and returns a new instance of type className (for late binding).
         ''' </summary>
         Public Function DllReflection(ByVal fileName As String, ByVal className As String) As Object
             Dim asm = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, fileName))
@@ -139,7 +139,7 @@ Namespace cspModCommon
             Return Activator.CreateInstance(t)
         End Function
 
-        ''' <summary>사업장 콤보: "01 상호" (값 "01"), 설정된 사업장만.</summary>
+        ''' <summary>Site combo: "01 name" (value "01"), set-up sites only.</summary>
         Public Sub ComboSaupSet(ByVal cmb As ComboBox)
             Dim dt As New DataTable
             dt.Columns.Add("name") : dt.Columns.Add("code")
@@ -151,7 +151,7 @@ Namespace cspModCommon
             cmb.DataSource = dt
         End Sub
 
-        ''' <summary>청구 주차 콤보: "0 월단위청구", "1 1주차청구" ... weeks 까지 (값 "0".."n").</summary>
+        ''' <summary>Claim week combo: "0 월단위청구", "1 1주차청구" ... up to weeks (values "0".."n").</summary>
         Public Sub ComboBaseListSet(ByVal weeks As Integer, ByVal cmb As ComboBox)
             Dim dt As New DataTable
             dt.Columns.Add("name") : dt.Columns.Add("code")
@@ -163,7 +163,7 @@ Namespace cspModCommon
             cmb.DataSource = dt
         End Sub
 
-        ''' <summary>그리드 열 머리 찾기: 찾을 글자를 묻고, 그 열에서 다음에 맞는 행으로 옮긴다.</summary>
+        ''' <summary>Grid column header search: asks for the text and moves to the next matching row in that column.</summary>
         Public Sub SprSearchShow(ByVal spr As Object, ByVal sheetIndex As Integer, ByVal col As Integer, ByVal header As String)
             Dim find = InputBox("찾을 내용 (" & header & ")", "찾기")
             If Trim(find) = "" Then Return
@@ -179,10 +179,10 @@ Namespace cspModCommon
             Msg("찾는 내용이 없습니다.", MessageBoxButtons.OK, MsgIcon.Information)
         End Sub
 
-        ''' <summary>오래 걸리는 일이 도는 동안 호스트(EMR) 의 자동 로그아웃이 보여 줄 안내 (일이 시작할 때 넣고 끝나면 뺀다).</summary>
+        ''' <summary>Notice the host's (EMR) auto logout shows while a long task runs (set when the task starts, cleared when it ends).</summary>
         Public LogoutTimerMessageList As New List(Of String)
 
-        ''' <summary>창 메시지를 처리하며 ms 밀리초 동안 양보한다 (그 사이 취소 단추 등이 돈다).</summary>
+        ''' <summary>Yields for ms milliseconds while handling window messages (a cancel button and the like can run meanwhile).</summary>
         Public Sub DoEvents(Optional ByVal ms As Integer = 0)
             Dim sw = Stopwatch.StartNew()
             Do
@@ -192,7 +192,7 @@ Namespace cspModCommon
             Loop
         End Sub
 
-        ''' <summary>그림 파일 바이트(BMP, PNG ...) 를 Image 로.</summary>
+        ''' <summary>Picture file bytes (BMP, PNG ...) to an Image.</summary>
         Public Function ImgLoad(ByVal bytes As Byte()) As Image
             Using ms As New MemoryStream(bytes)
                 Using img = Image.FromStream(ms)
@@ -201,7 +201,7 @@ Namespace cspModCommon
             End Using
         End Function
 
-        ''' <summary>ctrl 과 그 안의 이름 있는 컨트롤 크기를 "이름|너비|높이" 로 새 목록 col 에 담는다.</summary>
+        ''' <summary>Puts the sizes of ctrl and its named controls as "name|width|height" into a new list col.</summary>
         Public Sub ControlsSize_MakeCollection(ByVal ctrl As Control, ByRef col As Specialized.StringCollection)
             Dim list As New Specialized.StringCollection
             Dim add As Action(Of Control) = Nothing
@@ -215,7 +215,7 @@ Namespace cspModCommon
             col = list
         End Sub
 
-        ''' <summary>ControlsSize_MakeCollection 으로 담은 크기를 form 과 같은 이름의 컨트롤에 되돌린다 (col 이 없으면 그대로).</summary>
+        ''' <summary>Restores the sizes kept by ControlsSize_MakeCollection to the same-named controls of form (nothing when col is missing).</summary>
         Public Sub ControlsSize_Load(ByVal form As Control, ByVal col As Specialized.StringCollection)
             If col Is Nothing Then Return
             For Each item In col
@@ -228,22 +228,22 @@ Namespace cspModCommon
     End Module
 
     ''' <summary>
-    ''' Stand-in: 의무기록(EMR 차트) 열람기는 호스트 EMR 에 딸린 것이라 여기에는 없다. 권한은 사용자의 출력 권한
-    ''' (users.us_aprint "1") 으로 보고, 열람기를 부르면 EMR 에서 열라고 알린다.
+    ''' Stand-in: the medical record (EMR chart) viewer belongs to the host EMR and is not here. Rights are the user's print
+    ''' right (users.us_aprint "1"); opening the viewer tells the user to open it in the EMR.
     ''' </summary>
     Public Class cls열람
         Public Enum Auth
             출력
         End Enum
 
-        ''' <summary>사용자 userID 가 menu 의 auth 권한을 가졌는지 (출력: us_aprint "1").</summary>
+        ''' <summary>Whether user userID holds right auth for menu (print: us_aprint "1").</summary>
         Public Shared Function AuthCheck(ByVal userID As String, ByVal menu As String, ByVal auth As Auth) As Boolean
             Dim dt = modCommon.My_SELECT(modCommon.myCon, "SELECT us_aprint FROM users WHERE us_id = @id", modCommon.WSREC.DBDir,
                                          New With {.id = userID & ""})
             Return dt.Rows.Count > 0 AndAlso Trim(dt.Rows(0)(0) & "") = "1"
         End Function
 
-        ''' <summary>차트 열람기: 이 환경에는 없으므로 사용자가 열 때에만 알린다 (차트를 읽을 때 따라 부르는 호출은 할 일이 없다).</summary>
+        ''' <summary>Chart viewer: missing here, so it tells the user only when they open it (calls made while reading a chart have nothing to do).</summary>
         Public Shared Sub EMRViewerLoad(ByVal usr As cspVarSetup.clsVarSetup.userRecord, ByVal chart As String, ByVal gubun As String,
                                         ByVal isChartLoading As Boolean, ByVal symd As String, ByVal eymd As String)
             If isChartLoading Then Return

@@ -1,10 +1,10 @@
-' DB 행 모델 (Dapper DpQuery(Of T) 용). 속성 이름은 열 이름에서 표 머리(gi_, ch_, op_ ...)를 뗀 것이다.
-' 머리 붙은 열을 속성에 잇는 일은 RowMap.Use 가 한다. 금액·수량은 Double, 나머지는 문자열.
+' DB row models (for Dapper DpQuery(Of T)). Property names are the column names without the table prefix (gi_, ch_, op_ ...).
+' RowMap.Use maps the prefixed columns to the properties. Amounts and quantities are Double, the rest strings.
 Imports System.Reflection
 Imports Dapper
 
 Namespace cspModels
-    ''' <summary>"gi_chart" 같은 열을 Chart 속성에, 머리 없는 열(gijumin, code)은 같은 이름 속성에 잇는다.</summary>
+    ''' <summary>Maps a column like "gi_chart" to the Chart property, and a column without prefix (gijumin, code) to the same-named property.</summary>
     Public Module RowMap
         Public Sub Use(t As Type)
             If TypeOf SqlMapper.GetTypeMap(t) Is CustomPropertyTypeMap Then Return
@@ -21,7 +21,7 @@ Namespace cspModels
 End Namespace
 
 Namespace cspModels.GData
-    ''' <summary>청구 일반내역 gi</summary>
+    ''' <summary>Claim general details gi</summary>
     Public Class Gi
         Public Property Week As String
         Public Property Saup As String
@@ -46,7 +46,7 @@ Namespace cspModels.GData
         Public Property Pbchungkumak As Double
     End Class
 
-    ''' <summary>청구 진료내역 gn</summary>
+    ''' <summary>Claim treatment details gn</summary>
     Public Class Gn
         Public Property Dup As Double
         Public Property Ycode As String
@@ -58,7 +58,7 @@ Namespace cspModels.GData
         Public Property Yakgu As String
     End Class
 
-    ''' <summary>청구 처방내역 ge</summary>
+    ''' <summary>Claim prescription details ge</summary>
     Public Class Ge
         Public Property Dup As Double
         Public Property Ycode As String
@@ -68,7 +68,7 @@ Namespace cspModels.GData
         Public Property Chongto As Double
     End Class
 
-    ''' <summary>청구 상병내역 gs</summary>
+    ''' <summary>Claim diagnosis details gs</summary>
     Public Class Gs
         Public Property Skcode As String
         Public Property Etc3 As String
@@ -77,7 +77,7 @@ Namespace cspModels.GData
         Public Property Specialcode As String
     End Class
 
-    ''' <summary>청구 특정내역 gc</summary>
+    ''' <summary>Claim specific details gc</summary>
     Public Class Gc
         Public Property Dup As Double
         Public Property Spgubun As String
@@ -87,13 +87,13 @@ Namespace cspModels.GData
 End Namespace
 
 Namespace cspModels.Cs2002
-    ''' <summary>병상 이동 bsh</summary>
+    ''' <summary>Bed moves bsh</summary>
     Public Class Bsh
         Public Property Ymd As String
         Public Property Time As String
     End Class
 
-    ''' <summary>입원 기간 ich</summary>
+    ''' <summary>Admission periods ich</summary>
     Public Class Ich
         Public Property Saup As String
         Public Property Chart As String
@@ -105,19 +105,19 @@ Namespace cspModels.Cs2002
         Public Property Kwamok As String
     End Class
 
-    ''' <summary>코드 사전 ed</summary>
+    ''' <summary>Code dictionary ed</summary>
     Public Class Ed
         Public Property Gubun As String
         Public Property Myung As String
     End Class
 
-    ''' <summary>약가 yakga</summary>
+    ''' <summary>Drug prices yakga</summary>
     Public Class Yakga
         Public Property Code As String
         Public Property Bigub As String
     End Class
 
-    ''' <summary>치매 검사 결과 dementiaresultlist</summary>
+    ''' <summary>Dementia test results dementiaresultlist</summary>
     Public Class DementiaResultList
         Public Property Symd As String
         Public Property Mmse As String
@@ -125,7 +125,7 @@ Namespace cspModels.Cs2002
         Public Property Gds As String
     End Class
 
-    ''' <summary>이의신청 op</summary>
+    ''' <summary>Objections op</summary>
     Public Class Op
         Public Property Saup As String
         Public Property Jupnum As String
@@ -147,24 +147,24 @@ Namespace cspModels.Cs2002
         Public Property Etc1 As String
     End Class
 
-    ''' <summary>위탁 특정내역 trustlist</summary>
+    ''' <summary>Consignment specific details trustlist</summary>
     Public Class TrustMemo
         Public Property Spcode As String
         Public Property Chamgo As String
     End Class
 
-    ''' <summary>본인부담 구분 br</summary>
+    ''' <summary>Patient share groups br</summary>
     Public Class Br
         Public Property Mcode As String
     End Class
 
-    ''' <summary>DUR 사유 durreasonlist</summary>
+    ''' <summary>DUR reasons durreasonlist</summary>
     Public Class DurReasonList
         Public Property Cspcode As String
         Public Property Creason As String
     End Class
 
-    ''' <summary>청구 차수 목록 chasulist</summary>
+    ''' <summary>Claim rounds chasulist</summary>
     Public Class ChasuList
         Public Property Yh As String
         Public Property Sde As String
@@ -175,7 +175,7 @@ Namespace cspModels.Cs2002
 End Namespace
 
 Namespace cspModels.Jinryo
-    ''' <summary>진료 상병 js</summary>
+    ''' <summary>Treatment diagnoses js</summary>
     Public Class Js
         Public Property Ymd As String
         Public Property Skcode As String
@@ -185,7 +185,7 @@ Namespace cspModels.Jinryo
         Public Property Result As String
     End Class
 
-    ''' <summary>진료 특정내역 jc</summary>
+    ''' <summary>Treatment specific details jc</summary>
     Public Class Jc
         Public Property Spcode As String
         Public Property Chamgo As String

@@ -1,13 +1,13 @@
-' 참조 서버로 올리는 청구 자료 (CreateChDto: 청구 한 건 = 기본자료 + 진료 Jy + 상병 Sk + 특정내역 Jc).
+' Claim data uploaded to the reference server (CreateChDto: one claim = base data + treatment Jy + diagnoses Sk + specific details Jc).
 Namespace cspRefInterface.Models
-    ''' <summary>수진자 정보</summary>
+    ''' <summary>Patient</summary>
     Public Class InfoDto
         Public Property Age As Integer
         Public Property Birthday As String
         Public Property Sex As String
     End Class
 
-    ''' <summary>진료(원내 gn) 또는 원외처방(ge) 한 줄</summary>
+    ''' <summary>One treatment line (in-house gn) or outside prescription line (ge)</summary>
     Public Class JyDto
         Public Property Wonnae As Boolean
         Public Property Ycode As String
@@ -20,7 +20,7 @@ Namespace cspRefInterface.Models
         Public Property Yakgu As String
     End Class
 
-    ''' <summary>상병 한 줄</summary>
+    ''' <summary>One diagnosis line</summary>
     Public Class SkDto
         Public Property Code As String
         Public Property Myung As String
@@ -29,7 +29,7 @@ Namespace cspRefInterface.Models
         Public Property SpecialCode As String
     End Class
 
-    ''' <summary>특정내역 한 줄</summary>
+    ''' <summary>One specific details line</summary>
     Public Class JcDto
         Public Property SpGubun As String
         Public Property SpCode As String
@@ -38,7 +38,7 @@ Namespace cspRefInterface.Models
         Public Property Wonnae As Boolean
     End Class
 
-    ''' <summary>청구 명세서 한 건</summary>
+    ''' <summary>One claim statement</summary>
     Public Class CreateChDto
         Public Property Hanbang As Boolean
         Public Property Ykiho As String

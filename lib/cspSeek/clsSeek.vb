@@ -1,4 +1,4 @@
-' 조회 창 모음 (DllReflection("cspSeek.dll", "clsSeek") 으로 늦게 불린다): 상병·기준코드(dp) 고르기, 의약품 정보.
+' Lookup windows (loaded late through DllReflection("cspSeek.dll", "clsSeek")): diagnosis and base code (dp) pickers, drug information.
 Imports MySql.Data.MySqlClient
 Imports cspModCommon.modCommon
 
@@ -7,8 +7,8 @@ Namespace cspSeek
     Public Class clsSeek
 
         ''' <summary>
-        ''' 상병 조회: skCode 로 시작하는 상병(양방 sk, 한방 hsk) 중 Ymd 에 쓰는 코드를 보여 주고, 고른 코드·명칭을 skCode·skMyung 에 돌려준다.
-        ''' Gubun "완전코드" 면 불완전코드(sk_imperfect = '1')는 뺀다. 고르지 않으면 skCode 는 "".
+        ''' Diagnosis lookup: shows the diagnoses (sk, oriental hsk) starting with skCode in use on Ymd and returns the chosen code and name in skCode and skMyung.
+        ''' Gubun "완전코드" leaves out incomplete codes (sk_imperfect = '1'). skCode is "" when nothing is chosen.
         ''' </summary>
         Public Sub SkSearch(ByVal WSREC As Object, ByVal con As MySqlConnection, ByVal Yh As String, ByRef skCode As String,
                             ByRef skMyung As String, ByVal Gubun As String, ByVal Ymd As String)
@@ -23,7 +23,7 @@ Namespace cspSeek
             skMyung = If(r Is Nothing, "", Trim(r(1) & ""))
         End Sub
 
-        ''' <summary>기준코드(dp) 조회: dpGubun 의 코드를 보여 주고 고른 코드를 returnString 에 (고르지 않으면 "").</summary>
+        ''' <summary>Base code (dp) lookup: shows the codes of dpGubun and returns the chosen code in returnString ("" when none).</summary>
         Public Sub dpSearch(ByVal WSREC As Object, ByVal con As MySqlConnection, ByVal ysCode As String, ByVal dpGubun As String,
                             ByRef returnString As String)
             Dim dt = My_SELECT(con, " SELECT dp_code AS 코드, dp_myung AS 명칭, dp_chamgo AS 참고 FROM dp WHERE dp_gubun = @Gubun " &
@@ -33,7 +33,7 @@ Namespace cspSeek
             returnString = If(r Is Nothing, "", Trim(r(0) & ""))
         End Sub
 
-        ''' <summary>의약품 정보: 약가 파일의 코드별 명칭·성분·적용일자 이력을 보여 준다 (요양기관 Yoyangno 기준).</summary>
+        ''' <summary>Drug information: shows the name, ingredient and start date history per code from the drug price file (for institution Yoyangno).</summary>
         Public Sub MediInfo(ByVal WSREC As Object, ByVal con As MySqlConnection, ByVal Code As String, ByVal BasePath As String,
                             ByVal Yoyangno As String)
             If Trim(Code & "") = "" Then Exit Sub
@@ -46,7 +46,7 @@ Namespace cspSeek
             Pick("의약품정보조회 (요양기관 " & Yoyangno & ")", dt)
         End Sub
 
-        ''' <summary>dt 를 표로 보여 주고, 두 번 누르거나 Enter 로 고른 줄을 돌려준다 (닫으면 Nothing).</summary>
+        ''' <summary>Shows dt as a table and returns the row chosen by double-click or Enter (Nothing when closed).</summary>
         Private Function Pick(ByVal Title As String, ByVal dt As DataTable) As DataRow
             Dim picked As DataRow = Nothing
             Using f As New Form With {.Text = Title, .Size = New Size(640, 480), .StartPosition = FormStartPosition.CenterScreen, .KeyPreview = True}

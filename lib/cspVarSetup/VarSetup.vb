@@ -1,8 +1,8 @@
-' 설정 레코드: 병원 전체(WSREC), 사업장별(WKSREC), 사용자(userRecord). 값은 cspModCommon.modCommon.SettingsLoad 가 채운다.
+' Settings records: whole hospital (WSREC), per site (WKSREC), user (userRecord). cspModCommon.modCommon.SettingsLoad fills them.
 Namespace cspVarSetup
 
     Public Module VarSetup
-        ''' <summary>병원 전체 설정: DB 이름과 폴더는 설정 파일, SetupNNN 은 setup 테이블 (su_kwamok '00', su_no NNN).</summary>
+        ''' <summary>Whole-hospital settings: DB names and folders from the settings file, SetupNNN from the setup table (su_kwamok '00', su_no NNN).</summary>
         Public Class WSRECORD
             Public DBDir, JinryoDir, DiskDir, GdiskDir, MisDir, KichoDir As String
             Public EdiDir, EdiSendDir, EdiAcceptDir, DDDir As String
@@ -16,7 +16,7 @@ Namespace cspVarSetup
     End Module
 
     Public Class clsVarSetup
-        ''' <summary>사업장(과) 설정: setup 테이블의 su_kwamok = 사업장 코드 행.</summary>
+        ''' <summary>Site (department) settings: the setup table rows whose su_kwamok is the site code.</summary>
         Public Structure KwaSuRec
             Public Saup, Yoyangno, SYoyangNo, SaupNo, SangHo, Daepyo, ChungName, ChungJuminNo, Boho,
                    TelNo, Address, PostNo, EdiID, EdiAcceptID As String
@@ -25,7 +25,7 @@ Namespace cspVarSetup
                    kSetup29, kSetup30 As String
         End Structure
 
-        ''' <summary>로그인 사용자.</summary>
+        ''' <summary>Logged-in user.</summary>
         Public Structure userRecord
             Public ID, Name, Part, aPrint As String
             Public plogAuto As Long

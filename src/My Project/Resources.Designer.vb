@@ -3,7 +3,7 @@ Option Explicit On
 
 Namespace My.Resources
 
-    '''<summary>braneTec 의 리소스 (Resources.resx)</summary>
+    '''<summary>Resources of braneTec (Resources.resx)</summary>
     <Global.Microsoft.VisualBasic.HideModuleNameAttribute()>
     Friend Module Resources
 
@@ -29,35 +29,35 @@ Namespace My.Resources
             End Set
         End Property
 
-        '''<summary>빈 자리표시 이미지</summary>
+        '''<summary>Blank placeholder image</summary>
         Friend ReadOnly Property okCheck() As Global.System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("okCheck", resourceCulture), Global.System.Drawing.Bitmap)
             End Get
         End Property
 
-        '''<summary>빈 자리표시 이미지</summary>
+        '''<summary>Blank placeholder image</summary>
         Friend ReadOnly Property nonOk() As Global.System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("nonOk", resourceCulture), Global.System.Drawing.Bitmap)
             End Get
         End Property
 
-        '''<summary>빈 자리표시 이미지</summary>
+        '''<summary>Blank placeholder image</summary>
         Friend ReadOnly Property Ok() As Global.System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("Ok", resourceCulture), Global.System.Drawing.Bitmap)
             End Get
         End Property
 
-        '''<summary>빈 자리표시 이미지</summary>
+        '''<summary>Blank placeholder image</summary>
         Friend ReadOnly Property 손() As Global.System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("손", resourceCulture), Global.System.Drawing.Bitmap)
             End Get
         End Property
 
-        '''<summary>빈 자리표시 이미지</summary>
+        '''<summary>Blank placeholder image</summary>
         Friend ReadOnly Property 검사완료1() As Global.System.Drawing.Bitmap
             Get
                 Return CType(ResourceManager.GetObject("검사완료1", resourceCulture), Global.System.Drawing.Bitmap)

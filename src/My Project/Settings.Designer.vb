@@ -3,7 +3,7 @@ Option Explicit On
 
 Namespace My
 
-    '''<summary>사용자 설정 (화면심사의 정액수가 색 적용 여부, 화면구성 크기)</summary>
+    '''<summary>User settings (fixed-fee colour on screen review, layout sizes)</summary>
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
 

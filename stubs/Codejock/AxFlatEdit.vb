@@ -4,9 +4,9 @@ Imports System.Windows.Forms
 
 Namespace AxXtremeSuiteControls
 
-    ' MultiLine, MaxLength, Text는 TextBox의 것을 그대로 쓴다.
-    ' SetMask(마스크, 리터럴): 마스크의 입력 자리(0 9 # A a L ? & C > <)에만 글자를 받고,
-    ' 그 밖의 자리는 마스크 글자가 고정으로 남는다. 비어 있는 입력 자리는 리터럴의 글자(보통 "_")로 보인다.
+    ' MultiLine, MaxLength and Text are the TextBox's own.
+    ' SetMask(mask, literal): takes characters only at the mask's input places (0 9 # A a L ? & C > <);
+    ' other places keep the mask character. Empty input places show the literal's character (usually "_").
     Public Class AxFlatEdit
         Inherits TextBox
         Implements ISupportInitialize
@@ -15,7 +15,7 @@ Namespace AxXtremeSuiteControls
         Private mMask As String = ""
         Private mLiteral As String = ""
 
-        ' ActiveX 컨트롤의 저장 상태 (.resx가 넣어 준다): 값만 가진다.
+        ' Saved state of the ActiveX control (set from .resx): holds the value only.
         Public Property OcxState As AxHost.State
 
         Public Sub SetMask(mask As String, literal As String)
@@ -43,7 +43,7 @@ Namespace AxXtremeSuiteControls
             End Select
         End Function
 
-        ' 입력 자리 p에 글자를 넣고(또는 비우고) 커서를 caret으로 옮긴다.
+        ' Puts a character in input place p (or clears it) and moves the caret to caret.
         Private Sub PutAt(p As Integer, ch As Char, caret As Integer)
             Dim t As String = Text
             If t.Length < mMask.Length Then t &= mLiteral.Substring(t.Length)

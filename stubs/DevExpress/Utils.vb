@@ -4,7 +4,7 @@ Imports System.Windows.Forms
 
 Namespace DevExpress.Utils
 
-    ' 컨트롤의 모양(글꼴, 색)을 바로 그 컨트롤에 적용한다.
+    ' Applies the appearance (font, colours) straight to the control.
     Public Class AppearanceObject
         Private ReadOnly mOwner As Control
         Public ReadOnly Property Options As New AppearanceOptions

@@ -29,7 +29,7 @@ Namespace DevExpress.XtraBars
         End Sub
     End Class
 
-    ' 도구 모음이 붙는 자리 (이 모듈은 도구 모음 없이 팝업 메뉴만 쓰므로 빈 자리로 남는다).
+    ' Where a toolbar docks (this module uses popup menus only, no toolbars, so it stays empty).
     Public Class BarDockControl
         Inherits Control
         Public Property Manager As BarManager
@@ -89,7 +89,7 @@ Namespace DevExpress.XtraBars
             container?.Add(Me)
         End Sub
 
-        ' 화면 좌표 pt에 메뉴를 띄우고, 고른 항목의 ItemClick을 일으킨다.
+        ' Shows the menu at screen point pt and raises ItemClick of the chosen item.
         Public Sub ShowPopup(pt As Point)
             If menu Is Nothing Then menu = New ContextMenuStrip
             menu.Items.Clear()

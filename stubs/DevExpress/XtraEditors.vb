@@ -37,7 +37,7 @@ Namespace DevExpress.XtraEditors
         End Sub
     End Class
 
-    ' 버튼의 그림: 글자 왼쪽에 놓는다.
+    ' The button's image: placed left of the text.
     Public Class SimpleButtonImageOptions
         Private ReadOnly mOwner As ButtonBase
 
@@ -75,7 +75,7 @@ Namespace DevExpress.XtraEditors
             AutoSize = True
         End Sub
 
-        ' None이면 크기를 고정하고, 나머지는 글자에 맞춘다.
+        ' None fixes the size; the others fit the text.
         Public Property AutoSizeMode As LabelAutoSizeMode
             Get
                 Return mAutoSizeMode

@@ -5,8 +5,8 @@ Imports FarPoint.Win.Spread
 
 Namespace GrapeCity.Spreadsheet.Win
 
-    ' 디자이너가 CType(시트.XXX.DefaultStyle, BaseStyleInfo).BackColor = ... 처럼 쓰는 스타일:
-    ' 그리드의 StyleInfo를 감싸서 값을 그대로 읽고 쓴다.
+    ' Style the designers use as CType(sheet.XXX.DefaultStyle, BaseStyleInfo).BackColor = ...:
+    ' wraps the grid's StyleInfo and reads and writes its values directly.
     Public Class BaseStyleInfo
         Private ReadOnly mStyle As StyleInfo
 
@@ -50,7 +50,7 @@ End Namespace
 
 Namespace GrapeCity.Win.Spread.InputMan.CellType
 
-    ' 그리드의 콤보 셀: Items.Add로 넣은 항목이 바로 콤보 목록(ComboBoxCellType.Items)이 된다.
+    ' Combo cell of the grid: items added with Items.Add are the combo list itself (ComboBoxCellType.Items).
     Public Class GcComboBoxCellType
         Inherits FarPoint.Win.Spread.CellType.ComboBoxCellType
 
@@ -59,7 +59,7 @@ Namespace GrapeCity.Win.Spread.InputMan.CellType
         Public ReadOnly Property DropDown As DropDown
         Private mMaxHeight As Integer
 
-        ' 펼친 목록의 최대 높이(픽셀) -> 한 번에 보이는 항목 수 (MaxDrop).
+        ' Maximum height of the drop-down list (pixels) -> items shown at once (MaxDrop).
         Public Property DropDownMaxHeight As Integer
             Get
                 Return mMaxHeight
@@ -105,7 +105,7 @@ Namespace GrapeCity.Win.Spread.InputMan.CellType
         End Sub
     End Class
 
-    ' 목록의 열 (머리글과 너비).
+    ' A column of the list (header and width).
     Public Class ListColumn
         Public Property Header As String
         Public Property Width As Integer = 100
@@ -121,7 +121,7 @@ Namespace GrapeCity.Win.Spread.InputMan.CellType
         End Function
     End Class
 
-    ' 펼친 목록의 너비 = 콤보 셀의 ListWidth.
+    ' Width of the drop-down list = ListWidth of the combo cell.
     Public Class DropDown
         Private ReadOnly mOwner As FarPoint.Win.Spread.CellType.ComboBoxCellType
 

@@ -5,8 +5,8 @@ Imports System.Windows.Forms
 
 Namespace UserResizeControl
 
-    ' 폼에 깔아 두면(Dock Fill) 폼 크기가 바뀔 때 컨트롤들의 위치와 크기를 같은 비율로 바꾼다.
-    ' 밑줄로 시작하는 옵션들은 이 모듈에서 모두 False로만 쓰여 값만 가진다.
+    ' Laid on a form (Dock Fill), it moves and sizes the controls in proportion when the form is resized.
+    ' The options starting with an underscore are only ever False in this module, so they just keep their value.
     Public Class UserResizeControl
         Inherits Control
 
@@ -33,7 +33,7 @@ Namespace UserResizeControl
             End Set
         End Property
 
-        ' 폼이 처음 화면에 만들어질 때의 배치를 기준으로 삼는다.
+        ' The layout when the form is first created on screen is the base.
         Protected Overrides Sub OnHandleCreated(e As EventArgs)
             MyBase.OnHandleCreated(e)
             If mForm Is Nothing OrElse mBounds IsNot Nothing Then Exit Sub

@@ -13,7 +13,7 @@ Public Module Program
     <STAThread>
     Public Sub Main(ByVal args() As String)
         Application.EnableVisualStyles()
-        ' EMR 이 도는 PC 는 한국어 Windows: 날짜 입력(yyyy-MM-dd) 이 그 문화권 형식을 따른다.
+        ' The EMR runs on Korean Windows: date input (yyyy-MM-dd) follows that culture's format.
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
         Dim entry As String = If(args.Length > 0, args(0).ToLower, "chunggu")
         Dim appPath As String = AppDomain.CurrentDomain.BaseDirectory
@@ -22,7 +22,7 @@ Public Module Program
 
         SettingsLoad(ini)
         If userID = "" Then userID = IniValue("User", "ID", "admin")
-        ' 산재 API 대역 서버 (stubs/ComwelServer): 설정 주소가 이 기계를 가리키면 함께 띄운다.
+        ' Comwel API stand-in server (stubs/ComwelServer): started along when the settings address points at this machine.
         Dim comwelUrl = IniValue("Comwel", "ApiUrl")
         Dim comwel = If(comwelUrl.StartsWith("http://127.0.0.1"), New Comwel.ComwelServer(comwelUrl), Nothing)
         Dim usrR = UserLoad(userID)
@@ -36,7 +36,7 @@ Public Module Program
         Application.Run(New LastFormContext)
     End Sub
 
-    ''' <summary>실행 폴더에서 위로 올라가며 config/braneTec.ini 를 찾는다.</summary>
+    ''' <summary>Looks for config/braneTec.ini from the run folder upwards.</summary>
     Private Function FindSettings(ByVal dir As String) As String
         Dim d As New DirectoryInfo(dir)
         Do While d IsNot Nothing
@@ -47,7 +47,7 @@ Public Module Program
         Throw New FileNotFoundException("config/braneTec.ini")
     End Function
 
-    ''' <summary>열린 폼이 모두 닫히면 메시지 루프를 끝낸다.</summary>
+    ''' <summary>Ends the message loop when every open form has closed.</summary>
     Private Class LastFormContext
         Inherits ApplicationContext
         Private WithEvents tmr As New Timer With {.Interval = 500, .Enabled = True}
