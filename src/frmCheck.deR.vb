@@ -22,7 +22,8 @@ Partial Public Class frmCheck
             Return deR.dbGubun
         End Get
     End Property
-    ' Treatment table name: Jogun does not fill it, so it follows the claim month (with Setup4 the claim copy cjr, as in jinryoTableSetting).
+    ' Treatment table name: Jogun does not fill it, so it follows the claim month (with Setup4 the
+    ' claim copy cjr, as in jinryoTableSetting).
     Private ReadOnly Property dbJr As String
         Get
             If Trim(deR.dbJr & "") <> "" Then Return deR.dbJr

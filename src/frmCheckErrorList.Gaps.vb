@@ -5,7 +5,10 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmCheckErrorList
 
-    ''' <summary>A double-click on an error line searches that patient again: clears the patient's errors, searches, writes the new errors and reloads the list.</summary>
+    ''' <summary>
+    ''' A double-click on an error line searches that patient again: clears the patient's errors,
+    ''' searches, writes the new errors and reloads the list.
+    ''' </summary>
     Private Sub errorHandle(ByVal etR As errorTableRecord)
         If MsgBox(etR.Chart & " " & etR.Suname & " 환자를 다시 검색하시겠습니까?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then Exit Sub
 

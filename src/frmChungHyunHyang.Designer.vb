@@ -1,8 +1,9 @@
 Partial Class frmChungHyunHyang
 
     'NOTE: The following procedure is required by the Windows Form Designer
-    ' Sheet 0 of sprGT is the claim cover sheet: rows 0-4 institution, row 5 headers, rows 6-15 amounts per kind,
-    ' row 30 claim date, row 32 representative. The receipt number cell is found by row header and column name "접수번호".
+    ' Sheet 0 of sprGT is the claim cover sheet: rows 0-4 institution, row 5 headers, rows 6-15
+    ' amounts per kind, row 30 claim date, row 32 representative. The receipt number cell is found
+    ' by row header and column name "접수번호".
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlTitle = New DevComponents.DotNetBar.PanelEx()

@@ -2,7 +2,8 @@ Option Strict Off
 Option Explicit On
 
 ''' <summary>
-''' Roster (inpatient) details: shows the registration text (comma-separated) of the medical-aid eligibility checked on the claim start and end dates.
+''' Roster (inpatient) details: shows the registration text (comma-separated) of the medical-aid
+''' eligibility checked on the claim start and end dates.
 ''' </summary>
 Public Class frmChungQualifyInfo
 

@@ -1,8 +1,8 @@
 Partial Class frmChungboPrint
 
     'NOTE: The following procedure is required by the Windows Form Designer
-    ' sprPrint columns: the code writes 0 chart number ... 28 visit dates by number, and finds "구분", "보험100/100총액",
-    ' "면허종류", "면허번호" and "정율/정액" by column name.
+    ' sprPrint columns: the code writes 0 chart number ... 28 visit dates by number, and finds "구분",
+    ' "보험100/100총액", "면허종류", "면허번호" and "정율/정액" by column name.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlTitle = New DevComponents.DotNetBar.PanelEx()

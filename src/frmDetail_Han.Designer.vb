@@ -1,8 +1,10 @@
 Partial Class frmDetail_Han
 
     'NOTE: The following procedure is required by the Windows Form Designer
-    ' Sheets 0 insurance, 1 medical aid, 2 auto insurance, 3 industrial accident. Each cell the code writes by row/column has a title on its left
-    ' ("row,column,title": value columns 1, 2, 4 have titles in column 0, value columns 6, 7 in column 5). The industrial accident sheet is found by Tag.
+    ' Sheets 0 insurance, 1 medical aid, 2 auto insurance, 3 industrial accident. Each cell the code
+    ' writes by row/column has a title on its left ("row,column,title": value columns 1, 2, 4 have
+    ' titles in column 0, value columns 6, 7 in column 5). The industrial accident sheet is found by
+    ' Tag.
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.sprDetail = New FarPoint.Win.Spread.FpSpread()

@@ -2,8 +2,8 @@ Partial Class frmEDICARResult
 
     'NOTE: The following procedure is required by the Windows Form Designer
     ' Left: notice list (sprSList). Top right: notice (n0201) items and counts/amounts (sprN0204),
-    ' middle: statement list (sprList), bottom: statement (n0202) items, amounts (sprN0202), treatment details (sprN0203),
-    ' daily fixed fees (sprN0205), issued documents (sprN0206).
+    ' middle: statement list (sprList), bottom: statement (n0202) items, amounts (sprN0202),
+    ' treatment details (sprN0203), daily fixed fees (sprN0205), issued documents (sprN0206).
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.pnlTop = New DevComponents.DotNetBar.PanelEx()
@@ -139,7 +139,8 @@ Partial Class frmEDICARResult
         Me.btnExit.TabIndex = 4
         Me.btnExit.Text = "닫기"
         '
-        'pnlLeft, sprSList: insurer, notice date, receipt number, claim serial number, claim number, review round, auto insurance code
+        'pnlLeft, sprSList: insurer, notice date, receipt number, claim serial number, claim number,
+        ' review round, auto insurance code
         '
         Me.pnlLeft.Controls.Add(Me.sprSList)
         Me.pnlLeft.Dock = System.Windows.Forms.DockStyle.Left
@@ -216,7 +217,7 @@ Partial Class frmEDICARResult
         Me.txtChamgo.Size = New System.Drawing.Size(642, 60)
         Me.txtChamgo.TabIndex = 0
         '
-        'sprN0204: titles in columns 0/2, values in column 1 (claimed, held) and 3 (reviewed, adjusted)
+        'sprN0204: titles in columns 0/2, values in 1 (claimed, held) and 3 (reviewed, adjusted)
         '
         Me.sprN0204.Location = New System.Drawing.Point(750, 4)
         Me.sprN0204.Name = "sprN0204"
@@ -224,7 +225,8 @@ Partial Class frmEDICARResult
         Me.sprN0204.TabIndex = 1
         Me.sprN0204.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprN0204_Sheet1})
         '
-        'sprList: insurer, statement serial number, patient name, receipt number, resident number, auto insurance code, review round, receipt number, claim serial number
+        'sprList: insurer, statement serial number, patient name, receipt number, resident number,
+        ' auto insurance code, review round, receipt number, claim serial number
         '
         Me.sprList.Location = New System.Drawing.Point(4, 252)
         Me.sprList.Name = "sprList"

@@ -2,9 +2,11 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmEDILDRGSubmit
     ''' <summary>
-    ''' For each patient of the claim data (dt: gi rows) reads this month's (Ym) patient assessment (ltcdrglist) and fills the submit list (sheet 0).
-    ''' Column 14 is the submit line written to the file as it is, column 15 the assessment's type. Errors go to test.ldrgerror and show on the error sheet.
-    ''' The patient group fee code is the value stored with the assessment (ldl_etc3).
+    ''' For each patient of the claim data (dt: gi rows) reads this month's (Ym) patient assessment
+    ''' (ltcdrglist) and fills the submit list (sheet 0). Column 14 is the submit line written to
+    ''' the file as it is, column 15 the assessment's type. Errors go to test.ldrgerror and show on
+    ''' the error sheet. The patient group fee code is the value stored with the assessment
+    ''' (ldl_etc3).
     ''' </summary>
     Public Sub SubmitList(ByVal dt As DataTable, ByVal Saup As String, ByVal Ym As String, ByVal tYuhyung As String)
         Dim patList As PatientList = Nothing
@@ -55,7 +57,8 @@ Partial Public Class frmEDILDRGSubmit
                     .Cells(r, 11).Value = patList.ysCode
                     .Cells(r, 12).Value = ysMyung
                     .Cells(r, 13).Value = danga
-                    ' Submit line: fixed width in the order institution code, patient, assessment date, assessment items (A~K) (KS C 5601 bytes).
+                    ' Submit line: fixed width in the order institution code, patient, assessment
+                    ' date, assessment items (A~K) (KS C 5601 bytes).
                     With patList
                         sprIbList.Sheets(0).Cells(r, 14).Value = HLeft(yoyangkiho, 8) & HLeft(.Suname, 20) & HLeft(.Jumin, 13) & HLeft(.FIbymd, 8) &
                             HLeft(.Startymd, 8) & HLeft(.Gubun, 1) & HLeft(.Ymd, 8) & HLeft(.Stay, 1) & HLeft(.Career, 1) &

@@ -3,8 +3,9 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmEDIReady
     ''' <summary>
-    ''' Copies the claim program approval number registered on the maker's server (CPM) that applies to the claim month (Ym) (pl_etc1 = first month)
-    ''' into this hospital's programlicense. Without a connection to the server nothing is written (licenseSeek still refuses).
+    ''' Copies the claim program approval number registered on the maker's server (CPM) that applies
+    ''' to the claim month (Ym) (pl_etc1 = first month) into this hospital's programlicense. Without
+    ''' a connection to the server nothing is written (licenseSeek still refuses).
     ''' </summary>
     Private Sub licenseAdd(ByVal Ym As String)
         Dim ODBC_myCon As OdbcConnection = Nothing

@@ -23,8 +23,9 @@ Partial Public Class frmEDISutakJungsanPrint
     End Sub
 
     ''' <summary>
-    ''' Fills the chosen list's sheet with the settlement review notices (f0703~f0705) of the notice month (dtpYm). Line keys are those of the settlement screen (frmEDISutakJungsan).
-    ''' A cell list is "column name|format" (without a format the text as it is).
+    ''' Fills the chosen list's sheet with the settlement review notices (f0703~f0705) of the notice
+    ''' month (dtpYm). Line keys are those of the settlement screen (frmEDISutakJungsan). A cell
+    ''' list is "column name|format" (without a format the text as it is).
     ''' </summary>
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
         Dim Ym As String = Format(dtpYm.Value, "yyyyMM")
@@ -74,7 +75,9 @@ Partial Public Class frmEDISutakJungsanPrint
         End With
     End Sub
 
-    ''' <summary>Printing fits the sheet in view to one landscape page width; Excel saves them all.</summary>
+    ''' <summary>
+    ''' Printing fits the sheet in view to one landscape page width; Excel saves them all.
+    ''' </summary>
     Private Sub btnPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint.Click, btnExcel.Click
         If sprJungsan.ActiveSheet.GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) < 0 Then
             Msg("출력할 자료가 없습니다", MessageBoxButtons.OK, 1, "")

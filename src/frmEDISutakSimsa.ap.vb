@@ -4,7 +4,8 @@ Option Explicit On
 Partial Public Class frmEDISutakSimsa
 
     ''' <summary>
-    ''' Objection (op) work set: holds the SQL and its result table; ir gives the next objection number of op.
+    ''' Objection (op) work set: holds the SQL and its result table; ir gives the next objection
+    ''' number of op.
     ''' </summary>
     Private Class ap
         Public SQL As String

@@ -10,7 +10,9 @@ Public Class frmFoodHistory
     Public Eymd As String
     Public Chart As String
 
-    ''' <summary>embedded: True when placed on another screen (a screen review tab); hides the title bar.</summary>
+    ''' <summary>
+    ''' embedded: True when placed on another screen (a screen review tab); hides the title bar.
+    ''' </summary>
     Public Sub firstSetting(ByVal embedded As Boolean)
         lblTitle.Visible = Not embedded
         Call ComNameSeek()

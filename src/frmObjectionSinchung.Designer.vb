@@ -1,8 +1,9 @@
 Partial Class frmObjectionSinchung
 
     'NOTE: The following procedure is required by the Windows Form Designer
-    ' Sheet 0 is the objection form (op), sheet 1 the re-review adjustment claim form (resimsa). The code finds cells by Tag
-    ' ("문서번호", "사업자", "순번", "기준" ...), row header ("내역위", "내역아래") and column name ("순번", "I항" ...).
+    ' Sheet 0 is the objection form (op), sheet 1 the re-review adjustment claim form (resimsa). The
+    ' code finds cells by Tag ("문서번호", "사업자", "순번", "기준" ...), row header ("내역위", "내역아래") and column
+    ' name ("순번", "I항" ...).
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
@@ -133,7 +134,8 @@ Partial Class frmObjectionSinchung
         Me.BtnType.TabIndex = 3
         Me.BtnType.Text = "조회"
         '
-        'SprReq: document number, receipt number, batch number, review round, notice date (DataQuery uses column numbers)
+        'SprReq: document number, receipt number, batch number, review round, notice date (DataQuery
+        ' uses column numbers)
         '
         Me.SprReq.Anchor = CType(System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         Me.SprReq.Location = New System.Drawing.Point(4, 40)
@@ -207,8 +209,9 @@ Partial Class frmObjectionSinchung
         Me.Spr.TabIndex = 2
         Me.Spr.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.Spr_Sheet1, Me.Spr_Sheet2})
         '
-        'Spr_Sheet1: objection form (column 0 number, 1 statement serial number, 2-4 patient name, 5-6 treatment kind, 7 item 1, 8 item 2,
-        '            9-20 reason, 21 attachments, 22 line number, 23 issue number)
+        'Spr_Sheet1: objection form (column 0 number, 1 statement serial number, 2-4 patient name,
+        '            5-6 treatment kind, 7 item 1, 8 item 2, 9-20 reason, 21 attachments, 22 line
+        '            number, 23 issue number)
         '
         Dim chkDansun As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
         Dim chkMedical As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
@@ -289,7 +292,8 @@ Partial Class frmObjectionSinchung
             .AddSpanCell(5, 12, 1, 2)
             .Cells.Get(5, 14).Tag = "통보일자"
             .AddSpanCell(5, 14, 1, 5)
-            ' Two detail header rows: the number row and the item 1/item 2 row. Details run from number + 2 down to above the base row.
+            ' Two detail header rows: the number row and the item 1/item 2 row. Details run from
+            ' number + 2 down to above the base row.
             .Cells.Get(6, 0).Value = "순번"
             .Cells.Get(6, 0).Tag = "순번"
             .AddSpanCell(6, 0, 2, 1)
@@ -349,8 +353,9 @@ Partial Class frmObjectionSinchung
             .AddSpanCell(14, 0, 1, 24)
         End With
         '
-        'Spr_Sheet2: re-review adjustment claim form (column 0 number, 1 statement serial number, 2-4 patient name, 5-6 treatment kind, 7 item I,
-        '            8 item II, 9 line number, 10 adjustment reason, 11-24 reason, 25 attachments)
+        'Spr_Sheet2: re-review adjustment claim form (column 0 number, 1 statement serial number,
+        '            2-4 patient name, 5-6 treatment kind, 7 item I, 8 item II, 9 line number, 10
+        '            adjustment reason, 11-24 reason, 25 attachments)
         '
         Dim chkDansun2 As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
         Dim chkMedical2 As New FarPoint.Win.Spread.CellType.CheckBoxCellType()
@@ -431,7 +436,8 @@ Partial Class frmObjectionSinchung
             .AddSpanCell(4, 11, 1, 3)
             .Cells.Get(4, 14).Tag = "통보일자"
             .AddSpanCell(4, 14, 1, 5)
-            ' Detail header: the number row + the row with row header "내역위". Details run below it down to above the "내역아래" (base) row.
+            ' Detail header: the number row + the row with row header "내역위". Details run below it
+            ' down to above the "내역아래" (base) row.
             .Cells.Get(6, 0).Value = "순번"
             .Cells.Get(6, 0).Tag = "순번"
             .AddSpanCell(6, 0, 2, 1)

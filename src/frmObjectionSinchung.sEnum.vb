@@ -3,7 +3,10 @@ Option Explicit On
 
 Partial Public Class frmObjectionSinchung
 
-    ''' <summary>Column numbers of a statement line on the objection (op) sheet (same places for RowAdd's spans and cell types and for the data).</summary>
+    ''' <summary>
+    ''' Column numbers of a statement line on the objection (op) sheet (same places for RowAdd's
+    ''' spans and cell types and for the data).
+    ''' </summary>
     Private Enum sEnum
         순번 = 0
         명세서일련번호 = 1

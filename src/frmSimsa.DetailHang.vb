@@ -1,12 +1,15 @@
 Partial Public Class frmSimsa
 
     ''' <summary>
-    ''' Statement print items: Tag lists used to copy values between cells of the same Tag on the print form (cspChungGu명세서_*.xml) and
-    ''' the detail screen (frmDetail_Yang/Han.sprDetail). Taken in item order they give the item order of the form.
-    ''' Western (Hang*), oriental (H_Hang*); auto insurance *_07, industrial accident *_08 (the same as the Tags of the industrial accident detail).
+    ''' Statement print items: Tag lists used to copy values between cells of the same Tag on the
+    ''' print form (cspChungGu명세서_*.xml) and the detail screen (frmDetail_Yang/Han.sprDetail). Taken
+    ''' in item order they give the item order of the form. Western (Hang*), oriental (H_Hang*);
+    ''' auto insurance *_07, industrial accident *_08 (the same as the Tags of the industrial
+    ''' accident detail).
     ''' </summary>
     Partial Structure DetailHang
-        'Western: 1 consultation ~ 10 CT, MRI etc., L selective benefit, S fixed fee, T palliative, A~W other items, amount rows
+        'Western: 1 consultation ~ 10 CT, MRI etc., L selective benefit, S fixed fee, T palliative,
+        ' A~W other items, amount rows
         Public Shared Hang1 As String() = {"진찰료_1", "진찰료_2"}
         Public Shared Hang1_2 As String() = {"입원료_1", "입원료_2", "식대_1", "식대_2"}
         Public Shared Hang2 As String() = {"투약조제행위료_1", "투약조제행위료_2", "투약조제약품비_1", "투약조제약품비_2"}
@@ -54,7 +57,8 @@ Partial Public Class frmSimsa
         Public Shared H_Hang4_07 As String() = {"침술료_1", "구술료_1", "부항술료_1"}
         Public Shared H_Hang5_07 As String() = {"한방물리요법료_1", "약침술료_1"}
         Public Shared H_Kumak_07 As String() = {"1소계", "2소계", "가산율", "가산금", "총액", "본인부담금", "청구액"}
-        'Industrial accident: Tags of the industrial accident sheet of the detail screen (1+2+3 subtotal, 4 subtotal, rate, add-on, 4 subtotal + add-on, total)
+        'Industrial accident: Tags of the industrial accident sheet of the detail screen (1+2+3
+        ' subtotal, 4 subtotal, rate, add-on, 4 subtotal + add-on, total)
         Public Shared Hang1_08 As String() = {"진찰료_1", "입원료_1", "식대_1"}
         Public Shared Hang3_08 As String() = {"3소계123_1", "4소계1"}
         Public Shared Hang4_08 As String() = {"가산율", "가산금1", "4소계+가산액1", "총계1"}
@@ -63,7 +67,10 @@ Partial Public Class frmSimsa
         Public Shared H_Hang4_08 As String() = {"가산율", "가산금1", "4소계+가산액1", "총계1"}
     End Structure
 
-    ''' <summary>Name of a diagnosis result code (as in the result list of the diagnosis editor): industrial accident 1 "치유" ... 7 "특진", others 1 "계속" ... 9 "퇴원(종결)".</summary>
+    ''' <summary>
+    ''' Name of a diagnosis result code (as in the result list of the diagnosis editor): industrial
+    ''' accident 1 "치유" ... 7 "특진", others 1 "계속" ... 9 "퇴원(종결)".
+    ''' </summary>
     Private Function getSkResultName(ByVal Result As String, ByVal Yuhyung As String) As String
         Dim names As String() = If(Trim(Yuhyung) = "08",
                                    {"", "치유", "사망", "전원", "중지", "계속", "요양중사망", "특진", "", ""},

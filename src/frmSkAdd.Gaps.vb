@@ -2,9 +2,10 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmSkAdd
     ''' <summary>
-    ''' Looks the diagnosis code up in the diagnosis master (skTbl: sk / hsk) and fills line Row of sprSKAdd: name, site (Part),
-    ''' subject (the one given, else the room's subject, else the master's), start date (first visit day), room.
-    ''' spreadInsertRow fills the licence with that of the first diagnosis. Tells the user and returns False for an unknown code.
+    ''' Looks the diagnosis code up in the diagnosis master (skTbl: sk / hsk) and fills line Row of
+    ''' sprSKAdd: name, site (Part), subject (the one given, else the room's subject, else the
+    ''' master's), start date (first visit day), room. spreadInsertRow fills the licence with that
+    ''' of the first diagnosis. Tells the user and returns False for an unknown code.
     ''' </summary>
     Private Function skInsert(ByVal skCode As String, ByVal Row As Integer, ByVal skKwamok As String, ByVal Part As String) As Boolean
         skCode = Replace(Trim(skCode), ".", "").ToUpper

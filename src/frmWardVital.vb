@@ -1,8 +1,9 @@
 Imports cspModCommon.modCommon
 
 ''' <summary>
-''' Shows one patient's vital signs (vital: blood pressure, pulse, respiration, temperature, oxygen saturation) within the period.
-''' The order follows the list ascending setting (WSREC.listAscending), as ward treatments do.
+''' Shows one patient's vital signs (vital: blood pressure, pulse, respiration, temperature, oxygen
+''' saturation) within the period. The order follows the list ascending setting
+''' (WSREC.listAscending), as ward treatments do.
 ''' </summary>
 Public Class frmWardVital
 

@@ -1,7 +1,8 @@
 Partial Module modChunggu
     ''' <summary>
-    ''' Starts an EDI program (exam.exe, examsnd.exe ...) with arguments and window style. Does not wait for it to end.
-    ''' When the program is missing or cannot start, logs the error, tells the user and returns.
+    ''' Starts an EDI program (exam.exe, examsnd.exe ...) with arguments and window style. Does not
+    ''' wait for it to end. When the program is missing or cannot start, logs the error, tells the
+    ''' user and returns.
     ''' </summary>
     Public Sub ProcStart(ByVal fileName As String, ByVal args As String, Optional ByVal windowStyle As ProcessWindowStyle = ProcessWindowStyle.Normal)
         Try

@@ -6,9 +6,10 @@ Imports cspModCommon.modCommon
 Namespace ComPublic
 
     ''' <summary>
-    ''' Picks a fee, drug or material code. Lists the codes of the chosen tab (all/procedure/drug/material) that match
-    ''' the search text (code, claim code, name) with their price on Ymd; a double-click or Enter hands the chosen code
-    ''' to Public_Main (YakCodeString = code Tab claim code Tab name Tab price, then Read_YakCode).
+    ''' Picks a fee, drug or material code. Lists the codes of the chosen tab
+    ''' (all/procedure/drug/material) that match the search text (code, claim code, name) with their
+    ''' price on Ymd; a double-click or Enter hands the chosen code to Public_Main (YakCodeString =
+    ''' code Tab claim code Tab name Tab price, then Read_YakCode).
     ''' </summary>
     Public Class frmYscodes
         Inherits Form

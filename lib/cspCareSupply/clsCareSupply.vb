@@ -1,4 +1,5 @@
-' Stand-in for the medical-aid eligibility service (eligibility check and treatment confirmation, not available here):
+' Stand-in for the medical-aid eligibility service (eligibility check and treatment confirmation,
+' not available here):
 ' it answers only from local tables in the main database (caresupply, careapproval) and otherwise says
 ' "not available" (False). The service address and keys (Setup158/159/160/62/63) are accepted and not used.
 Imports System.Data
@@ -8,7 +9,8 @@ Namespace cspCareSupply
 
     Public Class clsCareSupply
 
-        ' Eligibility: resident number and period (cs_symd ~ cs_eymd, a blank end date runs on). The registration text is a comma-separated list.
+        ' Eligibility: resident number and period (cs_symd ~ cs_eymd, a blank end date runs on). The
+        ' registration text is a comma-separated list.
         Private Const QualifyDdl As String = "CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, " &
             "cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', " &
             "cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))"
@@ -17,7 +19,8 @@ Namespace cspCareSupply
             "ca_admnumber VARCHAR(30) NOT NULL, PRIMARY KEY (ca_jumin, ca_chymd))"
 
         ''' <summary>
-        ''' Eligibility check (message 1): returns the patient's eligibility on Ymd. Without a row, False with "조회불가".
+        ''' Eligibility check (message 1): returns the patient's eligibility on Ymd. Without a row,
+        ''' False with "조회불가".
         ''' </summary>
         Public Function SendMessage1In(ByVal con As IDbConnection, ByVal Url As String, ByVal Yoyangno As String, ByVal Jumin As String,
                                        ByVal Suname As String, ByVal Ymd As String, ByVal Jinchal As String, ByVal motherJumin As String,
@@ -46,7 +49,8 @@ Namespace cspCareSupply
         End Function
 
         ''' <summary>
-        ''' Treatment confirmation (message 3): returns the confirmation number (admNumber) of the claim. False when none was issued.
+        ''' Treatment confirmation (message 3): returns the confirmation number (admNumber) of the
+        ''' claim. False when none was issued.
         ''' </summary>
         Public Function SendMessage3In(ByVal con As IDbConnection, ByVal Url As String, ByVal Auto As Double, ByVal Saup As String,
                                        ByVal Weibgu As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Ibymd As String,
@@ -62,7 +66,8 @@ Namespace cspCareSupply
         End Function
 
         ''' <summary>
-        ''' Cancel or change of a confirmation (message 5): True when that confirmation number was issued.
+        ''' Cancel or change of a confirmation (message 5): True when that confirmation number was
+        ''' issued.
         ''' </summary>
         Public Function SendMessage5In(ByVal con As IDbConnection, ByVal Url As String, ByVal Auto As Double, ByVal Chymd As String,
                                        ByVal admNumber As String, ByVal Yoyangkiho As String, ByVal Jumin As String, ByVal Suname As String,

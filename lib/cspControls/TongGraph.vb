@@ -4,8 +4,9 @@ Imports System.Windows.Forms
 Namespace cspControls
 
     ''' <summary>
-    ''' Graph option bar of the statistics screens: graph check, group combo (room/month-year), name combo, value check list,
-    ''' top count and graph kind. The chosen value goes out as the event's sender; the screen draws the graph.
+    ''' Graph option bar of the statistics screens: graph check, group combo (room/month-year), name
+    ''' combo, value check list, top count and graph kind. The chosen value goes out as the event's
+    ''' sender; the screen draws the graph.
     ''' </summary>
     Public Class TongGraph
         Inherits UserControl
@@ -69,7 +70,9 @@ Namespace cspControls
             RaiseEvent cmkGraphValueCheckList(names.ToArray(), EventArgs.Empty)
         End Sub
 
-        ''' <summary>Shows or hides the top count box, name combo, value list, graph kind and group combo.</summary>
+        ''' <summary>
+        ''' Shows or hides the top count box, name combo, value list, graph kind and group combo.
+        ''' </summary>
         Public Sub SetDesignVisible(ctl As TongGraph, txtVisible As Boolean, myungVisible As Boolean, valueVisible As Boolean,
                                     optionVisible As Boolean, gubunVisible As Boolean)
             ctl.pnlTxt.Visible = txtVisible

@@ -2,7 +2,9 @@ Imports System.Windows.Forms
 
 Namespace cspControls
 
-    ''' <summary>A panel that paints no background, so the controls behind it show through.</summary>
+    ''' <summary>
+    ''' A panel that paints no background, so the controls behind it show through.
+    ''' </summary>
     Public Class TransparentPanel
         Inherits Panel
 

@@ -5,8 +5,9 @@ Imports cspModCommon.modCommon
 Namespace cspControls
 
     ''' <summary>
-    ''' Chart number box. GiListSearch_Base reads the patients of the claim statements (gi table) for chart number and
-    ''' name completion; GetChart returns the chart number typed (8 digits) or that of the patient whose name was typed.
+    ''' Chart number box. GiListSearch_Base reads the patients of the claim statements (gi table)
+    ''' for chart number and name completion; GetChart returns the chart number typed (8 digits) or
+    ''' that of the patient whose name was typed.
     ''' </summary>
     Public Class txtChartH
         Inherits TextBox
@@ -18,7 +19,10 @@ Namespace cspControls
             AutoCompleteSource = AutoCompleteSource.CustomSource
         End Sub
 
-        ''' <summary>Reads the patients (chart, name) of the gi table for the month, inpatient/outpatient and type.</summary>
+        ''' <summary>
+        ''' Reads the patients (chart, name) of the gi table for the month, inpatient/outpatient and
+        ''' type.
+        ''' </summary>
         Public Sub GiListSearch_Base(dbName As String, giTable As String, ym As String, weibgu As String, yuhyung As String)
             Dim sql As String = " SELECT gi_chart, MAX(gi_suname) AS gi_suname FROM " & giTable &
                                 " WHERE gi_ym = @ym AND gi_weibgu = @weibgu "
@@ -33,7 +37,10 @@ Namespace cspControls
             AutoCompleteCustomSource = src
         End Sub
 
-        ''' <summary>The chart number typed (digits padded to 8), the chart number found for a name, or "" when blank.</summary>
+        ''' <summary>
+        ''' The chart number typed (digits padded to 8), the chart number found for a name, or ""
+        ''' when blank.
+        ''' </summary>
         Public ReadOnly Property GetChart As String
             Get
                 Dim t As String = Trim(Text)

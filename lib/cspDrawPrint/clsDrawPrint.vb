@@ -13,7 +13,9 @@ Namespace cspDrawPrint
         Private offX, offY As Single          ' Paper origin offset (mm)
         Private curFont As New Font("돋움", 9, FontStyle.Regular, GraphicsUnit.Point)
 
-        ''' <summary>Fits paper width and height (mm, portrait 210 x 297) and origin offset (mm) to the page.</summary>
+        ''' <summary>
+        ''' Fits paper width and height (mm, portrait 210 x 297) and origin offset (mm) to the page.
+        ''' </summary>
         Public Sub Set_Position(e As PrintPageEventArgs, paperWidth As Single, paperHeight As Single, marginX As Single, marginY As Single)
             g = e.Graphics
             g.PageUnit = GraphicsUnit.Display
@@ -37,7 +39,9 @@ Namespace cspDrawPrint
             curFont = New Font(name, size, style, unit, charSet, vertical)
         End Sub
 
-        ''' <summary>Draws a line when the two points share x or y, otherwise a box (x1, y1, x2, y2).</summary>
+        ''' <summary>
+        ''' Draws a line when the two points share x or y, otherwise a box (x1, y1, x2, y2).
+        ''' </summary>
         Public Sub myDrawBox(x1 As Single, y1 As Single, x2 As Single, y2 As Single, Optional lineWidth As Single = 0.45F)
             Using pen As New Pen(Color.Black, lineWidth * scaleX)
                 If x1 = x2 OrElse y1 = y2 Then
@@ -49,9 +53,9 @@ Namespace cspDrawPrint
         End Sub
 
         ''' <summary>
-        ''' Writes text in a box (top, bottom, left, right in mm) aligned "L", "C" or "R".
-        ''' padX/padY are the inner margins (mm); a Nothing cellFont uses the font set with Font;
-        ''' border 0 or more draws the box border lineWidth (mm) thick; wordWrap wraps at the box width.
+        ''' Writes text in a box (top, bottom, left, right in mm) aligned "L", "C" or "R". padX/padY
+        ''' are the inner margins (mm); a Nothing cellFont uses the font set with Font; border 0 or
+        ''' more draws the box border lineWidth (mm) thick; wordWrap wraps at the box width.
         ''' </summary>
         Public Sub myCelText_ForVB(text As String, top As Single, bottom As Single, left As Single, right As Single, align As String,
                                    Optional padX As Single = 0, Optional padY As Single = 0, Optional cellFont As Font = Nothing,

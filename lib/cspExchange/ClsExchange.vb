@@ -1,4 +1,5 @@
-' Licence number change (cspExchange.dll, called through DllReflection): picks one of the practitioners on duty on the day and swaps the licence kind and number.
+' Licence number change (cspExchange.dll, called through DllReflection): picks one of the
+' practitioners on duty on the day and swaps the licence kind and number.
 Imports System.Drawing
 Imports System.Windows.Forms
 Imports cspModCommon.modCommon
@@ -9,9 +10,10 @@ Namespace cspExchange
     Public Class ClsExchange
 
         ''' <summary>
-        ''' Lists the practitioners (doctor) on duty on Ymd (yyyyMMdd) and returns the chosen one's licence kind and number
-        ''' in newKind / newLicense. Oriental medicine shows oriental subjects (80 and up), otherwise the other subjects only.
-        ''' With onlyKind only that licence kind is shown. False when closed without a choice.
+        ''' Lists the practitioners (doctor) on duty on Ymd (yyyyMMdd) and returns the chosen one's
+        ''' licence kind and number in newKind / newLicense. Oriental medicine shows oriental
+        ''' subjects (80 and up), otherwise the other subjects only. With onlyKind only that licence
+        ''' kind is shown. False when closed without a choice.
         ''' </summary>
         Public Function LicenseExchange(ByVal con As IDbConnection, ByVal Ymd As String, ByVal Kind As String, ByVal License As String,
                                         ByRef newKind As String, ByRef newLicense As String, ByVal usr As userRecord,
@@ -38,7 +40,8 @@ Namespace cspExchange
                 frm.AcceptButton = btnOk
                 AddHandler grid.CellDoubleClick, Sub(s, e) If e.RowIndex >= 0 Then frm.DialogResult = DialogResult.OK
                 AddHandler frm.Shown, Sub()
-                                          ' Put the cursor on the practitioner of the current licence (kind, number).
+                                          ' Put the cursor on the practitioner of the current
+                                          ' licence (kind, number).
                                           For Each r As DataGridViewRow In grid.Rows
                                               If Trim(r.Cells("doctor_kind").Value & "") = Trim(Kind) AndAlso Trim(r.Cells("doctor_meonheo").Value & "") = Trim(License) Then
                                                   grid.CurrentCell = r.Cells(0)

@@ -4,13 +4,15 @@ Option Explicit On
 Imports System.Windows.Forms
 Imports cspModCommon.modCommon
 
-' EMR base data module (called through DllReflection("cspKicho.dll", "clsKicho")). Holds only the outpatient periods (tr) that claim search calls.
+' EMR base data module (called through DllReflection("cspKicho.dll", "clsKicho")). Holds only the
+' outpatient periods (tr) that claim search calls.
 Namespace cspKicho
     Public Class clsKicho
 
         ''' <summary>
-        ''' Industrial accident outpatient period (tr) window: shows the periods ending in the year of wYear (yyyyMMdd); saving
-        ''' rewrites that year's periods as listed (claim search splits industrial accident outpatients by these periods).
+        ''' Industrial accident outpatient period (tr) window: shows the periods ending in the year
+        ''' of wYear (yyyyMMdd); saving rewrites that year's periods as listed (claim search splits
+        ''' industrial accident outpatients by these periods).
         ''' </summary>
         Public Sub TongwonLoad(ByVal usrR As cspVarSetup.clsVarSetup.userRecord, ByVal wYear As String)
             Dim Yyyy As String = Left(Trim(wYear), 4)

@@ -1,9 +1,12 @@
-' Shared records: reads one order (gd), result (ch) or lab detail (la) row into a structure, and writes total rows.
+' Shared records: reads one order (gd), result (ch) or lab detail (la) row into a structure, and
+' writes total rows.
 Imports FarPoint.Win.Spread
 
 Namespace cspModComRecord
     Public Module modComRecord
-        ''' <summary>Drug code work variable (changes per row in the commissioned review printout)</summary>
+        ''' <summary>
+        ''' Drug code work variable (changes per row in the commissioned review printout)
+        ''' </summary>
         Public YCODE As String = ""
 
         ''' <summary>One order row (gd table)</summary>
@@ -128,8 +131,9 @@ Namespace cspModComRecord
         End Function
 
         ''' <summary>
-        ''' Writes one total row: the title in the drug name cell (7), the dose total in 8, the amount total in 9.
-        ''' Each level (1 maker, 2 review round, 3 grand total) has its own back colour. Adds rows when short.
+        ''' Writes one total row: the title in the drug name cell (7), the dose total in 8, the
+        ''' amount total in 9. Each level (1 maker, 2 review round, 3 grand total) has its own back
+        ''' colour. Adds rows when short.
         ''' </summary>
         Public Sub ST_Tot(Sv As SheetView, iRow As Integer, Level As Integer, Title As String, Ilto As Single, Kumak As Double)
             If Sv.RowCount <= iRow Then Sv.RowCount = iRow + 1

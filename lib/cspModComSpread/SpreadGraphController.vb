@@ -5,8 +5,9 @@ Imports FarPoint.Win.Spread
 Namespace cspModComSpread
 
     ''' <summary>
-    ''' Graph over a statistics grid. YSeriesAdd collects series values per category (x axis), YPlotAreaAdd sets axis
-    ''' names and title, ChartAdd draws the graph over the lower half of the grid (the sheet's FpSpread); SetSheetHeaderVisible shows or hides it.
+    ''' Graph over a statistics grid. YSeriesAdd collects series values per category (x axis),
+    ''' YPlotAreaAdd sets axis names and title, ChartAdd draws the graph over the lower half of the
+    ''' grid (the sheet's FpSpread); SetSheetHeaderVisible shows or hides it.
     ''' </summary>
     Public Class SpreadGraphController
 
@@ -52,7 +53,10 @@ Namespace cspModComSpread
             chart.Invalidate()
         End Sub
 
-        ''' <summary>Adds a series (seriesName) value to a category (replaces it for the same category and series).</summary>
+        ''' <summary>
+        ''' Adds a series (seriesName) value to a category (replaces it for the same category and
+        ''' series).
+        ''' </summary>
         Public Sub YSeriesAdd(category As String, value As Single, seriesName As String)
             If Not categories.Contains(category) Then categories.Add(category)
             Dim s = series.Find(Function(x) x.Key = seriesName)

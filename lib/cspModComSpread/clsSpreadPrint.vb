@@ -2,7 +2,10 @@ Imports FarPoint.Win.Spread
 
 Namespace cspModComSpread
 
-    ''' <summary>Grid printing: two header lines, orientation, margins, row headers and grid lines, fit to one page width.</summary>
+    ''' <summary>
+    ''' Grid printing: two header lines, orientation, margins, row headers and grid lines, fit to
+    ''' one page width.
+    ''' </summary>
     Public Class clsSpreadPrint
         ''' <summary>Font of the header title (print header font tag).</summary>
         Public Shared ReadOnly TitleFont As String = "/fn""돋움""/fz""16""/fb1"
@@ -10,7 +13,8 @@ Namespace cspModComSpread
         Public Shared ReadOnly HeaderFont As String = "/fn""돋움""/fz""9""/fb0"
 
         ''' <summary>
-        ''' Prints the sheet. Margins (1/100 inch) of 0 use the default; fitWidth fits the columns to one page width.
+        ''' Prints the sheet. Margins (1/100 inch) of 0 use the default; fitWidth fits the columns
+        ''' to one page width.
         ''' </summary>
         Public Shared Sub SpreadPrint(spr As FpSpread, sheetIndex As Integer, header1 As String, header2 As String, landscape As Boolean,
                                       marginLeft As Integer, marginTop As Integer, showRowHeader As Boolean, showGrid As Boolean, fitWidth As Boolean)

@@ -9,12 +9,15 @@ Imports cspModCommon.modCommon
 
 Namespace cspModComSpread
 
-    ''' <summary>Shared grid (FpSpread) helpers: find cells, span, borders, alignment, search, Excel save, print.</summary>
+    ''' <summary>
+    ''' Shared grid (FpSpread) helpers: find cells, span, borders, alignment, search, Excel save,
+    ''' print.
+    ''' </summary>
     Public Module modComSpread
 
         ''' <summary>
-        ''' Finds a cell by row (number or row header text) and column (number or column header text/Tag).
-        ''' Nothing when the text is in no header.
+        ''' Finds a cell by row (number or row header text) and column (number or column header
+        ''' text/Tag). Nothing when the text is in no header.
         ''' </summary>
         <Extension>
         Public Function CellX(sheet As SheetView, row As Object, column As Object) As Cell
@@ -46,7 +49,9 @@ Namespace cspModComSpread
             Return -1
         End Function
 
-        ''' <summary>Sets the arrow cursor on every grid of the form (so the cursor does not hide the text).</summary>
+        ''' <summary>
+        ''' Sets the arrow cursor on every grid of the form (so the cursor does not hide the text).
+        ''' </summary>
         Public Sub SpreadSetCursor(owner As Control)
             For Each ctl As Control In owner.Controls
                 If TypeOf ctl Is FpSpread Then ctl.Cursor = Cursors.Arrow
@@ -54,7 +59,10 @@ Namespace cspModComSpread
             Next
         End Sub
 
-        ''' <summary>Asks where to save and saves the grid as an Excel (.xls) file; withHeaders writes the column headers too.</summary>
+        ''' <summary>
+        ''' Asks where to save and saves the grid as an Excel (.xls) file; withHeaders writes the
+        ''' column headers too.
+        ''' </summary>
         Public Function SaveExcel(fileName As String, spr As FpSpread, Optional withHeaders As Boolean = True) As Boolean
             Using dlg As New SaveFileDialog With {.Filter = "Excel 파일 (*.xls)|*.xls|모든 파일 (*.*)|*.*", .FileName = If(Path.HasExtension(fileName), fileName, fileName & ".xls")}
                 If dlg.ShowDialog() <> DialogResult.OK Then Return False
@@ -87,8 +95,9 @@ Namespace cspModComSpread
         End Sub
 
         ''' <summary>
-        ''' Draws a line on the chosen sides (left, top, right, bottom) of every cell in the range (r1, c1 ~ r2, c2).
-        ''' A Nothing line is a thin black one; sides not chosen stay as they are.
+        ''' Draws a line on the chosen sides (left, top, right, bottom) of every cell in the range
+        ''' (r1, c1 ~ r2, c2). A Nothing line is a thin black one; sides not chosen stay as they
+        ''' are.
         ''' </summary>
         Public Sub BorderSet(sheet As SheetView, r1 As Integer, c1 As Integer, r2 As Integer, c2 As Integer, side As ComplexBorderSide,
                              left As Boolean, top As Boolean, right As Boolean, bottom As Boolean)
@@ -128,8 +137,8 @@ Namespace cspModComSpread
         End Sub
 
         ''' <summary>
-        ''' Finds text in one column of the current sheet and goes to its row: exact matches equal text, otherwise containing text.
-        ''' fromNext starts after the current row. True when found.
+        ''' Finds text in one column of the current sheet and goes to its row: exact matches equal
+        ''' text, otherwise containing text. fromNext starts after the current row. True when found.
         ''' </summary>
         Public Function SpreadSeek(spr As FpSpread, column As Integer, text As String, Optional exact As Boolean = False, Optional fromNext As Boolean = False) As Boolean
             Dim sv As SheetView = spr.ActiveSheet
@@ -148,7 +157,10 @@ Namespace cspModComSpread
             Return False
         End Function
 
-        ''' <summary>A click on a column header sorts by that column (each click toggles ascending/descending).</summary>
+        ''' <summary>
+        ''' A click on a column header sorts by that column (each click toggles
+        ''' ascending/descending).
+        ''' </summary>
         Public Sub SpreadSort(spr As FpSpread, e As CellClickEventArgs)
             If Not e.ColumnHeader OrElse e.Column < 0 Then Return
             Dim sv As SheetView = spr.ActiveSheet
@@ -159,7 +171,10 @@ Namespace cspModComSpread
             sv.SortRows(e.Column, ascending, True)
         End Sub
 
-        ''' <summary>A right click makes the data cell the active cell (so the context menu acts on that row).</summary>
+        ''' <summary>
+        ''' A right click makes the data cell the active cell (so the context menu acts on that
+        ''' row).
+        ''' </summary>
         Public Sub SetActiveCell_RClick(spr As FpSpread, e As CellClickEventArgs)
             If e.Button <> MouseButtons.Right OrElse e.ColumnHeader OrElse e.RowHeader OrElse e.Row < 0 Then Return
             spr.ActiveSheet.SetActiveCell(e.Row, Math.Max(0, e.Column))
@@ -186,7 +201,10 @@ Namespace cspModComSpread
             Return rows.ToList()
         End Function
 
-        ''' <summary>Prints the sheet (sheetIndex -1 is the current sheet). Print errors are shown and passed over.</summary>
+        ''' <summary>
+        ''' Prints the sheet (sheetIndex -1 is the current sheet). Print errors are shown and passed
+        ''' over.
+        ''' </summary>
         <Extension>
         Public Sub SafePrint(owner As FpSpread, spr As FpSpread, Optional sheetIndex As Integer = -1)
             Try

@@ -1,4 +1,5 @@
-' Shared EMR calculation helpers (admission periods, unit price per point, code names, SAM files) and the industrial accident API send.
+' Shared EMR calculation helpers (admission periods, unit price per point, code names, SAM files)
+' and the industrial accident API send.
 Imports System.IO
 Imports System.Net
 
@@ -15,7 +16,10 @@ Namespace cspModCommon
             Return modCommon.CodeMyungSeek("급여제한", Trim(code & ""))
         End Function
 
-        ''' <summary>Unit price per point for the type and date (jumdanga: jd_yuhyung, jd_symd, jd_danga, latest start date not after it).</summary>
+        ''' <summary>
+        ''' Unit price per point for the type and date (jumdanga: jd_yuhyung, jd_symd, jd_danga,
+        ''' latest start date not after it).
+        ''' </summary>
         Public Function getJumdanga(ByVal saup As String, ByVal ymd As String, ByVal yuhyung As String,
                                     Optional ByVal kind As Integer = 0, Optional ByVal hanbang As Boolean = False) As Double
             Dim dt = modCommon.My_SELECT(modCommon.myCon,
@@ -29,13 +33,17 @@ Namespace cspModCommon
             Return IchValue("SELECT IFNULL(MAX(ch_endymd), '') FROM ich WHERE ch_chart = @chart AND ch_ibymd = @ibymd", chart, ibymd, "")
         End Function
 
-        ''' <summary>Start date of the admission period that holds the claim date (chungymd) (ich).</summary>
+        ''' <summary>
+        ''' Start date of the admission period that holds the claim date (chungymd) (ich).
+        ''' </summary>
         Public Function spStartymdSeek(ByVal chart As String, ByVal ibymd As String, ByVal chungymd As String) As String
             Return IchValue("SELECT IFNULL(MAX(ch_startymd), '') FROM ich WHERE ch_chart = @chart AND ch_ibymd = @ibymd AND ch_startymd <= @ymd",
                             chart, ibymd, chungymd)
         End Function
 
-        ''' <summary>Number of the period in the same admission up to the claim date (from 1, ich).</summary>
+        ''' <summary>
+        ''' Number of the period in the same admission up to the claim date (from 1, ich).
+        ''' </summary>
         Public Function reIbwonIndexSeek(ByVal chart As String, ByVal ibymd As String, ByVal teymd As String, ByVal chungymd As String,
                                          ByVal claimTeymd As String, ByVal yuhyung As String) As Integer
             Return CInt(Val(IchValue("SELECT COUNT(*) FROM ich WHERE ch_chart = @chart AND ch_ibymd = @ibymd AND ch_startymd <= @ymd",
@@ -43,8 +51,9 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' Veterans' reduction: Sw13 "S" is 90% of the patient share, "Y" 60% (below 10 won cut off), into exemptKumak.
-        ''' For a reduced patient ("Y") with apply, that amount moves from the patient share (pBonKumak) to the claim (pBChungKumak).
+        ''' Veterans' reduction: Sw13 "S" is 90% of the patient share, "Y" 60% (below 10 won cut
+        ''' off), into exemptKumak. For a reduced patient ("Y") with apply, that amount moves from
+        ''' the patient share (pBonKumak) to the claim (pBChungKumak).
         ''' </summary>
         Public Sub 보훈감면환자계산(ByVal sw13 As String, ByVal 감면환자 As String, ByRef bonKumak As Double, ByRef hyBonKumak As Double,
                                 ByRef covidBonKumak As Double, ByRef jiwonKumak As Double, ByVal bChung As Double,
@@ -66,11 +75,14 @@ Namespace cspModCommon
         End Function
     End Module
 
-    ''' <summary>Industrial accident (Comwel) claims API: the address is [Comwel] ApiUrl in the settings file.</summary>
+    ''' <summary>
+    ''' Industrial accident (Comwel) claims API: the address is [Comwel] ApiUrl in the settings
+    ''' file.
+    ''' </summary>
     Public Module clsComwelAPIModule
         ''' <summary>
-        ''' Sends params (JSON) to apiPath, with the auth key, PIN, institution number and business number as headers.
-        ''' The response body goes to rtnMessage. True on HTTP success.
+        ''' Sends params (JSON) to apiPath, with the auth key, PIN, institution number and business
+        ''' number as headers. The response body goes to rtnMessage. True on HTTP success.
         ''' </summary>
         Public Function comwelAPISend(ByVal apiPath As String, ByVal authKey As String, ByVal pinCode As String, ByVal yoyangNo As String,
                                       ByVal saupNo As String, ByVal params As String, ByRef rtnMessage As String) As Boolean

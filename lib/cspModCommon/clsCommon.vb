@@ -1,4 +1,5 @@
-' Shared EMR classes: combo values, text wrapping, separate connections, base list, claim closing state, logs and upload, grid code events.
+' Shared EMR classes: combo values, text wrapping, separate connections, base list, claim closing
+' state, logs and upload, grid code events.
 Imports MySql.Data.MySqlClient
 Imports Newtonsoft.Json
 Imports cspVarSetup
@@ -15,7 +16,9 @@ Namespace cspModCommon
     End Class
 
     Public Class CsString
-        ''' <summary>Splits text into lines that fit width pixels (line breaks also split).</summary>
+        ''' <summary>
+        ''' Splits text into lines that fit width pixels (line breaks also split).
+        ''' </summary>
         Public Shared Function SplitWidth(ByVal text As String, ByVal font As Font, ByVal width As Integer) As List(Of String)
             Dim lines As New List(Of String)
             For Each para In (text & "").Replace(vbCrLf, vbLf).Split(CChar(vbLf))
@@ -32,7 +35,9 @@ Namespace cspModCommon
         End Function
     End Class
 
-    ''' <summary>Separate connection (to dbName with the server and user of the settings file).</summary>
+    ''' <summary>
+    ''' Separate connection (to dbName with the server and user of the settings file).
+    ''' </summary>
     Public Class CsMaria
         Implements IDisposable
         Public ReadOnly Property Conn As MySqlConnection
@@ -63,7 +68,10 @@ Namespace cspModCommon
         Public 테스트 As Boolean
     End Class
 
-    ''' <summary>Contents of the baselist table (bl_gubun, bl_name, bl_value1, bl_value2). In use when a row exists.</summary>
+    ''' <summary>
+    ''' Contents of the baselist table (bl_gubun, bl_name, bl_value1, bl_value2). In use when a row
+    ''' exists.
+    ''' </summary>
     Public Class BaseListRecord
         Public 계산 As New BaseList계산
         Public 청구 As New BaseList청구
@@ -93,7 +101,9 @@ Namespace cspModCommon
             Load()
         End Sub
 
-        ''' <summary>Refills BaseListData (gubun calculation, claims, industrial accident, checks).</summary>
+        ''' <summary>
+        ''' Refills BaseListData (gubun calculation, claims, industrial accident, checks).
+        ''' </summary>
         Public Shared Sub Load()
             modCommon.TableExist(modCommon.myCon, "", modCommon.WSREC.DBDir, "baselist", True)
             Dim dt = modCommon.My_SELECT(modCommon.myCon, "SELECT bl_gubun, bl_name, bl_value1, bl_value2 FROM baselist", modCommon.WSREC.DBDir)
@@ -138,9 +148,12 @@ Namespace cspModCommon
             Return Task.Run(Sub() modCommon.ErrLog2(ex.ToString(), False))
         End Function
 
-        ''' <summary>Uploads one prepared claim as JSON into the chupload table. Failures go to onError.</summary>
+        ''' <summary>
+        ''' Uploads one prepared claim as JSON into the chupload table. Failures go to onError.
+        ''' </summary>
         Public Sub UploadCh(ByVal dto As Object, ByVal onError As Action(Of Exception))
-            ' Called from a background task (APISendService), so it uploads on its own connection, not the screens' myCon.
+            ' Called from a background task (APISendService), so it uploads on its own connection,
+            ' not the screens' myCon.
             Try
                 Using db As New CsMaria(modCommon.WSREC.DBDir)
                     modCommon.TableExist(db.Conn, "", modCommon.WSREC.DBDir, "chupload", True)

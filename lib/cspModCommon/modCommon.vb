@@ -1,4 +1,5 @@
-' Shared EMR module (settings, connection, session records): the host calls SettingsLoad(ini path), then UserLoad(user ID).
+' Shared EMR module (settings, connection, session records): the host calls SettingsLoad(ini path),
+' then UserLoad(user ID).
 Imports System.IO
 Imports MySql.Data.MySqlClient
 Imports cspVarSetup
@@ -34,8 +35,8 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' Reads the settings file, opens myCon and fills WSREC (setup '00' rows + settings file), WKSREC (setup site rows)
-        ''' and the base list (baselist).
+        ''' Reads the settings file, opens myCon and fills WSREC (setup '00' rows + settings file),
+        ''' WKSREC (setup site rows) and the base list (baselist).
         ''' </summary>
         Public Sub SettingsLoad(ByVal iniPath As String)
             Ini.Clear()
@@ -65,7 +66,8 @@ Namespace cspModCommon
             myCon = New MySqlConnection(ConnString)
             myCon.Open()
 
-            ' Every string field starts as "", then the setup table and the settings file write over it in that order.
+            ' Every string field starts as "", then the setup table and the settings file write over
+            ' it in that order.
             Dim setup = My_SELECT(myCon, "SELECT su_kwamok, su_no, su_value FROM setup", IniValue("DB", "DBDir"))
             For Each f In GetType(WSRECORD).GetFields()
                 If f.FieldType Is GetType(String) Then f.SetValue(WSREC, "")

@@ -1,13 +1,18 @@
-' Shared EMR module (name and code lookups): practitioners (doctor, bsh), workplaces (jh, bh), usage (br), base codes (dp), prices (jk), EDI item codes.
+' Shared EMR module (name and code lookups): practitioners (doctor, bsh), workplaces (jh, bh), usage
+' (br), base codes (dp), prices (jk), EDI item codes.
 Imports MySql.Data.MySqlClient
 
 Namespace cspModCommon
 
     Partial Public Module modCommon
 
-        ' -- Practitioners: the doctor table has a start date (doctor_ymd) and stop date (doctor_jungji) per code (doctor_code) --
+        ' -- Practitioners: the doctor table has a start date (doctor_ymd) and stop date
+        ' (doctor_jungji) per code (doctor_code) --
 
-        ''' <summary>Practitioner row in use on ymd (latest start date, no stop date or stop date not before ymd), or Nothing.</summary>
+        ''' <summary>
+        ''' Practitioner row in use on ymd (latest start date, no stop date or stop date not before
+        ''' ymd), or Nothing.
+        ''' </summary>
         Private Function DoctorRow(ByVal con As IDbConnection, ByVal jinchal As String, ByVal ymd As String) As DataRow
             Dim dt = My_SELECT(con, "SELECT * FROM doctor WHERE doctor_code = @jinchal AND doctor_ymd <= @ymd " &
                                "AND (IFNULL(doctor_jungji, '') = '' OR doctor_jungji >= @ymd) ORDER BY doctor_ymd DESC LIMIT 1",
@@ -15,7 +20,10 @@ Namespace cspModCommon
             Return If(dt.Rows.Count = 0, Nothing, dt.Rows(0))
         End Function
 
-        ''' <summary>Returns the practitioner's licence kind, licence number, name and resident number (doctor_etc2); all "" and False when none.</summary>
+        ''' <summary>
+        ''' Returns the practitioner's licence kind, licence number, name and resident number
+        ''' (doctor_etc2); all "" and False when none.
+        ''' </summary>
         Public Function JinchalCheck2(ByVal jinchal As String, ByVal ymd As String, ByRef docKind As String, ByRef meonheo As String,
                                       ByRef doctorName As String, ByRef doctorJumin As String) As Boolean
             Dim r = DoctorRow(myCon, jinchal, ymd)
@@ -43,14 +51,20 @@ Namespace cspModCommon
             Return If(r Is Nothing, "", Trim(r("doctor_kwamok") & ""))
         End Function
 
-        ''' <summary>Practitioner in charge of an inpatient on ymd: last change up to that day in bsh (cancelled bsh_dc '1' left out), or "".</summary>
+        ''' <summary>
+        ''' Practitioner in charge of an inpatient on ymd: last change up to that day in bsh
+        ''' (cancelled bsh_dc '1' left out), or "".
+        ''' </summary>
         Public Function bshJinchalSeek(ByVal con As IDbConnection, ByVal chart As String, ByVal ibymd As String, ByVal ymd As String) As String
             Dim dt = My_SELECT(con, "SELECT bsh_jinchal FROM bsh WHERE bsh_chart = @chart AND bsh_ibymd = @ibymd AND bsh_ymd <= @ymd " &
                                "AND IFNULL(bsh_dc, '') <> '1' ORDER BY bsh_ymd DESC LIMIT 1", WSREC.DBDir, New With {chart, ibymd, ymd})
             Return If(dt.Rows.Count = 0, "", Trim(dt.Rows(0)(0) & ""))
         End Function
 
-        ''' <summary>Practitioner combo: "code name" (value code) of those in use on ymd (date text); addAll puts "00 전체" first.</summary>
+        ''' <summary>
+        ''' Practitioner combo: "code name" (value code) of those in use on ymd (date text); addAll
+        ''' puts "00 전체" first.
+        ''' </summary>
         Public Sub ComboJinchalSet(ByVal ymd As String, ByVal cmb As ComboBox, ByVal addAll As Boolean)
             Dim d = If(IsDate(ymd), Format(CDate(ymd), "yyyyMMdd"), GetOnlyNumber(ymd))
             Dim dt = My_SELECT(myCon, "SELECT CONCAT(doctor_code, ' ', MAX(doctor_name)) AS name, doctor_code AS code FROM doctor " &
@@ -72,7 +86,10 @@ Namespace cspModCommon
             Return If(dt.Rows.Count = 0, "", Trim(dt.Rows(0)(0) & ""))
         End Function
 
-        ''' <summary>Actual workplace name: when not in jh, the industrial accident workplace (company name in bh, the latest).</summary>
+        ''' <summary>
+        ''' Actual workplace name: when not in jh, the industrial accident workplace (company name
+        ''' in bh, the latest).
+        ''' </summary>
         Public Function SaupkihoNameSeek2(ByVal con As IDbConnection, ByVal saupkiho As String, Optional ByVal dbName As String = "") As String
             Dim name = SaupkihoNameSeek(con, saupkiho, dbName)
             If name <> "" Then Return name
@@ -82,7 +99,8 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' Name in the br table: br_code joins the group (two digits) and the code (e.g. "09" + auto insurer code). withCode gives "code name".
+        ''' Name in the br table: br_code joins the group (two digits) and the code (e.g. "09" +
+        ''' auto insurer code). withCode gives "code name".
         ''' </summary>
         Public Function YongbupNameSeek(ByVal con As IDbConnection, ByVal gubun As String, ByVal code As String,
                                         Optional ByVal dbName As String = "", Optional ByVal withCode As Boolean = False) As String
@@ -102,11 +120,13 @@ Namespace cspModCommon
             Return If(hanbang, "hdd", "dd")
         End Function
 
-        ' -- Base codes (dp): consignment institutions and the like. dp_chamgo holds rates (%) two digits each, dp_yoyangkiho that institution's number --
+        ' -- Base codes (dp): consignment institutions and the like. dp_chamgo holds rates (%) two
+        ' digits each, dp_yoyangkiho that institution's number --
 
         ''' <summary>
-        ''' Rate (%) and institution number (yoyangkiho) of a base code. Group 01 takes the first two digits, 04~06 the digits of the type
-        ''' (04 1-2, 05 3-4, 06 5-6, 07 7-8, 08 9-10), others all of dp_chamgo. 0 when the code is missing (yoyangkiho unchanged).
+        ''' Rate (%) and institution number (yoyangkiho) of a base code. Group 01 takes the first
+        ''' two digits, 04~06 the digits of the type (04 1-2, 05 3-4, 06 5-6, 07 7-8, 08 9-10),
+        ''' others all of dp_chamgo. 0 when the code is missing (yoyangkiho unchanged).
         ''' </summary>
         Public Function dpGasanyulSeek(ByVal dpGubun As String, ByVal dpCode As String, ByVal ymd As String, ByVal yuhyung As String,
                                        ByRef yoyangkiho As String) As Integer
@@ -125,7 +145,8 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' Price of a consignment line: the insurance price (jk_bodanga) of the code (ys/jk) on the treatment date, or the current price (myDanga) when not in the price table.
+        ''' Price of a consignment line: the insurance price (jk_bodanga) of the code (ys/jk) on the
+        ''' treatment date, or the current price (myDanga) when not in the price table.
         ''' </summary>
         Public Function dpDangaSeek(ByVal code As String, ByVal ymd As String, ByVal codeGubun As String, ByVal gasanGubun As String,
                                     ByVal dpYoyangKiho As String, ByVal myDanga As Double, ByVal dpGubun As String, ByVal dpCode As String) As Double
@@ -138,8 +159,9 @@ Namespace cspModCommon
         ' -- EDI item codes --
 
         ''' <summary>
-        ''' EDI item of a statement: benefit kind gu 100/100 (3) gives item U, selective benefit (A 100/50, B 100/80, D 100/30, E 100/90)
-        ''' that letter; the sub-item by code kind (yakgu) is procedure 01, drug (3, 4, 5) 02, material (8) 03. Otherwise the fee item as it is.
+        ''' EDI item of a statement: benefit kind gu 100/100 (3) gives item U, selective benefit (A
+        ''' 100/50, B 100/80, D 100/30, E 100/90) that letter; the sub-item by code kind (yakgu) is
+        ''' procedure 01, drug (3, 4, 5) 02, material (8) 03. Otherwise the fee item as it is.
         ''' </summary>
         Private Sub EDIHangMok(ByVal hCode As String, ByVal mCode As String, ByVal gu As String, ByVal yakgu As String,
                                ByRef ehCode As String, ByRef emCode As String)
@@ -158,8 +180,9 @@ Namespace cspModCommon
         End Sub
 
         ''' <summary>
-        ''' Sets the EDI item (ehCode/emCode) of a treatment line from the fee item (hCode/mCode), benefit kind (gu) and code kind (yakgu).
-        ''' The later arguments (planned and switch values) are not used by this rule.
+        ''' Sets the EDI item (ehCode/emCode) of a treatment line from the fee item (hCode/mCode),
+        ''' benefit kind (gu) and code kind (yakgu). The later arguments (planned and switch values)
+        ''' are not used by this rule.
         ''' </summary>
         Public Sub hmCodeSeek(ByVal sde As String, ByVal symd As String, ByVal yuhyung As String, ByVal gongsang As String,
                               ByRef hCode As String, ByRef mCode As String, ByRef ehCode As String, ByRef emCode As String,
@@ -178,7 +201,10 @@ Namespace cspModCommon
             EDIHangMok(hCode, mCode, gu, yakgu, ehCode, emCode)
         End Sub
 
-        ''' <summary>EDI item of a auto insurance statement: item (hang/mok) and benefit kind (gu), same rule as hmCodeSeek.</summary>
+        ''' <summary>
+        ''' EDI item of an auto insurance statement: item (hang/mok) and benefit kind (gu), same
+        ''' rule as hmCodeSeek.
+        ''' </summary>
         Public Sub EDIJaboHMCodeSeek(ByVal sde As String, ByVal yuhyung As String, ByVal gongsang As String,
                                      ByRef hang As String, ByRef mok As String, ByRef ediHang As String, ByRef ediMok As String,
                                      ByVal n1 As Double, ByVal n2 As Double, ByVal n3 As Double, ByVal n4 As Double, ByVal flag As String,
@@ -194,8 +220,9 @@ Namespace cspModCommon
         End Sub
 
         ''' <summary>
-        ''' "1" for a newborn without a resident number (temporary number whose last six digits are all 0), otherwise "0". Several patients
-        ''' share such a number, so callers also match the name on "1".
+        ''' "1" for a newborn without a resident number (temporary number whose last six digits are
+        ''' all 0), otherwise "0". Several patients share such a number, so callers also match the
+        ''' name on "1".
         ''' </summary>
         Public Function BabyCheck(ByVal jumin As String, ByVal ymd As String) As String
             Dim j = GetOnlyNumber(jumin)

@@ -11,13 +11,18 @@ Namespace cspModCommon
             End Get
         End Property
 
-        ''' <summary>Site combo (pnl is hidden when there is only one site). hanbang lists only oriental medicine sites (kSetup11 "Y").</summary>
+        ''' <summary>
+        ''' Site combo (pnl is hidden when there is only one site). hanbang lists only oriental
+        ''' medicine sites (kSetup11 "Y").
+        ''' </summary>
         Public Sub ComboSaupSet1(ByVal cmb As ComboBox, ByVal pnl As Control, ByVal hanbang As Boolean)
             ComboSaupSet3(cmb, False, hanbang)
             If pnl IsNot Nothing Then pnl.Visible = cmb.Items.Count > 1
         End Sub
 
-        ''' <summary>Site combo: addAll puts "00 전체" first, hanbang lists only oriental medicine sites.</summary>
+        ''' <summary>
+        ''' Site combo: addAll puts "00 전체" first, hanbang lists only oriental medicine sites.
+        ''' </summary>
         Public Sub ComboSaupSet3(ByVal cmb As ComboBox, ByVal addAll As Boolean, ByVal hanbang As Boolean)
             ComboSaupSet(cmb)
             Dim dt = CType(cmb.DataSource, DataTable)

@@ -1,4 +1,5 @@
-' Shared EMR module (screens): messages, error log, progress window, Korean input, combos, form lookup, DLL loading.
+' Shared EMR module (screens): messages, error log, progress window, Korean input, combos, form
+' lookup, DLL loading.
 Imports System.IO
 Imports System.Reflection
 
@@ -13,7 +14,10 @@ Namespace cspModCommon
 
     Partial Public Module modCommon
 
-        ''' <summary>ComboItem combo (several values per item). Kept in modCommon so it is also cspModCommon.csCombo.</summary>
+        ''' <summary>
+        ''' ComboItem combo (several values per item). Kept in modCommon so it is also
+        ''' cspModCommon.csCombo.
+        ''' </summary>
         Public NotInheritable Class csCombo
             Public Shared Sub ItemsAdd(ByVal cmb As ComboBox, ByVal text As String, ParamArray ByVal values() As Object)
                 If values.Length = 1 AndAlso TypeOf values(0) Is Array Then values = CType(values(0), Array).Cast(Of Object).ToArray()
@@ -27,7 +31,9 @@ Namespace cspModCommon
                 Return it.Values(index)
             End Function
 
-            ''' <summary>Chooses the item whose value number index is value (no selection when none).</summary>
+            ''' <summary>
+            ''' Chooses the item whose value number index is value (no selection when none).
+            ''' </summary>
             Public Shared Sub set_SelectedValue(ByVal cmb As ComboBox, ByVal index As Integer, ByVal value As Object)
                 For i = 0 To cmb.Items.Count - 1
                     Dim it = TryCast(cmb.Items(i), ComboItem)
@@ -46,7 +52,9 @@ Namespace cspModCommon
             Return MessageBox.Show(text, If(title = "", WSREC.HosName & "", title), buttons, ic(Math.Min(Math.Max(CInt(icon), 0), 3)))
         End Function
 
-        ''' <summary>Appends the error to BasePath\Log\ErrLog_yyyyMMdd.txt and shows it when show.</summary>
+        ''' <summary>
+        ''' Appends the error to BasePath\Log\ErrLog_yyyyMMdd.txt and shows it when show.
+        ''' </summary>
         Public Sub ErrLog2(ByVal text As String, Optional ByVal show As Boolean = False)
             Try
                 Dim dir = Path.Combine(If(BasePath = "", AppDomain.CurrentDomain.BaseDirectory, BasePath), "Log")
@@ -107,7 +115,9 @@ Namespace cspModCommon
             Next
         End Sub
 
-        ''' <summary>True when a form named formName is open (activate brings it to the front).</summary>
+        ''' <summary>
+        ''' True when a form named formName is open (activate brings it to the front).
+        ''' </summary>
         Public Function FormActing(ByVal formName As String, Optional ByVal activate As Boolean = False) As Boolean
             For Each f As Form In Application.OpenForms
                 If String.Equals(f.Name, formName, StringComparison.OrdinalIgnoreCase) Then
@@ -130,7 +140,8 @@ Namespace cspModCommon
         End Sub
 
         ''' <summary>
-        ''' Loads the assembly fileName from the program folder and returns a new instance of type className (for late binding).
+        ''' Loads the assembly fileName from the program folder and returns a new instance of type
+        ''' className (for late binding).
         ''' </summary>
         Public Function DllReflection(ByVal fileName As String, ByVal className As String) As Object
             Dim asm = Assembly.LoadFrom(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, fileName))
@@ -151,7 +162,9 @@ Namespace cspModCommon
             cmb.DataSource = dt
         End Sub
 
-        ''' <summary>Claim week combo: "0 월단위청구", "1 1주차청구" ... up to weeks (values "0".."n").</summary>
+        ''' <summary>
+        ''' Claim week combo: "0 월단위청구", "1 1주차청구" ... up to weeks (values "0".."n").
+        ''' </summary>
         Public Sub ComboBaseListSet(ByVal weeks As Integer, ByVal cmb As ComboBox)
             Dim dt As New DataTable
             dt.Columns.Add("name") : dt.Columns.Add("code")
@@ -163,7 +176,10 @@ Namespace cspModCommon
             cmb.DataSource = dt
         End Sub
 
-        ''' <summary>Grid column header search: asks for the text and moves to the next matching row in that column.</summary>
+        ''' <summary>
+        ''' Grid column header search: asks for the text and moves to the next matching row in that
+        ''' column.
+        ''' </summary>
         Public Sub SprSearchShow(ByVal spr As Object, ByVal sheetIndex As Integer, ByVal col As Integer, ByVal header As String)
             Dim find = InputBox("찾을 내용 (" & header & ")", "찾기")
             If Trim(find) = "" Then Return
@@ -179,10 +195,16 @@ Namespace cspModCommon
             Msg("찾는 내용이 없습니다.", MessageBoxButtons.OK, MsgIcon.Information)
         End Sub
 
-        ''' <summary>Notice the host's (EMR) auto logout shows while a long task runs (set when the task starts, cleared when it ends).</summary>
+        ''' <summary>
+        ''' Notice the host's (EMR) auto logout shows while a long task runs (set when the task
+        ''' starts, cleared when it ends).
+        ''' </summary>
         Public LogoutTimerMessageList As New List(Of String)
 
-        ''' <summary>Yields for ms milliseconds while handling window messages (a cancel button and the like can run meanwhile).</summary>
+        ''' <summary>
+        ''' Yields for ms milliseconds while handling window messages (a cancel button and the like
+        ''' can run meanwhile).
+        ''' </summary>
         Public Sub DoEvents(Optional ByVal ms As Integer = 0)
             Dim sw = Stopwatch.StartNew()
             Do
@@ -201,7 +223,10 @@ Namespace cspModCommon
             End Using
         End Function
 
-        ''' <summary>Puts the sizes of ctrl and its named controls as "name|width|height" into a new list col.</summary>
+        ''' <summary>
+        ''' Puts the sizes of ctrl and its named controls as "name|width|height" into a new list
+        ''' col.
+        ''' </summary>
         Public Sub ControlsSize_MakeCollection(ByVal ctrl As Control, ByRef col As Specialized.StringCollection)
             Dim list As New Specialized.StringCollection
             Dim add As Action(Of Control) = Nothing
@@ -215,7 +240,10 @@ Namespace cspModCommon
             col = list
         End Sub
 
-        ''' <summary>Restores the sizes kept by ControlsSize_MakeCollection to the same-named controls of form (nothing when col is missing).</summary>
+        ''' <summary>
+        ''' Restores the sizes kept by ControlsSize_MakeCollection to the same-named controls of
+        ''' form (nothing when col is missing).
+        ''' </summary>
         Public Sub ControlsSize_Load(ByVal form As Control, ByVal col As Specialized.StringCollection)
             If col Is Nothing Then Return
             For Each item In col
@@ -228,8 +256,9 @@ Namespace cspModCommon
     End Module
 
     ''' <summary>
-    ''' Stand-in: the medical record (EMR chart) viewer belongs to the host EMR and is not here. Rights are the user's print
-    ''' right (users.us_aprint "1"); opening the viewer tells the user to open it in the EMR.
+    ''' Stand-in: the medical record (EMR chart) viewer belongs to the host EMR and is not here.
+    ''' Rights are the user's print right (users.us_aprint "1"); opening the viewer tells the user
+    ''' to open it in the EMR.
     ''' </summary>
     Public Class cls열람
         Public Enum Auth
@@ -243,7 +272,10 @@ Namespace cspModCommon
             Return dt.Rows.Count > 0 AndAlso Trim(dt.Rows(0)(0) & "") = "1"
         End Function
 
-        ''' <summary>Chart viewer: missing here, so it tells the user only when they open it (calls made while reading a chart have nothing to do).</summary>
+        ''' <summary>
+        ''' Chart viewer: missing here, so it tells the user only when they open it (calls made
+        ''' while reading a chart have nothing to do).
+        ''' </summary>
         Public Shared Sub EMRViewerLoad(ByVal usr As cspVarSetup.clsVarSetup.userRecord, ByVal chart As String, ByVal gubun As String,
                                         ByVal isChartLoading As Boolean, ByVal symd As String, ByVal eymd As String)
             If isChartLoading Then Return

@@ -1,10 +1,14 @@
-' DB row models (for Dapper DpQuery(Of T)). Property names are the column names without the table prefix (gi_, ch_, op_ ...).
-' RowMap.Use maps the prefixed columns to the properties. Amounts and quantities are Double, the rest strings.
+' DB row models (for Dapper DpQuery(Of T)). Property names are the column names without the table
+' prefix (gi_, ch_, op_ ...). RowMap.Use maps the prefixed columns to the properties. Amounts and
+' quantities are Double, the rest strings.
 Imports System.Reflection
 Imports Dapper
 
 Namespace cspModels
-    ''' <summary>Maps a column like "gi_chart" to the Chart property, and a column without prefix (gijumin, code) to the same-named property.</summary>
+    ''' <summary>
+    ''' Maps a column like "gi_chart" to the Chart property, and a column without prefix (gijumin,
+    ''' code) to the same-named property.
+    ''' </summary>
     Public Module RowMap
         Public Sub Use(t As Type)
             If TypeOf SqlMapper.GetTypeMap(t) Is CustomPropertyTypeMap Then Return

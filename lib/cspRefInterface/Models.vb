@@ -1,4 +1,5 @@
-' Claim data uploaded to the reference server (CreateChDto: one claim = base data + treatment Jy + diagnoses Sk + specific details Jc).
+' Claim data uploaded to the reference server (CreateChDto: one claim = base data + treatment Jy +
+' diagnoses Sk + specific details Jc).
 Namespace cspRefInterface.Models
     ''' <summary>Patient</summary>
     Public Class InfoDto

@@ -1,4 +1,5 @@
-' Lookup windows (loaded late through DllReflection("cspSeek.dll", "clsSeek")): diagnosis and base code (dp) pickers, drug information.
+' Lookup windows (loaded late through DllReflection("cspSeek.dll", "clsSeek")): diagnosis and base
+' code (dp) pickers, drug information.
 Imports MySql.Data.MySqlClient
 Imports cspModCommon.modCommon
 
@@ -7,8 +8,9 @@ Namespace cspSeek
     Public Class clsSeek
 
         ''' <summary>
-        ''' Diagnosis lookup: shows the diagnoses (sk, oriental hsk) starting with skCode in use on Ymd and returns the chosen code and name in skCode and skMyung.
-        ''' Gubun "완전코드" leaves out incomplete codes (sk_imperfect = '1'). skCode is "" when nothing is chosen.
+        ''' Diagnosis lookup: shows the diagnoses (sk, oriental hsk) starting with skCode in use on
+        ''' Ymd and returns the chosen code and name in skCode and skMyung. Gubun "완전코드" leaves out
+        ''' incomplete codes (sk_imperfect = '1'). skCode is "" when nothing is chosen.
         ''' </summary>
         Public Sub SkSearch(ByVal WSREC As Object, ByVal con As MySqlConnection, ByVal Yh As String, ByRef skCode As String,
                             ByRef skMyung As String, ByVal Gubun As String, ByVal Ymd As String)
@@ -23,7 +25,10 @@ Namespace cspSeek
             skMyung = If(r Is Nothing, "", Trim(r(1) & ""))
         End Sub
 
-        ''' <summary>Base code (dp) lookup: shows the codes of dpGubun and returns the chosen code in returnString ("" when none).</summary>
+        ''' <summary>
+        ''' Base code (dp) lookup: shows the codes of dpGubun and returns the chosen code in
+        ''' returnString ("" when none).
+        ''' </summary>
         Public Sub dpSearch(ByVal WSREC As Object, ByVal con As MySqlConnection, ByVal ysCode As String, ByVal dpGubun As String,
                             ByRef returnString As String)
             Dim dt = My_SELECT(con, " SELECT dp_code AS 코드, dp_myung AS 명칭, dp_chamgo AS 참고 FROM dp WHERE dp_gubun = @Gubun " &
@@ -33,7 +38,10 @@ Namespace cspSeek
             returnString = If(r Is Nothing, "", Trim(r(0) & ""))
         End Sub
 
-        ''' <summary>Drug information: shows the name, ingredient and start date history per code from the drug price file (for institution Yoyangno).</summary>
+        ''' <summary>
+        ''' Drug information: shows the name, ingredient and start date history per code from the
+        ''' drug price file (for institution Yoyangno).
+        ''' </summary>
         Public Sub MediInfo(ByVal WSREC As Object, ByVal con As MySqlConnection, ByVal Code As String, ByVal BasePath As String,
                             ByVal Yoyangno As String)
             If Trim(Code & "") = "" Then Exit Sub
@@ -46,7 +54,10 @@ Namespace cspSeek
             Pick("의약품정보조회 (요양기관 " & Yoyangno & ")", dt)
         End Sub
 
-        ''' <summary>Shows dt as a table and returns the row chosen by double-click or Enter (Nothing when closed).</summary>
+        ''' <summary>
+        ''' Shows dt as a table and returns the row chosen by double-click or Enter (Nothing when
+        ''' closed).
+        ''' </summary>
         Private Function Pick(ByVal Title As String, ByVal dt As DataTable) As DataRow
             Dim picked As DataRow = Nothing
             Using f As New Form With {.Text = Title, .Size = New Size(640, 480), .StartPosition = FormStartPosition.CenterScreen, .KeyPreview = True}

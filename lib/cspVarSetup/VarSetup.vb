@@ -1,8 +1,12 @@
-' Settings records: whole hospital (WSREC), per site (WKSREC), user (userRecord). cspModCommon.modCommon.SettingsLoad fills them.
+' Settings records: whole hospital (WSREC), per site (WKSREC), user (userRecord).
+' cspModCommon.modCommon.SettingsLoad fills them.
 Namespace cspVarSetup
 
     Public Module VarSetup
-        ''' <summary>Whole-hospital settings: DB names and folders from the settings file, SetupNNN from the setup table (su_kwamok '00', su_no NNN).</summary>
+        ''' <summary>
+        ''' Whole-hospital settings: DB names and folders from the settings file, SetupNNN from the
+        ''' setup table (su_kwamok '00', su_no NNN).
+        ''' </summary>
         Public Class WSRECORD
             Public DBDir, JinryoDir, DiskDir, GdiskDir, MisDir, KichoDir As String
             Public EdiDir, EdiSendDir, EdiAcceptDir, DDDir As String
@@ -16,7 +20,9 @@ Namespace cspVarSetup
     End Module
 
     Public Class clsVarSetup
-        ''' <summary>Site (department) settings: the setup table rows whose su_kwamok is the site code.</summary>
+        ''' <summary>
+        ''' Site (department) settings: the setup table rows whose su_kwamok is the site code.
+        ''' </summary>
         Public Structure KwaSuRec
             Public Saup, Yoyangno, SYoyangNo, SaupNo, SangHo, Daepyo, ChungName, ChungJuminNo, Boho,
                    TelNo, Address, PostNo, EdiID, EdiAcceptID As String

@@ -4,9 +4,9 @@ Imports System.Windows.Forms
 
 Namespace AxXtremeSuiteControls
 
-    ' MultiLine, MaxLength and Text are the TextBox's own.
-    ' SetMask(mask, literal): takes characters only at the mask's input places (0 9 # A a L ? & C > <);
-    ' other places keep the mask character. Empty input places show the literal's character (usually "_").
+    ' MultiLine, MaxLength and Text are the TextBox's own. SetMask(mask, literal): takes characters
+    ' only at the mask's input places (0 9 # A a L ? & C > <); other places keep the mask character.
+    ' Empty input places show the literal's character (usually "_").
     Public Class AxFlatEdit
         Inherits TextBox
         Implements ISupportInitialize

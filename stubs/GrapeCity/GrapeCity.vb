@@ -50,7 +50,8 @@ End Namespace
 
 Namespace GrapeCity.Win.Spread.InputMan.CellType
 
-    ' Combo cell of the grid: items added with Items.Add are the combo list itself (ComboBoxCellType.Items).
+    ' Combo cell of the grid: items added with Items.Add are the combo list itself
+    ' (ComboBoxCellType.Items).
     Public Class GcComboBoxCellType
         Inherits FarPoint.Win.Spread.CellType.ComboBoxCellType
 

@@ -5,8 +5,9 @@ Imports System.Windows.Forms
 
 Namespace UserResizeControl
 
-    ' Laid on a form (Dock Fill), it moves and sizes the controls in proportion when the form is resized.
-    ' The options starting with an underscore are only ever False in this module, so they just keep their value.
+    ' Laid on a form (Dock Fill), it moves and sizes the controls in proportion when the form is
+    ' resized. The options starting with an underscore are only ever False in this module, so they
+    ' just keep their value.
     Public Class UserResizeControl
         Inherits Control
 

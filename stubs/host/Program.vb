@@ -22,7 +22,8 @@ Public Module Program
 
         SettingsLoad(ini)
         If userID = "" Then userID = IniValue("User", "ID", "admin")
-        ' Comwel API stand-in server (stubs/ComwelServer): started along when the settings address points at this machine.
+        ' Comwel API stand-in server (stubs/ComwelServer): started along when the settings address
+        ' points at this machine.
         Dim comwelUrl = IniValue("Comwel", "ApiUrl")
         Dim comwel = If(comwelUrl.StartsWith("http://127.0.0.1"), New Comwel.ComwelServer(comwelUrl), Nothing)
         Dim usrR = UserLoad(userID)
