@@ -206,6 +206,19 @@ Public Class ListTests
                           sh.Cells(0, sh.Columns("면허번호").Index).Text, sh.Cells(0, sh.Columns("정율/정액").Index).Text})
             Assert.Equal("정율", sh.Cells(1, sh.Columns("정율/정액").Index).Text)
             Assert.Equal({"2", "50,000", "3,000", "47,000"}, {sh.Cells(2, 3).Text, sh.Cells(2, 8).Text, sh.Cells(2, 9).Text, sh.Cells(2, 10).Text})
+            ' 출력 goes to the default printer (cups-pdf); CUPS prints asynchronously, so wait for the page under ~/PDF.
+            Dim pdfDir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+            Dim before = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir), {})
+            Click(f, "btnPrint")
+            Dim page = ""
+            For i = 1 To 60
+                Threading.Thread.Sleep(500)
+                Dim pdf = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf").Except(before).FirstOrDefault(), Nothing)
+                If pdf IsNot Nothing Then page = IO.File.ReadAllText(pdf, Text.Encoding.ASCII).TrimEnd()
+                If page.EndsWith("%%EOF") Then Exit For
+            Next
+            Assert.StartsWith("%PDF", page)
+            Assert.EndsWith("%%EOF", page)
             f.Close()
         End Using
         main.Close()
