@@ -139,22 +139,51 @@ Public Class EDIReadyTests
             End Sub)
     End Sub
 
+    ''' <summary>No send file, no claim number in chasu, no receipt number on the claim.</summary>
+    Private Shared Sub AssertNothingWritten(f As frmEDIReady, sendDir As String)
+        Assert.True(Not Directory.Exists(sendDir) OrElse Directory.GetFiles(sendDir).Length = 0)
+        Assert.Equal(0, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasu WHERE chasu_ym = '202611'", WSREC.DBDir).Rows(0)(0)))
+        Assert.Equal("", My_SELECT(myCon, "SELECT gi_ilyun FROM gi" & f.deR.dbGFile, f.deR.dbGDbName).Rows(0)(0).ToString())
+    End Sub
+
+    Private Shared Function EmptySendDir() As String
+        Dim sendDir = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "HIRAEDI", "SEND")
+        If Directory.Exists(sendDir) Then Array.ForEach(Directory.GetFiles(sendDir), AddressOf IO.File.Delete)
+        Return sendDir
+    End Function
+
     <Fact>
-    Public Sub Start_is_refused_without_an_approval_number_in_programlicense()
+    Public Sub Start_is_refused_by_the_AS_contract_check_of_the_makers_server()
         WithReady(False,
             Sub(main, f, closer)
                 OnePatient(f.deR)
-                Dim sendDir = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "HIRAEDI", "SEND")
-                If Directory.Exists(sendDir) Then Array.ForEach(Directory.GetFiles(sendDir), AddressOf IO.File.Delete)
-                Assert.Equal(0, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM programlicense WHERE pl_version = '091'", WSREC.DBDir).Rows(0)(0)))
+                Dim sendDir = EmptySendDir()
 
                 Ctl(Of Button)(f, "btnReady").PerformClick()
                 Application.DoEvents()
 
+                ' The A/S message is EDIReadyJogun's first check: it stops before the claim number is taken.
+                Assert.Equal(1, closer.Count)
+                Assert.Equal("", Ctl(Of TextBox)(main, "txtChungguNo").Text)
+                AssertNothingWritten(f, sendDir)
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Preparation_is_refused_without_an_approval_number_in_programlicense()
+        WithReady(False,
+            Sub(main, f, closer)
+                OnePatient(f.deR)
+                Dim sendDir = EmptySendDir()
+                Assert.Equal(0, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM programlicense WHERE pl_version = '091'", WSREC.DBDir).Rows(0)(0)))
+
+                ' Right behind the A/S gate: the conditions are filled as after a passed check, then the run starts.
+                Assert.True(main.EDIReadyJogun(f.deR, True, False))
+                CallPrivate(f, "EDIReady", 0)
+                Application.DoEvents()
+
                 Assert.True(closer.Count >= 1)
-                Assert.True(Not Directory.Exists(sendDir) OrElse Directory.GetFiles(sendDir).Length = 0)
-                Assert.Equal(0, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasu WHERE chasu_ym = '202611'", WSREC.DBDir).Rows(0)(0)))
-                Assert.Equal("", My_SELECT(myCon, "SELECT gi_ilyun FROM gi" & f.deR.dbGFile, f.deR.dbGDbName).Rows(0)(0).ToString())
+                AssertNothingWritten(f, sendDir)
             End Sub)
     End Sub
 

@@ -196,16 +196,29 @@ Namespace cspModCommon
             End Try
         End Function
 
-        ' ── 제작사 계약 서버: 이 환경에는 없다. 대역은 언제나 거절한다 (계약 확인은 그대로 막힌다). ──
-        ''' <summary>제작사 서버 접속. 언제나 "N" (접속 안 됨) 을 돌려주고 con 은 Nothing 이다.</summary>
+        ' The maker's contract server (stand-in): it is reached and refuses this site. Its contract table cs
+        ' holds for the care number asked the row of an ended A/S contract (cs_gubun 001, cs_etc1 = '1'); no
+        ' other table (programlicense...) holds a row for the site.
+        ''' <summary>Connects to the maker's server: always "Y"; con is a connection object that is never opened.</summary>
         Public Function ServerConnect(ByRef con As OdbcConnection, ByVal port As String, ByVal dbName As String) As String
-            con = Nothing
-            Return "N 제작사 서버에 접속할 수 없습니다."
+            con = New OdbcConnection()
+            Return "Y"
         End Function
 
-        ''' <summary>제작사 서버 조회. 접속이 없으므로 언제나 실패(예외).</summary>
+        ''' <summary>Answers a SELECT sent to the maker's server with the rows of the refusing server that its WHERE keeps.</summary>
         Public Function ODBC_SELECT(ByVal con As OdbcConnection, ByVal sql As String, ByVal dbName As String) As DataTable
-            Throw New InvalidOperationException("제작사 서버에 접속되어 있지 않습니다.")
+            Dim m = Text.RegularExpressions.Regex.Match(sql, "^\s*SELECT\s+(.+?)\s+FROM\s+(\w+)(?:\s+WHERE\s+(.+?))?\s*$", Text.RegularExpressions.RegexOptions.IgnoreCase Or Text.RegularExpressions.RegexOptions.Singleline)
+            If Not m.Success Then Throw New ArgumentException("ODBC_SELECT: " & sql)
+            Dim cols = m.Groups(1).Value.Split(","c).Select(Function(c) Trim(c)).ToArray()
+            Dim dt As New DataTable(m.Groups(2).Value)
+            If String.Equals(dt.TableName, "cs", StringComparison.OrdinalIgnoreCase) Then
+                dt.Columns.Add("cs_gubun") : dt.Columns.Add("cs_code") : dt.Columns.Add("cs_etc1")
+                dt.Rows.Add("001", Text.RegularExpressions.Regex.Match(sql, "cs_code\s*=\s*'([^']*)'", Text.RegularExpressions.RegexOptions.IgnoreCase).Groups(1).Value, "1")
+            ElseIf cols(0) <> "*" Then
+                For Each c In cols : dt.Columns.Add(c) : Next
+            End If
+            If m.Groups(3).Success AndAlso dt.Rows.Count > 0 Then dt.DefaultView.RowFilter = m.Groups(3).Value.Replace(vbCr, " ").Replace(vbLf, " ")
+            Return If(cols(0) = "*", dt.DefaultView.ToTable(), dt.DefaultView.ToTable(dt.TableName, False, cols))
         End Function
     End Module
 
