@@ -94,7 +94,7 @@ Namespace cspModCommon
             End Try
         End Function
 
-        ''' <summary>표가 있는지 본다. 없고 create 면 TableCreate 로 만든다.</summary>
+        ''' <summary>Whether the table exists; if not and create, TableCreate makes it.</summary>
         Public Function TableExist(ByVal con As MySqlConnection, ByVal kind As String, ByVal dbName As String, ByVal table As String,
                                    Optional ByVal create As Boolean = False) As Boolean
             Dim n = CLng(My_SELECT(con, "SELECT COUNT(*) FROM information_schema.tables WHERE table_schema = @db AND table_name = @tb",
@@ -111,16 +111,26 @@ Namespace cspModCommon
         End Sub
 
         ''' <summary>
-        ''' 필요할 때 만드는 표 (없을 때만). 구조는 표 이름의 글자 부분(gi·jr·f0101...) 으로 TableDDL 에서 고른다.
-        ''' 열은 기본값 '' 인 문자열(# 금액·수량은 DOUBLE, * 긴 글은 TEXT), 첫 *_auto 는 자동번호.
+        ''' Makes a table the code creates on demand (only when missing). Per-month and claim-run tables
+        ''' (jr202612, cjy202612, gi1B01202612 ...) copy their template in cs2002 (db/20_templates.sql);
+        ''' the others take their columns from TableDDL. A table that db/ makes has no entry there.
         ''' </summary>
         Public Sub TableCreate(ByVal con As MySqlConnection, ByVal kind As String, ByVal dbName As String, ByVal table As String)
             table = Trim(table).ToLower()
             Dim key = TableKey(table)
             Dim cols As String = Nothing
-            If Not TableDDL.TryGetValue(key, cols) Then Throw New ArgumentException("TableCreate: 구조가 없는 표 " & table)
-            ' 열이 많은 표는 행 크기 한도(65535 바이트) 때문에 문자열을 TEXT 로 한다.
-            Dim cs = cols.Split(","c)
+            If key <> table Then
+                My_EXECUTE(con, $"CREATE TABLE IF NOT EXISTS `{table}` LIKE `cs2002`.`{key}_template`", dbName)
+                Return
+            End If
+            If Not TableDDL.TryGetValue(key, cols) Then
+                If TableExist(con, kind, dbName, table) Then Return
+                Throw New ArgumentException("TableCreate: 구조가 없는 표 " & table)
+            End If
+            ' Columns after | form the primary key.
+            Dim pk = cols.Split("|"c)
+            ' Tables with many columns hold their strings as TEXT (row size limit of 65535 bytes).
+            Dim cs = pk(0).Split(","c)
             Dim str = If(cs.Length > 60, " TEXT DEFAULT ''", " VARCHAR(255) DEFAULT ''")
             Dim defs As New List(Of String)
             For Each c In cs
@@ -130,24 +140,27 @@ Namespace cspModCommon
                     defs.Add(c.Substring(1) & " DOUBLE DEFAULT 0")
                 ElseIf c.StartsWith("*") Then
                     defs.Add(c.Substring(1) & " TEXT")
+                ElseIf pk.Length > 1 AndAlso Array.IndexOf(pk(1).Split(","c), c) >= 0 Then
+                    defs.Add(c & " VARCHAR(100) NOT NULL DEFAULT ''")
                 Else
                     defs.Add(c & str)
                 End If
             Next
+            If pk.Length > 1 Then defs.Add($"PRIMARY KEY ({pk(1)})")
             My_EXECUTE(con, $"CREATE TABLE IF NOT EXISTS `{table}` ({String.Join(", ", defs)}) DEFAULT CHARSET=utf8mb4", dbName)
         End Sub
 
-        ''' <summary>표 이름에서 구조 키: 고정 표는 이름 그대로, 월별 표는 뒤의 숫자(와 구분) 를 뗀 앞 글자.</summary>
+        ''' <summary>The table's kind: a fixed table's own name, or for a per-month or claim-run table its leading letters.</summary>
         Private Function TableKey(ByVal table As String) As String
             If TableDDL.ContainsKey(table) Then Return table
-            Dim m = Text.RegularExpressions.Regex.Match(table, "^(cjr|cjc|cjs|cjy|cjn|ckb|jr|jc|js|jy|ji|jn|kb|ch|la|gi|gc|gs|gn|ge|gy|gt)")
+            Dim m = Text.RegularExpressions.Regex.Match(table, "^(cjr|cjc|cjs|cjy|cjn|ckb|jr|jc|js|jy|ji|jn|kb|ch|la|gi|gc|gs|gn|ge|gy|gt)[0-9a-z]")
             If Not m.Success Then Return table
-            ' 청구 사본(c...) 과 입원 처방(ji) 은 본 표와 같은 열을 쓴다.
-            Select Case m.Value
+            ' Claim copies (c...) and inpatient orders (ji) have the columns of the base table.
+            Dim k = m.Groups(1).Value
+            Select Case k
                 Case "ji" : Return "jy"
-                Case "cjr", "cjc", "cjs", "cjy", "cjn" : Return m.Value.Substring(1)
-                Case "ckb" : Return "kb"
-                Case Else : Return m.Value
+                Case "cjr", "cjc", "cjs", "cjy", "cjn", "ckb" : Return k.Substring(1)
+                Case Else : Return k
             End Select
         End Function
 
