@@ -6,16 +6,16 @@ Imports cspModCommon.modCommon
 Imports Xunit
 
 ''' <summary>
-''' EDI 준비작업 (frmEDIReady): 청구 자료(gi/gs/gn...)로 심평원 송신 파일을 만든다.
-''' 계약(ASDate)·승인번호(licenseSeek) 검사는 그대로 막으므로, 파일 만들기는 검사를 통과한 뒤 프로그램이 부르는 코드를 바로 부른다.
+''' EDI preparation (frmEDIReady): builds the HIRA send files from the claim tables (gi/gs/gn...).
+''' The contract (ASDate) and approval number (licenseSeek) checks refuse, so the file tests call the code the program runs behind them.
 ''' </summary>
 <Collection("db")>
 Public Class EDIReadyTests
     Private Shared ReadOnly KSC As Encoding = Encoding.GetEncoding("ks_c_5601-1987")
 
     ''' <summary>
-    ''' 메인 화면에서 외래(또는 입원) · 건강보험 · 1차 · 2026년 11월을 고르고 EDI 준비 단추로 화면을 열어 body 를 돌린 뒤
-    ''' 열린 화면을 모두 닫는다. 이 조건의 청구 표와 차수 행은 비운 채로 시작하고 끝에 다시 비운다.
+    ''' Picks outpatient (or inpatient), health insurance, run 1, November 2026 on the main window, opens the screen with the
+    ''' EDI preparation button, runs body and closes every opened window. The claim tables and chasu rows start and end empty.
     ''' </summary>
     Private Shared Sub WithReady(inpatient As Boolean, body As Action(Of frmChungGu, frmEDIReady, MessageCloser))
         Dim main As New frmChungGu
@@ -43,7 +43,7 @@ Public Class EDIReadyTests
                 clear()
                 Ctl(Of Button)(main, "btnEDIReady").PerformClick()
                 Application.DoEvents()
-                ' 사이트ID 는 사업장 설정(EDI 수신 ID)에서 오지만 여기서는 사용자가 적는다.
+                ' The site ID comes from the site settings (EDI receive ID); here the user types it.
                 Ctl(Of TextBox)(main, "txtSiteID").Text = "10100001"
                 body(main, Application.OpenForms.OfType(Of frmEDIReady)().Single(), closer)
             Finally
@@ -56,7 +56,7 @@ Public Class EDIReadyTests
         End Using
     End Sub
 
-    ''' <summary>한 환자의 청구 자료: 명세서(gi), 상병(gs), 진료내역(gn).</summary>
+    ''' <summary>One patient's claim: statement (gi), diagnosis (gs), treatment line (gn).</summary>
     Private Shared Sub OnePatient(d As modChunggu.DBEntri)
         Dim k = $"'{d.dbWeek}', '0', '{d.dbSaup}', '{d.dbWeibgu}', 'C0001', '04', '{If(d.dbWeibgu = "1", "2", "1")}', '20261105'"
         My_EXECUTE(myCon, $"INSERT INTO gi{d.dbGFile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup,
@@ -77,7 +77,7 @@ Public Class EDIReadyTests
         Return args
     End Function
 
-    ''' <summary>파일의 레코드(줄)를 바이트 그대로 나눈다.</summary>
+    ''' <summary>Splits the file into its records (lines) as bytes.</summary>
     Private Shared Function Records(file As String) As List(Of Byte())
         Dim all = IO.File.ReadAllBytes(file), list As New List(Of Byte()), st = 0
         For i = 0 To all.Length - 1
@@ -110,7 +110,7 @@ Public Class EDIReadyTests
     Public Sub V090Ready_writes_the_H010_header_and_the_patient_records()
         WithReady(False,
             Sub(main, f, closer)
-                ' 계약·승인번호 검사를 통과했을 때 프로그램이 하는 일: 청구 조건을 채우고 송신 폴더를 정한 뒤 파일을 만든다.
+                ' What the program does behind the contract and approval checks: fill the conditions, set the send folder, build the file.
                 Assert.True(main.EDIReadyJogun(f.deR, True, False))
                 OnePatient(f.deR)
                 Assert.True(modChunggu.EDIDirSeek(f.deR.dbYm, "08"))
@@ -132,7 +132,7 @@ Public Class EDIReadyTests
                 Assert.Equal("8001011234567", Field(a, 125, 13))
                 Assert.Equal("202611000100001B1J000  ", Field(recs(2), 0, 23))
                 Assert.Equal("202611000100001C01010001" & "1" & "AA154    " & "000001500000", Field(recs(3), 0, 46))
-                ' 청구번호는 차수 테이블에 남는다.
+                ' The claim number stays in chasu.
                 Dim ch = My_SELECT(myCon, "SELECT chasu_chungno FROM chasu WHERE chasu_ym = '202611'", WSREC.DBDir)
                 Assert.Equal(1, ch.Rows.Count)
                 Assert.Equal("1", ch.Rows(0)(0).ToString())
@@ -244,7 +244,7 @@ Public Class EDIReadyTests
         My_EXECUTE(myCon, "DELETE FROM employee WHERE emp_code = 'N30'", WSREC.DBDir)
         My_EXECUTE(myCon, "INSERT INTO employee (emp_code, emp_meonheo, emp_name, emp_bcode, emp_ymd, emp_eymd)
                    VALUES ('N30', '12345', '간호사', '30', '20200101', '20991231')", WSREC.DBDir)
-        ' EDI 준비 화면의 가정간호 단추(btnGajung)가 여는 것과 같다: 가정전문간호사 근무일수 (diIndex 2).
+        ' As the home nursing button (btnGajung) of the preparation screen opens it: home nurse working days (diIndex 2).
         Dim f As New frmDoctorIlsu With {.diIndex = "2"}
         Using New MessageCloser
             Try

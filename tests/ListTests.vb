@@ -190,7 +190,7 @@ Public Class ListTests
         Using New MessageCloser
             Ctl(Of CheckBox)(main, "optBoBoho").Checked = True
             Dim week = Ctl(Of ComboBox)(main, "cmbWeek").SelectedValue & ""
-            ' 급여분(gi_sutak 50) 둘과 보험분(gi_sutak 40) 하나
+            ' Two medical-aid claims (gi_sutak 50) and one insurance claim (gi_sutak 40)
             Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_suname, gi_inymd, gi_dup, gi_sutak, gi_jongbl, gi_yulaek, gi_ilsu, gi_chong, gi_bon, gi_chung) VALUES
                  ('{week}', '01', '2', '05', '7302', '둘째', '20261104', 1, '50', '2', '9', 1, 20000, 3000, 17000),
                  ('{week}', '01', '2', '05', '7301', '첫째', '20261103', 1, '50', '1', '0', 2, 30000, 0, 30000),
