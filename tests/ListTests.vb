@@ -190,7 +190,7 @@ Public Class ListTests
         Using New MessageCloser
             Ctl(Of CheckBox)(main, "optBoBoho").Checked = True
             Dim week = Ctl(Of ComboBox)(main, "cmbWeek").SelectedValue & ""
-            ' 급여분(gi_sutak 50) 둘과 보험분(gi_sutak 40) 하나
+            ' Two medical-aid claims (gi_sutak 50) and one insurance claim (gi_sutak 40)
             Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_suname, gi_inymd, gi_dup, gi_sutak, gi_jongbl, gi_yulaek, gi_ilsu, gi_chong, gi_bon, gi_chung) VALUES
                  ('{week}', '01', '2', '05', '7302', '둘째', '20261104', 1, '50', '2', '9', 1, 20000, 3000, 17000),
                  ('{week}', '01', '2', '05', '7301', '첫째', '20261103', 1, '50', '1', '0', 2, 30000, 0, 30000),
@@ -206,6 +206,19 @@ Public Class ListTests
                           sh.Cells(0, sh.Columns("면허번호").Index).Text, sh.Cells(0, sh.Columns("정율/정액").Index).Text})
             Assert.Equal("정율", sh.Cells(1, sh.Columns("정율/정액").Index).Text)
             Assert.Equal({"2", "50,000", "3,000", "47,000"}, {sh.Cells(2, 3).Text, sh.Cells(2, 8).Text, sh.Cells(2, 9).Text, sh.Cells(2, 10).Text})
+            ' 출력 goes to the default printer (cups-pdf); CUPS prints asynchronously, so wait for the page under ~/PDF.
+            Dim pdfDir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+            Dim before = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir), {})
+            Click(f, "btnPrint")
+            Dim page = ""
+            For i = 1 To 60
+                Threading.Thread.Sleep(500)
+                Dim pdf = If(IO.Directory.Exists(pdfDir), IO.Directory.GetFiles(pdfDir, "*.pdf").Except(before).FirstOrDefault(), Nothing)
+                If pdf IsNot Nothing Then page = IO.File.ReadAllText(pdf, Text.Encoding.ASCII).TrimEnd()
+                If page.EndsWith("%%EOF") Then Exit For
+            Next
+            Assert.StartsWith("%PDF", page)
+            Assert.EndsWith("%%EOF", page)
             f.Close()
         End Using
         main.Close()
