@@ -96,8 +96,19 @@ Partial Public Class frmEDI
 
         My_EXECUTE(myCon, " UPDATE chasu SET chasu_acnumber = @JupsuNO, chasu_acddate = @jupsuDate WHERE chasu_ym = @Ym AND chasu_chungno = @ChungNo ",
                    WSREC.DBDir, New With {JupsuNO, jupsuDate, Ym, ChungNo})
-        My_EXECUTE(myCon, " UPDATE " & EDIResultDBNmsetting(Weibgu, Saup, Hanbang) & "." & TbName & " SET gi_jupsuno = @JupsuNO " &
-                   " WHERE gi_week = @dbWeek AND gi_saup = @Saup AND gi_weibgu = @Weibgu ", WSREC.DBDir, New With {JupsuNO, dbWeek, Saup, Weibgu})
+        ' One run's table holds every claim of the run (04 and 05): only the statements whose type
+        ' is the one this claim number was made for (chasu_chamgo) get its receipt number.
+        Dim Chamgo As String = Trim(My_SELECT(myCon, " SELECT chasu_chamgo FROM chasu WHERE chasu_ym = @Ym AND chasu_chungno = @ChungNo ",
+                                              WSREC.DBDir, New With {Ym, ChungNo}).Rows(0)(0) & "")
+        Dim giTable As String = EDIResultDBNmsetting(Weibgu, Saup, Hanbang) & "." & TbName
+        For Each r As DataRow In My_SELECT(myCon, " SELECT DISTINCT gi_yuhyung FROM " & giTable & " WHERE gi_week = @dbWeek AND gi_saup = @Saup AND gi_weibgu = @Weibgu ",
+                                           WSREC.DBDir, New With {dbWeek, Saup, Weibgu}).Rows
+            Dim Yuhyung As String = r(0) & ""
+            If yuhyungCategorySeek(Yuhyung) <> Chamgo Then Continue For
+            My_EXECUTE(myCon, " UPDATE " & giTable & " SET gi_jupsuno = @JupsuNO " &
+                       " WHERE gi_week = @dbWeek AND gi_saup = @Saup AND gi_weibgu = @Weibgu AND gi_yuhyung = @Yuhyung ", WSREC.DBDir,
+                       New With {JupsuNO, dbWeek, Saup, Weibgu, Yuhyung})
+        Next
     End Sub
 #End Region
 

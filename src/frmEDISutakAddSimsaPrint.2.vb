@@ -168,7 +168,7 @@ Partial Public Class frmEDISutakAddSimsaPrint
                 .Cells(ii, .Columns("본인부담환급금2").Index).Value = Format(objRow("f0802_whankumak2"), "#,###")
                 .Cells(ii, .Columns("환수금액").Index).Value = Format(objRow("f0802_alladdkumak"), "#,###")
                 .Cells(ii, .Columns("요양기관환수금").Index).Value = Format(objRow("f0802_addkumak"), "#,###")
-                .Cells(ii, .Columns("보험자부담자환수금").Index).Value = Format(objRow("f0802_chungkumak"), "#,###")
+                .Cells(ii, .Columns("보험자부담환수금").Index).Value = Format(objRow("f0802_chungkumak"), "#,###")
                 .Cells(ii, .Columns("보훈부담환수금").Index).Value = Format(objRow("f0802_bchung"), "#,###")
                 .Cells(ii, .Columns("심사결정액").Index).Value = Format(objRow("f0802_simsakumak"), "#,###")
                 ' A blank note is stored as a single space, so the cell is never left empty.

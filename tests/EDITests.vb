@@ -45,7 +45,7 @@ Public Class EDITests
 
     Private Shared Sub Cleanup()
         TableCreate(myCon, "", WSREC.DBDir, New String() {"chasu", "f0101", "f0102", "f0103", "f0201", "f0202", "f0601", "f0602", "n0101", "n0102", "n0103"})
-        My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno IN (8801, 8802)", WSREC.DBDir)
         My_EXECUTE(myCon, "DELETE FROM f0101 WHERE f0101_chamgo LIKE '%EDITEST%'", WSREC.DBDir)
         My_EXECUTE(myCon, "DELETE FROM f0102 WHERE f0102_jupnum LIKE '88000%'", WSREC.DBDir)
         My_EXECUTE(myCon, $"DELETE FROM f0103 WHERE f0103_chnum = '{ChungguNo}'", WSREC.DBDir)
@@ -64,13 +64,19 @@ Public Class EDITests
         Next
     End Sub
 
-    ''' <summary>외래 건강보험 1차 청구 (청구번호 yyyyMM8801) 와 그 명세서 한 건.</summary>
+    ''' <summary>
+    ''' One outpatient run (first batch) with a health-insurance claim (yyyyMM8801) and a medical-aid claim
+    ''' (yyyyMM8802) in the same statement table, one statement each.
+    ''' </summary>
     Private Shared Sub MakeClaim()
         Cleanup()
         My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
         My_EXECUTE(myCon, $"INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han, chasu_week)
             VALUES ('{Ym}', 8801, '01', '2', 'b', 'e', '1', 'N', '0')", WSREC.DBDir)
-        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_saup, gi_weibgu, gi_week, gi_chart, gi_yuhyung, gi_ilyun) VALUES ('01', '2', '0', '00000888', '04', '00001')", "gdisk01")
+        My_EXECUTE(myCon, $"UPDATE chasu SET chasu_chamgo = '건강보험' WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801;
+            INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han, chasu_week, chasu_chamgo)
+            VALUES ('{Ym}', 8802, '01', '2', 'b', 'e', '1', 'N', '0', '의료급여')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_saup, gi_weibgu, gi_week, gi_chart, gi_yuhyung, gi_ilyun) VALUES ('01', '2', '0', '00000888', '04', '00001'), ('01', '2', '0', '00000889', '05', '00001')", "gdisk01")
     End Sub
 
     ''' <summary>메인 화면을 열고 받을 기관(심평원/자보)을 고른다.</summary>
@@ -107,7 +113,8 @@ Public Class EDITests
     Public Sub Receipt_F010_is_read_into_f010_tables_and_the_claim_batch()
         MakeClaim()
         WriteSam("F010.1", Rec("061", 3, "1", 1, Ymd, 8, "F010", 4, "12345678", 8, "EDITEST 접수증", 100))
-        WriteSam("F010.2", Rec("1", 1, Ymd, 8, "7AT", 3, "8800001", 7, "4", 1, ChungguNo, 12, "", 8, "1", 1, "000001", 6, "0000012345", 10))
+        WriteSam("F010.2", Rec("1", 1, Ymd, 8, "7AT", 3, "8800001", 7, "4", 1, ChungguNo, 12, "", 8, "1", 1, "000001", 6, "0000012345", 10),
+                 Rec("1", 1, Ymd, 8, "7AT", 3, "8800004", 7, "5", 1, Ym & "8802", 12, "", 8, "1", 1, "000001", 6, "0000054321", 10))
         WriteSam("F010.3", Rec("1", 1, Ymd, 8, ChungguNo, 12, "1", 5, "주민번호 오류", 70, "비고", 35))
         Dim main = OpenMain()
         Using New MessageCloser
@@ -121,7 +128,9 @@ Public Class EDITests
             Dim ch = Rows($"SELECT chasu_acnumber, chasu_acddate FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801").Rows(0)
             Assert.Equal("8800001", ch("chasu_acnumber"))
             Assert.Equal(Ymd, ch("chasu_acddate"))
-            Assert.Equal("8800001", My_SELECT(myCon, $"SELECT gi_jupsuno FROM gi{GFile}", "gdisk01").Rows(0)(0))
+            ' Each claim's statements get that claim's receipt number.
+            Dim gi = My_SELECT(myCon, $"SELECT gi_yuhyung, gi_jupsuno FROM gi{GFile} ORDER BY gi_yuhyung", "gdisk01")
+            Assert.Equal({"8800001", "8800004"}, gi.Rows.Cast(Of DataRow).Select(Function(r) r("gi_jupsuno").ToString()))
             Assert.False(File.Exists(Path.Combine(RecvDir, "F010.2")))
             Dim acc = Opened("frmEDIAccept")
             Assert.NotNull(acc)

@@ -119,8 +119,12 @@ Public Class ComwelTests
         c.Initialize()
         c.Ym = "202503" : c.Gubun = "S" : c.chungNo = 908 : c.Saup = "01" : c.Han = han
         For i = 1 To 7
-            c.samR(i).Name = "M0" & i : c.samR(i).Content = "명세서 " & i
+            c.samR(i).Name = "M0" & i : c.samR(i).Content = "2025030908 " & i
         Next
+        ' Two statements (M020.1); the second has detail lines (M020.3) but no diagnosis (M020.2).
+        c.samR(3).Content = "202503090800001 홍길동" & vbCrLf & "202503090800002 김철수"
+        c.samR(4).Content = "2025030908000011S6200"
+        c.samR(5).Content = "2025030908000010001" & vbCrLf & "2025030908000020001"
         Assert.True(braneTec.clsComwelAPI.check_Jinryobi_API(c))
         Return My_SELECT(myCon, "SELECT chasu_sndnumber FROM chasu WHERE chasu_ym = '202503' AND chasu_chungno = 908", WSREC.DBDir).Rows(0)(0).ToString()
     End Function
@@ -148,7 +152,8 @@ Public Class ComwelTests
             Dim s = spr.Sheets(0)
             Assert.Equal(1, s.RowCount)
             Assert.Equal(sndNo, s.Cells(0, s.Columns("전송번호").Index).Text)
-            Assert.Equal("정상", s.Cells(0, s.Columns("상태").Index).Text)
+            Assert.Equal("비정상", s.Cells(0, s.Columns("상태").Index).Text)
+            Assert.Equal({"1 진료비", "2", "1", "1"}, {"민원구분", "청구건수", "정상건수", "확인대상건수"}.Select(Function(c) s.Cells(0, s.Columns(c).Index).Text))
             Assert.Equal("202503" & "0908", s.Cells(0, s.Columns("청구번호").Index).Text)
 
             ' 줄의 [접수] 단추
@@ -180,6 +185,7 @@ Public Class ApiUploadTests
         Dim key = "'0', '01', '2', '00000888', '04', '0', '20250310', 1"
         My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_week, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_jumin) VALUES ({key}, {Encryptsql("8501011234567")});
             INSERT INTO gn{GFile} (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_ycode, gn_myung, gn_yakgu) VALUES ({key}, '1', 'AA154', '재진진찰료', '1'), ({key}, '2', 'X0001', '빠지는 줄', '0');
+            INSERT INTO ge{GFile} (ge_week, ge_saup, ge_weibgu, ge_chart, ge_yuhyung, ge_ackgubun, ge_inymd, ge_gidup, ge_dup, ge_ycode, ge_ysmyung, ge_yakgu, ge_ilto, ge_haesu, ge_chongto) VALUES ({key}, 1, '645100010', '원외처방약', '1', '0.5', '3', '3');
             INSERT INTO gs{GFile} (gs_week, gs_saup, gs_weibgu, gs_chart, gs_yuhyung, gs_ackgubun, gs_inymd, gs_gidup, gs_dup, gs_skcode) VALUES ({key}, '1', 'J00')", "gdisk01")
 
         frmEDIReady.sendAPIChunggu("gdisk01", GFile, False, "0", "04")
@@ -197,7 +203,9 @@ Public Class ApiUploadTests
         Assert.Equal("20250310", ch("Symd").ToString())
         Assert.Equal("M", ch("Info")("Sex").ToString())
         Assert.Equal("19850101", ch("Info")("Birthday").ToString())
-        Assert.Equal({"AA154"}, ch("Jy").Select(Function(j) j("Ycode").ToString()).ToArray())
+        Assert.Equal({"AA154", "645100010"}, ch("Jy").Select(Function(j) j("Ycode").ToString()).ToArray())
+        ' An outside prescription line carries its daily dose (0.5 x 3 times), not a rounded 0.
+        Assert.Equal(1.5, CDbl(ch("Jy")(1)("Ilto")))
         Assert.Equal("J00", ch("Sk")(0)("Code").ToString())
         My_EXECUTE(myCon, "DELETE FROM chupload WHERE cu_data LIKE '%00000888%'", WSREC.DBDir)
         My_EXECUTE(myCon, $"DROP TABLE IF EXISTS gi{GFile}, gn{GFile}, gs{GFile}, gc{GFile}, ge{GFile}, gy{GFile}, gt{GFile}", "gdisk01")

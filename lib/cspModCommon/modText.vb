@@ -1,25 +1,25 @@
-' EMR 공용 모듈 (문자·숫자): KS C 5601 바이트 자르기, 값 변환, 반올림.
+' EMR shared module (text and numbers): KS C 5601 byte cuts, value conversion, rounding.
 Imports MySql.Data.MySqlClient
 
 Namespace cspModCommon
 
     Partial Public Module modCommon
-        ''' <summary>EDI 파일의 문자 집합 (CP949: 한글 한 자는 2바이트).</summary>
+        ''' <summary>Character set of the EDI files (CP949: a Hangul character takes 2 bytes).</summary>
         Public ReadOnly KSC As Text.Encoding = Text.Encoding.GetEncoding("ks_c_5601-1987")
 
-        ''' <summary>KS C 5601 바이트 수.</summary>
+        ''' <summary>Length in KS C 5601 bytes.</summary>
         Public Function HLen(ByVal s As String) As Integer
             Return KSC.GetByteCount(s & "")
         End Function
 
-        ''' <summary>앞에서 n 바이트. noPad 가 아니면 모자란 만큼 공백을 붙여 꼭 n 바이트로 만든다.</summary>
+        ''' <summary>The first n bytes; unless noPad, padded with spaces to exactly n bytes.</summary>
         Public Function HLeft(ByVal s As String, ByVal n As Integer, Optional ByVal noPad As Boolean = False) As String
             Return HMid(s, 1, n, noPad)
         End Function
 
         ''' <summary>
-        ''' start(1부터) 바이트에서 len 바이트. 잘린 한글 반 글자는 공백 한 칸이 된다(폭은 그대로).
-        ''' noPad 가 아니면 모자란 만큼 공백을 붙인다.
+        ''' len bytes from byte start (1-based). Half of a cut Hangul character becomes a space (the width
+        ''' stays); unless noPad, padded with spaces to len bytes.
         ''' </summary>
         Public Function HMid(ByVal s As String, ByVal start As Integer, ByVal len As Integer, Optional ByVal noPad As Boolean = False) As String
             s = s & ""
@@ -42,7 +42,7 @@ Namespace cspModCommon
             Return sb.ToString()
         End Function
 
-        ''' <summary>글자 정리: Nothing 은 "", NUL·줄바꿈 제거, 앞뒤 공백 제거, n > 0 이면 n 바이트까지.</summary>
+        ''' <summary>Cleaned text: Nothing gives "", NUL and line breaks go, trimmed, cut to n bytes when n > 0.</summary>
         Public Function GetStr(ByVal s As Object, Optional ByVal n As Integer = 0) As String
             Dim t = If(s Is Nothing OrElse IsDBNull(s), "", CStr(s))
             t = t.Replace(vbNullChar, "").Replace(vbCr, "").Replace(vbLf, " ").Trim()
@@ -50,21 +50,20 @@ Namespace cspModCommon
             Return t
         End Function
 
-        ''' <summary>SQL 따옴표 안에 넣을 값 (이스케이프), n > 0 이면 n 바이트까지.</summary>
+        ''' <summary>A value escaped for SQL quotes, cut to n bytes when n > 0.</summary>
         Public Function SqlStr(ByVal s As Object, Optional ByVal n As Integer = 0) As String
             Dim t = If(s Is Nothing OrElse IsDBNull(s), "", CStr(s))
             If n > 0 AndAlso HLen(t) > n Then t = HLeft(t, n, True).TrimEnd()
             Return MySqlHelper.EscapeString(t)
         End Function
 
-        ''' <summary>숫자 값 (쉼표 무시, Nothing·DBNull·글자는 0).</summary>
+        ''' <summary>Numeric value (commas ignored; Nothing, DBNull and text give 0).</summary>
         Public Function myVal(ByVal v As Object) As Double
             If v Is Nothing OrElse IsDBNull(v) Then Return 0
             Return Val(CStr(v).Replace(",", "").Trim())
         End Function
 
-        ''' <summary>날짜 글자에서 구분자(- / . 공백) 를 뺀다: "2024-01-05" → "20240105".</summary>
-        ''' <summary>화면에 보일 날짜: yyyyMMdd 는 yyyy-MM-dd, yyyyMM 은 yyyy-MM. 그 밖은 앞뒤 공백만 뺀다.</summary>
+        ''' <summary>A date for the screen: yyyyMMdd as yyyy-MM-dd, yyyyMM as yyyy-MM; anything else only trimmed.</summary>
         Public Function Dtrim(ByVal s As Object) As String
             Dim t = If(s Is Nothing OrElse IsDBNull(s), "", CStr(s)).Trim()
             Dim d = GetOnlyNumber(t)
@@ -74,12 +73,13 @@ Namespace cspModCommon
         End Function
 
         ''' <summary>
-        ''' 반올림. wonUnit 이면 digits 는 원 단위 자리(1 = 10원 단위), 아니면 소수 자리.
-        ''' mode "-" 는 버림(절사), "+" 는 올림, 그 밖은 사사오입.
+        ''' Rounding. With wonUnit, digits are won places (1 = 10-won units), otherwise decimal places.
+        ''' Without wonUnit, the amounts' 1 and 2 (10- and 100-won units) stay won places and more
+        ''' digits are decimals (doses to 4 places). mode "-" truncates, "+" rounds up, else half up.
         ''' </summary>
-        Public Function RoundD(ByVal value As Double, Optional ByVal digits As Integer = 0, Optional ByVal wonUnit As Boolean = True,
+        Public Function RoundD(ByVal value As Double, Optional ByVal digits As Integer = 0, Optional ByVal wonUnit As Boolean? = Nothing,
                                Optional ByVal mode As String = "") As Double
-            Dim unit As Decimal = If(wonUnit, CDec(10 ^ digits), CDec(10 ^ -digits))
+            Dim unit As Decimal = If(If(wonUnit, digits <= 2), CDec(10 ^ digits), CDec(10 ^ -digits))
             Dim q = CDec(value) / unit
             Select Case Trim(mode)
                 Case "-" : q = Decimal.Truncate(q)
@@ -89,17 +89,17 @@ Namespace cspModCommon
             Return CDbl(q * unit)
         End Function
 
-        ''' <summary>원 단위 사사오입.</summary>
+        ''' <summary>Rounds half up to the won.</summary>
         Public Function Round(ByVal value As Double) As Double
             Return RoundD(value)
         End Function
 
-        ''' <summary>RoundD 와 같다 (자리·원 단위·방식을 주는 꼴).</summary>
+        ''' <summary>RoundD, given places, won unit and mode.</summary>
         Public Function Round(ByVal value As Double, ByVal digits As Integer, ByVal wonUnit As Boolean, ByVal mode As String) As Double
             Return RoundD(value, digits, wonUnit, mode)
         End Function
 
-        ''' <summary>16진 글자("424D...") 를 바이트로.</summary>
+        ''' <summary>Hex text ("424D...") as bytes.</summary>
         Public Function Hex_To_Bytes(ByVal hex As String) As Byte()
             Dim h = (hex & "").Trim()
             Dim b(h.Length \ 2 - 1) As Byte
@@ -109,18 +109,19 @@ Namespace cspModCommon
             Return b
         End Function
 
-        ''' <summary>코드 정리 (앞뒤 공백 제거, 대문자).</summary>
+        ''' <summary>A code trimmed and upper-cased.</summary>
         Public Function NumFormat(ByVal code As Object) As String
             Return UCase(Trim(If(code Is Nothing OrElse IsDBNull(code), "", CStr(code))))
         End Function
 
-        ''' <summary>그 달의 날 수.</summary>
+        ''' <summary>Days in the month.</summary>
         Public Function NalsuGaesan2(ByVal yy As Integer, ByVal mm As Integer) As Integer
             Return Date.DaysInMonth(yy, mm)
         End Function
 
         ''' <summary>
-        ''' 기준일(yyyyMMdd) 의 만 나이 (글자, 세 자리). 주민번호 7번째 자리로 출생 세기와 성별(M/F) 을 정한다.
+        ''' Age in full years on ymd (yyyyMMdd) as three digits. The 7th digit of the resident number gives
+        ''' the century of birth and the sex (M/F).
         ''' </summary>
         Public Function NaiGaesan2(ByVal ymd As String, ByVal jumin As String, ByRef sex As String) As String
             Dim j = GetOnlyNumber(jumin)

@@ -94,6 +94,19 @@ Public Class frmEDICareAdmission
         Return True
     End Function
 
+    ''' <summary>
+    ''' Runs the care confirmation for the listed medical-aid inpatients as the EDI preparation does
+    ''' (frmEDIReady.careAdmission, with the same care institution number), then reloads the list.
+    ''' </summary>
+    Private Sub cmdAdmission_Click(sender As Object, e As EventArgs) Handles cmdAdmission.Click
+        Dim Yoyangkiho As String = Trim(WKSREC(deR.dbSaup).Yoyangno)
+        If deR.dbGubun.ToUpper = "S" Or deR.dbGubun.ToUpper = "F" Then Yoyangkiho = Replace(Trim(WKSREC(deR.dbSaup).SYoyangNo), "-", "")
+        Using f As New frmEDIReady(Nothing) With {.deR = deR}
+            f.careAdmission(Yoyangkiho)
+        End Using
+        AdmissionList()
+    End Sub
+
     Private Sub cmdCancel_Click(sender As Object, e As EventArgs) Handles cmdCancel.Click
         Me.Close()
     End Sub

@@ -12,17 +12,17 @@ Namespace Comwel
     Public Class ComwelServer
         Implements IDisposable
 
-        ''' <summary>사전점검 한 건 (전송번호 하나).</summary>
+        ''' <summary>One pre-check send (one send number).</summary>
         Public Class Submission
-            Public JeonsongNo, YoyangNo, MinwonFg, Ymd, StateFgNm, Bulneung, JeopsuNo As String
-            Public NormalCnt, CheongguCnt As Integer
+            Public JeonsongNo, YoyangNo, MinwonFg, Ymd, StateFgNm, JeopsuNo As String
+            Public NormalCnt, CheongguCnt, Bulneung As Integer
         End Class
 
         Public ReadOnly Store As New List(Of Submission)
         Private ReadOnly listener As New HttpListener
         Private seq As Integer
 
-        ''' <summary>url: 설정의 주소 (예 [Comwel] ApiUrl) 에서 받는다.</summary>
+        ''' <summary>Listens on url, the address from the settings ([Comwel] ApiUrl).</summary>
         Public Sub New(ByVal url As String)
             listener.Prefixes.Add(url.TrimEnd("/"c) & "/")
             listener.Start()
@@ -58,22 +58,29 @@ Namespace Comwel
             Return New JObject From {{"ResponseCd", cd}, {"ResponseMsg", msg}}
         End Function
 
-        ''' <summary>경로별 응답. 모르는 경로는 Nothing (404).</summary>
+        ''' <summary>The answer for each path; Nothing (404) for an unknown one.</summary>
         Private Function Answer(ByVal path As String, ByVal hd As Specialized.NameValueCollection, ByVal req As JObject) As JObject
             If Trim(hd("authKey") & "") = "" OrElse Trim(hd("pinCode") & "") = "" Then Return Reply("901", "인증키 또는 핀코드가 없습니다.")
             Dim yoyangNo = Trim(hd("yoyangNo") & "")
             Select Case path
                 Case "/yoyang/check/jinryobi"
-                    ' 받은 파일마다 내용이 있어야 정상: 양방이면 M0102·M0205 도 받는다.
-                    Dim names As New List(Of String) From {"m0101", "m0201", "m0202", "m0203", "m0204"}
-                    If req.Value(Of String)("yanghanFg") <> "2" Then names.AddRange({"m0102", "m0205"})
-                    Dim missing = names.Where(Function(n) Convert.FromBase64String(If(req.Value(Of String)(n & "File"), "")).Length = 0).ToList()
+                    ' Every statement is an M0201 line (claim number 10, serial 5); the diagnosis (M0202)
+                    ' and detail (M0203) lines start with the same 15. A statement is normal when the claim
+                    ' form (M0101) came and both files hold lines of it; the others are to be confirmed.
+                    Dim ks = Text.Encoding.GetEncoding("ks_c_5601-1987")
+                    Dim sent = Function(n As String) ks.GetString(Convert.FromBase64String(If(req.Value(Of String)(n & "File"), "")))
+                    Dim keys = Function(n As String) sent(n).Split({vbCr, vbLf}, StringSplitOptions.RemoveEmptyEntries).
+                        Where(Function(l) l.Length >= 15).Select(Function(l) l.Substring(0, 15)).ToList()
+                    Dim stmts = keys("m0201").Distinct().ToList()
+                    Dim sk = keys("m0202"), jy = keys("m0203")
+                    Dim normal = If(Trim(sent("m0101")) = "", 0, stmts.Where(Function(k) sk.Contains(k) AndAlso jy.Contains(k)).Count())
                     seq += 1
+                    ' The type of request is the kind the path names (1 care costs, 2 copay, 3 non-covered).
                     Dim s As New Submission With {
-                        .JeonsongNo = Now.ToString("yyMMdd") & seq.ToString("00000"), .YoyangNo = yoyangNo, .MinwonFg = "1",
-                        .Ymd = Now.ToString("yyyyMMdd"), .CheongguCnt = 1, .NormalCnt = If(missing.Count = 0, 1, 0),
-                        .StateFgNm = If(missing.Count = 0, "정상", "비정상"),
-                        .Bulneung = String.Join(",", missing.Select(Function(n) UCase(n) & " 파일 없음"))}
+                        .JeonsongNo = Now.ToString("yyMMdd") & seq.ToString("00000"), .YoyangNo = yoyangNo,
+                        .MinwonFg = CStr(Array.IndexOf({"jinryobi", "boninbudam", "bigeupyeo"}, path.Split("/"c).Last()) + 1),
+                        .Ymd = Now.ToString("yyyyMMdd"), .CheongguCnt = stmts.Count, .NormalCnt = normal, .Bulneung = stmts.Count - normal,
+                        .StateFgNm = If(stmts.Count > 0 AndAlso normal = stmts.Count, "정상", "비정상")}
                     Store.Add(s)
                     Dim r = Reply("000", "성공")
                     r("jeonsongNo") = s.JeonsongNo
@@ -83,8 +90,10 @@ Namespace Comwel
                     Dim fr = req.Value(Of String)("cheongguDtStr"), [to] = req.Value(Of String)("cheongguDtEnd"), no = req.Value(Of String)("jeonsongNo")
                     Dim list As New JArray
                     For Each s In Store.Where(Function(x) x.YoyangNo = yoyangNo AndAlso x.Ymd >= fr AndAlso x.Ymd <= [to] AndAlso (no Is Nothing OrElse x.JeonsongNo = no))
-                        list.Add(New JObject From {{"jeonsongNo", s.JeonsongNo}, {"stateFgNm", s.StateFgNm}, {"normalCnt", s.NormalCnt.ToString()},
-                                 {"cheongguCnt", s.CheongguCnt.ToString()}, {"minwonFg", s.MinwonFg}, {"bulneungMss", s.Bulneung}})
+                        ' The client reads the fields by position: field 2 (normalCnt) as the claimed count,
+                        ' field 3 (cheongguCnt) as the normal count, field 5 (bulneungMss) as a number.
+                        list.Add(New JObject From {{"jeonsongNo", s.JeonsongNo}, {"stateFgNm", s.StateFgNm}, {"normalCnt", s.CheongguCnt.ToString()},
+                                 {"cheongguCnt", s.NormalCnt.ToString()}, {"minwonFg", s.MinwonFg}, {"bulneungMss", s.Bulneung.ToString()}})
                     Next
                     Dim r = Reply("000", "성공")
                     r("result_list") = list
