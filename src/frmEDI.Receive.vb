@@ -5,9 +5,9 @@ Imports cspModCommon
 
 Partial Public Class frmEDI
 
-#Region "F010 접수증 (F010.1 머리, F010.2 접수/반송, F010.3 반송사유)"
+#Region "F010 receipt (F010.1 header, F010.2 receipt/return, F010.3 return reasons)"
     ''' <summary>
-    ''' N010FileRead 와 같은 순서: 머리(F010.1)가 읽혀야 나머지를 읽고, 끝에 접수번호를 차수·명세서에 넣는다.
+    ''' Same order as N010FileRead: the rest is read only once the header (F010.1) is, and the receipt numbers then go into the batch and its statements.
     ''' </summary>
     Private Sub F010FileRead()
         acpR = Nothing
@@ -19,8 +19,8 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' 머리: 버전(3) 신청구분(1) 접수일자(8) 서식번호(4) 요양기관기호(8) 참고(3500).
-    ''' (자보 N0101 010 판에서 자보기호를 뺀 자리)
+    ''' Header: version(3) request type(1) receipt date(8) form number(4) institution code(8) note(3500).
+    ''' (The places of the car-insurance N0101 version 010 without the insurer code.)
     ''' </summary>
     Private Sub F0101Save(ByVal LineRec As String)
         If Trim(LineRec) = "" Then Exit Sub
@@ -31,8 +31,8 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' 청구 한 건의 접수(7AT)/반송(7ET): 자리는 ReadToF0102Record 가 판(버전)에 따라 자른다.
-    ''' 요양기관기호는 머리에서 가져오고, 접수번호는 acpR 에 모아 jupsuUpdate 가 넣는다.
+    ''' Receipt (7AT) or return (7ET) of one claim: ReadToF0102Record cuts the places by version.
+    ''' The institution code comes from the header; receipt numbers gather in acpR for jupsuUpdate.
     ''' </summary>
     Private Sub F0102Save(ByVal LineRec As String)
         If Trim(LineRec) = "" Then Exit Sub
@@ -51,7 +51,7 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' 반송사유: 신청구분(1) 접수일자(8) 청구번호(12) 일련번호(5) 사유(70) 비고(35). (N0103 010 판과 같은 자리)
+    ''' Return reason: request type(1) receipt date(8) claim number(12) serial(5) reason(70) remark(35) (as N0103 version 010).
     ''' </summary>
     Private Sub F0103Save(ByVal LineRec As String)
         If Trim(LineRec) = "" Then Exit Sub
@@ -64,7 +64,7 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' 접수일자·신청구분의 머리(f0101)에 적힌 판. 없으면 "" (Yoyangnum 도 ""), 있으면 Yoyangnum 에 요양기관기호.
+    ''' Version written in the header (f0101) of that receipt date and request type: "" when none (Yoyangnum "" too), else Yoyangnum gets the institution code.
     ''' </summary>
     Private Function F010VersionCheck(ByVal Jupymd As String, ByVal SinGubun As String, Optional ByRef Yoyangnum As String = "") As String
         Dim dt As DataTable = My_SELECT(myCon, " SELECT f0101_version, f0101_yoyangnum FROM f0101 WHERE f0101_jupymd = @Jupymd AND f0101_singubun = @SinGubun ",
@@ -75,7 +75,7 @@ Partial Public Class frmEDI
         Return Trim(dt.Rows(0)("f0101_version") & "")
     End Function
 
-    ''' <summary>접수증 한 건을 acpR 끝에 붙인다 (acpR(0) 은 비워 둔다).</summary>
+    ''' <summary>Appends one receipt to acpR (acpR(0) stays empty).</summary>
     Private Sub acpRecordSetting(ByVal Seosik As String, ByVal acGubun As String, ByVal ChungguNO As String, ByVal JupsuNO As String,
                                  ByVal boGubun As String, ByVal Yoyangkiho As String, ByVal jupsuDate As String)
         Dim n As Integer = UBound(acpR) + 1
@@ -86,8 +86,8 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' 접수된 청구의 접수번호·접수일자를 그 청구번호의 차수(chasu)에, 접수번호를 그 차수 명세서(gi)에 넣는다.
-    ''' 청구번호로 차수를 못 찾으면 넘어간다.
+    ''' Puts a received claim's receipt number and date into the batch (chasu) of its claim number and the receipt
+    ''' number into that claim's statements (gi). A claim number with no batch is passed over.
     ''' </summary>
     Private Sub JupsuSave(ByVal ChungguNO As String, ByVal JupsuNO As String, ByVal boGubun As String, ByVal Yoyangkiho As String, ByVal jupsuDate As String)
         Dim TbName, Saup, Weibgu, dbGubun, dbWeek, Hanbang, Ym, Sde, Chasu As String
@@ -112,7 +112,7 @@ Partial Public Class frmEDI
     End Sub
 #End Region
 
-#Region "F020 보험 / F060 의료급여 심사결과통보서"
+#Region "F020 health insurance / F060 medical aid review results"
     Private Sub F020FileRead()
         Call SimsaFileRead("F020", 9)
     End Sub
@@ -122,7 +122,7 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' F040FileRead 와 같은 순서: 머리(.1)가 읽혀야 .2 부터 .Last 까지 읽는다 (F0201..F0209, F0601..F0608).
+    ''' Same order as F040FileRead: .2 to .Last are read only once the header (.1) is (F0201..F0209, F0601..F0608).
     ''' </summary>
     Private Sub SimsaFileRead(ByVal Seosik As String, ByVal Last As Integer)
         Dim Kind As String = Microsoft.VisualBasic.Left(Seosik, 3)
@@ -141,16 +141,16 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' 심사결과 머리: 버전(3) 심사차수(8) 서식번호(4) 통보일자(8) 요양기관기호(8) 지원코드(2), 061 부터는 이어서
-    ''' 접수번호(7) 명세서번호(5) 청구일련(3) 청구번호(10) 진료기간(16) 보장구분(1, 보험만) 담당팀·조·자(35씩) 전화(20),
-    ''' 끝에 참고(1750). 060 까지는 그 값들이 계속레코드(F0202/F0602)에 있어 비워 두고, 계속레코드가 채운다.
+    ''' Review header: version(3) review batch(8) form number(4) notice date(8) institution code(8) support code(2); from 061 on
+    ''' also receipt number(7) statement number(5) claim serial(3) claim number(10) period(16) coverage type(1, insurance only)
+    ''' team, group and officer(35 each) phone(20), then note(1750). Up to 060 those sit in the continuation record (F0202/F0602), which fills them.
     ''' </summary>
     Private Sub SimsaHeadSave(ByVal Tbl As String, ByVal LineRec As String)
         If Trim(LineRec) = "" Then Exit Sub
         Dim Cols() As String = {"version", "schasu", "snum", "tymd", "yoyangnum", "jiwoncode", "jupnum", "mcnum", "chilyun", "cnum",
                                 "gigan", "bojonggubun", "damdangtim", "damdangjo", "damdangname", "tel", "chamgo"}
         Dim Wid() As Integer = {3, 8, 4, 8, 8, 2, 7, 5, 3, 10, 16, 1, 35, 35, 35, 20, 1750}
-        ' 의료급여(f0601) 머리에는 보장구분이 없다 (명세서 F0602 에 있다).
+        ' The medical-aid header (f0601) has no coverage type (its statements F0602 have).
         If Tbl = "f0601" Then Cols(11) = "" : Wid(11) = 0
         Dim Old As Boolean = Trim(HLeft(LineRec, 3)) <= "060"
         Dim prm As New Dictionary(Of String, Object)
@@ -175,7 +175,7 @@ Partial Public Class frmEDI
     End Function
 
     ''' <summary>
-    ''' 심사차수의 그 접수번호 머리, 없으면 접수번호가 아직 빈 머리(060 까지: 계속레코드가 채운다)의 판. 없으면 "".
+    ''' Version of the header with that receipt number in the review batch, else of one whose receipt number is still empty (up to 060: the continuation record fills it); "" when none.
     ''' </summary>
     Private Function SimsaVersionCheck(ByVal Tbl As String, ByVal sChasu As String, ByVal JupNum As String) As String
         Dim dt As DataTable = My_SELECT(myCon, " SELECT " & Tbl & "_version FROM " & Tbl & " WHERE " & Tbl & "_schasu = @sChasu " &
@@ -186,7 +186,7 @@ Partial Public Class frmEDI
     End Function
 
     ''' <summary>
-    ''' 조정 약제 내역 (F0607Save 와 같은 자리): 단가 폭이 091 부터 12, 089 는 10. Dup 은 같은 줄 열쇠의 순번.
+    ''' Adjusted drug lines (same places as F0607Save): unit price 12 wide from 091, 10 in 089. Dup numbers the lines of one key.
     ''' </summary>
     Private Sub F0208Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim sChasu As String = Trim(HLeft(LineRec, 8))
@@ -221,7 +221,7 @@ Partial Public Class frmEDI
     End Sub
 
     ''' <summary>
-    ''' 조정 교부번호별 내역 (F0608Save 와 같은 자리, 089 부터): 교부번호(13) 줄번호(4) 사유(3) 횟수(9) 비고(1750).
+    ''' Adjustments by prescription number (same places as F0608Save, from 089): prescription number(13) line(4) reason(3) count(9) remark(1750).
     ''' </summary>
     Private Sub F0209Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim sChasu As String = Trim(HLeft(LineRec, 8))

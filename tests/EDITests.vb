@@ -5,8 +5,8 @@ Imports FarPoint.Win.Spread
 Imports Xunit
 
 ''' <summary>
-''' EDI 송수신 (frmEDI): 메인 화면의 EDI 메뉴 코드로 송신 폴더 옮기기, 받은 SAM 파일(KS C 5601 고정폭) 읽기, 결과 화면.
-''' 받은 파일은 이 달 접수분으로 만든다 (결과 화면들이 이 달을 연다). 청구번호 yyyyMM8801, 접수번호 88000xx.
+''' EDI send and receive (frmEDI): by the main window's EDI menu codes, moving to the send folder, reading received SAM files (KS C 5601, fixed width), result screens.
+''' Received files are made as this month's receipts (the result screens open this month). Claim number yyyyMM8801, receipts 88000xx.
 ''' </summary>
 <Collection("db")>
 Public Class EDITests
@@ -16,7 +16,7 @@ Public Class EDITests
     Private Shared ReadOnly ChungguNo As String = Ym & "8801"
     Private Shared ReadOnly GFile As String = "eb1" & Ym
 
-    ''' <summary>받은 파일 폴더 (설정 EdiAcceptDir, 프로그램 폴더 기준).</summary>
+    ''' <summary>Folder of received files (setting EdiAcceptDir, under the program folder).</summary>
     Private Shared ReadOnly Property RecvDir As String
         Get
             Dim d = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "HIRAEDI", "RECEIVE")
@@ -25,7 +25,7 @@ Public Class EDITests
         End Get
     End Property
 
-    ''' <summary>고정폭 필드들을 KS C 5601 바이트 폭으로 채워 한 줄로 붙인다 (값, 폭, 값, 폭 ...).</summary>
+    ''' <summary>Pads fixed-width fields to their KS C 5601 byte widths and joins them into one line (value, width, value, width ...).</summary>
     Private Shared Function Rec(ParamArray f() As Object) As String
         Dim sb As New Text.StringBuilder
         For i = 0 To f.Length - 1 Step 2
@@ -79,7 +79,7 @@ Public Class EDITests
         My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_saup, gi_weibgu, gi_week, gi_chart, gi_yuhyung, gi_ilyun) VALUES ('01', '2', '0', '00000888', '04', '00001'), ('01', '2', '0', '00000889', '05', '00001')", "gdisk01")
     End Sub
 
-    ''' <summary>메인 화면을 열고 받을 기관(심평원/자보)을 고른다.</summary>
+    ''' <summary>Opens the main window and picks the receiving agency (HIRA or car insurance).</summary>
     Private Shared Function OpenMain(Optional jabo As Boolean = False) As frmChungGu
         Dim f As New frmChungGu
         f.Show()
@@ -89,7 +89,7 @@ Public Class EDITests
         Return f
     End Function
 
-    ''' <summary>EDI 메뉴의 그 코드 항목을 누른다 (메뉴가 펼친 항목의 Click).</summary>
+    ''' <summary>Presses the EDI menu item of that code (the Click of the item the menu shows).</summary>
     Private Shared Sub EDIMenu(main As frmChungGu, code As Long)
         Dim btn = Ctl(Of DevComponents.DotNetBar.ButtonX)(main, If(code >= 9000, "btnEDISanjae", "btnEDI"))
         Dim it = btn.SubItems("mnu" & code)
@@ -108,7 +108,7 @@ Public Class EDITests
         main.Close()
     End Sub
 
-    ''' <summary>F010 접수증: 머리·접수·반송사유를 f0101..f0103 에, 접수번호를 차수와 명세서에 넣고 접수증 화면에 보인다.</summary>
+    ''' <summary>F010 receipt: header, receipts and return reasons into f0101..f0103, receipt numbers into the batches and their own claims' statements, shown on the receipt screen.</summary>
     <Fact>
     Public Sub Receipt_F010_is_read_into_f010_tables_and_the_claim_batch()
         MakeClaim()
@@ -140,13 +140,13 @@ Public Class EDITests
         CloseAll(main)
         Cleanup()
     End Sub
-    ''' <summary>0 으로 채운 n 개의 금액(10 자리).</summary>
+    ''' <summary>n zero amounts (10 digits each).</summary>
     Private Shared Function Zeros(n As Integer) As String
         Return String.Concat(Enumerable.Repeat("0000000000", n))
     End Function
 
     ''' <summary>
-    ''' 심사결과통보서 (092 판): 머리(.1)를 f0201/f0601 에, 명세서(.2)를 f0202/f0602 에 넣고 그 코드의 심사결과 화면에 보인다.
+    ''' Review notice (version 092): header (.1) into f0201/f0601, statements (.2) into f0202/f0602, shown on that code's review screen.
     ''' </summary>
     <Theory>
     <InlineData("F020", 3402, "frmEDIBohumSimsa")>
@@ -158,11 +158,11 @@ Public Class EDITests
         WriteSam(seosik & ".1", Rec("092", 3, "2026A001", 8, seosik, 4, Ymd, 8, "12345678", 8, "01", 2, "8800002", 7, "00001", 5, "001", 3,
                                     ChungguNo, 10, Ymd & Ymd, 16, If(seosik = "F020", "4", ""), If(seosik = "F020", 1, 0), "심사1팀", 35, "1조", 35, "김담당", 35, "0331234567", 20, "EDITEST", 20))
         If seosik = "F020" Then
-            ' 사업장기호(11) 본인환급..(8x10) 진료형태(2) 공상(1) 증번호(20) 청구 금액(22x10, 셋째 총액) 구분(1) 심사 금액(22x10) 횟수·일수
+            ' Site code(11) refunds..(8x10) care type(2) duty injury(1) card number(20) claimed amounts(22x10, third is the total) type(1) reviewed amounts(22x10) counts and days
             WriteSam("F020.2", key & Rec("12345678901", 11) & Zeros(8) & Rec("2", 2, "0", 1, "", 20) & Zeros(2) & "0000020000" & Zeros(19) & "1" & Zeros(22) &
                      Rec("01", 2, "00", 2, "00", 2, "00", 2, "001", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
         Else
-            ' 사업장기호(8) 세대주(20) 보장(1) 진료형태(2) 주민(13) 공상(1) 유형(2) 내역(35) 본인구분(4) 청구 금액(18x10, 첫째 총액) 구분(1) 심사 금액(29x10)
+            ' Site code(8) householder(20) coverage(1) care type(2) resident number(13) duty injury(1) type(2) detail(35) copay type(4) claimed amounts(18x10, first is the total) type(1) reviewed amounts(29x10)
             WriteSam("F060.2", key & Rec("12345678", 8, "홍부모", 20, "1", 1, "2", 2, "", 13, "0", 1, "05", 2, "", 35, "M001", 4) & "0000020000" & Zeros(17) & "1" & Zeros(29) &
                      Rec("001", 3, "000", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
         End If
@@ -187,7 +187,7 @@ Public Class EDITests
         CloseAll(main)
         Cleanup()
     End Sub
-    ''' <summary>자보 N010 접수증 (011 판): n0101..n0103 에 넣고, 접수번호를 차수에 넣고, 자보 접수증 화면에 보인다.</summary>
+    ''' <summary>Car-insurance N010 receipt (version 011): into n0101..n0103, receipt number into the batch, shown on the car-insurance receipt screen.</summary>
     <Fact>
     Public Sub Car_insurance_receipt_N010_is_read_into_n010_tables()
         MakeClaim()
@@ -296,7 +296,7 @@ Public Class EDITests
             SendCleanup(samDir, kt)
         End Try
     End Sub
-    ''' <summary>EDI 메뉴의 결과 화면 코드마다 (받은 파일을 읽은 뒤) 그 화면이 오류 없이 열린다.</summary>
+    ''' <summary>Every result-screen code of the EDI menu opens its screen without error (after reading received files).</summary>
     <Theory>
     <InlineData(3301, "frmEDIJaeryo")>
     <InlineData(3405, "frmEDISutakSimsa")>
@@ -328,7 +328,7 @@ Public Class EDITests
             CloseAll(main)
         End Try
     End Sub
-    ''' <summary>폼의 단추(ButtonX 든 메뉴 항목이든)를 누른다.</summary>
+    ''' <summary>Presses a form's button (a ButtonX or a menu item).</summary>
     Private Shared Sub Press(f As Form, name As String)
         Dim b = f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
         If TypeOf b Is Button Then
@@ -339,7 +339,7 @@ Public Class EDITests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>결과 화면의 출력 단추가 그 출력 화면을 연다.</summary>
+    ''' <summary>A result screen's print button opens its print screen.</summary>
     <Theory>
     <InlineData(3405, "frmEDISutakSimsa", "frmEDISutakSimsaPrint")>
     <InlineData(3406, "frmEDISutakAddSimsa", "frmEDISutakAddSimsaPrint")>

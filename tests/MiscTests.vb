@@ -3,7 +3,7 @@ Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread
 Imports Xunit
 
-''' <summary>심사결과 통계(frmSimsaList, frmSimsaTotal): 받은 심사결과(f01xx/f02xx)로 test DB 의 결과표를 다시 만든다.</summary>
+''' <summary>Review statistics (frmSimsaList, frmSimsaTotal): rebuild the result tables in database test from the received review (f01xx/f02xx).</summary>
 <Collection("db")>
 Public Class SimsaStatTests
     Private Const Ym = "202503"
@@ -13,12 +13,12 @@ Public Class SimsaStatTests
         KoreanCulture()
     End Sub
 
-    ''' <summary>EMR 이 도는 PC 처럼 한국어 문화권 (날짜 입력 yyyy-MM-dd): 호스트가 정하는 것.</summary>
+    ''' <summary>A Korean culture as on the PC the EMR runs on (dates typed yyyy-MM-dd): the host sets it.</summary>
     Public Shared Sub KoreanCulture()
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
     End Sub
 
-    ''' <summary>2025년 3월 외래 건강보험 1차 (청구번호 2025030907, 접수번호 9900001): 환자 1명, 조정 1줄.</summary>
+    ''' <summary>March 2025, outpatient health insurance, first batch (claim 2025030907, receipt 9900001): one patient, one adjusted line.</summary>
     Public Shared Sub MakeReviewRows()
         Cleanup()
         TableCreate(myCon, "", WSREC.DBDir, New String() {"chasu", "ed", "f0102", "f0202", "f0203", "n0102", "n0202", "n0203"})
@@ -109,11 +109,11 @@ Public Class SimsaStatTests
     End Sub
 End Class
 
-''' <summary>산재 API (frmComwelAPI + clsComwelAPI): 사전점검 결과 조회, 접수 등록. 서버는 설정 [Comwel] ApiUrl 의 대역 서버.</summary>
+''' <summary>Comwel API (frmComwelAPI + clsComwelAPI): pre-check results and receipt registration, against the stand-in at [Comwel] ApiUrl.</summary>
 <Collection("db")>
 Public Class ComwelTests
 
-    ''' <summary>산재 1차 (청구번호 202503 0908) 를 사전점검에 보낸 상태를 만든다 (EDI 준비가 하는 일).</summary>
+    ''' <summary>Makes the state after a Comwel first batch (claim 202503 0908) went to the pre-check (what the EDI preparation does).</summary>
     Private Shared Function SendCheck(Optional han As String = "N") As String
         Dim c As New cspCalculateStructure.clsCalculateStructure.chasuRecord
         c.Initialize()
@@ -156,7 +156,7 @@ Public Class ComwelTests
             Assert.Equal({"1 진료비", "2", "1", "1"}, {"민원구분", "청구건수", "정상건수", "확인대상건수"}.Select(Function(c) s.Cells(0, s.Columns(c).Index).Text))
             Assert.Equal("202503" & "0908", s.Cells(0, s.Columns("청구번호").Index).Text)
 
-            ' 줄의 [접수] 단추
+            ' The row's [접수] button
             f.GetType().GetMethod("spr사전점검결과_ButtonClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
                 Invoke(f, {spr, New EditorNotifyEventArgs(s, Nothing, 0, s.Columns("접수").Index)})
             Dim ac = My_SELECT(myCon, "SELECT chasu_api, chasu_acnumber, chasu_acduser FROM chasu WHERE chasu_ym = '202503' AND chasu_chungno = 908", WSREC.DBDir).Rows(0)
@@ -171,7 +171,7 @@ Public Class ComwelTests
     End Sub
 End Class
 
-''' <summary>준비된 청구를 Ref.CspLogs.UploadCh 로 올린다 (EDI 준비가 부르는 frmEDIReady.sendAPIChunggu -> APISendService).</summary>
+''' <summary>Uploads prepared claims through Ref.CspLogs.UploadCh (frmEDIReady.sendAPIChunggu -> APISendService, called by the EDI preparation).</summary>
 <Collection("db")>
 Public Class ApiUploadTests
 
@@ -212,7 +212,7 @@ Public Class ApiUploadTests
     End Sub
 End Class
 
-''' <summary>이의신청 · 재심사 (clsChunggu.OpResimsa_Load -> frmObjectionSinchung): 신청서 등록과 취소.</summary>
+''' <summary>Objection and re-review (clsChunggu.OpResimsa_Load -> frmObjectionSinchung): add and cancel a request.</summary>
 <Collection("db")>
 Public Class ObjectionTests
 
@@ -244,7 +244,7 @@ Public Class ObjectionTests
             Assert.Equal("9900002", saved.Rows(0)("op_jupnum"))
             Assert.Equal("홍길동", saved.Rows(0)("op_suname"))
             Assert.Equal("01", saved.Rows(0)("op_saup"))
-            ' 저장 뒤 새 신청서는 다음 번호로 시작한다.
+            ' After saving, a new request starts with the next number.
             Assert.Equal(Format(Val(num) + 1, "00000000"), cell("문서번호").Text)
 
             cell("문서번호").Value = num
@@ -255,7 +255,7 @@ Public Class ObjectionTests
     End Sub
 End Class
 
-''' <summary>자체조제 신고 (clsChunggu.SelfSingoStart -> frmSelfSingo, 전송 파일은 frmSend).</summary>
+''' <summary>In-house dispensing report (clsChunggu.SelfSingoStart -> frmSelfSingo; frmSend writes the files).</summary>
 <Collection("db")>
 Public Class SelfSingoTests
 
@@ -290,7 +290,7 @@ Public Class SelfSingoTests
             Assert.Equal("1234567890", h2.Rows(0)("h0703_saupnum"))
             Assert.Equal("641100010", h2.Rows(0)("h0703_ycode"))
 
-            ' 전송: 신고번호를 불러 frmSend 로 파일을 만든다.
+            ' Send: load the report number and write the files with frmSend.
             Ctl(Of Control)(f, "TxtSinYmd").Text = Left(sinNum, 8)
             Ctl(Of Control)(f, "TxtSInNum").Text = Mid(sinNum, 9)
             Ctl(Of Control)(f, "CmdTr").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "CmdTr"), Nothing)

@@ -1,4 +1,4 @@
-' Stand-in for Comwel's (근로복지공단) claims API server (not reachable here): a small local HTTP server
+' Stand-in for Comwel's (the workers' compensation service) claims API server (not reachable here): a small local HTTP server
 ' that answers the requests clsComwelAPI sends (POST JSON, headers authKey/pinCode/yoyangNo/saupNo) from its
 ' own in-memory store: pre-check of claim files (/yoyang/check/jinryobi), the check results
 ' (/yoyang/check/result) and receipt registration (/yoyang/receipt/regist).
