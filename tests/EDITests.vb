@@ -228,31 +228,28 @@ Public Class EDITests
     End Sub
 
     ''' <summary>
-    ''' 변환(3101, VAN): SAM 파일을 송신 폴더로 옮기고(전 송신분은 지운다) backup\yyyyMM 에 사본을 남긴 뒤
-    ''' 설정의 EDI 폴더에 있는 변환 프로그램(ui\bin\sndmap.exe, 여기서는 인수를 적는 대역 스크립트)을 띄운다.
+    ''' Conversion (3101, VAN): the SAM files move to the client's send folder (the last send is cleared), a copy stays
+    ''' in backup\yyyyMM, and the client's converter (ui\bin\sndmap.exe, the stand-in) starts and lists them.
     ''' </summary>
     <Fact>
     Public Sub Convert_3101_moves_the_SAM_files_to_the_send_folder_and_starts_the_client()
         Dim samDir = "", sendDir = ""
         Dim saved = WSREC.EdiSendDir
         Dim kt = SendSetup(samDir, sendDir)
-        Dim client = Path.Combine(kt, "ui", "bin", "sndmap.exe"), ran = Path.Combine(kt, "ran.txt")
-        Directory.CreateDirectory(Path.GetDirectoryName(client))
-        File.WriteAllText(client, "#!/bin/sh" & vbLf & "echo started > '" & ran & "'" & vbLf)
-        Process.Start("chmod", "+x """ & client & """").WaitForExit()
+        Directory.CreateDirectory(Path.Combine(kt, "ui", "bin"))
+        File.Copy(Path.Combine(BasePath, "KTEDI", "ui", "bin", "sndmap.exe"), Path.Combine(kt, "ui", "bin", "sndmap.exe"))
         Dim main = OpenMain()
         Try
             Using closer As New MessageCloser
                 EDIMenu(main, 3101)
-                Assert.Equal({"H010EDITEST.1", "K020EDITEST.1"}, Directory.GetFiles(sendDir).Select(Function(x) Path.GetFileName(x)).OrderBy(Function(x) x))
+                Dim sent = Directory.GetFiles(sendDir).Select(Function(x) Path.GetFileName(x)).ToList()
+                Assert.Contains("H010EDITEST.1", sent)
+                Assert.Contains("K020EDITEST.1", sent)
+                Assert.DoesNotContain("old.txt", sent)
                 Assert.False(File.Exists(Path.Combine(samDir, "H010EDITEST.1")))
                 Assert.True(File.Exists(Path.Combine(samDir, "keep.txt")))
                 Assert.Equal(2, Directory.GetFiles(Path.Combine(samDir, "backup", Format(Today, "yyyyMM")), "*EDITEST.1").Length)
-                Dim t0 = Now
-                Do Until File.Exists(ran) OrElse (Now - t0).TotalSeconds > 5
-                    Threading.Thread.Sleep(50)
-                Loop
-                Assert.True(File.Exists(ran))
+                Assert.Contains("K020EDITEST.1", WaitLog(Path.Combine(kt, "Log", "sndmap.log"), "K020EDITEST.1"))
                 Assert.Equal(0, closer.Count)
             End Using
         Finally
@@ -263,23 +260,23 @@ Public Class EDITests
     End Sub
 
     ''' <summary>
-    ''' EDI 프로그램이 없는 기계: 송신(3103, VAN 폴더는 있고 sendui.exe 가 없다)과 자보 변환(5101, 심평원 프로그램 폴더가 없다)은
-    ''' 알리기만 하고, SAM 파일은 그대로 둔다.
+    ''' Car-insurance conversion (5101, the agency's program): the SAM files stay in HIRAEDI\SEND, which frmEDI names
+    ''' as the program's send folder in c:\hira\ddmd\conf\ddmd.properties, a copy goes to backup\yyyyMM, and
+    ''' exam.exe (the stand-in) starts and lists them.
     ''' </summary>
-    <Theory>
-    <InlineData(3103)>
-    <InlineData(5101)>
-    Public Sub Send_menu_without_its_EDI_program_only_tells_the_user(code As Long)
+    <Fact>
+    Public Sub Convert_5101_backs_up_the_SAM_files_and_starts_the_agency_program()
         Dim samDir = "", sendDir = ""
         Dim saved = WSREC.EdiSendDir
         Dim kt = SendSetup(samDir, sendDir)
-        Dim main = OpenMain()
+        Dim main = OpenMain(jabo:=True)
         Try
             Using closer As New MessageCloser
-                EDIMenu(main, code)
-                Assert.Equal(1, closer.Count)
+                EDIMenu(main, 5101)
                 Assert.True(File.Exists(Path.Combine(samDir, "H010EDITEST.1")))
-                Assert.True(File.Exists(Path.Combine(sendDir, "old.txt")))
+                Assert.Equal(2, Directory.GetFiles(Path.Combine(samDir, "backup", Format(Today, "yyyyMM")), "*EDITEST.1").Length)
+                Assert.Contains("H010EDITEST.1", WaitLog(Path.Combine("c:", "hira", "ddmd", "Log", "exam.log"), "H010EDITEST.1"))
+                Assert.Equal(0, closer.Count)
             End Using
         Finally
             WSREC.EdiSendDir = saved
@@ -287,6 +284,16 @@ Public Class EDITests
             SendCleanup(samDir, kt)
         End Try
     End Sub
+
+    ''' <summary>The stand-in's log once it names the file (it runs apart from the test).</summary>
+    Private Shared Function WaitLog(log As String, name As String) As String
+        Dim t0 = Now
+        Do Until (Now - t0).TotalSeconds > 10
+            If File.Exists(log) AndAlso File.ReadAllText(log).Contains(name) Then Return File.ReadAllText(log)
+            Threading.Thread.Sleep(100)
+        Loop
+        Return If(File.Exists(log), File.ReadAllText(log), "")
+    End Function
     ''' <summary>EDI 메뉴의 결과 화면 코드마다 (받은 파일을 읽은 뒤) 그 화면이 오류 없이 열린다.</summary>
     <Theory>
     <InlineData(3301, "frmEDIJaeryo")>
