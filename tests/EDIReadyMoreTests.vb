@@ -6,9 +6,9 @@ Imports cspModCommon.modCommon
 Imports Xunit
 
 ''' <summary>
-''' EDI 준비작업 (frmEDIReady) 의 나머지 파일 만들기: 의료급여 정액(V090Np), DRG(V092), 옛 판(V087*), 자보(C010/C110),
-''' 산재(M010/M020), 한방(H010/K020), 그리고 준비 화면이 ShowDialog 로 여는 화면들.
-''' 계약(ASDate)·승인번호(licenseSeek) 검사는 그대로 막으므로, 검사를 통과한 뒤 프로그램이 부르는 코드를 바로 부른다.
+''' The remaining files of EDI preparation (frmEDIReady): medical-aid flat rate (V090Np), DRG (V092), old versions (V087*),
+''' car insurance (C010/C110), Comwel (M010/M020), oriental (H010/K020), and the screens the preparation opens with ShowDialog.
+''' The contract (ASDate) and approval number (licenseSeek) checks still refuse, so the code the program calls after them is called directly.
 ''' </summary>
 <Collection("db")>
 Public Class EDIReadyMoreTests
@@ -16,8 +16,8 @@ Public Class EDIReadyMoreTests
     Private Const Ym As String = "202610"
 
     ''' <summary>
-    ''' 메인 화면에서 청구유형 opt · 입원/외래 · 양/한방 · 1차 · 2026년 10월을 고르고 EDI 준비 단추로 화면을 연 뒤
-    ''' 청구 조건(EDIReadyJogun)과 송신 폴더(EDIDirSeek)를 정하고 body 를 돌린다. 청구 표와 차수 행은 비우고 시작하고 끝에 비운다.
+    ''' Picks claim type opt, inpatient/outpatient, western/oriental, batch 1 and October 2026 on the main window, opens the
+    ''' screen with the EDI preparation button, sets the claim conditions (EDIReadyJogun) and the send folder (EDIDirSeek), runs body. Claim tables and batch rows are emptied before and after.
     ''' </summary>
     Private Shared Sub WithKind(opt As String, inpatient As Boolean, han As Boolean, body As Action(Of frmChungGu, frmEDIReady))
         Dim main As New frmChungGu
@@ -52,8 +52,8 @@ Public Class EDIReadyMoreTests
                 Ctl(Of TextBox)(main, "txtSiteID").Text = "10100001"
                 Dim f = Application.OpenForms.OfType(Of frmEDIReady)().Single()
                 Assert.True(main.EDIReadyJogun(f.deR, True, False))
-                ' 심평원 청구 프로그램(c:\hira)이 없는 기계: 송신 폴더만 정하는 산재("08") 길로 찾는다.
-                Assert.True(modChunggu.EDIDirSeek(f.deR.dbYm, "08"))
+                ' The agency's claim program (its stand-in, placed by scripts/place-standins.sh) is found at c:\hira and gets the send folder.
+                Assert.True(modChunggu.EDIDirSeek(f.deR.dbYm))
                 For Each x In Directory.GetFiles(modChunggu.EDISendDir)
                     File.Delete(x)
                 Next
@@ -69,8 +69,8 @@ Public Class EDIReadyMoreTests
     End Sub
 
     ''' <summary>
-    ''' 한 환자(C0001 홍길동)의 청구 자료: 명세서(gi), 상병(gs), 진료내역(gn), 처방(ge), 청구서 합계(gt).
-    ''' yuhyung 04 보험 / 05 급여 / 07 자보 / 08 산재, sutak 은 청구서 구분(40 보험, 50 급여, 70 자보, 80 산재).
+    ''' One patient's claim (C0001 홍길동): statement (gi), diagnosis (gs), treatment lines (gn), prescriptions (ge), claim totals (gt).
+    ''' yuhyung 04 insurance / 05 medical aid / 07 car insurance / 08 Comwel; sutak is the claim form kind (40, 50, 70, 80 likewise).
     ''' </summary>
     Private Shared Sub Patient(d As modChunggu.DBEntri, yuhyung As String, sutak As String, Optional saupkiho As String = "0", Optional ver As String = "",
                                Optional doctorDays As Boolean = True)
@@ -88,19 +88,19 @@ Public Class EDIReadyMoreTests
                    VALUES ({k}, 1, 1, '01', '01', '01', '01', '1', 'AA154', 'AA154', '초진진찰료', 15000, 1, 1, 1, 1, 15000, '20261005', '{saupkiho}')", d.dbGDbName)
         My_EXECUTE(myCon, $"INSERT INTO gt{d.dbGFile} (gt_week, gt_saup, gt_weibgu, gt_sutak, gt_saupkiho, gt_yulcnt, gt_yulchong, gt_yulbon, gt_yulchung, gt_chongkumak, gt_version)
                    VALUES ('{d.dbWeek}', '{d.dbSaup}', '{d.dbWeibgu}', '{sutak}', '{saupkiho}', 1, 15000, 4500, 10500, 15000, '{ver}')", d.dbGDbName)
-        ' 상병명 (산재 M020.2 에 적힌다)
+        ' diagnosis name (written in Comwel M020.2)
         My_EXECUTE(myCon, "INSERT INTO sk (sk_kormyung, sk_code, sk_ymd, sk_chcode, sk_etc1) VALUES ('급성 비인두염', 'J00.0', '20200101', 'J000', 'edimore')", WSREC.DBDir)
-        ' 한의사 토·공휴일 근무(gh_movesu 5)와 자보 진료의사 근무일(8)
+        ' oriental doctor's Saturday/holiday work (gh_movesu 5) and the car-insurance doctor's working day (8)
         If doctorDays Then My_EXECUTE(myCon, $"INSERT INTO gh (gh_saup, gh_ymd, gh_doctor, gh_movesu) VALUES ('{d.dbSaup}', '{Ym}03', '1', '5'), ('{d.dbSaup}', '{Ym}05', '1', '8')", WSREC.DBDir)
     End Sub
 
-    ''' <summary>화면의 Private 메서드를 부르고 (ByRef 인자가 돌아온) 인자 배열을 돌려준다.</summary>
+    ''' <summary>Calls a Private method of the screen and returns the argument array (with the ByRef arguments back).</summary>
     Private Shared Function CallPrivate(f As Object, name As String, ParamArray args As Object()) As Object()
         f.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
         Return args
     End Function
 
-    ''' <summary>파일의 레코드(줄)를 바이트 그대로 나눈다.</summary>
+    ''' <summary>Splits the file's records (lines) as bytes.</summary>
     Private Shared Function Records(file As String) As List(Of Byte())
         Dim all = IO.File.ReadAllBytes(file), list As New List(Of Byte()), st = 0
         For i = 0 To all.Length - 1
@@ -122,7 +122,7 @@ Public Class EDIReadyMoreTests
     End Function
 
     ''' <summary>
-    ''' 파일 만들기를 부르고(인자: SAMVersion, 요양기호 12345678, ediEnding, 산재는 chasuRecord) 끝까지 갔는지(ediEnding) 돌려준다.
+    ''' Calls the file builder (arguments: SAMVersion, care number 12345678, ediEnding, chasuRecord for Comwel) and returns whether it reached the end (ediEnding).
     ''' </summary>
     Private Shared Function Build(f As frmEDIReady, method As String, ver As String) As Boolean
         Dim m = GetType(frmEDIReady).GetMethod(method, BindingFlags.Instance Or BindingFlags.NonPublic)
@@ -133,7 +133,7 @@ Public Class EDIReadyMoreTests
     End Function
 
     ''' <summary>
-    ''' 한 환자로 파일을 만들고, 머리 레코드(청구번호·서식·요양기호)와 환자 레코드의 성명·주민번호 자리를 바이트로 확인한다.
+    ''' Builds the files for one patient and checks by bytes the header record (claim no, form, care number) and the name and resident number of the patient record.
     ''' </summary>
     Private Shared Sub BuildOne(opt As String, inpatient As Boolean, han As Boolean, method As String, ver As String, sutak As String,
                                 headFile As String, head As String, patFile As String, patRec As Integer, nameAt As Integer, juminAt As Integer)
@@ -145,12 +145,12 @@ Public Class EDIReadyMoreTests
                 Dim a = Records(SendFile(patFile))(patRec)
                 Assert.Equal("홍길동" & Space(14), Field(a, nameAt, 20))
                 Assert.Equal("8001011234567", Field(a, juminAt, 13))
-                ' 청구번호는 차수 테이블에 남는다.
+                ' The claim number stays in the batch table.
                 Assert.Equal("1", My_SELECT(myCon, $"SELECT chasu_chungno FROM chasu WHERE chasu_ym = '{Ym}'", WSREC.DBDir).Rows(0)(0).ToString())
             End Sub)
     End Sub
 
-    ''' <summary>의료급여 정액(정신과·투석), DRG, 그리고 옛 판(V087) 건강보험: H010 머리와 내역 파일.</summary>
+    ''' <summary>Medical-aid flat rate (psychiatry, dialysis), DRG, and old-version (V087) health insurance: H010 header and detail files.</summary>
     <Theory>
     <InlineData("optNpboho", True, "V090NpReady", "091", "50", "H010", "0910912026100001H011123456781", "H040.1", 0, 108, 128)>
     <InlineData("optTusuk", False, "V090NpReady", "091", "50", "H010", "0910912026100001H011123456781  05 H", "H040.1", 0, 108, 128)>
@@ -163,7 +163,7 @@ Public Class EDIReadyMoreTests
         BuildOne(opt, inpatient, False, method, ver, sutak, headFile, head, patFile, patRec, nameAt, juminAt)
     End Sub
 
-    ''' <summary>자보: C010 머리와 C110 (양방은 한 .car 파일, 한방은 C110.1~4).</summary>
+    ''' <summary>Car insurance: C010 header and C110 (western: one .car file, oriental: C110.1~4).</summary>
     <Theory>
     <InlineData(False, "V020JaboReady", "020", "202610000199.car", "020020  2026100001C01012345678", "202610000199.car", 1, 99, 119)>
     <InlineData(False, "V010JaboReady", "010", "20261000010100001.car", "010010012026100001C01012345678", "20261000010100001.car", 1, 99, 119)>
@@ -174,7 +174,7 @@ Public Class EDIReadyMoreTests
         BuildOne("optJabo", False, han, method, ver, "70", headFile, head, patFile, patRec, nameAt, juminAt)
     End Sub
 
-    ''' <summary>한방 건강보험: H010 머리와 K020 내역 (한의사 토·공휴일 근무가 있어야 만든다).</summary>
+    ''' <summary>Oriental health insurance: H010 header and K020 details (made only with an oriental doctor's Saturday/holiday work).</summary>
     <Theory>
     <InlineData("V087Ready_Han", "0910912026100001H010123456781")>
     <InlineData("V561Ready_Han", "5615612026100001H010123456781")>
@@ -183,8 +183,8 @@ Public Class EDIReadyMoreTests
     End Sub
 
     ''' <summary>
-    ''' 산재 M010/M020 (양방) 과 M010/M021 (한방). 외래 건수·금액은 다른 칸처럼 오른쪽 정렬(2번 칸),
-    ''' 진료내역(M020.3)의 산정구분은 비어도 한 칸을 차지한다. 한방은 상병명을 sk 에서 찾는다.
+    ''' Comwel M010/M020 (western) and M010/M021 (oriental). Outpatient counts and amounts are right-aligned like the other fields (field 2),
+    ''' the treatment lines' (M020.3) calculation kind takes one place even when empty. Oriental looks the diagnosis name up in sk.
     ''' </summary>
     <Theory>
     <InlineData(False, "M020.1")>
@@ -204,7 +204,7 @@ Public Class EDIReadyMoreTests
     End Sub
 
     ''' <summary>
-    ''' ShowDialog 로 열리는 화면: open 을 부르기 전에 타이머를 걸어 열린 T 를 찾아 act 를 하고 닫는다.
+    ''' A screen opened with ShowDialog: sets a timer before calling open, finds the opened T, does act and closes it.
     ''' </summary>
     Private Shared Sub OnDialog(Of T As Form)(act As Action(Of T), open As Action)
         Dim found = False, err As Exception = Nothing
@@ -230,12 +230,12 @@ Public Class EDIReadyMoreTests
     End Sub
 
     ''' <summary>
-    ''' 산재 입원: 준비 화면의 간병 단추(cmdCareIlsu)로 간병 병상·인원을 월별로 적으면 산재 M010.2 (요양실적 산출내역)에 나온다.
+    ''' Comwel inpatient: nursing beds and staff written per month through the preparation screen's nursing button (cmdCareIlsu) show in Comwel M010.2.
     ''' </summary>
     <Fact>
     Public Sub Care_beds_entered_on_the_care_screen_go_into_M010_2()
         Dim culture = Threading.Thread.CurrentThread.CurrentCulture
-        ' 호스트처럼 한국어 날짜 형식 (간병 화면은 날짜를 문자열로 바꿔 저장한다)
+        ' Korean date format as in the host (the nursing screen saves dates as strings)
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
         Try
             WithKind("optSanjae", True, False,
@@ -268,8 +268,8 @@ Public Class EDIReadyMoreTests
     End Sub
 
     ''' <summary>
-    ''' 한방 외래: 준비 화면의 한의사 근무현황 단추(cmdGh, 5)가 연 화면에서 토요일 근무 한의사를 적으면
-    ''' 한방 파일(V087Ready_Han)이 그 근무로 만들어진다.
+    ''' Oriental outpatient: an oriental doctor written as working on Saturday in the screen that the doctor-work button (cmdGh, 5) opens
+    ''' makes the oriental file (V087Ready_Han) with that work.
     ''' </summary>
     <Fact>
     Public Sub Doctor_saturday_work_from_the_PT_screen_lets_the_hanbang_file_build()
@@ -299,8 +299,8 @@ Public Class EDIReadyMoreTests
 End Class
 
 ''' <summary>
-''' 모듈의 메시지 상자를 닫고 그 글을 모은다 (Mono 의 MessageBox 폼은 글을 msgbox_text 에 둔다).
-''' 같은 스레드의 WinForms 타이머는 모달 루프 안에서도 돈다.
+''' Closes the module's message boxes and collects their text (Mono's MessageBox form keeps the text in msgbox_text).
+''' A WinForms timer on the same thread runs inside the modal loop too.
 ''' </summary>
 Public Class MessageLog
     Implements IDisposable

@@ -1,11 +1,11 @@
-' 청구 사전점검 결과 보기 (DllReflection("cspPreCheck.dll", ...) 으로 늦게 불린다).
-' 점검 사이트별: 1 스마트점검(smartcheckbase), 2 착오점검(pcheckrslt), 3 ROI 점검(roicheckresult). 결과 표는 주 DB(WSREC.DBDir).
+' Shows the claim pre-check results (called late through DllReflection("cspPreCheck.dll", ...)).
+' Per check site: 1 smart check (smartcheckbase), 2 error check (pcheckrslt, written by the pre-check program), 3 ROI check (roicheckresult). Result tables are in the main DB (WSREC.DBDir).
 Imports cspModCommon.modCommon
 
 Namespace cspPreCheck
 
     Friend Module modPreCheck
-        ''' <summary>점검 내용을 한 줄 한 항목의 읽기 전용 표로 보여 준다.</summary>
+        ''' <summary>Shows the check contents as a read-only grid, one item a row.</summary>
         Friend Sub DetailShow(ByVal Title As String, ByVal dt As DataTable)
             If dt.Rows.Count = 0 Then
                 Msg(Title & " : 점검 내용이 없습니다.", MessageBoxButtons.OK, 1, "")
@@ -14,7 +14,7 @@ Namespace cspPreCheck
             Using f As New Form With {.Text = Title, .Size = New Size(760, 420), .StartPosition = FormStartPosition.CenterScreen}
                 Dim grid As New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dt, .ReadOnly = True, .AllowUserToAddRows = False,
                                                    .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells}
-                ' 기본 칸 모양을 바꾸기만 한다 (새 모양으로 갈면 글꼴이 비어 그리지 못한다)
+                ' Only changes the default cell style (a new style would have no font and could not paint)
                 grid.DefaultCellStyle.WrapMode = DataGridViewTriState.True
                 f.Controls.Add(grid)
                 f.ShowDialog()
@@ -22,7 +22,7 @@ Namespace cspPreCheck
         End Sub
     End Module
 
-    ''' <summary>스마트점검: 오류(과제) 코드의 기준 (구분·그룹·유형·기간·선정사유·개선방안).</summary>
+    ''' <summary>Smart check: the basis of an error (task) code (kind, group, type, period, reason, improvement).</summary>
     Public Class clsSmartCheck
         Public Sub smartCheckResultDetail(ByVal usrR As Object, ByVal TaskID As String)
             DetailShow("스마트점검 상세 (" & TaskID & ")",
@@ -33,7 +33,7 @@ Namespace cspPreCheck
         End Sub
     End Class
 
-    ''' <summary>착오점검: 점검ID·메세지번호의 내용 (pHandle·pIndex 는 점검 프로그램 창 번호, 여기서는 쓰지 않는다).</summary>
+    ''' <summary>Error check: the contents of a check ID and message number (pHandle, pIndex are the check program's window numbers, unused here).</summary>
     Public Class clsPreCheck
         Public Sub preCheckResultDetail(ByVal usrR As Object, ByVal pHandle As Integer, ByVal pIndex As Integer, ByVal RuleID As String,
                                         ByVal MessageNo As String, ByVal Ymd As String)
@@ -44,7 +44,7 @@ Namespace cspPreCheck
         End Sub
     End Class
 
-    ''' <summary>ROI 점검: 메세지 코드의 조정 내역 (이 사업장 청구번호들 중 같은 코드).</summary>
+    ''' <summary>ROI check: the adjustments of a message code (the same code among this site's claim numbers).</summary>
     Public Class clsROICheck
         Public Sub ROICheckResultDetail(ByVal usrR As Object, ByVal msgCode As String, ByVal msgName As String, ByVal Ymd As String,
                                        ByVal Saup As String)
