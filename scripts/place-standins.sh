@@ -1,5 +1,5 @@
 #!/bin/sh
-# Puts the stand-ins for the outside programs (stubs/EdiClient, stubs/PreCheck; build them first) where the
+# Builds the stand-ins for the outside programs (stubs/EdiClient, stubs/PreCheck) and puts them where the
 # module looks for them. In each program folder given (default: the host's and the tests' bin folders; an empty
 # BasePath is the program folder): the KT VAN client under KTEDI/ui/bin (EdiSendDir = {BasePath}\KTEDI\TR\GEN_IN\),
 # PrjSuchong.exe, PrjBowanyo.exe, PrjBowanJe.exe and PreCheck.exe ([PreCheck] Program).
@@ -9,6 +9,7 @@
 # to start the host and the tests from) also gets c:/hira -> /hira and the two such names that the code uses.
 set -e
 cd "$(dirname "$0")/.."
+for p in stubs/EdiClient/EdiClient.vbproj stubs/PreCheck/PreCheck.vbproj; do dotnet build "$p" -v q -clp:NoSummary -nologo >/dev/null; done
 out=stubs/EdiClient/bin/Debug/net48
 mkdir -p /hira/ddmd/bin /hira/ddmd/conf /hira/ddmd/inbox
 [ -f /hira/ddmd/conf/ddmd.properties ] || printf "[settings]\n" > /hira/ddmd/conf/ddmd.properties
