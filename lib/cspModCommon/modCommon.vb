@@ -30,7 +30,7 @@ Namespace cspModCommon
         Public Function IniValue(section As String, key As String, Optional def As String = "") As String
             Dim sec As Dictionary(Of String, String) = Nothing
             Dim v As String = Nothing
-            If Ini.TryGetValue(section, sec) AndAlso sec.TryGetValue(key, v) Then Return v
+            If Ini.TryGetValue(section, sec) AndAlso sec.TryGetValue(key, v) Then Return v.Replace("{BasePath}", BasePath)
             Return def
         End Function
 
