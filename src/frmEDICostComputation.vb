@@ -570,7 +570,24 @@ Public Class frmEDICostComputation
             modCommon.Msg("사업자를 선택하세요.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
-        costSave()
+        ' Read before costSave, whose Clear puts the next number into txtSinNO.
+        Dim sinNum As String = Trim(txtSinNO.Text)
+        If Not costSave() Then Exit Sub
+        ' frmSend writes C100.1/C100.2 for this number, as frmEDIJaeryo does for its notices; C100 goes
+        ' to the 자보 receiver like C060.
+        Dim Dform As New frmSend
+        Dform.txtYear.Text = Strings.Left(sinNum, 4)
+        Dform.txtMonth.Text = Mid(sinNum, 5, 2)
+        Dform.txtDay.Text = Mid(sinNum, 7, 2)
+        Dform.txtNum.Text = Mid(sinNum, 9, 4)
+        Dform.LblTbName = Seosik
+        Dform.LblSaup = wSaup
+        Dform.TxtGm.Text = "10100011"
+        Dform.txtBu.Text = "NULL"
+        Dform.txtTitle.Text = Trim(pnlTop.Text)
+        Dform.StartPosition = FormStartPosition.CenterParent
+        Dform.ShowDialog()
+        Dform.Dispose()
     End Sub
 
     Private Sub sprYsList_ActiveSheetChanged(sender As Object, e As EventArgs) Handles sprYsList.ActiveSheetChanged

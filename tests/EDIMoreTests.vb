@@ -191,7 +191,10 @@ Public Class EDIMoreTests
         End Try
     End Sub
 
-    ''' <summary>자보 진료비산정(5303, C100): 한 줄을 넣고 자료생성 하면 c1001/c1002 에 저장하고 목록에 보인다.</summary>
+    ''' <summary>
+    ''' Cost notice (5303, C100): one line and 자료생성 save c1001/c1002, list the notice, and frmSend writes
+    ''' C100.1 (header) and C100.2 (lines) for its number into the send folder.
+    ''' </summary>
     <Fact>
     Public Sub CostComputation_saves_the_C100_report()
         DoctorRow(True)
@@ -207,8 +210,16 @@ Public Class EDIMoreTests
                 For c = 0 To vals.Length - 1
                     s.Cells(0, c).Value = vals(c)
                 Next
-                Click(f, "btnDataCreate")
-                Assert.Equal(0, closer.Count)
+                Dim head As String = Nothing, lines As String() = Nothing
+                Using New ModalDriver("frmSend", Sub(snd)
+                                                     Assert.Equal(Mid(sinNum, 9), Ctl(Of Control)(snd, "txtNum").Text)
+                                                     Click(snd, "btnMake")
+                                                     Dim dir = Path.Combine(BasePath, "HIRAEDI", "SEND")
+                                                     head = File.ReadAllText(Path.Combine(dir, "C100.1"), KS)
+                                                     lines = File.ReadAllLines(Path.Combine(dir, "C100.2"), KS)
+                                                 End Sub)
+                    Click(f, "btnDataCreate")
+                End Using
                 Dim c1 = Rows($"SELECT c1001_snum, c1001_yoyangnum, c1001_chonggunsu FROM c1001 WHERE c1001_sinnum = '{sinNum}'")
                 Assert.Equal(1, c1.Rows.Count)
                 Assert.Equal("C100", c1.Rows(0)("c1001_snum"))
@@ -218,10 +229,16 @@ Public Class EDIMoreTests
                 Assert.Equal(Ymd, c2.Rows(0)("c1002_ymd"))
                 Assert.Equal("N", c2.Rows(0)("c1002_attachfile"))
                 Assert.Contains(sinNum, AllText(Ctl(Of FpSpread)(f, "sprJaeryoList").Sheets(0)))
+                Assert.StartsWith("010" & sinNum & "C10012345678EDIMORE담당", head)
+                Assert.Single(lines)
+                Assert.Equal(sinNum & "001A1J5001001" & Rec("치료재료 산정", 140, "12000", 10, Ymd, 8, "N", 1, "참고", 1750), lines(0))
             End Using
         Finally
             CloseAll(main)
             Sql("DELETE FROM c1002 WHERE c1002_sinnum IN (SELECT c1001_sinnum FROM c1001 WHERE c1001_damdangname = 'EDIMORE담당'); DELETE FROM c1001 WHERE c1001_damdangname = 'EDIMORE담당'")
+            For Each n In {"C100.1", "C100.2", "medlog.enc"}
+                File.Delete(Path.Combine(BasePath, "HIRAEDI", "SEND", n))
+            Next
             DoctorRow(False)
         End Try
     End Sub
