@@ -371,9 +371,9 @@ Public Class EDIMoreTests
     End Sub
 
     ''' <summary>
-    ''' 심사결과 화면(3402 보험 / 3403 의료급여)에서 통보서 한 건을 고른 뒤: 명단 단추가 모달 수신명단(frmEDIReceiveList)에
-    ''' 그 접수번호의 환자를 보이고, 출력 단추가 그 통보서로 모달 출력 화면을 연다.
-    ''' (출력 화면의 찾기가 여는 frmEDIReceiveSeek 는 닫힐 때 스스로 버려져 Mono 의 모달 루프가 돌아오지 않아 여기서 몰지 않는다.)
+    ''' Review result screens (3402 health insurance / 3403 medical aid), one notice picked: 명단 shows that receipt's
+    ''' patients in the modal frmEDIReceiveList, and 출력 opens the modal print form on that notice. The search that
+    ''' 찾기 opens there (frmEDIReceiveSeek) is driven by Review_result_search_picks_a_receipt_for_its_opener.
     ''' </summary>
     <Theory>
     <InlineData("F020", 3402, "frmEDIBohumSimsa", "frmEDIBohumSimsaPrint")>
@@ -412,6 +412,46 @@ Public Class EDIMoreTests
                       Assert.Equal("7700020", shown)
                   End Sub)
         ReceiveCleanup(t & "1", t & "2")
+    End Sub
+
+    ''' <summary>
+    ''' The review-result search: from 3402's print form (출력) or patient list (명단), 찾기 opens frmEDIReceiveSeek
+    ''' over the f0201/f0202 receipts; double-clicking the second of two returns (the dialog disposes itself on
+    ''' close) and the opener takes its review batch, date and receipt number and its F0201 header.
+    ''' </summary>
+    <Theory>
+    <InlineData("cmdButton5", "frmEDIBohumSimsaPrint", "lblSChasu lblTYmd lblJupsuNum lblSnum lblYoyangKiho")>
+    <InlineData("cmdButton1", "frmEDIReceiveList", "txtSChasu TxtTymd TxtJupsuNum txtSnum TxtYoyangNum")>
+    Public Sub Review_result_search_picks_a_receipt_for_its_opener(button As String, opener As String, fields As String)
+        ReceiveCleanup("f0201", "f0202")
+        Sql("INSERT INTO f0201 (f0201_schasu, f0201_tymd, f0201_jupnum, f0201_snum, f0201_yoyangnum) VALUES " &
+            $"('2026A079', '{Ymd}', '7700031', 'F020', '12345678'), ('2026A078', '20260105', '7700032', 'F020', '87654321');" &
+            "INSERT INTO f0202 (f0202_schasu, f0202_jupnum, f0202_jinyuhyung, f0202_cnum, f0202_suname) VALUES " &
+            $"('2026A079', '7700031', '2', '{Ym}8801', '홍길동'), ('2026A078', '7700032', '2', '{Ym}8802', '김철수')")
+        Dim shown As String() = Nothing
+        RunViewer(3402, "frmEDIBohumSimsa",
+                  Sub(f)
+                      Using New ModalDriver(opener, Sub(p)
+                                                        Using New ModalDriver("frmEDIReceiveSeek", Sub(q) Pick(q, "7700032"))
+                                                            Click(p, "btnSearch")
+                                                        End Using
+                                                        shown = fields.Split(" "c).Select(Function(n) Ctl(Of Control)(p, n).Text).ToArray()
+                                                    End Sub)
+                          Press(f, button)
+                      End Using
+                  End Sub)
+        Assert.Equal({"2026A078", "2026-01-05", "7700032", "F020", "87654321"}, shown)
+        ReceiveCleanup("f0201", "f0202")
+    End Sub
+
+    ''' <summary>
+    ''' Double-clicks the search row of that receipt number. No DoEvents after it: the dialog closes and disposes
+    ''' itself, and Mono's modal loop ends only on the window messages that follow, which DoEvents would take.
+    ''' </summary>
+    Private Shared Sub Pick(q As Form, jupNum As String)
+        Dim sh = Ctl(Of FpSpread)(q, "spr").Sheets(0)
+        sh.ActiveRowIndex = Enumerable.Range(0, sh.RowCount).Single(Function(i) sh.Cells(i, 2).Text = jupNum)
+        q.GetType().GetMethod("spr_CellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(q, {q, New CellClickEventArgs(sh, sh.ActiveRowIndex, 2, 0, 0, MouseButtons.Left, False, False)})
     End Sub
 
     ''' <summary>
