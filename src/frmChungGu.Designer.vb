@@ -5,7 +5,7 @@ Imports DevComponents.DotNetBar.Controls
 Partial Public Class frmChungGu
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    'Form은 Dispose를 재정의하여 구성 요소 목록을 정리합니다.
+    'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
@@ -17,10 +17,10 @@ Partial Public Class frmChungGu
         End Try
     End Sub
 
-    'Windows Form 디자이너에 필요합니다.
+    'Required by the Windows Form Designer
     Private components As System.ComponentModel.IContainer
 
-    ' 청구조건
+    ' Claim conditions
     Friend WithEvents pnlJogun As PanelEx
     Friend WithEvents pnlWeib As FlowLayoutPanel
     Friend WithEvents pnlHan As FlowLayoutPanel
@@ -71,10 +71,10 @@ Partial Public Class frmChungGu
     Friend WithEvents chkHan As CheckBoxX
     Friend WithEvents chkYang As CheckBoxX
 
-    ' 입원/외래
+    ' Inpatient / outpatient
     Friend WithEvents optIb As CheckBoxX
     Friend WithEvents optWe As CheckBoxX
-    ' 청구유형
+    ' Claim kinds
     Friend WithEvents optAll As CheckBoxX
     Friend WithEvents optBohum As CheckBoxX
     Friend WithEvents optBoho As CheckBoxX
@@ -101,7 +101,7 @@ Partial Public Class frmChungGu
     Friend WithEvents optBohoonLDRG As CheckBoxX
     Friend WithEvents optNosuk As CheckBoxX
     Friend WithEvents opt100 As CheckBoxX
-    ' 보관용출력
+    ' Archive prints
     Friend WithEvents optBoBohum As CheckBoxX
     Friend WithEvents optBoBoho As CheckBoxX
     Friend WithEvents optBoIlban As CheckBoxX
@@ -133,12 +133,12 @@ Partial Public Class frmChungGu
     Friend WithEvents optJaboKiho As CheckBoxX
     Friend WithEvents optBOJaboLDRGKiho As CheckBoxX
     Friend WithEvents OptSjKiho As CheckBoxX
-    ' EDI 수신
+    ' EDI receivers
     Friend WithEvents optEDIHira As CheckBoxX
     Friend WithEvents OptEDIJabo As CheckBoxX
     Friend WithEvents OptEDISanjae As CheckBoxX
 
-    ' 업무 화면
+    ' Screen buttons
     Friend WithEvents btnCheck As ButtonX
     Friend WithEvents btnEDIReady As ButtonX
     Friend WithEvents btnEDI As ButtonX
@@ -155,7 +155,7 @@ Partial Public Class frmChungGu
     Friend WithEvents btnDocIlsu As ButtonX
     Friend WithEvents btnExit As ButtonX
 
-    ' 차수 목록
+    ' Batch list
     Friend WithEvents sprChasu As FarPoint.Win.Spread.FpSpread
     Friend WithEvents sprChasu_Sheet1 As FarPoint.Win.Spread.SheetView
 
@@ -178,7 +178,7 @@ Partial Public Class frmChungGu
         Me.SuspendLayout()
 
         '
-        'pnlJogun : 1행 사업자/청구월/입원외래/양한방/주차/차수/청구구분
+        'pnlJogun: row 1 business, claim month, in/outpatient, Western/Korean medicine, week, batch, claim type
         '
         Me.pnlJogun.Name = "pnlJogun"
         Me.pnlJogun.Dock = DockStyle.Top
@@ -198,7 +198,7 @@ Partial Public Class frmChungGu
         Me.cmbChungYuhyung = NewCombo("cmbChungYuhyung", 8, 130, 880, "청구구분")
         Me.cmbsimsajogun = NewCombo("cmbsimsajogun", 8, 130, 1080, "심사조건")
         '
-        ' 2행 보완청구(구차수)/청구번호/청구일자/사이트ID/제목/참고
+        ' row 2 supplementary claim (old batch), claim number, claim date, site ID, title, remark
         '
         Me.txtOldChasu = NewText("txtOldChasu", 70, 40, 50, "구차수")
         Me.cmbOldWeek = NewCombo("cmbOldWeek", 40, 100, 190, "구주차")
@@ -208,7 +208,7 @@ Partial Public Class frmChungGu
         Me.txtTitle = NewText("txtTitle", 830, 40, 180, "제목")
         Me.txtChamgo = NewText("txtChamgo", 1060, 40, 180, "참고")
         '
-        ' 3행 분납기간, 자료이동 조건
+        ' row 3 split period, data move conditions
         '
         Me.chkSlice = NewOpt("chkSlice", "분납", False)
         Place(Me.chkSlice, 8, 72, 56, 24, "")
@@ -223,7 +223,7 @@ Partial Public Class frmChungGu
         Place(Me.chkMoveNot, 825, 72, 80, 24, "")
         Me.txtMoveChamgo = NewText("txtMoveChamgo", 970, 72, 180, "이동참고")
         '
-        ' 4행 점검조건 체크
+        ' row 4 check conditions
         '
         Me.chkDelete = NewOpt("chkDelete", "기존자료삭제", False)
         Me.chkNotEnd = NewOpt("chkNotEnd", "완료제외", False)
@@ -240,7 +240,7 @@ Partial Public Class frmChungGu
         Place(Me.pnlJabokiho, 900, 104, 260, 28, "")
         Me.cmbJaboKiho1 = NewCombo("cmbJaboKiho1", 2, 160, 90, "자보기호", Me.pnlJabokiho)
         '
-        ' 청구유형
+        ' Claim kinds
         '
         Me.lblKind = NewLabel("lblKind", "청구유형", 8, 140)
         Me.optAll = NewOpt("optAll", "전체(보험+급여)", True)
@@ -275,7 +275,7 @@ Partial Public Class frmChungGu
             Me.optIlban, Me.optBohoon, Me.optBohoonLDRG, Me.optNosuk, Me.opt100})
         Place(Me.pnlKind, 80, 136, 1180, 88, "")
         '
-        ' 보관용출력
+        ' Archive prints
         '
         Me.lblBo = NewLabel("lblBo", "보관용출력", 8, 236)
         Me.optBoBohum = NewOpt("optBoBohum", "보험", True)
@@ -317,7 +317,7 @@ Partial Public Class frmChungGu
             Me.optLDRGKiho, Me.optWDRGKiho, Me.optJaboKiho, Me.optBOJaboLDRGKiho, Me.OptSjKiho, Me.chkBoPrintAll})
         Place(Me.pnlBo, 80, 232, 1180, 124, "")
         '
-        ' EDI 수신 기관
+        ' EDI receivers
         '
         Me.lblEDIRecv = NewLabel("lblEDIRecv", "EDI수신", 8, 368)
         Me.optEDIHira = NewOpt("optEDIHira", "심평원", False)
@@ -327,7 +327,7 @@ Partial Public Class frmChungGu
         Me.pnlEDIRecv.Controls.AddRange(New Control() {Me.optEDIHira, Me.OptEDIJabo, Me.OptEDISanjae})
         Place(Me.pnlEDIRecv, 80, 364, 400, 28, "")
         '
-        'pnlButtons : 업무 화면
+        'pnlButtons: screen buttons
         '
         Me.pnlButtons.Name = "pnlButtons"
         Me.pnlButtons.Dock = DockStyle.Top
@@ -354,7 +354,7 @@ Partial Public Class frmChungGu
             Me.btnChungMyungdan, Me.btnChungboPrint, Me.btnChungHyunHyang, Me.btnChungHyunHyangDetail, Me.btnDataMove,
             Me.btnList, Me.btnEDIBohun, Me.btnComwelAPI, Me.btnDocIlsu, Me.btnExit})
         '
-        'sprChasu : 차수 목록
+        'sprChasu: batch list
         '
         Me.sprChasu.Name = "sprChasu"
         Me.sprChasu.Dock = DockStyle.Fill
@@ -379,7 +379,7 @@ Partial Public Class frmChungGu
         Me.ResumeLayout(False)
     End Sub
 
-    ' ---- 배치 도우미 (InitializeComponent 전용) ----
+    ' ---- Layout helpers (InitializeComponent only) ----
 
     ''' <summary>Adds c to parent (pnlJogun unless given) at x, y with width w; a caption puts a LabelX in front.</summary>
     Private Sub Place(c As Control, x As Integer, y As Integer, w As Integer, h As Integer, caption As String, Optional parent As Control = Nothing)
@@ -422,7 +422,7 @@ Partial Public Class frmChungGu
         Return c
     End Function
 
-    ' 옵션 묶음: 같은 묶음의 라디오형 CheckBoxX는 서로 해제된다.
+    ' Option group: radio-style CheckBoxX items of one group clear each other.
     Private Function NewGroup(framed As Boolean) As FlowLayoutPanel
         Return New FlowLayoutPanel() With {.BorderStyle = If(framed, BorderStyle.FixedSingle, BorderStyle.None), .WrapContents = True}
     End Function

@@ -4,29 +4,29 @@ Imports FarPoint.Win.Spread
 Imports cspModCommon.modCommon
 
 ''' <summary>
-''' 청구 메인 화면: 청구조건(사업자, 청구월, 주차, 입원/외래, 청구유형, 차수)을 고르고 각 업무 화면을 연다.
-''' 업무 화면들은 생성자로 이 폼을 받아 Jogun으로 조건을 읽는다.
+''' Main claims window: picks the claim conditions (business, claim month, week, in/outpatient, claim kind, batch)
+''' and opens each screen. The screens get this form in their constructor and read the conditions through Jogun.
 ''' </summary>
 Partial Public Class frmChungGu
 
-    ''' <summary>종료 요청: 하위 화면의 긴 작업 루프가 매 건마다 보고 멈춘다.</summary>
+    ''' <summary>Stop request: the sub-screens' long loops check it on every record and stop.</summary>
     Public subFormEnd As Boolean = False
-    ''' <summary>하위 화면 작업중: 작업중에는 창을 닫지 않는다.</summary>
+    ''' <summary>A sub-screen is working: the window does not close meanwhile.</summary>
     Public subFormIng As Boolean = False
-    ''' <summary>화면심사 명단 클릭 처리중 표시 (frmSimsa가 세우고 내린다).</summary>
+    ''' <summary>Screen review is handling a list click (set and cleared by frmSimsa).</summary>
     Public ClickChk As Boolean = False
 
     Private deR As DBEntri
     Private formLoaded As Boolean = False
-    ' 청구유형 옵션 -> (청구구분, 시작유형, 종료유형)
+    ' Claim kind option -> (claim group, first type, last type)
     Private kindList As List(Of Tuple(Of CheckBoxX, String, String, String))
-    ' careRequest가 받은 마지막 자격조회 결과 (careRead가 돌려준다)
+    ' Last eligibility answer that careRequest got (careRead returns it)
     Private careJumin As String = ""
     Private careYmd As String = ""
     Private careR As careRecord
 
     Public Sub New()
-        ' 이 호출은 디자이너에 필요합니다.
+        ' This call is required by the designer.
         InitializeComponent()
 
         Dim k = Function(o As CheckBoxX, g As String, s As String, e As String) Tuple.Create(o, g, s, e)
@@ -68,7 +68,7 @@ Partial Public Class frmChungGu
         Next
     End Sub
 
-#Region "폼 로드 / 조건 변경"
+#Region "Load and condition changes"
     Private Sub frmChungGu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ComboSaupSet(cmbSaup)
         ComboBaseListSet(6, cmbWeek)
@@ -76,7 +76,7 @@ Partial Public Class frmChungGu
         ComboFill(cmbYuhyung, New Dictionary(Of String, String) From {
                   {"04", "04 건강보험"}, {"05", "05 의료급여"}, {"06", "06 일반"}, {"07", "07 자보"},
                   {"08", "08 산재"}, {"09", "09 보험100%"}, {"10", "10 전체"}})
-        ' 정수 키: SelectedValue = 1 로도, = "1" 비교로도 쓰인다.
+        ' Integer keys: SelectedValue is compared both with 1 and with "1".
         ComboFill(cmbChungYuhyung, New Dictionary(Of Integer, String) From {{0, "0 원청구"}, {1, "1 보완청구"}, {2, "2 추가청구"}})
 
         Dim today As Date = Date.Today
@@ -102,14 +102,14 @@ Partial Public Class frmChungGu
         cmb.SelectedIndex = 0
     End Sub
 
-    ''' <summary>사업자별 양/한방 구분과 주차 사용 여부.</summary>
+    ''' <summary>The business's Western/Korean medicine setting and whether it claims by week.</summary>
     Private Sub SaupSetting()
         Dim saup As String = Trim(cmbSaup.SelectedValue & "")
         If Val(saup) < 1 Then Exit Sub
         Dim han As Boolean = UCase(WKSREC(saup).kSetup11) = "Y"
         chkHan.Checked = han
         chkYang.Checked = Not han
-        ' 주차청구를 쓰는 사업자만 주차를 고른다.
+        ' Only a business that claims by week picks a week.
         cmbWeek.Enabled = UCase(WKSREC(saup).kSetup12) = "Y"
         If Not cmbWeek.Enabled AndAlso cmbWeek.Items.Count > 0 Then cmbWeek.SelectedIndex = 0
     End Sub
@@ -131,7 +131,7 @@ Partial Public Class frmChungGu
     End Sub
 
     Private Sub cmbJaboKiho1_DropDown(sender As Object, e As EventArgs) Handles cmbJaboKiho1.DropDown
-        ' 자보 보험사기호: 현 차수 검색자료의 자보 사업장기호
+        ' Car-insurer codes: those in the current batch's checked claims
         cmbJaboKiho1.Items.Clear()
         cmbJaboKiho1.Items.Add("00 전체")
         If Jogun(deR) AndAlso deR.dbChasu <> "" AndAlso TableExist(myCon, "gumsaek", deR.dbGDbName, "gi" & deR.dbGFile, False) Then
@@ -150,7 +150,7 @@ Partial Public Class frmChungGu
             e.Cancel = True
             Exit Sub
         End If
-        ' 하위 화면의 작업 루프를 멈춘다.
+        ' Stops the sub-screens' loops.
         subFormEnd = True
     End Sub
 
@@ -159,10 +159,10 @@ Partial Public Class frmChungGu
     End Sub
 #End Region
 
-#Region "청구조건"
+#Region "Claim conditions"
     ''' <summary>
-    ''' 화면의 청구조건을 odeR에 채운다. 사업자, 입원/외래, 청구유형이 없거나 차수·분납기간이 잘못되면
-    ''' 메시지를 보이고 False.
+    ''' Fills odeR with the screen's claim conditions. Without a business, in/outpatient or claim kind, or with a
+    ''' wrong batch or split period, shows a message and returns False.
     ''' </summary>
     Public Function Jogun(ByRef odeR As DBEntri) As Boolean
         Dim saup As String = Trim(cmbSaup.SelectedValue & "")
@@ -184,7 +184,7 @@ Partial Public Class frmChungGu
             Msg("분납기간을 확인하세요.!!", MessageBoxButtons.OK, 1, "") : dtpISymd.Focus() : Return False
         End If
 
-        ' 처음 쓰는 레코드만 초기화한다 (호출한 화면이 채운 나머지 값은 그대로 둔다).
+        ' Only a fresh record is initialised (other values the caller filled stay).
         If odeR.dbYm Is Nothing Then odeR.Initialize()
         With odeR
             .dbSaup = saup
@@ -205,7 +205,7 @@ Partial Public Class frmChungGu
             .dbGFile = .dbSde & .dbGubun & .dbChasu & .dbYm
             .dbGDbName = GetDBName(.dbWeibgu, saup, If(.dbYh = "H", "Y", "N"))
             .dbJDbName = If(.dbYh = "H", WSREC.MisDir, WSREC.JinryoDir) & saup
-            ' 청구기간: 분납이면 분납기간, 아니면 청구월 전체
+            ' Claim period: the split period when split, else the whole claim month
             If chkSlice.Checked Then
                 .dbSymd = Format(dtpISymd.Value, "yyyyMMdd")
                 .dbEymd = Format(dtpIEymd.Value, "yyyyMMdd")
@@ -213,7 +213,7 @@ Partial Public Class frmChungGu
                 .dbSymd = .dbYm & "01"
                 .dbEymd = .dbYm & Format(Date.DaysInMonth(dtpMonth.Value.Year, dtpMonth.Value.Month), "00")
             End If
-            ' 메인 화면에는 차트 범위가 없으므로 전체 차트
+            ' The main window has no chart range, so all charts
             .dbSChart = ""
             .dbEChart = "~~~~~~~~~~"
         End With
@@ -221,7 +221,7 @@ Partial Public Class frmChungGu
     End Function
 
     ''' <summary>
-    ''' EDI 준비 조건: A/S 계약(checkAS), 차수, 사이트ID, 제목을 확인하고 청구번호와 송신정보를 odeR에 채운다.
+    ''' EDI preparation conditions: checks the service contract (checkAS), batch, site ID and title, and fills odeR with the claim number and send details.
     ''' </summary>
     Public Function EDIReadyJogun(ByRef odeR As DBEntri, ByVal checkAS As Boolean, ByVal showMsg As Boolean) As Boolean
         Dim msgText As String = ""
@@ -243,7 +243,7 @@ Partial Public Class frmChungGu
         With odeR
             .dbChungguNO = CStr(Val(txtChungguNo.Text))
             .dbSiteID = Trim(txtSiteID.Text)
-            ' 송신 ID의 9번째 자리부터가 부서 ID (사이트ID는 앞 8자리)
+            ' The send ID's 9th character on is the department ID (the site ID is the first 8)
             Dim sendID As String = If(UCase(.dbGubun) = "S" OrElse UCase(.dbGubun) = "F", WKSREC(.dbSaup).kSetup5, WKSREC(.dbSaup).EdiAcceptID) & ""
             .dbBuseoID = Trim(Mid(sendID, 9))
             .dbTitle = Trim(txtTitle.Text)
@@ -255,7 +255,7 @@ Partial Public Class frmChungGu
         Return True
     End Function
 
-    ''' <summary>청구월의 다음 청구번호 (chasu 테이블의 최대 청구번호 + 1).</summary>
+    ''' <summary>The claim month's next claim number (highest in chasu + 1).</summary>
     Public Function ChungNoRead() As String
         TableExist(myCon, "", WSREC.DBDir, "chasu", True)
         Return CStr(DpQuerySingle(Of Long)(myCon, "SELECT IFNULL(MAX(chasu_chungno), 0) + 1 FROM chasu WHERE chasu_ym = @Ym",
@@ -263,10 +263,10 @@ Partial Public Class frmChungGu
     End Function
 #End Region
 
-#Region "차수 목록"
+#Region "Batch list"
     ''' <summary>
-    ''' 현 조건의 차수 목록(chasulist). 열: 0 잠금, 1 차수, 4 청구유형, 12 Auto(cl_auto), 13 yuhyung, 14 week, 15 chunggu.
-    ''' Gubun 3 = 화면심사(전체), 4 = EDI준비(추가청구 제외).
+    ''' Batch list (chasulist) of the current conditions. Columns: 0 lock, 1 batch, 4 claim type, 12 Auto (cl_auto), 13 yuhyung, 14 week, 15 chunggu.
+    ''' Gubun 3 = screen review (all), 4 = EDI preparation (no additional claims).
     ''' </summary>
     Public Function ChasuListLoad(ByVal Gubun As Integer) As DataTable
         Dim jr As New DBEntri
@@ -289,7 +289,7 @@ Partial Public Class frmChungGu
         TableExist(myCon, "", WSREC.DBDir, "chasulist", True)
         Dim dt = My_SELECT(myCon, sql, WSREC.DBDir, New With {.Yh = If(jr.dbYh = "H", "1", "0"), .Saup = jr.dbSaup, .Ym = jr.dbYm,
                                                              .Weibgu = jr.dbWeibgu, .Sde = jr.dbSde, .Gubun = jr.dbGubun})
-        ' 잠금은 체크박스 열이므로 Boolean으로 바꾼다.
+        ' The lock column is a check box, so it becomes Boolean.
         Dim lockCol = dt.Columns.Add("잠금여부", GetType(Boolean))
         For Each r As DataRow In dt.Rows
             r(lockCol) = Not IsDBNull(r("잠금")) AndAlso CBool(r("잠금"))
@@ -300,7 +300,7 @@ Partial Public Class frmChungGu
         Return dt
     End Function
 
-    ''' <summary>차수 잠금("1") / 잠금해제("0").</summary>
+    ''' <summary>Locks ("1") or unlocks ("0") a batch.</summary>
     Public Sub chasuListEnd(ByVal clAuto As Double, ByVal nLock As String)
         My_EXECUTE(myCon, "UPDATE chasulist SET cl_lock = @Lock, cl_upuser = @User, cl_update = NOW() WHERE cl_auto = @Auto",
                    WSREC.DBDir, New With {.Lock = If(Trim(nLock) = "1", 1, 0), .User = cUsrR.ID, .Auto = clAuto})
@@ -319,7 +319,7 @@ Partial Public Class frmChungGu
         sprChasuCellDoubleClick(deR, sprChasu.Sheets(0), e)
     End Sub
 
-    ''' <summary>차수 목록에서 고른 차수·주차·청구구분을 조건에 옮기고 odeR을 다시 채운다.</summary>
+    ''' <summary>Moves the batch, week and claim type picked in the batch list into the conditions and refills odeR.</summary>
     Public Sub sprChasuCellDoubleClick(ByRef odeR As DBEntri, ByVal sheet As SheetView, ByVal e As CellClickEventArgs)
         If e.Row < 0 OrElse e.Row >= sheet.RowCount Then Exit Sub
         Dim cell = Function(key As String) Trim(sheet.Cells(e.Row, sheet.Columns(key).Index).Value & "")
@@ -335,10 +335,10 @@ Partial Public Class frmChungGu
     End Sub
 #End Region
 
-#Region "화면심사 / 명세서 / 자격조회"
+#Region "Screen review, statements, eligibility"
     ''' <summary>
-    ''' 수신한 심사결과(Yuhyung "04" 보험, "05" 의료급여)의 청구 차수로 조건을 맞추고 화면심사를 연다.
-    ''' 나머지 인자는 modEDIResult.ChasuChk가 chasu에서 찾은 값이다.
+    ''' Sets the conditions to the claim batch of a received review result (Yuhyung "04" insurance, "05" medical aid)
+    ''' and opens screen review. The other arguments are what modEDIResult.ChasuChk found in chasu.
     ''' </summary>
     Public Sub SimsaFormLoad(ByVal Yuhyung As String, ByVal Weibgu As String, ByVal Chasu As String, ByVal Ilyun As String,
                              ByVal Ym As String, ByVal Sde As String, ByVal Gubun As String, ByVal Saup As String, ByVal Week As String)
@@ -348,7 +348,7 @@ Partial Public Class frmChungGu
         txtChasu.Text = Trim(Chasu)
         Dim wk = cmbWeek.FindString(Trim(Week))
         If wk >= 0 Then cmbWeek.SelectedIndex = wk
-        ' 같은 청구구분 중 결과의 유형을 담는 옵션 (보험 04 / 급여 05)
+        ' The option of the same claim group that holds the result's type (insurance 04 / medical aid 05)
         Dim kind = kindList.FirstOrDefault(Function(t) t.Item2 = LCase(Trim(Gubun)) AndAlso t.Item3 <= Yuhyung AndAlso t.Item4 >= Yuhyung AndAlso t.Item3 = t.Item4)
         If kind Is Nothing Then kind = kindList.FirstOrDefault(Function(t) t.Item2 = LCase(Trim(Gubun)))
         If kind IsNot Nothing Then kind.Item1.Checked = True
@@ -357,8 +357,8 @@ Partial Public Class frmChungGu
     End Sub
 
     ''' <summary>
-    ''' 현 청구(odeR)의 명세서(gi) 자료. onlyEnd: 심사완료만, searchKey: 명단 검색구분(아직 거르지 않음),
-    ''' withJumin: 복호화 주민번호 포함, isAll: 주차 구분 없이 전체.
+    ''' Statements (gi) of the current claim (odeR). onlyEnd: reviewed only, searchKey: list search kind (not filtered yet),
+    ''' withJumin: with the decrypted resident number, isAll: all weeks.
     ''' </summary>
     Public Function DataRead(ByVal odeR As DBEntri, ByRef dt As DataTable, ByVal onlyEnd As Boolean, ByVal searchKey As String,
                              ByVal withJumin As Boolean, ByVal isAll As Boolean) As Boolean
@@ -378,7 +378,7 @@ Partial Public Class frmChungGu
         Return dt.Rows.Count > 0
     End Function
 
-    ''' <summary>의료급여 자격조회 요청 (cspCareSupply). 결과는 careRead로 읽는다.</summary>
+    ''' <summary>Medical-aid eligibility request (cspCareSupply); careRead reads the answer.</summary>
     Public Function careRequest(ByVal crObject As Object, ByVal Saup As String, ByVal Jumin As String, ByVal Suname As String,
                                 ByVal Ymd As String, ByVal Jinchal As String, ByVal motherJumin As String, ByVal motherName As String) As Boolean
         careR.Initialize()
@@ -398,7 +398,7 @@ Partial Public Class frmChungGu
         Return True
     End Function
 
-    ''' <summary>careRequest로 받은 같은 수진자·일자의 자격 (없으면 빈 레코드).</summary>
+    ''' <summary>The eligibility careRequest got for the same patient and date (else an empty record).</summary>
     Public Function careRead(ByVal Saup As String, ByVal Chart As String, ByVal Jinchal As String, ByVal Ymd As String,
                              ByVal Jumin As String, ByVal Suname As String) As careRecord
         If careJumin = Jumin AndAlso careYmd = Ymd Then Return careR
@@ -408,8 +408,8 @@ Partial Public Class frmChungGu
     End Function
 #End Region
 
-#Region "업무 화면 열기"
-    ' 조건이 필요한 화면은 Jogun이 통과해야 열린다 (Load에서 deR을 읽는다).
+#Region "Opening the screens"
+    ' A screen that needs the conditions opens only when Jogun passes (it reads deR in Load).
 
     Private Sub btnCheck_Click(sender As Object, e As EventArgs) Handles btnCheck.Click
         Dim f As New frmCheck(Me)

@@ -5,10 +5,10 @@ Imports FarPoint.Win.Spread
 Imports Xunit
 
 ''' <summary>
-''' EDI 메뉴의 나머지 화면: 재료대 신고(frmEDIJaeryo + frmSend), 자보 진료비산정(frmEDICostComputation),
-''' 받은 결정서·자보 심사결과·자보 결정서 화면과 그 출력, 심사결과 화면의 모달 출력·수신목록·줄내역,
-''' 그리고 SamFileRead 의 나머지 서식(F040/F050/F07x/F08x/F09x/F130, N020/N110/N130, I0xx).
-''' 받은 파일은 이 달 접수분, 접수번호 77000xx.
+''' The rest of the EDI menu: materials notice (frmEDIJaeryo + frmSend), cost notice (frmEDICostComputation + frmSend),
+''' the decision, car-insurance result and decision screens and their prints, the review screens' modal print, list
+''' and search, and SamFileRead's other formats (F040/F050/F07x/F08x/F09x/F130, N020/N110/N130, I0xx).
+''' Received files are this month's, receipt numbers 77000xx.
 ''' </summary>
 <Collection("db")>
 Public Class EDIMoreTests
@@ -24,7 +24,7 @@ Public Class EDIMoreTests
         End Get
     End Property
 
-    ''' <summary>고정폭 필드들을 KS C 5601 바이트 폭으로 채워 붙인다 (값, 폭, 값, 폭 ...).</summary>
+    ''' <summary>Fixed-width fields padded to their KS C 5601 byte widths (value, width, value, width ...).</summary>
     Private Shared Function Rec(ParamArray f() As Object) As String
         Dim sb As New Text.StringBuilder
         For i = 0 To f.Length - 1 Step 2
@@ -56,7 +56,7 @@ Public Class EDIMoreTests
         Return f
     End Function
 
-    ''' <summary>메인 화면 EDI 메뉴의 그 코드 항목을 누른다.</summary>
+    ''' <summary>Clicks the main window's EDI menu item of that code.</summary>
     Private Shared Sub EDIMenu(main As frmChungGu, code As Long)
         Dim it = Ctl(Of DevComponents.DotNetBar.ButtonX)(main, "btnEDI").SubItems("mnu" & code)
         GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(it, Nothing)
@@ -79,7 +79,7 @@ Public Class EDIMoreTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>폼의 비공개 처리기(격자 이벤트 등)를 부른다.</summary>
+    ''' <summary>Calls a form's private handler (grid events and the like).</summary>
     Private Shared Sub Handler(f As Object, name As String, e As EventArgs)
         f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {f, e})
         Application.DoEvents()
@@ -90,8 +90,8 @@ Public Class EDIMoreTests
     End Function
 
     ''' <summary>
-    ''' ShowDialog 로 뜨는 폼: 호출 전에 시작한 타이머가 Application.OpenForms 에서 그 폼을 찾아 act 를 하고 닫는다
-    ''' (같은 스레드의 WinForms 타이머는 모달 루프 안에서도 돈다).
+    ''' A form shown with ShowDialog: a timer started before the call finds it in Application.OpenForms, runs act
+    ''' and closes it (a WinForms timer on the same thread also ticks inside the modal loop).
     ''' </summary>
     Private Class ModalDriver
         Implements IDisposable
@@ -120,7 +120,7 @@ Public Class EDIMoreTests
                 Return shown.Count
             End Get
         End Property
-        ''' <summary>ShowDialog 로 닫힌 폼은 스스로 버려지지 않으므로 여기서 버린다.</summary>
+        ''' <summary>A form closed after ShowDialog is not disposed by itself, so it is disposed here.</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
             tmr.Stop() : tmr.Dispose()
             shown.ForEach(Sub(f) f.Dispose())
@@ -134,8 +134,8 @@ Public Class EDIMoreTests
     End Sub
 
     ''' <summary>
-    ''' 재료대 신고(3301, H060): 품목 한 줄을 넣고 자료생성 하면 h0601/h0602 에 저장하고 frmSend 가 신청번호의
-    ''' H060.1(머리)·H060.2(품목) 파일을 송신 폴더에 쓴다.
+    ''' Materials notice (3301, H060): one item and 자료생성 save h0601/h0602, and frmSend writes the number's
+    ''' H060.1 (header) and H060.2 (items) into the send folder.
     ''' </summary>
     <Fact>
     Public Sub Jaeryo_report_is_saved_and_frmSend_writes_the_H060_files()
@@ -177,7 +177,7 @@ Public Class EDIMoreTests
                 Assert.Equal(500.0, CDbl(h2.Rows(0)("h0602_gdanga")))
                 Assert.StartsWith(sinNum & "H06012345678EDIMORE담당", lines1)
                 Assert.StartsWith(sinNum & "A001J5001001일회용 주사기", lines2)
-                ' 저장한 신고는 목록에 보이고, 화면은 다음 신청번호로 비워진다.
+                ' The saved notice is listed, and the screen is cleared to the next number.
                 Assert.Contains(sinNum, AllText(Ctl(Of FpSpread)(f, "sprJaeryoList").Sheets(0)))
                 Assert.NotEqual(sinNum, Ctl(Of Control)(f, "txtSinNO").Text)
             End Using
@@ -243,7 +243,7 @@ Public Class EDIMoreTests
         End Try
     End Sub
 
-    ''' <summary>받은 파일 폴더를 비우고 접수번호 77000xx 의 결과 행을 지운다.</summary>
+    ''' <summary>Empties the receive folder and deletes the result rows of receipt numbers 77000xx.</summary>
     Private Shared Sub ReceiveCleanup(ParamArray tables() As String)
         For Each t In tables
             If Not TableExist(myCon, "", WSREC.DBDir, t) Then TableCreate(myCon, "", WSREC.DBDir, t)
@@ -255,7 +255,7 @@ Public Class EDIMoreTests
         Next
     End Sub
 
-    ''' <summary>EDI 메뉴 코드로 받은 파일을 읽고 그 화면을 연 뒤 check 로 살핀다. 화면 오류(ThreadException)는 실패다.</summary>
+    ''' <summary>Reads the received files and opens the screen through the EDI menu code, then runs check. A screen error (ThreadException) fails.</summary>
     Private Shared Sub RunViewer(code As Long, screen As String, check As Action(Of Form), Optional hira As Boolean = True, Optional jabo As Boolean = False, Optional sanjae As Boolean = False)
         Dim errors As New List(Of Exception)
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
@@ -286,8 +286,8 @@ Public Class EDIMoreTests
     End Function
 
     ''' <summary>
-    ''' 요양급여비용 결정서 F130 (085 판): 머리(.1)·결정 내역(.2, 공문 정보를 머리에 채운다)·환자별(.3)을
-    ''' f1301..f1303 에 넣고, 3701 화면이 이 달 목록을 보이고 두 번 누르면 내역을, 출력 화면이 총합계를 보인다.
+    ''' Decision notice F130 (version 085): header (.1), decisions (.2, its letter fields fill the header) and patients (.3)
+    ''' go to f1301..f1303; 3701 lists this month's, a double-click shows the details, the print form the totals.
     ''' </summary>
     <Fact>
     Public Sub DecisionReport_F130_is_read_shown_and_listed_for_print()
@@ -321,8 +321,9 @@ Public Class EDIMoreTests
     End Sub
 
     ''' <summary>
-    ''' 자보 심사결과통보서 N020 (020 판): 머리·명세서·조정 내역·심결현황을 n0201..n0204 에 넣고(자보기호는 머리의 것을
-    ''' 잇는다), 5402 화면이 목록 → 명세서 → 환자 → 조정 줄을 보이고, 출력 화면이 심결현황과 조정 내역을 보인다.
+    ''' Car-insurance review result N020 (version 020): header, statements, adjustments and summary go to n0201..n0204
+    ''' (the insurer code carried from the header); 5402 shows list, statement, patient and adjusted lines, the print
+    ''' form the summary and adjustments.
     ''' </summary>
     <Fact>
     Public Sub CarResult_N020_is_read_and_shown_down_to_the_adjusted_lines_and_printed()
@@ -330,11 +331,11 @@ Public Class EDIMoreTests
         Dim key = Rec("2026C001", 8, "7700010", 7, "00001", 5, "001", 3, Ym & "8801", 10)
         WriteSam("N020.1", Rec("020", 3, "10", 2, "2026C001", 8, "N020", 4, Ymd, 8, "12345678", 8, "7700010", 7, "00001", 5, "001", 3, Ym & "8801", 10,
                                Ymd & Ymd, 16, "1", 1, "한빛손보", 35, "보상부", 35, "김보상", 35, "0212345678", 20, "EDIMORE", 20))
-        ' 명세서: 열쇠(33) 명세일련(5) 접수번호(30) 성명(20) ... 끝의 346 에 자보기호(2)
+        ' Statement: key(33) serial(5) receipt(30) name(20) ... insurer code(2) at 346
         WriteSam("N020.2", Rec(key & Rec("00001", 5, "A0001", 30, "홍길동", 20, "", 11, "01", 2) & Zeros(4) & "0000050000" & Zeros(6), 345) & Rec("10", 2, "", 17, "비고", 10))
-        ' 조정 내역: 열쇠(33) 명세일련(5) 줄번호(4) 코드(9) 금액들
+        ' Adjustment: key(33) serial(5) line(4) code(9) amounts
         WriteSam("N020.3", key & Rec("00001", 5, "0001", 4, "AA154", 9) & Zeros(7) & Rec("조정 비고", 20))
-        ' 심결현황: 열쇠(33) 빈칸(1) 건수(6) 금액(12 x 4) ... 386 에 자보기호(2)
+        ' Summary: key(33) blank(1) count(6) amounts(12 x 4) ... insurer code(2) at 386
         WriteSam("N020.4", Rec(key & Rec("", 1, "000001", 6, "000000000000", 12, "000000050000", 12, "000000010000", 12, "000000040000", 12), 385) & "10")
         RunViewer(5402, "frmEDICARResult",
                   Sub(f)
@@ -359,7 +360,7 @@ Public Class EDIMoreTests
         ReceiveCleanup("n0201", "n0202", "n0203", "n0204", "n0205", "n0206")
     End Sub
 
-    ''' <summary>폼의 단추(ButtonX 든 메뉴 항목이든)를 누른다.</summary>
+    ''' <summary>Clicks a form's button, a ButtonX or a menu item.</summary>
     Private Shared Sub Press(f As Form, name As String)
         Dim b = f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
         If TypeOf b Is Button Then
@@ -455,8 +456,9 @@ Public Class EDIMoreTests
     End Sub
 
     ''' <summary>
-    ''' 자보 결정서 N130(5403) / N150(5404) (020 판): 머리·결정 내역·환자별 조정을 n1301..n1303 에 넣고(자보기호는 머리의 것),
-    ''' 화면이 이 달 목록에서 고른 통보서의 금액과 환자를 보이며, 출력 화면이 결정 내역을 보인다.
+    ''' Car-insurance decisions N130 (5403) / N150 (5404) (version 020): header, decisions and patient adjustments go to
+    ''' n1301..n1303 (insurer code from the header); the screen shows the picked notice's amounts and patients, the
+    ''' print form its decisions.
     ''' </summary>
     <Theory>
     <InlineData("N130", 5403)>
@@ -485,8 +487,8 @@ Public Class EDIMoreTests
     End Sub
 
     ''' <summary>
-    ''' 접수증 메뉴(3401)가 부르는 SamFileRead 는 심평원의 나머지 통보서 머리(F040 교육청·F050·F070·F080·F090)와
-    ''' 산재 접수증(I010, 070 판: 접수번호는 15 자리의 끝 7 자리)도 읽어 그 표에 넣는다.
+    ''' SamFileRead, called by the receipt menu (3401), also reads the other notice headers (F040, F050, F070, F080,
+    ''' F090) and the Comwel receipt (I010, version 070: the receipt number is the last 7 of 15 digits) into their tables.
     ''' </summary>
     <Theory>
     <InlineData("F040.1", "f0401")>
