@@ -1151,7 +1151,7 @@ CREATE TABLE IF NOT EXISTS `dementiaresultlist` (
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
 
--- 병동 기록 (화면심사 결과 탭: 간호기록, 활력징후, 필요시 투약, 식이 이력)
+-- Ward records (screen review result tabs: nursing notes, vital signs, as-needed medication, diet history)
 CREATE TABLE IF NOT EXISTS `ns` (
   `ns_chart` VARCHAR(40) NULL DEFAULT '', `ns_ymd` VARCHAR(40) NULL DEFAULT '', `ns_time` VARCHAR(40) NULL DEFAULT '',
   `ns_focus` VARCHAR(80) NULL DEFAULT '', `ns_content` TEXT NULL, `ns_nurse` VARCHAR(80) NULL DEFAULT '',
@@ -1175,7 +1175,7 @@ CREATE TABLE IF NOT EXISTS `foodhistory` (
   `fh_chamgo` VARCHAR(80) NULL DEFAULT '', `fh_dc` VARCHAR(40) NULL DEFAULT '', KEY (`fh_chart`, `fh_ymd`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
 
--- 라이브러리(cspModCommon)가 읽는 표: 사용자, 코드 이름, 점수당 단가
+-- Tables the library (cspModCommon) reads: users, code names, price per point
 CREATE TABLE IF NOT EXISTS `users` (
   `us_id` VARCHAR(40) NOT NULL, `us_name` VARCHAR(80) NULL DEFAULT '', `us_part` VARCHAR(40) NULL DEFAULT '',
   `us_aprint` VARCHAR(40) NULL DEFAULT '', PRIMARY KEY (`us_id`)

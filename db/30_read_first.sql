@@ -1,7 +1,8 @@
--- Tables that a job reads before any code of the module makes them (the objection list, the EDI
--- sequence numbers, care-admission messages, some received-notice tables). The code that also makes
--- them on demand (TableExist/TableCreate) finds them here. Columns and types as the code writes and
--- reads them; keys where the readers' REPLACE relies on them.
+-- Tables that a job reads before any code of the module makes them: the objection lists, EDI sequence
+-- numbers, care-admission messages, the EDI reason names (ed) and the received-notice tables that the
+-- screen review's result panels and the review statistics read. The code that also makes some of them
+-- on demand (TableExist/TableCreate) finds them here. Columns and types as the code writes and reads
+-- them; keys where the readers' REPLACE relies on them.
 USE `cs2002`;
 
 CREATE TABLE IF NOT EXISTS `op` (
@@ -253,4 +254,127 @@ CREATE TABLE IF NOT EXISTS `n0203` (
   `n0203_ssayu` TEXT NULL,
   `n0203_ycode` VARCHAR(80) NULL DEFAULT '',
   PRIMARY KEY (`n0203_schasu`, `n0203_acnumber`, `n0203_mcnumber`, `n0203_cilyun`, `n0203_chungguno`, `n0203_milyun`, `n0203_lineno`, `n0203_dup`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `ed` (
+  `ed_code` VARCHAR(80) NULL DEFAULT '',
+  `ed_gubun` VARCHAR(80) NULL DEFAULT '',
+  `ed_index` VARCHAR(80) NULL DEFAULT '',
+  `ed_myung` VARCHAR(80) NULL DEFAULT '',
+  `ed_sebucode` VARCHAR(80) NULL DEFAULT '',
+  `ed_site` VARCHAR(80) NULL DEFAULT ''
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `f0205` (
+  `f0205_bigo` TEXT NULL,
+  `f0205_chcode` VARCHAR(80) NULL DEFAULT '',
+  `f0205_chilyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0205_cnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0205_julnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0205_jupnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0205_mcnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0205_milyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0205_schasu` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0205_sutakkiho` VARCHAR(80) NULL DEFAULT '',
+  `f0205_sutakkumak` DOUBLE NULL DEFAULT 0,
+  PRIMARY KEY (`f0205_schasu`, `f0205_jupnum`, `f0205_mcnum`, `f0205_chilyun`, `f0205_cnum`, `f0205_milyun`, `f0205_julnum`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `f0206` (
+  `f0206_bigo` TEXT NULL,
+  `f0206_chilyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0206_cnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0206_dup` DOUBLE NOT NULL DEFAULT 0,
+  `f0206_gyobu` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0206_johaesu` DOUBLE NULL DEFAULT 0,
+  `f0206_julnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0206_jupnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0206_mcnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0206_milyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0206_sayu` TEXT NULL,
+  `f0206_schasu` VARCHAR(50) NOT NULL DEFAULT '',
+  PRIMARY KEY (`f0206_schasu`, `f0206_jupnum`, `f0206_mcnum`, `f0206_chilyun`, `f0206_cnum`, `f0206_milyun`, `f0206_gyobu`, `f0206_julnum`, `f0206_dup`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `f0209` (
+  `f0209_bigo` TEXT NULL,
+  `f0209_chilyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0209_cnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0209_dup` DOUBLE NOT NULL DEFAULT 0,
+  `f0209_gyobu` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0209_haesu` DOUBLE NULL DEFAULT 0,
+  `f0209_julnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0209_jupnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0209_mcnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0209_milyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0209_sayu` TEXT NULL,
+  `f0209_schasu` VARCHAR(50) NOT NULL DEFAULT '',
+  PRIMARY KEY (`f0209_schasu`, `f0209_jupnum`, `f0209_mcnum`, `f0209_chilyun`, `f0209_cnum`, `f0209_milyun`, `f0209_gyobu`, `f0209_julnum`, `f0209_dup`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `f0605` (
+  `f0605_bigo` TEXT NULL,
+  `f0605_chcode` VARCHAR(80) NULL DEFAULT '',
+  `f0605_chilyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0605_cnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0605_julnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0605_jupnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0605_mcnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0605_milyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0605_schasu` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0605_sutakkiho` VARCHAR(80) NULL DEFAULT '',
+  `f0605_sutakkumak` DOUBLE NULL DEFAULT 0,
+  PRIMARY KEY (`f0605_schasu`, `f0605_jupnum`, `f0605_mcnum`, `f0605_chilyun`, `f0605_cnum`, `f0605_milyun`, `f0605_julnum`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `f0606` (
+  `f0606_bigo` TEXT NULL,
+  `f0606_chilyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0606_cnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0606_dup` DOUBLE NOT NULL DEFAULT 0,
+  `f0606_gyobu` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0606_johaesu` DOUBLE NULL DEFAULT 0,
+  `f0606_julnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0606_jupnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0606_mcnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0606_milyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0606_sayu` TEXT NULL,
+  `f0606_schasu` VARCHAR(50) NOT NULL DEFAULT '',
+  PRIMARY KEY (`f0606_schasu`, `f0606_jupnum`, `f0606_mcnum`, `f0606_chilyun`, `f0606_cnum`, `f0606_milyun`, `f0606_gyobu`, `f0606_julnum`, `f0606_dup`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `f0607` (
+  `f0607_bigo` TEXT NULL,
+  `f0607_chilyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0607_chongto` DOUBLE NULL DEFAULT 0,
+  `f0607_cnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0607_danga` DOUBLE NULL DEFAULT 0,
+  `f0607_dup` DOUBLE NOT NULL DEFAULT 0,
+  `f0607_htoyak` DOUBLE NULL DEFAULT 0,
+  `f0607_ilto` DOUBLE NULL DEFAULT 0,
+  `f0607_julnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0607_jupnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0607_kumak` DOUBLE NULL DEFAULT 0,
+  `f0607_mcnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0607_milyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0607_sayu` TEXT NULL,
+  `f0607_schasu` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0607_ycode` VARCHAR(80) NULL DEFAULT '',
+  PRIMARY KEY (`f0607_schasu`, `f0607_jupnum`, `f0607_mcnum`, `f0607_chilyun`, `f0607_cnum`, `f0607_milyun`, `f0607_julnum`, `f0607_dup`)
+) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;
+
+CREATE TABLE IF NOT EXISTS `f0608` (
+  `f0608_bigo` TEXT NULL,
+  `f0608_chilyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0608_cnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0608_dup` DOUBLE NOT NULL DEFAULT 0,
+  `f0608_gyobu` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0608_haesu` DOUBLE NULL DEFAULT 0,
+  `f0608_julnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0608_jupnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0608_mcnum` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0608_milyun` VARCHAR(50) NOT NULL DEFAULT '',
+  `f0608_sayu` TEXT NULL,
+  `f0608_schasu` VARCHAR(50) NOT NULL DEFAULT '',
+  PRIMARY KEY (`f0608_schasu`, `f0608_jupnum`, `f0608_mcnum`, `f0608_chilyun`, `f0608_cnum`, `f0608_milyun`, `f0608_gyobu`, `f0608_julnum`, `f0608_dup`)
 ) ENGINE=InnoDB DEFAULT CHARSET=utf8mb4;

@@ -1,4 +1,4 @@
--- 청구검색(Claim check): 기본요율 (clsCalculate.kibonRead가 읽어 KiYs(번호)로 준다; 본인부담률 등).
+-- Claim check: base rates (clsCalculate.kibonRead reads them and hands them out as KiYs(no); co-payment rates etc.).
 USE `cs2002`;
 
 CREATE TABLE IF NOT EXISTS `kibon` (

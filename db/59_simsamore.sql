@@ -1,5 +1,6 @@
--- 화면심사 결과 탭: 처방(gd03 검사, gd04 물리치료, gd05 방사선, gd09 판독)과 판독소견(breport)에서
--- 결과 화면(frmLabResultList, frmPtResultList, frmXrayResultList, frmPandokResultList)이 읽는 열.
+-- Screen review result tabs: columns of the orders (gd03 lab, gd04 physical therapy, gd05 radiology, gd09 reading)
+-- and reading reports (breport) that the result screens (frmLabResultList, frmPtResultList, frmXrayResultList,
+-- frmPandokResultList) read.
 USE `cs2002`;
 
 ALTER TABLE `gd03` ADD COLUMN IF NOT EXISTS `gd_auto` INT NULL DEFAULT 0, ADD COLUMN IF NOT EXISTS `gd_jrauto` INT NULL DEFAULT 0,

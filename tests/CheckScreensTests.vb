@@ -6,8 +6,9 @@ Imports FarPoint.Win.Spread
 Imports Xunit
 
 ''' <summary>
-''' 청구검색(frmCheck)의 하위 화면: 오류목록 · 제외목록 · 검색이력 · 누락청구 · 보완청구 · 개문시각 · 의사근무일수 ·
-''' 통원기간 · 선택사항, 그리고 한방 차등지수. 메인 화면에서 청구검색을 열고 검색을 돌린 뒤 그 화면의 단추로 연다.
+''' Sub-screens of the claim check (frmCheck): error list, excluded list, check history, missed claims, supplementary
+''' claims, opening time, doctors' working days, visit period, options, and the hanbang index. Each opens from the
+''' check screen's button after the check was opened from the main window and run.
 ''' </summary>
 <Collection("db")>
 Public Class CheckScreensTests
@@ -15,7 +16,7 @@ Public Class CheckScreensTests
     Private Const Ym As String = "202607"
     Private Const Chart As String = "90000057"
 
-    ''' <summary>외래 건강보험 환자 한 명의 진료 (진찰료 + 약, 상병 하나)를 날짜마다 넣는다 (db: 한방은 mis01).</summary>
+    ''' <summary>Puts one outpatient health-insurance patient's visit (consultation + drug, one diagnosis) on each day (db: mis01 for hanbang).</summary>
     Private Shared Sub MakeOutpatient(db As String, ParamArray days() As String)
         My_EXECUTE(myCon, $"CALL make_month_tables('{db}', '{Ym}')", WSREC.DBDir)
         ClearPatient()
@@ -60,8 +61,8 @@ Public Class CheckScreensTests
     End Sub
 
     ''' <summary>
-    ''' 메인 화면에서 외래 · 건강보험 · 1차 · 2026년 7월로 청구검색을 열고, 이 환자의 줄만 골라 검색을 돌린 뒤 body 를 부른다.
-    ''' 끝나면 연 화면을 모두 닫는다.
+    ''' Opens the claim check from the main window for outpatient, health insurance, batch 1, July 2026, runs the check
+    ''' on this patient's lines only, then calls body. Closes every screen it opened at the end.
     ''' </summary>
     Private Shared Sub WithCheck(body As Action(Of frmChungGu, frmCheck), Optional han As Boolean = False, Optional runCheck As Boolean = True, Optional onlyDay As String = "")
         cUsrR = UserLoad("tester")
@@ -97,7 +98,7 @@ Public Class CheckScreensTests
         Assert.True(errors.Count = 0, String.Join(vbLf, errors))
     End Sub
 
-    ''' <summary>청구검색 화면에서 이 환자의 줄(onlyDay 로 끝나는 날짜만)을 골라 검색을 돌린다.</summary>
+    ''' <summary>Picks this patient's lines (only dates ending in onlyDay) on the check screen and runs the check.</summary>
     Private Shared Sub StartCheck(chk As frmCheck, Optional onlyDay As String = "")
         Dim sheet = Ctl(Of FpSpread)(chk, "sprChart").ActiveSheet
         For r = 0 To sheet.RowCount - 1
@@ -108,14 +109,14 @@ Public Class CheckScreensTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>화면의 (Private) 메서드를 부른다.</summary>
+    ''' <summary>Calls a (Private) method of the screen.</summary>
     Private Shared Function Invoke(f As Object, name As String, ParamArray args As Object()) As Object
         Dim r = f.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(f, args)
         Application.DoEvents()
         Return r
     End Function
 
-    ''' <summary>디자이너의 (Friend) 필드.</summary>
+    ''' <summary>A (Friend) field of the designer.</summary>
     Private Shared Function Field(Of T)(f As Object, name As String) As T
         Dim fi = If(f.GetType().GetField("_" & name, BindingFlags.Instance Or BindingFlags.NonPublic), f.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.NonPublic))
         Return CType(fi.GetValue(f), T)
@@ -126,7 +127,7 @@ Public Class CheckScreensTests
     End Function
 
     ''' <summary>
-    ''' open 이 모달로 띄우는 화면(which)을 기다려 act 를 부르고 닫는다 (같은 스레드의 WinForms 타이머는 모달 루프 안에서도 돈다).
+    ''' Waits for the screen (which) that open shows modally, calls act and closes it (a WinForms timer on the same thread also runs inside a modal loop).
     ''' </summary>
     Private Shared Sub OnDialog(which As Func(Of Form, Boolean), act As Action(Of Form), open As Action)
         Dim err As Exception = Nothing, seen = False
@@ -174,7 +175,7 @@ Public Class CheckScreensTests
                           Dim row = Enumerable.Range(0, sh.RowCount).Single(Function(r) sh.Cells(r, 0).Text = Chart)
                           Assert.Equal("120", sh.Cells(row, sh.Columns("에러코드").Index).Text)
                           Assert.Equal("2026-07-05", sh.Cells(row, sh.Columns("진료일자").Index).Text)
-                          ' 제외 / 제외취소 (오른쪽 메뉴: 같은 오류코드의 줄 모두)
+                          ' Exclude / cancel exclusion (context menu: every line with the same error code)
                           sh.ActiveRowIndex = row
                           Dim menu = Field(Of ContextMenuStrip)(f, "ctmsMenu")
                           Invoke(f, "mnuException_Click", menu.Items("mnuException"), EventArgs.Empty)
@@ -183,13 +184,13 @@ Public Class CheckScreensTests
                           Assert.Equal({"120|1"}, Lines(WSREC.DBDir, "eel_errorcode, eel_dc", $"FROM exerrorlist WHERE eel_chart = '{Chart}'"))
                           Invoke(f, "mnuException_Click", menu.Items("mnuException"), EventArgs.Empty)
                           Assert.Equal({"120|0", "120|1"}, Lines(WSREC.DBDir, "eel_errorcode, eel_dc", $"FROM exerrorlist WHERE eel_chart = '{Chart}' ORDER BY eel_dc"))
-                          ' 면허번호를 고치고 줄을 두 번 누르면 그 환자만 다시 검색한다
+                          ' Correcting the licence number and double-clicking the line re-checks that patient only
                           My_EXECUTE(myCon, $"UPDATE js{Ym} SET js_docmeonheo = '12345' WHERE js_chart = '{Chart}'", "jinryo01")
                           Invoke(f, "sprError_CellDoubleClick", f, Click(sh, row, 0))
                           Assert.Empty(Lines("test", "err_errorcode", $"FROM {ErrorTable()} WHERE err_chart = '{Chart}'"))
                           Assert.Equal({"20260705|18000"}, Lines("gdisk01", "gi_inymd, gi_chongkumak", $"FROM gieb1{Ym} WHERE gi_chart = '{Chart}'"))
                           Assert.False(Enumerable.Range(0, sh.RowCount).Any(Function(r) sh.Cells(r, 0).Text = Chart))
-                          ' 치료재료 확인 목록: err_index B 의 줄만, 확인코드(C)로 바꾸면 빈 목록
+                          ' Materials check list: only err_index B lines; changed to the confirmed code (C) the list is empty
                           My_EXECUTE(myCon, $"INSERT INTO {ErrorTable()} (err_index, err_saup, err_weibgu, err_chart, err_yuhyung, err_errorcode, err_errorname, err_ymd, err_jy, err_yscode, err_ycode) " &
                                             $" VALUES ('B', '01', '2', '{Chart}', '04', '150', '재료 확인', '{Ym}05', '1', 'M0001', 'M0001')", "test")
                           f.Close()
@@ -257,7 +258,7 @@ Public Class CheckScreensTests
                           Invoke(chk, "cmdMissCheck_Click", chk, EventArgs.Empty)
                           Dim f = Application.OpenForms.OfType(Of frmCheckMissList)().Single()
                           Dim list = Ctl(Of FpSpread)(f, "sprCheckList").ActiveSheet
-                          ' 검색이 끝난 5일은 빠지고 12일만 남는다
+                          ' The 5th, already checked, drops out and only the 12th remains
                           Dim rows = Enumerable.Range(0, list.RowCount).Where(Function(r) list.Cells(r, list.Columns("차트번호").Index).Text = Chart).ToList()
                           Assert.Equal({"2026-07-12"}, rows.Select(Function(r) list.Cells(r, list.Columns("입원일자").Index).Text).ToArray())
                           Invoke(f, "sprCheckList_CellDoubleClick", f, Click(list, rows(0), 0))
@@ -331,15 +332,15 @@ Public Class CheckScreensTests
                   End Sub, runCheck:=False)
     End Sub
     ''' <summary>
-    ''' 한방 외래: 의사 근무일수가 없으면 검색이 근무일수 화면을 띄우고, 저장한 근무일수로 차등지수를 매긴다
-    ''' (다른 환자 명세서 199일 + 이 환자 1일 = 200 / 근무 2일 = 하루 100건, 90%).
+    ''' Hanbang outpatient: without the doctors' working days the check shows the working-days screen and applies the
+    ''' index from the days saved (other patients 199 days + this patient 1 = 200 / 2 working days = 100 a day, 90%).
     ''' </summary>
     <Fact>
     Public Sub Hanbang_check_asks_the_doctors_working_days_and_applies_the_index()
         MakeOutpatient("mis01", "05")
         My_EXECUTE(myCon, "INSERT INTO doctor (doctor_saup, doctor_code, doctor_name, doctor_jungji, doctor_ymd, doctor_kwamok, doctor_meonheo, doctor_etc2, doctor_kind) " &
                           " VALUES ('01', '01', '김한의', '', '20000101', '80', '54321', '19700101', '1')", WSREC.DBDir)
-        ' 사업장 01 을 한방 사업장으로 (kSetup11 = su_no 111)
+        ' Site 01 as a hanbang site (kSetup11 = su_no 111)
         My_EXECUTE(myCon, "REPLACE INTO setup (su_kwamok, su_no, su_value) VALUES ('01', '111', 'Y')", WSREC.DBDir)
         SettingsLoad(DbFixture.FindIni())
         My_EXECUTE(myCon, $"CALL make_claim_tables('hgdisk01', 'eb1{Ym}')", WSREC.DBDir)
@@ -368,8 +369,9 @@ Public Class CheckScreensTests
         End Try
     End Sub
     ''' <summary>
-    ''' 보완청구: 차수 목록에서 1차를 골라 보완검색을 열면, 1차 명세서(구차수 표) 중 접수번호와 보완사유가 있는 것을
-    ''' 사유 이름과 함께 보이고, 다시 검색할 목록으로 (한 번만) 옮긴다.
+    ''' Supplementary claims: picking batch 1 in the batch list and opening the supplementary check shows the batch 1
+    ''' statements (old batch tables) that have a receipt number and a supplement reason, with the reason's name, and
+    ''' moves them (once) to the list to re-check.
     ''' </summary>
     <Fact>
     Public Sub Modify_list_shows_the_returned_statements_of_the_old_batch()
@@ -392,8 +394,9 @@ Public Class CheckScreensTests
                                        Dim moved = Ctl(Of FpSpread)(f, "sprModifyList").ActiveSheet
                                        Assert.Equal(1, moved.RowCount)
                                        Assert.Equal({Chart, "R1", "20260705"}, {"차트번호", "접수번호", "진료일자"}.Select(Function(c) moved.Cells(0, moved.Columns(c).Index).Text).ToArray())
-                                       ' (다시 검색 단추 cmdStart 는 모달 창을 숨기고 닫은 뒤 DoEvents 를 돌리는데, Mono 에서는 그러면
-                                       '  ShowDialog 가 돌아오지 않는다: 여기서는 부르지 않는다)
+                                       ' (Not pressed here: the dialog disposes itself on close (FormClosed -> Me.Dispose) while
+                                       '  cmdStart_Click pumps messages in checkStart, and under Mono modifyListShow's ShowDialog then
+                                       '  does not return; hiding the dialog is not the cause)
                                    End Sub,
                                    Sub() Invoke(chk, "mnuModifyCheck_Click", chk, EventArgs.Empty))
                       End Sub)

@@ -2,7 +2,7 @@ Imports braneTec
 Imports cspModCommon.modCommon
 Imports Xunit
 
-''' <summary>시작(clsChunggu)과 메인 청구 화면(frmChungGu)의 조건, 청구번호.</summary>
+''' <summary>The start (clsChunggu) and the main claims window (frmChungGu): conditions, claim number.</summary>
 <Collection("db")>
 Public Class ChungGuTests
 
@@ -13,7 +13,7 @@ Public Class ChungGuTests
         Return f
     End Function
 
-    ''' <summary>외래 · 건강보험 · 1차 · 2026년 11월 조건을 고른다.</summary>
+    ''' <summary>Picks the conditions outpatient, health insurance, batch 1, November 2026.</summary>
     Private Shared Sub ChooseOutpatientBohum(f As frmChungGu)
         Ctl(Of ComboBox)(f, "cmbSaup").SelectedValue = "01"
         Ctl(Of DateTimePicker)(f, "dtpMonth").Value = New Date(2026, 11, 1)
@@ -59,7 +59,7 @@ Public Class ChungGuTests
             Assert.Equal("20261101", deR.dbSymd)
             Assert.Equal("20261130", deR.dbEymd)
 
-            ' 청구검색 화면은 목록을 새로 읽을 때 메인 화면의 조건을 받는다.
+            ' The check screen takes the main window's conditions when it reloads its list.
             Dim chk As New frmCheck(f)
             chk.listRefresh()
             Assert.Equal("202611", chk.deR.dbYm)

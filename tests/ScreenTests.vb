@@ -2,7 +2,7 @@ Imports braneTec
 Imports cspModCommon.modCommon
 Imports Xunit
 
-''' <summary>메인 청구 화면의 단추마다 그 업무 화면이 열린다.</summary>
+''' <summary>Each button of the main claims window opens its screen.</summary>
 <Collection("db")>
 Public Class ScreenTests
 
@@ -28,7 +28,7 @@ Public Class ScreenTests
             main.Show()
             Application.DoEvents()
             Ctl(Of CheckBox)(main, "optBohum").Checked = True
-            ' 청구검색을 한 번 돌린 것처럼 이 조건의 청구 표들이 있다.
+            ' The claim tables of these conditions exist, as if the check had run once.
             Dim deR As New modChunggu.DBEntri
             Assert.True(main.Jogun(deR))
             My_EXECUTE(myCon, $"CALL make_claim_tables('{deR.dbGDbName}', '{deR.dbGFile}')", WSREC.DBDir)

@@ -3,8 +3,8 @@ Imports cspModCommon.modCommon
 Imports Xunit
 
 ''' <summary>
-''' 테스트 공통: config/braneTec.ini 로 라이브러리 로더를 부르고(호스트가 하는 일), 사업장 01 의 설정 행을 만든다.
-''' 각 테스트는 자기 행을 만들고 지운다.
+''' Common to the tests: calls the library loader with config/braneTec.ini (as the host does) and makes the
+''' settings rows of site 01. Each test makes and removes its own rows.
 ''' </summary>
 Public Class DbFixture
     Public Sub New()
@@ -27,7 +27,7 @@ Public Class DbFixture
 End Class
 
 Public Module Forms
-    ''' <summary>폼의 컨트롤을 이름으로 찾는다 (디자이너의 Friend 필드는 테스트 어셈블리에서 보이지 않는다).</summary>
+    ''' <summary>Finds a form's control by name (the designer's Friend fields are not visible from the test assembly).</summary>
     Public Function Ctl(Of T As Control)(f As Control, name As String) As T
         Return CType(f.Controls.Find(name, True).Single(), T)
     End Function
@@ -39,8 +39,8 @@ Public Class DbCollection
 End Class
 
 ''' <summary>
-''' 모듈이 띄우는 메시지 상자를 닫아 주고 그 수를 센다 (테스트가 멈추지 않도록).
-''' 같은 스레드의 WinForms 타이머는 모달 루프 안에서도 돈다.
+''' Closes the message boxes the module shows and counts them (so that a test does not stop).
+''' A WinForms timer on the same thread also runs inside a modal loop.
 ''' </summary>
 Public Class MessageCloser
     Implements IDisposable

@@ -141,7 +141,7 @@ Namespace cspModCommon
                 ElseIf c.StartsWith("*") Then
                     defs.Add(c.Substring(1) & " TEXT")
                 ElseIf pk.Length > 1 AndAlso Array.IndexOf(pk(1).Split(","c), c) >= 0 Then
-                    defs.Add(c & " VARCHAR(100) NOT NULL DEFAULT ''")
+                    defs.Add(c & " VARCHAR(50) NOT NULL DEFAULT ''")
                 Else
                     defs.Add(c & str)
                 End If
