@@ -463,6 +463,9 @@ Partial Public Class frmSimsa
     End Sub
     Private Sub ButtonItem1_Click(sender As Object, e As EventArgs)
     End Sub
+    Private Sub cmdOrder_Click(sender As Object, e As EventArgs) Handles cmdOrder.Click
+        cmdOrder.Expanded = True
+    End Sub
     Private Sub cmdOrder_PopupOpen(sender As Object, e As EventArgs) Handles cmdOrder.PopupOpen
         ' The checkbox is synced on every popup open, so it shows the current WSREC.listAscending
         ' even if that value changed elsewhere.

@@ -282,7 +282,6 @@ Partial Class frmSimsa
         Me.cmdOrder.Size = New System.Drawing.Size(90, 25)
         Me.cmdOrder.TabIndex = 6
         Me.cmdOrder.Text = "설정"
-        Me.cmdOrder.AutoExpandOnClick = True
         Me.btnButton1.Name = "btnButton1"
         Me.btnButton1.Text = "한도초과 목록"
         Me.btnButton2.Name = "btnButton2"

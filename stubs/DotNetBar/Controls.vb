@@ -75,6 +75,16 @@ Namespace DevComponents.DotNetBar
         Public ReadOnly Property SubItems As New SubItemsCollection()
         Public Property AutoExpandOnClick As Boolean
         Public Property SubItemsExpandWidth As Integer = 14
+
+        ''' <summary>Setting True drops the sub-items down, as a click on the right edge does.</summary>
+        Public Property Expanded As Boolean
+            Get
+                Return m_Popup IsNot Nothing AndAlso m_Popup.Visible
+            End Get
+            Set(value As Boolean)
+                If value Then ShowPopup() Else m_Popup?.Close()
+            End Set
+        End Property
         Public Property ColorTable As eButtonColor
         Public Property Shape As RoundRectangleShapeDescriptor
         Public Property Style As eDotNetBarStyle

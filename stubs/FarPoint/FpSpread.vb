@@ -863,6 +863,16 @@ Namespace FarPoint.Win.Spread
             EndEditing(True)
         End Sub
 
+        ''' <summary>Drops an edit open on this sheet when its rows are replaced (reload, DataSource, row count).</summary>
+        Friend Sub CancelEditOf(s As SheetView)
+            If editor IsNot Nothing AndAlso ActiveSheet Is s Then EndEditing(False)
+        End Sub
+
+        Protected Overrides Sub OnLeave(e As EventArgs)
+            StopCellEditing()
+            MyBase.OnLeave(e)
+        End Sub
+
         Private Sub EndEditing(commit As Boolean)
             If editor Is Nothing Then Return
             Dim ed = editor

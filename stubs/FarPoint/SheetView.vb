@@ -63,6 +63,7 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>시트를 처음 모양 (500 x 26, 빈 셀) 으로 되돌린다.</summary>
         Public Sub Reset()
+            Owner?.CancelEditOf(Me)
             ownRows.Clear() : ownCols.Clear()
             ColumnHeader.ownRows.Clear() : ColumnFooter.ownRows.Clear() : RowHeader.ownCols.Clear()
             ColumnHeader.RowCount = 1 : ColumnFooter.RowCount = 1 : RowHeader.ColumnCount = 1
@@ -78,6 +79,7 @@ Namespace FarPoint.Win.Spread
                 Return ownRows.Count
             End Get
             Set(value As Integer)
+                If value <> ownRows.Count Then Owner?.CancelEditOf(Me)
                 Resize(ownRows, value, Function() New Row(Me))
                 If actRow >= ownRows.Count Then actRow = Math.Max(0, ownRows.Count - 1)
                 If topRow >= ownRows.Count Then topRow = Math.Max(0, ownRows.Count - 1)
@@ -117,6 +119,7 @@ Namespace FarPoint.Win.Spread
 
         Friend Sub AddRowsTo(area As SheetArea, row As Integer, count As Integer)
             If count <= 0 Then Return
+            If area Is Me Then Owner?.CancelEditOf(Me)
             Dim lst = area.RowList
             row = Math.Max(0, Math.Min(row, lst.Count))
             lst.InsertRange(row, Enumerable.Range(0, count).Select(Function(i) New Row(area)))
@@ -129,6 +132,7 @@ Namespace FarPoint.Win.Spread
             If row < 0 OrElse row >= lst.Count Then Return
             count = Math.Min(count, lst.Count - row)
             If count <= 0 Then Return
+            If area Is Me Then Owner?.CancelEditOf(Me)
             lst.RemoveRange(row, count)
             If area Is Me Then
                 If actRow >= row + count Then actRow -= count Else If actRow >= row Then actRow = Math.Min(row, Math.Max(0, lst.Count - 1))
@@ -378,6 +382,7 @@ Namespace FarPoint.Win.Spread
                 Return dataSourceValue
             End Get
             Set(value As Object)
+                Owner?.CancelEditOf(Me)
                 dataSourceValue = value
                 Dim dt As DataTable = Nothing
                 If TypeOf value Is DataTable Then dt = value
@@ -389,10 +394,13 @@ Namespace FarPoint.Win.Spread
                 End If
                 Dim map As New List(Of Integer)
                 If AutoGenerateColumns Then
+                    Dim had = ColumnCount
                     ColumnCount = dt.Columns.Count
                     For c = 0 To dt.Columns.Count - 1
+                        ' A header the designer gave the column stays; the others show the field name.
+                        Dim h = ColumnHeader.GetText(ColumnHeader.RowCount - 1, c)
+                        If c >= had OrElse h = "" OrElse h = ownCols(c).DataField Then ownCols(c).Label = dt.Columns(c).ColumnName
                         ownCols(c).DataField = dt.Columns(c).ColumnName
-                        ownCols(c).Label = dt.Columns(c).ColumnName
                         map.Add(c)
                     Next
                 Else
