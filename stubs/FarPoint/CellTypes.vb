@@ -80,7 +80,6 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property MinimumValue As Double = -99999999999999.0
         Public Property MaximumValue As Double = 99999999999999.0
         Public Property ShowSeparator As Boolean
-        Public Property FixedPoint As Boolean = True
 
         Friend Overrides Function Format(value As Object) As String
             Dim d As Double
@@ -99,7 +98,6 @@ Namespace FarPoint.Win.Spread.CellType
         Inherits BaseCellType
         Public Property DateTimeFormat As DateTimeFormat
         Public Property UserDefinedFormat As String = ""
-        Public Property DateDefault As Date = Date.Today
         Public Property TimeDefault As Date
         Public Property MaximumTime As TimeSpan = TimeSpan.FromDays(1)
         Public Property TimeSeparator As Char = ":"c

@@ -78,7 +78,6 @@ Namespace FarPoint.Win.Spread
         Public ReadOnly Property RowHeader As Boolean
         Public Property ShowTip As Boolean
         Public Property TipText As String = ""
-        Public Property TipWidth As Integer
 
         Public Sub New(view As SheetView, row As Integer, column As Integer, columnHeader As Boolean, rowHeader As Boolean)
             Me.View = view : Me.Row = row : Me.Column = column : Me.ColumnHeader = columnHeader : Me.RowHeader = rowHeader

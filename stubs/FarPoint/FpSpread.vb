@@ -57,12 +57,10 @@ Namespace FarPoint.Win.Spread
         Public Property TabStripInsertTab As Boolean = True
         Public Property TabStripRatio As Double = 0.5
         Public Property TextTipAppearance As New TipAppearance
-        Public Property TextTipDelay As Integer = 500
         Public Property ScrollBarMaxAlign As Boolean
         Public Property ButtonDrawMode As ButtonDrawModes
         Public Property RetainSelectionBlock As Boolean = True
         Public Property EditModeReplace As Boolean
-        Public Property EditModePermanent As Boolean
         Public Property AllowDragDrop As Boolean
         Public Property AllowRowMove As Boolean
         Public Property AllowRowMoveDataAllowAddNew As Boolean
@@ -790,16 +788,6 @@ Namespace FarPoint.Win.Spread
             If s.Protect AndAlso st.Locked Then Return False
             Return st.CellType Is Nothing OrElse st.CellType.CanEdit
         End Function
-
-        <Browsable(False), DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)>
-        Public Property EditMode As Boolean
-            Get
-                Return editor IsNot Nothing
-            End Get
-            Set(value As Boolean)
-                If value Then StartEditing(Nothing) Else StopCellEditing()
-            End Set
-        End Property
 
         ''' <summary>활성 셀 위에 편집기 (글상자 또는 콤보) 를 띄운다.</summary>
         Private Sub StartEditing(initial As String)

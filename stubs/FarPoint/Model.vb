@@ -205,7 +205,6 @@ Namespace FarPoint.Win.Spread
         End Property
 
         Public Property AutoText As HeaderAutoText = HeaderAutoText.Letters
-        Public Property AutoSortIndex As Integer = -1
     End Class
 
     ''' <summary>열 바닥글 (Visible 이 기본 False).</summary>
@@ -379,8 +378,6 @@ Namespace FarPoint.Win.Spread
         Public Property DataField As String = ""
         Public Property SortIndicator As Model.SortIndicator
         Public Property AllowAutoSort As Boolean
-        Public Property AllowAutoFilter As Boolean
-        Public Property ShowSortIndicator As Boolean = True
 
         Friend Sub New(area As SheetArea)
             Me.area = area

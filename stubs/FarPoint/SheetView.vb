@@ -37,8 +37,6 @@ Namespace FarPoint.Win.Spread
         Public Property SelectionForeColor As Color
         Public Property SelectionFont As Font
         Public Property SelectionStyle As SelectionStyles = SelectionStyles.SelectionColors
-        Public Property LockBackColor As Color
-        Public Property LockForeColor As Color
         Public Property NullFont As Font
         Public Property SelectionUnit As SelectionUnit
         Public Property SelectionPolicy As SelectionPolicy = SelectionPolicy.MultiRange
@@ -47,7 +45,6 @@ Namespace FarPoint.Win.Spread
         Public Property FrozenColumnCount As Integer
         Public Property FrozenRowCount As Integer
         Public Property DataAutoSizeColumns As Boolean = True
-        Public Property DataAutoCellTypes As Boolean = True
         Public Property AutoGenerateColumns As Boolean = True
         Public Property AutoCalculation As Boolean = True
         Public Property DefaultStyleName As String
@@ -108,10 +105,6 @@ Namespace FarPoint.Win.Spread
         End Property
 
         ' ---- 행/열 끼우기, 빼기 ----
-
-        Public Sub AddRows(row As Integer, count As Integer)
-            AddRowsTo(Me, row, count)
-        End Sub
 
         Public Sub RemoveRows(row As Integer, count As Integer)
             RemoveRowsFrom(Me, row, count)
@@ -186,12 +179,6 @@ Namespace FarPoint.Win.Spread
             Dim d = Data(row, column, True)
             If d Is Nothing Then Return
             d.RowSpan = Math.Max(1, rowCount) : d.ColumnSpan = Math.Max(1, columnCount)
-            Owner?.Invalidate()
-        End Sub
-
-        Public Sub RemoveSpanCell(row As Integer, column As Integer)
-            Dim d = Data(row, column, False)
-            If d IsNot Nothing Then d.RowSpan = 1 : d.ColumnSpan = 1
             Owner?.Invalidate()
         End Sub
 
@@ -270,11 +257,6 @@ Namespace FarPoint.Win.Spread
                 Return If(actRow >= 0 AndAlso actRow < RowCount, ownRows(actRow), Nothing)
             End Get
         End Property
-        Public ReadOnly Property ActiveColumn As Column
-            Get
-                Return If(actCol >= 0 AndAlso actCol < ColumnCount, ownCols(actCol), Nothing)
-            End Get
-        End Property
 
         Public Sub SetActiveCell(row As Integer, column As Integer)
             SetActiveCell(row, column, True)
@@ -293,21 +275,6 @@ Namespace FarPoint.Win.Spread
             selections.Add(New CellRange(row, column, rowCount, columnCount))
             Owner?.Invalidate()
         End Sub
-
-        Public Sub ClearSelection()
-            selections.Clear()
-            Owner?.Invalidate()
-        End Sub
-
-        Public ReadOnly Property SelectionCount As Integer
-            Get
-                Return selections.Count
-            End Get
-        End Property
-
-        Public Function GetSelection(index As Integer) As CellRange
-            Return If(index >= 0 AndAlso index < selections.Count, selections(index), Nothing)
-        End Function
 
         Public Function GetSelections() As CellRange()
             Return selections.ToArray()
@@ -427,8 +394,6 @@ Namespace FarPoint.Win.Spread
                 Owner?.LayoutChanged()
             End Set
         End Property
-
-        Public Property DataMember As String = ""
 
         ''' <summary>셀, 행, 열, 머리글까지 복사한 새 시트.</summary>
         Public Function Clone() As SheetView

@@ -23,7 +23,6 @@ Namespace FarPoint.Win.Spread
         Public Property Parent As String
         Public Property TabStop As Boolean = True
         Public Property TextIndent As Integer
-        Public Property CanFocus As Boolean = True
         Friend lockedValue As Boolean?
 
         Public Property Locked As Boolean
