@@ -97,6 +97,29 @@ Public Class CheckTests
     End Function
 
     <Fact>
+    Public Sub Check_takes_the_batch_double_clicked_in_its_list()
+        TableExist(myCon, "", WSREC.DBDir, "chasulist", True)
+        Dim clear = $"DELETE FROM chasulist WHERE cl_ym = '{Ym}' AND cl_saup = '01' AND cl_gubun = 'b'"
+        My_EXECUTE(myCon, clear, WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu, cl_symd, cl_eymd, cl_etc3, cl_lock, cl_dc, cl_inuser, cl_indate) " &
+                          $" VALUES ('0', '01', '{Ym}', '2', 'e', 'b', '3', '04', '2', '0', '{Ym}01', '{Ym}30', '0', '0', '0', 'tester', NOW())", WSREC.DBDir)
+        Dim main As New frmChungGu
+        Try
+            Using New MessageCloser
+                Dim chk = OpenCheck(main)
+                Dim spr = Ctl(Of FpSpread)(chk, "sprChasu")
+                chk.GetType().GetMethod("sprChasu_CellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chk, {spr, New CellClickEventArgs(spr.ActiveSheet, 0, 1, 0, 0, MouseButtons.Left, False, False)})
+                Assert.Equal("3", Ctl(Of TextBox)(main, "txtChasu").Text)
+                Assert.StartsWith("2", Ctl(Of ComboBox)(main, "cmbWeek").Text)
+                chk.Close()
+            End Using
+        Finally
+            main.Close()
+            My_EXECUTE(myCon, clear, WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Check_builds_the_claim_of_each_outpatient_visit()
         MakeOutpatient("05", "12")
         Assert.Empty(RunCheck(expectRows:=2))
