@@ -166,7 +166,7 @@ Partial Public Class frmCheck
             .dbOldChasu = DelChasu
             .dbOldWeek = wWeek
             .dbChunggu = "1"
-            .dbOFile = .dbSde & .dbGubun & .dbOldChasu & .dbYm  ' 구차수 청구 표
+            .dbOFile = .dbSde & .dbGubun & .dbOldChasu & .dbYm  ' Claim tables of the old batch
         End With
 
         ' A correction list needs a different chasu but the same claim week unit. Either mismatch

@@ -7,7 +7,7 @@ Imports cspModCommon.modCommon
 Partial Public Class frmCheck
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    ''' <summary>검색이력 한 줄의 조건: 현재 청구조건(deR)과 청구 화면의 선택 옵션.</summary>
+    ''' <summary>Conditions of one check-history row: the current claim conditions (deR) and the options chosen on the claims screen.</summary>
     Private Sub checkHistoryRecordSetting(ByRef chisR As checkHistoryRecord)
         chisR.Initialize()
         With deR
@@ -25,12 +25,12 @@ Partial Public Class frmCheck
         chisR.Ymd = Format(Now, "yyyyMMdd")
     End Sub
 
-    ''' <summary>방금 넣은 검색이력의 일련번호.</summary>
+    ''' <summary>Number of the check-history row just inserted.</summary>
     Private Function gumAutoSeek(ByVal historyTable As String) As Double
         Return myVal(My_SELECT(myCon, " SELECT IFNULL(MAX(gum_auto), 0) AS gum_auto FROM " & historyTable & " ", WSREC.DBDir).Rows(0)("gum_auto"))
     End Function
 
-    ''' <summary>검색이 끝난 청구를 차수리스트에 올린다 (명세서가 만들어진 유형마다 한 줄).</summary>
+    ''' <summary>Puts the checked claim on the batch list (one row for each type that got statements).</summary>
     Private Sub chasuListInsert(ByRef odeR As modChunggu.DBEntri)
         Dim dt As DataTable = My_SELECT(myCon, " SELECT DISTINCT gi_yuhyung FROM gi" & odeR.dbGFile &
                                                " WHERE gi_week = @dbWeek AND gi_saup = @dbSaup AND gi_weibgu = @dbWeibgu ",
@@ -42,7 +42,7 @@ Partial Public Class frmCheck
     End Sub
 
     ''' <summary>
-    ''' 작업대상 검증: 보완청구는 구차수가 있어야 하고, 같은 차수가 다른 청구구분으로 이미 등록돼 있으면 검색하지 않는다.
+    ''' Checks the job: a supplementary claim needs its old batch, and a batch already registered under another claim kind is not checked.
     ''' </summary>
     Private Function clChungGuCheck(ByVal odeR As modChunggu.DBEntri, ByVal Chunggu As String) As Boolean
         If Trim(odeR.dbChasu) < "1" Then
@@ -62,7 +62,7 @@ Partial Public Class frmCheck
         Return True
     End Function
 
-    ''' <summary>이 청구(deR)가 이미 준비작업(EDI 청구서 작성, chasu)까지 끝났으면 True.</summary>
+    ''' <summary>True when this claim (deR) has already been prepared (EDI claim written, chasu).</summary>
     Private Function ChasuCheck() As Boolean
         If Not TableExist(myCon, "", WSREC.DBDir, "chasu", False) Then Return False
         Return My_SELECT(myCon, " SELECT chasu_chasu FROM chasu WHERE chasu_ym = @dbYm AND chasu_sde = @dbSde AND chasu_gubun = @dbGubun " &
@@ -70,7 +70,7 @@ Partial Public Class frmCheck
                          WSREC.DBDir, New With {deR.dbYm, deR.dbSde, deR.dbGubun, deR.dbChasu, deR.dbWeek, deR.dbSaup, deR.dbWeibgu}).Rows.Count > 0
     End Function
 
-    ''' <summary>이 달의 의사 근무일수(docilsu, 차등지수용)가 등록돼 있으면 True.</summary>
+    ''' <summary>True when the doctors' working days of this month (docilsu, for the graded index) are registered.</summary>
     Private Function docIlsuSeek() As Boolean
         TableExist(myCon, "", WSREC.DBDir, "docilsu", True)
         Return My_SELECT(myCon, " SELECT di_jinchal FROM docilsu WHERE di_index = '0' AND di_saup = @dbSaup AND di_ym = @dbYm " &
@@ -78,7 +78,7 @@ Partial Public Class frmCheck
                          New With {deR.dbSaup, deR.dbYm, deR.dbWeek}).Rows.Count > 0
     End Function
 
-    ''' <summary>의사 근무일수 등록 화면.</summary>
+    ''' <summary>Screen for the doctors' working days.</summary>
     Private Sub docIlsuAddShow()
         Dim frmA As New frmDocIlsu
         frmA.Hanbang = (UCase(deR.dbYh) = "H")
@@ -88,8 +88,8 @@ Partial Public Class frmCheck
     End Sub
 
     ''' <summary>
-    ''' 한방 외래 차등지수: 이 달 의사 1인 1일 평균 진찰횟수(명세서 내원일수 합 / 의사 근무일수 합)로 차등지수를 정하고
-    ''' (75건 이하 100%, 100건 이하 90%, 150건 이하 75%, 그 위 50%), 깎이는 청구액을 gi_chachungkum과 gt에 적는다.
+    ''' Oriental outpatient graded index: from the month's average visits per doctor per day (statement visit days / doctors' working days)
+    ''' (up to 75: 100%, up to 100: 90%, up to 150: 75%, above: 50%) sets the index, and the claim cut is written to gi_chachungkum and gt.
     ''' </summary>
     Private Sub chajisuStart()
         Dim cjR As New modCheck.chajisuRecord

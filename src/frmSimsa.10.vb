@@ -233,8 +233,4 @@ Partial Public Class frmSimsa
         ar_lst = Format(ar_lst + kumak7, "#,0")
     End Sub
 
-    ''' <summary>
-    ''' This escapes a value for use inside a single-quoted SQL literal. Nothing becomes an empty
-    ''' string through the &amp; "" concatenation.
-    ''' </summary>
 End Class

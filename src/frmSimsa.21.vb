@@ -5,10 +5,6 @@ Imports cspModComSpread.modComSpread
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Escapes the value for use inside a single-quoted SQL literal. Nothing converts to an empty
-    ''' string, so the filter compares with ''.
-    ''' </summary>
     '-------------------------'
     '자 료 삭 제
     '-------------------------'

@@ -6,10 +6,6 @@ Imports FarPoint.Win.Spread
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Every value placed in SQL text goes through here. Nothing becomes an empty string and quotes
-    ''' are escaped, because each value sits inside single quotes.
-    ''' </summary>
 
     Private Function F0602Load(ByVal chungguNO As String, ByVal jupsuNO As String,
                                                ByVal mIlyun As String,

@@ -4,8 +4,8 @@ Imports braneTec.modChunggu
 Partial Public Class frmSimsa
 
     ''' <summary>
-    ''' 진료내역 탭(sTabNaeyok)을 고르면 그 탭의 결과 화면을 (처음이면 패널에 올리고) 지금 환자·기간으로 다시 읽는다.
-    ''' 기간: 외래는 첫·마지막 내원일, 입원은 청구 시작·종료일 (상병 편집과 같은 규칙). 5 경과기록은 읽을 것이 없다.
+    ''' Choosing a treatment tab (sTabNaeyok) reloads that tab's result screen (put on the panel the first time) for the current patient and period.
+    ''' Period: outpatient first and last visit, inpatient claim start and end (as in the diagnosis editor). Tab 5, progress notes, has nothing to read.
     ''' </summary>
     Private Sub sTabNaeyok_SelectedTabChanged(sender As Object, e As DevComponents.DotNetBar.SuperTabStripSelectedTabChangedEventArgs) Handles sTabNaeyok.SelectedTabChanged
         If Trim(gData.Chart) = "" Then Exit Sub
@@ -48,7 +48,7 @@ Partial Public Class frmSimsa
     End Sub
 
     ''' <summary>
-    ''' 의료급여 자격조회: 지금 환자의 진료 시작일 자격을 조회하여 명세서의 유형·종별·사업기호와 견주어 보여 준다.
+    ''' Medical-aid eligibility: looks up the current patient's eligibility on the first treatment day and shows it beside the statement's type, class and insurer code.
     ''' </summary>
     Private Sub btnCareSupply_Click(sender As Object, e As EventArgs) Handles btnCareSupply.Click
         If Trim(gData.Chart) = "" Then Exit Sub
@@ -70,7 +70,7 @@ Partial Public Class frmSimsa
     End Sub
 
 #Region "사전점검"
-    ''' <summary>청구번호: 년월 + 의료급여 "0001", 그 밖 "0000" (점검 결과 표의 청구번호와 같다).</summary>
+    ''' <summary>Claim number: year-month + "0001" for medical aid, "0000" otherwise (as in the check result tables).</summary>
     Private ReadOnly Property preCheckChungguNO As String
         Get
             Return deR.dbYm & If(Trim(gData.Yuhyung) = "05" Or deR.dbYuhyung = "05", "0001", "0000")
@@ -78,8 +78,8 @@ Partial Public Class frmSimsa
     End Property
 
     ''' <summary>
-    ''' 사전점검 프로그램(설정 [PreCheck] Program)을 청구번호·명일련·이 창의 핸들로 실행한다.
-    ''' 점검이 끝나면 프로그램이 WM_COPYDATA("A 청구번호")로 알려 오고 beforeCheckBatchUpdate 가 결과를 다시 읽는다.
+    ''' Starts the pre-check program (setting [PreCheck] Program) with the claim number, the statement number and this window's handle.
+    ''' When done, the program sends WM_COPYDATA ("A claim number") and beforeCheckBatchUpdate reads the results again.
     ''' </summary>
     Private Sub preCheckRun(ByVal args As String)
         Dim prog As String = Trim(IniValue("PreCheck", "Program"))
@@ -90,7 +90,7 @@ Partial Public Class frmSimsa
         Process.Start(New ProcessStartInfo(prog, args & " " & Me.Handle.ToInt64()) With {.WorkingDirectory = IO.Path.GetDirectoryName(prog)})
     End Sub
 
-    '사전점검 (지금 환자)
+    ' Pre-check (current patient)
     Private Sub beforeCheck()
         If Trim(gData.Chart) = "" Then Exit Sub
         If Trim(gData.checkIlyun) = "" Then
@@ -100,19 +100,19 @@ Partial Public Class frmSimsa
         preCheckRun("P " & preCheckChungguNO & " " & gData.checkIlyun)
     End Sub
 
-    '일괄사전점검 (이 청구번호의 모든 명세서)
+    ' Batch pre-check (every statement of this claim number)
     Private Sub beforeCheckBatch()
         If Msg(Format(Val(deR.dbYm), "0000년 00월") & " 청구자료 전체를 사전점검 하시겠습니까?", MessageBoxButtons.YesNo, 1, "") = DialogResult.No Then Exit Sub
         preCheckRun("A " & preCheckChungguNO)
     End Sub
 
-    ''' <summary>점검 프로그램이 청구번호의 점검을 마쳤다: 지금 환자의 결과를 다시 읽는다.</summary>
+    ''' <summary>The check program finished a claim number: reads the current patient's results again.</summary>
     Private Sub beforeCheckBatchUpdate(ByVal ChungguNO As String)
         If Trim(gData.Chart) = "" Or Trim(ChungguNO) <> preCheckChungguNO Then Exit Sub
         preCheckResultList(ChungguNO, gData.checkIlyun, gData.Firstymd)
     End Sub
 
-    ''' <summary>한도초과 목록: 이 차수 명세서 중 본인부담 상한을 넘은(상한차등 금액이 있는) 환자.</summary>
+    ''' <summary>Over-limit list: the patients of this batch whose co-payment passed the ceiling (with an over-ceiling amount).</summary>
     Private Sub LimitListLoad()
         Dim Sql As String = " SELECT gi_ilyun AS 일련번호, gi_chart AS 차트번호, gi_suname AS 수진자, gi_yuhyung AS 유형, " &
                             " gi_chong AS 총진료비, gi_bon AS 본인부담금, gi_schong AS 상한초과금 FROM gi" & deR.dbGFile &
@@ -120,7 +120,7 @@ Partial Public Class frmSimsa
         listDialog("한도초과 목록", My_SELECT(myCon, Sql, deR.dbGDbName, New With {.Saup = deR.dbSaup, .Weibgu = deR.dbWeibgu, .Week = deR.dbWeek}))
     End Sub
 
-    ''' <summary>dt 를 읽기 전용 표로 보여 준다.</summary>
+    ''' <summary>Shows dt as a read-only table.</summary>
     Private Sub listDialog(ByVal Title As String, ByVal dt As DataTable)
         If dt.Rows.Count = 0 Then
             Msg(Title & " : 해당 자료가 없습니다.", MessageBoxButtons.OK, 1, "")
@@ -133,7 +133,7 @@ Partial Public Class frmSimsa
         End Using
     End Sub
 
-    ''' <summary>요양병원 DRG 목록: 이 차수 명세서로 환자평가표 제출 목록(frmEDILDRGSubmit)을 연다.</summary>
+    ''' <summary>Long-term care DRG list: opens the evaluation submission list (frmEDILDRGSubmit) with this batch's statements.</summary>
     Private Sub ltcDrgListLoad()
         TableExist(myCon, "", WSREC.DBDir, "ltcdrglist", True)
         Dim Sql As String = " SELECT *, " & Decryptsql("gi_jumin", "gijumin") & " FROM gi" & deR.dbGFile &
@@ -141,7 +141,7 @@ Partial Public Class frmSimsa
                             " ORDER BY gi_chart ASC, gi_yuhyung ASC, gi_inymd ASC, gi_ackgubun ASC"
         Dim dt As DataTable = My_SELECT(myCon, Sql, deR.dbGDbName, New With {.Week = deR.dbWeek, .Saup = deR.dbSaup, .Weibgu = deR.dbWeibgu})
         If dt.Rows.Count = 0 Then Exit Sub
-        ' 머리 구분: 산재 "1", 자보 "2", 그 밖 "0" (청구준비 화면과 같다)
+        ' Header kind: industrial accident "1", car insurance "2", others "0" (as on the EDI preparation screen)
         Dim myHeader As String = If(deR.dbYuhyung = "08", "1", If(deR.dbYuhyung = "07", "2", "0"))
         With New frmEDILDRGSubmit
             .deR = deR
@@ -152,7 +152,7 @@ Partial Public Class frmSimsa
     End Sub
 #End Region
 
-    ''' <summary>사전점검 프로그램이 WM_COPYDATA 로 보내는 자료 (lParam).</summary>
+    ''' <summary>Data the pre-check program sends with WM_COPYDATA (lParam).</summary>
     <Runtime.InteropServices.StructLayout(Runtime.InteropServices.LayoutKind.Sequential)>
     Private Structure COPYDATASTRUCTURE
         Public dwData As IntPtr
@@ -163,7 +163,7 @@ Partial Public Class frmSimsa
     Private lockedControl As Control
 
     ''' <summary>
-    ''' 그리기 잠금 (Win32 LockWindowUpdate 와 같은 뜻): 창 핸들이면 그 창의 배치를 멈추고, IntPtr.Zero 면 잠근 창을 풀고 다시 그린다.
+    ''' Drawing lock (as Win32 LockWindowUpdate): a window handle suspends that window's layout, IntPtr.Zero releases it and repaints.
     ''' </summary>
     Private Function LockWindowUpdate(ByVal hWnd As IntPtr) As Boolean
         If hWnd = IntPtr.Zero Then

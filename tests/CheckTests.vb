@@ -3,18 +3,18 @@ Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread
 Imports Xunit
 
-''' <summary>청구검색(frmCheck): 진료기록(jr/jy/js)에서 청구 표(gi/gn/gs/gt...)를 만든다.</summary>
+''' <summary>Claim check (frmCheck): builds the claim tables (gi/gn/gs/gt...) from the treatment records (jr/jy/js).</summary>
 <Collection("db")>
 Public Class CheckTests
 
     Private Const Ym As String = "202611"
     Private Const Chart As String = "T900001"
 
-    ''' <summary>외래 건강보험 환자 한 명의 진료 (진찰료 + 투약 한 줄, 상병 하나)를 날짜마다 넣는다.</summary>
+    ''' <summary>Puts one outpatient health-insurance patient's treatment (consultation + one drug line, one diagnosis) on each day.</summary>
     Private Shared Sub MakeOutpatient(ParamArray days() As String)
         My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
         ClearPatient()
-        ' 기본요율: 외래 본인부담 30% (KiYs 8)
+        ' Base rate: outpatient co-payment 30% (KiYs 8)
         My_EXECUTE(myCon, "REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 30)", WSREC.DBDir)
         For Each d In days
             Dim ymd = Ym & d
@@ -46,7 +46,7 @@ Public Class CheckTests
         Next
     End Sub
 
-    ''' <summary>메인 화면에서 외래 · 건강보험 · 1차 · 2026년 11월을 고르고 청구검색 화면을 연다.</summary>
+    ''' <summary>On the main screen picks outpatient, health insurance, batch 1, November 2026 and opens the claim check.</summary>
     Private Shared Function OpenCheck(main As frmChungGu, Optional inpatient As Boolean = False) As frmCheck
         main.Show()
         Application.DoEvents()
@@ -61,7 +61,7 @@ Public Class CheckTests
     End Function
 
     ''' <summary>
-    ''' 메인 화면에서 청구검색을 열어 이 환자의 줄만 골라 검색을 돌린다. 돌려주는 것은 오류표의 줄 (err_errorcode|err_ymd|err_errorname).
+    ''' Opens the claim check from the main screen, ticks only this patient's rows and runs the check. Returns the error table's rows (err_errorcode|err_ymd|err_errorname).
     ''' </summary>
     Private Shared Function RunCheck(Optional inpatient As Boolean = False, Optional expectRows As Integer = -1) As List(Of String)
         Dim errors As New List(Of Exception)
@@ -91,7 +91,7 @@ Public Class CheckTests
             .Select(Function(x) $"{x("err_errorcode")}|{x("err_ymd")}|{x("err_errorname")}").ToList()
     End Function
 
-    ''' <summary>표의 행마다 cols를 "a|b|c"로 (한 계산 열로 읽는다: My_SELECT의 DataTable.Load는 기본키 일부만 고르면 행을 합친다).</summary>
+    ''' <summary>Each row's cols as "a|b|c" (read as one computed column: My_SELECT's DataTable.Load merges rows when only part of the primary key is selected).</summary>
     Private Shared Function Lines(db As String, cols As String, rest As String) As String()
         Return My_SELECT(myCon, $"SELECT CONCAT_WS('|', {cols}) AS x {rest}", db).Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()).ToArray()
     End Function
@@ -123,7 +123,7 @@ Public Class CheckTests
     Public Sub Check_builds_the_claim_of_each_outpatient_visit()
         MakeOutpatient("05", "12")
         Assert.Empty(RunCheck(expectRows:=2))
-        ' 내원일마다 명세서 하나: 진찰료 12000 + 약 100원 x 2 x 3회 x 10일 = 18000, 본인부담 30%
+        ' One statement per visit day: consultation 12000 + drug 100 won x 2 x 3 times x 10 days = 18000, co-payment 30%
         Assert.Equal({"20261105|18000|5400|12600|1|1", "20261112|18000|5400|12600|1|2"},
                      Lines("gdisk01", "gi_inymd, gi_chongkumak, gi_bon, gi_chung, gi_ilsu, gi_dup", $"FROM gieb1{Ym} WHERE gi_chart = '{Chart}' ORDER BY gi_inymd"))
         Assert.Equal({"1|AA154|12000", "1|643504130|6000", "2|AA154|12000", "2|643504130|6000"},
@@ -131,16 +131,16 @@ Public Class CheckTests
         Assert.Equal({"1|J00", "2|J00"}, Lines("gdisk01", "gs_gidup, gs_skcode", $"FROM gseb1{Ym} WHERE gs_chart = '{Chart}' ORDER BY gs_gidup"))
         Assert.Equal(4, Lines("gdisk01", "gy_ycode", $"FROM gyeb1{Ym} WHERE gy_chart = '{Chart}'").Length)
         Assert.Equal({"36000|10800|25200"}, Lines("gdisk01", "gt_chongkumak, gt_yulbon, gt_yulchung", $"FROM gteb1{Ym} WHERE gt_saup = '01' AND gt_weibgu = '2'"))
-        ' 검색 표시와 검색이력
+        ' Check marks and check history
         Assert.Equal(2, Lines("jinryo01", "jr_auto", $"FROM jr{Ym} WHERE jr_chart = '{Chart}' AND jr_etc20 = '1'").Length)
         Assert.Contains($"{Chart}-04", Lines(WSREC.DBDir, "gum_etc3", "FROM gumhis ORDER BY gum_auto DESC LIMIT 1")(0))
         ClearPatient()
     End Sub
-    ''' <summary>건강보험 입원(3일, 청구기간 11/03~11/05): 날마다 입원료 한 줄, 첫날 상병.</summary>
+    ''' <summary>Health-insurance inpatient (3 days, claim period 11/03~11/05): one ward-fee line a day, diagnosis on the first day.</summary>
     Private Shared Sub MakeInpatient()
         My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
         ClearPatient()
-        ' 기본요율: 입원 본인부담 20% (KiYs 8)
+        ' Base rate: inpatient co-payment 20% (KiYs 8)
         My_EXECUTE(myCon, "INSERT INTO doctor (doctor_saup, doctor_code, doctor_name, doctor_ymd, doctor_meonheo, doctor_kind) VALUES ('01', '01', '김의사', '20000101', '12345', '1')", WSREC.DBDir)
         My_EXECUTE(myCon, "REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 20)", WSREC.DBDir)
         My_EXECUTE(myCon, $"INSERT INTO it (it_suname, it_chart, it_ibymd, it_saup, it_jinchal) VALUES ('홍길동', '{Chart}', '{Ym}03', '01', '01')", WSREC.DBDir)
@@ -163,7 +163,7 @@ Public Class CheckTests
         Assert.Empty(RunCheck(inpatient:=True, expectRows:=1))
         Assert.Equal({"20261103|20261103|120000|24000|96000|3"},
                      Lines("disk01", "gi_ibymd, gi_chymd, gi_chongkumak, gi_bon, gi_chung, gi_ilsu", $"FROM gieb1{Ym} WHERE gi_chart = '{Chart}'"))
-        ' 같은 입원료 줄은 한 줄로 합쳐 총투 3일, 금액 120000
+        ' Equal ward-fee lines are merged into one: 3 days in all, amount 120000
         Assert.Equal({"AB220|40000|3|120000"}, Lines("disk01", "gn_ycode, gn_danga, gn_chongto, gn_kumak", $"FROM gneb1{Ym} WHERE gn_chart = '{Chart}'"))
         Assert.Equal({"J18"}, Lines("disk01", "gs_skcode", $"FROM gseb1{Ym} WHERE gs_chart = '{Chart}'"))
         Assert.Equal({"1"}, Lines(WSREC.DBDir, "ch_etc10", $"FROM ich WHERE ch_chart = '{Chart}'"))

@@ -3,7 +3,7 @@ Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread
 Imports Xunit
 
-''' <summary>화면심사(frmSimsa)의 딸린 화면: 결과 탭, 상병 추가, 명단처리, 수가 이력, 참고사항, 심사결과, 사전점검, 대불금. (명세서 출력·PDF 는 양식 파일이 없어 시험하지 않는다.)</summary>
+''' <summary>Sub-screens of the screen review (frmSimsa): result tabs, adding a diagnosis, payment list, code history, remarks, review results, pre-check, advance payment.</summary>
 <Collection("db")>
 Public Class SimsaMoreTests
 
@@ -12,7 +12,7 @@ Public Class SimsaMoreTests
     Private Const GFile As String = "eb2" & Ym
     Private Const C As String = "T930001"
 
-    ''' <summary>외래 건강보험 2차의 차수 한 줄과 명세서 하나(진찰료 한 줄, 주상병 T93J00: 면허 1-12345).</summary>
+    ''' <summary>One outpatient health-insurance batch 2 row and one statement (one consultation line, main diagnosis T93J00: licence 1-12345).</summary>
     Private Shared Sub MakeClaims(week As String)
         My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
         ClearClaims()
@@ -36,7 +36,7 @@ Public Class SimsaMoreTests
         Next
     End Sub
 
-    ''' <summary>메인 화면에서 외래 · 건강보험 · 2차 · 2026년 7월을 고르고 화면심사를 열어 환자의 명세서를 연다.</summary>
+    ''' <summary>On the main screen picks outpatient, health insurance, batch 2, July 2026, opens the screen review and the patient's statement.</summary>
     Private Shared Function OpenSimsa(main As frmChungGu, prepare As Action) As frmSimsa
         main.Show()
         Application.DoEvents()
@@ -64,7 +64,7 @@ Public Class SimsaMoreTests
         Return f
     End Function
 
-    ''' <summary>폼의 비공개 처리기를 부른다.</summary>
+    ''' <summary>Calls a private handler of the form.</summary>
     Private Shared Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
         f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {sender, e})
         Application.DoEvents()
@@ -74,7 +74,7 @@ Public Class SimsaMoreTests
         Return New CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
     End Function
 
-    ''' <summary>디자이너의 WithEvents 항목(메뉴 단추 등)을 이름으로.</summary>
+    ''' <summary>A WithEvents item of the designer (menu buttons and the like) by name.</summary>
     Private Shared Function Item(f As Object, name As String) As Object
         Return f.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
     End Function
@@ -84,8 +84,8 @@ Public Class SimsaMoreTests
     End Function
 
     ''' <summary>
-    ''' 모달 창(ShowDialog)을 다루는 타이머: 이름이 formName 인 창이 뜨면 act 를 한 번 돌린다 (act 가 창을 닫는다).
-    ''' 같은 스레드의 WinForms 타이머는 모달 루프 안에서도 돈다.
+    ''' Timer for modal windows (ShowDialog): when a window named formName shows, runs act once (act closes the window).
+    ''' A WinForms timer on the same thread runs inside the modal loop too.
     ''' </summary>
     Private Class DialogDriver
         Implements IDisposable
@@ -118,7 +118,7 @@ Public Class SimsaMoreTests
             End Try
         End Sub
 
-        ''' <summary>모달 창은 닫아도 버려지지 않으므로 여기서 버린다 (종료자에서 버리면 Mono 가 멈춘다).</summary>
+        ''' <summary>A closed modal window is not disposed, so it is disposed here (disposing it in a finalizer hangs Mono).</summary>
         Public Sub Dispose() Implements IDisposable.Dispose
             tmr.Stop()
             tmr.Dispose()
@@ -126,7 +126,7 @@ Public Class SimsaMoreTests
         End Sub
     End Class
 
-    ''' <summary>행을 만들고 (prepare 로 명세서를 고친 뒤) 화면을 열어 body 를 돌린 뒤 닫고 지운다. ThreadException 으로 넘어온 예외가 없어야 한다.</summary>
+    ''' <summary>Makes the rows (prepare may change the statement), opens the screen, runs body, then closes and deletes. No exception may come through ThreadException.</summary>
     Private Shared Sub Run(body As Action(Of frmSimsa), Optional prepare As Action = Nothing)
         Dim errors As New List(Of Exception)
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
@@ -148,7 +148,7 @@ Public Class SimsaMoreTests
     End Sub
 
 #Region "결과 탭"
-    ''' <summary>환자의 검사·방사선·물리치료 처방과 결과, 판독, 간호기록, 활력징후, 간호업무, PRN, 투약, 식이.</summary>
+    ''' <summary>The patient's lab, radiology and physiotherapy orders and results, readings, nursing notes, vital signs, nursing tasks, PRN, medication, diet.</summary>
     Private Shared Sub MakeResults()
         ClearResults()
         TableCreate(myCon, "support", WSREC.DBDir, "ch" & Ym)
@@ -185,7 +185,7 @@ Public Class SimsaMoreTests
         If TableExist(myCon, "", "jinryo01", "jy" & Ym) Then My_EXECUTE(myCon, $"DELETE FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01")
     End Sub
 
-    ''' <summary>진료내역 탭을 고르면 그 탭의 결과 화면이 이 환자·기간의 행을 보인다.</summary>
+    ''' <summary>Choosing a treatment tab shows that tab's result screen with this patient's rows for the period.</summary>
     <Theory>
     <InlineData(1, "sprLabResult1", 2, "C3800")>
     <InlineData(2, "sprXrayResult", 5, "G2101")>
@@ -213,7 +213,7 @@ Public Class SimsaMoreTests
 #End Region
 
 #Region "상병 추가"
-    ''' <summary>진료기록: 7월 5일 재진진찰료 12000원, 상병 T93J00 (주상병, 면허 12345). 상병 마스터 T93J00, T93J20.</summary>
+    ''' <summary>Treatment record: 5 July follow-up consultation 12000 won, diagnosis T93J00 (main, licence 12345). Diagnosis master T93J00, T93J20.</summary>
     Private Shared Sub MakeTreatment()
         My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
         My_EXECUTE(myCon, "REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 30)", WSREC.DBDir)
@@ -242,7 +242,7 @@ Public Class SimsaMoreTests
         Return Enumerable.Range(0, dt.Rows.Count).Select(Function(i) CStr(dt.Rows(i)(0) & "")).ToArray()
     End Function
 
-    ''' <summary>상병 칸을 더블클릭해 상병 추가 창에서 상병을 더하고 저장하면, 진료기록과 (재점검한) 명세서에 그 상병이 든다.</summary>
+    ''' <summary>Double-clicking the diagnosis cell, adding a diagnosis in the add window and saving puts it in the treatment record and the (re-checked) statement.</summary>
     <Fact>
     Public Sub Simsa_adds_a_diagnosis_and_rechecks()
         MakeTreatment()
@@ -282,7 +282,7 @@ Public Class SimsaMoreTests
         Return My_SELECT(myCon, $"SELECT {col} FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01").Rows(0)(0) & ""
     End Function
 
-    ''' <summary>명단처리: 수납된 금액을 넣으면 명세서의 본인부담금이 그 금액이 된다.</summary>
+    ''' <summary>Payment list: entering the amount paid makes it the statement's co-payment.</summary>
     <Fact>
     Public Sub Simsa_exchange_sets_the_paid_share()
         Run(Sub(f)
@@ -300,7 +300,7 @@ Public Class SimsaMoreTests
             End Sub)
     End Sub
 
-    ''' <summary>수가 줄을 더블클릭하면 그 코드의 날짜별 이력(gy)이 뜨고, 일투를 고쳐 저장하면 진료기록(jy)이 바뀐다.</summary>
+    ''' <summary>Double-clicking a code line shows its history by date (gy); changing the daily dose and saving changes the treatment record (jy).</summary>
     <Fact>
     Public Sub Simsa_code_history_edits_the_treatment_record()
         MakeTreatment()
@@ -328,7 +328,7 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
-    ''' <summary>참고사항 입력: 참고구분과 내용을 넣고 추가하면 진료기록의 참고사항(jc)에 든다.</summary>
+    ''' <summary>Remark entry: a remark kind and text, added, go into the treatment record's remarks (jc).</summary>
     <Fact>
     Public Sub Simsa_adds_a_remark_to_the_treatment_record()
         MakeTreatment()
@@ -356,7 +356,7 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
-    ''' <summary>명세서의 참고사항 줄(GC)에서 참고사항 변경: 새 내용이 명세서 참고사항(gc)에 든다.</summary>
+    ''' <summary>Changing a remark on the statement's remark line (GC): the new text goes into the statement's remarks (gc).</summary>
     <Fact>
     Public Sub Simsa_changes_a_claim_remark()
         Run(Sub(f)
@@ -384,7 +384,7 @@ Public Class SimsaMoreTests
 #End Region
 
 #Region "심사결과 · 사전점검 · 대불금"
-    ''' <summary>접수번호가 있는 명세서를 열면 심사결과(f0102 청구번호 → f0202 조정 금액, f0203 조정 내역)가 보인다.</summary>
+    ''' <summary>Opening a statement with a receipt number shows the review result (f0102 claim number -> f0202 adjusted amounts, f0203 adjustment lines).</summary>
     <Fact>
     Public Sub Simsa_shows_the_review_result_of_the_statement()
         Const Jup As String = "T93J0001"
@@ -442,7 +442,7 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
-    ''' <summary>대불금: 본인부담금에서 빼서 청구액으로 옮긴다 (진료비 총액은 그대로).</summary>
+    ''' <summary>Advance payment: taken from the co-payment and moved to the claim (the total stays).</summary>
     <Fact>
     Public Sub Simsa_advance_payment_moves_the_amount_from_the_patient_share_to_the_claim()
         Run(Sub(f)

@@ -3,7 +3,7 @@ Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread
 Imports Xunit
 
-''' <summary>화면심사(frmSimsa): 차수 목록, 잠금, 환자 명단과 명세서, 심사완료/취소, 명세서 삭제, 재점검, 기간, 화면구성 저장.</summary>
+''' <summary>Screen review (frmSimsa): batch list, lock, patient list and statement, reviewed/cancel, statement delete, re-check, period, layout save, statement PDF.</summary>
 <Collection("db")>
 Public Class SimsaTests
 
@@ -11,7 +11,7 @@ Public Class SimsaTests
     Private Const GFile As String = "eb1" & Ym
     Private Shared ReadOnly Charts As String() = {"T910001", "T910002"}
 
-    ''' <summary>외래 건강보험 1차의 차수 한 줄과, 환자마다 명세서 하나(진찰료 한 줄, 상병 하나)를 만든다.</summary>
+    ''' <summary>Makes one outpatient health-insurance batch 1 row and one statement per patient (one consultation line, one diagnosis).</summary>
     Private Shared Sub MakeClaims(week As String)
         My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
         ClearClaims()
@@ -39,7 +39,7 @@ Public Class SimsaTests
         Next
     End Sub
 
-    ''' <summary>메인 화면에서 외래 · 건강보험 · 1차 · 2026년 11월을 고르고 화면심사를 연다.</summary>
+    ''' <summary>On the main screen picks outpatient, health insurance, batch 1, November 2026 and opens the screen review.</summary>
     Private Shared Function OpenSimsa(main As frmChungGu) As frmSimsa
         main.Show()
         Application.DoEvents()
@@ -56,7 +56,7 @@ Public Class SimsaTests
         Return Application.OpenForms.OfType(Of frmSimsa)().Single()
     End Function
 
-    ''' <summary>폼의 비공개 처리기(격자 이벤트 등)를 부른다.</summary>
+    ''' <summary>Calls a private handler of the form (grid events and the like).</summary>
     Private Shared Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
         f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {sender, e})
         Application.DoEvents()
@@ -66,7 +66,7 @@ Public Class SimsaTests
         Return New CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
     End Function
 
-    ''' <summary>차수 목록의 첫 줄(이 차수)을 더블클릭해 명단을 읽는다.</summary>
+    ''' <summary>Double-clicks the first row of the batch list (this batch) to read the patient list.</summary>
     Private Shared Function OpenBatch(f As frmSimsa) As FpSpread
         Dim chasu = Ctl(Of FpSpread)(f, "sprChasu")
         Handler(f, "sprChasu_CellDoubleClick", chasu, Click(chasu.Sheets(0), 0, 1))
@@ -77,7 +77,7 @@ Public Class SimsaTests
         Return My_SELECT(myCon, $"SELECT {col} FROM gi{GFile} WHERE gi_chart = '{chart}'", "gdisk01").Rows(0)(0) & ""
     End Function
 
-    ''' <summary>행을 만들고 화면을 열어 body 를 돌린 뒤 닫고 지운다. 그동안 ThreadException 으로 넘어온 예외가 없어야 한다.</summary>
+    ''' <summary>Makes the rows, opens the screen, runs body, then closes and deletes. No exception may come through ThreadException meanwhile.</summary>
     Private Shared Sub Run(body As Action(Of frmSimsa))
         Dim errors As New List(Of Exception)
         Dim onError As Threading.ThreadExceptionEventHandler = Sub(s, e) errors.Add(e.Exception)
@@ -111,7 +111,7 @@ Public Class SimsaTests
                 Assert.Equal("대기", sh.SheetName)
                 Assert.Equal(Charts, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, 1).Text).Where(Function(t) t <> "").ToArray())
 
-                ' 명단을 더블클릭하면 그 환자의 명세서(내원일) 목록, 그 줄을 더블클릭하면 명세서 내역.
+                ' Double-clicking the list gives the patient's statements (visit days); double-clicking that row gives the statement's lines.
                 Handler(f, "sprMyungdan_CellDoubleClick", md, Click(sh, 1, 1))
                 Dim days = Ctl(Of FpSpread)(f, "sprMdsub")
                 Handler(f, "sprMdsub_CellDoubleClick", days, Click(days.Sheets(0), 0, 1))
@@ -122,7 +122,7 @@ Public Class SimsaTests
             End Sub)
     End Sub
 
-    ''' <summary>디자이너의 WithEvents 항목(메뉴 단추 등)을 이름으로.</summary>
+    ''' <summary>A WithEvents item of the designer (menu buttons and the like) by name.</summary>
     Private Shared Function Item(f As Object, name As String) As Object
         Return f.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)
     End Function
@@ -146,7 +146,7 @@ Public Class SimsaTests
             End Sub)
     End Sub
 
-    ''' <summary>명단의 row 번째 환자와 그 첫 내원일을 연다.</summary>
+    ''' <summary>Opens the row-th patient of the list and the first visit day.</summary>
     Private Shared Sub OpenPatient(f As frmSimsa, md As FpSpread, row As Integer)
         Handler(f, "sprMyungdan_CellDoubleClick", md, Click(md.ActiveSheet, row, 1))
         Dim days = Ctl(Of FpSpread)(f, "sprMdsub")
@@ -190,7 +190,7 @@ Public Class SimsaTests
 
     <Fact>
     Public Sub Simsa_rechecks_the_patient_from_the_treatment_records_and_keeps_the_period()
-        ' 진료기록: 11월 5일 재진진찰료 12000원 (본인부담 30%)
+        ' Treatment record: 5 November, follow-up consultation 12000 won (co-payment 30%)
         My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
         My_EXECUTE(myCon, "REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 30)", WSREC.DBDir)
         Dim c = Charts(0)
@@ -207,7 +207,7 @@ Public Class SimsaTests
                           $" ({auto}, '01', '2', '{c}', '04', '01', '05', '{Ym}05', '1', 'J00', '01', '1', '12345')", "jinryo01")
         Try
             Run(Sub(f)
-                    ' 명세서의 금액이 진료기록과 어긋나 있다.
+                    ' The statement's amounts differ from the treatment record.
                     My_EXECUTE(myCon, $"UPDATE gi{GFile} SET gi_chongkumak = 1, gi_bon = 1 WHERE gi_chart = '{c}'", "gdisk01")
                     Dim md = OpenBatch(f)
                     md.ActiveSheet.ActiveRowIndex = 0

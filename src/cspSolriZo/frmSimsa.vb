@@ -18,10 +18,6 @@ Imports System.Security.Cryptography
 Partial Public Class frmSimsa
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' Used only by the category 02, item 07/08 branch of gnRowSeekForJabo_Yang, so it has to be
-    ''' set before that lookup can run.
-    ''' </summary>
 
 
     ''' <summary>

@@ -25,7 +25,7 @@ Namespace FarPoint.Win.Spread.CellType
         ItemData
     End Enum
 
-    ''' <summary>모든 셀 형식의 바탕: 값 -> 글자 (Format), 글자 -> 값 (Parse).</summary>
+    ''' <summary>Base of every cell type: value -> text (Format), text -> value (Parse).</summary>
     Public MustInherit Class BaseCellType
         Public Property [ReadOnly] As Boolean
 
@@ -38,7 +38,7 @@ Namespace FarPoint.Win.Spread.CellType
             Return text
         End Function
 
-        ''' <summary>사용자가 편집할 수 있는 형식인가.</summary>
+        ''' <summary>Whether the user can edit this type.</summary>
         Friend Overridable ReadOnly Property CanEdit As Boolean
             Get
                 Return Not [ReadOnly]
@@ -155,7 +155,7 @@ Namespace FarPoint.Win.Spread.CellType
         End Function
     End Class
 
-    ''' <summary>체크 상태별 그림 (Nothing 이면 기본 상자를 그린다).</summary>
+    ''' <summary>Pictures for each check state (Nothing draws the plain box).</summary>
     Public Class CheckBoxPicture
         Public Property [True] As Image
         Public Property [False] As Image
@@ -253,7 +253,7 @@ Namespace FarPoint.Win.Spread.CellType
         Public Property FormatString As String = ""
     End Class
 
-    ''' <summary>머리글 그리기 설정 (값만 보관).</summary>
+    ''' <summary>Header drawing settings (values kept only).</summary>
     Public Class HeaderRendererBase
         Public Property Name As String = ""
         Public Property BackColor As Color

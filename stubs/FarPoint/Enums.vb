@@ -219,7 +219,7 @@ Namespace FarPoint.Win.Spread
         Sparkline = 8
     End Enum
 
-    ''' <summary>격자선 (값만 보관, 색은 그리기에 쓰임).</summary>
+    ''' <summary>Grid line (values kept; the colour is used in drawing).</summary>
     Public Class GridLine
         Public Property Type As GridLineType
         Public Property Color As Color = Color.LightGray
@@ -240,7 +240,7 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
-    ''' <summary>키 조합 (InputMap 의 키).</summary>
+    ''' <summary>Key combination (an InputMap key).</summary>
     Public Class Keystroke
         Public ReadOnly Property KeyCode As Keys
         Public ReadOnly Property Modifiers As Keys
@@ -261,7 +261,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ''' <summary>키 -> 동작 표. 찾지 못하면 Parent 표를 찾는다.</summary>
+    ''' <summary>Key -> action table; falls back to the Parent table.</summary>
     Public Class InputMap
         Private ReadOnly map As New Dictionary(Of Keystroke, Object)
         Private parentMap As InputMap
@@ -288,7 +288,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ''' <summary>스크롤바 단추 목록 (값만 보관).</summary>
+    ''' <summary>Scroll bar buttons (values kept only).</summary>
     Public Class FpScrollBarButtonCollection
         Public ReadOnly Property Names As String
         Public Sub New(names As String)
@@ -296,7 +296,7 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
-    ''' <summary>FpSpread 의 스크롤바 설정 (값만 보관).</summary>
+    ''' <summary>Scroll bar settings of FpSpread (values kept only).</summary>
     Public Class ScrollBarSettings
         Public Property Buttons As FpScrollBarButtonCollection
         Public Property Name As String = ""
@@ -308,7 +308,7 @@ Namespace FarPoint.Win.Spread
         Public Property Font As Font
     End Class
 
-    ''' <summary>시트 탭 설정.</summary>
+    ''' <summary>Sheet tab settings.</summary>
     Public Class TabStrip
         Public Property ButtonPolicy As TabStripButtonPolicy
         Public ReadOnly Property DefaultSheetTab As New SheetTab
@@ -320,7 +320,7 @@ Namespace FarPoint.Win.Spread
         Public Property Font As Font
     End Class
 
-    ' 렌더러와 스킨: 모양만 정하는 값 (보관만 한다).
+    ' Renderers and skins: appearance only (values kept).
     Public Class EnhancedScrollBarRenderer
     End Class
 
@@ -337,7 +337,7 @@ Namespace FarPoint.Win.Spread
     Public Class EnhancedColumnHeaderRenderer
     End Class
 
-    ''' <summary>시트 모양 묶음 (이름과 몇 가지 색).</summary>
+    ''' <summary>A sheet skin (name and a few colours).</summary>
     Public Class SheetSkin
         Public ReadOnly Property Name As String
         Public ReadOnly Property HeaderBackColor As Color
@@ -404,7 +404,7 @@ Namespace FarPoint.Win.Spread.Model
         RowHeadersCustomOnly
     End Enum
 
-    ''' <summary>셀 범위 (선택 영역).</summary>
+    ''' <summary>A cell range (selection).</summary>
     Public Class CellRange
         Public ReadOnly Row As Integer
         Public ReadOnly Column As Integer

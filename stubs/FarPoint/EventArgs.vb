@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 Namespace FarPoint.Win.Spread
 
-    ''' <summary>CellClick / CellDoubleClick: 눌린 셀과 단추, 머리글 여부.</summary>
+    ''' <summary>CellClick / CellDoubleClick: the cell and button clicked, and whether on a header.</summary>
     Public Class CellClickEventArgs
         Inherits EventArgs
         Public ReadOnly Property View As SheetView
@@ -47,7 +47,7 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
-    ''' <summary>DialogKey: Enter, Tab, Esc, 화살표 등 (KeyEventArgs 와 같은 멤버).</summary>
+    ''' <summary>DialogKey: Enter, Tab, Esc, arrows and so on (same members as KeyEventArgs).</summary>
     Public Class DialogKeyEventArgs
         Inherits KeyEventArgs
 
@@ -56,7 +56,7 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
-    ''' <summary>ButtonClicked, ComboCloseUp, EditChange 등 편집기 알림.</summary>
+    ''' <summary>Editor notices: ButtonClicked, ComboCloseUp, EditChange and so on.</summary>
     Public Class EditorNotifyEventArgs
         Inherits EventArgs
         Public ReadOnly Property View As SheetView
@@ -94,7 +94,7 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
-    ''' <summary>RowDragMoveCompleted: 옮긴 행 (From) 과 놓인 자리 (To).</summary>
+    ''' <summary>RowDragMoveCompleted: the row moved (From) and where it was dropped (To).</summary>
     Public Class DragMoveCompletedEventArgs
         Inherits EventArgs
         Public ReadOnly Property View As SheetView

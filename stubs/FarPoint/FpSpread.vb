@@ -28,7 +28,7 @@ Namespace FarPoint.Win.Spread
         Private printGrid As Boolean = True
         Private layoutDirty As Boolean = True
 
-        ' ---- 이벤트 ----
+        ' ---- Events ----
         Public Event CellClick As EventHandler(Of CellClickEventArgs)
         Public Event CellDoubleClick As EventHandler(Of CellClickEventArgs)
         Public Event ButtonClicked As EventHandler(Of EditorNotifyEventArgs)
@@ -48,7 +48,7 @@ Namespace FarPoint.Win.Spread
         Public Event TopChange As EventHandler(Of TopChangeEventArgs)
         Public Event ColumnWidthChanged As EventHandler(Of ColumnWidthChangedEventArgs)
 
-        ' ---- 모양만 정하는 설정 (값만 보관) ----
+        ' ---- Appearance settings (values kept only) ----
         Public Property Skin As SpreadSkin
         Public Property FocusRenderer As Object
         Public ReadOnly Property HorizontalScrollBar As New ScrollBarSettings
@@ -91,7 +91,7 @@ Namespace FarPoint.Win.Spread
             LayoutChanged()
         End Sub
 
-        ' ---- 시트 ----
+        ' ---- Sheets ----
 
         Public ReadOnly Property Sheets As SheetViewCollection
             Get
@@ -128,7 +128,7 @@ Namespace FarPoint.Win.Spread
             LayoutChanged()
         End Sub
 
-        ' ---- 스크롤과 보이는 위치 ----
+        ' ---- Scrolling and the visible position ----
 
         Public Property HorizontalScrollBarPolicy As ScrollBarPolicy
             Get
@@ -184,7 +184,7 @@ Namespace FarPoint.Win.Spread
         Public Function GetViewportLeftColumn(columnViewportIndex As Integer) As Integer
             Return If(ActiveSheet Is Nothing, 0, ActiveSheet.leftCol)
         End Function
-        ''' <summary>보기 창은 하나뿐이므로 활성 보기 창 설정은 받기만 한다.</summary>
+        ''' <summary>There is one viewport only, so the active viewport setting is accepted and ignored.</summary>
         Public Sub SetActiveViewport(rowViewportIndex As Integer, columnViewportIndex As Integer)
         End Sub
         Public Sub SetActiveViewport(sheetIndex As Integer, rowViewportIndex As Integer, columnViewportIndex As Integer)
@@ -230,9 +230,9 @@ Namespace FarPoint.Win.Spread
             Return b IsNot Nothing AndAlso b.Pos + b.Size <= limit
         End Function
 
-        ' ---- 배치 ----
+        ' ---- Layout ----
 
-        ''' <summary>한 행 (또는 열) 이 화면에 놓인 자리.</summary>
+        ''' <summary>Where one row (or column) lies on screen.</summary>
         Friend Class Band
             Public Index As Integer, Pos As Integer, Size As Integer
         End Class
@@ -253,7 +253,7 @@ Namespace FarPoint.Win.Spread
             Return CInt(s.RowHeader.ownCols.Where(Function(c) c.Visible).Sum(Function(c) c.Width))
         End Function
 
-        ''' <summary>데이터 셀이 그려지는 사각형.</summary>
+        ''' <summary>The rectangle the data cells are drawn in.</summary>
         Private Function DataRect() As Rectangle
             Dim s = ActiveSheet
             If s Is Nothing Then Return Rectangle.Empty
@@ -287,7 +287,7 @@ Namespace FarPoint.Win.Spread
             Return Bands(s.ColumnCount, Function(i) s.ownCols(i).Width, Function(i) s.ownCols(i).Visible, s.FrozenColumnCount, left, area.Left, area.Right)
         End Function
 
-        ''' <summary>행/열 수나 크기가 바뀌었을 때: 스크롤바를 다시 맞추고 다시 그린다.</summary>
+        ''' <summary>When row/column counts or sizes change: refits the scroll bars and repaints.</summary>
         Friend Sub LayoutChanged()
             layoutDirty = True
             Invalidate()
@@ -324,7 +324,7 @@ Namespace FarPoint.Win.Spread
             End Try
         End Sub
 
-        ' ---- 그리기 ----
+        ' ---- Drawing ----
 
         Protected Overrides Sub OnPaint(e As PaintEventArgs)
             If layoutDirty Then
@@ -370,7 +370,7 @@ Namespace FarPoint.Win.Spread
             Return If(c.IsEmpty, fallback, c)
         End Function
 
-        ''' <summary>한 영역의 보이는 셀을 그린다 (합친 셀 포함). 인쇄에도 쓴다.</summary>
+        ''' <summary>Draws the visible cells of one area (spans included); printing uses it too.</summary>
         Friend Sub DrawArea(g As Graphics, a As SheetArea, rows As List(Of Band), cols As List(Of Band), interactive As Boolean)
             Dim s = a.sv
             Dim isHeader = a IsNot s
@@ -497,14 +497,14 @@ Namespace FarPoint.Win.Spread
             Return TypeOf v Is Double OrElse TypeOf v Is Integer OrElse TypeOf v Is Decimal OrElse TypeOf v Is Long OrElse TypeOf v Is Single OrElse TypeOf v Is Short
         End Function
 
-        ''' <summary>머리글의 자동 글자: 열 머리글 마지막 줄은 열 이름, 행 머리글 마지막 열은 행 번호.</summary>
+        ''' <summary>Header auto text: the column name on the last column-header row, the row number on the last row-header column.</summary>
         Private Shared Function AutoText(a As SheetArea, r As Integer, c As Integer) As String
             If TypeOf a Is ColumnHeader AndAlso r = a.RowCount - 1 AndAlso DirectCast(a, ColumnHeader).AutoText <> HeaderAutoText.Blank Then Return a.AutoLabel(c, True)
             If TypeOf a Is RowHeader AndAlso c = a.ColumnCount - 1 AndAlso DirectCast(a, RowHeader).AutoText <> HeaderAutoText.Blank Then Return a.AutoLabel(r, False)
             Return ""
         End Function
 
-        ''' <summary>선택 영역이거나, 행 단위 모드에서 활성 행이면 강조한다.</summary>
+        ''' <summary>Highlights a selected cell, or the active row in row mode.</summary>
         Private Shared Function IsHighlighted(s As SheetView, r As Integer, c As Integer) As Boolean
             Select Case s.OperationMode
                 Case OperationMode.RowMode, OperationMode.SingleSelect, OperationMode.MultiSelect, OperationMode.ExtendedSelect
@@ -545,7 +545,7 @@ Namespace FarPoint.Win.Spread
             Next
         End Sub
 
-        ' ---- 위치 -> 셀 ----
+        ' ---- Position -> cell ----
 
         Private Enum HitKind
             None
@@ -589,7 +589,7 @@ Namespace FarPoint.Win.Spread
             Return HitKind.Cell
         End Function
 
-        ''' <summary>열 머리글에서 열 경계 (크기 조절 자리) 의 열 번호, 없으면 -1.</summary>
+        ''' <summary>Column whose border (the resize spot) is under the point on the column header, or -1.</summary>
         Private Function BorderColumn(pt As Point) As Integer
             Dim s = ActiveSheet
             If s Is Nothing Then Return -1
@@ -608,7 +608,7 @@ Namespace FarPoint.Win.Spread
             Return New Rectangle(cb.Pos, rb.Pos, cb.Size, rb.Size)
         End Function
 
-        ' ---- 마우스 ----
+        ' ---- Mouse ----
 
         Protected Overrides Sub OnMouseDown(e As MouseEventArgs)
             MyBase.OnMouseDown(e)
@@ -653,7 +653,7 @@ Namespace FarPoint.Win.Spread
             End Select
         End Sub
 
-        ''' <summary>체크 상자는 뒤집고, 단추는 ButtonClicked, 콤보는 목록을 연다.</summary>
+        ''' <summary>Flips a check box, raises ButtonClicked for a button, opens a combo's list.</summary>
         Private Sub ClickCell(s As SheetView, r As Integer, c As Integer)
             Dim ct = s.Style(r, c).CellType
             If TypeOf ct Is CheckBoxCellType AndAlso CanEdit(s, r, c) Then
@@ -749,9 +749,9 @@ Namespace FarPoint.Win.Spread
             If s IsNot Nothing Then ScrollTo(s, Math.Max(0, s.topRow - Math.Sign(e.Delta) * 3), -1)
         End Sub
 
-        ' ---- 활성 셀 옮기기 ----
+        ' ---- Moving the active cell ----
 
-        ''' <summary>LeaveCell (취소 가능) -> 옮김 -> EnterCell. 옮기면 True.</summary>
+        ''' <summary>LeaveCell (cancelable) -> move -> EnterCell. True when moved.</summary>
         Private Function MoveActive(r As Integer, c As Integer, extend As Boolean) As Boolean
             Dim s = ActiveSheet
             If s Is Nothing OrElse s.RowCount = 0 OrElse s.ColumnCount = 0 Then Return False
@@ -779,7 +779,7 @@ Namespace FarPoint.Win.Spread
             Return True
         End Function
 
-        ' ---- 편집 ----
+        ' ---- Editing ----
 
         Private Shared Function CanEdit(s As SheetView, r As Integer, c As Integer) As Boolean
             If s.OperationMode = OperationMode.ReadOnly OrElse s.OperationMode = OperationMode.SingleSelect OrElse
@@ -789,7 +789,7 @@ Namespace FarPoint.Win.Spread
             Return st.CellType Is Nothing OrElse st.CellType.CanEdit
         End Function
 
-        ''' <summary>활성 셀 위에 편집기 (글상자 또는 콤보) 를 띄운다.</summary>
+        ''' <summary>Opens an editor (text box or combo) over the active cell.</summary>
         Private Sub StartEditing(initial As String)
             Dim s = ActiveSheet
             If s Is Nothing OrElse editor IsNot Nothing OrElse s.RowCount = 0 OrElse s.ColumnCount = 0 Then Return
@@ -846,7 +846,7 @@ Namespace FarPoint.Win.Spread
             If Not rect.IsEmpty Then editor.SetBounds(rect.Left + 1, rect.Top + 1, rect.Width - 2, rect.Height - 2)
         End Sub
 
-        ''' <summary>편집 중이면 편집기 글자를 셀 값으로 넣고 편집을 끝낸다.</summary>
+        ''' <summary>While editing, puts the editor's text into the cell and ends the edit.</summary>
         Public Sub StopCellEditing()
             EndEditing(True)
         End Sub
@@ -875,7 +875,7 @@ Namespace FarPoint.Win.Spread
             RaiseEvent EditModeOff(Me, EventArgs.Empty)
         End Sub
 
-        ''' <summary>편집 중 글상자.</summary>
+        ''' <summary>Text box used while editing.</summary>
         Private Class EditorBox
             Inherits TextBox
             Private ReadOnly owner As FpSpread
@@ -888,7 +888,7 @@ Namespace FarPoint.Win.Spread
             End Function
         End Class
 
-        ''' <summary>편집 중 콤보 (목록이 열려 있으면 키는 콤보가 쓴다).</summary>
+        ''' <summary>Combo used while editing (keys go to the combo while its list is open).</summary>
         Private Class EditorCombo
             Inherits ComboBox
             Private ReadOnly owner As FpSpread
@@ -901,7 +901,7 @@ Namespace FarPoint.Win.Spread
             End Function
         End Class
 
-        ' ---- 키 ----
+        ' ---- Keys ----
 
         Private Shared Function IsNavKey(k As Keys) As Boolean
             Select Case k And Keys.KeyCode
@@ -915,7 +915,7 @@ Namespace FarPoint.Win.Spread
             Return IsNavKey(keyData) OrElse MyBase.IsInputKey(keyData)
         End Function
 
-        ''' <summary>편집기에서 온 키: Enter/Tab/Esc/위/아래 (여러 줄이면 Enter 제외).</summary>
+        ''' <summary>Keys from the editor: Enter/Tab/Esc/Up/Down (Enter not when multiline).</summary>
         Private Function EditorKey(keyData As Keys, multiline As Boolean) As Boolean
             Select Case keyData And Keys.KeyCode
                 Case Keys.Enter
@@ -931,25 +931,25 @@ Namespace FarPoint.Win.Spread
             If ProcessKey(e.KeyData, False) Then e.Handled = True
         End Sub
 
-        ''' <summary>DialogKey, KeyDown 이벤트를 올린 뒤 (처리되지 않았으면) 입력표의 동작을 한다.</summary>
+        ''' <summary>Raises DialogKey and KeyDown, then (if not handled) does the input map's action.</summary>
         Private Function ProcessKey(keyData As Keys, fromEditor As Boolean) As Boolean
             Dim kc = keyData And Keys.KeyCode
             Dim s = ActiveSheet
             If s Is Nothing Then Return False
             Dim before = New Point(s.actCol, s.actRow)
             If fromEditor Then
-                ' 편집 중의 키는 DialogKey 로 온다. Enter/Tab/위/아래는 값을 먼저 셀에 넣는다.
+                ' Keys while editing come as DialogKey; Enter/Tab/Up/Down put the value into the cell first.
                 If kc = Keys.Enter OrElse kc = Keys.Tab OrElse kc = Keys.Up OrElse kc = Keys.Down Then StopCellEditing()
                 Dim dk As New DialogKeyEventArgs(keyData)
                 RaiseEvent DialogKey(Me, dk)
                 If dk.Handled Then Return True
             Else
-                ' 편집 중이 아니면 KeyDown 으로 온다.
+                ' Keys when not editing come as KeyDown.
                 Dim ke As New KeyEventArgs(keyData)
                 MyBase.OnKeyDown(ke)
                 If ke.Handled Then Return True
             End If
-            ' 처리기가 활성 셀을 스스로 옮겼으면 기본 이동은 하지 않는다.
+            ' If a handler moved the active cell itself, the default move is skipped.
             If ActiveSheet IsNot s OrElse before <> New Point(s.actCol, s.actRow) Then Return True
             Dim act = FindAction(keyData, fromEditor)
             If act Is Nothing Then Return False
@@ -975,7 +975,7 @@ Namespace FarPoint.Win.Spread
             Return inputMaps(k)
         End Function
 
-        ''' <summary>설정된 입력표에서 찾고, 없으면 기본 키 동작.</summary>
+        ''' <summary>Looks in the input maps set, else the default key action.</summary>
         Private Function FindAction(keyData As Keys, editing As Boolean) As Object
             Dim s = ActiveSheet
             If s Is Nothing Then Return Nothing
@@ -1007,7 +1007,7 @@ Namespace FarPoint.Win.Spread
             Return Nothing
         End Function
 
-        ''' <summary>키에 묶인 동작을 한다.</summary>
+        ''' <summary>Does the action bound to a key.</summary>
         Private Sub DoAction(act As SpreadActions)
             Dim s = ActiveSheet
             Dim r = s.actRow, c = s.actCol
@@ -1064,7 +1064,7 @@ Namespace FarPoint.Win.Spread
                 Case SpreadActions.SelectColumn : s.selections.Clear() : s.selections.Add(New CellRange(-1, c, -1, 1))
                 Case SpreadActions.SelectSheet : s.selections.Clear() : s.selections.Add(New CellRange(-1, -1, -1, -1))
                 Case SpreadActions.Undo, SpreadActions.Redo
-                    ' 되돌리기 기록은 두지 않는다: 키만 소비한다.
+                    ' No undo history is kept: the key is only consumed.
             End Select
             Invalidate()
         End Sub
@@ -1079,7 +1079,7 @@ Namespace FarPoint.Win.Spread
             Return Math.Max(0, Math.Min(i, n - 1))
         End Function
 
-        ''' <summary>선택 영역 (없으면 활성 셀) 의 편집 가능한 셀마다.</summary>
+        ''' <summary>For each editable cell of the selection (or the active cell).</summary>
         Private Sub ForSelected(act As Action(Of Integer, Integer))
             Dim s = ActiveSheet
             For Each rg In SelectedRanges(s)

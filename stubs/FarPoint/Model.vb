@@ -4,7 +4,7 @@ Imports FarPoint.Win.Spread.CellType
 
 Namespace FarPoint.Win.Spread
 
-    ''' <summary>한 셀에 저장되는 값과 모양.</summary>
+    ''' <summary>Value and appearance stored in one cell.</summary>
     Friend Class CellData
         Inherits StyleInfo
         Public Value As Object
@@ -21,8 +21,8 @@ Namespace FarPoint.Win.Spread
     End Class
 
     ''' <summary>
-    ''' 셀이 놓이는 영역 (데이터 영역 = SheetView, 열 머리글, 행 머리글, 열 바닥글).
-    ''' 셀 값은 행 객체에 들어 있으므로 행을 끼우거나 빼면 셀도 함께 움직인다.
+    ''' Area that holds cells (data area = SheetView, column header, row header, column footer).
+    ''' Cell values live in the row objects, so inserting or removing rows moves the cells with them.
     ''' </summary>
     Public MustInherit Class SheetArea
         Friend sv As SheetView
@@ -41,19 +41,19 @@ Namespace FarPoint.Win.Spread
             colsObj = New Columns(Me)
         End Sub
 
-        ''' <summary>이 영역의 행 목록 (행 머리글은 시트의 행을 쓴다).</summary>
+        ''' <summary>Rows of this area (the row header uses the sheet's rows).</summary>
         Friend Overridable ReadOnly Property RowList As List(Of Row)
             Get
                 Return ownRows
             End Get
         End Property
-        ''' <summary>이 영역의 열 목록 (열 머리글/바닥글은 시트의 열을 쓴다).</summary>
+        ''' <summary>Columns of this area (column header/footer use the sheet's columns).</summary>
         Friend Overridable ReadOnly Property ColList As List(Of Column)
             Get
                 Return ownCols
             End Get
         End Property
-        ''' <summary>행 객체 안의 셀 목록 번호 (0 = 시트의 열, 1 = 행 머리글의 열).</summary>
+        ''' <summary>Index of the cell list inside a row object (0 = sheet columns, 1 = row-header columns).</summary>
         Friend Overridable ReadOnly Property Slot As Integer
             Get
                 Return 0
@@ -103,7 +103,7 @@ Namespace FarPoint.Win.Spread
             Loop
         End Sub
 
-        ''' <summary>열 수를 넘는 셀을 버린다.</summary>
+        ''' <summary>Drops cells past the column count.</summary>
         Friend Sub TrimCells()
             For Each r In RowList
                 Dim l = r.lists(Slot)
@@ -136,7 +136,7 @@ Namespace FarPoint.Win.Spread
             If l IsNot Nothing AndAlso c < l.Count Then l(c) = Nothing
         End Sub
 
-        ''' <summary>셀이 실제로 보이는 모양: 셀 -> 행 -> 열 -> 기본값 순.</summary>
+        ''' <summary>How a cell really looks: cell -> row -> column -> defaults.</summary>
         Friend Function Style(r As Integer, c As Integer) As StyleInfo
             Dim e As New StyleInfo
             Dim named = If(sv?.Owner Is Nothing, Nothing, sv.Owner.NamedStyles)
@@ -175,7 +175,7 @@ Namespace FarPoint.Win.Spread
             If d IsNot Nothing Then d.Value = If(ct Is Nothing, text, ct.Parse(text))
         End Sub
 
-        ''' <summary>열 머리글의 자동 글자 (A, B, ... 또는 1, 2, ...).</summary>
+        ''' <summary>Column header auto text (A, B, ... or 1, 2, ...).</summary>
         Friend Function AutoLabel(index As Integer, isColumn As Boolean) As String
             If Not isColumn OrElse (sv IsNot Nothing AndAlso sv.ReferenceStyle = Model.ReferenceStyle.R1C1) Then Return CStr(index + 1)
             Dim s = ""
@@ -189,7 +189,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ''' <summary>열 머리글 (여러 줄 가능, 열은 시트와 공유).</summary>
+    ''' <summary>Column header (may have several rows; columns shared with the sheet).</summary>
     Public Class ColumnHeader
         Inherits SheetArea
 
@@ -207,7 +207,7 @@ Namespace FarPoint.Win.Spread
         Public Property AutoText As HeaderAutoText = HeaderAutoText.Letters
     End Class
 
-    ''' <summary>열 바닥글 (Visible 이 기본 False).</summary>
+    ''' <summary>Column footer (Visible False by default).</summary>
     Public Class ColumnFooter
         Inherits SheetArea
 
@@ -224,7 +224,7 @@ Namespace FarPoint.Win.Spread
         End Property
     End Class
 
-    ''' <summary>행 머리글 (행은 시트와 공유).</summary>
+    ''' <summary>Row header (rows shared with the sheet).</summary>
     Public Class RowHeader
         Inherits SheetArea
 
@@ -254,13 +254,13 @@ Namespace FarPoint.Win.Spread
         Letters
     End Enum
 
-    ''' <summary>필터 줄 (모양 값만 보관).</summary>
+    ''' <summary>Filter bar (appearance values kept only).</summary>
     Public Class FilterBar
         Public Property DefaultStyle As New NamedStyle
         Public Property Visible As Boolean
     End Class
 
-    ''' <summary>한 행. 셀 값은 여기에 들어 있다 (lists(0) 데이터/머리글, lists(1) 행 머리글).</summary>
+    ''' <summary>One row. Cell values live here (lists(0) data/header, lists(1) row header).</summary>
     Public Class Row
         Inherits StyleInfo
         Friend ReadOnly area As SheetArea
@@ -290,7 +290,7 @@ Namespace FarPoint.Win.Spread
                 Return area.RowList.IndexOf(Me)
             End Get
         End Property
-        ''' <summary>범위의 마지막 행 (한 행이면 Index).</summary>
+        ''' <summary>Last row of the range (Index for one row).</summary>
         Public ReadOnly Property Index2 As Integer
             Get
                 Return Index
@@ -318,7 +318,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>행 머리글 글자.</summary>
+        ''' <summary>Row header text.</summary>
         Public Property Label As String
             Get
                 Dim i = Index
@@ -332,12 +332,12 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>이 행을 지운다.</summary>
+        ''' <summary>Removes this row.</summary>
         Public Sub Remove()
             area.sv.RemoveRowsFrom(area, Index, 1)
         End Sub
 
-        ''' <summary>이 행 앞에 새 행을 끼운다.</summary>
+        ''' <summary>Inserts a new row before this one.</summary>
         Public Sub Add()
             area.sv.AddRowsTo(area, Index, 1)
         End Sub
@@ -356,7 +356,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ''' <summary>한 열.</summary>
+    ''' <summary>One column.</summary>
     Public Class Column
         Inherits StyleInfo
         Friend ReadOnly area As SheetArea
@@ -410,13 +410,13 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>열 머리글 (마지막 머리글 줄) 글자. 비어 있으면 자동 글자.</summary>
+        ''' <summary>Column header text (last header row); auto text when empty.</summary>
         Public Property Label As String
             Get
                 Dim i = Index
                 If i < 0 Then Return ""
                 If TypeOf area Is RowHeader Then Return ""
-                ' 마지막 머리글 줄의 글자, 비어 있으면 위 줄 (여러 줄을 합친 머리글).
+                ' Text of the last header row, else of a row above (multi-row headers).
                 Dim ch = area.sv.ColumnHeader
                 For hr = ch.RowCount - 1 To 0 Step -1
                     Dim t = ch.GetText(hr, i)
@@ -443,7 +443,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ''' <summary>Rows(a, b): 여러 행을 한꺼번에.</summary>
+    ''' <summary>Rows(a, b): several rows at once.</summary>
     Friend Class RowRange
         Inherits Row
         Private ReadOnly items As List(Of Row)
@@ -462,7 +462,7 @@ Namespace FarPoint.Win.Spread
         End Property
     End Class
 
-    ''' <summary>Columns(a, b): 여러 열을 한꺼번에.</summary>
+    ''' <summary>Columns(a, b): several columns at once.</summary>
     Friend Class ColumnRange
         Inherits Column
         Private ReadOnly items As List(Of Column)
@@ -504,21 +504,21 @@ Namespace FarPoint.Win.Spread
                 Return a.RowList(index)
             End Get
         End Property
-        ''' <summary>row 부터 row2 까지 (Visible 을 쓰면 모두에).</summary>
+        ''' <summary>Rows row to row2 (setting Visible sets all).</summary>
         Default Public ReadOnly Property Item(row As Integer, row2 As Integer) As Row
             Get
                 Return New RowRange(a, a.RowList.GetRange(row, row2 - row + 1))
             End Get
         End Property
 
-        ''' <summary>행 머리글 글자(Label)로 찾는다. 없으면 Nothing.</summary>
+        ''' <summary>Finds by row header text (Label); Nothing when absent.</summary>
         Default Public ReadOnly Property Item(label As String) As Row
             Get
                 Return a.RowList.FirstOrDefault(Function(r) r.Label = label)
             End Get
         End Property
 
-        ''' <summary>-1 은 모든 행 (기본 행).</summary>
+        ''' <summary>-1 is every row (the default row).</summary>
         Public Function [Get](index As Integer) As Row
             If index = -1 Then Return [Default]
             Return a.RowList(index)
@@ -559,7 +559,7 @@ Namespace FarPoint.Win.Spread
                 Return a.ColList(index)
             End Get
         End Property
-        ''' <summary>머리글 글자(Label)로, 없으면 열의 Tag 로 찾는다 (여러 줄 머리글). 둘 다 없으면 Nothing.</summary>
+        ''' <summary>Finds by header text (Label), else by the column's Tag (multi-row headers); Nothing when neither.</summary>
         Default Public ReadOnly Property Item(label As String) As Column
             Get
                 For Each c In a.ColList
@@ -569,14 +569,14 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        ''' <summary>column 부터 column2 까지 (Visible, Width 를 쓰면 모두에).</summary>
+        ''' <summary>Columns column to column2 (setting Visible or Width sets all).</summary>
         Default Public ReadOnly Property Item(column As Integer, column2 As Integer) As Column
             Get
                 Return New ColumnRange(a, a.ColList.GetRange(column, column2 - column + 1))
             End Get
         End Property
 
-        ''' <summary>-1 은 모든 열 (기본 열).</summary>
+        ''' <summary>-1 is every column (the default column).</summary>
         Public Function [Get](index As Integer) As Column
             If index = -1 Then Return [Default]
             Return a.ColList(index)
@@ -627,7 +627,7 @@ Namespace FarPoint.Win.Spread
     End Class
 
     ''' <summary>
-    ''' 셀 (또는 셀 범위) 을 가리키는 손잡이. 읽기는 첫 셀에서, 쓰기는 범위의 모든 셀에.
+    ''' Handle on a cell (or cell range): reads from the first cell, writes to every cell of the range.
     ''' </summary>
     Public Class Cell
         Friend ReadOnly a As SheetArea
@@ -674,7 +674,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>셀 형식으로 값을 글자로 만든 것. 쓰면 셀 형식이 값으로 바꾼다.</summary>
+        ''' <summary>The value as text through the cell type; writing has the cell type turn it into a value.</summary>
         Public Property Text As String
             Get
                 Return a.GetText(r1, c1)
@@ -837,7 +837,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>합친 열 수 (첫 셀 기준).</summary>
+        ''' <summary>Columns spanned (by the first cell).</summary>
         Public Property ColumnSpan As Integer
             Get
                 Return If(D Is Nothing, 1, D.ColumnSpan)

@@ -8,7 +8,7 @@ Imports System.Xml.Linq
 
 Namespace FarPoint.Win.Spread
 
-    ''' <summary>인쇄 여백 (1/100 인치).</summary>
+    ''' <summary>Print margins (1/100 inch).</summary>
     Public Class PrintMargin
         Public Property Top As Integer = 50
         Public Property Bottom As Integer = 50
@@ -35,7 +35,7 @@ Namespace FarPoint.Win.Spread
         Public Property ResetOption As ResetOption
     End Class
 
-    ''' <summary>한 쪽에 맞을 때까지 StartFactor 에서 EndFactor 까지 Interval 만큼 줄인다.</summary>
+    ''' <summary>Shrinks from StartFactor to EndFactor by Interval until a page fits.</summary>
     Public Class ScaleRule
         Inherits SmartPrintRule
         Public Property StartFactor As Single
@@ -47,7 +47,7 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
-    ''' <summary>인쇄할 때 열 너비를 글자에 맞춘다.</summary>
+    ''' <summary>Fits column widths to their text when printing.</summary>
     Public Class BestFitColumnRule
         Inherits SmartPrintRule
 
@@ -94,12 +94,12 @@ Namespace FarPoint.Win.Spread
 
     Partial Public Class FpSpread
 
-        ''' <summary>한 쪽: 시트, 그 쪽의 행과 열, 배율.</summary>
+        ''' <summary>One page: the sheet, the page's rows and columns, the scale.</summary>
         Private Class PrintPage
             Public Sheet As SheetView, Rows As List(Of Integer), Cols As List(Of Integer), Scale As Single, Number As Integer
         End Class
 
-        ''' <summary>시트 (sheetIndex &lt; 0 이면 모든 시트) 를 인쇄한다. PrintInfo.PrintToPdf 면 PdfFileName 에 PDF 로 쓴다.</summary>
+        ''' <summary>Prints a sheet (sheetIndex &lt; 0: every sheet). With PrintInfo.PrintToPdf it writes a PDF to PdfFileName.</summary>
         Public Sub PrintSheet(sheetIndex As Integer)
             StopCellEditing()
             Dim sheets = If(sheetIndex < 0, sheetsObj.ToList(), New List(Of SheetView) From {sheetsObj(sheetIndex)})
@@ -154,7 +154,7 @@ Namespace FarPoint.Win.Spread
             Return s.PrintInfo.ShowRowHeader = PrintHeader.Show OrElse (s.PrintInfo.ShowRowHeader = PrintHeader.Inherit AndAlso s.RowHeader.Visible)
         End Function
 
-        ''' <summary>배율을 정하고 (스마트 인쇄 규칙), 행과 열을 쪽으로 나눈다.</summary>
+        ''' <summary>Sets the scale (smart print rules) and splits rows and columns into pages.</summary>
         Private Function Paginate(s As SheetView, paper As Size) As List(Of PrintPage)
             Dim info = s.PrintInfo
             If info.UseSmartPrint AndAlso info.SmartPrintRules.OfType(Of BestFitColumnRule).Any() Then
@@ -212,7 +212,7 @@ Namespace FarPoint.Win.Spread
             Return list
         End Function
 
-        ''' <summary>한 쪽을 그린다 (좌표는 1/100 인치).</summary>
+        ''' <summary>Draws one page (coordinates in 1/100 inch).</summary>
         Private Sub RenderPage(g As Graphics, page As PrintPage, pageCount As Integer)
             Dim s = page.Sheet, info = s.PrintInfo
             Dim y As Single = info.Margin.Top
@@ -245,7 +245,7 @@ Namespace FarPoint.Win.Spread
             Public Text As String = "", Align As StringAlignment = StringAlignment.Near, FontName As String, FontSize As Single = 9, Bold As Boolean
         End Class
 
-        ''' <summary>머리말 제어 글자 (/n 줄, /l /c /r 정렬, /fn"글꼴" /fz"크기" /fb1 굵게, /p 쪽, /pc 쪽 수, // 는 /) 를 풀어 줄로.</summary>
+        ''' <summary>Parses header control codes (/n line, /l /c /r alignment, /fn"font" /fz"size" /fb1 bold, /p page, /pc page count, // is /) into lines.</summary>
         Private Shared Function HeaderLines(header As String, page As Integer, pageCount As Integer) As List(Of HeaderLine)
             Dim lines As New List(Of HeaderLine)
             If String.IsNullOrEmpty(header) Then Return lines
@@ -348,9 +348,9 @@ Namespace FarPoint.Win.Spread
             End Using
         End Sub
 
-        ' ---- 파일 ----
+        ' ---- Files ----
 
-        ''' <summary>모든 시트를 탭으로 나눈 글 (UTF-8) 로 쓴다: 열 머리글 한 줄, 그 다음 행마다 한 줄.</summary>
+        ''' <summary>Writes every sheet as tab-separated text (UTF-8): one line of column headers, then one line per row.</summary>
         Public Function SaveExcel(fileName As String) As Boolean
             Return SaveExcel(fileName, Excel.ExcelSaveFlags.SaveCustomColumnHeaders)
         End Function
@@ -386,7 +386,7 @@ Namespace FarPoint.Win.Spread
         End Function
 
         ''' <summary>
-        ''' 시트 양식 파일 (XML) 을 읽는다:
+        ''' Reads a sheet template file (XML):
         ''' &lt;Spread&gt;&lt;Sheet Name RowCount ColumnCount&gt;&lt;Column Index Width Label/&gt;&lt;Row Index Height/&gt;
         ''' &lt;Cell Row Column Value Tag RowSpan ColumnSpan/&gt;&lt;/Sheet&gt;&lt;/Spread&gt;
         ''' </summary>

@@ -58,7 +58,7 @@ Namespace FarPoint.Win.Spread
             Reset()
         End Sub
 
-        ''' <summary>시트를 처음 모양 (500 x 26, 빈 셀) 으로 되돌린다.</summary>
+        ''' <summary>Returns the sheet to its first shape (500 x 26, empty cells).</summary>
         Public Sub Reset()
             Owner?.CancelEditOf(Me)
             ownRows.Clear() : ownCols.Clear()
@@ -104,7 +104,7 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        ' ---- 행/열 끼우기, 빼기 ----
+        ' ---- Inserting and removing rows/columns ----
 
         Public Sub RemoveRows(row As Integer, count As Integer)
             RemoveRowsFrom(Me, row, count)
@@ -158,7 +158,7 @@ Namespace FarPoint.Win.Spread
             Owner?.LayoutChanged()
         End Sub
 
-        ''' <summary>범위의 값을 지운다 (dataOnly=False 면 모양까지).</summary>
+        ''' <summary>Clears the values of a range (dataOnly False clears the appearance too).</summary>
         Public Sub ClearRange(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer, dataOnly As Boolean)
             Dim rEnd = If(row < 0, Me.RowCount, Math.Min(Me.RowCount, row + rowCount)) - 1
             Dim cEnd = If(column < 0, Me.ColumnCount, Math.Min(Me.ColumnCount, column + columnCount)) - 1
@@ -182,7 +182,7 @@ Namespace FarPoint.Win.Spread
             Owner?.Invalidate()
         End Sub
 
-        ''' <summary>값 (또는 모양/Tag) 이 있는 마지막 행. 없으면 -1.</summary>
+        ''' <summary>Last row with a value (or appearance/Tag); -1 when none.</summary>
         Public Function GetLastNonEmptyRow(flags As NonEmptyItemFlag) As Integer
             For r = ownRows.Count - 1 To 0 Step -1
                 Dim l = ownRows(r).lists(0)
@@ -210,7 +210,7 @@ Namespace FarPoint.Win.Spread
             Return (flags And NonEmptyItemFlag.Style) <> 0
         End Function
 
-        ''' <summary>Tag 가 같은 셀을 (startCell 다음부터) 행 순서로 찾는다.</summary>
+        ''' <summary>Finds the cell with the same Tag (after startCell) in row order.</summary>
         Public Function GetCellFromTag(startCell As Cell, tag As Object) As Cell
             Dim startR = 0, startC = 0
             If startCell IsNot Nothing Then startR = startCell.r1 : startC = startCell.c1 + 1
@@ -225,9 +225,9 @@ Namespace FarPoint.Win.Spread
             Return Nothing
         End Function
 
-        ' ---- 활성 셀과 선택 ----
+        ' ---- Active cell and selection ----
 
-        ''' <summary>활성 행 (-1 이면 활성 셀 없음; 행이 없으면 -1).</summary>
+        ''' <summary>Active row (-1 when no active cell; -1 when there are no rows).</summary>
         Public Property ActiveRowIndex As Integer
             Get
                 Return If(RowCount = 0, -1, actRow)
@@ -284,9 +284,9 @@ Namespace FarPoint.Win.Spread
             Return selections.Any(Function(s) s.Contains(row, column))
         End Function
 
-        ' ---- 크기 ----
+        ' ---- Sizes ----
 
-        ''' <summary>값이 있는 행 수 (마지막으로 값이 있는 행 + 1).</summary>
+        ''' <summary>Rows holding values (last row with a value + 1).</summary>
         Public ReadOnly Property NonEmptyRowCount As Integer
             Get
                 Return GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
@@ -302,7 +302,7 @@ Namespace FarPoint.Win.Spread
             Owner?.LayoutChanged()
         End Sub
 
-        ''' <summary>글자가 다 보이는 행 높이 (열 너비 안에서 줄바꿈).</summary>
+        ''' <summary>Row height that shows all text (wrapped within the column width).</summary>
         Public Function GetPreferredRowHeight(row As Integer, Optional ignoreHeaders As Boolean = False) As Single
             Dim h As Single = 0
             For c = 0 To ColumnCount - 1
@@ -325,7 +325,7 @@ Namespace FarPoint.Win.Spread
             Return If(w = 0, Columns.Default.Width, w)
         End Function
 
-        ''' <summary>한 열의 값으로 행을 정렬한다 (행의 모든 셀이 함께 움직인다).</summary>
+        ''' <summary>Sorts the rows by one column's values (all cells of a row move together).</summary>
         Public Function SortRows(column As Integer, ascending As Boolean, showIndicator As Boolean) As Boolean
             Dim keyed = ownRows.Select(Function(r, i) New With {.Row = r, .Key = Data(i, column, False)?.Value}).ToList()
             Dim cmp As Comparison(Of Object) = Function(x, y)
@@ -341,9 +341,9 @@ Namespace FarPoint.Win.Spread
             Return True
         End Function
 
-        ' ---- 데이터 연결 ----
+        ' ---- Data binding ----
 
-        ''' <summary>DataTable (DataView, DataSet 의 첫 표) 의 열과 행을 시트로 옮긴다.</summary>
+        ''' <summary>Moves the columns and rows of a DataTable (DataView, a DataSet's first table) into the sheet.</summary>
         Public Property DataSource As Object
             Get
                 Return dataSourceValue
@@ -395,7 +395,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>셀, 행, 열, 머리글까지 복사한 새 시트.</summary>
+        ''' <summary>A new sheet copying cells, rows, columns and headers.</summary>
         Public Function Clone() As SheetView
             Dim s As New SheetView
             s.ownRows.Clear() : s.ownCols.Clear()
@@ -423,7 +423,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ''' <summary>번갈아 칠하는 행 모양 (AlternatingRows(i).BackColor).</summary>
+    ''' <summary>Alternating row appearance (AlternatingRows(i).BackColor).</summary>
     Public Class AlternatingRows
         Private ReadOnly list As New List(Of StyleInfo)
 
@@ -456,7 +456,7 @@ Namespace FarPoint.Win.Spread
             Me.owner = owner
         End Sub
 
-        ''' <summary>시트 이름(SheetName)으로 찾는다. 없으면 Nothing.</summary>
+        ''' <summary>Finds by sheet name (SheetName); Nothing when absent.</summary>
         Default Public Overloads ReadOnly Property Item(name As String) As SheetView
             Get
                 Return Me.FirstOrDefault(Function(sv) sv.SheetName = name)

@@ -5,8 +5,8 @@ Imports FarPoint.Win.Spread.CellType
 Namespace FarPoint.Win.Spread
 
     ''' <summary>
-    ''' 셀/행/열/기본 스타일이 공유하는 모양 값. 비어 있는 값(Color.Empty, Nothing, General)은
-    ''' "정하지 않음"이며 셀 -> 행 -> 열 -> 기본 스타일 순으로 물려받는다.
+    ''' Appearance values shared by cell, row, column and default styles. An empty value (Color.Empty, Nothing, General)
+    ''' is "not set" and is inherited in the order cell -> row -> column -> default style.
     ''' </summary>
     Public Class StyleInfo
         Public Property BackColor As Color
@@ -19,7 +19,7 @@ Namespace FarPoint.Win.Spread
         Public Property Renderer As Object
         Public Property NoteIndicatorColor As Color
         Public Property VisualStyles As VisualStyles
-        ''' <summary>물려받을 NamedStyle 의 이름 (행/열/셀에서는 StyleName).</summary>
+        ''' <summary>Name of the NamedStyle inherited from (StyleName on rows, columns and cells).</summary>
         Public Property Parent As String
         Public Property TabStop As Boolean = True
         Public Property TextIndent As Integer
@@ -34,7 +34,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        ''' <summary>아직 정하지 않은 값을 s (와 s 의 Parent 이름 스타일들) 에서 채운다.</summary>
+        ''' <summary>Fills the values not yet set from s (and the styles named by its Parent).</summary>
         Friend Sub Take(s As StyleInfo, named As NamedStyleCollection)
             Dim depth = 0
             Do While s IsNot Nothing AndAlso depth < 8
@@ -59,7 +59,7 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
-    ''' <summary>이름 붙은 스타일 (FpSpread.NamedStyles 에 등록, StyleName/Parent 로 참조).</summary>
+    ''' <summary>A named style (registered in FpSpread.NamedStyles, referred to by StyleName/Parent).</summary>
     Public Class NamedStyle
         Inherits StyleInfo
         Public Property Name As String

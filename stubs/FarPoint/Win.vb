@@ -50,7 +50,7 @@ Namespace FarPoint.Win
         Empty = 8
     End Enum
 
-    ''' <summary>한 변의 선: 스타일, 색, 굵기.</summary>
+    ''' <summary>One border side: style, colour, width.</summary>
     Public Class ComplexBorderSide
         Public Property Style As ComplexBorderSideStyle
         Public Property Color As Color = Color.Black
@@ -83,7 +83,7 @@ Namespace FarPoint.Win
         End Property
     End Class
 
-    ''' <summary>셀 테두리 (네 변).</summary>
+    ''' <summary>Cell border (four sides).</summary>
     Public Class ComplexBorder
         Public Property Left As ComplexBorderSide
         Public Property Top As ComplexBorderSide
@@ -96,7 +96,7 @@ Namespace FarPoint.Win
         Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide)
             Me.Left = left : Me.Top = top : Me.Right = right : Me.Bottom = bottom
         End Sub
-        ''' <summary>네 변과 대각선 (대각선은 값만 보관).</summary>
+        ''' <summary>Four sides and diagonals (diagonals kept only).</summary>
         Public Sub New(left As ComplexBorderSide, top As ComplexBorderSide, right As ComplexBorderSide, bottom As ComplexBorderSide, diagonal As ComplexBorderSide, diagonalUp As Boolean, diagonalDown As Boolean)
             Me.New(left, top, right, bottom)
             Me.Diagonal = diagonal : Me.DiagonalUp = diagonalUp : Me.DiagonalDown = diagonalDown
@@ -107,7 +107,7 @@ Namespace FarPoint.Win
         Public Property DiagonalDown As Boolean
     End Class
 
-    ''' <summary>배경/체크 그림.</summary>
+    ''' <summary>Background / check picture.</summary>
     Public Class Picture
         Public Property Image As Image
         Public Property Style As RenderStyle
