@@ -102,7 +102,7 @@ Public Class CheckTests
         Dim clear = $"DELETE FROM chasulist WHERE cl_ym = '{Ym}' AND cl_saup = '01' AND cl_gubun = 'b'"
         My_EXECUTE(myCon, clear, WSREC.DBDir)
         My_EXECUTE(myCon, "INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu, cl_symd, cl_eymd, cl_etc3, cl_lock, cl_dc, cl_inuser, cl_indate) " &
-                          $" VALUES ('0', '01', '{Ym}', '2', 'e', 'b', '3', '04', '2', '0', '{Ym}01', '{Ym}30', '0', '0', '0', 'tester', NOW())", WSREC.DBDir)
+                          $" VALUES ('0', '01', '{Ym}', '2', 'e', 'b', '3', '04', '0', '0', '{Ym}01', '{Ym}30', '0', '0', '0', 'tester', NOW())", WSREC.DBDir)
         Dim main As New frmChungGu
         Try
             Using New MessageCloser
@@ -110,7 +110,7 @@ Public Class CheckTests
                 Dim spr = Ctl(Of FpSpread)(chk, "sprChasu")
                 chk.GetType().GetMethod("sprChasu_CellDoubleClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(chk, {spr, New CellClickEventArgs(spr.ActiveSheet, 0, 1, 0, 0, MouseButtons.Left, False, False)})
                 Assert.Equal("3", Ctl(Of TextBox)(main, "txtChasu").Text)
-                Assert.StartsWith("2", Ctl(Of ComboBox)(main, "cmbWeek").Text)
+                Assert.StartsWith("0", Ctl(Of ComboBox)(main, "cmbWeek").Text)
                 chk.Close()
             End Using
         Finally
