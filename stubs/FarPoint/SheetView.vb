@@ -37,8 +37,6 @@ Namespace FarPoint.Win.Spread
         Public Property SelectionForeColor As Color
         Public Property SelectionFont As Font
         Public Property SelectionStyle As SelectionStyles = SelectionStyles.SelectionColors
-        Public Property LockBackColor As Color
-        Public Property LockForeColor As Color
         Public Property NullFont As Font
         Public Property SelectionUnit As SelectionUnit
         Public Property SelectionPolicy As SelectionPolicy = SelectionPolicy.MultiRange
@@ -47,7 +45,6 @@ Namespace FarPoint.Win.Spread
         Public Property FrozenColumnCount As Integer
         Public Property FrozenRowCount As Integer
         Public Property DataAutoSizeColumns As Boolean = True
-        Public Property DataAutoCellTypes As Boolean = True
         Public Property AutoGenerateColumns As Boolean = True
         Public Property AutoCalculation As Boolean = True
         Public Property DefaultStyleName As String
@@ -61,8 +58,9 @@ Namespace FarPoint.Win.Spread
             Reset()
         End Sub
 
-        ''' <summary>시트를 처음 모양 (500 x 26, 빈 셀) 으로 되돌린다.</summary>
+        ''' <summary>Returns the sheet to its first shape (500 x 26, empty cells).</summary>
         Public Sub Reset()
+            Owner?.CancelEditOf(Me)
             ownRows.Clear() : ownCols.Clear()
             ColumnHeader.ownRows.Clear() : ColumnFooter.ownRows.Clear() : RowHeader.ownCols.Clear()
             ColumnHeader.RowCount = 1 : ColumnFooter.RowCount = 1 : RowHeader.ColumnCount = 1
@@ -78,6 +76,7 @@ Namespace FarPoint.Win.Spread
                 Return ownRows.Count
             End Get
             Set(value As Integer)
+                If value <> ownRows.Count Then Owner?.CancelEditOf(Me)
                 Resize(ownRows, value, Function() New Row(Me))
                 If actRow >= ownRows.Count Then actRow = Math.Max(0, ownRows.Count - 1)
                 If topRow >= ownRows.Count Then topRow = Math.Max(0, ownRows.Count - 1)
@@ -105,11 +104,7 @@ Namespace FarPoint.Win.Spread
             End Get
         End Property
 
-        ' ---- 행/열 끼우기, 빼기 ----
-
-        Public Sub AddRows(row As Integer, count As Integer)
-            AddRowsTo(Me, row, count)
-        End Sub
+        ' ---- Inserting and removing rows/columns ----
 
         Public Sub RemoveRows(row As Integer, count As Integer)
             RemoveRowsFrom(Me, row, count)
@@ -117,6 +112,7 @@ Namespace FarPoint.Win.Spread
 
         Friend Sub AddRowsTo(area As SheetArea, row As Integer, count As Integer)
             If count <= 0 Then Return
+            If area Is Me Then Owner?.CancelEditOf(Me)
             Dim lst = area.RowList
             row = Math.Max(0, Math.Min(row, lst.Count))
             lst.InsertRange(row, Enumerable.Range(0, count).Select(Function(i) New Row(area)))
@@ -129,6 +125,7 @@ Namespace FarPoint.Win.Spread
             If row < 0 OrElse row >= lst.Count Then Return
             count = Math.Min(count, lst.Count - row)
             If count <= 0 Then Return
+            If area Is Me Then Owner?.CancelEditOf(Me)
             lst.RemoveRange(row, count)
             If area Is Me Then
                 If actRow >= row + count Then actRow -= count Else If actRow >= row Then actRow = Math.Min(row, Math.Max(0, lst.Count - 1))
@@ -161,7 +158,7 @@ Namespace FarPoint.Win.Spread
             Owner?.LayoutChanged()
         End Sub
 
-        ''' <summary>범위의 값을 지운다 (dataOnly=False 면 모양까지).</summary>
+        ''' <summary>Clears the values of a range (dataOnly False clears the appearance too).</summary>
         Public Sub ClearRange(row As Integer, column As Integer, rowCount As Integer, columnCount As Integer, dataOnly As Boolean)
             Dim rEnd = If(row < 0, Me.RowCount, Math.Min(Me.RowCount, row + rowCount)) - 1
             Dim cEnd = If(column < 0, Me.ColumnCount, Math.Min(Me.ColumnCount, column + columnCount)) - 1
@@ -185,13 +182,7 @@ Namespace FarPoint.Win.Spread
             Owner?.Invalidate()
         End Sub
 
-        Public Sub RemoveSpanCell(row As Integer, column As Integer)
-            Dim d = Data(row, column, False)
-            If d IsNot Nothing Then d.RowSpan = 1 : d.ColumnSpan = 1
-            Owner?.Invalidate()
-        End Sub
-
-        ''' <summary>값 (또는 모양/Tag) 이 있는 마지막 행. 없으면 -1.</summary>
+        ''' <summary>Last row with a value (or appearance/Tag); -1 when none.</summary>
         Public Function GetLastNonEmptyRow(flags As NonEmptyItemFlag) As Integer
             For r = ownRows.Count - 1 To 0 Step -1
                 Dim l = ownRows(r).lists(0)
@@ -219,7 +210,7 @@ Namespace FarPoint.Win.Spread
             Return (flags And NonEmptyItemFlag.Style) <> 0
         End Function
 
-        ''' <summary>Tag 가 같은 셀을 (startCell 다음부터) 행 순서로 찾는다.</summary>
+        ''' <summary>Finds the cell with the same Tag (after startCell) in row order.</summary>
         Public Function GetCellFromTag(startCell As Cell, tag As Object) As Cell
             Dim startR = 0, startC = 0
             If startCell IsNot Nothing Then startR = startCell.r1 : startC = startCell.c1 + 1
@@ -234,9 +225,9 @@ Namespace FarPoint.Win.Spread
             Return Nothing
         End Function
 
-        ' ---- 활성 셀과 선택 ----
+        ' ---- Active cell and selection ----
 
-        ''' <summary>활성 행 (-1 이면 활성 셀 없음; 행이 없으면 -1).</summary>
+        ''' <summary>Active row (-1 when no active cell; -1 when there are no rows).</summary>
         Public Property ActiveRowIndex As Integer
             Get
                 Return If(RowCount = 0, -1, actRow)
@@ -266,11 +257,6 @@ Namespace FarPoint.Win.Spread
                 Return If(actRow >= 0 AndAlso actRow < RowCount, ownRows(actRow), Nothing)
             End Get
         End Property
-        Public ReadOnly Property ActiveColumn As Column
-            Get
-                Return If(actCol >= 0 AndAlso actCol < ColumnCount, ownCols(actCol), Nothing)
-            End Get
-        End Property
 
         Public Sub SetActiveCell(row As Integer, column As Integer)
             SetActiveCell(row, column, True)
@@ -290,21 +276,6 @@ Namespace FarPoint.Win.Spread
             Owner?.Invalidate()
         End Sub
 
-        Public Sub ClearSelection()
-            selections.Clear()
-            Owner?.Invalidate()
-        End Sub
-
-        Public ReadOnly Property SelectionCount As Integer
-            Get
-                Return selections.Count
-            End Get
-        End Property
-
-        Public Function GetSelection(index As Integer) As CellRange
-            Return If(index >= 0 AndAlso index < selections.Count, selections(index), Nothing)
-        End Function
-
         Public Function GetSelections() As CellRange()
             Return selections.ToArray()
         End Function
@@ -313,9 +284,9 @@ Namespace FarPoint.Win.Spread
             Return selections.Any(Function(s) s.Contains(row, column))
         End Function
 
-        ' ---- 크기 ----
+        ' ---- Sizes ----
 
-        ''' <summary>값이 있는 행 수 (마지막으로 값이 있는 행 + 1).</summary>
+        ''' <summary>Rows holding values (last row with a value + 1).</summary>
         Public ReadOnly Property NonEmptyRowCount As Integer
             Get
                 Return GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
@@ -331,7 +302,7 @@ Namespace FarPoint.Win.Spread
             Owner?.LayoutChanged()
         End Sub
 
-        ''' <summary>글자가 다 보이는 행 높이 (열 너비 안에서 줄바꿈).</summary>
+        ''' <summary>Row height that shows all text (wrapped within the column width).</summary>
         Public Function GetPreferredRowHeight(row As Integer, Optional ignoreHeaders As Boolean = False) As Single
             Dim h As Single = 0
             For c = 0 To ColumnCount - 1
@@ -354,7 +325,7 @@ Namespace FarPoint.Win.Spread
             Return If(w = 0, Columns.Default.Width, w)
         End Function
 
-        ''' <summary>한 열의 값으로 행을 정렬한다 (행의 모든 셀이 함께 움직인다).</summary>
+        ''' <summary>Sorts the rows by one column's values (all cells of a row move together).</summary>
         Public Function SortRows(column As Integer, ascending As Boolean, showIndicator As Boolean) As Boolean
             Dim keyed = ownRows.Select(Function(r, i) New With {.Row = r, .Key = Data(i, column, False)?.Value}).ToList()
             Dim cmp As Comparison(Of Object) = Function(x, y)
@@ -370,14 +341,15 @@ Namespace FarPoint.Win.Spread
             Return True
         End Function
 
-        ' ---- 데이터 연결 ----
+        ' ---- Data binding ----
 
-        ''' <summary>DataTable (DataView, DataSet 의 첫 표) 의 열과 행을 시트로 옮긴다.</summary>
+        ''' <summary>Moves the columns and rows of a DataTable (DataView, a DataSet's first table) into the sheet.</summary>
         Public Property DataSource As Object
             Get
                 Return dataSourceValue
             End Get
             Set(value As Object)
+                Owner?.CancelEditOf(Me)
                 dataSourceValue = value
                 Dim dt As DataTable = Nothing
                 If TypeOf value Is DataTable Then dt = value
@@ -389,10 +361,13 @@ Namespace FarPoint.Win.Spread
                 End If
                 Dim map As New List(Of Integer)
                 If AutoGenerateColumns Then
+                    Dim had = ColumnCount
                     ColumnCount = dt.Columns.Count
                     For c = 0 To dt.Columns.Count - 1
+                        ' A header the designer gave the column stays; the others show the field name.
+                        Dim h = ColumnHeader.GetText(ColumnHeader.RowCount - 1, c)
+                        If c >= had OrElse h = "" OrElse h = ownCols(c).DataField Then ownCols(c).Label = dt.Columns(c).ColumnName
                         ownCols(c).DataField = dt.Columns(c).ColumnName
-                        ownCols(c).Label = dt.Columns(c).ColumnName
                         map.Add(c)
                     Next
                 Else
@@ -420,9 +395,7 @@ Namespace FarPoint.Win.Spread
             End Set
         End Property
 
-        Public Property DataMember As String = ""
-
-        ''' <summary>셀, 행, 열, 머리글까지 복사한 새 시트.</summary>
+        ''' <summary>A new sheet copying cells, rows, columns and headers.</summary>
         Public Function Clone() As SheetView
             Dim s As New SheetView
             s.ownRows.Clear() : s.ownCols.Clear()
@@ -450,7 +423,7 @@ Namespace FarPoint.Win.Spread
         End Function
     End Class
 
-    ''' <summary>번갈아 칠하는 행 모양 (AlternatingRows(i).BackColor).</summary>
+    ''' <summary>Alternating row appearance (AlternatingRows(i).BackColor).</summary>
     Public Class AlternatingRows
         Private ReadOnly list As New List(Of StyleInfo)
 
@@ -483,7 +456,7 @@ Namespace FarPoint.Win.Spread
             Me.owner = owner
         End Sub
 
-        ''' <summary>시트 이름(SheetName)으로 찾는다. 없으면 Nothing.</summary>
+        ''' <summary>Finds by sheet name (SheetName); Nothing when absent.</summary>
         Default Public Overloads ReadOnly Property Item(name As String) As SheetView
             Get
                 Return Me.FirstOrDefault(Function(sv) sv.SheetName = name)
