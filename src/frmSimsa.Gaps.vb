@@ -117,20 +117,7 @@ Partial Public Class frmSimsa
         Dim Sql As String = " SELECT gi_ilyun AS 일련번호, gi_chart AS 차트번호, gi_suname AS 수진자, gi_yuhyung AS 유형, " &
                             " gi_chong AS 총진료비, gi_bon AS 본인부담금, gi_schong AS 상한초과금 FROM gi" & deR.dbGFile &
                             " WHERE gi_saup = @Saup AND gi_weibgu = @Weibgu AND gi_week = @Week AND gi_schong > 0 ORDER BY gi_ilyun, gi_chart "
-        listDialog("한도초과 목록", My_SELECT(myCon, Sql, deR.dbGDbName, New With {.Saup = deR.dbSaup, .Weibgu = deR.dbWeibgu, .Week = deR.dbWeek}))
-    End Sub
-
-    ''' <summary>Shows dt as a read-only table.</summary>
-    Private Sub listDialog(ByVal Title As String, ByVal dt As DataTable)
-        If dt.Rows.Count = 0 Then
-            Msg(Title & " : 해당 자료가 없습니다.", MessageBoxButtons.OK, 1, "")
-            Exit Sub
-        End If
-        Using f As New Form With {.Text = Title & " (" & dt.Rows.Count & "건)", .Size = New Size(800, 500), .StartPosition = FormStartPosition.CenterParent}
-            f.Controls.Add(New DataGridView With {.Dock = DockStyle.Fill, .DataSource = dt, .ReadOnly = True, .AllowUserToAddRows = False,
-                                                   .AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells})
-            f.ShowDialog(Me)
-        End Using
+        cspPreCheck.modPreCheck.DetailShow("한도초과 목록", My_SELECT(myCon, Sql, deR.dbGDbName, New With {.Saup = deR.dbSaup, .Weibgu = deR.dbWeibgu, .Week = deR.dbWeek}))
     End Sub
 
     ''' <summary>Long-term care DRG list: opens the evaluation submission list (frmEDILDRGSubmit) with this batch's statements.</summary>

@@ -4,9 +4,9 @@ Imports cspModCommon.modCommon
 
 Namespace cspPreCheck
 
-    Friend Module modPreCheck
+    Public Module modPreCheck
         ''' <summary>Shows the check contents as a read-only grid, one item a row.</summary>
-        Friend Sub DetailShow(ByVal Title As String, ByVal dt As DataTable)
+        Public Sub DetailShow(ByVal Title As String, ByVal dt As DataTable)
             If dt.Rows.Count = 0 Then
                 Msg(Title & " : 점검 내용이 없습니다.", MessageBoxButtons.OK, 1, "")
                 Exit Sub

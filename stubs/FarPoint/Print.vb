@@ -123,7 +123,11 @@ Namespace FarPoint.Win.Spread
                 doc.DefaultPageSettings.Landscape = info.Orientation = PrintOrientation.Landscape
                 Dim k = 0
                 AddHandler doc.PrintPage, Sub(o, e)
-                                              RenderPage(e.Graphics, pages(k), pages.Count)
+                                              ' Mono's printer graphics clips text to an empty area: the page is drawn on a
+                                              ' bitmap, as for PDF, and the bitmap is printed.
+                                              Using bmp = PageImage(pages(k), paper, pages.Count)
+                                                  e.Graphics.DrawImage(bmp, New Rectangle(Point.Empty, paper))
+                                              End Using
                                               k += 1
                                               e.HasMorePages = k < pages.Count
                                           End Sub
@@ -300,9 +304,21 @@ Namespace FarPoint.Win.Spread
             Return lines
         End Function
 
-        ''' <summary>쪽마다 그림 (JPEG) 한 장인 PDF 를 쓴다.</summary>
+        ''' <summary>One page drawn on a bitmap at twice the page's resolution.</summary>
+        Private Function PageImage(p As PrintPage, paper As Size, pageCount As Integer) As Bitmap
+            Dim bmp As New Bitmap(paper.Width * PageDpi, paper.Height * PageDpi)
+            Using g = Graphics.FromImage(bmp)
+                g.Clear(Color.White)
+                g.ScaleTransform(PageDpi, PageDpi)
+                RenderPage(g, p, pageCount)
+            End Using
+            Return bmp
+        End Function
+
+        Private Const PageDpi = 2
+
+        ''' <summary>Writes a PDF with one picture (JPEG) per page.</summary>
         Private Sub WritePdf(fileName As String, pages As List(Of PrintPage), paper As Size, pageCount As Integer)
-            Const Dpi = 2
             Dim offsets As New List(Of Long)
             Using fs As New FileStream(fileName, FileMode.Create)
                 Dim put = Sub(t As String)
@@ -320,12 +336,7 @@ Namespace FarPoint.Win.Spread
                 For Each p In pages
                     Dim n = offsets.Count + 1
                     Dim jpg As Byte()
-                    Using bmp As New Bitmap(paper.Width * Dpi, paper.Height * Dpi)
-                        Using g = Graphics.FromImage(bmp)
-                            g.Clear(Color.White)
-                            g.ScaleTransform(Dpi, Dpi)
-                            RenderPage(g, p, pageCount)
-                        End Using
+                    Using bmp = PageImage(p, paper, pageCount)
                         Using ms As New MemoryStream
                             bmp.Save(ms, Imaging.ImageFormat.Jpeg)
                             jpg = ms.ToArray()
@@ -335,7 +346,7 @@ Namespace FarPoint.Win.Spread
                     Dim content = $"q {w} 0 0 {h} 0 0 cm /Im{n} Do Q"
                     obj($"<< /Length {content.Length} >>" & vbLf & "stream" & vbLf & content & vbLf & "endstream")
                     offsets.Add(fs.Position)
-                    put($"{offsets.Count} 0 obj" & vbLf & $"<< /Type /XObject /Subtype /Image /Width {paper.Width * Dpi} /Height {paper.Height * Dpi} /ColorSpace /DeviceRGB /BitsPerComponent 8 /Filter /DCTDecode /Length {jpg.Length} >>" & vbLf & "stream" & vbLf)
+                    put($"{offsets.Count} 0 obj" & vbLf & $"<< /Type /XObject /Subtype /Image /Width {paper.Width * PageDpi} /Height {paper.Height * PageDpi} /ColorSpace /DeviceRGB /BitsPerComponent 8 /Filter /DCTDecode /Length {jpg.Length} >>" & vbLf & "stream" & vbLf)
                     fs.Write(jpg, 0, jpg.Length)
                     put(vbLf & "endstream" & vbLf & "endobj" & vbLf)
                 Next
