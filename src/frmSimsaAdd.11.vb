@@ -246,6 +246,7 @@ Partial Public Class frmSimsaAdd
         batchInsertForm.sbR = New cspCalculateStructure.clsCalculateStructure.simsaBatchRecord
         batchInsertForm.deR = deR
         batchInsertForm.Inserted = False
+        batchMenuJoin(batchInsertForm)
         If batchInsertForm.firstSetting() Then
             batchInsertForm.ShowDialog()
         End If

@@ -159,7 +159,7 @@ Partial Public Class frmSimsaAdd
     ''' This recomputes one drug line from 단가, 일투, 총투 and D. A missing 단가, 일투 or 총투 shows a message
     ''' and leaves the row unchanged. 상한가 and D default to 0.
     ''' </summary>
-    Private Sub kumakCalculate(Row As Integer)
+    Private Sub kumakCalculate(Row As Integer, Optional ByVal spr As FarPoint.Win.Spread.FpSpread = Nothing)
         Dim nday As Long
         Dim nDanga As Double
         Dim jinchong As Long
@@ -171,7 +171,7 @@ Partial Public Class frmSimsaAdd
         Dim sangganga As Double
         Dim nkumak As Double
 
-        With sprCode.Sheets(0)
+        With If(spr, sprCode).Sheets(0)
             sangganga = 0
             If IsNumeric(.Cells(Row, .Columns("상한가").Index).Value) = True Then
                 sangganga = .Cells(Row, .Columns("상한가").Index).Value

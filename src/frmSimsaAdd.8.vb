@@ -86,13 +86,13 @@ Partial Public Class frmSimsaAdd
     Private Sub mnuMeonheo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuMeonheo.Click
         Dim Row As Integer
 
-        With sprCode.Sheets(0)
+        With menuGrid(sender).Sheets(0)
             Row = .ActiveRowIndex
         End With
 
-        licenseConvShow(Row)
+        licenseConvShow(Row, menuGrid(sender))
     End Sub
-    Private Sub licenseConvShow(ByVal Row As Integer)
+    Private Sub licenseConvShow(ByVal Row As Integer, ByVal sprCode As FarPoint.Win.Spread.FpSpread)
         Dim strDate As String = ""
         Dim strYakchcode As String = ""
         Dim strGubun As String = ""
@@ -142,9 +142,10 @@ Partial Public Class frmSimsaAdd
     Private Sub mnuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDelete.Click
         Dim Row As Integer
 
-        With sprCode.Sheets(0)
+        With menuGrid(sender).Sheets(0)
             Row = .ActiveRowIndex
         End With
+        deleteCodeOne(menuGrid(sender), Row)
 
     End Sub
     Private Sub deleteCodeOne(ByVal sprObj As FarPoint.Win.Spread.FpSpread, ByVal Row As Integer)
@@ -198,7 +199,7 @@ Partial Public Class frmSimsaAdd
         Dim lngRow As Long
         Dim strHCode As String
 
-        With sprCode.Sheets(0)
+        With menuGrid(sender).Sheets(0)
             lngRow = .ActiveRowIndex
 
             strHCode = Trim(.Cells(lngRow, .Columns("코드").Index).Value)
@@ -225,7 +226,7 @@ Partial Public Class frmSimsaAdd
         End With
 
     End Sub
-    Private Sub dpSelectShow(ByVal sRow As Integer, ByVal Sutak As String, ByVal dpGubun As String)
+    Private Sub dpSelectShow(ByVal sRow As Integer, ByVal Sutak As String, ByVal dpGubun As String, ByVal sprCode As FarPoint.Win.Spread.FpSpread)
 
         Dim ysCode As String = ""
 
@@ -259,7 +260,7 @@ Partial Public Class frmSimsaAdd
                             If Trim(.Cells(lngRow, .Columns("코드").Index).Value) <> "" Then
                                 strGasanGubun = Trim(.Cells(lngRow, .Columns("가산구분").Index).Value)
                                 lngGasanYul = dpGasanyulSeek(dpGubun, ysCode, mIpwonYmd, scR.giR.Yuhyung, strSqlore)
-                                Call dpCodeSetting(lngRow, dpGubun, ysCode, Sutak, strSqlore, lngGasanYul)
+                                Call dpCodeSetting(lngRow, dpGubun, ysCode, Sutak, strSqlore, lngGasanYul, sprCode)
                             End If
                         End If
                     Next
@@ -267,7 +268,7 @@ Partial Public Class frmSimsaAdd
                     If Trim(.Cells(sRow, .Columns("코드").Index).Value) = "" Then Exit Sub
                     strGasanGubun = Trim(.Cells(sRow, .Columns("가산구분").Index).Value)
                     lngGasanYul = dpGasanyulSeek(dpGubun, ysCode, mIpwonYmd, scR.giR.Yuhyung, strSqlore)
-                    Call dpCodeSetting(sRow, dpGubun, ysCode, Sutak, strSqlore, lngGasanYul)
+                    Call dpCodeSetting(sRow, dpGubun, ysCode, Sutak, strSqlore, lngGasanYul, sprCode)
                 End If
             End With
         End If

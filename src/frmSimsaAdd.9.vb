@@ -8,7 +8,7 @@ Imports cspModels.modMain
 Partial Public Class frmSimsaAdd
     Inherits DevComponents.DotNetBar.OfficeForm
 
-    Private Sub dpCodeSetting(ByVal Row As Integer, ByVal dpGubun As String, ByVal dpCode As String, ByVal Sutak As String, ByVal dpYoyangKiho As String, ByVal dpGasanyul As Integer)
+    Private Sub dpCodeSetting(ByVal Row As Integer, ByVal dpGubun As String, ByVal dpCode As String, ByVal Sutak As String, ByVal dpYoyangKiho As String, ByVal dpGasanyul As Integer, ByVal sprCode As FpSpread)
         With sprCode.Sheets(0)
             Dim Tcode As String = Trim(CStr(.Cells(Row, .Columns("코드").Index).Value))
             Dim dipTong As Double = myVal(.Cells(Row, .Columns("일투").Index).Value)
@@ -87,12 +87,12 @@ Partial Public Class frmSimsaAdd
             End If
 
             If jungbok = True Then
-                licenseConvShow(Row)
+                licenseConvShow(Row, sprCode)
             End If
 
             ' The amount is recalculated last so it uses the new dose, unit price and 가산구분 written
             ' above.
-            kumakCalculate(Row)
+            kumakCalculate(Row, sprCode)
 
         End With
     End Sub
@@ -106,7 +106,7 @@ Partial Public Class frmSimsaAdd
 
         Dim Sutak As String = ""
 
-        Dim ROW As Integer = sprCode.Sheets(0).ActiveRowIndex
+        Dim ROW As Integer = menuGrid(sender).Sheets(0).ActiveRowIndex
 
         Select Case choice
 
@@ -125,7 +125,7 @@ Partial Public Class frmSimsaAdd
                 Exit Sub
         End Select
 
-        dpSelectShow(ROW, Sutak, Code)
+        dpSelectShow(ROW, Sutak, Code, menuGrid(sender))
 
     End Sub
 

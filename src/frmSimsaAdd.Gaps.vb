@@ -149,7 +149,7 @@ Partial Public Class frmSimsaAdd
         End With
     End Sub
 
-    ' 진료내역 오른쪽 클릭: 코드가 있으면 메뉴, 빈 줄이면 코드검색
+    ' Right click on the treatment list: the menu on a row with a code, code search on a blank row
     Private Sub sprCode_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs) Handles sprCode.CellClick
         mnubSimsa.SetContextMenuEx(sprCode, Nothing)
         If e.ColumnHeader OrElse e.Button <> MouseButtons.Right Then Exit Sub
@@ -161,14 +161,31 @@ Partial Public Class frmSimsaAdd
             End If
             Dim Bun As String = Trim(.Cells(e.Row, .Columns("약수가항코드").Index).Text)
             Dim Mok As String = Trim(.Cells(e.Row, .Columns("약수가목코드").Index).Text)
-            ' 면허번호변경은 2013.07 이후 검체·영상·정신·재활 항목만
-            mnuMeonheo.Visible = Trim(deR.dbYm) >= "201307" AndAlso
-                ((Bun = "01" AndAlso "10,14,15,20,21,24,25,33,34,50".Split(","c).Contains(Mok)) OrElse
+            ' License change only for the items and from the date dpCodeSetting uses
+            mnuMeonheo.Visible = Replace(.Cells(e.Row, .Columns("진료일자").Index).Text, "-", "") >= "20130701" AndAlso
+                ((Bun = "01" AndAlso "10,14,15,20,21,24,25,33,34,36,50".Split(","c).Contains(Mok)) OrElse
                  (Bun = "05" AndAlso Mok = "16") OrElse ((Bun = "06" OrElse Bun = "07") AndAlso Mok = "12") OrElse
                  (Bun = "09" AndAlso Mok = "31"))
             mnuJabo.Visible = Trim(scR.giR.Yuhyung) = "07"
         End With
         mnubSimsa.SetContextMenuEx(sprCode, mnuMenu)
+    End Sub
+
+    ' While frmSimsaAddBatch is open its menu items run the handlers of the same items here, on its grid
+    Private batchForm As frmSimsaAddBatch
+
+    Private Function menuGrid(ByVal sender As Object) As FpSpread
+        Return If(mnuMenu.SubItems.Contains(sender), sprCode, batchForm.sprCode)
+    End Function
+
+    Private Sub batchMenuJoin(ByVal f As frmSimsaAddBatch)
+        batchForm = f
+        AddHandler f.mnuDelete.Click, AddressOf mnuDelete_Click
+        AddHandler f.mnuMeonheo.Click, AddressOf mnuMeonheo_Click
+        AddHandler f.mnuJabo.Click, AddressOf mnuJabo_Click
+        For Each m In {f.mnuDp01, f.mnuDp04, f.mnuDp05, f.mnuDp06}
+            AddHandler m.Click, AddressOf mnuDp01_Click
+        Next
     End Sub
 
 End Class

@@ -50,7 +50,7 @@ Partial Public Class frmSimsaAddBatch
         Return True
     End Function
 
-    ' 오른쪽 클릭: 코드가 있는 줄에만 메뉴를 붙인다
+    ' Right click: the menu only on a row with a code
     Private Sub sprCode_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs)
         mnubSimsa.SetContextMenuEx(sprCode, Nothing)
         If e.ColumnHeader OrElse e.Button <> MouseButtons.Right Then Exit Sub
@@ -59,6 +59,14 @@ Partial Public Class frmSimsaAddBatch
             mnuJabo.Visible = Trim(deR.dbYuhyung) = "07"
         End With
         mnubSimsa.SetContextMenuEx(sprCode, mnuMenu)
+    End Sub
+
+    ' 참고사항입력 into this form's remark list; the other menu items are joined in frmSimsaAdd.batchMenuJoin
+    Private Sub mnuChamgo_Click(sender As Object, e As EventArgs) Handles mnuChamgo.Click
+        With sprCode.Sheets(0)
+            Dim Row As Integer = .ActiveRowIndex
+            chamgoShow("2", Trim(.Cells(Row, .Columns("코드").Index).Text), Val(.Cells(Row, .Columns("Seq").Index).Text), Trim(.Cells(Row, .Columns("명칭").Index).Text))
+        End With
     End Sub
 
 End Class

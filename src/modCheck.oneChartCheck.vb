@@ -212,6 +212,7 @@ Partial Module modCheck
         Next
         iR.totR.yakKumak = yakKumak
         iR.totR.ackGubun = iR.ackGubun
+        giR.Chong = iR.totR.chongKumak
         If iR.totR.chongKumak < 0 Then
             errorRecordInsert(odeR.elR, odeR.eclR, "A", "10", odeR.eclR(10).errorName, iR.Symd)
             Return False

@@ -75,6 +75,7 @@ Partial Module modSimsa
                 If Trim(.Yakgu) = "3" AndAlso .Chongto > scR.toyakIlsu Then scR.toyakIlsu = .Chongto
             End With
         Next
+        scR.giR.Chong = scR.totR.chongKumak
     End Sub
 
 End Module

@@ -4,19 +4,20 @@ Option Explicit On
 Imports cspCalculateStructure.clsCalculateStructure
 Imports cspModCommon.modCommon
 
-' 급여 계산 엔진 (DllReflection("cspCalculate.dll", "clsCalculate")로도 불린다).
-' 청구검색이 부르는 멤버만 둔다: 하루 진료의 계산 준비와 계산, 오류코드 병합, 요양병원 환자군 조회, ich 읽기.
-' 수가 기준표가 없으므로 금액은 처방 줄의 금액(없으면 단가 x 일투 x 횟수 x 총투)을 더하고, 본인부담은 유형별 기본 비율로 나눈다.
+' Stands in for the EMR's benefit calculation engine cspCalculate (also loaded by DllReflection("cspCalculate.dll", "clsCalculate")).
+' Only the members the claim check calls: a day's calculation and its preparation, error code merge,
+' long-term care patient group lookup, ich read. Without the fee schedule an amount is the line's amount
+' (else price x dose x times x days), and the co-payment is split at the kibon rate of the type.
 Namespace cspCalculate
     Public Class clsCalculate
 
-        ''' <summary>계산 엔진에 연결과 병원(WSREC)·사업장(WKSREC) 설정을 넘긴다. 한방 여부는 계산마다 따로 받는다.</summary>
+        ''' <summary>Hands the engine the connection and the site (WSREC) and workplace (WKSREC) settings. Hanbang comes with each calculation.</summary>
         Public Sub dllSetting(ByVal con As MySql.Data.MySqlClient.MySqlConnection, ByVal oWSREC As cspVarSetup.VarSetup.WSRECORD,
                               ByVal oWKSREC() As cspVarSetup.clsVarSetup.KwaSuRec, ByVal Hanbang As Boolean, ByVal b1 As Boolean, ByVal b2 As Boolean)
             myCon = con : WSREC = oWSREC : WKSREC = oWKSREC
         End Sub
 
-        ''' <summary>하루 진료(adR.jyR)를 계산 줄(adR.trR)로 옮기고 총액을 모은다. 진료 기본값(한방, 나이)도 채운다.</summary>
+        ''' <summary>Moves a day's treatment (adR.jyR) into calculation lines (adR.trR) and sums the totals; also fills the age.</summary>
         Public Sub bonCalculateReady(ByRef adR As calculateDateRecord, ByVal wjR As wjtRecord, ByVal checkMode As Boolean, ByVal reGubun As String)
             If adR.jyR Is Nothing Then ReDim adR.jyR(0)
             ReDim adR.trR(UBound(adR.jyR))
@@ -34,20 +35,20 @@ Namespace cspCalculate
                 tr.Gumsaymd = jy.Gumsaymd : tr.Changeymd = jy.Changeymd : tr.extendCode = jy.Extendcode
                 tr.dpGubun = jy.dpGubun : tr.Yakgu = jy.Yakgu : tr.Junyong = jy.JGubun : tr.Key = jy.Key
                 tr.docKind = jy.docKind : tr.docMeonheo = jy.docMeonheo : tr.tewonYak = jy.TewonYak
-                tr.Kumak = jy.Kumak : tr.inOut = "Z" ' Z: 명세서(gn)에 쓰는 원내 진료 줄
+                tr.Kumak = jy.Kumak : tr.inOut = "Z" ' Z: an in-house line written to the statement (gn)
                 If tr.Kumak = 0 Then tr.Kumak = trKumak(tr)
-                ' 가산 구분 1: 명세서 줄 금액은 Kumak1 (가산 금액 Kumak2는 이 계산에 없다)
+                ' Surcharge type 1: the line amount is Kumak1 (no surcharge amount Kumak2 here)
                 tr.Gasan = "1" : tr.Kumak1 = tr.Kumak
                 adR.trR(i) = tr
                 adR.totR.chongKumak += tr.Kumak
-                ' 약제(투약 03, 주사 04)는 약제비에도 모은다
+                ' Drugs (03 medication, 04 injection) also count as drug cost
                 If Trim(tr.hCode) = "03" Or Trim(tr.hCode) = "04" Then adR.totR.yakKumak += tr.Kumak
             Next
         End Sub
 
         ''' <summary>
-        ''' 기본요율(kibon): 사업장·양한방의 항목 번호별 요율 중 기준일(Symd)까지 시작한 값. 유형을 적은 행이 공통('') 행보다,
-        ''' 늦게 시작한 행이 먼저 시작한 행보다 앞선다.
+        ''' Base rates (kibon) by number for the workplace and Y/H, started by Symd. A row for the type wins over the
+        ''' common ('') row, and a later start over an earlier one.
         ''' </summary>
         Public Function kibonRead(ByVal Saup As String, ByVal Symd As String, ByVal Yuhyung As String, ByVal Hanbang As Boolean) As kibonRecord
             Dim r As New kibonRecord
@@ -62,16 +63,16 @@ Namespace cspCalculate
             Return r
         End Function
 
-        ''' <summary>진료 줄의 금액: 단가 x 1회량(일투) x 횟수 x 총투(일수). 비어 있는 수량은 1로 본다.</summary>
+        ''' <summary>A line's amount: price x dose x times x days. A blank quantity counts as 1.</summary>
         Public Shared Function trKumak(ByVal tr As treatmentRecord) As Double
             Return RoundD(tr.Danga * If(tr.Ilto = 0, 1, tr.Ilto) * If(tr.Haesu = 0, 1, tr.Haesu) * If(tr.Chongto = 0, 1, tr.Chongto), 0, True, "+")
         End Function
 
-        ''' <summary>하루 총액을 본인부담과 청구액으로 나누고 승인구분(ackGubun)과 진료구분(Jy)을 정한다.</summary>
+        ''' <summary>Splits a day's total into co-payment and claim and sets ackGubun and Jy.</summary>
         Public Sub bonCalculate(ByRef totR As totalRecord, ByRef swR As swRecord, ByVal kbysR As kibonRecord, ByVal wjR As wjtRecord, ByVal itR As ittRecord,
                                 ByVal Weibgu As String, ByVal Yuhyung As String, ByVal Ymd As String, ByRef Jy As String,
                                 ByVal Gongsang As String, ByVal Chojae As String, ByVal SaupKiho As String, ByVal Saup As String, ByVal resClinic As String)
-            totR.bonKumak = RoundD(totR.chongKumak * bonRate(Weibgu, Yuhyung), 0, True, "-")
+            totR.bonKumak = RoundD(totR.chongKumak * bonRate(kbysR, wjR, Weibgu, Yuhyung), 0, True, "-")
             totR.chungKumak = totR.chongKumak - totR.bonKumak
             If totR.chongKumak > 0 Then
                 Jy = "1"
@@ -79,17 +80,21 @@ Namespace cspCalculate
             End If
         End Sub
 
-        ''' <summary>유형별 본인부담 기본 비율: 건강보험 외래 30%·입원 20%, 의료급여 외래 15%·입원 10%, 일반과 보험100% 전액, 자보와 산재 0.</summary>
-        Private Function bonRate(ByVal Weibgu As String, ByVal Yuhyung As String) As Double
+        ''' <summary>
+        ''' Co-payment rate from kibon, at the numbers the statement split of the claim check reads: health insurance
+        ''' KiYs(8) outpatient and KiYs(220) inpatient, medical aid KiYs(10) for class 2 and 7, else KiYs(9).
+        ''' General and insurance-100% pay all; car insurance and industrial accident nothing.
+        ''' </summary>
+        Private Function bonRate(ByVal kbysR As kibonRecord, ByVal wjR As wjtRecord, ByVal Weibgu As String, ByVal Yuhyung As String) As Double
             Select Case Trim(Yuhyung)
-                Case "04" : Return If(Trim(Weibgu) = "1", 0.2, 0.3)
-                Case "05" : Return If(Trim(Weibgu) = "1", 0.1, 0.15)
+                Case "04" : Return kbysR.KiYs(If(Trim(Weibgu) = "1", 220, 8)) / 100
+                Case "05" : Return kbysR.KiYs(If(Trim(wjR.Jongbl) = "2" OrElse Trim(wjR.Jongbl) = "7", 10, 9)) / 100
                 Case "06", "09" : Return 1
                 Case Else : Return 0
             End Select
         End Function
 
-        ''' <summary>탭으로 이어진 오류코드 목록(code|Jy|...)에 코드를 더한다. 같은 코드가 이미 있으면 그대로 둔다.</summary>
+        ''' <summary>Adds a code to the tab-separated error code list (code|Jy|...) unless it is there.</summary>
         Public Function errorCodeMerge(ByVal errorCodes As String, ByVal errorCode As String) As String
             If Trim(errorCodes) = "" Then Return errorCode
             For Each entry As String In Split(errorCodes, vbTab)
@@ -98,7 +103,7 @@ Namespace cspCalculate
             Return errorCodes & vbTab & errorCode
         End Function
 
-        ''' <summary>요양병원 환자군(정액) 코드: 기준일까지 시작한 상병 중 가장 늦은 환자군(skDRG). 그 상병의 시작일을 LndomiYmd로, 입원일을 ibmd1로 돌려준다.</summary>
+        ''' <summary>Long-term care patient group: the latest skDRG of the diagnoses started by ldrgYmd; its start goes to LndomiYmd, the admission to ibmd1.</summary>
         Public Function LTCDRGSeek(ByVal Yoyangno As String, ByVal Saup As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Jumin As String,
                                    ByVal Ibymd As String, ByVal Chungymd As String, ByVal ldrgYmd As String, ByVal jsR() As jsRecord,
                                    Optional ByVal Gubun As String = "", Optional ByRef ibmd1 As String = "", Optional ByRef LndomiYmd As String = "",
@@ -116,7 +121,7 @@ Namespace cspCalculate
             Return code
         End Function
 
-        ''' <summary>ich(입원 청구기간) 한 행을 읽는다.</summary>
+        ''' <summary>Reads one ich row (inpatient claim period).</summary>
         Public Function ichReadFromRs(ByVal dR As DataRow) As ichRecord
             Dim r As New ichRecord
             r.Initialize()
@@ -134,7 +139,7 @@ Namespace cspCalculate
         End Function
 
         Public Function ichReadFromAuto(ByVal chAuto As Double, ByRef ichR As ichRecord) As Boolean
-            Dim dt As DataTable = My_SELECT(myCon, " SELECT * FROM ich WHERE ch_auto = " & CLng(chAuto) & " ", WSREC.DBDir)
+            Dim dt As DataTable = My_SELECT(myCon, " SELECT * FROM ich WHERE ch_auto = @Auto ", WSREC.DBDir, New With {.Auto = CLng(chAuto)})
             If dt Is Nothing OrElse dt.Rows.Count = 0 Then Return False
             ichR = ichReadFromRs(dt.Rows(0))
             Return True
