@@ -377,16 +377,17 @@ Public Class ListTests
             Dim f = OpenSimsaAdd(main)
             Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
             Assert.Equal({"7801", "7802"}, Enumerable.Range(0, base.RowCount).Select(Function(r) base.Cells(r, base.Columns("차트번호").Index).Text))
-            ' 둘째 환자를 불러 진료내역을 보고, 일련번호 · 접수번호를 넣어 추가청구로 저장한다.
+            ' 둘째 환자를 불러 진료내역을 보고, 일련번호 · 접수번호를 넣어 추가청구로 저장한다 (원 명세서의 총액은 낡았다).
+            Sql("UPDATE gieb1202610 SET gi_chong = 1", "gdisk01")
             Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 1, 1, 0, 0, MouseButtons.Left, False, False))
             Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
             Assert.Equal("AA154", code.Cells(0, code.Columns("코드").Index).Text.Trim())
             Ctl(Of Control)(f, "txtIlyun").Text = "7802"
             Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
             Click(f, "cmdCheck")
-            Dim gi = My_SELECT(myCon, "SELECT gi_chart, gi_okchk, gi_etc3, gi_chong FROM giebA202610", "gdisk01")
+            Dim gi = My_SELECT(myCon, "SELECT gi_chart, gi_okchk, gi_etc3, gi_chong, gi_bon + gi_chung FROM giebA202610", "gdisk01")
             Assert.Equal(1, gi.Rows.Count)
-            Assert.Equal({"7802", "1", "2610001", "12000"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & "", gi.Rows(0)("gi_chong") & ""})
+            Assert.Equal({"7802", "1", "2610001", "12000", "12000"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & "", gi.Rows(0)("gi_chong") & "", gi.Rows(0)(4) & ""})
             Assert.Equal("AA154", My_SELECT(myCon, "SELECT gn_yscode FROM gnebA202610", "gdisk01").Rows(0)(0) & "")
             Assert.Equal(1, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasulist WHERE cl_ym = '202610' AND cl_chasu = 'A' AND cl_dc <> '1'").Rows(0)(0)))
             ' 저장한 명세서는 추가청구 명단에 보인다.
@@ -478,6 +479,83 @@ Public Class ListTests
         CloseSimsa(main)
         Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
         Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
+    End Sub
+
+    ''' <summary>Right-clicks row of the form's sprCode and picks the menu item named item, as a user does.</summary>
+    Private Shared Sub PickMenu(f As Form, row As Integer, item As String)
+        Dim spr = Ctl(Of FpSpread)(f, "sprCode")
+        spr.Sheets(0).SetActiveCell(row, 1)
+        Handler(f, "sprCode_CellClick", New CellClickEventArgs(spr.Sheets(0), row, 1, 0, 0, MouseButtons.Right, False, False))
+        spr.ContextMenuStrip.Show(spr, Point.Empty)
+        spr.ContextMenuStrip.Items.Find(item, True)(0).PerformClick()
+        spr.ContextMenuStrip.Close()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_menu_offers_the_license_change_for_a_36_item_and_deletes_the_line()
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0), 1, 1, 0, 0, MouseButtons.Left, False, False))
+            Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
+            ' A 01/36 item treated on 2026-10-05
+            code.Cells(0, code.Columns("약수가항코드").Index).Text = "01"
+            code.Cells(0, code.Columns("약수가목코드").Index).Text = "36"
+            PickMenu(f, 0, "mnuDelete")
+            Assert.True(f.GetType().GetProperty("mnuMeonheo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f).Visible)
+            Assert.Equal("", code.Cells(0, code.Columns("코드").Index).Text.Trim())
+        End Using
+        CloseSimsa(main)
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_batch_menu_deletes_the_line_of_the_batch_entry()
+        Dim codes = "('AL010', 'AL020')"
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '0', '0102'), ('AL020', '0', '0102')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '관리료1', '3000', '0'), ('AL020', '20260101', 'AL020', '관리료2', '2000', '0')")
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            For r = 0 To 1
+                base.Cells(r, base.Columns("C").Index).Value = True
+            Next
+            ' Two codes entered, the first deleted again through the menu
+            Using New DialogWatcher(Of frmSimsaAddBatch)(
+                Sub(b)
+                    Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
+                    For r = 0 To 1
+                        sh.Cells(r, 1).Text = If(r = 0, "AL010", "AL020")
+                        sh.SetActiveCell(r, 1)
+                        Handler(b, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
+                    Next
+                    PickMenu(b, 0, "mnuDelete")
+                    Ctl(Of Button)(b, "btnOk").PerformClick()
+                End Sub)
+                Click(f, "cmdCheckBatch")
+            End Using
+            Assert.Equal("AL020,AL020", My_SELECT(myCon, "SELECT GROUP_CONCAT(gn_yscode ORDER BY gn_chart) FROM gnebA202610 WHERE gn_yscode LIKE 'AL0%'", "gdisk01").Rows(0)(0) & "")
+        End Using
+        CloseSimsa(main)
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_day_calculation_splits_the_co_payment_at_the_kibon_rate()
+        ' The claim check reads kibon and hands it to the day's calculation (modCheck.ackGubunSetting)
+        Sql("REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 40)")
+        Dim calc As New cspCalculate.clsCalculate
+        calc.dllSetting(myCon, WSREC, WKSREC, False, False, False)
+        Dim totR As New cspCalculateStructure.clsCalculateStructure.totalRecord
+        totR.Initialize()
+        totR.chongKumak = 12000
+        calc.bonCalculate(totR, Nothing, calc.kibonRead("01", "20261005", "04", False), Nothing, Nothing, "2", "04", "20261005", "0", "", "A", "", "01", "")
+        Sql("DELETE FROM kibon WHERE ki_saup = '01' AND ki_symd = '20000101' AND ki_no = 8")
+        Assert.Equal({4800.0, 7200.0}, {totR.bonKumak, totR.chungKumak})
     End Sub
 
     <Fact>

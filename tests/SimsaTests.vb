@@ -215,6 +215,7 @@ Public Class SimsaTests
                     Ctl(Of TextBox)(f, "txtGigan").Text = "3"
                     Handler(f, "cmdGumsaek_Click", Nothing, EventArgs.Empty)
                     Assert.Equal("12000|3600|3", String.Join("|", Gi(c, "gi_chongkumak"), Gi(c, "gi_bon"), Gi(c, "gi_kigan")))
+                    Assert.Equal("12000|8400", String.Join("|", Gi(c, "gi_chong"), Gi(c, "gi_chung")))
                 End Sub)
         Finally
             For Each t In {"jr", "jy", "js"}
