@@ -591,11 +591,11 @@ Partial Public Class frmSimsaAdd
         ' The next free row is computed again before each insert, because the first insert
         ' occupies a row.
         i = sprCode.Sheets(0).GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1
-        ysCodeInsert(i, "AL010", scR.giR.Yuhyung, False, False, False, False, 0, chongto, 0, 0, symd, cerCode, False)  '실시료
+        ysCodeInsert(Me, i, "AL010", scR.giR.Yuhyung, False, False, False, False, 0, chongto, 0, 0, symd, cerCode, False)  '실시료
 
         i = sprCode.Sheets(0).GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1
         ' This is the same code as above, differing only in the last argument.
-        ysCodeInsert(i, "AL010", scR.giR.Yuhyung, False, False, False, False, 0, chongto, 0, 0, symd, cerCode, True)  '시행료
+        ysCodeInsert(Me, i, "AL010", scR.giR.Yuhyung, False, False, False, False, 0, chongto, 0, 0, symd, cerCode, True)  '시행료
 
         dt.Dispose()
         dt = Nothing

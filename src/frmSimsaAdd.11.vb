@@ -47,7 +47,7 @@ Partial Public Class frmSimsaAdd
 
             ' Each row goes after the current last data row, so earlier rows are kept. The stored
             ' Symd is used as both dates.
-            ysCodeInsert(sprCode.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1, gnR.ysCode, scR.giR.Yuhyung,
+            ysCodeInsert(Me, sprCode.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1, gnR.ysCode, scR.giR.Yuhyung,
                          False, False, False, False, gnR.Ilto, gnR.Chongto, gnR.Haesu, 0, gnR.Symd, gnR.Symd, False)
 
 
@@ -213,7 +213,7 @@ Partial Public Class frmSimsaAdd
             If Trim(nCode) = "" Then Exit Sub
             ' A code that fails to insert is blanked from the cell. On success, the cursor moves
             ' on to column 3.
-            If ysCodeInsert(Row, nCode, scR.giR.Yuhyung, Trim(deR.dbYh) = "H", True, False, False, 0, 0, 0, 0, "", "", False) = False Then
+            If ysCodeInsert(Me, Row, nCode, scR.giR.Yuhyung, Trim(deR.dbYh) = "H", True, False, False, 0, 0, 0, 0, "", "", False) = False Then
                 .Cells(Row, .Columns("코드").Index).Text = ""
             Else
                 .SetActiveCell(Row, 3)
@@ -317,7 +317,7 @@ Partial Public Class frmSimsaAdd
         For i = 1 To UBound(gnsR, 1)
             ' The patient's own Ilsu is passed as the total. Daily dose and Haesu come from the
             ' batch entry.
-            ysCodeInsert(sprCode.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1, gnsR(i).ysCode, scR.giR.Yuhyung,
+            ysCodeInsert(Me, sprCode.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1, gnsR(i).ysCode, scR.giR.Yuhyung,
                          UCase(deR.dbYh) = "H", False, False, False, gnsR(i).Ilto, scR.giR.Ilsu, gnsR(i).Haesu, 0,
                          nYmd, nYmd, False)
         Next

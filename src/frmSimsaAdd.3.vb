@@ -144,7 +144,7 @@ Partial Public Class frmSimsaAdd
     End Function
 
 
-    Private Sub gnSpreadInsert(gnR As gnRecord, Optional ByRef sRow As Integer = -1)
+    Friend Sub gnSpreadInsert(gnR As gnRecord, Optional ByRef sRow As Integer = -1)
         Dim iRow As Integer = 0
         With sprCode.Sheets(0)
             If sRow >= 0 Then
@@ -265,7 +265,7 @@ Partial Public Class frmSimsaAdd
         Return True
     End Function
 
-    Private Sub geSpreadInsert(geR As geRecord)
+    Friend Sub geSpreadInsert(geR As geRecord)
         Dim iRow As Integer = 0
 
         Dim ilto As Double = 0

@@ -248,7 +248,7 @@ Partial Public Class frmSimsaAdd
     ''' The combo is attached only to rows that have a code. It is editable, so free text can be
     ''' typed. Only the first character of an entry is used later as the benefit-type code.
     ''' </summary>
-    Private Sub guComboAdd(Row As Integer)
+    Friend Sub guComboAdd(Row As Integer)
         With sprCode.ActiveSheet
             If Trim(Trim(.Cells(Row, .Columns("코드").Index).Text)) = "" Then Exit Sub
 
@@ -280,7 +280,7 @@ Partial Public Class frmSimsaAdd
         End With
     End Sub
 
-    Private Sub guChangeSetting(Row As Integer, nGu As String)
+    Friend Sub guChangeSetting(Row As Integer, nGu As String)
         Dim gnR As New gnRecord
 
         If gnSpreadToStructure(gnR, Row) = False Then Exit Sub
@@ -363,7 +363,7 @@ Partial Public Class frmSimsaAdd
                             tCode = modCommon.NumFormat(Trim(.Cells(nRow, .Columns("코드").Index).Text))
                             If Trim(tCode) = "" Then Exit Sub
                             .Cells(nRow, .Columns("코드").Index).Value = tCode
-                            If ysCodeInsert(nRow, tCode, scR.giR.Yuhyung, Trim(deR.dbYh) = "H", False, False, False, 0, 0, 0, 0, "", "", False) = False Then
+                            If ysCodeInsert(Me, nRow, tCode, scR.giR.Yuhyung, Trim(deR.dbYh) = "H", False, False, False, 0, 0, 0, 0, "", "", False) = False Then
                                 If Strings.Left(tCode, 1) = "." Then Exit Sub
                                 .Cells(nRow, .Columns("코드").Index).Text = ""
                                 Exit Sub

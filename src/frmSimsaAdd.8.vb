@@ -282,7 +282,7 @@ Partial Public Class frmSimsaAdd
     ''' returns 0 and sets notJumsu to "0". On an error it returns 0 and leaves notJumsu as passed
     ''' in.
     ''' </summary>
-    Private Function jkDangaSeek(ByVal ysCode As String, ByVal Ymd As String, ByVal Yuhyung As String, ByRef notJumsu As String, Optional ByVal Gu As String = "", Optional ByVal tHanbang As Boolean = False) As Double
+    Friend Function jkDangaSeek(ByVal ysCode As String, ByVal Ymd As String, ByVal Yuhyung As String, ByRef notJumsu As String, Optional ByVal Gu As String = "", Optional ByVal tHanbang As Boolean = False) As Double
         Dim adoRs As DataTable
         Dim strSql As String
         Dim JKDanga As Double

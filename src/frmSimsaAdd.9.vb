@@ -170,7 +170,7 @@ Partial Public Class frmSimsaAdd
                             If Trim(dipCode) = "" Then Exit Sub
                             .Cells(rNum, .Columns("코드").Index).Value = dipCode
 
-                            If ysCodeInsert(rNum, dipCode, scR.giR.Yuhyung, IIf(Trim(deR.dbYh) = "H", True, False)) = False Then
+                            If ysCodeInsert(Me, rNum, dipCode, scR.giR.Yuhyung, IIf(Trim(deR.dbYh) = "H", True, False)) = False Then
                                 .Cells(rNum, .Columns("코드").Index).Text = ""
                                 Exit Sub
                             End If
@@ -226,7 +226,7 @@ Partial Public Class frmSimsaAdd
                             If Trim(dipCode) = "" Then Exit Sub
                             .Cells(rNum, .Columns("코드").Index).Value = dipCode
 
-                            If ysCodeInsert(rNum, dipCode, scR.giR.Yuhyung, IIf(Trim(deR.dbYh) = "H", True, False)) = False Then
+                            If ysCodeInsert(Me, rNum, dipCode, scR.giR.Yuhyung, IIf(Trim(deR.dbYh) = "H", True, False)) = False Then
                                 .Cells(rNum, .Columns("코드").Index).Text = ""
                                 Exit Sub
                             End If

@@ -40,76 +40,6 @@ Partial Public Class frmSimsaAdd
     End Function
 
     ''' <summary>
-    ''' 수가코드 한 줄을 넣는다. 조제내역(sprGyobu)에서 입력중이면 그 그리드, 아니면 진료내역(sprCode)의 Row 줄에 쓴다.
-    ''' Ilto/Chongto/Haesu가 0이면 1, Danga가 0이면 기준일 단가, Symd가 비면 선택한 내원일, Ymd는 변경일자.
-    ''' notMessage면 사용중지·중복 안내를, notSelect면 예비급여 선택을 묻지 않고, Gasan이면 가산(금액1)으로 계산한다.
-    ''' 같은 날 같은 코드가 이미 있으면 넣지 않는다 (dupAllow면 넣는다).
-    ''' </summary>
-    Private Function ysCodeInsert(ByVal Row As Integer, ByVal ysCode As String, ByVal Yuhyung As String,
-                                  Optional ByVal tHanbang As Boolean = False, Optional ByVal notMessage As Boolean = False,
-                                  Optional ByVal notSelect As Boolean = False, Optional ByVal Gasan As Boolean = False,
-                                  Optional ByVal Ilto As Double = 0, Optional ByVal Chongto As Double = 0, Optional ByVal Haesu As Integer = 0,
-                                  Optional ByVal Danga As Double = 0, Optional ByVal Symd As String = "", Optional ByVal Ymd As String = "",
-                                  Optional ByVal dupAllow As Boolean = False) As Boolean
-        Dim gnR As New gnRecord
-        Dim notJumsu As String = ""
-        Dim Gyobu As Boolean = sprGyobu.ContainsFocus
-        Dim sprObj As FpSpread = If(Gyobu, sprGyobu, sprCode)
-
-        If Trim(Symd) = "" Then Symd = Replace(cmbYmd.Text, "-", "")
-        If Trim(Symd) = "" Then
-            Msg("해당 내원일이 선택되지 않았습니다.!!!", MessageBoxButtons.OK, 1, "")
-            Return False
-        End If
-        If Not ysRepSeek(ysCode, Symd, tHanbang, notMessage) Then Return False
-        If Not ysCodeRead(gnR, ysCode, Symd, tHanbang) Then Return False
-
-        If Not dupAllow Then
-            With sprObj.Sheets(0)
-                For i As Integer = 0 To .GetLastNonEmptyRow(NonEmptyItemFlag.Data)
-                    If i <> Row AndAlso UCase(Trim(.Cells(i, .Columns("코드").Index).Text)) = UCase(gnR.ysCode) AndAlso
-                       Replace(.Cells(i, .Columns(If(Gyobu, "교부일자", "진료일자")).Index).Text, "-", "") = Symd Then
-                        If Not notMessage Then Msg("이미 등록된 코드입니다.!!!", MessageBoxButtons.OK, 1, "")
-                        Return False
-                    End If
-                Next
-            End With
-        End If
-
-        If Danga = 0 Then Danga = jkDangaSeek(gnR.ysCode, Symd, Yuhyung, notJumsu, gnR.Etc6, tHanbang)
-        gnR.Danga = Danga
-        gnR.Etc6 = selectMessage(gnR.ysCode, gnR.Myung, gnR.Etc6, If(notSelect, "1", "0"), "")
-        gnR.Gu = gnR.Etc6
-        If Gasan Then gnR.Gasangu = "1"
-        gnR.Ilto = If(Ilto = 0, 1, Ilto)
-        gnR.Chongto = If(Chongto = 0, 1, Chongto)
-        gnR.Haesu = If(Haesu = 0, 1, Haesu)
-        gnR.Toyak = gnR.Ilto / gnR.Haesu
-        gnR.Kumak = RoundD(gnR.Ilto * gnR.Chongto * gnR.Danga, 0, False, "")
-        If Trim(gnR.Gasangu) = "1" Then gnR.Kumak1 = gnR.Kumak Else gnR.Kumak2 = gnR.Kumak
-        gnR.Symd = Symd
-        gnR.Ymd = Ymd
-
-        If Gyobu Then
-            Dim geR As New geRecord
-            geR.Initialize()
-            geR.ysCode = gnR.ysCode : geR.ysMyung = gnR.Myung : geR.yCode = gnR.yCode : geR.Yakgu = gnR.Yakgu
-            geR.Gu = gnR.Etc6 : geR.Ilto = gnR.Toyak : geR.Haesu = gnR.Haesu : geR.Chongto = gnR.Chongto
-            geR.Gyobu = Val(cmbGyobu.Text) : geR.Ymd = Symd : geR.Jkymd = gnR.Jkymd
-            ' 입력중인 줄(명칭 없음)은 비우고 그 자리에 쓴다
-            With sprGyobu.Sheets(0)
-                If Trim(.Cells(Row, .Columns("명칭").Index).Text) = "" Then .ClearRange(Row, 0, 1, .ColumnCount, True)
-            End With
-            geSpreadInsert(geR)
-        Else
-            gnSpreadInsert(gnR, Row)
-            guComboAdd(Row)
-            guChangeSetting(Row, gnR.Etc6)
-        End If
-        Return True
-    End Function
-
-    ''' <summary>
     ''' 코드검색 창을 열어 고른 코드를 Row 줄부터 넣는다 (Read_YakCode로 돌아온다). Gyobu면 조제내역에
     ''' 들어가도록 그 그리드에 포커스를 둔다.
     ''' </summary>
@@ -132,7 +62,7 @@ Partial Public Class frmSimsaAdd
     Public Sub Read_YakCode()
         Dim ysCode As String = Trim(Split(YakCodeString & "", vbTab)(0))
         If ysCode = "" Then Exit Sub
-        If ysCodeInsert(seekRow, ysCode, scR.giR.Yuhyung, UCase(deR.dbYh) = "H") Then seekRow += 1
+        If ysCodeInsert(Me, seekRow, ysCode, scR.giR.Yuhyung, UCase(deR.dbYh) = "H") Then seekRow += 1
     End Sub
 
     ''' <summary>상병 검색(cspSeek)에서 고른 상병을 Row 줄에 넣는다.</summary>

@@ -7,49 +7,6 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmSimsaAddBatch
 
-    ''' <summary>
-    ''' 일괄 입력할 수가코드를 Row 줄에 넣는다 (단가는 청구월 1일 기준). 인자는 frmSimsaAdd.ysCodeInsert와 같고,
-    ''' 같은 코드는 두 번 넣지 않는다 (dupAllow면 넣는다).
-    ''' </summary>
-    Private Function ysCodeInsert(ByVal Row As Integer, ByVal ysCode As String, ByVal Yuhyung As String,
-                                  Optional ByVal tHanbang As Boolean = False, Optional ByVal notMessage As Boolean = False,
-                                  Optional ByVal notSelect As Boolean = False, Optional ByVal Gasan As Boolean = False,
-                                  Optional ByVal Ilto As Double = 0, Optional ByVal Chongto As Double = 0, Optional ByVal Haesu As Integer = 0,
-                                  Optional ByVal Danga As Double = 0, Optional ByVal Symd As String = "", Optional ByVal Ymd As String = "",
-                                  Optional ByVal dupAllow As Boolean = False) As Boolean
-        Dim gnR As New gnRecord
-        If Trim(Symd) = "" Then Symd = deR.dbYm & "01"
-        If Not ysRepSeek(ysCode, Symd, tHanbang, notMessage) Then Return False
-        If Not ysCodeRead(gnR, ysCode, Symd, tHanbang) Then Return False
-
-        With sprCode.Sheets(0)
-            For i As Integer = 0 To .GetLastNonEmptyRow(NonEmptyItemFlag.Data)
-                If Not dupAllow AndAlso i <> Row AndAlso UCase(Trim(.Cells(i, .Columns("코드").Index).Text)) = UCase(gnR.ysCode) Then
-                    If Not notMessage Then Msg("이미 등록된 코드입니다.!!!", MessageBoxButtons.OK, 1, "")
-                    Return False
-                End If
-            Next
-        End With
-
-        If Danga <> 0 Then gnR.Danga = Danga
-        gnR.Etc6 = selectMessage(gnR.ysCode, gnR.Myung, gnR.Etc6, If(notSelect, "1", "0"), "")
-        gnR.Gu = gnR.Etc6
-        If Gasan Then gnR.Gasangu = "1"
-        gnR.Ilto = If(Ilto = 0, 1, Ilto)
-        gnR.Chongto = If(Chongto = 0, 1, Chongto)
-        gnR.Haesu = If(Haesu = 0, 1, Haesu)
-        gnR.Toyak = gnR.Ilto / gnR.Haesu
-        gnR.Kumak = RoundD(gnR.Ilto * gnR.Chongto * gnR.Danga, 0, False, "")
-        If Trim(gnR.Gasangu) = "1" Then gnR.Kumak1 = gnR.Kumak Else gnR.Kumak2 = gnR.Kumak
-        gnR.Symd = Symd
-        gnR.Ymd = Ymd
-
-        gnSpreadInsert(gnR, Row)
-        guComboAdd(Row)
-        guChangeSetting(Row, gnR.Etc6)
-        Return True
-    End Function
-
     ' Right click: the menu only on a row with a code
     Private Sub sprCode_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs)
         mnubSimsa.SetContextMenuEx(sprCode, Nothing)

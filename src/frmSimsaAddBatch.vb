@@ -289,7 +289,7 @@ Public Class frmSimsaAddBatch
     ''' <summary>
     ''' Replaces the 급여구분 cell with an editable combo. Rows without a code are left as they are.
     ''' </summary>
-    Private Sub guComboAdd(Row As Integer)
+    Friend Sub guComboAdd(Row As Integer)
         With sprCode.ActiveSheet
             If Trim(Trim(.Cells(Row, .Columns("코드").Index).Text)) = "" Then
                 Exit Sub
@@ -325,7 +325,7 @@ Public Class frmSimsaAddBatch
         End With
     End Sub
 
-    Private Sub guChangeSetting(Row As Integer, nGu As String)
+    Friend Sub guChangeSetting(Row As Integer, nGu As String)
 
         Dim gnR As New gnRecord
         If Not gnSpreadToStructure(gnR, Row) Then Exit Sub
@@ -417,7 +417,7 @@ Public Class frmSimsaAddBatch
                             .Cells(iRow, .Columns("코드").Index).Value = myCode
                             ' When the lookup fails, a code starting with "." stays in the cell
                             ' and any other code is cleared.
-                            If ysCodeInsert(iRow, myCode, deR.dbYuhyung, (Trim(deR.dbYh) = "H"), False, False, False, 0, 0, 0, 0, "", "", False) = False Then
+                            If ysCodeInsert(Me, iRow, myCode, deR.dbYuhyung, (Trim(deR.dbYh) = "H"), False, False, False, 0, 0, 0, 0, "", "", False) = False Then
                                 If Microsoft.VisualBasic.Left(myCode, 1) = "." Then
                                     Exit Sub
                                 End If
@@ -613,7 +613,7 @@ Public Class frmSimsaAddBatch
     ''' Writes to row sRow when it is 0 or more and appends otherwise. The row used is passed back
     ''' through sRow. The Tag of column 0 carries the whole record.
     ''' </summary>
-    Private Sub gnSpreadInsert(gnR As gnRecord, Optional ByRef sRow As Integer = -1)
+    Friend Sub gnSpreadInsert(gnR As gnRecord, Optional ByRef sRow As Integer = -1)
         Dim InsertRow As Integer = 0
         With sprCode.Sheets(0)
             If sRow >= 0 Then

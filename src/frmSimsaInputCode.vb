@@ -55,7 +55,7 @@ Public Class frmSimsaInputCode
 
 
             If Trim(ysCode) <> "" Then
-                Call frmSimsaInputSperad.ysCodeInsert(ysCode, scR.giR.Yuhyung, (deR.dbYh = "H"), False, False, False, 0, 0, 0, 0)
+                Call ysCodeInsert(frmSimsaInputSperad, 0, ysCode, scR.giR.Yuhyung, (deR.dbYh = "H"), False, False, False, 0, 0, 0, 0)
             End If
         End If
     End Sub

@@ -191,7 +191,7 @@ Partial Public Class frmSimsaInputSpread
                                 ' while the KeyDown handler always passes False. Otherwise the two
                                 ' handlers are the same, and any change to one must be copied to
                                 ' the other.
-                                If ysCodeInsert(strSugaCode, scR.giR.Yuhyung, (Trim(deR.dbYh) = "H"), False, False, False, 0, 0, 0, 0) = False Then
+                                If ysCodeInsert(Me, 0, strSugaCode, scR.giR.Yuhyung, (Trim(deR.dbYh) = "H"), False, False, False, 0, 0, 0, 0) = False Then
                                     ' If the lookup fails, the code is cleared so the row does not
                                     ' keep a code that was never resolved.
                                     .Cells(LastRow, .Columns("코드").Index).Text = ""
@@ -266,7 +266,7 @@ Partial Public Class frmSimsaInputSpread
                                 Exit Sub
                             Else
                                 .Cells(LastRow, .Columns("코드").Index).Value = strSugaCode
-                                If ysCodeInsert(strSugaCode, scR.giR.Yuhyung, False, False, False, False, 0, 0, 0, 0) = False Then
+                                If ysCodeInsert(Me, 0, strSugaCode, scR.giR.Yuhyung, False, False, False, False, 0, 0, 0, 0) = False Then
                                     .Cells(LastRow, .Columns("코드").Index).Text = ""
                                     Exit Sub
                                 Else
@@ -394,7 +394,7 @@ Partial Public Class frmSimsaInputSpread
     ''' Appends the record below the last row that holds data and hands that row back through sRow.
     ''' The column names must stay in step with the labels set in the designer.
     ''' </summary>
-    Private Sub gnSpreadInsert(ByVal gnR As cspCalculateStructure.clsCalculateStructure.gnRecord, Optional ByRef sRow As Integer = 0)
+    Friend Sub gnSpreadInsert(ByVal gnR As cspCalculateStructure.clsCalculateStructure.gnRecord, Optional ByRef sRow As Integer = 0)
 
         Dim mySelectedSheet As FarPoint.Win.Spread.SheetView
 

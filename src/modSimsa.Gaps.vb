@@ -1,6 +1,7 @@
 Option Strict Off
 Option Explicit On
 
+Imports FarPoint.Win.Spread
 Imports cspCalculateStructure.clsCalculateStructure
 Imports cspModCommon.modCommon
 
@@ -31,6 +32,88 @@ Partial Module modSimsa
         gnR.Danga = Val(r("jk_bodanga") & "")
         gnR.Jkymd = Trim(r("jk_ymd") & "")
         gnR.overNot = overNotSeek(gnR.ysCode, tHanbang)
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Puts a fee code on row Row of the code grid of frm: frmSimsaAdd (its dispensing grid while that has the focus),
+    ''' frmSimsaAddBatch, or frmSimsaInputSpread (appends, clearing its active row while that has no name).
+    ''' A blank Symd is the visit chosen in frmSimsaAdd, the claim month's first day in the batch, the statement's
+    ''' date in frmSimsaInputSpread. Ilto/Chongto/Haesu 0 count as 1; Danga 0 is the price of the day. notMessage
+    ''' keeps the stop and duplicate notices quiet, notSelect the reserve-benefit question; Gasan puts the amount in
+    ''' Kumak1. A code already on another row (in frmSimsaAdd on the same date) is refused unless dupAllow.
+    ''' </summary>
+    Public Function ysCodeInsert(ByVal frm As Control, ByVal Row As Integer, ByVal ysCode As String, ByVal Yuhyung As String,
+                                 Optional ByVal tHanbang As Boolean = False, Optional ByVal notMessage As Boolean = False,
+                                 Optional ByVal notSelect As Boolean = False, Optional ByVal Gasan As Boolean = False,
+                                 Optional ByVal Ilto As Double = 0, Optional ByVal Chongto As Double = 0, Optional ByVal Haesu As Integer = 0,
+                                 Optional ByVal Danga As Double = 0, Optional ByVal Symd As String = "", Optional ByVal Ymd As String = "",
+                                 Optional ByVal dupAllow As Boolean = False) As Boolean
+        Dim gnR As New gnRecord
+        Dim add = TryCast(frm, frmSimsaAdd), batch = TryCast(frm, frmSimsaAddBatch), input = TryCast(frm, frmSimsaInputSpread)
+        Dim Gyobu As Boolean = add IsNot Nothing AndAlso add.sprGyobu.ContainsFocus
+        Dim sheet As SheetView = If(Gyobu, add.sprGyobu, If(add IsNot Nothing, add.sprCode, If(batch IsNot Nothing, batch.sprCode, input.sprCode))).Sheets(0)
+
+        If input IsNot Nothing Then
+            Row = sheet.ActiveRowIndex
+            Symd = If(Trim(input.scR.giR.Weibgu) = "1", input.scR.giR.Chymd, input.scR.giR.Inymd)
+        ElseIf Trim(Symd) = "" Then
+            Symd = If(batch IsNot Nothing, batch.deR.dbYm & "01", Replace(add.cmbYmd.Text, "-", ""))
+            If Trim(Symd) = "" Then
+                Msg("해당 내원일이 선택되지 않았습니다.!!!", MessageBoxButtons.OK, 1, "")
+                Return False
+            End If
+        End If
+        If Not CObj(frm).ysRepSeek(ysCode, Symd, tHanbang, notMessage) Then Return False
+        If Not ysCodeRead(gnR, ysCode, Symd, tHanbang) Then Return False
+
+        If Not dupAllow Then
+            For i As Integer = 0 To sheet.GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+                If UCase(Trim(sheet.Cells(i, sheet.Columns("코드").Index).Text)) = UCase(gnR.ysCode) AndAlso
+                   If(input IsNot Nothing, Trim(sheet.Cells(i, sheet.Columns("명칭").Index).Text) <> "", i <> Row) AndAlso
+                   (add Is Nothing OrElse Replace(sheet.Cells(i, sheet.Columns(If(Gyobu, "교부일자", "진료일자")).Index).Text, "-", "") = Symd) Then
+                    If Not notMessage Then Msg("이미 등록된 코드입니다.!!!", MessageBoxButtons.OK, 1, "")
+                    Return False
+                End If
+            Next
+        End If
+        ' The row being typed in (no name yet) is cleared and written over
+        If (input IsNot Nothing OrElse Gyobu) AndAlso Row >= 0 AndAlso Trim(sheet.Cells(Row, sheet.Columns("명칭").Index).Text) = "" Then sheet.ClearRange(Row, 0, 1, sheet.ColumnCount, True)
+
+        If add IsNot Nothing Then
+            gnR.Danga = If(Danga = 0, add.jkDangaSeek(gnR.ysCode, Symd, Yuhyung, "", gnR.Etc6, tHanbang), Danga)
+        ElseIf Danga <> 0 Then
+            gnR.Danga = Danga
+        End If
+        If input Is Nothing Then
+            gnR.Etc6 = CObj(frm).selectMessage(gnR.ysCode, gnR.Myung, gnR.Etc6, If(notSelect, "1", "0"), "")
+            gnR.Gu = gnR.Etc6
+        End If
+        If Gasan Then gnR.Gasangu = "1"
+        gnR.Ilto = If(Ilto = 0, 1, Ilto)
+        gnR.Chongto = If(Chongto = 0, 1, Chongto)
+        gnR.Haesu = If(Haesu = 0, 1, Haesu)
+        gnR.Toyak = gnR.Ilto / gnR.Haesu
+        gnR.Kumak = RoundD(gnR.Ilto * gnR.Chongto * gnR.Danga, 0, False, "")
+        If Trim(gnR.Gasangu) = "1" Then gnR.Kumak1 = gnR.Kumak Else gnR.Kumak2 = gnR.Kumak
+        gnR.Symd = Symd
+        gnR.Ymd = Ymd
+
+        If input IsNot Nothing Then
+            gnR.Eymd = Symd
+            input.gnSpreadInsert(gnR)
+        ElseIf Gyobu Then
+            Dim geR As New geRecord
+            geR.Initialize()
+            geR.ysCode = gnR.ysCode : geR.ysMyung = gnR.Myung : geR.yCode = gnR.yCode : geR.Yakgu = gnR.Yakgu
+            geR.Gu = gnR.Etc6 : geR.Ilto = gnR.Toyak : geR.Haesu = gnR.Haesu : geR.Chongto = gnR.Chongto
+            geR.Gyobu = Val(add.cmbGyobu.Text) : geR.Ymd = Symd : geR.Jkymd = gnR.Jkymd
+            add.geSpreadInsert(geR)
+        ElseIf add IsNot Nothing Then
+            add.gnSpreadInsert(gnR, Row) : add.guComboAdd(Row) : add.guChangeSetting(Row, gnR.Etc6)
+        Else
+            batch.gnSpreadInsert(gnR, Row) : batch.guComboAdd(Row) : batch.guChangeSetting(Row, gnR.Etc6)
+        End If
         Return True
     End Function
 
