@@ -7,18 +7,18 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmSimsaAdd
 
-    ''' <summary>KeyDownEvent가 활성 시트를 담아 쓰는 그릇.</summary>
+    ''' <summary>Holds the active sheet for KeyDownEvent.</summary>
     Private Class al
         Public hz As SheetView
     End Class
 
-    ' 코드검색(frmYscodes)에서 고른 코드와 그 코드가 들어갈 줄
+    ' The code chosen in the code search (frmYscodes) and the row it goes to
     Public YakCodeString As String
     Private seekRow As Integer
 
     ''' <summary>
-    ''' 명단(기본/가회계)의 한 줄을 불러온다: 화면을 비우고 gi를 읽은 뒤 상병·진료내역·조제내역·참고사항을 채운다.
-    ''' addList(가회계명단)이면 Dup는 보지 않고 참고사항은 모두 읽는다.
+    ''' Loads a row of the base or additional list: clears the screen, reads gi, then fills diagnoses, treatment,
+    ''' dispensing and remarks. For the additional list (addList) Dup is ignored and every remark is read.
     ''' </summary>
     Private Function listDoubleClicked(ByVal sprObj As FpSpread, ByVal Sheet As Integer, ByVal Row As Integer, ByVal gFile As String, ByVal addList As Boolean) As Boolean
         If Row < 0 Then Return False
@@ -40,8 +40,8 @@ Partial Public Class frmSimsaAdd
     End Function
 
     ''' <summary>
-    ''' 코드검색 창을 열어 고른 코드를 Row 줄부터 넣는다 (Read_YakCode로 돌아온다). Gyobu면 조제내역에
-    ''' 들어가도록 그 그리드에 포커스를 둔다.
+    ''' Opens the code search and puts the chosen codes from row Row on (they come back through Read_YakCode).
+    ''' With Gyobu the dispensing grid gets the focus so they go there.
     ''' </summary>
     Private Sub ysCodeSeek(ByVal Row As Integer, ByVal Gyobu As Boolean)
         seekRow = Row
@@ -65,7 +65,7 @@ Partial Public Class frmSimsaAdd
         If ysCodeInsert(Me, seekRow, ysCode, scR.giR.Yuhyung, UCase(deR.dbYh) = "H") Then seekRow += 1
     End Sub
 
-    ''' <summary>상병 검색(cspSeek)에서 고른 상병을 Row 줄에 넣는다.</summary>
+    ''' <summary>Puts the diagnosis chosen in the diagnosis search (cspSeek) on row Row.</summary>
     Private Sub skCodeSeek(ByVal Row As Integer)
         Dim skCode As String = ""
         Dim tHanbang As Boolean = UCase(deR.dbYh) = "H"

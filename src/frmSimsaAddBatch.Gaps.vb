@@ -18,7 +18,7 @@ Partial Public Class frmSimsaAddBatch
         mnubSimsa.SetContextMenuEx(sprCode, mnuMenu)
     End Sub
 
-    ' 참고사항입력 into this form's remark list; the other menu items are joined in frmSimsaAdd.batchMenuJoin
+    ' The remark item (참고사항입력) adds to this form's remark list; the other menu items are joined in frmSimsaAdd.batchMenuJoin
     Private Sub mnuChamgo_Click(sender As Object, e As EventArgs) Handles mnuChamgo.Click
         With sprCode.Sheets(0)
             Dim Row As Integer = .ActiveRowIndex

@@ -325,8 +325,4 @@ Partial Module modCheck
         End If
 
     End Function
-    ''' <summary>
-    ''' Nothing becomes blank, and the result is escaped for use inside a single-quoted MySQL
-    ''' literal.
-    ''' </summary>
 End Module

@@ -72,10 +72,6 @@ Partial Module modCheck
         Return result
     End Function
 
-    ''' <summary>
-    ''' Doubles backslashes and single quotes so the value stays inside a single-quoted MySQL
-    ''' literal. Every value concatenated into the query above passes through here.
-    ''' </summary>
 
     Public Function partNameSeek(Part As String) As String
         ' The match ignores case. Any other code gives "", so callers get no side text.

@@ -3,7 +3,7 @@ Option Explicit On
 
 Partial Module modCheck
     ''' <summary>
-    ''' 차수리스트(chasulist) 한 행을 chasuListRecord로 읽는다. 표에 없는 열(Check, Etc1, Etc2, Etc4, Etc5)은 초기값("")으로 남는다.
+    ''' Reads a chasulist row into a chasuListRecord. Fields without a column (Check, Etc1, Etc2, Etc4, Etc5) stay "".
     ''' </summary>
     Public Function clReadFromDr(ByVal dR As DataRow) As chasuListRecord
         Dim tclR As New chasuListRecord

@@ -9,9 +9,10 @@ Imports cspCalculateStructure.clsCalculateStructure
 Partial Module modCheck
 
     ''' <summary>
-    ''' 한 환자(cclR)의 청구검색: 청구기간의 진료(jr)를 날짜순으로 읽어 날마다 처방(jy), 상병(js), 참고(jc)를
-    ''' 계산해 명세서(ayR)에 모으고, 다 모이면 gi/gs/gn/ge/gc/gy/gt에 저장한다. 오류는 odeR.elR에 남고 False를 돌려준다.
-    ''' keepPrev가 True면(같은 환자의 두 번째 통원기간부터) 앞서 만든 명세서를 지우지 않는다.
+    ''' Claim check of one patient (cclR): reads the visits (jr) of the claim period by date, calculates each day's
+    ''' orders (jy), diagnoses (js) and remarks (jc) into the statement (ayR), then saves it to gi/gs/gn/ge/gc/gy/gt.
+    ''' Errors go to odeR.elR and return False. keepPrev (from a patient's second outpatient period on) keeps the
+    ''' statements made before.
     ''' </summary>
     Public Function oneChartCheck(ByRef odeR As DBEntri, ByVal cclR As checkSubjectListRecord, ByVal nOnSimsa As Boolean,
                                   ByVal ofrmCheck As frmCheck, ByVal keepPrev As Boolean) As Boolean
@@ -47,7 +48,7 @@ Partial Module modCheck
             Return False
         End If
 
-        ' 수진자(wjR)는 첫 진료의 인적사항, 입원(itR)은 검색대상의 입원정보로 채운다
+        ' Patient (wjR) from the first visit, admission (itR) from the checked stay
         patientSetting(ccR, jrReadFromDr(jrDt.Rows(0)))
         Dim jsR() As jsRecord = jsReadAll(odeR.dbJDbName, ccR.cclR.jsTable, cclR)
 
@@ -67,7 +68,7 @@ Partial Module modCheck
             cdR.jyTable = ccR.cclR.jyTable : cdR.kbTable = ccR.cclR.kbTable : cdR.jnTable = ccR.cclR.jnTable
             cdR.ackGubun = ackGubunSetting(clsCalculate, ccR, adR, cdR.Jy)
 
-            ' 그날의 계산 줄, 상병, 참고, 처방목록
+            ' The day's calculation lines, diagnoses, remarks, order list
             For i As Integer = 1 To UBound(adR.trR)
                 treatmentRecordAdd(odeR, cdR.trR, adR.trR(i), adR.swR.Npyn, adR.jrR.Weibgu, adR.jrR.Yuhyung, adR.jrR.Ymd, ccR.itR, cdR.Hanbang)
                 ylRecordInsert(cdR, adR.jyR(i))
@@ -81,13 +82,13 @@ Partial Module modCheck
             Svymd = adR.jrR.Ymd
         Next
 
-        ' 청구기간의 명세서(승인구분별)를 한꺼번에 저장한다
+        ' Saves the statements of the claim period (by ackGubun) at once
         If Not giSettingAndSave(odeR, ccR, clsCalculate) Then Return False
         endCheckUpdate(odeR, cclR, "1")
         Return True
     End Function
 
-    ''' <summary>검색대상과 첫 진료로 수진자(wjR)와 입원(itR) 정보를 채운다.</summary>
+    ''' <summary>Fills patient (wjR) and admission (itR) data from the checked entry and the first visit.</summary>
     Private Sub patientSetting(ByRef ccR As checkCaculateRecord, ByVal jrR As jrRecord)
         With ccR.wjR
             .Suname = jrR.Suname : .Jumin = jrR.Jumin : .Sex = jrR.Sex : .BirthDay = jrR.birthDay : .Jongbl = jrR.Jongbl
@@ -118,13 +119,13 @@ Partial Module modCheck
         r.Simsa = dR("jr_simsa") & "" : r.Np = dR("jr_np") & "" : r.Vcode = dR("jr_vcode") & "" : r.birthDay = dR("jr_birthday") & ""
         r.skCode = dR("jr_skcode") & "" : r.skKwamok = dR("jr_skkwamok") & "" : r.herbs = dR("jr_herbs") & ""
         If Trim(r.Dd) = "" Then r.Dd = Right(r.Ymd, 2)
-        ' 그날 진찰의의 면허(명세서 주상병·진료의 면허번호)
+        ' The license of the day's doctor (statement's main diagnosis and doctor's license number)
         r.docJinchal = r.Jinchal
         JinchalCheck2(r.Jinchal, r.Ymd, r.docKind, r.docMeonheo, r.jinchalName, "")
         Return r
     End Function
 
-    ''' <summary>진료 한 건(jr_auto)의 처방줄. 1번부터 채운다.</summary>
+    ''' <summary>The order lines of one visit (jr_auto), from index 1.</summary>
     Private Function jyReadAll(ByVal dbName As String, ByVal jyTbl As String, ByVal jrR As jrRecord) As jyRecord()
         Dim jyR(0) As jyRecord
         Dim dt As DataTable = My_SELECT(myCon, " SELECT * FROM " & jyTbl & " WHERE jy_jrauto = @Auto AND jy_dc <> '1' ORDER BY jy_dup ASC, jy_auto ASC ",
@@ -149,7 +150,7 @@ Partial Module modCheck
         Return jyR
     End Function
 
-    ''' <summary>청구기간 안의 이 환자 상병 전부. Symd는 그 상병이 적힌 진료일이다 (diseaseRecordSetting이 날짜별로 고른다).</summary>
+    ''' <summary>All diagnoses of the patient in the claim period; Symd is the visit they were written on (diseaseRecordSetting picks by date).</summary>
     Private Function jsReadAll(ByVal dbName As String, ByVal jsTbl As String, ByVal cclR As checkSubjectListRecord) As jsRecord()
         Dim jsR(0) As jsRecord
         Dim dt As DataTable = My_SELECT(myCon, " SELECT * FROM " & jsTbl & " WHERE js_saup = @Saup AND js_weibgu = @Weibgu AND js_chart = @Chart " &
@@ -169,8 +170,8 @@ Partial Module modCheck
     End Function
 
     ''' <summary>
-    ''' 명세서 저장의 나머지(상병, 진료내역, 처방전, 특정내역, 처방목록)를 묶음별 트랜잭션으로 쓰는 저장 변수.
-    ''' gi와 gt는 giSettingAndSaveOne이 먼저 쓴다 (ayAllSave와 같은 순서).
+    ''' Save state that writes the rest of a statement (diagnoses, treatment, prescriptions, special items, order list)
+    ''' in one transaction each. giSettingAndSaveOne writes gi and gt first (the order of ayAllSave).
     ''' </summary>
     Private Class giVariableStructure
         Public ccR As checkCaculateRecord
@@ -196,8 +197,8 @@ Partial Module modCheck
     End Class
 
     ''' <summary>
-    ''' 명세서의 계산 줄(trR)을 명세서 총액(totR)으로 모은다. 날마다 합친 줄(총투가 늘어난 줄)은 금액을 수량대로 다시 낸다.
-    ''' bonCalculate가 이 총액을 본인부담/청구로 나눈다.
+    ''' Sums the statement's calculation lines (trR) into its totals (totR) and its total (giR.Chong); lines merged
+    ''' over days (more total days) get their amount again from the quantities. bonCalculate splits the total.
     ''' </summary>
     Private Function bonCalculateReady(ByRef odeR As DBEntri, ByRef giR As giRecord, ByRef iR As ayRecord, ByVal wjR As wjtRecord,
                                        ByVal itR As ittRecord, ByVal clsCalculate As Object) As Boolean
@@ -220,7 +221,7 @@ Partial Module modCheck
         Return True
     End Function
 
-    ''' <summary>포괄수가(DRG) 명세서: DRG 번호가 없으면 오류 12.</summary>
+    ''' <summary>DRG statement: error 12 without a DRG number.</summary>
     Private Function bonDrgCalculate(ByRef odeR As DBEntri, ByRef giR As giRecord, ByRef iR As ayRecord, ByVal wjR As wjtRecord, ByVal itR As ittRecord) As Boolean
         If Trim(iR.drgCode) = "" Then
             errorRecordInsert(odeR.elR, odeR.eclR, "A", "12", odeR.eclR(12).errorName, iR.Symd)
@@ -230,12 +231,12 @@ Partial Module modCheck
         Return True
     End Function
 
-    ''' <summary>포괄수가 입원: 입원정보(it)의 DRG 번호를 명세서에 둔다 (입원일에 한 번).</summary>
+    ''' <summary>DRG stay: puts the admission's (it) DRG number on the statement (once, on the admission day).</summary>
     Private Sub drgCalculate(ByRef odeR As DBEntri, ByRef ayR As ayRecord, ByVal adR As calculateDateRecord, ByVal itR As ittRecord, ByVal clsCalculate As Object)
         ayR.drgCode = drgCodeSeek(itR.Chart, itR.Ibymd)
     End Sub
 
-    ''' <summary>2012.07 이후 포괄수가 입원(퇴원일에 계산): DRG 번호가 없으면 오류 12로 False.</summary>
+    ''' <summary>DRG stay from 2012.07 (calculated on the discharge day): False with error 12 without a DRG number.</summary>
     Private Function drgCalculate20120701(ByRef odeR As DBEntri, ByRef ayR As ayRecord, ByRef cgR() As chamgoRecord, ByVal adR As calculateDateRecord,
                                           ByVal wjR As wjtRecord, ByVal itR As ittRecord, ByVal clsCalculate As Object, ByVal jcTable As String) As Boolean
         ayR.drgCode = drgCodeSeek(itR.Chart, itR.Ibymd)
@@ -252,13 +253,13 @@ Partial Module modCheck
         Return Trim(dt.Rows(0)("it_drgcode") & "")
     End Function
 
-    ''' <summary>DRG 입원인지: 입원정보(it)에 DRG 번호가 적혀 있으면 True.</summary>
+    ''' <summary>True when the admission (it) holds a DRG number.</summary>
     Private Function drgYesSeek(ByVal Saup As String, ByVal Chart As String, ByVal Yuhyung As String, ByVal Ibymd As String,
                                 ByVal Chungymd As String, ByVal Teymd As String, ByVal Jumin As String) As Boolean
         Return drgCodeSeek(Chart, Ibymd) <> ""
     End Function
 
-    ''' <summary>제외오류목록(exerrorlist)에 이 환자·오류의 (취소되지 않은) 제외가 있으면 True, 그 일련번호를 Auto 에 준다.</summary>
+    ''' <summary>True when exerrorlist holds an exclusion (not cancelled) of this patient and error; its number goes to Auto.</summary>
     Public Function eelExist(ByVal Chart As String, ByVal Yuhyung As String, ByVal errorCode As String,
                              Optional ByRef Auto As Double = 0, Optional ByVal ysCode As String = "") As Boolean
         Dim sql As String = " SELECT eel_auto FROM exerrorlist WHERE eel_chart = @Chart AND eel_yuhyung = @Yuhyung AND eel_errorcode = @errorCode AND eel_dc <> '1' "
@@ -268,7 +269,7 @@ Partial Module modCheck
         Return dt.Rows.Count > 0
     End Function
 
-    ''' <summary>이 청구(유형)의 차수가 잠겨 있으면 True.</summary>
+    ''' <summary>True when the batch of this claim type is locked.</summary>
     Private Function chasuListLockCheck(ByRef odeR As DBEntri, ByVal Yuhyung As String) As Boolean
         Dim dt As DataTable = My_SELECT(myCon, " SELECT cl_chasu FROM chasulist WHERE cl_yh = @yh AND cl_saup = @Saup AND cl_ym = @Ym " &
                                                " AND cl_weibgu = @Weibgu AND cl_sde = @Sde AND cl_gubun = @Gubun AND cl_chasu = @Chasu " &
@@ -279,7 +280,7 @@ Partial Module modCheck
         Return dt.Rows.Count > 0
     End Function
 
-    ''' <summary>검색 표시(jr_etc20, 입원은 ich.ch_etc10)를 checkEnd로 바꾼다. 심사 표시는 그대로 둔다.</summary>
+    ''' <summary>Sets the check mark (jr_etc20, ich.ch_etc10 for stays) to checkEnd; the review mark stays.</summary>
     Public Sub endCheckUpdate(ByRef odeR As DBEntri, ByVal cclR As checkSubjectListRecord, ByVal checkEnd As String)
         If Trim(cclR.Weibgu) = "1" Then
             My_EXECUTE(myCon, " UPDATE ich SET ch_etc10 = @checkEnd WHERE ch_saup = @Saup AND ch_chart = @Chart AND ch_yuhyung = @Yuhyung " &
@@ -293,7 +294,7 @@ Partial Module modCheck
         Next
     End Sub
 
-    ''' <summary>청구유형 코드의 분류 이름 (차수 목록과 청구차수 참고에 쓴다).</summary>
+    ''' <summary>The class name of a claim type code (for the batch list and the batch remark).</summary>
     Public Function yuhyungCategorySeek(ByVal Yuhyung As String) As String
         Select Case Left(Trim(Yuhyung), 2)
             Case "04" : Return "건강보험"

@@ -8,8 +8,8 @@ Imports cspModCommon.modCommon
 Partial Module modSimsa
 
     ''' <summary>
-    ''' 수가코드(ys/jk, 한방이면 hys/hjk)의 Ymd 기준 최근 단가 자료로 진료내역 한 줄의 코드 항목을 채운다.
-    ''' 약수가 항/목(Etc1/Etc2)은 ys_hmcode 앞 2자리/다음 2자리. 코드가 없으면 False.
+    ''' Fills the code fields of a treatment line from the fee code's latest price data up to Ymd (ys/jk, hys/hjk
+    ''' for Hanbang). Item/sub-item (Etc1/Etc2) are the first two and next two digits of ys_hmcode. False if no code.
     ''' </summary>
     Public Function ysCodeRead(ByRef gnR As gnRecord, ByVal ysCode As String, ByVal Ymd As String, Optional ByVal tHanbang As Boolean = False) As Boolean
         Dim sql As String = " SELECT y.ys_code, y.ys_yakgu, y.ys_hmcode, j.jk_ycode, j.jk_kormyung, j.jk_bodanga, j.jk_bogu, j.jk_bogasan, j.jk_ymd " &
@@ -118,8 +118,8 @@ Partial Module modSimsa
     End Function
 
     ''' <summary>
-    ''' 심사추가 저장 전 환자상태: 입력된 상병의 특정기호(V/F/S코드), 상해외인, 혈액투석(V001) 여부와 나이를
-    ''' 본인부담 계산용 스위치(scR.swR)에 둔다.
+    ''' Patient state before an additional-claim save: the special codes (V/F/S) of the entered diagnoses, injury
+    ''' cause, dialysis (V001) and age go to the co-payment switches (scR.swR).
     ''' </summary>
     Public Sub patientConditionCheckOnSimsa(ByRef odeR As DBEntri, ByRef scR As simsaCheckRecord, ByVal clsCalculate As Object)
         Dim specialCode As String = "", Sanghae As String = "", vCode As String = ""
@@ -134,8 +134,9 @@ Partial Module modSimsa
     End Sub
 
     ''' <summary>
-    ''' 심사추가 급여계산 준비: 수진자(wjR)·입원(itR) 정보를 명세서에서 옮기고, 진료내역을 합해 총액(totR)과
-    ''' 투약일수를 만든다. 급여(급여구분 0)만 총진료비에, 진찰료(항 01)는 따로, 상한차액은 모두 더한다.
+    ''' Calculation preparation for an additional claim: copies patient (wjR) and admission (itR) data from the
+    ''' statement and sums the treatment lines into the totals (totR), the statement total and the medication days.
+    ''' Only benefit lines (type 0) count in the total, consultation (item 01) also apart; every price margin counts.
     ''' </summary>
     Public Sub bonCalculateReadyOnSimsa(ByRef odeR As DBEntri, ByRef scR As simsaCheckRecord, ByVal clsCalculate As Object)
         With scR.wjR
@@ -154,7 +155,7 @@ Partial Module modSimsa
                 If Trim(.Gu) <> "" AndAlso Trim(.Gu) <> "0" Then Continue For
                 scR.totR.chongKumak += .Kumak
                 If Trim(.hCode) = "01" Then scR.totR.jinKumak += .Kumak
-                ' 내복약(코드구분 3)의 가장 긴 총투가 투약일수
+                ' Medication days: the longest total days of an oral drug (code type 3)
                 If Trim(.Yakgu) = "3" AndAlso .Chongto > scR.toyakIlsu Then scR.toyakIlsu = .Chongto
             End With
         Next

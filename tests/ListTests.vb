@@ -323,7 +323,7 @@ Public Class ListTests
         del()
     End Sub
 
-    ''' <summary>2026년 10월 외래 건강보험 1차: 차수 한 줄, 환자 둘의 명세서(진찰료 한 줄, 상병 하나).</summary>
+    ''' <summary>October 2026 outpatient health insurance batch 1: one chasulist row, two patients' statements (one consultation line, one diagnosis).</summary>
     Private Shared Sub MakeRun(week As String)
         Sql("CALL make_claim_tables('gdisk01', 'eb1202610')")
         Sql("CALL make_claim_tables('gdisk01', 'ebA202610')")
@@ -349,7 +349,7 @@ Public Class ListTests
         Next
     End Sub
 
-    ''' <summary>화면심사를 열고 차수 목록의 첫 줄에서 추가청구(frmSimsaAdd)를 연다.</summary>
+    ''' <summary>Opens the screen review and, from the first batch row, the additional claims (frmSimsaAdd).</summary>
     Private Shared Function OpenSimsaAdd(main As frmChungGu) As frmSimsaAdd
         Dim deR As New modChunggu.DBEntri
         Assert.True(main.Jogun(deR))
@@ -377,7 +377,7 @@ Public Class ListTests
             Dim f = OpenSimsaAdd(main)
             Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
             Assert.Equal({"7801", "7802"}, Enumerable.Range(0, base.RowCount).Select(Function(r) base.Cells(r, base.Columns("차트번호").Index).Text))
-            ' 둘째 환자를 불러 진료내역을 보고, 일련번호 · 접수번호를 넣어 추가청구로 저장한다 (원 명세서의 총액은 낡았다).
+            ' Loads the second patient, checks the treatment, enters serial and receipt numbers and saves the additional claim (the base statement's total is stale).
             Sql("UPDATE gieb1202610 SET gi_chong = 1", "gdisk01")
             Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 1, 1, 0, 0, MouseButtons.Left, False, False))
             Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
@@ -390,7 +390,7 @@ Public Class ListTests
             Assert.Equal({"7802", "1", "2610001", "12000", "12000"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & "", gi.Rows(0)("gi_chong") & "", gi.Rows(0)(4) & ""})
             Assert.Equal("AA154", My_SELECT(myCon, "SELECT gn_yscode FROM gnebA202610", "gdisk01").Rows(0)(0) & "")
             Assert.Equal(1, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasulist WHERE cl_ym = '202610' AND cl_chasu = 'A' AND cl_dc <> '1'").Rows(0)(0)))
-            ' 저장한 명세서는 추가청구 명단에 보인다.
+            ' The saved statement shows in the additional claim list.
             Dim added = Ctl(Of FpSpread)(f, "sprListOfAdd").Sheets(0)
             Assert.Equal("7802", added.Cells(0, added.Columns("차트번호").Index).Text)
         End Using
@@ -407,7 +407,7 @@ Public Class ListTests
         Dim main = OpenMain(month:=10)
         Using New MessageCloser
             Dim f = OpenSimsaAdd(main)
-            ' 두 환자 모두 마약관리 대상 약(ys_etc2 1)을 처방받았다 (7일, 3일).
+            ' Both patients got a managed narcotic (ys_etc2 1) for 7 and 3 days.
             Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_yakgu, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
                   SELECT gi_week, '01', '2', gi_chart, '04', '0', '20261005', 1, 2, 'T643301', '마약', '03', 'T643301', '3', 100, 1, IF(gi_chart = '7801', 7, 3), 700, '20261005', '20261005', 1 FROM gieb1202610", "gdisk01")
             Ctl(Of CheckBox)(f, "chkDrugMangement").Checked = True
@@ -415,7 +415,7 @@ Public Class ListTests
             Assert.Equal(2, base.RowCount)
             Click(f, "cmdCheckAll")
             Assert.Equal("7801,7802", My_SELECT(myCon, "SELECT GROUP_CONCAT(gi_chart ORDER BY gi_chart) FROM giebA202610", "gdisk01").Rows(0)(0) & "")
-            ' 실시료 · 시행료 두 줄, 총투는 그 약의 가장 긴 총투
+            ' Two lines (execution and administration fees); total days are the drug's longest
             Dim al = My_SELECT(myCon, "SELECT gn_chart, gn_chongto, gn_kumak FROM gnebA202610 WHERE gn_yscode = 'AL010' ORDER BY gn_chart", "gdisk01")
             Assert.Equal({"7801", "7801", "7802", "7802"}, al.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
             Assert.Equal({7.0, 21000.0, 3.0, 9000.0}, {CDbl(al.Rows(0)(1)), CDbl(al.Rows(0)(2)), CDbl(al.Rows(2)(1)), CDbl(al.Rows(2)(2))})
@@ -430,7 +430,7 @@ Public Class ListTests
         Dim main = OpenMain(month:=10)
         Using New MessageCloser
             Dim f = OpenSimsaAdd(main)
-            ' 추가청구 A차에 이미 저장된 두 명세서
+            ' Two statements already saved in additional batch A
             For Each t In {"gi", "gn", "gs"}
                 Sql($"INSERT INTO {t}ebA202610 SELECT * FROM {t}eb1202610", "gdisk01")
             Next
@@ -460,7 +460,7 @@ Public Class ListTests
             For r = 0 To 1
                 base.Cells(r, base.Columns("C").Index).Value = True
             Next
-            ' 일괄입력 창에 코드를 넣고 확인한다.
+            ' Enters the code in the batch entry window and confirms.
             Using New DialogWatcher(Of frmSimsaAddBatch)(
                 Sub(b)
                     Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
@@ -569,7 +569,7 @@ Public Class ListTests
         Assert.True(main.Jogun(deR))
         MakeRun(deR.dbWeek)
         Dim scR As New cspCalculateStructure.clsCalculateStructure.simsaCheckRecord
-        ' 화면심사에서 보고 있는 명세서
+        ' The statement open in the screen review
         scR.giR.Initialize()
         With scR.giR
             .Week = deR.dbWeek : .Saup = "01" : .Weibgu = "2" : .Chart = "7801" : .Yuhyung = "04" : .ackGubun = "0"
@@ -579,7 +579,7 @@ Public Class ListTests
             Dim f As New frmSimsaInputCode With {.deR = deR, .scR = scR}
             f.Show()
             Application.DoEvents()
-            ' 코드검색에서 고른 코드 (코드 · 명칭 · 구분을 탭으로)
+            ' The code chosen in the code search (code, name, type, tab-separated)
             f.YakCodeString = "AL010" & vbTab & "마약류관리료" & vbTab & "0"
             f.Read_YakCode()
             Click(f, "cmdAdd")
@@ -609,7 +609,7 @@ Public Class ListTests
             Dim c = Application.OpenForms.OfType(Of frmSimsaChamgo)().Single()
             Dim cmb = Ctl(Of ComboBox)(c, "cmbChamgo")
             cmb.SelectedIndex = cmb.FindString("MX999")
-            ' 자주 쓰는 참고사항을 더블클릭해 넣고 추가한다.
+            ' Double-clicks a frequent remark and adds it.
             Dim phrases = Ctl(Of FpSpread)(c, "sprCode").ActiveSheet
             Dim row = Enumerable.Range(0, phrases.RowCount).First(Function(r) phrases.Cells(r, phrases.Columns("코드").Index).Text = "T9001")
             Handler(c, "sprCode_CellDoubleClick", New CellClickEventArgs(phrases, row, 1, 0, 0, MouseButtons.Left, False, False))

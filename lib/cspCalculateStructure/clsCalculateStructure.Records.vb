@@ -1,5 +1,5 @@
-' 청구(gi/gn/gs/gc/ge/gy/gt)와 진료(jr/jy/js/jc) 테이블의 레코드 및 계산용 구조체.
-' 각 구조체의 Initialize()는 문자열을 "", 숫자를 0, 배열을 (0)으로, 하위 구조체를 초기화한다.
+' Records of the claim (gi/gn/gs/gc/ge/gy/gt) and treatment (jr/jy/js/jc) tables and the calculation structures.
+' Each Initialize() sets strings to "", numbers to 0, arrays to (0) and initializes nested structures.
 Namespace cspCalculateStructure
     Partial Public Class clsCalculateStructure
         Partial Public Structure accountPatientInfoRecord
@@ -68,7 +68,7 @@ Namespace cspCalculateStructure
             Public herbsDisease As String
             Public herbsTestWork As String
             Public highRiskPregnant As String
-            Public hkR(,) As hangmokRecord ' 항목(hCode 01..19)·목(mCode 01..05)별 횟수
+            Public hkR(,) As hangmokRecord ' Counts by item (hCode 01..19) and sub-item (mCode 01..05)
             Public hyupjinYn As String
             Public Ilsu As Integer
             Public InjIlsu As Integer
@@ -96,7 +96,7 @@ Namespace cspCalculateStructure
             Public MedIlsu As Integer
             Public mediRePrescribe As String
             Public msg4SpecialCode As String
-            Public Naewonil() As String ' 일자별 내원 표시(1..31)
+            Public Naewonil() As String ' Visit mark by day (1..31)
             Public Nbhaesu As Integer
             Public notAddIlsu As Boolean
             Public NpChongto As Double
@@ -372,7 +372,7 @@ Namespace cspCalculateStructure
         End Structure
 
         Partial Public Structure calculateDataSetRecord
-            Public jinryoDS As DataSet ' 진료 자료 캐시 (DSCreate로 생성)
+            Public jinryoDS As DataSet ' Treatment data cache (made by DSCreate)
             Public Sub Initialize()
                 jinryoDS = Nothing
             End Sub
@@ -436,7 +436,7 @@ Namespace cspCalculateStructure
             Public Han As String
             Public inUser As String
             Public oldChasu As String
-            Public samR As List(Of samFileRecord) ' M010/M020 파일 이름과 내용(1..7)
+            Public samR As List(Of samFileRecord) ' M010/M020 file names and contents (1..7)
             Public Saup As String
             Public Sde As String
             Public sndDate As String
@@ -2252,7 +2252,7 @@ Namespace cspCalculateStructure
         End Structure
 
         Partial Public Structure kibonRecord
-            Public KiYs() As Double ' 기본요율(항목 번호별)
+            Public KiYs() As Double ' Base rates (kibon) by number
             Public Sub Initialize()
                 ReDim KiYs(300)
             End Sub

@@ -1,21 +1,21 @@
-' 계산 구조체 모음 (청구/진료 레코드). 필드와 Initialize()는 clsCalculateStructure.Records.vb에 있고,
-' 여기에는 행 읽기 등 손으로 쓴 부분만 둔다.
+' Calculation structures (claim and treatment records). Fields and Initialize() are in
+' clsCalculateStructure.Records.vb; this file holds the hand-written parts such as row reads.
 Namespace cspCalculateStructure
     Public Class clsCalculateStructure
-        ''' <summary>산재 API로 보내는 SAM 파일 하나 (이름과 내용)</summary>
+        ''' <summary>One SAM file sent to the Comwel API (name and content)</summary>
         Public Class samFileRecord
             Public Name As String = ""
             Public Content As String = ""
         End Class
 
-        ''' <summary>행에 열이 있으면 그 값을 앞뒤 공백 없이, 없거나 NULL이면 ""</summary>
+        ''' <summary>The row's column value trimmed, or "" when the column is missing or NULL</summary>
         Friend Shared Function colText(dR As DataRow, col As String) As String
             If Not dR.Table.Columns.Contains(col) OrElse IsDBNull(dR(col)) Then Return ""
             Return Trim(dR(col).ToString())
         End Function
 
         Partial Public Structure chasuRecord
-            ''' <summary>chasu 테이블 한 행을 읽는다.</summary>
+            ''' <summary>Reads a chasu row.</summary>
             Public Sub dataReadFromDr(dR As DataRow)
                 Initialize()
                 Ym = colText(dR, "chasu_ym")
@@ -40,7 +40,7 @@ Namespace cspCalculateStructure
                 sndDate = colText(dR, "chasu_snddate")
             End Sub
 
-            ''' <summary>samR(0..7)을 빈 파일로 채운다 (1..7번을 위치로 사용).</summary>
+            ''' <summary>Fills samR(0..7) with empty files (1..7 used by position).</summary>
             Private Sub samRSetting()
                 samR = New List(Of samFileRecord)
                 For i As Integer = 0 To 7
@@ -50,7 +50,7 @@ Namespace cspCalculateStructure
         End Structure
 
         Partial Public Structure sjReqListRecord
-            ''' <summary>sjreqlist(산재 요양급여 요청 목록) 한 행을 읽는다.</summary>
+            ''' <summary>Reads a sjreqlist row (Comwel care benefit requests).</summary>
             Public Sub dataReadFromDr(dR As DataRow)
                 Initialize()
                 Saup = colText(dR, "srl_saup")
@@ -70,7 +70,7 @@ Namespace cspCalculateStructure
         End Structure
 
         Partial Public Structure ayRecord
-            ''' <summary>Naewonil(1..31)을 "0"(내원 없음)으로, 0번은 빈 값으로 둔다 (Join 하면 날짜 자리마다 한 글자).</summary>
+            ''' <summary>Sets Naewonil(1..31) to "0" (no visit) and 0 to blank (joined, one character per day).</summary>
             Private Sub naewonilSetting()
                 ReDim Naewonil(31)
                 Naewonil(0) = ""
@@ -81,13 +81,13 @@ Namespace cspCalculateStructure
         End Structure
 
         Partial Public Structure calculateDataSetRecord
-            ''' <summary>진료 자료를 담을 빈 DataSet을 만든다 (표가 없으면 호출부는 DB에서 읽는다).</summary>
+            ''' <summary>Makes the empty DataSet for treatment data (without a table the callers read the database).</summary>
             Public Sub DSCreate()
                 jinryoDS = New DataSet("jinryo")
             End Sub
         End Structure
 
-        ''' <summary>한약 처방 (첩약): 구분, 약 구분, 첩수, 총투와 처방 약재 목록</summary>
+        ''' <summary>Herbal prescription: type, drug type, packs, total days and the herbs</summary>
         Public Class HerbsRxModel
             Public Property Gubun As String
             Public Property Gu As String
@@ -96,7 +96,7 @@ Namespace cspCalculateStructure
             Public Property Rxls As New List(Of HerbsRxlModel)
         End Class
 
-        ''' <summary>한약 처방의 약재 한 줄: 코드, 용량, 단가, 금액, 가감 표시</summary>
+        ''' <summary>One herb of a herbal prescription: code, dose, price, amount, adjustment mark</summary>
         Public Class HerbsRxlModel
             Public Property Code As String
             Public Property Amount As Double
@@ -105,7 +105,7 @@ Namespace cspCalculateStructure
             Public Property Gagam As String
         End Class
 
-        ''' <summary>한약재 기준 정보: 성분코드, 이름, 약재명, 적용 시작일</summary>
+        ''' <summary>Herb reference data: ingredient code, name, herb name, start date</summary>
         Public Class HerbsMedBasisModel
             Public Property Sungbun As String
             Public Property Name As String
