@@ -7,6 +7,8 @@ export MONO_IOMAP=all
 dotnet build braneTec.slnx -v q -clp:NoSummary -nologo
 runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
 dll=tests/bin/Debug/net48/braneTec.Tests.dll
+# The EDI folders that earlier runs left under the test output go too, as on a new machine.
+rm -rf tests/bin/Debug/net48/HIRAEDI
 classes=$(grep -l "<Collection(\"db\")>" tests/*.vb | xargs grep -hoP "^Public Class \K\w+(?=Tests)" | sort -u)
 out=$(mktemp)
 rc=0

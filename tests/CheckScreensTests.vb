@@ -47,8 +47,7 @@ Public Class CheckScreensTests
         My_EXECUTE(myCon, $"DELETE FROM chasulist WHERE cl_saup = '01' AND cl_ym = '{Ym}'", WSREC.DBDir)
         My_EXECUTE(myCon, $"DELETE FROM gumhis WHERE gum_ym = '{Ym}'", WSREC.DBDir)
         My_EXECUTE(myCon, $"DELETE FROM hgumhis WHERE gum_ym = '{Ym}'", WSREC.DBDir)
-        ' docilsu is made by the program's start (ChungguStart), which these tests do not run.
-        If TableExist(myCon, "", WSREC.DBDir, "docilsu", True) Then My_EXECUTE(myCon, $"DELETE FROM docilsu WHERE di_saup = '01' AND di_ym = '{Ym}'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"DELETE FROM docilsu WHERE di_saup = '01' AND di_ym = '{Ym}'", WSREC.DBDir)
         My_EXECUTE(myCon, "DELETE FROM doctor WHERE doctor_code = '01' AND doctor_name = '김한의'", WSREC.DBDir)
         For Each db In {"gdisk01", "hgdisk01"}
             For Each f In {"eb1", "eb2"}

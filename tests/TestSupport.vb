@@ -13,6 +13,8 @@ Public Class DbFixture
         SettingsLoad(ini)
         My_EXECUTE(myCon, "REPLACE INTO setup (su_kwamok, su_no, su_value) VALUES ('01','001','12345678'), ('01','004','테스트의원'), ('01','012','T1234567')", WSREC.DBDir)
         SettingsLoad(ini)
+        ' As ChungguStart does before the main window: the tests open frmChungGu themselves.
+        TableCreate(myCon, "", WSREC.DBDir, "docilsu")
     End Sub
 
     Public Shared Function FindIni() As String
