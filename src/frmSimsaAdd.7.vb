@@ -159,7 +159,7 @@ Partial Public Class frmSimsaAdd
     ''' This recomputes one drug line from 단가, 일투, 총투 and D. A missing 단가, 일투 or 총투 shows a message
     ''' and leaves the row unchanged. 상한가 and D default to 0.
     ''' </summary>
-    Private Sub kumakCalculate(Row As Integer)
+    Private Sub kumakCalculate(Row As Integer, Optional ByVal spr As FarPoint.Win.Spread.FpSpread = Nothing)
         Dim nday As Long
         Dim nDanga As Double
         Dim jinchong As Long
@@ -171,7 +171,7 @@ Partial Public Class frmSimsaAdd
         Dim sangganga As Double
         Dim nkumak As Double
 
-        With sprCode.Sheets(0)
+        With If(spr, sprCode).Sheets(0)
             sangganga = 0
             If IsNumeric(.Cells(Row, .Columns("상한가").Index).Value) = True Then
                 sangganga = .Cells(Row, .Columns("상한가").Index).Value
@@ -248,7 +248,7 @@ Partial Public Class frmSimsaAdd
     ''' The combo is attached only to rows that have a code. It is editable, so free text can be
     ''' typed. Only the first character of an entry is used later as the benefit-type code.
     ''' </summary>
-    Private Sub guComboAdd(Row As Integer)
+    Friend Sub guComboAdd(Row As Integer)
         With sprCode.ActiveSheet
             If Trim(Trim(.Cells(Row, .Columns("코드").Index).Text)) = "" Then Exit Sub
 
@@ -280,7 +280,7 @@ Partial Public Class frmSimsaAdd
         End With
     End Sub
 
-    Private Sub guChangeSetting(Row As Integer, nGu As String)
+    Friend Sub guChangeSetting(Row As Integer, nGu As String)
         Dim gnR As New gnRecord
 
         If gnSpreadToStructure(gnR, Row) = False Then Exit Sub
@@ -363,7 +363,7 @@ Partial Public Class frmSimsaAdd
                             tCode = modCommon.NumFormat(Trim(.Cells(nRow, .Columns("코드").Index).Text))
                             If Trim(tCode) = "" Then Exit Sub
                             .Cells(nRow, .Columns("코드").Index).Value = tCode
-                            If ysCodeInsert(nRow, tCode, scR.giR.Yuhyung, Trim(deR.dbYh) = "H", False, False, False, 0, 0, 0, 0, "", "", False) = False Then
+                            If ysCodeInsert(Me, nRow, tCode, scR.giR.Yuhyung, Trim(deR.dbYh) = "H", False, False, False, 0, 0, 0, 0, "", "", False) = False Then
                                 If Strings.Left(tCode, 1) = "." Then Exit Sub
                                 .Cells(nRow, .Columns("코드").Index).Text = ""
                                 Exit Sub

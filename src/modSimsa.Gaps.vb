@@ -1,14 +1,15 @@
 Option Strict Off
 Option Explicit On
 
+Imports FarPoint.Win.Spread
 Imports cspCalculateStructure.clsCalculateStructure
 Imports cspModCommon.modCommon
 
 Partial Module modSimsa
 
     ''' <summary>
-    ''' 수가코드(ys/jk, 한방이면 hys/hjk)의 Ymd 기준 최근 단가 자료로 진료내역 한 줄의 코드 항목을 채운다.
-    ''' 약수가 항/목(Etc1/Etc2)은 ys_hmcode 앞 2자리/다음 2자리. 코드가 없으면 False.
+    ''' Fills the code fields of a treatment line from the fee code's latest price data up to Ymd (ys/jk, hys/hjk
+    ''' for Hanbang). Item/sub-item (Etc1/Etc2) are the first two and next two digits of ys_hmcode. False if no code.
     ''' </summary>
     Public Function ysCodeRead(ByRef gnR As gnRecord, ByVal ysCode As String, ByVal Ymd As String, Optional ByVal tHanbang As Boolean = False) As Boolean
         Dim sql As String = " SELECT y.ys_code, y.ys_yakgu, y.ys_hmcode, j.jk_ycode, j.jk_kormyung, j.jk_bodanga, j.jk_bogu, j.jk_bogasan, j.jk_ymd " &
@@ -35,8 +36,90 @@ Partial Module modSimsa
     End Function
 
     ''' <summary>
-    ''' 심사추가 저장 전 환자상태: 입력된 상병의 특정기호(V/F/S코드), 상해외인, 혈액투석(V001) 여부와 나이를
-    ''' 본인부담 계산용 스위치(scR.swR)에 둔다.
+    ''' Puts a fee code on row Row of the code grid of frm: frmSimsaAdd (its dispensing grid while that has the focus),
+    ''' frmSimsaAddBatch, or frmSimsaInputSpread (appends, clearing its active row while that has no name).
+    ''' A blank Symd is the visit chosen in frmSimsaAdd, the claim month's first day in the batch, the statement's
+    ''' date in frmSimsaInputSpread. Ilto/Chongto/Haesu 0 count as 1; Danga 0 is the price of the day. notMessage
+    ''' keeps the stop and duplicate notices quiet, notSelect the reserve-benefit question; Gasan puts the amount in
+    ''' Kumak1. A code already on another row (in frmSimsaAdd on the same date) is refused unless dupAllow.
+    ''' </summary>
+    Public Function ysCodeInsert(ByVal frm As Control, ByVal Row As Integer, ByVal ysCode As String, ByVal Yuhyung As String,
+                                 Optional ByVal tHanbang As Boolean = False, Optional ByVal notMessage As Boolean = False,
+                                 Optional ByVal notSelect As Boolean = False, Optional ByVal Gasan As Boolean = False,
+                                 Optional ByVal Ilto As Double = 0, Optional ByVal Chongto As Double = 0, Optional ByVal Haesu As Integer = 0,
+                                 Optional ByVal Danga As Double = 0, Optional ByVal Symd As String = "", Optional ByVal Ymd As String = "",
+                                 Optional ByVal dupAllow As Boolean = False) As Boolean
+        Dim gnR As New gnRecord
+        Dim add = TryCast(frm, frmSimsaAdd), batch = TryCast(frm, frmSimsaAddBatch), input = TryCast(frm, frmSimsaInputSpread)
+        Dim Gyobu As Boolean = add IsNot Nothing AndAlso add.sprGyobu.ContainsFocus
+        Dim sheet As SheetView = If(Gyobu, add.sprGyobu, If(add IsNot Nothing, add.sprCode, If(batch IsNot Nothing, batch.sprCode, input.sprCode))).Sheets(0)
+
+        If input IsNot Nothing Then
+            Row = sheet.ActiveRowIndex
+            Symd = If(Trim(input.scR.giR.Weibgu) = "1", input.scR.giR.Chymd, input.scR.giR.Inymd)
+        ElseIf Trim(Symd) = "" Then
+            Symd = If(batch IsNot Nothing, batch.deR.dbYm & "01", Replace(add.cmbYmd.Text, "-", ""))
+            If Trim(Symd) = "" Then
+                Msg("해당 내원일이 선택되지 않았습니다.!!!", MessageBoxButtons.OK, 1, "")
+                Return False
+            End If
+        End If
+        If Not CObj(frm).ysRepSeek(ysCode, Symd, tHanbang, notMessage) Then Return False
+        If Not ysCodeRead(gnR, ysCode, Symd, tHanbang) Then Return False
+
+        If Not dupAllow Then
+            For i As Integer = 0 To sheet.GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+                If UCase(Trim(sheet.Cells(i, sheet.Columns("코드").Index).Text)) = UCase(gnR.ysCode) AndAlso
+                   If(input IsNot Nothing, Trim(sheet.Cells(i, sheet.Columns("명칭").Index).Text) <> "", i <> Row) AndAlso
+                   (add Is Nothing OrElse Replace(sheet.Cells(i, sheet.Columns(If(Gyobu, "교부일자", "진료일자")).Index).Text, "-", "") = Symd) Then
+                    If Not notMessage Then Msg("이미 등록된 코드입니다.!!!", MessageBoxButtons.OK, 1, "")
+                    Return False
+                End If
+            Next
+        End If
+        ' The row being typed in (no name yet) is cleared and written over
+        If (input IsNot Nothing OrElse Gyobu) AndAlso Row >= 0 AndAlso Trim(sheet.Cells(Row, sheet.Columns("명칭").Index).Text) = "" Then sheet.ClearRange(Row, 0, 1, sheet.ColumnCount, True)
+
+        If add IsNot Nothing Then
+            gnR.Danga = If(Danga = 0, add.jkDangaSeek(gnR.ysCode, Symd, Yuhyung, "", gnR.Etc6, tHanbang), Danga)
+        ElseIf Danga <> 0 Then
+            gnR.Danga = Danga
+        End If
+        If input Is Nothing Then
+            gnR.Etc6 = CObj(frm).selectMessage(gnR.ysCode, gnR.Myung, gnR.Etc6, If(notSelect, "1", "0"), "")
+            gnR.Gu = gnR.Etc6
+        End If
+        If Gasan Then gnR.Gasangu = "1"
+        gnR.Ilto = If(Ilto = 0, 1, Ilto)
+        gnR.Chongto = If(Chongto = 0, 1, Chongto)
+        gnR.Haesu = If(Haesu = 0, 1, Haesu)
+        gnR.Toyak = gnR.Ilto / gnR.Haesu
+        gnR.Kumak = RoundD(gnR.Ilto * gnR.Chongto * gnR.Danga, 0, False, "")
+        If Trim(gnR.Gasangu) = "1" Then gnR.Kumak1 = gnR.Kumak Else gnR.Kumak2 = gnR.Kumak
+        gnR.Symd = Symd
+        gnR.Ymd = Ymd
+
+        If input IsNot Nothing Then
+            gnR.Eymd = Symd
+            input.gnSpreadInsert(gnR)
+        ElseIf Gyobu Then
+            Dim geR As New geRecord
+            geR.Initialize()
+            geR.ysCode = gnR.ysCode : geR.ysMyung = gnR.Myung : geR.yCode = gnR.yCode : geR.Yakgu = gnR.Yakgu
+            geR.Gu = gnR.Etc6 : geR.Ilto = gnR.Toyak : geR.Haesu = gnR.Haesu : geR.Chongto = gnR.Chongto
+            geR.Gyobu = Val(add.cmbGyobu.Text) : geR.Ymd = Symd : geR.Jkymd = gnR.Jkymd
+            add.geSpreadInsert(geR)
+        ElseIf add IsNot Nothing Then
+            add.gnSpreadInsert(gnR, Row) : add.guComboAdd(Row) : add.guChangeSetting(Row, gnR.Etc6)
+        Else
+            batch.gnSpreadInsert(gnR, Row) : batch.guComboAdd(Row) : batch.guChangeSetting(Row, gnR.Etc6)
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Patient state before an additional-claim save: the special codes (V/F/S) of the entered diagnoses, injury
+    ''' cause, dialysis (V001) and age go to the co-payment switches (scR.swR).
     ''' </summary>
     Public Sub patientConditionCheckOnSimsa(ByRef odeR As DBEntri, ByRef scR As simsaCheckRecord, ByVal clsCalculate As Object)
         Dim specialCode As String = "", Sanghae As String = "", vCode As String = ""
@@ -51,8 +134,9 @@ Partial Module modSimsa
     End Sub
 
     ''' <summary>
-    ''' 심사추가 급여계산 준비: 수진자(wjR)·입원(itR) 정보를 명세서에서 옮기고, 진료내역을 합해 총액(totR)과
-    ''' 투약일수를 만든다. 급여(급여구분 0)만 총진료비에, 진찰료(항 01)는 따로, 상한차액은 모두 더한다.
+    ''' Calculation preparation for an additional claim: copies patient (wjR) and admission (itR) data from the
+    ''' statement and sums the treatment lines into the totals (totR), the statement total and the medication days.
+    ''' Only benefit lines (type 0) count in the total, consultation (item 01) also apart; every price margin counts.
     ''' </summary>
     Public Sub bonCalculateReadyOnSimsa(ByRef odeR As DBEntri, ByRef scR As simsaCheckRecord, ByVal clsCalculate As Object)
         With scR.wjR
@@ -71,10 +155,11 @@ Partial Module modSimsa
                 If Trim(.Gu) <> "" AndAlso Trim(.Gu) <> "0" Then Continue For
                 scR.totR.chongKumak += .Kumak
                 If Trim(.hCode) = "01" Then scR.totR.jinKumak += .Kumak
-                ' 내복약(코드구분 3)의 가장 긴 총투가 투약일수
+                ' Medication days: the longest total days of an oral drug (code type 3)
                 If Trim(.Yakgu) = "3" AndAlso .Chongto > scR.toyakIlsu Then scR.toyakIlsu = .Chongto
             End With
         Next
+        scR.giR.Chong = scR.totR.chongKumak
     End Sub
 
 End Module

@@ -336,7 +336,7 @@ Public Class ListTests
         del()
     End Sub
 
-    ''' <summary>2026년 10월 외래 건강보험 1차: 차수 한 줄, 환자 둘의 명세서(진찰료 한 줄, 상병 하나).</summary>
+    ''' <summary>October 2026 outpatient health insurance batch 1: one chasulist row, two patients' statements (one consultation line, one diagnosis).</summary>
     Private Shared Sub MakeRun(week As String)
         Sql("CALL make_claim_tables('gdisk01', 'eb1202610')")
         Sql("CALL make_claim_tables('gdisk01', 'ebA202610')")
@@ -362,7 +362,7 @@ Public Class ListTests
         Next
     End Sub
 
-    ''' <summary>화면심사를 열고 차수 목록의 첫 줄에서 추가청구(frmSimsaAdd)를 연다.</summary>
+    ''' <summary>Opens the screen review and, from the first batch row, the additional claims (frmSimsaAdd).</summary>
     Private Shared Function OpenSimsaAdd(main As frmChungGu) As frmSimsaAdd
         Dim deR As New modChunggu.DBEntri
         Assert.True(main.Jogun(deR))
@@ -390,19 +390,20 @@ Public Class ListTests
             Dim f = OpenSimsaAdd(main)
             Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
             Assert.Equal({"7801", "7802"}, Enumerable.Range(0, base.RowCount).Select(Function(r) base.Cells(r, base.Columns("차트번호").Index).Text))
-            ' 둘째 환자를 불러 진료내역을 보고, 일련번호 · 접수번호를 넣어 추가청구로 저장한다.
+            ' Loads the second patient, checks the treatment, enters serial and receipt numbers and saves the additional claim (the base statement's total is stale).
+            Sql("UPDATE gieb1202610 SET gi_chong = 1", "gdisk01")
             Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 1, 1, 0, 0, MouseButtons.Left, False, False))
             Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
             Assert.Equal("AA154", code.Cells(0, code.Columns("코드").Index).Text.Trim())
             Ctl(Of Control)(f, "txtIlyun").Text = "7802"
             Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
             Click(f, "cmdCheck")
-            Dim gi = My_SELECT(myCon, "SELECT gi_chart, gi_okchk, gi_etc3, gi_chong FROM giebA202610", "gdisk01")
+            Dim gi = My_SELECT(myCon, "SELECT gi_chart, gi_okchk, gi_etc3, gi_chong, gi_bon + gi_chung FROM giebA202610", "gdisk01")
             Assert.Equal(1, gi.Rows.Count)
-            Assert.Equal({"7802", "1", "2610001", "12000"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & "", gi.Rows(0)("gi_chong") & ""})
+            Assert.Equal({"7802", "1", "2610001", "12000", "12000"}, {gi.Rows(0)("gi_chart") & "", gi.Rows(0)("gi_okchk") & "", gi.Rows(0)("gi_etc3") & "", gi.Rows(0)("gi_chong") & "", gi.Rows(0)(4) & ""})
             Assert.Equal("AA154", My_SELECT(myCon, "SELECT gn_yscode FROM gnebA202610", "gdisk01").Rows(0)(0) & "")
             Assert.Equal(1, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM chasulist WHERE cl_ym = '202610' AND cl_chasu = 'A' AND cl_dc <> '1'").Rows(0)(0)))
-            ' 저장한 명세서는 추가청구 명단에 보인다.
+            ' The saved statement shows in the additional claim list.
             Dim added = Ctl(Of FpSpread)(f, "sprListOfAdd").Sheets(0)
             Assert.Equal("7802", added.Cells(0, added.Columns("차트번호").Index).Text)
         End Using
@@ -419,7 +420,7 @@ Public Class ListTests
         Dim main = OpenMain(month:=10)
         Using New MessageCloser
             Dim f = OpenSimsaAdd(main)
-            ' 두 환자 모두 마약관리 대상 약(ys_etc2 1)을 처방받았다 (7일, 3일).
+            ' Both patients got a managed narcotic (ys_etc2 1) for 7 and 3 days.
             Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_yakgu, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
                   SELECT gi_week, '01', '2', gi_chart, '04', '0', '20261005', 1, 2, 'T643301', '마약', '03', 'T643301', '3', 100, 1, IF(gi_chart = '7801', 7, 3), 700, '20261005', '20261005', 1 FROM gieb1202610", "gdisk01")
             Ctl(Of CheckBox)(f, "chkDrugMangement").Checked = True
@@ -427,7 +428,7 @@ Public Class ListTests
             Assert.Equal(2, base.RowCount)
             Click(f, "cmdCheckAll")
             Assert.Equal("7801,7802", My_SELECT(myCon, "SELECT GROUP_CONCAT(gi_chart ORDER BY gi_chart) FROM giebA202610", "gdisk01").Rows(0)(0) & "")
-            ' 실시료 · 시행료 두 줄, 총투는 그 약의 가장 긴 총투
+            ' Two lines (execution and administration fees); total days are the drug's longest
             Dim al = My_SELECT(myCon, "SELECT gn_chart, gn_chongto, gn_kumak FROM gnebA202610 WHERE gn_yscode = 'AL010' ORDER BY gn_chart", "gdisk01")
             Assert.Equal({"7801", "7801", "7802", "7802"}, al.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
             Assert.Equal({7.0, 21000.0, 3.0, 9000.0}, {CDbl(al.Rows(0)(1)), CDbl(al.Rows(0)(2)), CDbl(al.Rows(2)(1)), CDbl(al.Rows(2)(2))})
@@ -442,7 +443,7 @@ Public Class ListTests
         Dim main = OpenMain(month:=10)
         Using New MessageCloser
             Dim f = OpenSimsaAdd(main)
-            ' 추가청구 A차에 이미 저장된 두 명세서
+            ' Two statements already saved in additional batch A
             For Each t In {"gi", "gn", "gs"}
                 Sql($"INSERT INTO {t}ebA202610 SELECT * FROM {t}eb1202610", "gdisk01")
             Next
@@ -472,7 +473,7 @@ Public Class ListTests
             For r = 0 To 1
                 base.Cells(r, base.Columns("C").Index).Value = True
             Next
-            ' 일괄입력 창에 코드를 넣고 확인한다.
+            ' Enters the code in the batch entry window and confirms.
             Using New DialogWatcher(Of frmSimsaAddBatch)(
                 Sub(b)
                     Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
@@ -493,6 +494,83 @@ Public Class ListTests
         Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
     End Sub
 
+    ''' <summary>Right-clicks row of the form's sprCode and picks the menu item named item, as a user does.</summary>
+    Private Shared Sub PickMenu(f As Form, row As Integer, item As String)
+        Dim spr = Ctl(Of FpSpread)(f, "sprCode")
+        spr.Sheets(0).SetActiveCell(row, 1)
+        Handler(f, "sprCode_CellClick", New CellClickEventArgs(spr.Sheets(0), row, 1, 0, 0, MouseButtons.Right, False, False))
+        spr.ContextMenuStrip.Show(spr, Point.Empty)
+        spr.ContextMenuStrip.Items.Find(item, True)(0).PerformClick()
+        spr.ContextMenuStrip.Close()
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_menu_offers_the_license_change_for_a_36_item_and_deletes_the_line()
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0), 1, 1, 0, 0, MouseButtons.Left, False, False))
+            Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
+            ' A 01/36 item treated on 2026-10-05
+            code.Cells(0, code.Columns("약수가항코드").Index).Text = "01"
+            code.Cells(0, code.Columns("약수가목코드").Index).Text = "36"
+            PickMenu(f, 0, "mnuDelete")
+            Assert.True(f.GetType().GetProperty("mnuMeonheo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f).Visible)
+            Assert.Equal("", code.Cells(0, code.Columns("코드").Index).Text.Trim())
+        End Using
+        CloseSimsa(main)
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_batch_menu_deletes_the_line_of_the_batch_entry()
+        Dim codes = "('AL010', 'AL020')"
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '0', '0102'), ('AL020', '0', '0102')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '관리료1', '3000', '0'), ('AL020', '20260101', 'AL020', '관리료2', '2000', '0')")
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            For r = 0 To 1
+                base.Cells(r, base.Columns("C").Index).Value = True
+            Next
+            ' Two codes entered, the first deleted again through the menu
+            Using New DialogWatcher(Of frmSimsaAddBatch)(
+                Sub(b)
+                    Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
+                    For r = 0 To 1
+                        sh.Cells(r, 1).Text = If(r = 0, "AL010", "AL020")
+                        sh.SetActiveCell(r, 1)
+                        Handler(b, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
+                    Next
+                    PickMenu(b, 0, "mnuDelete")
+                    Ctl(Of Button)(b, "btnOk").PerformClick()
+                End Sub)
+                Click(f, "cmdCheckBatch")
+            End Using
+            Assert.Equal("AL020,AL020", My_SELECT(myCon, "SELECT GROUP_CONCAT(gn_yscode ORDER BY gn_chart) FROM gnebA202610 WHERE gn_yscode LIKE 'AL0%'", "gdisk01").Rows(0)(0) & "")
+        End Using
+        CloseSimsa(main)
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_day_calculation_splits_the_co_payment_at_the_kibon_rate()
+        ' The claim check reads kibon and hands it to the day's calculation (modCheck.ackGubunSetting)
+        Sql("REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 40)")
+        Dim calc As New cspCalculate.clsCalculate
+        calc.dllSetting(myCon, WSREC, WKSREC, False, False, False)
+        Dim totR As New cspCalculateStructure.clsCalculateStructure.totalRecord
+        totR.Initialize()
+        totR.chongKumak = 12000
+        calc.bonCalculate(totR, Nothing, calc.kibonRead("01", "20261005", "04", False), Nothing, Nothing, "2", "04", "20261005", "0", "", "A", "", "01", "")
+        Sql("DELETE FROM kibon WHERE ki_saup = '01' AND ki_symd = '20000101' AND ki_no = 8")
+        Assert.Equal({4800.0, 7200.0}, {totR.bonKumak, totR.chungKumak})
+    End Sub
+
     <Fact>
     Public Sub SimsaInputCode_adds_the_chosen_code_to_the_statement()
         Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
@@ -504,7 +582,7 @@ Public Class ListTests
         Assert.True(main.Jogun(deR))
         MakeRun(deR.dbWeek)
         Dim scR As New cspCalculateStructure.clsCalculateStructure.simsaCheckRecord
-        ' 화면심사에서 보고 있는 명세서
+        ' The statement open in the screen review
         scR.giR.Initialize()
         With scR.giR
             .Week = deR.dbWeek : .Saup = "01" : .Weibgu = "2" : .Chart = "7801" : .Yuhyung = "04" : .ackGubun = "0"
@@ -514,7 +592,7 @@ Public Class ListTests
             Dim f As New frmSimsaInputCode With {.deR = deR, .scR = scR}
             f.Show()
             Application.DoEvents()
-            ' 코드검색에서 고른 코드 (코드 · 명칭 · 구분을 탭으로)
+            ' The code chosen in the code search (code, name, type, tab-separated)
             f.YakCodeString = "AL010" & vbTab & "마약류관리료" & vbTab & "0"
             f.Read_YakCode()
             Click(f, "cmdAdd")
@@ -544,7 +622,7 @@ Public Class ListTests
             Dim c = Application.OpenForms.OfType(Of frmSimsaChamgo)().Single()
             Dim cmb = Ctl(Of ComboBox)(c, "cmbChamgo")
             cmb.SelectedIndex = cmb.FindString("MX999")
-            ' 자주 쓰는 참고사항을 더블클릭해 넣고 추가한다.
+            ' Double-clicks a frequent remark and adds it.
             Dim phrases = Ctl(Of FpSpread)(c, "sprCode").ActiveSheet
             Dim row = Enumerable.Range(0, phrases.RowCount).First(Function(r) phrases.Cells(r, phrases.Columns("코드").Index).Text = "T9001")
             Handler(c, "sprCode_CellDoubleClick", New CellClickEventArgs(phrases, row, 1, 0, 0, MouseButtons.Left, False, False))
