@@ -1,3 +1,4 @@
+' Stands in for the EMR's code picker ComPublic.frmYscodes.
 Imports System.Data
 Imports System.Drawing
 Imports System.Windows.Forms

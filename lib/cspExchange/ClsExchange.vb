@@ -1,4 +1,4 @@
-' Licence number change (cspExchange.dll, called through DllReflection): picks one of the
+' Stands in for the EMR's cspExchange. Licence number change (cspExchange.dll, called through DllReflection): picks one of the
 ' practitioners on duty on the day and swaps the licence kind and number.
 Imports System.Drawing
 Imports System.Windows.Forms

@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.Windows.Forms
 Imports cspModCommon.modCommon
 
-' EMR base data module (called through DllReflection("cspKicho.dll", "clsKicho")). Holds only the
+' Stands in for the EMR's base data module cspKicho (called through DllReflection("cspKicho.dll", "clsKicho")). Holds only the
 ' outpatient periods (tr) that claim search calls.
 Namespace cspKicho
     Public Class clsKicho

@@ -137,7 +137,7 @@ Namespace cspModCommon
         End Sub
     End Class
 
-    ''' <summary>EMR logs and upload (modCommon.Ref.CspLogs).</summary>
+    ''' <summary>Stands in for the EMR's logs and claim upload service (modCommon.Ref.CspLogs).</summary>
     Public Class RefRecord
         Public CspLogs As New CspLogsService
     End Class

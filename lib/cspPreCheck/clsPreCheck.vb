@@ -1,4 +1,4 @@
-' Shows the claim pre-check results (called late through DllReflection("cspPreCheck.dll", ...)).
+' Stands in for the EMR's pre-check viewer cspPreCheck. Shows the claim pre-check results (called late through DllReflection("cspPreCheck.dll", ...)).
 ' Per check site: 1 smart check (smartcheckbase), 2 error check (pcheckrslt, written by the pre-check program), 3 ROI check (roicheckresult). Result tables are in the main DB (WSREC.DBDir).
 Imports cspModCommon.modCommon
 

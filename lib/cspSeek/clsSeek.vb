@@ -1,4 +1,4 @@
-' Lookup windows (loaded late through DllReflection("cspSeek.dll", "clsSeek")): diagnosis and base
+' Stands in for the EMR's cspSeek. Lookup windows (loaded late through DllReflection("cspSeek.dll", "clsSeek")): diagnosis and base
 ' code (dp) pickers, drug information.
 Imports MySql.Data.MySqlClient
 Imports cspModCommon.modCommon
