@@ -13,7 +13,7 @@ classes=$(grep -l "<Collection(\"db\")>" tests/*.vb | xargs grep -hoP "^Public C
 out=$(mktemp)
 rc=0
 for c in $classes; do
-  xvfb-run -a -s '-screen 0 1600x1000x24' timeout 600 mono "$runner" "$dll" -parallel none -class "braneTec.Tests.${c}Tests" | tee -a "$out" || rc=1
+  xvfb-run -a -s '-screen 0 1600x1000x24' timeout -k 10 600 mono "$runner" "$dll" -parallel none -class "braneTec.Tests.${c}Tests" | tee -a "$out" || rc=1
 done
 # Also writes the summary as "N passed, N failed".
 sed -nE 's/.*Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+), Skipped: ([0-9]+).*/\1 \2 \3 \4/p' "$out" |

@@ -213,7 +213,7 @@ Public Class EDITests
         CloseAll(main)
         Cleanup()
     End Sub
-    ''' <summary>송신 폴더가 설정(EdiSendDir)의 임시 VAN 폴더를 가리키게 하고 SAM 파일 둘과 남을 파일 하나를 만든다.</summary>
+    ''' <summary>Points the send folder setting (EdiSendDir) at a temporary VAN folder and makes two SAM files and one file that stays.</summary>
     Private Shared Function SendSetup(ByRef samDir As String, ByRef sendDir As String) As String
         samDir = Path.Combine(BasePath, "HIRAEDI", "SEND")
         Dim kt = Path.Combine(Path.GetTempPath(), "editest_kt")

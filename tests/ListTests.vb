@@ -3,13 +3,13 @@ Imports cspModCommon.modCommon
 Imports FarPoint.Win.Spread
 Imports Xunit
 
-''' <summary>청구명단 · 청구서 출력 · 청구현황 · 보훈 명단 · 처방자료이동 · 추가청구: 메인 화면의 단추로 열어 돌린다.</summary>
+''' <summary>Roster, archive print, cover sheet, veterans list, order data move, additional claims: each opened by its button on the main window.</summary>
 <Collection("db")>
 Public Class ListTests
 
-    ''' <summary>메인 화면을 2026년 11월 · 사업자 01 · 건강보험 · 1차 조건으로 연다 (ib: 입원).</summary>
+    ''' <summary>Opens the main window on November 2026, site 01, health insurance, batch 1 (ib: inpatient).</summary>
     Private Shared Function OpenMain(Optional ib As Boolean = False, Optional month As Integer = 11) As frmChungGu
-        cUsrR = UserLoad("tester")  ' 호스트가 넘기는 사용자
+        cUsrR = UserLoad("tester")  ' The user the host hands on
         Dim f As New frmChungGu
         f.Show()
         Application.DoEvents()
@@ -22,7 +22,7 @@ Public Class ListTests
         Return f
     End Function
 
-    ''' <summary>메인 화면의 단추를 눌러 열린 화면.</summary>
+    ''' <summary>The screen that the main window's button opens.</summary>
     Private Shared Function OpenScreen(Of T As Form)(main As frmChungGu, button As String) As T
         Ctl(Of Button)(main, button).PerformClick()
         Application.DoEvents()
@@ -38,13 +38,13 @@ Public Class ListTests
         My_EXECUTE(myCon, text, db)
     End Sub
 
-    ''' <summary>폼의 비공개 처리기(격자 이벤트 등)를 부른다.</summary>
+    ''' <summary>Calls a form's private handler (grid events and the like).</summary>
     Private Shared Sub Handler(f As Object, name As String, e As EventArgs)
         f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {f, e})
         Application.DoEvents()
     End Sub
 
-    ''' <summary>T 가 모달로 뜨면 look 으로 살펴본 뒤 닫는다.</summary>
+    ''' <summary>When T shows as a modal form, looks at it with look and closes it.</summary>
     Private Class DialogWatcher(Of T As Form)
         Implements IDisposable
         Private WithEvents tmr As New Timer With {.Interval = 100}
@@ -77,14 +77,14 @@ Public Class ListTests
              ('01', '1', '7002', '04', '07', '20261107', '1', '0', '1', '1')", "jinryo01")
         Dim main = OpenMain()
         Using New MessageCloser
-            ' 외래 · 건강보험: 7002 의 급여(05)와 입원 진료는 빠진다.
+            ' Outpatient, health insurance: 7002's medical aid (05) and inpatient visits are left out.
             Dim f = OpenScreen(Of frmChungMyungdan)(main, "btnChungMyungdan")
             Assert.True(f.Visible)
             Click(f, "btnMyungDanSearch")
             Dim sh = f.sprMyungdan.Sheets(0)
             Assert.Equal(2, sh.RowCount)
             Assert.Equal("00007001", sh.Cells(0, sh.Columns("차트번호").Index).Text)
-            ' 날짜 칸은 1일이 6번째 열: 3일 · 10일에 표시
+            ' Day columns start with the 1st in the 6th column: marks on the 3rd and the 10th
             Assert.NotNull(sh.Cells(0, 3 + 5).Value)
             Assert.NotNull(sh.Cells(0, 10 + 5).Value)
             Assert.Null(sh.Cells(0, 5 + 5).Value)
@@ -106,14 +106,14 @@ Public Class ListTests
         Sql("DELETE FROM bh WHERE bh_chart = '7101'")
         Sql("CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))")
         Sql("DELETE FROM caresupply WHERE cs_jumin = '5001011234567'")
-        ' 7102 는 자격 자료가 없어 조회가 실패한다.
+        ' 7102 has no eligibility data, so its lookup fails.
         Sql("INSERT INTO it (it_chart, it_jumin, it_fymd, it_ibymd, it_jinchal, it_gongsang) VALUES
              ('7101', '5001011234567', '20261020', '20261020', '01', '0'), ('7102', '6001011234567', '20261021', '20261021', '01', '0')")
         Sql("INSERT INTO ich (ch_itauto, ch_chart, ch_saup, ch_yuhyung, ch_startymd, ch_endymd, ch_kwamok, ch_gubun, ch_etc2)
              SELECT it_auto, it_chart, '01', '05', '20261101', '20261115', '01', '2', '1' FROM it WHERE it_chart IN ('7101', '7102')")
         Sql("INSERT INTO wj (wj_chart, wj_csuname) VALUES ('7101', '박입원'), ('7102', '조회불가')")
         Sql("INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd, bh_saupkiho) VALUES ('7101', '05', '20260101', '31100')")
-        ' 시작일에는 급여 1종, 종료일에는 건강보험으로 바뀐 자격
+        ' Eligibility: medical aid class 1 on the first day, health insurance on the last
         Sql("INSERT INTO caresupply VALUES ('5001011234567', '20260101', '20261109', '05', '1', '31100', '', '20260101', '희귀,중증'),
                                            ('5001011234567', '20261110', '', '04', '1', '31100', '', '20261110', '')")
         Dim main = OpenMain(ib:=True)
@@ -127,7 +127,7 @@ Public Class ListTests
             Dim cell = Function(name As String, col As String) sh.Cells(row(name), sh.Columns(col).Index).Text
             Assert.Equal({"05", "04", "1"}, {cell("박입원", "유형2"), cell("박입원", "유형3"), cell("박입원", "변경")})
             Assert.Equal({"", "1"}, {cell("조회불가", "유형2"), cell("조회불가", "변경")})
-            ' 세부내역 단추: 두 일자의 자격 등록정보를 보인다.
+            ' The detail button shows the eligibility records of both days.
             Dim lines As New List(Of String)
             Using New DialogWatcher(Of frmChungQualifyInfo)(Sub(q) lines.AddRange(Ctl(Of ListBox)(q, "lstStart").Items.Cast(Of String)))
                 Handler(f, "sprMyungdan_CellClick", New CellClickEventArgs(sh, row("박입원"), sh.Columns("세부내역").Index, 0, 0, MouseButtons.Left, False, False))
@@ -155,13 +155,13 @@ Public Class ListTests
             Ctl(Of CheckBox)(f, "optBohum").Checked = True
             Ctl(Of TextBox)(f, "txtChasu").Text = "1"
             Dim week = Ctl(Of ComboBox)(f, "cmbWeek").SelectedValue & ""
-            ' 보훈 감면(gi_etc6) 대상 둘 중 국비(gi_etc21 '1')는 1번 시트에 오지 않고, 비대상은 빠진다.
+            ' Of the two veterans' reductions (gi_etc6), the state-paid one (gi_etc21 '1') is not on sheet 1; the one without is left out.
             Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_suname, gi_jumin, gi_inymd, gi_dup, gi_etc6, gi_etc7, gi_etc21, gi_etc8, gi_ilsu, gi_chong, gi_bon, gi_chung) VALUES
                  ('{week}', '01', '2', '04', '7201', '최보훈', '5001011234567', '20261103', 1, '1', 'B-77', '0', '3000', 2, 40000, 12000, 28000),
                  ('{week}', '01', '2', '04', '7202', '국비', '5001011234568', '20261104', 1, '1', 'B-78', '1', '0', 1, 10000, 3000, 7000),
                  ('{week}', '01', '2', '04', '7203', '일반', '5001011234569', '20261105', 1, '', '', '0', '0', 1, 10000, 3000, 7000)", "gdisk01")
             Click(f, "cmdSearch")
-            ' 요양기호가 3으로 시작하지 않는 기관은 두 번째 시트에 보인다.
+            ' A clinic whose care number does not start with 3 shows on the second sheet.
             Dim sh = CType(f.Controls.Find("sprList", True).Single(), FpSpread).ActiveSheet
             Assert.Equal("보훈감면리스트 ", sh.SheetName)
             Assert.Equal(1, sh.RowCount)
@@ -236,7 +236,7 @@ Public Class ListTests
             Sql("DELETE FROM chasulist WHERE cl_ym = '202611' AND cl_saup = '01'")
             Sql($"INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_dc, cl_jupsuno)
                   VALUES ('0', '01', '202611', '2', 'e', 'b', '1', '04', '{week}', '0', '2611-0042')")
-            ' 보험(수탁 40) 두 건, 급여(50) 한 건: 보험만 센다.
+            ' Two health insurance (40) and one medical aid (50) claims: only health insurance counts.
             Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_inymd, gi_dup, gi_sutak, gi_chong, gi_bon, gi_chung) VALUES
                  ('{week}', '01', '2', '04', '7401', '20261103', 1, '40', 30000, 9000, 21000),
                  ('{week}', '01', '2', '04', '7402', '20261104', 1, '40', 15000, 4500, 10500),
@@ -275,7 +275,7 @@ Public Class ListTests
             Dim f = OpenScreen(Of frmChungHyunHyangDetail)(main, "btnChungHyunHyangDetail")
             Click(f, "btnSearch")
             Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(0)
-            ' 차수 둘, 유형 · 외래 · 사업자 · 양방 소계, 합계
+            ' Two batches, subtotals by type, outpatient, site and western medicine, and the total
             Assert.Equal(7, sh.RowCount)
             Dim col = Function(r As Integer, c As String) sh.Cells(r, sh.Columns(c).Index).Text
             Assert.Equal({"2611-0042", "2", "45,000"}, {col(0, "접수증"), col(0, "건수"), col(0, "요양급여비용총액")})
@@ -290,7 +290,7 @@ Public Class ListTests
 
     <Fact>
     Public Sub DataMove_copies_the_checked_patients_orders_into_the_claim_copies()
-        ' 메인 화면의 기간을 날짜 글자(yyyy-MM-dd)로 읽는다: EMR 의 PC 처럼 한국어 문화권
+        ' The main window's period is read as date text (yyyy-MM-dd): Korean culture, as on the EMR's PCs
         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
         Sql("CALL make_month_tables('jinryo01', '202611')")
         Dim del = Sub()
@@ -310,7 +310,7 @@ Public Class ListTests
              ('01', '2', '00007601', '04', '01', '20261103', '1', 'AA154', '0'),
              ('01', '2', '00007601', '04', '01', '20261103', '2', '643301', '0'),
              ('01', '2', '00007602', '04', '01', '20261105', '1', 'AA154', '0')", "jinryo01")
-        ' 처방의 수량 · 금액 칸은 EMR 이 숫자로 채운다.
+        ' The EMR fills the orders' quantity and amount columns with numbers.
         Sql("UPDATE jy202611 SET jy_mcauto = 0, jy_danga = 1500, jy_jumsu = 0, jy_ilto = 1, jy_haesu = 1, jy_chongto = 1, jy_htoyak = 0, jy_gyobu = 0,
              jy_kumak = 1500, jy_rilto = 0, jy_milto = 0, jy_lilto = 0, jy_dilto = 0, jy_bilto = 0, jy_orderchongto = 1, jy_oilto = 1, jy_ohaesu = 1,
              jy_ochongto = 1 WHERE jy_chart IN ('00007601', '00007602')", "jinryo01")
@@ -322,7 +322,7 @@ Public Class ListTests
             Dim sh = Ctl(Of FpSpread)(f, "sprDataMove").Sheets(1)
             Dim charts = Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text).ToList()
             Assert.Equal({"00007601", "00007602"}, charts.Where(Function(c) c.StartsWith("000076")))
-            ' 한이동만 골라 옮긴다.
+            ' Only 한이동 is picked and moved.
             sh.Cells(charts.IndexOf("00007601"), sh.Columns("C").Index).Value = True
             Click(f, "btnOk")
             Dim moved = My_SELECT(myCon, "SELECT jr_chart, jr_ymd, jr_chong FROM cjr202611 WHERE jr_chart LIKE '000076%' ORDER BY jr_ymd", "jinryo01")

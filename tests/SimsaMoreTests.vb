@@ -411,7 +411,7 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
-    ''' <summary>사전점검(착오점검, 사이트 2): 명세서를 열면 점검 결과가 보이고, 그 줄을 더블클릭하면 cspPreCheck 가 점검 내용을 보인다.</summary>
+    ''' <summary>Pre-check (error check, site 2): opening the statement shows the check results; a double-click on a line shows its content through cspPreCheck.</summary>
     <Fact>
     Public Sub Simsa_shows_the_precheck_results_and_their_detail()
         Dim using0 = WSREC.preCheckUsing, site0 = WSREC.preCheckSite

@@ -1,4 +1,4 @@
-' EMR 공용 모듈 (DB 접근): MariaDB 를 MySql.Data 와 Dapper 로 쓴다.
+' EMR common module (database access): MariaDB through MySql.Data and Dapper.
 Imports System.Data.Odbc
 Imports System.Security.Cryptography
 Imports Dapper
@@ -8,7 +8,7 @@ Namespace cspModCommon
 
     Partial Public Module modCommon
 
-        ''' <summary>dbName 의 DB 를 현재 DB 로 하고 (비면 연결의 기본 DB), 닫혀 있으면 연다.</summary>
+        ''' <summary>Makes dbName the current database (blank: the connection's default) and opens a closed connection.</summary>
         Private Sub UseDb(ByVal con As IDbConnection, ByVal dbName As String)
             If con.State <> ConnectionState.Open Then con.Open()
             If Trim(dbName & "") = "" Then dbName = New MySqlConnectionStringBuilder(con.ConnectionString).Database
@@ -17,7 +17,7 @@ Namespace cspModCommon
             End If
         End Sub
 
-        ''' <summary>cspModels 의 행 모델이면 머리 붙은 열(gi_chart)을 속성(Chart)에 잇는다.</summary>
+        ''' <summary>For a cspModels row model, maps the prefixed columns (gi_chart) to its properties (Chart).</summary>
         Private Sub MapModel(ByVal t As Type)
             If t.Assembly Is GetType(cspModels.RowMap).Assembly Then cspModels.RowMap.Use(t)
         End Sub
@@ -27,7 +27,7 @@ Namespace cspModCommon
             UseDb(con, dbName)
             Dim dt As New DataTable
             Using rd = con.ExecuteReader(sql, prm)
-                ' DataTable.Load 는 기본키 열로 행을 합쳐 버리므로, 어댑터처럼 읽은 행을 그대로 담는다.
+                ' DataTable.Load merges rows on key columns: keep every row read, as an adapter does.
                 Call New ReaderAdapter().FillFrom(dt, rd)
             End Using
             Return dt
@@ -40,7 +40,7 @@ Namespace cspModCommon
             End Function
         End Class
 
-        ''' <summary>여러 SELECT 결과를 DataSet 으로 (표 이름 tableName, tableName1, ...).</summary>
+        ''' <summary>Several SELECT results as a DataSet (tables tableName, tableName1, ...).</summary>
         Public Function My_SELECT_dS(ByVal con As MySqlConnection, ByVal sql As String, ByVal dbName As String,
                                      Optional ByVal tableName As String = "Table") As DataSet
             UseDb(con, dbName)
@@ -51,7 +51,7 @@ Namespace cspModCommon
             Return ds
         End Function
 
-        ''' <summary>실행하고 영향받은 행 수를 돌려준다.</summary>
+        ''' <summary>Executes and returns the number of rows affected.</summary>
         Public Function My_EXECUTE(ByVal con As IDbConnection, ByVal sql As String, Optional ByVal dbName As String = "",
                                    Optional ByVal prm As Object = Nothing) As Integer
             UseDb(con, dbName)
@@ -79,7 +79,7 @@ Namespace cspModCommon
             Return con.QuerySingleOrDefault(Of T)(sql, prm)
         End Function
 
-        ''' <summary>work 를 한 트랜잭션으로 실행한다. 오류면 되돌리고, showError 면 알린 뒤 False.</summary>
+        ''' <summary>Runs work in one transaction. On an error it rolls back, tells the user when showError, and returns False.</summary>
         Public Function Transaction(ByVal con As IDbConnection, ByVal work As Action, Optional ByVal showError As Boolean = True) As Boolean
             UseDb(con, "")
             Dim tr = con.BeginTransaction()
@@ -164,26 +164,26 @@ Namespace cspModCommon
             End Select
         End Function
 
-        ' ── 주민번호 암호화: MariaDB AES_ENCRYPT/AES_DECRYPT, 키는 설정 파일 [Crypt] Key ──
+        ' ---- Resident number encryption: MariaDB AES_ENCRYPT/AES_DECRYPT, key from the settings file [Crypt] Key ----
         Private ReadOnly Property CryptKey As String
             Get
                 Return IniValue("Crypt", "Key")
             End Get
         End Property
 
-        ''' <summary>값을 암호화하는 SQL 식 (따옴표 없이 바로 넣는다).</summary>
+        ''' <summary>SQL expression that encrypts the value (inserted as it is, without quotes).</summary>
         Public Function Encryptsql(ByVal value As String) As String
             Return $"HEX(AES_ENCRYPT('{MySqlHelper.EscapeString(value & "")}', '{MySqlHelper.EscapeString(CryptKey)}'))"
         End Function
 
-        ''' <summary>열을 복호화해 alias 로 돌려주는 SQL 식. 암호문이 아니면 값 그대로.</summary>
+        ''' <summary>SQL expression that decrypts the column as alias; a value that is not encrypted comes back as it is.</summary>
         Public Function Decryptsql(ByVal col As String, ByVal aliasName As String) As String
             Return $"IFNULL(CAST(AES_DECRYPT(UNHEX({col}), '{MySqlHelper.EscapeString(CryptKey)}') AS CHAR), {col}) AS {aliasName}"
         End Function
 
         ''' <summary>
-        ''' enctype 이 암호화 표시("1"/"Y") 이고 값이 AES_ENCRYPT 의 HEX 이면 복호화한다. 아니면 값 그대로.
-        ''' (MariaDB 방식: AES-128-ECB, 키를 16바이트로 XOR 접기, PKCS7)
+        ''' Decrypts the value when enctype marks it encrypted ("1"/"Y") and it is AES_ENCRYPT hex; otherwise the value as it is.
+        ''' (MariaDB's way: AES-128-ECB, the key XOR-folded to 16 bytes, PKCS7)
         ''' </summary>
         Public Function DecryptValue(ByVal value As String, ByVal enctype As String) As String
             value = Trim(value & "")
