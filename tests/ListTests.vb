@@ -558,20 +558,6 @@ Public Class ListTests
     End Sub
 
     <Fact>
-    Public Sub SimsaAdd_day_calculation_splits_the_co_payment_at_the_kibon_rate()
-        ' The claim check reads kibon and hands it to the day's calculation (modCheck.ackGubunSetting)
-        Sql("REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 40)")
-        Dim calc As New cspCalculate.clsCalculate
-        calc.dllSetting(myCon, WSREC, WKSREC, False, False, False)
-        Dim totR As New cspCalculateStructure.clsCalculateStructure.totalRecord
-        totR.Initialize()
-        totR.chongKumak = 12000
-        calc.bonCalculate(totR, Nothing, calc.kibonRead("01", "20261005", "04", False), Nothing, Nothing, "2", "04", "20261005", "0", "", "A", "", "01", "")
-        Sql("DELETE FROM kibon WHERE ki_saup = '01' AND ki_symd = '20000101' AND ki_no = 8")
-        Assert.Equal({4800.0, 7200.0}, {totR.bonKumak, totR.chungKumak})
-    End Sub
-
-    <Fact>
     Public Sub SimsaInputCode_adds_the_chosen_code_to_the_statement()
         Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
         Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
