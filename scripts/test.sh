@@ -5,7 +5,11 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 export MONO_IOMAP=all
 dotnet build braneTec.slnx -v q -clp:NoSummary -nologo
-runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+# The runner runs from the test output folder: that is the program folder (Application.StartupPath)
+# where the module reads its statement templates.
+tools=$(dirname "$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)")
+cp "$tools"/xunit.console.exe* "$tools"/xunit.runner.*.dll tests/bin/Debug/net48/
+runner=tests/bin/Debug/net48/xunit.console.exe
 dll=tests/bin/Debug/net48/braneTec.Tests.dll
 # The EDI folders that earlier runs left under the test output go too, as on a new machine.
 rm -rf tests/bin/Debug/net48/HIRAEDI

@@ -12,13 +12,9 @@ Partial Public Class frmEDIReady
         If UCase(Strings.Left(ServerConnect(ODBC_myCon, "3306", ""), 1)) <> "Y" Then Exit Sub
 
         Try
-            ODBC_myCon.ChangeDatabase("CPM")
-            Dim cmd As New OdbcCommand("SELECT pl_yh, pl_local, pl_gubun, pl_version, pl_license, pl_etc1, pl_etc2, pl_etc3 FROM programlicense WHERE pl_etc1 <= ?", ODBC_myCon)
-            cmd.Parameters.AddWithValue("ym", Ym)
-            Dim dt As New DataTable
-            Dim da As New OdbcDataAdapter(cmd)
-            da.Fill(dt)
+            Dim dt As DataTable = ODBC_SELECT(ODBC_myCon, "SELECT pl_yh, pl_local, pl_gubun, pl_version, pl_license, pl_etc1, pl_etc2, pl_etc3 FROM programlicense", "CPM")
             For Each r As DataRow In dt.Rows
+                If r("pl_etc1") & "" > Ym Then Continue For
                 plTableAdd(r("pl_yh") & "", r("pl_local") & "", r("pl_gubun") & "", r("pl_version") & "", r("pl_license") & "", r("pl_etc1") & "", r("pl_etc2") & "", r("pl_etc3") & "")
             Next
         Catch ex As Exception

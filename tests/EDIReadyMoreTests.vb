@@ -30,7 +30,7 @@ Public Class EDIReadyMoreTests
                         My_EXECUTE(myCon, $"DELETE FROM gh WHERE gh_ymd LIKE '{Ym}%'", WSREC.DBDir)
                         My_EXECUTE(myCon, "DELETE FROM sk WHERE sk_etc1 = 'edimore'", WSREC.DBDir)
                     End Sub
-        Using New MessageLog
+        Using New MessageCloser
             Try
                 main.Show()
                 Application.DoEvents()
@@ -140,7 +140,7 @@ Public Class EDIReadyMoreTests
         WithKind(opt, inpatient, han,
             Sub(main, f)
                 Patient(f.deR, f.deR.dbSYuhyung, sutak, If(sutak = "70", "0100001", "0"), ver)
-                Assert.True(Build(f, method, ver), String.Join(" / ", MessageLog.Texts))
+                Assert.True(Build(f, method, ver), String.Join(" / ", MessageCloser.Texts))
                 Assert.Equal(head, Field(Records(SendFile(headFile))(0), 0, KSC.GetByteCount(head)))
                 Dim a = Records(SendFile(patFile))(patRec)
                 Assert.Equal("홍길동" & Space(14), Field(a, nameAt, 20))
@@ -255,7 +255,7 @@ Public Class EDIReadyMoreTests
                         End Sub, AddressOf btn.PerformClick)
                     Try
                         Patient(f.deR, "08", "80")
-                        Assert.True(Build(f, "V071SanjaeReady", "071"), String.Join(" / ", MessageLog.Texts))
+                        Assert.True(Build(f, "V071SanjaeReady", "071"), String.Join(" / ", MessageCloser.Texts))
                         Dim r = Records(SendFile("M010.2"))(0)
                         Assert.Equal("2026100001" & "2026100120261031" & "1" & "1" & "0010" & "0002", Field(r, 0, 36))
                     Finally
@@ -289,42 +289,11 @@ Public Class EDIReadyMoreTests
                     Assert.Equal("1 5", String.Join(" ", My_SELECT(myCon, $"SELECT gh_doctor, gh_movesu FROM gh WHERE gh_ymd = '{Ym}03'", WSREC.DBDir).Rows(0).ItemArray))
 
                     Patient(f.deR, "04", "40", doctorDays:=False)
-                    Assert.True(Build(f, "V087Ready_Han", "091"), String.Join(" / ", MessageLog.Texts))
+                    Assert.True(Build(f, "V087Ready_Han", "091"), String.Join(" / ", MessageCloser.Texts))
                     Assert.True(File.Exists(SendFile("K020.1")))
                 Finally
                     My_EXECUTE(myCon, "DELETE FROM doctor WHERE doctor_code = 'EDIM'", WSREC.DBDir)
                 End Try
             End Sub)
-    End Sub
-End Class
-
-''' <summary>
-''' Closes the module's message boxes and collects their text (Mono's MessageBox form keeps the text in msgbox_text).
-''' A WinForms timer on the same thread runs inside the modal loop too.
-''' </summary>
-Public Class MessageLog
-    Implements IDisposable
-    Private WithEvents tmr As New Timer With {.Interval = 50}
-    Public Shared Texts As New List(Of String)
-
-    Public Sub New()
-        Texts.Clear()
-        tmr.Start()
-    End Sub
-
-    Private Sub tmr_Tick(sender As Object, e As EventArgs) Handles tmr.Tick
-        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
-                Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
-                Texts.Add(If(fi IsNot Nothing, fi.GetValue(f) & "", f.Text))
-                f.DialogResult = DialogResult.OK
-                f.Close()
-            End If
-        Next
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        tmr.Stop()
-        tmr.Dispose()
     End Sub
 End Class

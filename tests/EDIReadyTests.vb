@@ -163,7 +163,7 @@ Public Class EDIReadyTests
                 Application.DoEvents()
 
                 ' The A/S message is EDIReadyJogun's first check: it stops before the claim number is taken.
-                Assert.Equal(1, closer.Count)
+                Assert.Equal({"A/S 계약기간이 지났습니다. 담당자에게 문의하세요.!!"}, MessageCloser.Texts)
                 Assert.Equal("", Ctl(Of TextBox)(main, "txtChungguNo").Text)
                 AssertNothingWritten(f, sendDir)
             End Sub)
@@ -182,7 +182,7 @@ Public Class EDIReadyTests
                 CallPrivate(f, "EDIReady", 0)
                 Application.DoEvents()
 
-                Assert.True(closer.Count >= 1)
+                Assert.Contains(MessageCloser.Texts, Function(t) t.Contains("승인번호가 없습니다"))
                 AssertNothingWritten(f, sendDir)
             End Sub)
     End Sub

@@ -279,6 +279,7 @@ Public Class EDITests
         Dim saved = WSREC.EdiSendDir
         Dim kt = SendSetup(samDir, sendDir)
         Dim main = OpenMain(jabo:=True)
+        File.Delete(Path.Combine("c:", "hira", "ddmd", "Log", "exam.log"))
         Try
             Using closer As New MessageCloser
                 EDIMenu(main, 5101)

@@ -512,11 +512,15 @@ Public Class ListTests
             Dim f = OpenSimsaAdd(main)
             Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0), 1, 1, 0, 0, MouseButtons.Left, False, False))
             Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
-            ' A 01/36 item treated on 2026-10-05
+            Dim meonheo = f.GetType().GetProperty("mnuMeonheo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f)
+            ' A 01/99 item has no license change; a 01/36 item treated on 2026-10-05 has
             code.Cells(0, code.Columns("약수가항코드").Index).Text = "01"
+            code.Cells(0, code.Columns("약수가목코드").Index).Text = "99"
+            Handler(f, "sprCode_CellClick", New CellClickEventArgs(code, 0, 1, 0, 0, MouseButtons.Right, False, False))
+            Assert.False(meonheo.Visible)
             code.Cells(0, code.Columns("약수가목코드").Index).Text = "36"
             PickMenu(f, 0, "mnuDelete")
-            Assert.True(f.GetType().GetProperty("mnuMeonheo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f).Visible)
+            Assert.True(meonheo.Visible)
             Assert.Equal("", code.Cells(0, code.Columns("코드").Index).Text.Trim())
         End Using
         CloseSimsa(main)

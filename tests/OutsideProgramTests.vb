@@ -6,7 +6,7 @@ Imports Xunit
 
 ''' <summary>
 ''' Outside programs that menu items start, found where the settings point (stand-ins placed by
-''' scripts/place-standins.sh): the 산재 VAN client, the base folder's PrjSuchong.exe and the claim pre-check.
+''' scripts/place-standins.sh): the Comwel (산재) VAN client, the base folder's PrjSuchong.exe and the claim pre-check.
 ''' </summary>
 <Collection("db")>
 Public Class OutsideProgramTests
@@ -50,7 +50,7 @@ Public Class OutsideProgramTests
         End Try
     End Sub
 
-    ''' <summary>산재 송신결과 (9103, VAN): the client's sendui.exe 1 takes the files of its send folder to TR\SENT.</summary>
+    ''' <summary>Comwel send result (9103, 산재 송신결과, VAN): the client's sendui.exe 1 takes the files of its send folder to TR\SENT.</summary>
     <Fact>
     Public Sub Sanjae_9103_starts_the_VAN_client_that_sends_the_files()
         Dim kt = Replace(WSREC.EdiSendDir, "TR\GEN_IN\", "")
@@ -66,7 +66,7 @@ Public Class OutsideProgramTests
                  End Sub)
     End Sub
 
-    ''' <summary>심사총괄 (3404): BasePath\PrjSuchong.exe starts with the user's ID.</summary>
+    ''' <summary>Review summary (3404, 심사총괄): BasePath\PrjSuchong.exe starts with the user's ID.</summary>
     <Fact>
     Public Sub Review_summary_3404_starts_PrjSuchong_with_the_user()
         Dim log = Path.Combine(BasePath, "Log", "PrjSuchong.log")

@@ -147,7 +147,7 @@ Public Class SimsaMoreTests
         Assert.True(errors.Count = 0, String.Join(vbLf, errors))
     End Sub
 
-#Region "결과 탭"
+#Region "Result tabs"
     ''' <summary>The patient's lab, radiology and physiotherapy orders and results, readings, nursing notes, vital signs, nursing tasks, PRN, medication, diet.</summary>
     Private Shared Sub MakeResults()
         ClearResults()
@@ -212,7 +212,7 @@ Public Class SimsaMoreTests
     End Sub
 #End Region
 
-#Region "상병 추가"
+#Region "Adding a diagnosis"
     ''' <summary>Treatment record: 5 July follow-up consultation 12000 won, diagnosis T93J00 (main, licence 12345). Diagnosis master T93J00, T93J20.</summary>
     Private Shared Sub MakeTreatment()
         My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
@@ -273,7 +273,7 @@ Public Class SimsaMoreTests
     End Sub
 #End Region
 
-#Region "명단처리 · 수가 이력 · 참고사항"
+#Region "Exchange, code history, remarks"
     Private Shared Function Detail(f As frmSimsa) As Form
         Return Ctl(Of Form)(f, "frmDetail2")
     End Function
@@ -383,7 +383,7 @@ Public Class SimsaMoreTests
     End Sub
 #End Region
 
-#Region "심사결과 · 사전점검 · 대불금"
+#Region "Review result, pre-check, advance payment"
     ''' <summary>Opening a statement with a receipt number shows the review result (f0102 claim number -> f0202 adjusted amounts, f0203 adjustment lines).</summary>
     <Fact>
     Public Sub Simsa_shows_the_review_result_of_the_statement()

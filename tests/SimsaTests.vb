@@ -228,20 +228,13 @@ Public Class SimsaTests
     Public Sub Simsa_saves_the_statement_as_pdf()
         Dim pdf = IO.Path.Combine(IO.Path.GetTempPath(), "simsa-statement.pdf")
         Dim page = IO.Path.Combine(IO.Path.GetTempPath(), "simsa-statement001.pdf")
-        ' The form reads its template beside the program, here the test runner.
-        Dim form = IO.Path.Combine(Application.StartupPath, "cspChungGu명세서_보험2.xml")
-        IO.File.Copy(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "cspChungGu명세서_보험2.xml"), form, True)
         IO.File.Delete(page)
-        Try
-            Run(Sub(f)
-                    Dim md = OpenBatch(f)
-                    md.ActiveSheet.ActiveRowIndex = 0
-                    OpenPatient(f, md, 0)
-                    f.GetType().GetMethod("BohumPrint", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {"2", True, pdf})
-                End Sub)
-        Finally
-            IO.File.Delete(form)
-        End Try
+        Run(Sub(f)
+                Dim md = OpenBatch(f)
+                md.ActiveSheet.ActiveRowIndex = 0
+                OpenPatient(f, md, 0)
+                f.GetType().GetMethod("BohumPrint", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {"2", True, pdf})
+            End Sub)
         Assert.True(New IO.FileInfo(page).Length > 1000)
     End Sub
 

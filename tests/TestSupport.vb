@@ -41,15 +41,17 @@ Public Class DbCollection
 End Class
 
 ''' <summary>
-''' Closes the message boxes the module shows and counts them (so that a test does not stop).
-''' A WinForms timer on the same thread also runs inside a modal loop.
+''' Closes the message boxes the module shows, counts them and keeps their text (so that a test does not stop;
+''' Mono's MessageBox form keeps the text in msgbox_text). A WinForms timer on the same thread also runs inside a modal loop.
 ''' </summary>
 Public Class MessageCloser
     Implements IDisposable
     Private WithEvents tmr As New Timer With {.Interval = 100}
     Public Count As Integer
+    Public Shared Texts As New List(Of String)
 
     Public Sub New()
+        Texts.Clear()
         tmr.Start()
     End Sub
 
@@ -57,6 +59,8 @@ Public Class MessageCloser
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
             If f.Modal AndAlso f.GetType().Name.Contains("MessageBox") Then
                 Count += 1
+                Dim fi = f.GetType().GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                Texts.Add(If(fi IsNot Nothing, fi.GetValue(f) & "", f.Text))
                 f.DialogResult = DialogResult.OK
                 f.Close()
             End If

@@ -112,7 +112,7 @@ Namespace cspModCommon
 
         ''' <summary>
         ''' Makes a table the code creates on demand (only when missing). Per-month and claim-run tables
-        ''' (jr202612, cjy202612, gi1B01202612 ...) copy their template in cs2002 (db/20_templates.sql);
+        ''' (jr202612, cjy202612, gi1B01202612 ...) copy their template in the main database (db/20_templates.sql);
         ''' the others take their columns from TableDDL. A table that db/ makes has no entry there.
         ''' </summary>
         Public Sub TableCreate(ByVal con As MySqlConnection, ByVal kind As String, ByVal dbName As String, ByVal table As String)
@@ -120,7 +120,7 @@ Namespace cspModCommon
             Dim key = TableKey(table)
             Dim cols As String = Nothing
             If key <> table Then
-                My_EXECUTE(con, $"CREATE TABLE IF NOT EXISTS `{table}` LIKE `cs2002`.`{key}_template`", dbName)
+                My_EXECUTE(con, $"CREATE TABLE IF NOT EXISTS `{table}` LIKE `{WSREC.DBDir}`.`{key}_template`", dbName)
                 Return
             End If
             If Not TableDDL.TryGetValue(key, cols) Then

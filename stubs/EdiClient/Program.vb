@@ -94,7 +94,9 @@ Public Module Program
         Dim fs = Files(src)
         If fs.Length > 0 Then Directory.CreateDirectory(dst)
         For Each f In fs
-            File.Move(f, Path.Combine(dst, Path.GetFileName(f)))
+            Dim target = Path.Combine(dst, Path.GetFileName(f))
+            If File.Exists(target) Then File.Delete(target)
+            File.Move(f, target)
         Next
         Return what & " : " & src & " → " & dst & ", " & fs.Length & "개 파일" & vbCrLf &
                String.Concat(fs.Select(Function(f) "  " & Path.GetFileName(f) & vbCrLf))

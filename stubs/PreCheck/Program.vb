@@ -41,8 +41,9 @@ Public Module Program
     Private Sub Check(ByVal clNo As String, ByVal seq As String, ByVal db As String, ByVal gfile As String, ByVal g As DataRow)
         Dim found As New List(Of String())    ' dtl_cls, line_no, ck_id, msg_numb, msg_desc
         Dim key = New With {.week = g("gi_week") & "", .saup = g("gi_saup") & "", .weibgu = g("gi_weibgu") & "", .chart = g("gi_chart") & "",
-                            .yuhyung = g("gi_yuhyung") & "", .inymd = g("gi_inymd") & "", .dup = g("gi_dup")}
-        Dim cond = " _week = @week AND _saup = @saup AND _weibgu = @weibgu AND _chart = @chart AND _yuhyung = @yuhyung AND _inymd = @inymd AND _gidup = @dup "
+                            .yuhyung = g("gi_yuhyung") & "", .inymd = g("gi_inymd") & "", .dup = g("gi_dup"),
+                            .section = g("gi_section") & "", .ack = g("gi_ackgubun") & ""}
+        Dim cond = " _week = @week AND _saup = @saup AND _weibgu = @weibgu AND _chart = @chart AND _yuhyung = @yuhyung AND _inymd = @inymd AND _gidup = @dup AND _section = @section AND _ackgubun = @ack "
         Dim gn = My_SELECT(myCon, $" SELECT * FROM gn{gfile} WHERE {cond.Replace(" _", " gn_")} ORDER BY gn_dup ", db, key)
         Dim gs = My_SELECT(myCon, $" SELECT COUNT(*) FROM gs{gfile} WHERE {cond.Replace(" _", " gs_")} ", db, key)
 
@@ -50,9 +51,9 @@ Public Module Program
         For Each r As DataRow In gn.Rows
             Dim lineNo = CStr(Val(r("gn_dup") & "")), code = Trim(r("gn_ycode") & "")
             lineSum += Val(r("gn_kumak") & "")
-            Dim calc = Math.Round(Val(r("gn_danga") & "") * Val(r("gn_ilto") & "") * Val(r("gn_chongto") & ""), 0, MidpointRounding.AwayFromZero)
+            Dim calc = Math.Round(Val(r("gn_danga") & "") * Val(r("gn_ilto") & "") * Val(r("gn_haesu") & "") * Val(r("gn_chongto") & ""), 0, MidpointRounding.AwayFromZero)
             If calc <> Val(r("gn_kumak") & "") Then
-                found.Add({"I", lineNo, "PCK02", "P0201", $"{code} 금액 {Val(r("gn_kumak") & "")} 이 단가×1회량×총투여일수({calc}) 와 다릅니다."})
+                found.Add({"I", lineNo, "PCK02", "P0201", $"{code} 금액 {Val(r("gn_kumak") & "")} 이 단가×1회량×1일투여횟수×총투여일수({calc}) 와 다릅니다."})
             End If
             If Not seen.Add(Trim(r("gn_ymd") & "") & "|" & code) Then
                 found.Add({"I", lineNo, "PCK03", "P0301", $"{code} 가 같은 날({Trim(r("gn_ymd") & "")}) 두 번 이상 청구되었습니다."})
