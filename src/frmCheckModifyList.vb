@@ -396,7 +396,7 @@ Public Class frmCheckModifyList
                     .dbChunggu = "0"
                 End If
                 .dbBowanCheck = True
-                .dbOFile = .dbSde & .dbGubun & .dbOldChasu & .dbYm  ' Old round claim table
+                .dbOFile = .dbSde & .dbGubun & .dbOldChasu & .dbYm  ' Claim tables of the old batch
             End With
         End If
 

@@ -554,8 +554,8 @@ Public Class frmEDICostComputation
         listLoad()
     End Sub
     ''' <summary>
-    ''' This runs the same checks and save as btnSave, after requiring at least one line and a
-    ''' numeric unit prefix.
+    ''' Saves the notice as btnSave does (at least one line and a numeric site first), then has frmSend
+    ''' write its C100 files.
     ''' </summary>
     Private Sub costMake()
         With sprLineList.Sheets(0)
@@ -574,7 +574,7 @@ Public Class frmEDICostComputation
         Dim sinNum As String = Trim(txtSinNO.Text)
         If Not costSave() Then Exit Sub
         ' frmSend writes C100.1/C100.2 for this number, as frmEDIJaeryo does for its notices; C100 goes
-        ' to the 자보 receiver like C060.
+        ' to the car-insurance receiver like C060.
         Dim Dform As New frmSend
         Dform.txtYear.Text = Strings.Left(sinNum, 4)
         Dform.txtMonth.Text = Mid(sinNum, 5, 2)

@@ -94,7 +94,7 @@ Partial Public Class frmSimsaAdd
             ' License change only for the items and from the date dpCodeSetting uses
             mnuMeonheo.Visible = Replace(.Cells(e.Row, .Columns("진료일자").Index).Text, "-", "") >= "20130701" AndAlso
                 ((Bun = "01" AndAlso "10,14,15,20,21,24,25,33,34,36,50".Split(","c).Contains(Mok)) OrElse
-                 (Bun = "05" AndAlso Mok = "16") OrElse ((Bun = "06" OrElse Bun = "07") AndAlso Mok = "12") OrElse
+                 ((Bun = "06" OrElse Bun = "07") AndAlso Mok = "12") OrElse
                  (Bun = "09" AndAlso Mok = "31"))
             mnuJabo.Visible = Trim(scR.giR.Yuhyung) = "07"
         End With

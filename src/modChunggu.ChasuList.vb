@@ -2,10 +2,10 @@ Imports cspModCommon.modCommon
 
 Partial Module modChunggu
     ''' <summary>
-    ''' Registers one claim round line in chasulist. When a line with the same key
-    ''' (western/oriental, site, year-month, in/out, sde, gubun, round, type, week, claim) exists,
+    ''' Registers one claim batch line in chasulist. When a line with the same key
+    ''' (western/oriental, site, year-month, in/out, sde, gubun, batch, type, week, claim) exists,
     ''' none is added: with exExist (rebuilt from the statement tables) it stays, otherwise only its
-    ''' period and editor change. With AChasu (additional claim round) that round is registered;
+    ''' period and editor change. With AChasu (additional claim batch) that batch is registered;
     ''' addChunggu marks it as an additional claim (cl_etc3 = '1').
     ''' </summary>
     Public Sub chasuListTableInsert(ByVal Yh As String, ByVal Saup As String, ByVal Ym As String, ByVal Weibgu As String,
