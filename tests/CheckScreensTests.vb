@@ -121,10 +121,6 @@ Public Class CheckScreensTests
         Return CType(fi.GetValue(f), T)
     End Function
 
-    Private Shared Function Click(sheet As SheetView, row As Integer, col As Integer) As CellClickEventArgs
-        Return New CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
-    End Function
-
     ''' <summary>
     ''' Waits for the screen (which) that open shows modally, calls act and closes it (a WinForms timer on the same thread also runs inside a modal loop).
     ''' </summary>

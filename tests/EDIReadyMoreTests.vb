@@ -94,29 +94,6 @@ Public Class EDIReadyMoreTests
         If doctorDays Then My_EXECUTE(myCon, $"INSERT INTO gh (gh_saup, gh_ymd, gh_doctor, gh_movesu) VALUES ('{d.dbSaup}', '{Ym}03', '1', '5'), ('{d.dbSaup}', '{Ym}05', '1', '8')", WSREC.DBDir)
     End Sub
 
-    ''' <summary>Calls a Private method of the screen and returns the argument array (with the ByRef arguments back).</summary>
-    Private Shared Function CallPrivate(f As Object, name As String, ParamArray args As Object()) As Object()
-        f.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
-        Return args
-    End Function
-
-    ''' <summary>Splits the file's records (lines) as bytes.</summary>
-    Private Shared Function Records(file As String) As List(Of Byte())
-        Dim all = IO.File.ReadAllBytes(file), list As New List(Of Byte()), st = 0
-        For i = 0 To all.Length - 1
-            If all(i) = 10 Then
-                Dim en = If(i > st AndAlso all(i - 1) = 13, i - 1, i)
-                list.Add(all.Skip(st).Take(en - st).ToArray())
-                st = i + 1
-            End If
-        Next
-        Return list
-    End Function
-
-    Private Shared Function Field(rec As Byte(), start As Integer, len As Integer) As String
-        Return KSC.GetString(rec, start, len)
-    End Function
-
     Private Shared Function SendFile(name As String) As String
         Return Path.Combine(modChunggu.EDISendDir, name)
     End Function

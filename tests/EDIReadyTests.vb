@@ -72,28 +72,6 @@ Public Class EDIReadyTests
                    VALUES ({k}, 1, 1, '01', '01', '01', '1', 'AA154', 15000, 1, 1, 1, 1, 15000, '20261105')", d.dbGDbName)
     End Sub
 
-    Private Shared Function CallPrivate(f As Object, name As String, ParamArray args As Object()) As Object()
-        f.GetType().GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(f, args)
-        Return args
-    End Function
-
-    ''' <summary>Splits the file into its records (lines) as bytes.</summary>
-    Private Shared Function Records(file As String) As List(Of Byte())
-        Dim all = IO.File.ReadAllBytes(file), list As New List(Of Byte()), st = 0
-        For i = 0 To all.Length - 1
-            If all(i) = 10 Then
-                Dim en = If(i > st AndAlso all(i - 1) = 13, i - 1, i)
-                list.Add(all.Skip(st).Take(en - st).ToArray())
-                st = i + 1
-            End If
-        Next
-        Return list
-    End Function
-
-    Private Shared Function Field(rec As Byte(), start As Integer, len As Integer) As String
-        Return KSC.GetString(rec, start, len)
-    End Function
-
     Private Shared Sub ClickItem(item As DevComponents.DotNetBar.BaseItem)
         GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(item, Nothing)
     End Sub

@@ -462,10 +462,11 @@ Public Class ListTests
 
     <Fact>
     Public Sub SimsaAdd_batch_saves_the_checked_patients_with_the_entered_code()
-        Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
-        Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
-        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '0', '0102')")
-        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '마약류관리료', '3000', '0')")
+        Dim codes = "('AL010', 'AL020')"
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '0', '0102'), ('AL020', '0', '0102')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '관리료1', '3000', '0'), ('AL020', '20260101', 'AL020', '관리료2', '2000', '0')")
         Dim main = OpenMain(month:=10)
         Using New MessageCloser
             Dim f = OpenSimsaAdd(main)
@@ -473,25 +474,27 @@ Public Class ListTests
             For r = 0 To 1
                 base.Cells(r, base.Columns("C").Index).Value = True
             Next
-            ' Enters the code in the batch entry window and confirms.
+            ' Two codes entered in the batch entry window, the first deleted again through its menu, then confirmed.
             Using New DialogWatcher(Of frmSimsaAddBatch)(
                 Sub(b)
                     Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
-                    sh.Cells(0, 1).Text = "AL010"
-                    sh.SetActiveCell(0, 1)
-                    Handler(b, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
+                    For r = 0 To 1
+                        sh.Cells(r, 1).Text = If(r = 0, "AL010", "AL020")
+                        sh.SetActiveCell(r, 1)
+                        Handler(b, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
+                    Next
+                    PickMenu(b, 0, "mnuDelete")
                     Ctl(Of Button)(b, "btnOk").PerformClick()
                 End Sub)
                 Click(f, "cmdCheckBatch")
             End Using
-            Dim al = My_SELECT(myCon, "SELECT gn_chart, gn_kumak FROM gnebA202610 WHERE gn_yscode = 'AL010' ORDER BY gn_chart", "gdisk01")
-            Assert.Equal({"7801", "7802"}, al.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
-            Assert.Equal(3000.0, CDbl(al.Rows(0)(1)))
+            Dim al = My_SELECT(myCon, "SELECT gn_chart, gn_yscode, gn_kumak FROM gnebA202610 WHERE gn_yscode LIKE 'AL0%' ORDER BY gn_chart", "gdisk01")
+            Assert.Equal({"7801 AL020 2000", "7802 AL020 2000"}, al.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
             Assert.Equal("7801,7802", My_SELECT(myCon, "SELECT GROUP_CONCAT(gi_chart ORDER BY gi_chart) FROM giebA202610", "gdisk01").Rows(0)(0) & "")
         End Using
         CloseSimsa(main)
-        Sql("DELETE FROM ys WHERE ys_code = 'AL010'")
-        Sql("DELETE FROM jk WHERE jk_code = 'AL010'")
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
     End Sub
 
     ''' <summary>Right-clicks row of the form's sprCode and picks the menu item named item, as a user does.</summary>
@@ -524,41 +527,6 @@ Public Class ListTests
             Assert.Equal("", code.Cells(0, code.Columns("코드").Index).Text.Trim())
         End Using
         CloseSimsa(main)
-    End Sub
-
-    <Fact>
-    Public Sub SimsaAdd_batch_menu_deletes_the_line_of_the_batch_entry()
-        Dim codes = "('AL010', 'AL020')"
-        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
-        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
-        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '0', '0102'), ('AL020', '0', '0102')")
-        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '관리료1', '3000', '0'), ('AL020', '20260101', 'AL020', '관리료2', '2000', '0')")
-        Dim main = OpenMain(month:=10)
-        Using New MessageCloser
-            Dim f = OpenSimsaAdd(main)
-            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
-            For r = 0 To 1
-                base.Cells(r, base.Columns("C").Index).Value = True
-            Next
-            ' Two codes entered, the first deleted again through the menu
-            Using New DialogWatcher(Of frmSimsaAddBatch)(
-                Sub(b)
-                    Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
-                    For r = 0 To 1
-                        sh.Cells(r, 1).Text = If(r = 0, "AL010", "AL020")
-                        sh.SetActiveCell(r, 1)
-                        Handler(b, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
-                    Next
-                    PickMenu(b, 0, "mnuDelete")
-                    Ctl(Of Button)(b, "btnOk").PerformClick()
-                End Sub)
-                Click(f, "cmdCheckBatch")
-            End Using
-            Assert.Equal("AL020,AL020", My_SELECT(myCon, "SELECT GROUP_CONCAT(gn_yscode ORDER BY gn_chart) FROM gnebA202610 WHERE gn_yscode LIKE 'AL0%'", "gdisk01").Rows(0)(0) & "")
-        End Using
-        CloseSimsa(main)
-        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
-        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
     End Sub
 
     <Fact>

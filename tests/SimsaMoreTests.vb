@@ -64,16 +64,6 @@ Public Class SimsaMoreTests
         Return f
     End Function
 
-    ''' <summary>Calls a private handler of the form.</summary>
-    Private Shared Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
-        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {sender, e})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Click(sheet As SheetView, row As Integer, col As Integer) As CellClickEventArgs
-        Return New CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
-    End Function
-
     ''' <summary>A WithEvents item of the designer (menu buttons and the like) by name.</summary>
     Private Shared Function Item(f As Object, name As String) As Object
         Return f.GetType().GetProperty(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).GetValue(f)

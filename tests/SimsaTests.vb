@@ -56,16 +56,6 @@ Public Class SimsaTests
         Return Application.OpenForms.OfType(Of frmSimsa)().Single()
     End Function
 
-    ''' <summary>Calls a private handler of the form (grid events and the like).</summary>
-    Private Shared Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
-        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {sender, e})
-        Application.DoEvents()
-    End Sub
-
-    Private Shared Function Click(sheet As SheetView, row As Integer, col As Integer) As CellClickEventArgs
-        Return New CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
-    End Function
-
     ''' <summary>Double-clicks the first row of the batch list (this batch) to read the patient list.</summary>
     Private Shared Function OpenBatch(f As frmSimsa) As FpSpread
         Dim chasu = Ctl(Of FpSpread)(f, "sprChasu")

@@ -33,6 +33,41 @@ Public Module Forms
     Public Function Ctl(Of T As Control)(f As Control, name As String) As T
         Return CType(f.Controls.Find(name, True).Single(), T)
     End Function
+
+    ''' <summary>Calls a private handler of the form (grid events and the like).</summary>
+    Public Sub Handler(f As Object, name As String, sender As Object, e As EventArgs)
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).Invoke(f, {sender, e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Calls a private method of the screen and returns the argument array (with the ByRef arguments back).</summary>
+    Public Function CallPrivate(f As Object, name As String, ParamArray args As Object()) As Object()
+        f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, args)
+        Return args
+    End Function
+
+    ''' <summary>A left click on a grid cell.</summary>
+    Public Function Click(sheet As FarPoint.Win.Spread.SheetView, row As Integer, col As Integer) As FarPoint.Win.Spread.CellClickEventArgs
+        Return New FarPoint.Win.Spread.CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
+    End Function
+
+    ''' <summary>Splits an EDI file into its records (lines) as bytes.</summary>
+    Public Function Records(file As String) As List(Of Byte())
+        Dim all = IO.File.ReadAllBytes(file), list As New List(Of Byte()), st = 0
+        For i = 0 To all.Length - 1
+            If all(i) = 10 Then
+                Dim en = If(i > st AndAlso all(i - 1) = 13, i - 1, i)
+                list.Add(all.Skip(st).Take(en - st).ToArray())
+                st = i + 1
+            End If
+        Next
+        Return list
+    End Function
+
+    ''' <summary>A KS C 5601 field of a record.</summary>
+    Public Function Field(rec As Byte(), start As Integer, len As Integer) As String
+        Return KSC.GetString(rec, start, len)
+    End Function
 End Module
 
 <CollectionDefinition("db")>
