@@ -360,17 +360,6 @@ Public Class EDIMoreTests
         ReceiveCleanup("n0201", "n0202", "n0203", "n0204", "n0205", "n0206")
     End Sub
 
-    ''' <summary>Clicks a form's button, a ButtonX or a menu item.</summary>
-    Private Shared Sub Press(f As Form, name As String)
-        Dim b = f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
-        If TypeOf b Is Button Then
-            CType(b, Button).PerformClick()
-        Else
-            GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, Nothing)
-        End If
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>
     ''' Review result screens (3402 health insurance / 3403 medical aid), one notice picked: 명단 shows that receipt's
     ''' patients in the modal frmEDIReceiveList, and 출력 opens the modal print form on that notice. The search that

@@ -337,17 +337,6 @@ Public Class EDITests
             CloseAll(main)
         End Try
     End Sub
-    ''' <summary>Presses a form's button (a ButtonX or a menu item).</summary>
-    Private Shared Sub Press(f As Form, name As String)
-        Dim b = f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
-        If TypeOf b Is Button Then
-            CType(b, Button).PerformClick()
-        Else
-            GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, Nothing)
-        End If
-        Application.DoEvents()
-    End Sub
-
     ''' <summary>A result screen's print button opens its print screen.</summary>
     <Theory>
     <InlineData(3405, "frmEDISutakSimsa", "frmEDISutakSimsaPrint")>

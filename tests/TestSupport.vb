@@ -46,6 +46,17 @@ Public Module Forms
         Return args
     End Function
 
+    ''' <summary>Clicks a form's button, a ButtonX or a menu item.</summary>
+    Public Sub Press(f As Form, name As String)
+        Dim b = f.GetType().GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(f)
+        If TypeOf b Is Button Then
+            CType(b, Button).PerformClick()
+        Else
+            GetType(DevComponents.DotNetBar.BaseItem).GetMethod("RaiseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(b, Nothing)
+        End If
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>A left click on a grid cell.</summary>
     Public Function Click(sheet As FarPoint.Win.Spread.SheetView, row As Integer, col As Integer) As FarPoint.Win.Spread.CellClickEventArgs
         Return New FarPoint.Win.Spread.CellClickEventArgs(sheet, row, col, 0, 0, MouseButtons.Left, False, False)
