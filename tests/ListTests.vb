@@ -88,6 +88,12 @@ Public Class ListTests
             Assert.NotNull(sh.Cells(0, 3 + 5).Value)
             Assert.NotNull(sh.Cells(0, 10 + 5).Value)
             Assert.Null(sh.Cells(0, 5 + 5).Value)
+            Assert.Equal("건강보험", sh.Cells(0, sh.Columns("유형").Index).Text)
+            ' 7001's second day is not reviewed: 검 keeps Ok, 심 turns nonOk; each mark is drawn and its own.
+            Dim px = Function(col As Integer) Enumerable.Range(0, 256).Select(Function(i) CType(sh.Cells(0, col).Value, Drawing.Bitmap).GetPixel(i Mod 16, i \ 16).ToArgb()).ToArray()
+            Dim marks = {px(sh.Columns("검").Index), px(sh.Columns("심").Index), px(3 + 5)}
+            Assert.All(marks, Sub(m) Assert.Contains(m, Function(p) p <> 0))
+            Assert.Equal(3, marks.Select(Function(m) String.Join(",", m)).Distinct().Count())
             Assert.Equal("이둘", sh.Cells(1, sh.Columns("수진자명").Index).Text)
             f.Close()
         End Using
@@ -322,6 +328,7 @@ Public Class ListTests
             Dim sh = Ctl(Of FpSpread)(f, "sprDataMove").Sheets(1)
             Dim charts = Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text).ToList()
             Assert.Equal({"00007601", "00007602"}, charts.Where(Function(c) c.StartsWith("000076")))
+            Assert.Equal("건강보험", sh.Cells(charts.IndexOf("00007601"), sh.Columns("유형").Index).Text)
             ' Only 한이동 is picked and moved.
             sh.Cells(charts.IndexOf("00007601"), sh.Columns("C").Index).Value = True
             Click(f, "btnOk")
