@@ -290,12 +290,12 @@ Partial Public Class frmSimsaAdd
                 ' afterwards then applies to that patient.
                 Call listDoubleClicked(sprListOfBase, 0, i, deR.dbGFile, False)
                 ' The record arrays start at index 1, so an upper bound of 0 means there is
-                ' nothing to insert.
-                If UBound(sbR.gnsR, 1) > 0 Then
-                    Call batchCodeInsert(sbR.gnsR)
-                End If
+                ' nothing to insert. Remarks go first: they number from the patient's own lines.
                 If UBound(sbR.gcsR, 1) > 0 Then
                     Call batchChamgoInsert(sbR.gcsR)
+                End If
+                If UBound(sbR.gnsR, 1) > 0 Then
+                    Call batchCodeInsert(sbR.gnsR)
                 End If
 
                 Call addSimsaStart(True)
@@ -313,14 +313,18 @@ Partial Public Class frmSimsaAdd
     Private Sub batchCodeInsert(ByVal gnsR() As cspCalculateStructure.clsCalculateStructure.gnRecord)
         ' Weibgu "1" dates the inserted rows with Chymd. Any other value uses Inymd.
         Dim nYmd As String = If(Trim(scR.giR.Weibgu) = "1", scR.giR.Chymd, scR.giR.Inymd)
+        Dim nSeq As Integer = gnSeq
 
         For i = 1 To UBound(gnsR, 1)
+            ' Each line takes its batch line number (oDup) after the patient's own lines, as its remarks do (batchChamgoInsert)
+            gnSeq = nSeq + gnsR(i).oDup - 1
             ' The patient's own Ilsu is passed as the total. Daily dose and Haesu come from the
             ' batch entry.
             ysCodeInsert(Me, sprCode.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1, gnsR(i).ysCode, scR.giR.Yuhyung,
                          UCase(deR.dbYh) = "H", False, False, False, gnsR(i).Ilto, scR.giR.Ilsu, gnsR(i).Haesu, 0,
                          nYmd, nYmd, False)
         Next
+        gnSeq = nSeq + gnsR.Max(Function(g) g.oDup)
     End Sub
     Private Sub batchChamgoInsert(ByVal gcsR() As cspCalculateStructure.clsCalculateStructure.gcRecord)
         ' Every remark row is stamped with the patient's date before insertion, and the shared
@@ -329,7 +333,10 @@ Partial Public Class frmSimsaAdd
 
         For i = 1 To UBound(gcsR, 1)
             gcsR(i).Ymd = nYmd
-            Call gcSpreadInsert(gcsR(i))
+            ' A line remark goes to the number its batch line takes after the patient's lines (batchCodeInsert)
+            Dim gcR As cspCalculateStructure.clsCalculateStructure.gcRecord = gcsR(i)
+            If Trim(gcR.spGubun) = "2" Then gcR.gnDup += gnSeq
+            Call gcSpreadInsert(gcR)
         Next
     End Sub
 

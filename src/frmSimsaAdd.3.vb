@@ -135,6 +135,8 @@ Partial Public Class frmSimsaAdd
                 End If
 
                 gnSpreadInsert(ognR)
+                ' New lines are numbered on from the last line (ysCodeInsert)
+                gnSeq = ognR.Seq
             Next
 
         End With

@@ -238,7 +238,8 @@ Partial Public Class frmSimsaAdd
 
         Dim returnString As String = ""
 
-        mIpwonYmd = Replace(cmbYmd.Text, "-", "")
+        ' On the batch grid the batch's date (the claim month's first day, as its lines take in ysCodeInsert)
+        mIpwonYmd = If(sprCode Is Me.sprCode, Replace(cmbYmd.Text, "-", ""), batchForm.deR.dbYm & "01")
         ' Without a visit date, no surcharge rate can be looked up.
         If Trim(mIpwonYmd) = "" Then
             MsgBox("해당 내원일이 선택되지 않았습니다.!!!", MsgBoxStyle.Information, "가 나 다 상 사 (주)")

@@ -83,19 +83,15 @@ Partial Public Class frmSimsaAdd
     Private Sub sprCode_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs) Handles sprCode.CellClick
         mnubSimsa.SetContextMenuEx(sprCode, Nothing)
         If e.ColumnHeader OrElse e.Button <> MouseButtons.Right Then Exit Sub
+        ' The menu items act on the active row: the clicked one (a selected block stays)
+        sprCode.ActiveSheet.SetActiveCell(e.Row, e.Column, False)
 
         With sprCode.ActiveSheet
             If Trim(.Cells(e.Row, .Columns("코드").Index).Text) = "" Then
                 ysCodeSeek(e.Row, False)
                 Exit Sub
             End If
-            Dim Bun As String = Trim(.Cells(e.Row, .Columns("약수가항코드").Index).Text)
-            Dim Mok As String = Trim(.Cells(e.Row, .Columns("약수가목코드").Index).Text)
-            ' License change only for the items and from the date dpCodeSetting uses
-            mnuMeonheo.Visible = Replace(.Cells(e.Row, .Columns("진료일자").Index).Text, "-", "") >= "20130701" AndAlso
-                ((Bun = "01" AndAlso "10,14,15,20,21,24,25,33,34,36,50".Split(","c).Contains(Mok)) OrElse
-                 ((Bun = "06" OrElse Bun = "07") AndAlso Mok = "12") OrElse
-                 (Bun = "09" AndAlso Mok = "31"))
+            mnuMeonheo.Visible = licenseChangeLine(sprCode.ActiveSheet, e.Row)
             mnuJabo.Visible = Trim(scR.giR.Yuhyung) = "07"
         End With
         mnubSimsa.SetContextMenuEx(sprCode, mnuMenu)

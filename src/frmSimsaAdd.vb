@@ -25,7 +25,7 @@ Partial Public Class frmSimsaAdd
     ''' it, and setting it to Nothing detaches them.
     ''' </summary>
     Private WithEvents sprEvent As cspModCommon.Event_SpreadCodeSearch
-    Dim gnSeq As Integer = 0 '기본자료 보기번호(Spread에 뿌려진 순서대로 할 경우에 사용)
+    Friend gnSeq As Integer = 0 '기본자료 보기번호(Spread에 뿌려진 순서대로 할 경우에 사용)
 
     ''' <summary>
     ''' InitializeComponent must run before any control field is used; until it returns, every

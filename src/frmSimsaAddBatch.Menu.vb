@@ -7,12 +7,15 @@ Imports cspModCommon.modCommon
 
 Partial Public Class frmSimsaAddBatch
 
-    ' Right click: the menu only on a row with a code
+    ' Right click: the menu only on a row with a code, the license change as in frmSimsaAdd
     Private Sub sprCode_CellClick(ByVal sender As Object, ByVal e As CellClickEventArgs)
         mnubSimsa.SetContextMenuEx(sprCode, Nothing)
         If e.ColumnHeader OrElse e.Button <> MouseButtons.Right Then Exit Sub
+        ' The menu items act on the active row: the clicked one (a selected block stays)
+        sprCode.ActiveSheet.SetActiveCell(e.Row, e.Column, False)
         With sprCode.ActiveSheet
             If Trim(.Cells(e.Row, .Columns("코드").Index).Text) = "" Then Exit Sub
+            mnuMeonheo.Visible = licenseChangeLine(sprCode.ActiveSheet, e.Row)
             mnuJabo.Visible = Trim(deR.dbYuhyung) = "07"
         End With
         mnubSimsa.SetContextMenuEx(sprCode, mnuMenu)

@@ -21,6 +21,8 @@ Public Class frmSimsaAddBatch
     ''' True only after OK with at least one entry.
     ''' </summary>
     Friend Inserted As Boolean
+    ''' <summary>The last line number given to a new line (ysCodeInsert); it goes to the Seq column through Dup.</summary>
+    Friend gnSeq As Integer
 
     Public Sub New()
 

@@ -110,11 +110,28 @@ Partial Module modSimsa
             geR.Gyobu = Val(add.cmbGyobu.Text) : geR.Ymd = Symd : geR.Jkymd = gnR.Jkymd
             add.geSpreadInsert(geR)
         ElseIf add IsNot Nothing Then
+            ' A new line takes the form's next line number (Seq), the number its remarks carry until the save
+            add.gnSeq += 1 : gnR.Seq = add.gnSeq
             add.gnSpreadInsert(gnR, Row) : add.guComboAdd(Row) : add.guChangeSetting(Row, gnR.Etc6)
         Else
+            batch.gnSeq += 1 : gnR.Dup = batch.gnSeq
             batch.gnSpreadInsert(gnR, Row) : batch.guComboAdd(Row) : batch.guChangeSetting(Row, gnR.Etc6)
         End If
         Return True
+    End Function
+
+    ''' <summary>
+    ''' Whether the line on Row of a code grid (frmSimsaAdd, frmSimsaAddBatch) takes a license change: from
+    ''' 2013-07-01, item/sub-item 01 with 10,14,15,20,21,24,25,33,34,36,50, 06 or 07 with 12, 09 with 31
+    ''' (the items and date of dpCodeSetting).
+    ''' </summary>
+    Public Function licenseChangeLine(ByVal sheet As SheetView, ByVal Row As Integer) As Boolean
+        Dim Bun As String = Trim(sheet.Cells(Row, sheet.Columns("약수가항코드").Index).Text)
+        Dim Mok As String = Trim(sheet.Cells(Row, sheet.Columns("약수가목코드").Index).Text)
+        Return Replace(sheet.Cells(Row, sheet.Columns("진료일자").Index).Text, "-", "") >= "20130701" AndAlso
+            ((Bun = "01" AndAlso "10,14,15,20,21,24,25,33,34,36,50".Split(","c).Contains(Mok)) OrElse
+             ((Bun = "06" OrElse Bun = "07") AndAlso Mok = "12") OrElse
+             (Bun = "09" AndAlso Mok = "31"))
     End Function
 
     ''' <summary>
