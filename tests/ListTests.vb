@@ -500,7 +500,6 @@ Public Class ListTests
     ''' <summary>Right-clicks row of the form's sprCode and picks the menu item named item, as a user does.</summary>
     Private Shared Sub PickMenu(f As Form, row As Integer, item As String)
         Dim spr = Ctl(Of FpSpread)(f, "sprCode")
-        spr.Sheets(0).SetActiveCell(row, 1)
         Handler(f, "sprCode_CellClick", New CellClickEventArgs(spr.Sheets(0), row, 1, 0, 0, MouseButtons.Right, False, False))
         spr.ContextMenuStrip.Show(spr, Point.Empty)
         spr.ContextMenuStrip.Items.Find(item, True)(0).PerformClick()
@@ -522,11 +521,74 @@ Public Class ListTests
             Handler(f, "sprCode_CellClick", New CellClickEventArgs(code, 0, 1, 0, 0, MouseButtons.Right, False, False))
             Assert.False(meonheo.Visible)
             code.Cells(0, code.Columns("약수가목코드").Index).Text = "36"
+            ' The active cell sits on the blank line 2: the right-clicked line 1 is the one deleted
+            code.SetActiveCell(1, 1)
             PickMenu(f, 0, "mnuDelete")
             Assert.True(meonheo.Visible)
             Assert.Equal("", code.Cells(0, code.Columns("코드").Index).Text.Trim())
+            ' The batch entry window (treatment date 2026-10-01) offers it by the same rule
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            For r = 0 To 1
+                base.Cells(r, base.Columns("C").Index).Value = True
+            Next
+            Dim shown As New List(Of Boolean)
+            Using New DialogWatcher(Of frmSimsaAddBatch)(
+                Sub(b)
+                    Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
+                    sh.Cells(0, sh.Columns("코드").Index).Text = "AA154"
+                    sh.Cells(0, sh.Columns("진료일자").Index).Text = "2026-10-01"
+                    sh.Cells(0, sh.Columns("약수가항코드").Index).Text = "01"
+                    For Each m In {"99", "36"}
+                        sh.Cells(0, sh.Columns("약수가목코드").Index).Text = m
+                        Handler(b, "sprCode_CellClick", New CellClickEventArgs(sh, 0, 1, 0, 0, MouseButtons.Right, False, False))
+                        shown.Add(b.GetType().GetProperty("mnuMeonheo", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(b).Visible)
+                    Next
+                End Sub)
+                Click(f, "cmdCheckBatch")
+            End Using
+            Assert.Equal({False, True}, shown)
         End Using
         CloseSimsa(main)
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_saves_a_remark_on_a_new_line_with_that_lines_number()
+        Dim codes = "('AL010', 'AL020')"
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("DELETE FROM br WHERE br_code = '07JX999'")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '1', '0102'), ('AL020', '1', '0102')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '관리료1', '3000', '0'), ('AL020', '20260101', 'AL020', '관리료2', '2000', '0')")
+        Sql("INSERT INTO br (br_code, br_myung) VALUES ('07JX999', '줄 참고')")
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0), 1, 1, 0, 0, MouseButtons.Left, False, False))
+            Ctl(Of ComboBox)(f, "cmbYmd").SelectedIndex = 0
+            ' Two new lines typed under the loaded line, then a remark on the first of them (line 2) through its menu
+            Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
+            For r = 1 To 2
+                code.Cells(r, 1).Text = If(r = 1, "AL010", "AL020")
+                code.SetActiveCell(r, 1)
+                Handler(f, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
+            Next
+            PickMenu(f, 1, "mnuChamgo")
+            Dim c = Application.OpenForms.OfType(Of frmSimsaChamgo)().Single()
+            c.cmbChamgo.SelectedIndex = c.cmbChamgo.FindString("JX999")
+            Ctl(Of Control)(c, "txtChamgo").Text = "AL010 참고"
+            Click(c, "cmdAdd")
+            Ctl(Of Control)(f, "txtIlyun").Text = "7802"
+            Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
+            Click(f, "cmdCheck")
+            Dim lines = My_SELECT(myCon, "SELECT gn_dup FROM gnebA202610 WHERE gn_yscode = 'AL010'", "gdisk01")
+            Dim remark = My_SELECT(myCon, "SELECT gc_gndup FROM gcebA202610 WHERE gc_spcode = 'JX999'", "gdisk01")
+            Assert.Equal({1, 1}, {lines.Rows.Count, remark.Rows.Count})
+            Assert.Equal(CInt(lines.Rows(0)(0)), CInt(remark.Rows(0)(0)))
+        End Using
+        CloseSimsa(main)
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("DELETE FROM br WHERE br_code = '07JX999'")
     End Sub
 
     <Fact>
