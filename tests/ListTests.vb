@@ -465,17 +465,36 @@ Public Class ListTests
         Dim codes = "('AL010', 'AL020')"
         Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
         Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("DELETE FROM br WHERE br_code = '07JX999'")
+        Sql("DELETE FROM dp WHERE dp_code = 'T01'")
         Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode) VALUES ('AL010', '0', '0102'), ('AL020', '0', '0102')")
         Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '관리료1', '3000', '0'), ('AL020', '20260101', 'AL020', '관리료2', '2000', '0')")
+        Sql("INSERT INTO br (br_code, br_myung) VALUES ('07JX999', '줄 참고')")
+        Sql("INSERT INTO dp (dp_gubun, dp_code, dp_yoyangkiho, dp_myung, dp_chamgo) VALUES ('04', 'T01', '87654321', '수탁기관', '00')")
+        ' Acts on the first modal form that which picks, once
+        Dim onModal = Sub(which As Func(Of Form, Boolean), act As Action(Of Form))
+                          Dim t As New Timer With {.Interval = 100}
+                          AddHandler t.Tick, Sub()
+                                                 Dim d = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(x) x.Modal AndAlso which(x))
+                                                 If d Is Nothing Then Return
+                                                 t.Stop() : t.Dispose() : act(d)
+                                             End Sub
+                          t.Start()
+                      End Sub
         Dim main = OpenMain(month:=10)
         Using New MessageCloser
             Dim f = OpenSimsaAdd(main)
+            ' A second line (2) on each statement
+            Sql("INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_yakgu, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
+                 SELECT gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, 2, 'AA222', '처치', '01', 'AA222', '1', 500, 1, 1, 500, gn_ymd, gn_symd, 1 FROM gneb1202610", "gdisk01")
             Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
             For r = 0 To 1
                 base.Cells(r, base.Columns("C").Index).Value = True
             Next
-            ' Two codes entered in the batch entry window, the first deleted again through its menu, then confirmed.
-            Using New DialogWatcher(Of frmSimsaAddBatch)(
+            ' Two codes entered in the batch entry window, the first deleted again through its menu; the second
+            ' consigned (위탁 T, the code chosen in the code search) and given a line remark, then confirmed.
+            Dim sutak = ""
+            onModal(Function(x) TypeOf x Is frmSimsaAddBatch,
                 Sub(b)
                     Dim sh = Ctl(Of FpSpread)(b, "sprCode").Sheets(0)
                     For r = 0 To 1
@@ -484,17 +503,31 @@ Public Class ListTests
                         Handler(b, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
                     Next
                     PickMenu(b, 0, "mnuDelete")
+                    onModal(Function(x) x.Text = "기준코드 조회",
+                            Sub(d) d.GetType().GetMethod("OnKeyDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(d, {New KeyEventArgs(Keys.Enter)}))
+                    PickMenu(b, 0, "mnuDp04")
+                    sutak = sh.Cells(0, sh.Columns("위탁구분").Index).Text & " " & sh.Cells(0, sh.Columns("위탁기관").Index).Text
+                    PickMenu(b, 0, "mnuChamgo")
+                    Dim c = Application.OpenForms.OfType(Of frmSimsaChamgo)().Single()
+                    c.cmbChamgo.SelectedIndex = c.cmbChamgo.FindString("JX999")
+                    Ctl(Of Control)(c, "txtChamgo").Text = "AL020 참고"
+                    Click(c, "cmdAdd")
                     Ctl(Of Button)(b, "btnOk").PerformClick()
                 End Sub)
-                Click(f, "cmdCheckBatch")
-            End Using
+            Click(f, "cmdCheckBatch")
+            Assert.Equal("T 87654321", sutak)
             Dim al = My_SELECT(myCon, "SELECT gn_chart, gn_yscode, gn_kumak FROM gnebA202610 WHERE gn_yscode LIKE 'AL0%' ORDER BY gn_chart", "gdisk01")
             Assert.Equal({"7801 AL020 2000", "7802 AL020 2000"}, al.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray)))
             Assert.Equal("7801,7802", My_SELECT(myCon, "SELECT GROUP_CONCAT(gi_chart ORDER BY gi_chart) FROM giebA202610", "gdisk01").Rows(0)(0) & "")
+            ' Each patient's remark is on its AL020 line
+            Dim remarks = My_SELECT(myCon, "SELECT CONCAT(gc_chart, ' ', gc_gndup = gn_dup) FROM gcebA202610, gnebA202610 WHERE gc_spcode = 'JX999' AND gn_chart = gc_chart AND gn_yscode = 'AL020' ORDER BY gc_chart", "gdisk01")
+            Assert.Equal({"7801 1", "7802 1"}, remarks.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
         End Using
         CloseSimsa(main)
         Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
         Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("DELETE FROM br WHERE br_code = '07JX999'")
+        Sql("DELETE FROM dp WHERE dp_code = 'T01'")
     End Sub
 
     ''' <summary>Right-clicks row of the form's sprCode and picks the menu item named item, as a user does.</summary>
