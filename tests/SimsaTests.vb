@@ -223,7 +223,22 @@ Public Class SimsaTests
                 Dim md = OpenBatch(f)
                 md.ActiveSheet.ActiveRowIndex = 0
                 OpenPatient(f, md, 0)
-                f.GetType().GetMethod("BohumPrint", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, {"2", True, pdf})
+                Dim method = Function(name As String) f.GetType().GetMethod(name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                method("BohumPrint").Invoke(f, {"2", True, pdf})
+
+                ' The statement sheet as the print fills it (the claim type's template, the print lists' tags
+                ' copied from the detail screen) shows every amount of the detail screen under its tag.
+                Dim printed = CType(method("PrintFormLoad").Invoke(f, Nothing), SheetView)
+                method("DetailSet").Invoke(f, {printed, f.GetType().GetNestedType("DetailHang", Reflection.BindingFlags.NonPublic).GetFields().SelectMany(Function(x) If(CType(x.GetValue(Nothing), String()), {})).ToList()})
+                Dim detail = Ctl(Of FpSpread)(Ctl(Of Form)(f, "frmDetail_Yang"), "sprDetail").Sheets("보험")
+                Dim filled = (From r In Enumerable.Range(0, detail.RowCount), c In Enumerable.Range(0, detail.ColumnCount)
+                              Let tag = TryCast(detail.Cells(r, c).Tag, String) Where tag IsNot Nothing
+                              Let text = detail.GetCellFromTag(Nothing, tag).Text Where Val(Replace(text, ",", "")) <> 0
+                              Select tag, text).Distinct().ToList()
+                Assert.Equal({"요양급여비용총액", "본인일부부담금", "청구액", "진료비총액"}, filled.Select(Function(x) x.tag).ToArray())
+                For Each x In filled
+                    Assert.Equal(x.tag & " " & x.text, x.tag & " " & printed.GetCellFromTag(Nothing, x.tag)?.Text)
+                Next
             End Sub)
         Assert.True(New IO.FileInfo(page).Length > 1000)
     End Sub
