@@ -225,7 +225,10 @@ Public Class ObjectionTests
             Call New clsChunggu().OpResimsa_Load(gubun)
             Application.DoEvents()
             Dim f = Application.OpenForms.OfType(Of frmObjectionSinchung)().Single()
-            Dim s = Ctl(Of FpSpread)(f, "Spr").Sheets(sheet)
+            Dim spr = Ctl(Of FpSpread)(f, "Spr")
+            ' The grid shows the sheet the form fills (the re-review's is sheet 1; the other is hidden).
+            Dim s = spr.ActiveSheet
+            Assert.Same(spr.Sheets(sheet), s)
             Dim cell = Function(tag As String) s.GetCellFromTag(Nothing, tag)
             Dim num = cell("문서번호").Text
             Assert.Equal(8, num.Length)
@@ -239,11 +242,12 @@ Public Class ObjectionTests
             s.Cells(r, 9).Value = "검사 필요성 인정 요청"
 
             Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnSave").PerformClick()
-            Dim saved = My_SELECT(myCon, $"SELECT op_jupnum, op_milyun, op_suname, op_weibgu, op_kumak1, op_saup FROM {table} WHERE op_num = '{num}'", WSREC.DBDir)
+            Dim saved = My_SELECT(myCon, $"SELECT op_jupnum, op_milyun, op_suname, op_weibgu, op_kumak1, op_saup, op_yoyangno FROM {table} WHERE op_num = '{num}'", WSREC.DBDir)
             Assert.Equal(1, saved.Rows.Count)
             Assert.Equal("9900002", saved.Rows(0)("op_jupnum"))
             Assert.Equal("홍길동", saved.Rows(0)("op_suname"))
             Assert.Equal("01", saved.Rows(0)("op_saup"))
+            Assert.Equal("12345678", saved.Rows(0)("op_yoyangno"))
             ' After saving, a new request starts with the next number.
             Assert.Equal(Format(Val(num) + 1, "00000000"), cell("문서번호").Text)
 

@@ -125,6 +125,11 @@ Namespace FarPoint.Win.Spread
 
         Friend Sub SheetsChanged()
             If activeIndex >= sheetsObj.Count Then activeIndex = Math.Max(0, sheetsObj.Count - 1)
+            ' As the grid does: when the active sheet is hidden, the next visible sheet becomes active.
+            If sheetsObj.Count > 0 AndAlso Not sheetsObj(activeIndex).Visible Then
+                Dim nxt = Enumerable.Range(1, sheetsObj.Count - 1).Select(Function(k) (activeIndex + k) Mod sheetsObj.Count).Where(Function(i) sheetsObj(i).Visible)
+                If nxt.Any() Then ActiveSheetIndex = nxt.First()
+            End If
             LayoutChanged()
         End Sub
 

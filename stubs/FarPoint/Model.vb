@@ -33,7 +33,16 @@ Namespace FarPoint.Win.Spread
         Private ReadOnly colsObj As Columns
 
         Public Property DefaultStyle As New NamedStyle
-        Public Property Visible As Boolean = True
+        Private visibleValue As Boolean = True
+        Public Property Visible As Boolean
+            Get
+                Return visibleValue
+            End Get
+            Set(value As Boolean)
+                visibleValue = value
+                If sv Is Me Then sv.Owner?.SheetsChanged()
+            End Set
+        End Property
 
         Protected Sub New()
             cellsObj = New Cells(Me)
