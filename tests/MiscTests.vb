@@ -212,14 +212,14 @@ Public Class ApiUploadTests
     End Sub
 End Class
 
-''' <summary>Objection and re-review (clsChunggu.OpResimsa_Load -> frmObjectionSinchung): add and cancel a request.</summary>
+''' <summary>Objection and re-review (clsChunggu.OpResimsa_Load -> frmObjectionSinchung): add, print and cancel a request.</summary>
 <Collection("db")>
 Public Class ObjectionTests
 
     <Theory>
     <InlineData("0", "op", 0)>
     <InlineData("1", "resimsa", 1)>
-    Public Sub OpResimsa_saves_the_request_and_cancels_it(gubun As String, table As String, sheet As Integer)
+    Public Sub OpResimsa_saves_prints_and_cancels_the_request(gubun As String, table As String, sheet As Integer)
         TableCreate(myCon, "", WSREC.DBDir, table)
         Using closer As New MessageCloser
             Call New clsChunggu().OpResimsa_Load(gubun)
@@ -232,14 +232,17 @@ Public Class ObjectionTests
             Dim cell = Function(tag As String) s.GetCellFromTag(Nothing, tag)
             Dim num = cell("문서번호").Text
             Assert.Equal(8, num.Length)
-            cell("접수번호").Value = "9900002"
-            Dim r = cell("순번").Row.Index + 2
-            s.Cells(r, 0).Value = 1
-            s.Cells(r, 1).Value = "00001"
-            s.Cells(r, 2).Value = "홍길동"
-            s.Cells(r, 5).Value = "외래"
-            s.Cells(r, 7).Value = "1,500"
-            s.Cells(r, 9).Value = "검사 필요성 인정 요청"
+            Dim fill = Sub()
+                           cell("접수번호").Value = "9900002"
+                           Dim r = cell("순번").Row.Index + 2
+                           s.Cells(r, 0).Value = 1
+                           s.Cells(r, 1).Value = "00001"
+                           s.Cells(r, 2).Value = "홍길동"
+                           s.Cells(r, 5).Value = "외래"
+                           s.Cells(r, 7).Value = "1,500"
+                           s.Cells(r, 9).Value = "검사 필요성 인정 요청"
+                       End Sub
+            fill()
 
             Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnSave").PerformClick()
             Dim saved = My_SELECT(myCon, $"SELECT op_jupnum, op_milyun, op_suname, op_weibgu, op_kumak1, op_saup, op_yoyangno FROM {table} WHERE op_num = '{num}'", WSREC.DBDir)
@@ -251,12 +254,38 @@ Public Class ObjectionTests
             ' After saving, a new request starts with the next number.
             Assert.Equal(Format(Val(num) + 1, "00000000"), cell("문서번호").Text)
 
+            ' 출력 saves the request again and prints it (cspDrawPrint) with its text on the page.
+            cell("문서번호").Value = num
+            fill()
+            Dim page = PrintedText(Sub() Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnPrint").PerformClick(), num)
+            Assert.Contains("9900002", page)
+            Assert.Contains("홍길동", page)
+
             cell("문서번호").Value = num
             Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnDel").PerformClick()
             Assert.Equal(0, My_SELECT(myCon, $"SELECT * FROM {table} WHERE op_num = '{num}'", WSREC.DBDir).Rows.Count)
             f.Close()
         End Using
     End Sub
+
+    ''' <summary>Runs a print and returns the text (pdftotext) of the new cups-pdf page under ~/PDF that holds mark.</summary>
+    Private Shared Function PrintedText(print As Action, mark As String) As String
+        Dim dir = IO.Path.Combine(Environment.GetEnvironmentVariable("HOME"), "PDF")
+        Dim pdfs = Function() If(IO.Directory.Exists(dir), IO.Directory.GetFiles(dir, "*.pdf"), {})
+        Dim before = pdfs()
+        print()
+        ' CUPS prints asynchronously: wait for the page.
+        For i = 1 To 60
+            Threading.Thread.Sleep(500)
+            For Each pdf In pdfs().Except(before)
+                Dim p = Process.Start(New ProcessStartInfo("pdftotext", $"""{pdf}"" -") With {.UseShellExecute = False, .RedirectStandardOutput = True, .StandardOutputEncoding = System.Text.Encoding.UTF8})
+                Dim found = p.StandardOutput.ReadToEnd()
+                p.WaitForExit()
+                If found.Contains(mark) Then Return found
+            Next
+        Next
+        Return ""
+    End Function
 End Class
 
 ''' <summary>In-house dispensing report (clsChunggu.SelfSingoStart -> frmSelfSingo; frmSend writes the files).</summary>

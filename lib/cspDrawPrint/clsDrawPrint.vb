@@ -9,7 +9,7 @@ Namespace cspDrawPrint
     ''' </summary>
     Public Class clsDrawPrint
         Private g As Graphics
-        Private scaleX, scaleY As Single      ' Page units (1/100 inch) per mm
+        Private scaleX, scaleY As Single      ' Points per mm
         Private offX, offY As Single          ' Paper origin offset (mm)
         Private curFont As New Font("돋움", 9, FontStyle.Regular, GraphicsUnit.Point)
 
@@ -18,9 +18,11 @@ Namespace cspDrawPrint
         ''' </summary>
         Public Sub Set_Position(e As PrintPageEventArgs, paperWidth As Single, paperHeight As Single, marginX As Single, marginY As Single)
             g = e.Graphics
-            g.PageUnit = GraphicsUnit.Display
-            scaleX = e.PageBounds.Width / paperWidth
-            scaleY = e.PageBounds.Height / paperHeight
+            ' In points: Mono's printer graphics place text in points whatever the page unit (lines
+            ' follow it), so text drawn in other units lands off its box and is clipped away.
+            g.PageUnit = GraphicsUnit.Point
+            scaleX = e.PageBounds.Width * 0.72F / paperWidth
+            scaleY = e.PageBounds.Height * 0.72F / paperHeight
             offX = marginX
             offY = marginY
         End Sub
@@ -68,7 +70,8 @@ Namespace cspDrawPrint
                     Case "R" : sf.Alignment = StringAlignment.Far
                     Case Else : sf.Alignment = StringAlignment.Near
                 End Select
-                If Not wordWrap Then sf.FormatFlags = StringFormatFlags.NoWrap
+                ' Unclipped: the pages put text larger than its box (a 20 pt title in a 6 mm row).
+                sf.FormatFlags = StringFormatFlags.NoClip Or If(wordWrap, 0, StringFormatFlags.NoWrap)
                 g.DrawString(If(text, ""), If(cellFont, curFont), Brushes.Black, rc, sf)
             End Using
             If border >= 0 Then myDrawBox(left, top, right, bottom, lineWidth)
