@@ -319,10 +319,11 @@ Partial Public Class frmChungGu
         sprChasuCellDoubleClick(deR, sprChasu.Sheets(0), e)
     End Sub
 
-    ''' <summary>Moves the batch, week and claim type picked in the batch list into the conditions and refills odeR.</summary>
+    ''' <summary>Moves the batch, its type, week and claim type picked in the batch list into the conditions and refills odeR.</summary>
     Public Sub sprChasuCellDoubleClick(ByRef odeR As DBEntri, ByVal sheet As SheetView, ByVal e As CellClickEventArgs)
         If e.Row < 0 OrElse e.Row >= sheet.RowCount Then Exit Sub
         Dim cell = Function(key As String) Trim(sheet.Cells(e.Row, sheet.Columns(key).Index).Value & "")
+        KindSet(cell("gubun"), cell("yuhyung"))
         txtChasu.Text = cell("차수")
         Dim wk = cmbWeek.FindString(cell("week"))
         If wk >= 0 Then cmbWeek.SelectedIndex = wk
@@ -348,12 +349,16 @@ Partial Public Class frmChungGu
         txtChasu.Text = Trim(Chasu)
         Dim wk = cmbWeek.FindString(Trim(Week))
         If wk >= 0 Then cmbWeek.SelectedIndex = wk
-        ' The option of the same claim group that holds the result's type (insurance 04 / medical aid 05)
+        KindSet(Gubun, Yuhyung)
+        Dim f = SimsaShow()
+        If f IsNot Nothing AndAlso Val(Ilyun) > 0 Then f.txtNum.Text = Format(Val(Ilyun), "00000")
+    End Sub
+
+    ''' <summary>Checks the option of the claim group that holds the type alone (insurance 04 / medical aid 05), else the group's first.</summary>
+    Private Sub KindSet(ByVal Gubun As String, ByVal Yuhyung As String)
         Dim kind = kindList.FirstOrDefault(Function(t) t.Item2 = LCase(Trim(Gubun)) AndAlso t.Item3 <= Yuhyung AndAlso t.Item4 >= Yuhyung AndAlso t.Item3 = t.Item4)
         If kind Is Nothing Then kind = kindList.FirstOrDefault(Function(t) t.Item2 = LCase(Trim(Gubun)))
         If kind IsNot Nothing Then kind.Item1.Checked = True
-        Dim f = SimsaShow()
-        If f IsNot Nothing AndAlso Val(Ilyun) > 0 Then f.txtNum.Text = Format(Val(Ilyun), "00000")
     End Sub
 
     ''' <summary>

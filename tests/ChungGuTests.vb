@@ -100,4 +100,58 @@ Public Class ChungGuTests
         My_EXECUTE(myCon, "DELETE FROM chasu WHERE chasu_ym IN ('202611', '202612')", WSREC.DBDir)
         f.Close()
     End Sub
+
+    ''' <summary>
+    ''' Batch 1 of August 2026 holds two health-insurance (04) and one medical-aid (05) statement: double-clicking the
+    ''' 05 row of the screen review's batch list takes its type, and the screen shows that batch's patient and totals.
+    ''' </summary>
+    <Fact>
+    Public Sub Double_clicking_a_batch_row_takes_its_type()
+        Const gfile As String = "eb1202608"
+        Dim clear = Sub()
+                        My_EXECUTE(myCon, "DELETE FROM chasulist WHERE cl_ym = '202608' AND cl_saup = '01' AND cl_gubun = 'b'", WSREC.DBDir)
+                        My_EXECUTE(myCon, $"DELETE FROM gi{gfile} WHERE gi_chart LIKE 'T22%'", "gdisk01")
+                    End Sub
+        My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{gfile}')", WSREC.DBDir)
+        TableExist(myCon, "", WSREC.DBDir, "chasulist", True)
+        clear()
+        Dim main = OpenMain()
+        Try
+            Using New MessageCloser
+                Ctl(Of ComboBox)(main, "cmbSaup").SelectedValue = "01"
+                Ctl(Of DateTimePicker)(main, "dtpMonth").Value = New Date(2026, 8, 1)
+                Ctl(Of CheckBox)(main, "optWe").Checked = True
+                Ctl(Of CheckBox)(main, "optAll").Checked = True
+                Ctl(Of TextBox)(main, "txtChasu").Text = "1"
+                Dim deR As New modChunggu.DBEntri
+                Assert.True(main.Jogun(deR))
+                For Each y In {"04", "05"}
+                    My_EXECUTE(myCon, "INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu, cl_symd, cl_eymd, cl_etc3, cl_lock, cl_dc, cl_inuser, cl_indate) " &
+                                      $" VALUES ('0', '01', '202608', '2', 'e', 'b', '1', '{y}', '{deR.dbWeek}', '0', '20260801', '20260831', '0', '0', '0', 'tester', NOW())", WSREC.DBDir)
+                Next
+                For Each g In {"T2201|04|12000", "T2202|04|32700", "T2203|05|13440"}
+                    Dim v = g.Split("|"c)
+                    My_EXECUTE(myCon, $"INSERT INTO gi{gfile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_suname, gi_piboname, gi_jumin, gi_chong, gi_chongkumak, gi_okchk, gi_sutak) " &
+                                      $" VALUES ('{deR.dbWeek}', '', '01', '2', '{v(0)}', '{v(1)}', '000', '20260805', 1, '환자', '환자', '', {v(2)}, {v(2)}, '0', '{v(1)(1)}0')", "gdisk01")
+                Next
+                Ctl(Of Button)(main, "btnSimsa").PerformClick()
+                Application.DoEvents()
+                Dim f = Application.OpenForms.OfType(Of frmSimsa)().Single()
+                Dim chasu = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprChasu")
+                Dim sh = chasu.Sheets(0)
+                Dim row = Enumerable.Range(0, sh.RowCount).Single(Function(r) sh.Cells(r, sh.Columns("yuhyung").Index).Text = "05")
+                Handler(f, "sprChasu_CellDoubleClick", chasu, Click(sh, row, 1))
+                Assert.True(Ctl(Of CheckBox)(main, "optBoho").Checked)
+                Assert.Equal("05", f.deR.dbYuhyung)
+                Dim md = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprMyungdan").ActiveSheet
+                Assert.Equal({"T2203"}, Enumerable.Range(0, md.RowCount).Select(Function(r) md.Cells(r, 1).Text).Where(Function(t) t <> "").ToArray())
+                Dim kumak = Ctl(Of FarPoint.Win.Spread.FpSpread)(Ctl(Of Form)(f, "frmDetail2"), "sprKumak").Sheets(0)
+                Assert.Equal("1|13,440", kumak.Cells(0, 0).Text & "|" & kumak.Cells(0, 1).Text)
+                f.Close()
+            End Using
+        Finally
+            main.Close()
+            clear()
+        End Try
+    End Sub
 End Class
