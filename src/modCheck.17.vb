@@ -323,6 +323,21 @@ ErrExit:
         iDt = Nothing
         maxGiDupSeek = iDup
     End Function
+
+    ''' <summary>
+    ''' Pre-check link serial (gi_nextilyun) of a new statement of type 04 or 05: one above the highest of that type in the
+    ''' month's claim tables, so that it is unique within the pre-check claim number (month + "0000", medical aid "0001").
+    ''' </summary>
+    Public Function nextIlyunSeek(ByVal Ym As String, ByVal Yuhyung As String) As String
+        Dim prefixes = {WSREC.DiskDir, WSREC.GdiskDir, WSREC.Setup38, WSREC.Setup39}.Where(Function(p) Trim(p) <> "").Select(Function(p) LCase(Trim(p)))
+        Dim maxIlyun As Long = 0
+        For Each t As DataRow In My_SELECT(myCon, " SELECT table_schema, table_name FROM information_schema.tables WHERE table_name LIKE CONCAT('gi%', @Ym) ", "", New With {Ym}).Rows
+            If Not prefixes.Any(Function(p) LCase(t(0) & "").StartsWith(p)) Then Continue For
+            maxIlyun = Math.Max(maxIlyun, DpQuerySingle(Of Long)(myCon, " SELECT IFNULL(MAX(CAST(gi_nextilyun AS SIGNED)), 0) FROM " & t(1) & " WHERE gi_yuhyung = @Yuhyung ",
+                                                                 New With {Yuhyung}, t(0) & ""))
+        Next
+        Return CStr(maxIlyun + 1)
+    End Function
     
     Public Function skNotMainSeek(ByVal skCode As String, ByVal Ymd As String) As Boolean
         Dim iStr As String

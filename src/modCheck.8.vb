@@ -361,6 +361,9 @@ Partial Module modCheck
             giSaveVariable.giR.simsaChasu = giSaveVariable.ccR.wjR.Upchemyung
             giSaveVariable.giR.nextIlyun = giSaveVariable.ccR.wjR.Sungkiho
             giSaveVariable.giR.sjGubun = Trim(giSaveVariable.iR.sjGubun)
+        ElseIf WSREC.preCheckUsing And (Trim(giSaveVariable.giR.Yuhyung) = "04" Or Trim(giSaveVariable.giR.Yuhyung) = "05") Then
+            ' The pre-check's link serial, which the screen review passes to the pre-check program.
+            giSaveVariable.giR.nextIlyun = nextIlyunSeek(odeR.dbYm, giSaveVariable.giR.Yuhyung)
         End If
 
         If Trim(giSaveVariable.giR.Yuhyung) = "07" And Trim(odeR.dbYm) >= "201307" Then

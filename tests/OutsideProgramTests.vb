@@ -14,6 +14,7 @@ Public Class OutsideProgramTests
     Private Const Ymd As String = Ym & "06"
     Private Const GFile As String = "eb3" & Ym
     Private Const C As String = "T13P001"
+    Private Const C2 As String = "T13P002"
 
     Private Shared Sub Menu(main As frmChungGu, code As Long)
         Press(Ctl(Of DevComponents.DotNetBar.ButtonX)(main, If(code >= 9000, "btnEDISanjae", "btnEDI")).SubItems("mnu" & code))
@@ -79,14 +80,16 @@ Public Class OutsideProgramTests
     End Sub
 
     ''' <summary>
-    ''' Pre-check (screen review, site 2) of the open patient and of the whole claim: the program computes its findings
-    ''' from the statement (total 15,000 against lines of 12,000; no diagnosis) and they show when the patient is opened again.
+    ''' Pre-check (screen review, site 2) of the whole claim and of the open patient, on the claim that the claim check built
+    ''' from two patients' treatment records: the program computes its findings from each statement and they show when the
+    ''' patient is opened again.
     ''' </summary>
     <Fact>
-    Public Sub Precheck_of_the_patient_and_of_the_batch_shows_findings_computed_from_the_claim()
+    Public Sub Precheck_of_the_batch_and_of_the_patient_shows_findings_computed_from_the_claim()
         Dim using0 = WSREC.preCheckUsing, site0 = WSREC.preCheckSite
         WSREC.preCheckUsing = True
         WSREC.preCheckSite = "2"
+        MakeTreatment()
         Dim main As New frmChungGu
         Try
             Using New MessageCloser
@@ -97,20 +100,33 @@ Public Class OutsideProgramTests
                 Ctl(Of CheckBox)(main, "optWe").Checked = True
                 Ctl(Of CheckBox)(main, "optBohum").Checked = True
                 Ctl(Of TextBox)(main, "txtChasu").Text = "3"
-                Dim deR As New modChunggu.DBEntri
-                Assert.True(main.Jogun(deR))
-                MakeClaim(deR.dbWeek)
+                ' The claim check builds the two patients' statements.
+                Ctl(Of Button)(main, "btnCheck").PerformClick()
+                Application.DoEvents()
+                Dim chk = Application.OpenForms.OfType(Of frmCheck)().Single()
+                Dim sheet = Ctl(Of FpSpread)(chk, "sprChart").ActiveSheet
+                For r = 0 To sheet.RowCount - 1
+                    sheet.Cells(r, sheet.Columns("C").Index).Value = {C, C2}.Contains(sheet.Cells(r, sheet.Columns("차트번호").Index).Text)
+                Next
+                Ctl(Of Button)(chk, "cmdStart").PerformClick()
+                Application.DoEvents()
+                chk.Close()
+                Dim seq = Function(chart As String) CStr(Val(My_SELECT(myCon, $"SELECT gi_nextilyun FROM gi{GFile} WHERE gi_chart = '{chart}'", "gdisk01").Rows(0)(0) & ""))
+                Dim found = Function(chart As String) CInt(My_SELECT(myCon, $"SELECT COUNT(*) FROM pcheckrslt WHERE cl_no = '{Ym}0000' AND dtl_seq = '{seq(chart)}'", WSREC.DBDir).Rows(0)(0))
+
                 Ctl(Of Button)(main, "btnSimsa").PerformClick()
                 Application.DoEvents()
                 Dim f = Application.OpenForms.OfType(Of frmSimsa)().Single()
-                For Each batch In {False, True}
+                For Each batch In {True, False}
                     My_EXECUTE(myCon, $"DELETE FROM pcheckrslt WHERE cl_no = '{Ym}0000'", WSREC.DBDir)
                     OpenPatient(f)
                     Press(f.GetType().GetProperty(If(batch, "btnButton3", "btnButton2"), Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f))
-                    Assert.True(WaitFor(Function() CInt(My_SELECT(myCon, $"SELECT COUNT(*) FROM pcheckrslt WHERE cl_no = '{Ym}0000' AND dtl_seq = '13'", WSREC.DBDir).Rows(0)(0)) = 2))
+                    ' The batch's check takes both statements, the patient's only C's.
+                    Assert.True(WaitFor(Function() found(C) = 1 AndAlso (Not batch OrElse found(C2) = 1)))
+                    Assert.Equal(If(batch, 1, 0), found(C2))
                     OpenPatient(f)
                     Dim sh = Ctl(Of FpSpread)(Ctl(Of Form)(f, "frmDetail2"), "sprSmartCheck").Sheets(0)
-                    Assert.Equal({"P0101", "P0401"}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("오류코드").Index).Text).OrderBy(Function(x) x))
+                    Assert.Equal({"P0000"}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("오류코드").Index).Text))
                 Next
             End Using
         Finally
@@ -120,26 +136,38 @@ Public Class OutsideProgramTests
                 f.Close()
             Next
             main.Close()
-            My_EXECUTE(myCon, $"DELETE FROM pcheckrslt WHERE cl_no = '{Ym}0000'", WSREC.DBDir)
-            My_EXECUTE(myCon, $"DELETE FROM chasulist WHERE cl_ym = '{Ym}' AND cl_saup = '01' AND cl_weibgu = '2' AND cl_gubun = 'b' AND cl_chasu = '3'", WSREC.DBDir)
-            For Each t In {"gi", "gn"}
-                My_EXECUTE(myCon, $"DELETE FROM {t}{GFile} WHERE {t}_chart = '{C}'", "gdisk01")
-            Next
+            ClearRows()
         End Try
     End Sub
 
-    ''' <summary>One outpatient statement with a link serial (13): total 15,000, one line of 12,000, no diagnosis.</summary>
-    Private Shared Sub MakeClaim(week As String)
-        My_EXECUTE(myCon, $"CALL make_claim_tables('gdisk01', '{GFile}')", WSREC.DBDir)
+    ''' <summary>Treatment records of C and C2: an outpatient health-insurance consultation (12,000) on 6 July, diagnosis J00.</summary>
+    Private Shared Sub MakeTreatment()
+        My_EXECUTE(myCon, $"CALL make_month_tables('jinryo01', '{Ym}')", WSREC.DBDir)
+        My_EXECUTE(myCon, "REPLACE INTO kibon (ki_saup, ki_yh, ki_yuhyung, ki_symd, ki_no, ki_value) VALUES ('01', 'Y', '', '20000101', 8, 30)", WSREC.DBDir)
+        ClearRows()
+        For Each chart In {C, C2}
+            My_EXECUTE(myCon, $"INSERT INTO jr{Ym} (jr_saup, jr_weibgu, jr_chart, jr_yuhyung, jr_jinchal, jr_dd, jr_ymd, jr_chojae, jr_jy, " &
+                              " jr_suname, jr_jumin, jr_sex, jr_age, jr_kwamok, jr_birthday, jr_jungno, jr_piboname) " &
+                              $" VALUES ('01', '2', '{chart}', '04', '01', '06', '{Ymd}', 'A', '1', '점검환자', '800101123456{Right(chart, 1)}', '1', 46, '01', '19800101', '12345678901', '점검환자')", "jinryo01")
+            Dim auto = My_SELECT(myCon, $"SELECT MAX(jr_auto) FROM jr{Ym}", "jinryo01").Rows(0)(0)
+            My_EXECUTE(myCon, $"INSERT INTO jy{Ym} (jy_jrauto, jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_dd, jy_ymd, jy_dup, jy_yscode, jy_myung, jy_hcode, jy_danga, jy_ilto, jy_haesu, jy_chongto) VALUES " &
+                              $" ({auto}, '01', '2', '{chart}', '04', '01', '06', '{Ymd}', '1', 'AA154', '재진진찰료', '01', 12000, 1, 1, 1)", "jinryo01")
+            My_EXECUTE(myCon, $"INSERT INTO js{Ym} (js_jrauto, js_saup, js_weibgu, js_chart, js_yuhyung, js_jinchal, js_dd, js_ymd, js_dup, js_skcode, js_kwamok, js_dockind, js_docmeonheo) VALUES " &
+                              $" ({auto}, '01', '2', '{chart}', '04', '01', '06', '{Ymd}', '1', 'J00', '01', '1', '12345')", "jinryo01")
+        Next
+    End Sub
+
+    Private Shared Sub ClearRows()
+        TableExist(myCon, "", WSREC.DBDir, "pcheckrslt", True)
+        My_EXECUTE(myCon, $"DELETE FROM pcheckrslt WHERE cl_no = '{Ym}0000'", WSREC.DBDir)
         TableExist(myCon, "", WSREC.DBDir, "chasulist", True)
-        My_EXECUTE(myCon, "INSERT INTO chasulist (cl_yh, cl_saup, cl_ym, cl_weibgu, cl_sde, cl_gubun, cl_chasu, cl_yuhyung, cl_week, cl_chunggu, cl_symd, cl_eymd, cl_etc3, cl_lock, cl_dc, cl_inuser, cl_indate) " &
-                          $" VALUES ('0', '01', '{Ym}', '2', 'e', 'b', '3', '04', '{week}', '0', '{Ym}01', '{Ym}31', '0', '0', '0', 'tester', NOW())", WSREC.DBDir)
-        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_suname, gi_piboname, gi_jungno, gi_jumin, " &
-                          " gi_ilsu, gi_naewonil, gi_chong, gi_bon, gi_chung, gi_chongkumak, gi_ilyun, gi_okchk, gi_chymd, gi_teymd, gi_jy, gi_yulaek, gi_sutak, gi_nextilyun) " &
-                          $" VALUES ('{week}', '', '01', '2', '{C}', '04', '000', '{Ymd}', 1, '점검환자', '점검환자', '12345678901', '8001011234561', " &
-                          $" 1, '06', 15000, 4500, 10500, 15000, '00001', '0', '{Ymd}', '{Ymd}', '1', '9', '40', '13')", "gdisk01")
-        My_EXECUTE(myCon, $"INSERT INTO gn{GFile} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_haesu, gn_yakgu, gn_kumak1, gn_kumak2) " &
-                          $" VALUES ('{week}', '', '01', '2', '{C}', '04', '000', '{Ymd}', 1, 1, 'AA154', '재진진찰료', '01', 'AA154', 12000, 1, 1, 12000, '{Ymd}', 1, '1', 12000, 0)", "gdisk01")
+        My_EXECUTE(myCon, $"DELETE FROM chasulist WHERE cl_ym = '{Ym}' AND cl_saup = '01' AND cl_weibgu = '2' AND cl_gubun = 'b' AND cl_chasu = '3'", WSREC.DBDir)
+        For Each t In {"jr", "jy", "js"}
+            My_EXECUTE(myCon, $"DELETE FROM {t}{Ym} WHERE {t}_chart IN ('{C}', '{C2}')", "jinryo01")
+        Next
+        For Each t In {"gi", "gn", "gs", "gc", "ge", "gy", "gt"}
+            If TableExist(myCon, "", "gdisk01", t & GFile, False) Then My_EXECUTE(myCon, $"DELETE FROM {t}{GFile} WHERE {t}_saup = '01'", "gdisk01")
+        Next
     End Sub
 
     ''' <summary>Opens the claim batch, the patient and the day, as a user double-clicks them.</summary>

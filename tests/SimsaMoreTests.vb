@@ -401,7 +401,10 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
-    ''' <summary>Pre-check (error check, site 2): opening the statement shows the check results; a double-click on a line shows its content through cspPreCheck.</summary>
+    ''' <summary>
+    ''' Pre-check (error check, site 2): once the re-check has rebuilt the statement from the treatment record, opening it shows
+    ''' the check results of its link serial; a double-click on a line shows its content through cspPreCheck.
+    ''' </summary>
     <Fact>
     Public Sub Simsa_shows_the_precheck_results_and_their_detail()
         Dim using0 = WSREC.preCheckUsing, site0 = WSREC.preCheckSite
@@ -409,10 +412,16 @@ Public Class SimsaMoreTests
         WSREC.preCheckSite = "2"
         TableCreate(myCon, "", WSREC.DBDir, "pcheckrslt")
         My_EXECUTE(myCon, $"DELETE FROM pcheckrslt WHERE cl_no = '{Ym}0000'", WSREC.DBDir)
-        My_EXECUTE(myCon, "INSERT INTO pcheckrslt (cl_no, dtl_seq, dtl_cls, ord_no, line_no, ck_id, msg_numb, msg_desc, msg_lvl) " &
-                          $" VALUES ('{Ym}0000', '7', '3', '1', '1', 'T93R1', 'T93M1', '같은 날 재진료 중복', '1')", WSREC.DBDir)
+        MakeTreatment()
         Try
             Run(Sub(f)
+                    Handler(f, "cmdGumsaek_Click", Nothing, EventArgs.Empty)
+                    My_EXECUTE(myCon, "INSERT INTO pcheckrslt (cl_no, dtl_seq, dtl_cls, ord_no, line_no, ck_id, msg_numb, msg_desc, msg_lvl) " &
+                                      $" VALUES ('{Ym}0000', '{Gi("gi_nextilyun")}', '3', '1', '1', 'T93R1', 'T93M1', '같은 날 재진료 중복', '1')", WSREC.DBDir)
+                    Dim md = Ctl(Of FpSpread)(f, "sprMyungdan")
+                    Handler(f, "sprMyungdan_CellDoubleClick", md, Click(md.ActiveSheet, 0, 1))
+                    Dim days = Ctl(Of FpSpread)(f, "sprMdsub")
+                    Handler(f, "sprMdsub_CellDoubleClick", days, Click(days.Sheets(0), 0, 1))
                     Dim spr = Ctl(Of FpSpread)(Detail(f), "sprSmartCheck")
                     Dim sh = spr.Sheets(0)
                     Assert.Equal(1, sh.RowCount)
@@ -424,11 +433,12 @@ Public Class SimsaMoreTests
                         Assert.Null(d.Failure)
                     End Using
                     Assert.Equal(1, shown)
-                End Sub, Sub() My_EXECUTE(myCon, $"UPDATE gi{GFile} SET gi_nextilyun = '7' WHERE gi_chart = '{C}'", "gdisk01"))
+                End Sub)
         Finally
             WSREC.preCheckUsing = using0
             WSREC.preCheckSite = site0
             My_EXECUTE(myCon, $"DELETE FROM pcheckrslt WHERE cl_no = '{Ym}0000'", WSREC.DBDir)
+            ClearTreatment()
         End Try
     End Sub
 

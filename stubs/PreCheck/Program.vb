@@ -1,8 +1,8 @@
 ' Stand-in for the claim pre-check program (settings [PreCheck] Program) that the screen review starts
 ' (frmSimsa beforeCheck / beforeCheckBatch):  PreCheck.exe P <claim no> <link serial> <window> | A <claim no> <window>.
 ' The claim no is year-month + "0001" (medical aid) or "0000" (the rest). It reads the claim tables of that month
-' (gi/gn/gs in the claim databases that the settings name), checks each statement whose link serial
-' (gi_nextilyun) is named (P) or set (A), and writes the findings to pcheckrslt, where the screen review and
+' (gi/gn/gs in the claim databases that the settings name), checks each 04/05 statement whose link serial
+' (gi_nextilyun, which the claim check numbers) is named (P) or set (A), and writes the findings to pcheckrslt, where the screen review and
 ' cspPreCheck read them. The finishing notice (WM_COPYDATA to the window) cannot cross processes under Mono:
 ' the results show when the patient is opened again.
 Imports System.IO
@@ -24,7 +24,7 @@ Public Module Program
         For Each t As DataRow In tables.Rows
             Dim db = t("table_schema").ToString(), gfile = t("table_name").ToString().Substring(2)
             If Not prefixes.Any(Function(p) db.StartsWith(p)) Then Continue For
-            Dim gi = My_SELECT(myCon, $" SELECT * FROM gi{gfile} WHERE TRIM(gi_nextilyun) <> '' ", db)
+            Dim gi = My_SELECT(myCon, $" SELECT * FROM gi{gfile} WHERE TRIM(gi_nextilyun) <> '' AND gi_yuhyung IN ('04', '05') ", db)
             For Each g As DataRow In gi.Rows
                 Dim seq = CStr(Val(g("gi_nextilyun") & ""))
                 If one <> "" AndAlso seq <> one Then Continue For
