@@ -2,8 +2,8 @@
 ' (frmSimsa beforeCheck / beforeCheckBatch):  PreCheck.exe P <claim no> <link serial> <window> | A <claim no> <window>.
 ' The claim no is year-month + "0001" (medical aid) or "0000" (the rest). It reads the claim tables of that month
 ' (gi/gn/gs in the claim databases that the settings name), checks each 04/05 statement whose link serial
-' (gi_nextilyun, which the claim check numbers) is named (P) or set (A), and writes the findings to pcheckrslt, where the screen review and
-' cspPreCheck read them. The finishing notice (WM_COPYDATA to the window) cannot cross processes under Mono:
+' (gi_nextilyun, which the claim check numbers) is named (P) or set (A), and writes the findings to pcheckrslt, where
+' the screen review and cspPreCheck read them. The finishing notice (WM_COPYDATA to the window) cannot cross processes under Mono:
 ' the results show when the patient is opened again.
 Imports System.IO
 Imports cspModCommon.modCommon
