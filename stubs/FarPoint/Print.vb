@@ -222,8 +222,10 @@ Namespace FarPoint.Win.Spread
             Dim y As Single = info.Margin.Top
             For Each ln In HeaderLines(info.Header, page.Number, pageCount)
                 Dim f = New Font(If(ln.FontName, Font.FontFamily.Name), ln.FontSize, If(ln.Bold, FontStyle.Bold, FontStyle.Regular))
-                Dim fmt As New StringFormat With {.Alignment = ln.Align}
-                g.DrawString(ln.Text, f, Brushes.Black, New RectangleF(info.Margin.Left, y, g.VisibleClipBounds.Width - info.Margin.Left - info.Margin.Right, f.GetHeight(g) + 2), fmt)
+                For Each part In ln.Parts
+                    Dim fmt As New StringFormat With {.Alignment = part.Item2}
+                    g.DrawString(part.Item1, f, Brushes.Black, New RectangleF(info.Margin.Left, y, g.VisibleClipBounds.Width - info.Margin.Left - info.Margin.Right, f.GetHeight(g) + 2), fmt)
+                Next
                 y += f.GetHeight(g) + 2
                 f.Dispose()
             Next
@@ -246,7 +248,8 @@ Namespace FarPoint.Win.Spread
         End Sub
 
         Private Class HeaderLine
-            Public Text As String = "", Align As StringAlignment = StringAlignment.Near, FontName As String, FontSize As Single = 9, Bold As Boolean
+            ' The line's text in parts, each at the alignment (/l /c /r) it follows, as the grid places them on one line
+            Public Parts As New List(Of Tuple(Of String, StringAlignment)), Align As StringAlignment = StringAlignment.Near, FontName As String, FontSize As Single = 9, Bold As Boolean
         End Class
 
         ''' <summary>Parses header control codes (/n line, /l /c /r alignment, /fn"font" /fz"size" /fb1 bold, /p page, /pc page count, // is /) into lines.</summary>
@@ -256,6 +259,10 @@ Namespace FarPoint.Win.Spread
             Dim cur As New HeaderLine
             Dim sb As New StringBuilder
             Dim i = 0
+            Dim cut = Sub()
+                          If sb.Length > 0 Then cur.Parts.Add(Tuple.Create(sb.ToString(), cur.Align))
+                          sb.Clear()
+                      End Sub
             Dim quoted = Function() As String
                              If i < header.Length AndAlso header(i) = """"c Then
                                  Dim j = header.IndexOf(""""c, i + 1)
@@ -273,10 +280,10 @@ Namespace FarPoint.Win.Spread
                 i += 2
                 Select Case code
                     Case "/"c : sb.Append("/"c)
-                    Case "n"c : cur.Text = sb.ToString() : lines.Add(cur) : cur = New HeaderLine With {.FontName = cur.FontName, .FontSize = cur.FontSize, .Bold = cur.Bold} : sb.Clear()
-                    Case "l"c : cur.Align = StringAlignment.Near
-                    Case "c"c : cur.Align = StringAlignment.Center
-                    Case "r"c : cur.Align = StringAlignment.Far
+                    Case "n"c : cut() : lines.Add(cur) : cur = New HeaderLine With {.FontName = cur.FontName, .FontSize = cur.FontSize, .Bold = cur.Bold}
+                    Case "l"c : cut() : cur.Align = StringAlignment.Near
+                    Case "c"c : cut() : cur.Align = StringAlignment.Center
+                    Case "r"c : cut() : cur.Align = StringAlignment.Far
                     Case "p"c
                         If i < header.Length AndAlso header(i) = "c"c Then i += 1 : sb.Append(pageCount) Else sb.Append(page)
                     Case "d"c, "t"c
@@ -299,8 +306,8 @@ Namespace FarPoint.Win.Spread
                         sb.Append("/"c).Append(code)
                 End Select
             Loop
-            cur.Text = sb.ToString()
-            If cur.Text.Trim() <> "" Then lines.Add(cur)
+            cut()
+            If cur.Parts.Any(Function(p) p.Item1.Trim() <> "") Then lines.Add(cur)
             Return lines
         End Function
 
