@@ -1,5 +1,5 @@
 -- Code names (codemyung) that CodeMyungSeek shows, for the codes the module's own files name, with the names
--- they give: 유형 from frmChungGu's type list (cmbYuhyung; "10 전체" is the all-types choice, not a code);
+-- they give: 유형 from frmChungGu's type list (cmbYuhyung; "00 전체" is the all-types choice, not a code);
 -- 종별 from frmEDISutakSimsa's Select Case (7 from frmSimsa's gi_jongbl CASE); 공상 from the comments on the
 -- Gongsangchk branches of modSimsa (C) and frmSimsaAdd (4, E, G). 급여제한 and 점검구분 codes are named nowhere.
 SET NAMES utf8mb4;

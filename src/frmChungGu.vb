@@ -75,7 +75,7 @@ Partial Public Class frmChungGu
         ComboBaseListSet(6, cmbOldWeek)
         ComboFill(cmbYuhyung, New Dictionary(Of String, String) From {
                   {"04", "04 건강보험"}, {"05", "05 의료급여"}, {"06", "06 일반"}, {"07", "07 자보"},
-                  {"08", "08 산재"}, {"09", "09 보험100%"}, {"10", "10 전체"}})
+                  {"08", "08 산재"}, {"09", "09 보험100%"}, {"00", "00 전체"}})
         ' Integer keys: SelectedValue is compared both with 1 and with "1".
         ComboFill(cmbChungYuhyung, New Dictionary(Of Integer, String) From {{0, "0 원청구"}, {1, "1 보완청구"}, {2, "2 추가청구"}})
 

@@ -311,16 +311,18 @@ Public Class ListTests
         Sql("INSERT INTO jr202611 (jr_saup, jr_weibgu, jr_chart, jr_suname, jr_yuhyung, jr_jinchal, jr_dd, jr_ymd, jr_chojae, jr_dc, jr_chong) VALUES
              ('01', '2', '00007601', '한이동', '04', '01', '03', '20261103', '1', '0', 15000),
              ('01', '2', '00007601', '한이동', '04', '01', '10', '20261110', '2', '0', 9000),
-             ('01', '2', '00007602', '안이동', '04', '01', '05', '20261105', '1', '0', 12000)", "jinryo01")
+             ('01', '2', '00007602', '안이동', '05', '01', '05', '20261105', '1', '0', 12000)", "jinryo01")
         Sql("INSERT INTO jy202611 (jy_saup, jy_weibgu, jy_chart, jy_yuhyung, jy_jinchal, jy_ymd, jy_dup, jy_yscode, jy_dc) VALUES
              ('01', '2', '00007601', '04', '01', '20261103', '1', 'AA154', '0'),
              ('01', '2', '00007601', '04', '01', '20261103', '2', '643301', '0'),
-             ('01', '2', '00007602', '04', '01', '20261105', '1', 'AA154', '0')", "jinryo01")
+             ('01', '2', '00007602', '05', '01', '20261105', '1', 'AA154', '0')", "jinryo01")
         ' The EMR fills the orders' quantity and amount columns with numbers.
         Sql("UPDATE jy202611 SET jy_mcauto = 0, jy_danga = 1500, jy_jumsu = 0, jy_ilto = 1, jy_haesu = 1, jy_chongto = 1, jy_htoyak = 0, jy_gyobu = 0,
              jy_kumak = 1500, jy_rilto = 0, jy_milto = 0, jy_lilto = 0, jy_dilto = 0, jy_bilto = 0, jy_orderchongto = 1, jy_oilto = 1, jy_ohaesu = 1,
              jy_ochongto = 1 WHERE jy_chart IN ('00007601', '00007602')", "jinryo01")
         Dim main = OpenMain()
+        ' The main window's all-types choice (전체, its last entry): 04 and 05 are both listed.
+        Dim yuh = Ctl(Of ComboBox)(main, "cmbYuhyung") : yuh.SelectedIndex = yuh.Items.Count - 1
         Ctl(Of DateTimePicker)(main, "dtpSymd").Value = New Date(2026, 11, 1)
         Ctl(Of DateTimePicker)(main, "dtpEymd").Value = New Date(2026, 11, 30)
         Using New MessageCloser
@@ -329,6 +331,7 @@ Public Class ListTests
             Dim charts = Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text).ToList()
             Assert.Equal({"00007601", "00007602"}, charts.Where(Function(c) c.StartsWith("000076")))
             Assert.Equal("건강보험", sh.Cells(charts.IndexOf("00007601"), sh.Columns("유형").Index).Text)
+            Assert.Equal("의료급여", sh.Cells(charts.IndexOf("00007602"), sh.Columns("유형").Index).Text)
             ' Only 한이동 is picked and moved.
             sh.Cells(charts.IndexOf("00007601"), sh.Columns("C").Index).Value = True
             Click(f, "btnOk")
