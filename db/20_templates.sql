@@ -488,7 +488,7 @@ CREATE TABLE IF NOT EXISTS `gn_template` (
   `gn_ackgubun` VARCHAR(40) NOT NULL DEFAULT '',
   `gn_inymd` VARCHAR(40) NOT NULL DEFAULT '',
   `gn_gidup` INT NOT NULL DEFAULT 0,
-  `gn_dup` VARCHAR(40) NOT NULL DEFAULT '',
+  `gn_dup` INT NOT NULL DEFAULT 0,
   `gn_saupkiho` VARCHAR(80) NULL DEFAULT '',
   `gn_yscode` VARCHAR(80) NULL DEFAULT '',
   `gn_myung` VARCHAR(80) NULL DEFAULT '',

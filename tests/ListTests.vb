@@ -603,16 +603,21 @@ Public Class ListTests
         Dim main = OpenMain(month:=10)
         Using New MessageCloser
             Dim f = OpenSimsaAdd(main)
+            ' The statement has 11 lines: past line 9 the line numbers must not sort as text (1, 10, 11, 2 ...)
+            For d = 2 To 11
+                Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
+                      SELECT gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, {d}, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu FROM gneb1202610 WHERE gn_chart = '7802' AND gn_dup = 1", "gdisk01")
+            Next
             Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0), 1, 1, 0, 0, MouseButtons.Left, False, False))
             Ctl(Of ComboBox)(f, "cmbYmd").SelectedIndex = 0
-            ' Two new lines typed under the loaded line, then a remark on the first of them (line 2) through its menu
+            ' Two new lines typed under the loaded lines, then a remark on the first of them (line 12) through its menu
             Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
-            For r = 1 To 2
-                code.Cells(r, 1).Text = If(r = 1, "AL010", "AL020")
+            For r = 11 To 12
+                code.Cells(r, 1).Text = If(r = 11, "AL010", "AL020")
                 code.SetActiveCell(r, 1)
                 Handler(f, "sprCode_DialogKey", New DialogKeyEventArgs(Keys.Return))
             Next
-            PickMenu(f, 1, "mnuChamgo")
+            PickMenu(f, 11, "mnuChamgo")
             Dim c = Application.OpenForms.OfType(Of frmSimsaChamgo)().Single()
             c.cmbChamgo.SelectedIndex = c.cmbChamgo.FindString("JX999")
             Ctl(Of Control)(c, "txtChamgo").Text = "AL010 참고"
