@@ -21,6 +21,8 @@ Partial Public Class frmObjectionSinchung
         subRec.sCellKumak1 = oPrtR.sCellKumak1(Inx)
         subRec.sCellKumak2 = oPrtR.sCellKumak2(Inx)
         subRec.sCellJulNum = oPrtR.sCellJulNum(Inx)
+        ' Only the resimsa path sizes sCellSayuCode past slot 0.
+        If Inx <= UBound(oPrtR.sCellSayuCode) Then subRec.sCellSayuCode = oPrtR.sCellSayuCode(Inx)
         subRec.sCellSayu = oPrtR.sCellSayu(Inx)
         subRec.sCellGyobu = oPrtR.sCellGyobu(Inx)
         subRec.sCellChumbu = oPrtR.sCellChumbu(Inx)

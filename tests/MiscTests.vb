@@ -241,6 +241,7 @@ Public Class ObjectionTests
                            s.Cells(r, 5).Value = "외래"
                            s.Cells(r, 7).Value = "1,500"
                            s.Cells(r, 9).Value = "검사 필요성 인정 요청"
+                           If table = "resimsa" Then s.Cells(r, 10).Value = "A1"
                        End Sub
             fill()
 
@@ -260,6 +261,8 @@ Public Class ObjectionTests
             Dim page = PrintedText(Sub() Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnPrint").PerformClick(), num)
             Assert.Contains("9900002", page)
             Assert.Contains("홍길동", page)
+            ' The re-review page prints the line's adjustment reason code (조정사유).
+            If table = "resimsa" Then Assert.Contains("A1", page)
 
             cell("문서번호").Value = num
             Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnDel").PerformClick()
