@@ -110,7 +110,7 @@ Public Class ListTests
         Sql("DELETE a, b FROM it a JOIN ich b ON b.ch_itauto = a.it_auto WHERE a.it_chart IN ('7101', '7102')")
         Sql("DELETE FROM wj WHERE wj_chart IN ('7101', '7102')")
         Sql("DELETE FROM bh WHERE bh_chart = '7101'")
-        Sql("CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))")
+        Sql("CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_resymd VARCHAR(8) DEFAULT '', cs_resgubun VARCHAR(2) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))")
         Sql("DELETE FROM caresupply WHERE cs_jumin = '5001011234567'")
         ' 7102 has no eligibility data, so its lookup fails.
         Sql("INSERT INTO it (it_chart, it_jumin, it_fymd, it_ibymd, it_jinchal, it_gongsang) VALUES
@@ -119,9 +119,9 @@ Public Class ListTests
              SELECT it_auto, it_chart, '01', '05', '20261101', '20261115', '01', '2', '1' FROM it WHERE it_chart IN ('7101', '7102')")
         Sql("INSERT INTO wj (wj_chart, wj_csuname) VALUES ('7101', '박입원'), ('7102', '조회불가')")
         Sql("INSERT INTO bh (bh_chart, bh_yuhyung, bh_chymd, bh_saupkiho) VALUES ('7101', '05', '20260101', '31100')")
-        ' Eligibility: medical aid class 1 on the first day, health insurance on the last
-        Sql("INSERT INTO caresupply VALUES ('5001011234567', '20260101', '20261109', '05', '1', '31100', '', '20260101', '희귀,중증'),
-                                           ('5001011234567', '20261110', '', '04', '1', '31100', '', '20261110', '')")
+        ' Eligibility: medical aid class 1 with a benefit restriction on the first day, health insurance without one on the last
+        Sql("INSERT INTO caresupply VALUES ('5001011234567', '20260101', '20261109', '05', '1', '31100', '', '20260101', '20261105', '1', '희귀,중증'),
+                                           ('5001011234567', '20261110', '', '04', '1', '31100', '', '20261110', '', '', '')")
         Dim main = OpenMain(ib:=True)
         Ctl(Of ComboBox)(main, "cmbYuhyung").SelectedValue = "05"
         Using New MessageCloser
@@ -133,6 +133,8 @@ Public Class ListTests
             Dim cell = Function(name As String, col As String) sh.Cells(row(name), sh.Columns(col).Index).Text
             Assert.Equal({"05", "04", "1"}, {cell("박입원", "유형2"), cell("박입원", "유형3"), cell("박입원", "변경")})
             Assert.Equal({"", "1"}, {cell("조회불가", "유형2"), cell("조회불가", "변경")})
+            Assert.Equal({"2026-11-05", "1", "", ""}, {cell("박입원", "급여제한일2"), Trim(cell("박입원", "급여제한구분2")),
+                                                      cell("박입원", "급여제한일3"), Trim(cell("박입원", "급여제한구분3"))})
             ' The detail button shows the eligibility records of both days.
             Dim lines As New List(Of String)
             Using New DialogWatcher(Of frmChungQualifyInfo)(Sub(q) lines.AddRange(Ctl(Of ListBox)(q, "lstStart").Items.Cast(Of String)))

@@ -1,7 +1,8 @@
 ' Stand-in for the medical-aid eligibility service (eligibility check and treatment confirmation,
 ' not available here):
-' it answers only from local tables in the main database (caresupply, careapproval) and otherwise says
-' "not available" (False). The service address and keys (Setup158/159/160/62/63) are accepted and not used.
+' it answers only from local tables in the main database (caresupply: eligibility and benefit restriction,
+' careapproval: confirmation numbers) and otherwise says "not available" (False). The service address
+' and keys (Setup158/159/160/62/63) are accepted and not used.
 Imports System.Data
 Imports cspModCommon.modCommon
 
@@ -9,18 +10,19 @@ Namespace cspCareSupply
 
     Public Class clsCareSupply
 
-        ' Eligibility: resident number and period (cs_symd ~ cs_eymd, a blank end date runs on). The
-        ' registration text is a comma-separated list.
+        ' Eligibility: resident number and period (cs_symd ~ cs_eymd, a blank end date runs on), with the
+        ' benefit restriction date and kind (blank: none). The registration text is a comma-separated list.
         Private Const QualifyDdl As String = "CREATE TABLE IF NOT EXISTS caresupply (cs_jumin VARCHAR(20) NOT NULL, cs_symd VARCHAR(8) NOT NULL, " &
             "cs_eymd VARCHAR(8) DEFAULT '', cs_yuhyung VARCHAR(2) DEFAULT '', cs_jongbl VARCHAR(2) DEFAULT '', cs_saupkiho VARCHAR(20) DEFAULT '', " &
-            "cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))"
+            "cs_gongsang VARCHAR(2) DEFAULT '', cs_chymd VARCHAR(8) DEFAULT '', " &
+            "cs_resymd VARCHAR(8) DEFAULT '', cs_resgubun VARCHAR(2) DEFAULT '', cs_disregprson TEXT, PRIMARY KEY (cs_jumin, cs_symd))"
         ' Treatment confirmation number issued per resident number and claim start date
         Private Const ApprovalDdl As String = "CREATE TABLE IF NOT EXISTS careapproval (ca_jumin VARCHAR(20) NOT NULL, ca_chymd VARCHAR(8) NOT NULL, " &
             "ca_admnumber VARCHAR(30) NOT NULL, PRIMARY KEY (ca_jumin, ca_chymd))"
 
         ''' <summary>
         ''' Eligibility check (message 1): returns the patient's eligibility on Ymd. Without a row,
-        ''' False with "조회불가".
+        ''' False with "조회불가", resGubun "9" and no restriction date.
         ''' </summary>
         Public Function SendMessage1In(ByVal con As IDbConnection, ByVal Url As String, ByVal Yoyangno As String, ByVal Jumin As String,
                                        ByVal Suname As String, ByVal Ymd As String, ByVal Jinchal As String, ByVal motherJumin As String,
@@ -34,17 +36,16 @@ Namespace cspCareSupply
             Dim dt As DataTable = My_SELECT(con, "SELECT * FROM caresupply WHERE cs_jumin = @Jumin AND cs_symd <= @Ymd " &
                                             "AND (cs_eymd = '' OR cs_eymd >= @Ymd) ORDER BY cs_symd DESC LIMIT 1", WSREC.DBDir,
                                             New With {.Jumin = who, .Ymd = Trim(Ymd)})
-            Resymd = Format(Now, "yyyyMMdd")
             If dt.Rows.Count = 0 Then
-                resGubun = "9"
+                Resymd = "" : resGubun = "9"
                 disRegPrsonText = "조회불가"
                 Return False
             End If
             Dim r As DataRow = dt.Rows(0)
             Yuhyung = r("cs_yuhyung") & "" : Jongbl = r("cs_jongbl") & "" : Saupkiho = r("cs_saupkiho") & ""
             Gongsang = r("cs_gongsang") & "" : Chymd = r("cs_chymd") & "" : Symd = r("cs_symd") & "" : Eymd = r("cs_eymd") & ""
+            Resymd = r("cs_resymd") & "" : resGubun = r("cs_resgubun") & ""
             disRegPrsonText = r("cs_disregprson") & ""
-            resGubun = "0"
             Return True
         End Function
 
