@@ -127,7 +127,7 @@ Partial Public Class frmEDIBohumSimsa
                 .Cells(i, 11).Text = Format(Val(dr("f0203_mdanga")), "#,###")
                 .Cells(i, 12).Text = Format(Val(dr("f0203_drugmargin")), "#,###")
                 ' Each period in the note starts a new line in the cell.
-                .Cells(i, 20).Text = Replace(Trim(myTable.Rows(0)("f0203_bigo") & ""), ".", "." & vbCrLf)
+                .Cells(i, 20).Text = Replace(Trim(dr("f0203_bigo") & ""), ".", "." & vbCrLf)
 
                 TmpStr = ""
                 ' Column 21 is a check box that is ticked when OpChk returns True for this line.

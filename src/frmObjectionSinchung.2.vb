@@ -73,6 +73,8 @@ Partial Public Class frmObjectionSinchung
             .Cells(sCellSinchungin.Row.Index, sCellSinchungin.Column.Index).Value = WKSREC(1).Daepyo
             .Cells(sCellTel.Row.Index, sCellTel.Column.Index).Value = WKSREC(1).TelNo
             .Cells(sCellAddress.Row.Index, sCellAddress.Column.Index).Value = WKSREC(1).Address
+            ' 명칭 and 기호 follow that 사업자 (the re-review sheet's clear empties them).
+            Call SaupQuery()
 
             Call OpMaxNum(MaxNum)
             Spr.Sheets(nSheet).Cells(txtNum.Row.Index, txtNum.Column.Index).Value = MaxNum

@@ -370,7 +370,7 @@ Public Class EDIMoreTests
     <InlineData("F060", 3403, "frmEDIBohoSimsa", "frmEDIBohoSimsaPrint")>
     Public Sub Review_result_opens_its_modal_list_and_print_screens(seosik As String, code As Long, screen As String, print As String)
         Dim t = "f0" & Mid(seosik, 3, 1) & "0"
-        ReceiveCleanup(t & "1", t & "2")
+        ReceiveCleanup(t & "1", t & "2", "f0203")
         Dim chungguNo = Ym & "8801"
         Dim key = Rec("2026A077", 8, "7700020", 7, "00001", 5, "001", 3, chungguNo, 10, "00001", 5, "홍길동", 20)
         WriteSam(seosik & ".1", Rec("092", 3, "2026A077", 8, seosik, 4, Ymd, 8, "12345678", 8, "01", 2, "7700020", 7, "00001", 5, "001", 3,
@@ -378,6 +378,9 @@ Public Class EDIMoreTests
         If seosik = "F020" Then
             WriteSam("F020.2", key & Rec("12345678901", 11) & Zeros(8) & Rec("2", 2, "0", 1, "", 20) & Zeros(2) & "0000020000" & Zeros(19) & "1" & Zeros(22) &
                      Rec("01", 2, "00", 2, "00", 2, "00", 2, "001", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
+            ' Its reviewed lines 1, 10 and 11, each with its own note (비고).
+            Sql("INSERT INTO f0203 (f0203_schasu, f0203_jupnum, f0203_mcnum, f0203_chilyun, f0203_cnum, f0203_milyun, f0203_julnum, f0203_bigo) VALUES " &
+                String.Join(", ", {1, 10, 11}.Select(Function(n) $"('2026A077', '7700020', '00001', '001', '{chungguNo}', '00001', {n}, '줄{n} 조정')")))
         Else
             WriteSam("F060.2", key & Rec("12345678", 8, "홍부모", 20, "1", 1, "2", 2, "", 13, "0", 1, "05", 2, "", 35, "M001", 4) & "0000020000" & Zeros(17) & "1" & Zeros(29) &
                      Rec("001", 3, "000", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
@@ -395,13 +398,19 @@ Public Class EDIMoreTests
                       Assert.Contains("홍길동", names)
                       Application.DoEvents()
                       Assert.Null(Opened("frmEDIReceiveList"))
+                      If seosik = "F020" Then
+                          ' The patient's detail lines each show their own note.
+                          Handler(f, "sprList_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprList").Sheets(0), 0, 1, 0, 0, MouseButtons.Left, False, False))
+                          Dim lines = Ctl(Of FpSpread)(f, "sprF").Sheets(0)
+                          Assert.Equal({"1 줄1 조정", "10 줄10 조정", "11 줄11 조정"}, Enumerable.Range(0, lines.RowCount).Select(Function(i) lines.Cells(i, 0).Text & " " & lines.Cells(i, 20).Text))
+                      End If
                       Dim shown As String = Nothing
                       Using New ModalDriver(print, Sub(p) shown = Ctl(Of Control)(p, "lblJupsuNum").Text)
                           Press(f, "cmdButton5")
                       End Using
                       Assert.Equal("7700020", shown)
                   End Sub)
-        ReceiveCleanup(t & "1", t & "2")
+        ReceiveCleanup(t & "1", t & "2", "f0203")
     End Sub
 
     ''' <summary>

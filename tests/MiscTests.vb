@@ -254,6 +254,8 @@ Public Class ObjectionTests
             Assert.Equal("12345678", saved.Rows(0)("op_yoyangno"))
             ' After saving, a new request starts with the next number.
             Assert.Equal(Format(Val(num) + 1, "00000000"), cell("문서번호").Text)
+            ' ... with the site's 명칭 and 기호 again (the re-review sheet's clear empties them).
+            Assert.Equal({"테스트의원", "12345678"}, {cell("명칭").Text, cell("기호").Text})
 
             ' 출력 saves the request again and prints it (cspDrawPrint) with its text on the page.
             cell("문서번호").Value = num
