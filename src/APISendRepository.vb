@@ -84,9 +84,9 @@ Public Class APISendRepository
                 .Sk = Sk,
                 .Jc = Jc
             }
-            ' The error callback returns without acting, so a failed upload is not reported here
-            ' and the loop goes on to the next record.
-            cspModCommon.modCommon.Ref.CspLogs.UploadCh(dtoData, Sub(ex) Exit Sub)
+            ' The error callback writes a failed upload to the error log, and the loop goes on to
+            ' the next record.
+            cspModCommon.modCommon.Ref.CspLogs.UploadCh(dtoData, Sub(ex) cspModCommon.modCommon.Ref.CspLogs.LoggingErrorAsync(ex))
         Next
     End Sub
     Private Sub getGn(dbName As String, gnTbl As String, gi As cspModels.GData.Gi,
