@@ -58,9 +58,11 @@ Partial Public Class frmSimsaTotal
         strSql += vbLf & " SUM(st_bonadd) AS bonadd, SUM(st_boryu) AS boryu "
         strSql += vbLf & " FROM " & stTable & " "
         strSql += vbLf & " GROUP BY st_ym, st_gubun, st_weibgu "
+        strSql += vbLf & " ORDER BY st_ym, st_gubun, st_weibgu "
         dt = My_SELECT(myCon, strSql, "test")
         If dt.Rows.Count = 0 Then
             dt = Nothing
+            sprList.ActiveSheet.RowCount = 0
             Exit Sub
         End If
         nRow = dt.Rows.Count
