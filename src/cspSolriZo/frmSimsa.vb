@@ -232,9 +232,9 @@ Partial Public Class frmSimsa
     ''' </summary>
     Private Function gnRowSeekForJabo_Han(ByVal hCode As String, ByVal mCode As String, Optional ByVal ehCode As String = "", Optional ByVal emCode As String = "") As Integer
 
-        ' No start value is set, so unmatched codes return 0. That is the same row as category 01,
-        ' item 01, and callers cannot tell the two apart.
+        ' The -1 start value is the not-found result, so every branch that sets no row returns -1.
         Dim nRow As Integer
+10:     nRow = -1
 
 
 15:     If Trim(ehCode) <> "" Then
@@ -265,7 +265,7 @@ Partial Public Class frmSimsa
                     Case Else
                         nRow = 5
                 End Select
-            ' Any item other than 01 or 02 leaves the result at 0.
+            ' Any item other than 01 or 02 leaves the result at -1.
             Case "03"
                 Select Case Trim(emCode)
                     Case "01"
@@ -307,7 +307,7 @@ Partial Public Class frmSimsa
                     nRow = 2
             End Select
         ElseIf Trim(hCode) = "02" Then
-            ' This case has no Case Else, so items 4, 5 and any unlisted item return 0.
+            ' This case has no Case Else, so items 4, 5 and any unlisted item return -1.
             Select Case Val(mCode)
                 Case 1
                     nRow = 5
