@@ -98,11 +98,14 @@ Partial Public Class frmSimsaList
         End If
         sSql &= vbLf & " GROUP BY sr_jinchal, sr_hcode, sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, "
         sSql &= vbLf & "          sr_ycode, sr_myung, sr_danga "
+        sSql &= vbLf & " ORDER BY sr_jinchal, sr_hcode, sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, "
+        sSql &= vbLf & "          sr_ycode, sr_myung, sr_danga "
 
         slRs = My_SELECT(myCon, sSql, "test")
 
         If slRs.Rows.Count = 0 Then
             slRs = Nothing
+            sprList.Sheets(Index).RowCount = 0
             TongChkGraphChecked(False)
             Exit Sub
         End If
@@ -162,6 +165,7 @@ Partial Public Class frmSimsaList
                     lngGubun += 1
                     ReDim Preserve arrGubun(lngGubun)
                     arrGubun(lngGubun) = If(Trim(slrow("sl_jinchalmyung")) = "", "미 등 록", Trim(slrow("sl_jinchalmyung")))
+                    sCodeKijun = Trim(slrow("sl_jinchal"))
                 Else
                     If Not Trim(sCodeKijun) = Trim(slrow("sl_jinchal")) Then
                         .Cells(sRecNu, 0).Value = Trim(slrow("sl_jinchalmyung"))
