@@ -310,8 +310,8 @@ Partial Public Class frmSimsa
             .sprDetail_자보.Cells(31, 4).Tag = "캐스트1"
             .sprDetail_자보.Cells(31, 6).Tag = "캐스트2"
 
-            ' This tag is set on column 2, while the other amounts in this grid are in column 4.
-            .sprDetail_자보.Cells(32, 2).Tag = "8선택진료비1"
+            ' This tag is set on column 4, like the other amounts in this grid.
+            .sprDetail_자보.Cells(32, 4).Tag = "8선택진료비1"
             .sprDetail_자보.Cells(33, 4).Tag = "8기타1"
             .sprDetail_자보.Cells(33, 6).Tag = "8기타2"
             .sprDetail_자보.Cells(34, 4).Tag = "자체검사1"
