@@ -101,6 +101,7 @@ Public Class frmWardNtp
                     .Cells(1, intCol + 4).VerticalAlignment = CellVerticalAlignment.Center
 
                     .Cells(2, intCol, .RowCount, intCol).CellType = New CheckBoxCellType
+                    .Cells(.RowCount - 1, intCol).CellType = New TextCellType
                     .Cells(2, intCol + 1, .RowCount, intCol + 1).CellType = New TextCellType
                     .Cells(2, intCol + 2, .RowCount, intCol + 2).CellType = New TextCellType
                     .Cells(2, intCol + 3, .RowCount, intCol + 3).CellType = New TextCellType
@@ -132,9 +133,9 @@ Public Class frmWardNtp
 
             Next i
 
-            .ColumnCount = intCol + 5
-            .ColumnHeader.Cells(.RowCount - 1, 0).Value = "간호사"
-            .ColumnHeader.Cells(.RowCount - 1, 1).Value = "Sign"
+            .ColumnCount = intCol + 6
+            .RowHeader.Cells(.RowCount - 1, 0).Value = "간호사"
+            .RowHeader.Cells(.RowCount - 1, 1).Value = "Sign"
 
             ' Trailing rows with no data are dropped.
             .RowCount = .GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
