@@ -193,9 +193,8 @@ Partial Public Class frmCheck
 
         Catch ex As Exception
 
-            ' Any failure, including an SQL error, ends up here and shows the "no batch list"
-            ' message.
-            Call Msg("청구차수리스트가 없습니다.!!", MessageBoxButtons.OK, 1, "")
+            ' Any failure, including an SQL error, ends up here and shows the error message.
+            Call Msg(ex.Message, MessageBoxButtons.OK, 1, "")
 
 
         End Try
