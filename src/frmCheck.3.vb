@@ -1067,6 +1067,7 @@ Partial Public Class frmCheck
             txtEndCount.Text = rowI
 
         Catch ex As Exception
+            Msg(ex.Message)
         End Try
     End Sub
 #End Region
