@@ -385,7 +385,11 @@ ChasuPass_Err:
                     ' Keeps the form responsive and lets subFormEnd be set from the parent form to
                     ' stop the loop.
                     System.Windows.Forms.Application.DoEvents()
-                    If _frmChungGu.subFormEnd Then GoTo Button_Err
+                    If _frmChungGu.subFormEnd Then
+                        formEnabled(True)
+                        _frmChungGu.subFormIng = False
+                        GoTo Button_Err
+                    End If
 
                     ' A row is taken when it is ticked and either completed rows were requested or
                     ' its 심사 is not "1".
