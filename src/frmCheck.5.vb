@@ -125,7 +125,7 @@ Partial Public Class frmCheck
 
         checkStart = True
 
-        If chasuListLockingCheck(odeR) = False Then Exit Function
+        If chasuListLockingCheck(odeR) = False Then Return False
 
         ' dbChunggu "2" is refused here.
         If Trim(odeR.dbChunggu) = "2" Then
@@ -510,6 +510,7 @@ loopEnd:
             txtEndCount.Text = s
 
         Catch ex As Exception
+            Msg(ex.Message, MessageBoxButtons.OK, 1, "")
 
         End Try
 
