@@ -489,15 +489,18 @@ Partial Public Class frmCheck
                 Return False
             End If
 
-            ' ogiDs is assigned before the primary key is set, so if setting the key throws, the
-            ' method returns False with ogiDs already holding the rows.
+            ' ogiDs is assigned before the primary key is set, so it holds the rows even if the
+            ' key cannot be set.
             ogiDs = giDs
 
             With ogiDs.Tables(0)
                 ' Setting this eight-column key throws if two rows share the same values, which
-                ' UNION ALL across several gi tables can produce. The error is caught and the
-                ' method returns False.
-                .PrimaryKey = { .Columns("gi_week"), .Columns("gi_saup"), .Columns("gi_weibgu"), .Columns("gi_chart"), .Columns("gi_yuhyung"), .Columns("gi_ackgubun"), .Columns("gi_inymd"), .Columns("gi_dup") }
+                ' UNION ALL across several gi tables can produce. The table is then used without
+                ' a key, since lookups filter the rows with Select.
+                Try
+                    .PrimaryKey = { .Columns("gi_week"), .Columns("gi_saup"), .Columns("gi_weibgu"), .Columns("gi_chart"), .Columns("gi_yuhyung"), .Columns("gi_ackgubun"), .Columns("gi_inymd"), .Columns("gi_dup") }
+                Catch keyEx As Exception
+                End Try
             End With
 
             Return True
