@@ -7,6 +7,7 @@ Public Class frmCheckErrorList
     Private _frmCheck As frmCheck
     Public errorIndex As String
     Public deR As DBEntri
+    Private menuRow As Integer
     Public Sub New(ByVal frmChungGu As frmChungGu, ByVal frmCheck As frmCheck)
         InitializeComponent()
 
@@ -70,10 +71,8 @@ Public Class frmCheckErrorList
                 erInd = "A"
         End Select
 
-        errorListLoad(erInd)
-
-        ' Returns True whatever errorListLoad reports, including for an empty list.
-        Return (True)
+        ' Returns what errorListLoad reports, so an empty list gives False.
+        Return (errorListLoad(erInd))
     End Function
     Private Function errorListLoad(ByVal erIndex As String) As Boolean
         Dim erDt As DataTable
@@ -213,7 +212,7 @@ Public Class frmCheckErrorList
         Dim count As Integer = 0
         Dim etR As errorTableRecord
         Dim cPos As Integer = 0
-        Dim bfKey As String = ""
+        Dim seenKeys As New System.Collections.Generic.HashSet(Of String)
         Dim deB As New DBEntri
 
 
@@ -282,11 +281,8 @@ Public Class frmCheckErrorList
                 If Not (.Cells(count, 0).Value = False) Then
                     etR = spreadToStructure(count)
 
-                    ' Only a row whose key equals the row just before it is merged. The ORDER BY
-                    ' in errorListLoad sorts by chart first, which keeps each patient's rows
-                    ' together.
-                    If Trim(bfKey) <> Trim(etR.Key) Then
-                        bfKey = Trim(etR.Key)
+                    ' A row whose key was already collected from any earlier row is merged.
+                    If seenKeys.Add(Trim(etR.Key)) Then
                         cPos = cPos + 1
                         ReDim Preserve checkER(cPos)
 
@@ -617,16 +613,17 @@ Public Class frmCheckErrorList
 
 
         If e.Button = MouseButtons.Right Then
+            menuRow = e.Row
             With sprError.ActiveSheet
                 Col = .Columns("제외").Index
-                ' A locked 제외 cell offers only the cancel item; any other row offers only the
-                ' exclude item.
+                ' A locked 제외 cell offers only the cancel item; any other row offers both
+                ' items.
                 If .Cells(e.Row, Col).Locked = True Then
                     mnuExceptionCancel.Enabled = True
                     mnuException.Enabled = False
                 Else
                     mnuException.Enabled = True
-                    mnuExceptionCancel.Enabled = False
+                    mnuExceptionCancel.Enabled = True
                 End If
             End With
 
@@ -651,8 +648,8 @@ Public Class frmCheckErrorList
                 isDc = True
         End Select
 
-        ' This uses the sheet's active row; the row that was right-clicked is not passed in.
-        activeRow = sprError.ActiveSheet.ActiveRowIndex
+        ' This uses the row that was right-clicked to open the menu.
+        activeRow = menuRow
 
         etR = spreadToStructure(activeRow)
 
