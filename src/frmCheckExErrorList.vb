@@ -76,7 +76,7 @@ Public Class frmCheckExErrorList
             DT = Nothing
             Return True
         Catch cwEx As Exception
-
+            cspModCommon.modCommon.Msg("목록을 불러오지 못했습니다" & vbCrLf & cwEx.Message, MessageBoxButtons.OK, 1, "")
             Return False
         End Try
     End Function
