@@ -115,7 +115,7 @@ Public Class frmCheckHistoryList
                 .Cells(rowIndex, Tidx("청구일자")).Value = Format(Val(Trim(dtr("gum_ymd") & "")), "0000-00-00")
                 .Cells(rowIndex, Tidx("검색일시")).Value = Format(Val(Trim(dtr("gum_etc1") & "")), "0000-00-00 00:00:00")
                 .Cells(rowIndex, Tidx("청구구분")).Value = chungguNameSeek(Trim(dtr("gum_chunggu") & ""), Trim(dtr("gum_etc3") & ""))
-                .Cells(rowIndex, Tidx("사업자")).Value = Trim(dtr("gum_saup"))
+                .Cells(rowIndex, Tidx("사업자")).Value = Trim(dtr("gum_saup") & "")
                 .Cells(rowIndex, Tidx("유형구분")).Value = chungYuhyungNameSeek(Trim(dtr("gum_gubun") & ""), "", "", True)
                 .Cells(rowIndex, Tidx("보험유형")).Value = YuhyungSeek(Trim(dtr("gum_yuhyung") & ""))
                 .Cells(rowIndex, Tidx("시작차트")).Value = Trim(dtr("gum_schart") & "")
