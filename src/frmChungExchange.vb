@@ -17,14 +17,15 @@ Public Class frmChungExchange
     Public Function exchangeLoad() As Boolean
 
         Dim strSql = " SELECT * FROM gi" & deR.dbGFile & " "
-        strSql = strSql & vbCrLf & " WHERE gi_saup = '" & deR.dbSaup & "' "
+        strSql = strSql & vbCrLf & " WHERE gi_week = @week "
+        strSql = strSql & vbCrLf & " AND gi_saup = '" & deR.dbSaup & "' "
         strSql = strSql & vbCrLf & " AND gi_weibgu = '" & deR.dbWeibgu & "' "
         strSql = strSql & vbCrLf & " AND gi_chart = '" & gData.Chart & "' "
         strSql = strSql & vbCrLf & " AND gi_yuhyung = '" & gData.Yuhyung & "' "
         strSql = strSql & vbCrLf & " AND gi_ackgubun = '" & gData.ackGubun & "' "
         strSql = strSql & vbCrLf & " AND gi_dup =  " & gData.giDup & "  "
 
-        Dim DtB As DataTable = My_SELECT(myCon, strSql, deR.dbGDbName)
+        Dim DtB As DataTable = My_SELECT(myCon, strSql, deR.dbGDbName, New With {.week = deR.dbWeek})
 
         If DtB.Rows.Count = 0 Then
             DtB = Nothing
@@ -71,7 +72,7 @@ Public Class frmChungExchange
         If IsNumeric(txtSang.Text) Then slingKumak = CDbl(txtSang.Text)
         If IsNumeric(txtSunap.Text) Then sunapKumak = CDbl(txtSunap.Text)
 
-        If sunapKumak = 0 Then
+        If sunapKumak <= 0 Then
             Msg("수납된 금액을 입력하셔야 변경할 수 있습니다.!!", vbOKOnly)
             Exit Sub
         End If
