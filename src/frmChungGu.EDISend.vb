@@ -410,6 +410,7 @@ Partial Public Class frmEDIReady
             ' Each claim row writes one K020.1 record, then its diagnoses to .2, treatments to .3,
             ' notes to .4 and prescriptions to .5. All of these carry the same claim number and
             ' Ilyun, so the detail files line up with .1 by those two fields.
+            Try
             For Each rw As DataRow In mydatatable1.Rows
                 Application.DoEvents()
                 ' DoEvents lets the form process a cancel between rows. subFormEnd is checked at
@@ -1006,11 +1007,13 @@ Partial Public Class frmEDIReady
             Next
             mydatatable1 = Nothing
 
-            sw1K.Close()
-            sw2K.Close()
-            sw3K.Close()
-            sw4K.Close()
-            sw5K.Close()
+            Finally
+                sw1K.Close()
+                sw2K.Close()
+                sw3K.Close()
+                sw4K.Close()
+                sw5K.Close()
+            End Try
             ediEnding = True
             Msg("EDI 준비작업이 완료되었습니다.!!!", MessageBoxButtons.OK, 1, "")
         End If
