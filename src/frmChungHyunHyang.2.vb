@@ -447,7 +447,7 @@ Partial Public Class frmChungHyunHyang
         Dim fsave As New SaveFileDialog
         Dim strfile As String
 
-        fsave.FileName = Me.Text + "_" + Format(DateTime.Now, "yyyy/MM/dd")
+        fsave.FileName = Me.Text + "_" + Format(DateTime.Now, "yyyyMMdd")
         fsave.InitialDirectory = Application.StartupPath
         fsave.Title = Me.Text + " 저장"
         fsave.Filter = "(*.xls)|*.xls|(*.csv)|*.csv|All files (*.*)|*.*"
@@ -458,7 +458,11 @@ Partial Public Class frmChungHyunHyang
             Return
         End If
         strfile = fsave.FileName
-        sprGT.SaveExcel(strfile)
+        If fsave.FilterIndex = 2 Then
+            sprGT.Sheets(0).SaveTextFile(strfile, TextFileFlags.None, IncludeHeaders.None, vbCrLf, ",", "")
+        Else
+            sprGT.SaveExcel(strfile)
+        End If
     End Sub
 
     Partial Private Structure invoiceKumakRecord

@@ -362,6 +362,10 @@ Namespace FarPoint.Win.Spread
         End Sub
     End Class
 
+    Public Enum TextFileFlags
+        None
+    End Enum
+
     Public NotInheritable Class DefaultSpreadSkins
         Public Shared ReadOnly [Default] As New SpreadSkin("Default")
         Public Shared ReadOnly Office2007 As New SpreadSkin("Office2007")

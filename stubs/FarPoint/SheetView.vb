@@ -191,6 +191,19 @@ Namespace FarPoint.Win.Spread
             Return -1
         End Function
 
+        ''' <summary>Writes the data rows as delimited text (UTF-8), each cell between cellDelimiter, with the column labels first unless headers is None.</summary>
+        Public Function SaveTextFile(fileName As String, flags As TextFileFlags, headers As IncludeHeaders, rowDelimiter As String, columnDelimiter As String, cellDelimiter As String) As Boolean
+            Dim lines As New List(Of String)
+            Dim line = Function(texts As IEnumerable(Of String)) String.Join(columnDelimiter, texts.Select(Function(x) cellDelimiter & x & cellDelimiter))
+            If headers <> IncludeHeaders.None Then lines.Add(line(ownCols.Select(Function(c) c.Label)))
+            For r = 0 To GetLastNonEmptyRow(NonEmptyItemFlag.Data)
+                Dim row = r
+                lines.Add(line(Enumerable.Range(0, ColumnCount).Select(Function(c) GetText(row, c))))
+            Next
+            IO.File.WriteAllText(fileName, String.Join(rowDelimiter, lines) & rowDelimiter, New System.Text.UTF8Encoding(True))
+            Return True
+        End Function
+
         Public Function GetLastNonEmptyColumn(flags As NonEmptyItemFlag) As Integer
             Dim last = -1
             For Each row In ownRows
