@@ -654,6 +654,7 @@ Public Class frmChungHyunHyangDetail
     ''' </summary>
     Private Sub SetHyunhwangListValue(h As Object, CategoryName As String)
         Dim yhSingle As Single
+        If s1Name Is Nothing Then Exit Sub
         For i As Integer = 0 To s1Name.Length - 1
             If s1Name(i) = "청구액" Then
                 yhSingle = h.ChunghuM
