@@ -18,6 +18,7 @@ Partial Public Class frmChungMyungdan
             '행수를 변경한다.
             .RowCount = dT.Rows.Count
             For Each dRow As DataRow In dT.Rows
+                n = New modChunggu.chungRecord
                 n.Chart = Trim(dRow!it_chart & "")
                 n.Yuhyung = Trim(dRow!ch_yuhyung & "")
                 n.Suname = Trim(dRow!wj_csuname & "")
@@ -57,8 +58,6 @@ Partial Public Class frmChungMyungdan
                 .Cells(i, .Columns("사업명칭1").Index).Value = n.saupkihoName
                 .Cells(i, .Columns("산모주민번호").Index).Value = n.motherJumin
                 .Cells(i, .Columns("산모이름").Index).Value = n.motherName
-                ' The row keeps its record in Tag for later use.
-                .Rows(i).Tag = n
                 .Cells(i, .Columns("공상1").Index).Value = Trim(dRow!it_gongsang & "")
                 '공개의뢰서만 수령한 자료는 공상중복확인을 하지 않아도 된다.
                 '공상구분에 따라서 조회일자를 정해준다.
@@ -72,6 +71,8 @@ Partial Public Class frmChungMyungdan
                 End Select
                 ' A result of "0" is stored as an empty string.
                 If Trim(n.Gongsang) = "0" Then n.Gongsang = ""
+                ' The row keeps its record in Tag for later use.
+                .Rows(i).Tag = n
                 i = i + 1
             Next dRow
         End With
@@ -184,6 +185,7 @@ Partial Public Class frmChungMyungdan
             '테이블의 존재유무
             If TableExist(myCon, sKind, deR.dbJDbName, If(UCase(WSREC.Setup4) = "Y", TB2, TB)) = False Then
                 Msg(Format(Val(Strings.Left(Ym, 6)), "0000년 00월") & " 진료내역이 없습니다.!!")
+                _frmChungGu.subFormIng = False
                 Exit Sub
             End If
 
@@ -217,6 +219,7 @@ Partial Public Class frmChungMyungdan
             If rs.Rows.Count = 0 Then
                 rs = Nothing
                 Msg("자료가 없습니다.!!!")
+                _frmChungGu.subFormIng = False
                 Exit Sub
             End If
 
@@ -234,7 +237,12 @@ Partial Public Class frmChungMyungdan
                 For Each dRow As DataRow In rs.Rows
                     ' DoEvents lets the user end the loop through subFormEnd.
                     Application.DoEvents()
-                    If _frmChungGu.subFormEnd Then Exit Sub
+                    If _frmChungGu.subFormEnd Then
+                        cBar.IsRunning = False
+                        cBar.Visible = False
+                        _frmChungGu.subFormIng = False
+                        Exit Sub
+                    End If
                     tCount = tCount + 1
                     sChart = Trim(dRow!jr_chart & "")
                     sRowYuhyung = Trim(dRow!jr_yuhyung & "")
