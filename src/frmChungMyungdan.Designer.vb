@@ -1128,7 +1128,7 @@ Partial Class frmChungMyungdan
         Me.cBar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.cBar.Location = New System.Drawing.Point(407, 109)
         Me.cBar.Name = "cBar"
-        Me.cBar.ProgressTextFormat = "1%"
+        Me.cBar.ProgressTextFormat = "{0}%"
         Me.cBar.ProgressTextVisible = True
         Me.cBar.Size = New System.Drawing.Size(170, 121)
         Me.cBar.Style = DevComponents.DotNetBar.eDotNetBarStyle.Office2000
