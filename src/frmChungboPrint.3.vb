@@ -124,24 +124,25 @@ Partial Public Class frmChungboPrint
             Exit Sub
         End If
 
+        Dim StrFilter As String = ""
         If deR.dbGongjae Then
-            DtR.Select("gi_gongjechk = 1 ")
+            StrFilter = "gi_gongjechk = '1' "
         End If
 
-        DtR.Select("", " gi_jungno, gi_saupkiho, gi_sutak, gi_jy, gi_chart, gi_yuhyung, gi_ackgubun ")
+        Dim SelRows() As DataRow = DtR.Select(StrFilter, " gi_jungno, gi_saupkiho, gi_sutak, gi_jy, gi_chart, gi_yuhyung, gi_ackgubun ")
 
         Currow = 0
 
         Bar.Value = 0
         ' Maximum is the row count, and the guard in the loop keeps Value from going past it,
         ' which the progress bar would reject.
-        Bar.Maximum = DtR.Rows.Count
+        Bar.Maximum = SelRows.Length
 
         ''/ -------------------------------- 전송 Detail Table 정보값 설정
         sprPrint.ActiveSheet.RowCount = 9999999
         With sprPrint.ActiveSheet
             '/조회 정보
-            For Each DrR In DtR.Rows
+            For Each DrR In SelRows
                 ' DoEvents lets the form repaint while the rows are filled, but it also lets other
                 ' UI events run in the middle of the fill.
                 Application.DoEvents()
@@ -202,6 +203,8 @@ Partial Public Class frmChungboPrint
                 Me.gData.Chart = DrR("gi_chart")
                 Me.gData.Yuhyung = DrR("gi_yuhyung")
                 Me.gData.ackGubun = DrR("gi_ackgubun")
+                Me.gData.Yulaek = DrR("gi_yulaek") & ""
+                Me.gData.giDup = DrR("gi_dup")
 
                 If Not String.IsNullOrEmpty(DrR("gi_saupkiho")) Then
                     .Cells(Currow, 3).Value = Trim(DrR("gi_saupkiho"))
@@ -218,23 +221,23 @@ Partial Public Class frmChungboPrint
                 .Columns(5).Visible = False
 
                 If Not String.IsNullOrEmpty(DrR("gi_drugmargin")) Then
-                    .Cells(Currow, 6).Value = Format(Val(CSng(DrR("gi_drugmargin"))), "#,##0")
+                    .Cells(Currow, 6).Value = Format(Val(CDbl(DrR("gi_drugmargin"))), "#,##0")
                 End If
 
                 If Not String.IsNullOrEmpty(DrR("gi_schong")) Then
-                    .Cells(Currow, 7).Value = Format(Val(CSng(DrR("gi_schong"))), "#,##0")
+                    .Cells(Currow, 7).Value = Format(Val(CDbl(DrR("gi_schong"))), "#,##0")
                 End If
 
                 If Not String.IsNullOrEmpty(DrR("gi_chong")) Then
-                    .Cells(Currow, 8).Value = Format(Val(CSng(DrR("gi_chong"))), "#,##0")
+                    .Cells(Currow, 8).Value = Format(Val(CDbl(DrR("gi_chong"))), "#,##0")
                 End If
 
                 If Not String.IsNullOrEmpty(DrR("gi_bon")) Then
-                    .Cells(Currow, 9).Value = Format(Val(CSng(DrR("gi_bon"))), "#,##0")
+                    .Cells(Currow, 9).Value = Format(Val(CDbl(DrR("gi_bon"))), "#,##0")
                 End If
 
                 If Not String.IsNullOrEmpty(DrR("gi_chung")) Then
-                    .Cells(Currow, 10).Value = Format(Val(CSng(DrR("gi_chung"))), "#,##0")
+                    .Cells(Currow, 10).Value = Format(Val(CDbl(DrR("gi_chung"))), "#,##0")
                 End If
 
                 If Not String.IsNullOrEmpty(DrR("gi_jangkikum")) Then
