@@ -151,6 +151,7 @@ Partial Public Class frmChungboPrint
             gi = modCommon.My_SELECT(myCon, SQL, deR.dbGDbName)
         Catch ex As Exception
             modCommon.ErrLog2(SQL, False)
+            Exit Sub
         End Try
 
         With gi
@@ -222,8 +223,10 @@ Partial Public Class frmChungboPrint
                         modCommon.ErrLog2(SBOX, False)
                     End Try
 
-                    If bo_DAT.Rows.Count > 0 Then
+                    If bo_DAT IsNot Nothing AndAlso bo_DAT.Rows.Count > 0 Then
                         sMsg = Trim(bo_DAT.Rows(0).Item("bo_myung"))
+                    Else
+                        sMsg = ""
                     End If
                     bo_DAT = Nothing
                 End If
@@ -236,31 +239,31 @@ Partial Public Class frmChungboPrint
                     BK_IlsuKumak = r.Item("Cnt")
                 End If
 
-                If String.IsNullOrEmpty(r.Item("Chong")) Then
+                If String.IsNullOrEmpty(r.Item("Chong").ToString) Then
                     bh_Chong = 0
                 Else
                     bh_Chong = r.Item("Chong")
                 End If
 
-                If String.IsNullOrEmpty(r.Item("Chung")) Then
+                If String.IsNullOrEmpty(r.Item("Chung").ToString) Then
                     bh_Chung = 0
                 Else
                     bh_Chung = r.Item("Chung")
                 End If
 
-                If String.IsNullOrEmpty(r.Item("Bon")) Then
+                If String.IsNullOrEmpty(r.Item("Bon").ToString) Then
                     bh_Bon = 0
                 Else
                     bh_Bon = CDbl(r.Item("Bon"))
                 End If
 
-                If String.IsNullOrEmpty(r.Item("Kikum")) Then
+                If String.IsNullOrEmpty(r.Item("Kikum").ToString) Then
                     bh_jaeg = 0
                 Else
                     bh_jaeg = r.Item("Kikum")
                 End If
 
-                If String.IsNullOrEmpty(r.Item("Jiwon")) Then
+                If String.IsNullOrEmpty(r.Item("Jiwon").ToString) Then
                     bh_jiw = 0
                 Else
                     bh_jiw = CDbl(r.Item("Jiwon"))
@@ -272,25 +275,25 @@ Partial Public Class frmChungboPrint
                     daebulkum = CDbl(r.Item("DaeBul"))
                 End If
 
-                If String.IsNullOrEmpty(r.Item("BChung")) Then
+                If String.IsNullOrEmpty(r.Item("BChung").ToString) Then
                     bchungkum = 0
                 Else
                     bchungkum = r.Item("BChung")
                 End If
 
-                If String.IsNullOrEmpty(r.Item("Chachung")) Then
+                If String.IsNullOrEmpty(r.Item("Chachung").ToString) Then
                     chachungkum = 0
                 Else
                     chachungkum = r.Item("Chachung")
                 End If
 
-                If String.IsNullOrEmpty(r.Item("drugmargin")) Then
+                If String.IsNullOrEmpty(r.Item("drugmargin").ToString) Then
                     BK_DrugmarginKumak = 0
                 Else
                     BK_DrugmarginKumak = r.Item("drugmargin")
                 End If
 
-                If String.IsNullOrEmpty(r.Item("schong")) Then
+                If String.IsNullOrEmpty(r.Item("schong").ToString) Then
                     BK_SchongKumak = 0
                 Else
                     BK_SchongKumak = r.Item("schong")
