@@ -39,6 +39,12 @@ Partial Public Class frmChungboPrint
             If deR.dbWeibgu = "2" Then
                 SelectQuery = SelectQuery + " AND gi_week = '" + SqlText(deR.dbWeek) + "' "
             End If
+            If chkDaebul.Checked = True Then
+                SelectQuery = SelectQuery + " AND gi_daebulkum <> 0 "
+            End If
+            If chkBohun.Checked = True Then
+                SelectQuery = SelectQuery + " AND gi_gongsangchk IN ( '4', '7' ) "
+            End If
 
             '2017-03-19 수정 - 공제조합 명세 출력
             If deR.dbGongjae = True Then
@@ -77,7 +83,7 @@ Partial Public Class frmChungboPrint
 
         ' An aggregate query without GROUP BY returns exactly one row even when nothing matches.
         ' In that case COUNT(gi_chart) is 0 and the loop below runs once.
-        If dt.Rows.Count > 0 Then
+        If dt IsNot Nothing AndAlso dt.Rows.Count > 0 Then
 
             '2013-08-26 추가
             If _frmChungGu.optBo.Checked = False Then
@@ -227,6 +233,8 @@ Partial Public Class frmChungboPrint
         Catch ex As Exception
             '2016-04-28 수정 
             ErrLog2(SelectQuery, False)
+            Msg(ex.Message, MessageBoxButtons.OK, 1, "")
+            Exit Sub
         End Try
 
         If dt.Rows.Count = 0 Then
@@ -304,6 +312,8 @@ Partial Public Class frmChungboPrint
                     gData.Chart = row("gi_chart")
                     gData.Yuhyung = row("gi_yuhyung")
                     gData.ackGubun = row("gi_ackgubun")
+                    gData.Yulaek = Trim(row("gi_yulaek") & "")
+                    gData.giDup = row("gi_dup")
 
                     If Not String.IsNullOrEmpty(row("gi_saupkiho")) Then
                         .Cells(lastRow, 3).Value = Trim(row("gi_saupkiho"))
@@ -321,20 +331,20 @@ Partial Public Class frmChungboPrint
                     .Columns(5).Visible = False
 
                     If Not String.IsNullOrEmpty(row("gi_drugmargin")) Then
-                        .Cells(lastRow, 6).Value = Format(Val(CSng(row("gi_drugmargin"))), "#,##0")
+                        .Cells(lastRow, 6).Value = Format(Val(CDbl(row("gi_drugmargin"))), "#,##0")
                     End If
                     If Not String.IsNullOrEmpty(row("gi_schong")) Then
-                        .Cells(lastRow, 7).Value = Format(Val(CSng(row("gi_schong"))), "#,##0")
+                        .Cells(lastRow, 7).Value = Format(Val(CDbl(row("gi_schong"))), "#,##0")
                     End If
                     If Not String.IsNullOrEmpty(row("gi_chong")) Then
-                        .Cells(lastRow, 8).Value = Format(Val(CSng(row("gi_chong"))), "#,##0")
+                        .Cells(lastRow, 8).Value = Format(Val(CDbl(row("gi_chong"))), "#,##0")
                     End If
 
                     If Not String.IsNullOrEmpty(row("gi_bon")) Then
-                        .Cells(lastRow, 9).Value = Format(Val(CSng(row("gi_bon"))), "#,##0")
+                        .Cells(lastRow, 9).Value = Format(Val(CDbl(row("gi_bon"))), "#,##0")
                     End If
                     If Not String.IsNullOrEmpty(row("gi_chung")) Then
-                        .Cells(lastRow, 10).Value = Format(Val(CSng(row("gi_chung"))), "#,##0")
+                        .Cells(lastRow, 10).Value = Format(Val(CDbl(row("gi_chung"))), "#,##0")
                     End If
                     If Not String.IsNullOrEmpty(row("gi_jangkikum")) Then
                         .Cells(lastRow, 11).Value = Format(Val(row("gi_jangkikum")), "#,##0")
@@ -394,7 +404,7 @@ Partial Public Class frmChungboPrint
                             ErrLog2(SelectQuery, False)
                         End Try
 
-                        If dtGum.Rows.Count > 0 Then
+                        If dtGum IsNot Nothing AndAlso dtGum.Rows.Count > 0 Then
                             ' Only the first matching gs row is used for the code and licence
                             ' data.
                             .Cells(lastRow, 19).Value = dtGum.Rows(0)("gs_skcode")
