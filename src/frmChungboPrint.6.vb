@@ -73,6 +73,8 @@ Partial Public Class frmChungboPrint
 
         Catch ex As Exception
             Call ErrLog2(SqlStr, False)
+            Call Msg(ex.Message, MessageBoxButtons.OK, 1, "")
+            Exit Sub
         End Try
 
         If Dt Is Nothing OrElse Dt.Rows.Count = 0 Then
