@@ -92,6 +92,7 @@ Partial Public Class frmChungboPrint
             GiTable = cspModCommon.modCommon.My_SELECT(cspModCommon.modCommon.myCon, SqlQuery, deR.dbGDbName)
         Catch ex As Exception
             ErrLog2(SqlQuery, False)
+            Exit Sub
         End Try
 
         If GiTable.Rows.Count > 0 Then
@@ -102,7 +103,9 @@ Partial Public Class frmChungboPrint
 
         '공동청구 제외
         If deR.dbGongjae Then
-            GiTable.Select("gi_gongjechk = '1' ")
+            For Each gjRow As DataRow In GiTable.Select("ISNULL(gi_gongjechk, '') <> '1' ")
+                GiTable.Rows.Remove(gjRow)
+            Next
         End If
 
 
@@ -199,12 +202,12 @@ Partial Public Class frmChungboPrint
                 End If
 
                 If String.IsNullOrEmpty(dr("gi_bon")) = False Then
-                    .Cells(i, 9).Value = Format((Val(CSng(dr("gi_bon")))), "#,##0")
+                    .Cells(i, 9).Value = Format((Val(CDbl(dr("gi_bon")))), "#,##0")
                     PrintKumak.BoninKumak1 += dr("gi_bon")
                 End If
 
                 If String.IsNullOrEmpty(dr("gi_chung")) = False Then
-                    .Cells(i, 10).Value = Format((Val(CSng(dr("gi_chung")))), "#,##0")
+                    .Cells(i, 10).Value = Format((Val(CDbl(dr("gi_chung")))), "#,##0")
                     PrintKumak.ChungKumak1 += dr("gi_chung")
                 End If
 
@@ -307,7 +310,7 @@ Partial Public Class frmChungboPrint
                     ErrLog2(SqlQuery, False)
                 End Try
                 ' With no matching gs row, the licence code, kind and number cells stay empty.
-                If gsTable2.Rows.Count > 0 Then
+                If gsTable2 IsNot Nothing AndAlso gsTable2.Rows.Count > 0 Then
                     .Cells(i, 19).Value = gsTable2.Rows(0).Item("gs_skcode")
                     .Cells(i, .Columns("면허종류").Index).Value = Trim(gsTable2.Rows(0).Item("gs_etc1") & "")
                     .Cells(i, .Columns("면허번호").Index).Value = Trim(gsTable2.Rows(0).Item("gs_etc2") & "")
