@@ -20,7 +20,7 @@ Partial Public Class frmDataMove
         ReadFromIbwon.IbYmd = Trim(dRr("it_ibymd") & "")
         ReadFromIbwon.IbTime = GetStr(Trim(dRr("it_ibtime") & ""), 0)
         If Len(Trim(ReadFromIbwon.IbTime)) >= 4 Then
-            ReadFromIbwon.IbTime = Mid(Trim(ReadFromIbwon.IbTime), 1, 2) + Mid(Trim(ReadFromIbwon.IbTime), Len(Trim(ReadFromIbwon.IbTime)) - 2, 2)
+            ReadFromIbwon.IbTime = Mid(Trim(ReadFromIbwon.IbTime), 1, 2) + Mid(Trim(ReadFromIbwon.IbTime), Len(Trim(ReadFromIbwon.IbTime)) - 1, 2)
         End If
         ' A time of all zeros is stored as empty.
         If Trim(ReadFromIbwon.IbTime) = "0000" Then ReadFromIbwon.IbTime = ""
@@ -31,7 +31,7 @@ Partial Public Class frmDataMove
         ReadFromIbwon.ToyakIlsu = Trim(dRr("ch_toyakilsu") & "")
         ReadFromIbwon.Tetime = GetStr(Trim(dRr("ch_tetime") & ""), 0)
         If Len(Trim(ReadFromIbwon.Tetime)) >= 4 Then
-            ReadFromIbwon.Tetime = Mid(Trim(dRr("ch_tetime") & ""), 1, 2) + Mid(Trim(dRr("ch_tetime") & ""), Len(Trim(dRr("ch_tetime") & "")) - 2, 2)
+            ReadFromIbwon.Tetime = Mid(Trim(dRr("ch_tetime") & ""), 1, 2) + Mid(Trim(dRr("ch_tetime") & ""), Len(Trim(dRr("ch_tetime") & "")) - 1, 2)
         End If
         If Trim(ReadFromIbwon.Tetime) = "0000" Then ReadFromIbwon.Tetime = ""
 
@@ -58,8 +58,8 @@ Partial Public Class frmDataMove
         ReadFromIbwon.Gubun = Trim(dRr("ch_gubun") & "")
         ReadFromIbwon.IbwonIlsu = 0
         ReadFromIbwon.Suname = Trim(dRr("it_suname") & "")
-        ReadFromIbwon.SimChk = Trim(dRr("ch_simchk"))
-        ReadFromIbwon.GumChk = Trim(dRr("ch_etc10"))
+        ReadFromIbwon.SimChk = Trim(dRr("ch_simchk") & "")
+        ReadFromIbwon.GumChk = Trim(dRr("ch_etc10") & "")
     End Function
 #End Region
 
@@ -124,14 +124,12 @@ Partial Public Class frmDataMove
 
                     Dim dt As DataTable = My_SELECT(myCon, sSql, MovR.dbJDbName)
 
-                    ' An empty month ends the whole scan here, so later months in the range are
-                    ' not read.
+                    ' An empty month is skipped, and the scan goes on to the next month.
                     If dt.Rows.Count = 0 Then
                         dt = Nothing
-                        Return sYmd
-                    End If
+                    Else
 
-                    .sprDataMove.Sheets(1).RowCount = dt.Rows.Count
+                    .sprDataMove.Sheets(1).RowCount = r + dt.Rows.Count
 
                     For Each dRr As DataRow In dt.Rows
                         With .sprDataMove.Sheets(1)
@@ -149,13 +147,14 @@ Partial Public Class frmDataMove
                             If Trim(dRr("jr_etc20") & "") = "1" Then .Rows(r).ForeColor = Color.Blue
 
                             ' This runs after the blue colour, so red wins when both flags apply.
-                            If dRr("jr_simsa") = "1" Then
+                            If Trim(dRr("jr_simsa") & "") = "1" Then
                                 If MovR.MoveNot = True Then .Rows(r).ForeColor = Color.Red
                             End If
                         End With
 
                         r += 1
                     Next
+                    End If
                 End If
 
                 ' Steps to the first day of the next month, rolling month 12 over to month 1 of
@@ -199,9 +198,9 @@ Partial Public Class frmDataMove
             .ActiveSheetIndex = 1
             With .ActiveSheet
                 Dim x As Integer
-                ' The loop is inclusive, so a 31-day month labels columns 3 through 34.
-                For x = 3 To iDay + 3
-                    .ColumnHeader.Cells(0, x).Value = x & "일"
+                ' The loop is inclusive, so a 31-day month labels columns 3 through 33.
+                For x = 3 To iDay + 2
+                    .ColumnHeader.Cells(0, x).Value = (x - 2) & "일"
                 Next
             End With
 
@@ -231,7 +230,7 @@ Partial Public Class frmDataMove
                     .Cells(r, 0).Value = Dtrim(Trim(dRr("bc_ymd") & ""))
                     ' Rows are sorted by bc_ymd, so the last row dated today ends at the top of
                     ' the view.
-                    If Trim(dRr("bc_ymd") & "") = Replace(_frmChungGu.dtpNow.Value, "-", "") Then
+                    If Trim(dRr("bc_ymd") & "") = Format(_frmChungGu.dtpNow.Value, "yyyyMMdd") Then
                         Me.sprDataMove.SetViewportTopRow(0, r)
                     End If
                     .Cells(r, 1).Value = Trim(dRr("bc_saup") & "")
@@ -277,8 +276,8 @@ Partial Public Class frmDataMove
             MovR.Weibgu = "외래"
             If .optIb.Checked = True Then MovR.Weibgu = "입원"
             MovR.Ym = Format(.dtpMonth.Value, "yyyyMM")
-            MovR.sYmd = Replace(.dtpSymd.Value, "-", "")
-            MovR.eYmd = Replace(.dtpEymd.Value, "-", "")
+            MovR.sYmd = Format(.dtpSymd.Value, "yyyyMMdd")
+            MovR.eYmd = Format(.dtpEymd.Value, "yyyyMMdd")
 
             ' The end date must fall in the chosen claim month. On a mismatch, MovR already holds
             ' the new branch, type and dates but keeps its old MoveNot and database names.
@@ -329,7 +328,12 @@ Partial Public Class frmDataMove
         Me.sprDataMove.ActiveSheetIndex = 1
 
         ' 셋업 마다 해야하니 주의
-        DataMove_Jogun()
+        If DataMove_Jogun() = False Then
+            btnOk.Enabled = True
+            btnHistory.Enabled = True
+            _frmChungGu.subFormIng = False
+            Exit Sub
+        End If
 
         Dim iMoveBcAuto As Double = 0
 
@@ -349,7 +353,7 @@ Partial Public Class frmDataMove
 
         pnlMove.Visible = False
 
-        If sprDataMove.ActiveSheet.RowCount < 0 Then
+        If sprDataMove.ActiveSheet.RowCount < 1 Then
             Msg("이동할 자료가 없습니다.!!!", MessageBoxButtons.OK, 1, "")
         Else
             BcSave(iMoveBcAuto)
