@@ -105,8 +105,8 @@ Partial Public Class frmDataMove
             If sv.Cells(ii, 0).Value = True Then
                 ''소트라벨 체크
                 For jj As Integer = 0 To sv.ColumnCount - 1
-                    ' Every tagged cell in a checked row adds one, so a row with two tagged cells
-                    ' counts twice. Codes in column 4 outside 04 to 09 are not counted.
+                    ' A checked row with a tagged cell adds one, however many of its cells are
+                    ' tagged. Codes in column 4 outside 04 to 09 are not counted.
                     If sv.Cells(ii, jj).Tag Is Nothing = False AndAlso sv.Cells(ii, jj).Tag = 1 Then
                         Select Case sv.Cells(ii, 4).Text
                             Case "04" : Cnt04 += 1
@@ -116,6 +116,7 @@ Partial Public Class frmDataMove
                             Case "08" : Cnt08 += 1
                             Case "09" : Cnt09 += 1
                         End Select
+                        Exit For
                     End If
                 Next
 
@@ -139,7 +140,7 @@ Partial Public Class frmDataMove
                             Case "08" : Cnt08 += 1
                             Case "09" : Cnt09 += 1
                         End Select
-                        ' Unlike WereMoveCount, this stops at the first tagged cell, so each
+                        ' Like WereMoveCount, this stops at the first tagged cell, so each
                         ' inpatient row counts at most once.
                         Exit For
                     End If
