@@ -157,7 +157,7 @@ Partial Public Class frmDetail2
         With sprYs.ActiveSheet
             pos = .ActiveRowIndex
             myDup = 0
-            If IsNumeric(.Cells(pos, .Columns("순번").Index).Text) Then myDup = CInt(.Cells(pos, 25).Text)
+            If IsNumeric(.Cells(pos, .Columns("순번").Index).Text) Then myDup = CInt(.Cells(pos, .Columns("순번").Index).Text)
             myYmd = Replace(.Cells(pos, .Columns("변경일자").Index).Text, "-", "")
         End With
 
@@ -245,7 +245,7 @@ Partial Public Class frmDetail2
         Row = 0
 
         With sprYs.ActiveSheet
-            For r = 0 To .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) - 1
+            For r = 0 To .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
                 ' Only GN rows carry the line numbers reported by the check. The first match wins.
                 If UCase(.Cells(r, .Columns("구분").Index).Text) = "GN" Then
                     LinesNo = 0
