@@ -52,7 +52,10 @@ Public Class frmDocIlsu
 
         If RecSet.Rows.Count > 0 Then
 
+            Dim prevCode As String = Nothing
             For Each RecRow As DataRow In RecSet.Rows
+                If Trim(RecRow("doctor_code") & "") = prevCode Then Continue For
+                prevCode = Trim(RecRow("doctor_code") & "")
                 cmbObj.Items.Add(Trim(RecRow("doctor_code") & "") & " " & Trim(RecRow("doctor_name") & ""))
             Next
 
@@ -487,7 +490,7 @@ Err_Renamed:
         With sprList.Sheets(0)
 
             Ym = Replace(Trim(.Cells(e.Row, .Columns("년월").Index).Text), "-", "")
-            saup = Trim(.Cells(e.Row, .Columns("사업").Index).Text)
+            saup = Trim(.Cells(e.Row, .Columns("사").Index).Text)
             DanwiID = Trim(.Cells(e.Row, .Columns("단위").Index).Text)
             Jinchal = Strings.Left(.Cells(e.Row, .Columns("진료실").Index).Text, 2)
             doctorNO = Trim(.Cells(e.Row, .Columns("면허번호").Index).Text)
