@@ -175,7 +175,7 @@ Public Class frmDoctorIlsu
         Dim doctorCODE As String, doctorMeonheo As String, doctorName As String
 
         doctorCODE = Trim(Strings.Left(cmbJinchal.Text, 20))
-        doctorMeonheo = Trim(Mid(cmbJinchal.Text, 21, 7))
+        doctorMeonheo = Trim(Mid(cmbJinchal.Text, 22, 7))
         doctorName = Trim(Mid(cmbJinchal.Text, 29))
 
         txtDoctorNO.Text = doctorMeonheo
@@ -365,7 +365,7 @@ err_:
         dtpYm.Value = Format(Val(diR.Ym), "0000-00")
         cmbSaup.Text = diR.Saup & " 사업자"
         cmbWeek.Text = diR.Week & " " & weekNameSeek(diR.Week)
-        cmbJinchal.Text = LSet(diR.Jinchal, 20) & " " & LSet(diR.doctorNO, 7) & " " & diR.doctorName
+        cmbJinchal.Text = LSet(diR.Jinchal, 20) & " " & LSet(diR.doctorNO, 7) & diR.doctorName
 
         txtDoctorNO.Text = diR.doctorNO
         txtDoctorName.Text = diR.doctorName
@@ -453,9 +453,8 @@ err_:
             Ym = Replace(Trim(.Cells(e.Row, .Columns("년월").Index).Text), "-", "")
             Saup = Trim(.Cells(e.Row, .Columns("사").Index).Text)       '사업자번호
             Week = Trim(.Cells(e.Row, .Columns("단위").Index).Text)     '청구단위
-            ' Only the first two characters of "code name" are taken. This relies on room codes of
-            ' at most two characters.
-            Jinchal = Trim(Strings.Left(.Cells(e.Row, .Columns("진료실").Index).Text, 2))        '진료실 코드
+            ' Only the code part of "code name", up to the first space, is taken.
+            Jinchal = Trim(Split(.Cells(e.Row, .Columns("진료실").Index).Text, " ")(0))        '진료실 코드
             doctorNO = Trim(.Cells(e.Row, .Columns("면허번호").Index).Text)       '의사 면허번호
             Weibgu = If(Trim(.Cells(e.Row, .Columns("진료구분").Index).Text) = "입원", "1", "2")       '외래/입원 구분
             Symd = Replace(Trim(.Cells(e.Row, .Columns("시작일자").Index).Text), "-", "")       '입원 시작일시
@@ -601,6 +600,7 @@ err_:
     ''' </summary>
     Private Sub optIb_CheckedChanged(sender As Object, e As System.EventArgs) Handles optIb.CheckedChanged, optWe.CheckedChanged
         If FormLoad = False Then Exit Sub
+        cmbWeek.Enabled = Not optIb.Checked
         Clear()
     End Sub
 
