@@ -8,7 +8,7 @@ Partial Public Class frmEDI
     ''' Parses one fixed-width review-result record with the layout chosen by its version code and
     ''' writes it as one f0404 row. The numbering below starts from the Dup and svKey passed in.
     ''' </summary>
-    Private Sub F0404Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0404Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
 
         Dim f0404_YYYY As String
         Dim f0404_MM As String
