@@ -894,19 +894,27 @@ Partial Public Class frmEDI
             SQL = SQL & " VALUES ( "
             SQL = SQL & " '" & F0 & "', '" & F1 & "', '" & F2 & "', '" & F3 & "', '" & F4 & "', '" & F5 & "', '" & F6 & "', '" & F7 & "', " & Encryptsql(F8) & ", "
             SQL = SQL & " '" & F9 & "', '" & F10 & "', '" & F11 & "', '" & F12 & "', '" & F13 & "', '" & F14 & "', '" & F15 & "', '" & F16 & "', "
-            SQL = SQL & " '" & F17 & "', '" & F18 & "', " & F19 & ", " & F20 & ", " & F21 & ", " & F22 & ", " & F23 & ", " & F24 & ", "
-            SQL = SQL & " " & F25 & ", " & F26 & ", " & F27 & ", " & F28 & ", " & F29 & ", " & F30 & ", " & F31 & ", " & F32 & ", "
-            SQL = SQL & " " & F33 & ", " & F34 & ", '" & F35 & "', " & F36 & ", " & F37 & ", " & F38 & ", " & F39 & ", " & F40 & ", "
-            SQL = SQL & " " & F41 & ", " & F42 & ", " & F43 & ", " & F44 & ", " & F45 & ", " & F46 & ", " & F47 & ", " & F48 & ", "
-            SQL = SQL & " " & F49 & ", " & F50 & ", '" & F51 & "', '" & F52 & "', '" & F53 & "', " & F54 & ", " & F55 & ", " & F56 & ", "
-            SQL = SQL & " '" & F57 & "', '" & F58 & "', " & F59 & ", " & F60 & ", " & F61 & ", " & F62 & ", " & F63 & ", " & F64 & ", "
-            SQL = SQL & " " & F65 & ", " & F66 & ", " & F67 & ", " & F68 & ", " & F69 & ", " & F70 & ", " & F71 & ", " & F72 & ", "
-            SQL = SQL & " " & F73 & ", " & F74 & ", " & F75 & ", " & F76 & ", " & F77 & ", " & F78 & ", " & F79 & ", " & F80 & ", "
-            SQL = SQL & " " & F81 & ", " & F82 & ", " & F83 & ", " & F84 & ", " & F85 & ", " & F86 & ", " & F87 & ", " & F88 & ", "
-            SQL = SQL & " " & F89 & ", " & F90 & ", " & F91 & ", '" & WSREC.Setup237 & "'  ) "
+            SQL = SQL & " '" & F17 & "', '" & F18 & "', " & NumSql(F19) & ", " & NumSql(F20) & ", " & NumSql(F21) & ", " & NumSql(F22) & ", " & NumSql(F23) & ", " & NumSql(F24) & ", "
+            SQL = SQL & " " & NumSql(F25) & ", " & NumSql(F26) & ", " & NumSql(F27) & ", " & NumSql(F28) & ", " & NumSql(F29) & ", " & NumSql(F30) & ", " & NumSql(F31) & ", " & NumSql(F32) & ", "
+            SQL = SQL & " " & NumSql(F33) & ", " & NumSql(F34) & ", '" & F35 & "', " & NumSql(F36) & ", " & NumSql(F37) & ", " & NumSql(F38) & ", " & NumSql(F39) & ", " & NumSql(F40) & ", "
+            SQL = SQL & " " & NumSql(F41) & ", " & NumSql(F42) & ", " & NumSql(F43) & ", " & NumSql(F44) & ", " & NumSql(F45) & ", " & NumSql(F46) & ", " & NumSql(F47) & ", " & NumSql(F48) & ", "
+            SQL = SQL & " " & NumSql(F49) & ", " & NumSql(F50) & ", '" & F51 & "', '" & F52 & "', '" & F53 & "', " & NumSql(F54) & ", " & NumSql(F55) & ", " & NumSql(F56) & ", "
+            SQL = SQL & " '" & F57 & "', '" & F58 & "', " & NumSql(F59) & ", " & NumSql(F60) & ", " & NumSql(F61) & ", " & NumSql(F62) & ", " & NumSql(F63) & ", " & NumSql(F64) & ", "
+            SQL = SQL & " " & NumSql(F65) & ", " & NumSql(F66) & ", " & NumSql(F67) & ", " & NumSql(F68) & ", " & NumSql(F69) & ", " & NumSql(F70) & ", " & NumSql(F71) & ", " & NumSql(F72) & ", "
+            SQL = SQL & " " & NumSql(F73) & ", " & NumSql(F74) & ", " & NumSql(F75) & ", " & NumSql(F76) & ", " & NumSql(F77) & ", " & NumSql(F78) & ", " & NumSql(F79) & ", " & NumSql(F80) & ", "
+            SQL = SQL & " " & NumSql(F81) & ", " & NumSql(F82) & ", " & NumSql(F83) & ", " & NumSql(F84) & ", " & NumSql(F85) & ", " & NumSql(F86) & ", " & NumSql(F87) & ", " & NumSql(F88) & ", "
+            SQL = SQL & " " & NumSql(F89) & ", " & NumSql(F90) & ", " & NumSql(F91) & ", '" & WSREC.Setup237 & "'  ) "
 
             My_EXECUTE(myCon, SQL, WSREC.DBDir)
         End If
     End Sub
+
+    Private Function NumSql(ByVal s As String) As String
+        Dim d As Decimal
+        If Decimal.TryParse(s, System.Globalization.NumberStyles.Any, System.Globalization.CultureInfo.CurrentCulture, d) Then
+            Return d.ToString(System.Globalization.CultureInfo.InvariantCulture)
+        End If
+        Return "0"
+    End Function
 
 End Class
