@@ -64,7 +64,7 @@ Partial Public Class frmEDI
         End If
     End Sub
 
-    Private Sub F0506Save(ByVal LineRec As String, ByVal Dup As Long, ByVal svKey As String)
+    Private Sub F0506Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim jChasu As String = Trim(HLeft(LineRec, 8, False))
         Dim tYmd As String = Trim(HMid(LineRec, 9, 8, False))
         Dim jupsuNo As String = Trim(HMid(LineRec, 17, 7, False))
