@@ -276,7 +276,7 @@ Partial Public Class frmEDI
 
         LenData = Len(tData)
         If LenData <= SosuP Then
-            SosuGaesan = CStr(0) & "." & tData
+            SosuGaesan = CStr(0) & "." & VB.Right(New String("0"c, SosuP) & tData, SosuP)
         Else
             SosuGaesan = VB.Left(tData, LenData - SosuP) & "." & VB.Right(tData, SosuP)
         End If
