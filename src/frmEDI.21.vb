@@ -6,7 +6,7 @@ Imports DevComponents.DotNetBar.Controls
 Partial Public Class frmEDI
     Inherits System.Windows.Forms.Form
 #Region "1. Declares"
-    Private Sub F0704Save(ByVal LineRec As String, ByVal Dup As Long, ByVal svKey As String)
+    Private Sub F0704Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim SQL As String = ""
         Dim F0704_Jchasu, F0704_Tymd, F0704_jupsuno, F0704_chilyun, F0704_yeonno As String
         Dim F0704_Jilyun, F0704_Milyun, F0704_Gyobu, F0704_julno As String
