@@ -7,7 +7,7 @@ Partial Public Class frmEDI
     ''' Stores one adjustment line. Only versions 088 and later are parsed. Any other version, or a
     ''' line whose header row is missing, is skipped without writing.
     ''' </summary>
-    Private Sub F0705Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0705Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         ' The four key fields come first because the version lookup is keyed on them. Positions
         ' are 1-based and contiguous: HLeft takes 8 characters, so the next field starts at 9.
         Dim f0705_jchasu As String = Trim(HLeft(LineRec, 8, False))
