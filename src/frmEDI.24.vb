@@ -3,7 +3,7 @@ Imports cspCalculateStructure.csCalculateStructure
 Imports Newtonsoft.Json
 Partial Public Class frmEDI
     Inherits System.Windows.Forms.Form
-    Private Sub F0804Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0804Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim Simsa_Chasu As String = ""
         Dim Tymd As String = ""
         Dim JupsuNo As String = ""
@@ -167,7 +167,7 @@ Partial Public Class frmEDI
             My_EXECUTE(myCon, SQL, WSREC.DBDir)
         End If
     End Sub
-    Private Sub F0805Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0805Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim Simsa_Chasu As String = Trim(HLeft(LineRec, 8))
         Dim Tymd As String = Trim(HMid(LineRec, 9, 8))
         Dim Jupsu_NO As String = Trim(HMid(LineRec, 17, 7))
