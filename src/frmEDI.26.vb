@@ -13,7 +13,7 @@ Partial Public Class frmEDI
 
 #Region "'0904, 0905파일 읽기"
     '==> 0904 파일 읽기
-    Private Sub F0904Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0904Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim sTymd As String = ""
         Dim sJupsuno As String = ""
         Dim sJulno As String = ""
@@ -194,7 +194,7 @@ Partial Public Class frmEDI
     End Sub
 
     '==> 0905 파일 읽기
-    Private Sub F0905Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0905Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim sTymd As String = Trim(HLeft(LineRec, 8, False))
         Dim sJupsuno As String = Trim(HMid(LineRec, 9, 8, False))
         Dim sJulno As String = Trim(HMid(LineRec, 17, 7, False))
@@ -363,7 +363,7 @@ Partial Public Class frmEDI
                 gwamokName = Trim(HMid(LineRec, 102, 10, False))
                 Person = Trim(HMid(LineRec, 112, 1, False))
                 sDeocunumber = Trim(HMid(LineRec, 113, 35, False))
-                sChungguNo = Trim(HMid(LineRec, 146, 350, False))
+                sChungguNo = Trim(HMid(LineRec, 148, 350, False))
 
             Case "066", "067", "068"
                 versionNo = Trim(HMid(LineRec, 4, 8, False))
