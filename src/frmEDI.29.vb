@@ -79,7 +79,7 @@ Partial Public Class frmEDI
         End Select
     End Sub
 
-    Private Function N010VersionCheck(ByVal acIndex As String, ByVal acDate As String, ByVal acNumber As String, Optional ByVal jaboKiho As String = "", Optional ByVal Yoyangkiho As String = "") As String
+    Private Function N010VersionCheck(ByVal acIndex As String, ByVal acDate As String, ByVal acNumber As String, Optional ByRef jaboKiho As String = "", Optional ByRef Yoyangkiho As String = "") As String
         Dim vBuff As String
         Dim vData As DataTable
         Dim vRes() As DataRow
@@ -109,7 +109,7 @@ Partial Public Class frmEDI
     End Function
 
     '8, 9가산에서 사용
-    Private Function N0102VersionCheck(ByVal acIndex As String, ByVal acDate As String, ByVal ChungguNO As String, Optional ByVal jaboKiho As String = "", Optional ByVal acNumber As String = "") As String
+    Private Function N0102VersionCheck(ByVal acIndex As String, ByVal acDate As String, ByVal ChungguNO As String, Optional ByRef jaboKiho As String = "", Optional ByRef acNumber As String = "") As String
         Dim vBuff As String
         Dim vData As DataTable
         Dim vRes() As DataRow
