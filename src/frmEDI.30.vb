@@ -42,10 +42,10 @@ Partial Public Class frmEDI
 		Version = Trim(HLeft(LineRec, 3))
         If Trim(Version) >= "010" Then
             tNumber = Trim(HMid(LineRec, 4, 12))
-            Seosik = Trim(HMid(LineRec, 14, 4))
-            Yoyangkiho = Trim(HMid(LineRec, 18, 8))
-            Buseo = Trim(HMid(LineRec, 26, 4))
-            Chamgo = GetStr(Trim(HMid(LineRec, 30, 1750)), 0)
+            Seosik = Trim(HMid(LineRec, 16, 4))
+            Yoyangkiho = Trim(HMid(LineRec, 20, 8))
+            Buseo = Trim(HMid(LineRec, 28, 4))
+            Chamgo = GetStr(Trim(HMid(LineRec, 32, 1750)), 0)
 			
 			sSql = " REPLACE INTO n1101 "
 			sSql = sSql & " ( n1101_version, n1101_tnumber, n1101_seosik, n1101_yoyangkiho, n1101_buseo, n1101_chamgo ) "
