@@ -41,6 +41,7 @@ Partial Public Class frmEDI
         ' Counted separately so the bar has a total. This reads the whole file a second time. An
         ' empty file never enters the loop, so there is no division by zero.
         numLines = IO.File.ReadAllLines(samFile).Length
+        Try
 
         While ss.Peek() > -1
 
@@ -209,8 +210,10 @@ Partial Public Class frmEDI
 
         Bar.Visible = False
 
+        Finally
         ' The reader must release the file before Kill can delete it.
         ss.Close() : ss = Nothing
+        End Try
 
         ' Deletion follows the loop, so a file is removed only after every line was handed on.
         Kill(samFile)
@@ -219,8 +222,9 @@ Partial Public Class frmEDI
     End Function
 
 
-    Private Sub ChasuRead(ByVal JupsuNO As String, ByVal ChungguNO As String, ByVal Saup As String, ByVal Weibgu As String, ByVal Chasu As String)
+    Private Sub ChasuRead(ByVal JupsuNO As String, ByRef ChungguNO As String, ByRef Saup As String, ByRef Weibgu As String, ByRef Chasu As String)
         Dim Sql As String
+        ChungguNO = "" : Saup = "" : Weibgu = "" : Chasu = ""
 
         Sql = " SELECT i010_chungguno FROM i010 "
         ' MySQL treats backslash as an escape in string literals by default, so backslashes are
