@@ -20,6 +20,7 @@ Partial Public Class frmEDI
         ' The file is decoded as the Korean code page so that Korean text in the reference field
         ' is read correctly.
         objFile = New System.IO.StreamReader(fName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        Try
 
         Do Until objFile.EndOfStream
             s = objFile.ReadLine()
@@ -96,7 +97,9 @@ Partial Public Class frmEDI
 
             End If
         Loop
+        Finally
         objFile.Close()
+        End Try
         ' The file is deleted only after every line has been saved. It must be closed first,
         ' because its handle is open until then.
         Kill(fName)
@@ -121,6 +124,7 @@ Partial Public Class frmEDI
 
         If Dir(fName) = "" Then Exit Sub
         objFile = New System.IO.StreamReader(fName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        Try
 
         Do Until objFile.EndOfStream
 
@@ -244,7 +248,9 @@ Partial Public Class frmEDI
 
             End If
         Loop
+        Finally
         objFile.Close()
+        End Try
         Kill(fName)
 
     End Sub
