@@ -54,7 +54,7 @@ Partial Public Class frmEDI
 
             ' The files are decoded with the Korean code page. Reading them with any other
             ' encoding would garble the Hangul text fields.
-            Dim rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+            Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             Do While rf.Peek() > -1
                 FileData = rf.ReadLine
                 With temp1301
@@ -118,7 +118,7 @@ Partial Public Class frmEDI
                     End If
                 End With
             Loop
-            rf.Close()
+            End Using
 
             ' Deletion happens only after the whole file was read and closed. If a statement
             ' throws, the file stays on disk, and the next run rereads it, relying on REPLACE to
@@ -131,7 +131,7 @@ Partial Public Class frmEDI
             nFileNum = FreeFile()
 
 
-            Dim rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+            Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             Do While rf.Peek() > -1
                 FileData = rf.ReadLine
                 With temp03012
@@ -158,14 +158,14 @@ Partial Public Class frmEDI
                     End If
                 End With
             Loop
-            rf.Close()
+            End Using
 
             Kill(strFileName)
         End If
 
         strFileName = Trim(WSREC.EdiAcceptDir) & "I030.3"
         If Dir(strFileName) <> "" Then
-            Dim rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+            Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             While rf.Peek() > -1
                 FileData = rf.ReadLine
                 With temp1303
@@ -193,7 +193,7 @@ Partial Public Class frmEDI
                     End If
                 End With
             End While
-            rf.Close()
+            End Using
 
             Kill(strFileName)
         End If
@@ -222,7 +222,7 @@ Partial Public Class frmEDI
             '화일 OPEN
 
 
-            Dim rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+            Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             Do While rf.Peek() > -1
                 FileData = rf.ReadLine
                 With temp
@@ -239,7 +239,7 @@ Partial Public Class frmEDI
                     End If
                 End With
             Loop
-            rf.Close()
+            End Using
 
             Kill(strFileName)
 
@@ -249,7 +249,7 @@ Partial Public Class frmEDI
 
             If Dir(strFileName) <> "" Then
 
-                Dim rf2 As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+                Using rf2 As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
                 While rf2.Peek() > -1
                     FileData = rf2.ReadLine
                     With temp2
@@ -277,7 +277,7 @@ Partial Public Class frmEDI
                         End If
                     End With
                 End While
-                rf2.Close()
+                End Using
 
                 Kill(strFileName)
 
@@ -285,7 +285,7 @@ Partial Public Class frmEDI
 
                 If Dir(strFileName) <> "" Then
 
-                    Dim rf3 As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+                    Using rf3 As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
                     While rf3.Peek() > -1
                         FileData = rf3.ReadLine
                         With temp3
@@ -303,7 +303,7 @@ Partial Public Class frmEDI
                             End If
                         End With
                     End While
-                    rf3.Close()
+                    End Using
                     Kill(strFileName)
                 End If
             End If
@@ -333,7 +333,7 @@ Partial Public Class frmEDI
             Bar.Value = 0
             Bar.Text = ""
 
-            Dim rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+            Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             ' The file is read once more in full just to count lines for the percentage. For an
             ' empty file the count is 0, but the loop never runs, so there is no division by zero.
             nFileNumTot = System.IO.File.ReadAllLines(strFileName).Length  '파일 총줄수
@@ -350,7 +350,7 @@ Partial Public Class frmEDI
                 Bar.Value = CInt((FileDataCount / nFileNumTot) * 100)
                 Bar.Text = Bar.Value & "%"
             Loop
-            rf.Close()
+            End Using
             Kill(strFileName)
 
             '검체코드
@@ -363,9 +363,9 @@ Partial Public Class frmEDI
                 nFileNumTot = 0
                 FileDataCount = 0
 
-                ' rf is reused for the next file only after the previous one has been closed and
-                ' deleted.
-                rf = New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+                ' A new reader is opened for the next file only after the previous one has been
+                ' closed and deleted.
+                Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
                 nFileNumTot = System.IO.File.ReadAllLines(strFileName).Length  '파일 총줄수
                 FileDataCount = 0
                 Do While rf.Peek() > -1
@@ -379,7 +379,7 @@ Partial Public Class frmEDI
                     Bar.Text = CType(Bar.Value, String) & "%"
 
                 Loop
-                rf.Close()
+                End Using
                 Kill(strFileName)
 
             End If
@@ -394,7 +394,7 @@ Partial Public Class frmEDI
                 nFileNumTot = 0
                 FileDataCount = 0
 
-                rf = New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+                Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
                 nFileNumTot = System.IO.File.ReadAllLines(strFileName).Length  '파일 총줄수
                 FileDataCount = 0
                 Do While rf.Peek() > -1
@@ -406,7 +406,7 @@ Partial Public Class frmEDI
                     Bar.Text = CType(Bar.Value, String) & "%"
 
                 Loop
-                rf.Close()
+                End Using
                 Kill(strFileName)
 
             End If
