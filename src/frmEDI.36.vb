@@ -70,7 +70,7 @@ Partial Public Class frmEDI
         ArrString = Trim(WSREC.EdiAcceptDir) & "I040"
         ' Dir returns "" when the file is absent, so there is nothing to import.
         If Dir(ArrString) = "" Then Exit Sub '/*해당파일 존재하지 않으면 Exit */
-        Dim SR As New StreamReader(ArrString, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        Using SR As New StreamReader(ArrString, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
 
         Do While SR.EndOfStream = False
             Dim strSQL, strTmp As String
@@ -149,6 +149,7 @@ Partial Public Class frmEDI
         ' The reader must be closed before Kill, because Windows will not delete a file that is
         ' still open.
         SR.Close()
+        End Using
         ' The file is only deleted once every line has been read. An exception earlier in the loop
         ' leaves the file in place.
         Kill(ArrString)
