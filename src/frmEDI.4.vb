@@ -21,7 +21,7 @@ Imports FarPoint.Win.Spread.CellType.ComboBoxCellType
 
 Partial Public Class frmEDI
 
-    Private Sub F0203Save(ByVal LineRec As String, ByVal Dup As Long, ByVal svKey As String)
+    Private Sub F0203Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim f0203_schasu As String, f0203_jupnum As String, f0203_mcnum As String, f0203_chilyun As String, f0203_cnum As String, f0203_milyun As String
         Dim f0203_julnum As String, f0203_gubun As String, f0203_sayu As String, f0203_jokumak As String, f0203_reason As String, f0203_bigo As String
         Dim f0203_ycode As String, f0203_danga As String, f0203_ilto As String, f0203_chongto As String, f0203_sebusayu As String, f0203_htoyak As String
