@@ -439,8 +439,9 @@ Partial Public Class frmEDI
                 FdSChongSoGae = Trim(HMid(LineRec, 216, 12, False))
                 FdSBonSoGae = Trim(HMid(LineRec, 228, 12, False))
                 FdSSangKumak = Trim(HMid(LineRec, 240, 12, False))
-                ' The span 252-263 after SSangKumak and 276-287 after SBoSoGae are not read.
+                ' The span 252-263 after SSangKumak is not read.
                 FdSBoSoGae = Trim(HMid(LineRec, 264, 12, False))
+                FdSJangSoGae = Trim(HMid(LineRec, 276, 12, False))
 
                 FdSJiwon = Trim(HMid(LineRec, 288, 12, False))
                 FdSBonHwanSoGae = Trim(HMid(LineRec, 300, 12, False))
