@@ -1068,7 +1068,7 @@ Partial Public Class frmEDI
                     JupNum = Trim(HMid(LineRec, 9, 7, False))
                     MCNum = Trim(HMid(LineRec, 16, 5, False))
                     ChilYun = Trim(HMid(LineRec, 21, 3, False))
-                    GiGan = Trim(HMid(LineRec, 44, 16, False))
+                    GiGan = Trim(HMid(LineRec, 24, 16, False))
 
                     DamdangTim = Trim(HMid(LineRec, 40, 35, False))
                     DamdangJo = Trim(HMid(LineRec, 75, 35, False))
