@@ -14,7 +14,7 @@ Partial Public Class frmEDI
     ''' Parses one fixed-width claim-review line by its format version and writes it to f0603. A
     ''' blank version exits before anything is parsed or saved.
     ''' </summary>
-    Private Sub F0603Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0603Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim bScode As String = ""
         Dim f0603_sayu As String
         Dim f0603_jokumak As String
