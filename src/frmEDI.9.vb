@@ -175,10 +175,10 @@ Partial Public Class frmEDI
             f0604_spbonkumak = Trim(HMid(LineRec, 696, 12, False))
             f0604_spchungkumak = Trim(HMid(LineRec, 708, 12, False))
             f0604_spbchungkumak = Trim(HMid(LineRec, 720, 12, False))
-            ' These four are not read in position order: ggunsu at 764 to 769 comes just before
-            ' jchongsogae at 770, then gjosogae at 782.
+            ' These four are read in position order: jgunsu at 733, jchongsogae at 739, ggunsu
+            ' at 764, then gjosogae at 782.
             f0604_jgunsu = Trim(HMid(LineRec, 733, 6, False))
-            f0604_jchongsogae = Trim(HMid(LineRec, 770, 12, False))
+            f0604_jchongsogae = Trim(HMid(LineRec, 739, 12, False))
             f0604_ggunsu = Trim(HMid(LineRec, 764, 6, False))
             f0604_gjosogae = Trim(HMid(LineRec, 782, 12, False))
         ElseIf RecCode = "085" Then
@@ -273,7 +273,7 @@ Partial Public Class frmEDI
             f0604_jdrugmargin = Trim(HMid(LineRec, 444, 12, False))
             f0604_sachongkumak = Trim(HMid(LineRec, 456, 12, False))
             f0604_jgunsu = Trim(HMid(LineRec, 469, 6, False))
-            f0604_jchongsogae = Trim(HMid(LineRec, 487, 12, False))
+            f0604_jchongsogae = Trim(HMid(LineRec, 475, 12, False))
             f0604_ggunsu = Trim(HMid(LineRec, 500, 6, False))
             f0604_gjosogae = Trim(HMid(LineRec, 518, 12, False))
         ElseIf RecCode = "080" Or RecCode = "081" Or RecCode = "082" Then
@@ -405,7 +405,7 @@ Partial Public Class frmEDI
             ' f0604_ssangkumak) are not read and stay "0".
             SBTYP = Trim(HMid(LineRec, 145, 1, False))
             f0604_sgunsusogae = Trim(HMid(LineRec, 146, 6, False))
-            f0604_schongsogae = Trim(HMid(LineRec, 162, 12, False))
+            f0604_schongsogae = Trim(HMid(LineRec, 152, 12, False))
             f0604_sbonsogae = Trim(HMid(LineRec, 164, 12, False))
             f0604_sdaebulkumak = Trim(HMid(LineRec, 176, 12, False))
             f0604_sjangkumak = Trim(HMid(LineRec, 188, 12, False))
