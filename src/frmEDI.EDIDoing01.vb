@@ -329,10 +329,10 @@ Partial Public Class frmEDI
 
     End Sub
     ''' <summary>
-    ''' Dup and svKey are passed by value, so the reset and increment below stay local. The caller
-    ''' keeps its own counter and key between lines.
+    ''' Dup and svKey are passed by reference, so the reset and increment below carry over to the
+    ''' caller's counter and key for the next line.
     ''' </summary>
-    Private Sub N0206Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub N0206Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim SQL As String = ""
 
         Dim n0206_jabokiho As String = "" '안심번호
