@@ -259,7 +259,7 @@ Partial Public Class frmEDIReady
         For Each RecordRow As DataRow In Recordset.Rows
             Application.DoEvents()
             ' Cancelling from the parent form leaves the sub here, with ediEnding still False.
-            If _frmChungGu.subFormEnd Then Exit Sub
+            If _frmChungGu.subFormEnd Then spec.Close() : spec2.Close() : spec3.Close() : spec4.Close() : Exit Sub
             nCnt = nCnt + 1
             '----------------------------------------
             '----------------------------------------
@@ -284,6 +284,7 @@ Partial Public Class frmEDIReady
             If rsSang.Rows.Count = 0 Then
                 msg(Trim(RecordRow("gi_suname") & "") & "(" & Trim(RecordRow("gi_chart") & "") & ") 님의 상병자료가 없습니다. 다시 검색 하세요..!!")
                 spd.Close()
+                spec.Close() : spec2.Close() : spec3.Close() : spec4.Close()
                 Exit Sub
             End If
 
@@ -297,7 +298,7 @@ Partial Public Class frmEDIReady
             nGae = 0
             For Each rsSangRow As DataRow In rsSang.Rows
                 Application.DoEvents()
-                If _frmChungGu.subFormEnd Then Exit Sub
+                If _frmChungGu.subFormEnd Then spec.Close() : spec2.Close() : spec3.Close() : spec4.Close() : Exit Sub
                 ncnt1 = False
                 CalGb = Trim(rsSangRow.Item("gs_skgubun") & "")
                 '재발이 아닐경우.... 
@@ -322,6 +323,7 @@ Partial Public Class frmEDIReady
                     Case Else '일부추가하였다가 상병순서가 혼동되어 순서 바로잡기위해 수정..
                         msg(Trim(RecordRow("gi_suname") & "") & "(" & Trim(RecordRow("gi_chart") & "") & ") 님의 자료중 상병분류구분이 없습니다. 다시 검색하세요.!!")
                         spd.Close()
+                        spec.Close() : spec2.Close() : spec3.Close() : spec4.Close()
                         Exit Sub
                 End Select
 
@@ -499,7 +501,7 @@ Partial Public Class frmEDIReady
             If rsSang.Rows.Count > 0 Then
                 For Each rsSangRow As DataRow In rsSang.Rows
                     Application.DoEvents()
-                    If _frmChungGu.subFormEnd Then Exit Sub
+                    If _frmChungGu.subFormEnd Then spec.Close() : spec2.Close() : spec3.Close() : spec4.Close() : Exit Sub
                     A1 = ""
                     oGdcD.ChungguNO = Trim(deR.dbYm) & Format(Val(varReturn), "0000")
                     A1 = A1 & HLeft(oGdcD.ChungguNO, 10)
@@ -571,7 +573,7 @@ Partial Public Class frmEDIReady
             If rsSang.Rows.Count > 0 Then
                 For Each rsSangRow As DataRow In rsSang.Rows
                     Application.DoEvents()
-                    If _frmChungGu.subFormEnd Then Exit Sub
+                    If _frmChungGu.subFormEnd Then spec.Close() : spec2.Close() : spec3.Close() : spec4.Close() : Exit Sub
                     A1 = ""
                     oGunsu.ChungguNO = Trim(deR.dbYm) & Format(Val(varReturn), "0000")
                     A1 = A1 & HLeft(oGunsu.ChungguNO, 10)
@@ -607,7 +609,7 @@ Partial Public Class frmEDIReady
             cBar.ProgressText = CLng((nCnt / TotCnt) * 100) & "%"
         Next
 
-        ' The detail writers are closed only on this path, after every claim has been written.
+        ' The detail writers are closed here, after every claim has been written.
         spd.Close()
         spec.Close()
         spec2.Close()
