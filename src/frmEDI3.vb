@@ -283,7 +283,7 @@ Partial Public Class frmEDI
     End Sub
 
     'F2 A0202	자보심사결과
-    Private Sub N0203Save(ByVal LineRec As String, Dup As Long, svKey As String)
+    Private Sub N0203Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim sSql As String = ""
         Dim VersionChk As String = ""
         Dim jaboKey As String = ""
