@@ -402,7 +402,7 @@ Partial Public Class frmEDIAccept
                 .Cells(Row, 0).Text = dRow("jupymd")            '접수일자
                 .Cells(Row, 1).Text = dRow("sibgubun")          '신청구분
                 .Cells(Row, 2).Text = dRow("f0101_yoyangnum")   '요양기관번호
-                .Cells(Row, 3).Text = dRow("f0101_chamgo")      '참고
+                .Cells(Row, 3).Text = dRow("f0101_chamgo") & "" '참고
                 .Cells(Row, 4).Text = dRow("gubun")             '접수/반송
                 ' Compared against the label the query itself produces, not the raw code.
                 If dRow("gubun") = "접수" Then .Cells(Row, 4).ForeColor = Color.Blue Else .Cells(Row, 4).ForeColor = Color.Red
