@@ -34,7 +34,7 @@ Partial Public Class frmEDIBohoJungsan
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         ' Only one print screen may be open at a time, checked by its form name.
-        If FormActing("frmBohoJungsanPrint") Then
+        If FormActing("frmEDIBohoJungsanPrint") Then
             Msg("의료급여 정산심사내역서 출력은 이미 사용 중입니다.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
@@ -114,8 +114,8 @@ Partial Public Class frmEDIBohoJungsan
 
         With sprF050
             .Sheets(0).ClearRange(0, 0, .Sheets(0).RowCount, .Sheets(0).ColumnCount, True)
-            .Sheets(1).ClearRange(0, 0, .Sheets(0).RowCount, .Sheets(0).ColumnCount, True)
-            .Sheets(2).ClearRange(0, 0, .Sheets(0).RowCount, .Sheets(0).ColumnCount, True)
+            .Sheets(1).ClearRange(0, 0, .Sheets(1).RowCount, .Sheets(1).ColumnCount, True)
+            .Sheets(2).ClearRange(0, 0, .Sheets(2).RowCount, .Sheets(2).ColumnCount, True)
         End With
 
         ' Returns to the first tab so the next statement opens on it.
