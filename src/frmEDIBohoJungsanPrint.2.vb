@@ -101,10 +101,15 @@ Partial Public Class frmEDIBohoJungsanPrint
         btnStart.Enabled = False
         btnPrint.Enabled = False
         btnPrinter.Enabled = False
-        ListDisplay(strGubun, strYm)
-        btnStart.Enabled = True
-        btnPrint.Enabled = True
-        btnPrinter.Enabled = True
+        btnExcel.Enabled = False
+        Try
+            ListDisplay(strGubun, strYm)
+        Finally
+            btnStart.Enabled = True
+            btnPrint.Enabled = True
+            btnPrinter.Enabled = True
+            btnExcel.Enabled = True
+        End Try
 
     End Sub
 
@@ -124,7 +129,7 @@ Partial Public Class frmEDIBohoJungsanPrint
         End With
 
         If Trim(JYm) = "" Then
-            strYm = Format(Today, "yyyyMMdd")
+            strYm = Format(Today, "yyyyMM")
         Else
             ' A six-digit JYm turns into the picker text through the format below, e.g. 123456
             ' becomes 1234-56.
