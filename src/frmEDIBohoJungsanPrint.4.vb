@@ -20,9 +20,10 @@ Partial Public Class frmEDIBohoJungsanPrint
         ' other.
         Sql = Sql & vbCrLf & " ORDER BY f0503_jupsuno ASC, f0503_yeonno ASC, f0503_jilyun ASC, f0503_milyun ASC "
         MyTable = modCommon.My_SELECT(myCon, Sql, "")
-        ' With no records the sheet is left as it was, so rows from an earlier load stay visible
+        ' With no records the sheet is emptied, so rows from an earlier load do not stay visible,
         ' and the progress bar is not moved.
         If MyTable.Rows.Count = 0 Then
+            sprJungsan.Sheets(1).RowCount = 0
             MyTable = Nothing
             Exit Sub
         End If
@@ -33,6 +34,7 @@ Partial Public Class frmEDIBohoJungsanPrint
             MaxCount = MyTable.Rows.Count
             ' Each record takes two rows, so 150 records give 300 rows. Record k always sits at
             ' rows 2k and 2k+1.
+            .RowCount = 0
             .RowCount = MaxCount * 2
             i = 0
             For Each MyRow As DataRow In MyTable.Rows
