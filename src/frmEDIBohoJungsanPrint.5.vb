@@ -39,9 +39,9 @@ Partial Public Class frmEDIBohoJungsanPrint
         sSql = sSql & ControlChars.CrLf & " ORDER BY f0504_jupsuno ASC, f0504_yeonno ASC, f0504_jilyun ASC, f0504_milyun ASC, f0504_julno ASC "
 
         dt = modCommon.My_SELECT(myCon, sSql, "")
-        ' With no rows the sheet is left as it was: RowCount is not reset, so earlier contents
-        ' stay on screen.
+        ' With no rows the sheet is emptied, so earlier contents do not stay on screen.
         If dt.Rows.Count = 0 Then
+            sprJungsan.Sheets(2).RowCount = 0
             dt = Nothing
             Exit Sub
         End If
@@ -146,7 +146,7 @@ Partial Public Class frmEDIBohoJungsanPrint
             sView.Cells.Item(j, 13).Value = Format(Val(dRow!f0504_jchongto), "000")
 
             '-- 본인부담금
-            sView.Cells.Item(j, 14).Value = Format(Val(dRow!f0504_shtoyak), "0,000.00")
+            sView.Cells.Item(j, 14).Value = Format(Val(dRow!f0504_jhtoyak), "0,000.00")
 
             '-- 1종단가
             sView.Cells.Item(j, 15).Value = Format(Val(dRow!f0504_jdanga), "0,000.0000")
@@ -200,6 +200,7 @@ Partial Public Class frmEDIBohoJungsanPrint
         sSql = sSql & ControlChars.CrLf & " ORDER BY f0505_jupsuno ASC, f0505_yeonno ASC, f0505_jilyun ASC, f0505_milyun ASC, f0505_julno ASC "
         dt = modCommon.My_SELECT(myCon, sSql, "")
         If dt.Rows.Count = 0 Then
+            sprJungsan.Sheets(3).RowCount = 0
             dt = Nothing
             Exit Sub
         End If
@@ -292,6 +293,7 @@ Partial Public Class frmEDIBohoJungsanPrint
         sSql = sSql & ControlChars.CrLf & " ORDER BY f0506_jupsuno ASC, f0506_yeonno ASC, f0506_jilyun ASC, f0506_milyun ASC, f0506_julno ASC, f0506_dup ASC "
         dt = modCommon.My_SELECT(myCon, sSql, "")
         If dt.Rows.Count = 0 Then
+            sprJungsan.Sheets(4).RowCount = 0
             dt = Nothing
             Exit Sub
         End If
@@ -502,6 +504,7 @@ Partial Public Class frmEDIBohoJungsanPrint
         End With
 
         spd.SafePrint(spd, 0)
+        spd.Sheets.Remove(objSheet2) : spd.Dispose()
 
     End Sub
 
