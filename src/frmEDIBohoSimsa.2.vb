@@ -13,6 +13,7 @@ Partial Public Class frmEDIBohoSimsa
         _frmChungGu = frmChungGu
     End Sub
     Private FormLoad As Boolean = False
+    Private DetailLoading As Boolean = False
     Private Sub listLoad()
         ' Hyphens are removed so the picker text can match the first six characters of f0601_cnum.
         ' Rows are found only when the picker shows the year and month alone.
@@ -143,6 +144,7 @@ Partial Public Class frmEDIBohoSimsa
         End If
 
         frm.ShowDialog()
+        frm.Dispose()
         frm = Nothing
     End Sub
 
@@ -168,7 +170,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim sOpMc As String = ""
         AcNum = lblJupNum.Text
         AcChasu = Val(lblMiLyun.Text)
-        If Trim(AcNum) = "" Or Trim(AcChasu) = "" Then
+        If Trim(AcNum) = "" Or Trim(lblMiLyun.Text) = "" Then
             Exit Sub
         End If
 
@@ -228,6 +230,7 @@ Partial Public Class frmEDIBohoSimsa
         frm.lblTYmd.Text = Trim(lblTYmd.Text)
         frm.lblJupsuNum.Text = Trim(lblJupNum.Text)
         frm.ShowDialog()
+        frm.Dispose()
     End Sub
     Private Sub sprF1_CellClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprF1.CellClick
         If e.ColumnHeader Then
@@ -241,7 +244,7 @@ Partial Public Class frmEDIBohoSimsa
 
     End Sub
     Private Sub sprF1_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprF1.CellDoubleClick
-        If e.ColumnHeader = False Then
+        If e.ColumnHeader = False AndAlso Not DetailLoading Then
             ' The details are cleared before reading the row, so stale details never remain even
             ' when the row turns out to be incomplete.
             Clear()
@@ -266,9 +269,14 @@ Partial Public Class frmEDIBohoSimsa
             If Trim(sChasu) = "" Or Trim(acNumber) = "" Then Exit Sub
 
             ' All three loads use the same five keys taken from the clicked row.
-            F0601Load(sChasu, acNumber, mcNumber, Chilyun, ChungguNo)
-            F0604Load(sChasu, acNumber, mcNumber, Chilyun, ChungguNo)
-            F0602ListLoad(sChasu, acNumber, mcNumber, Chilyun, ChungguNo)
+            DetailLoading = True
+            Try
+                F0601Load(sChasu, acNumber, mcNumber, Chilyun, ChungguNo)
+                F0604Load(sChasu, acNumber, mcNumber, Chilyun, ChungguNo)
+                F0602ListLoad(sChasu, acNumber, mcNumber, Chilyun, ChungguNo)
+            Finally
+                DetailLoading = False
+            End Try
         End If
     End Sub
 
