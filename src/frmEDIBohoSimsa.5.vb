@@ -155,7 +155,7 @@ Partial Public Class frmEDIBohoSimsa
                 janggi = ""
                 'select 여부
                 CheckX = New FarPoint.Win.Spread.CellType.CheckBoxCellType
-                .Cells(.ActiveRowIndex, 21).CellType = CheckX
+                .Cells(rowCnt, 21).CellType = CheckX
                 ' The checkbox reflects the OpChk result for this item's julNum, marking items
                 ' already processed.
                 OpOk = OpChk(jupNum, mcNum, Chasu, tDate, mIlyun, julNum, "")
@@ -236,11 +236,11 @@ Partial Public Class frmEDIBohoSimsa
 
                             rowCnt += 1
                         Next
+                        ' Each result row advanced rowCnt, and the increment at the end of the item
+                        ' adds one more, so this step back keeps a single matched result on the same
+                        ' sheet row as its claimed item.
+                        rowCnt -= 1
                     End If
-                    ' Each result row advanced rowCnt, and the increment at the end of the item
-                    ' adds one more, so this step back keeps a single matched result on the same
-                    ' sheet row as its claimed item.
-                    rowCnt -= 1
 
                     lastds = Nothing
                 End If
