@@ -121,8 +121,8 @@ Partial Public Class frmEDIBohoSimsa
                 Dim gyobu_Code As String = ""
                 Dim Chart As String = ""
 
-                ' Only lines for which ChasuChk returns True get the adjusted columns and move Row
-                ' on.
+                ' Only lines for which ChasuChk returns True get the adjusted columns; Row moves on
+                ' for every line.
                 If ChasuChk(T_cnum, gi_Table, gi_Saup, gi_WeibGu, gyobu_Table, Jongsa, gi_Week, gn_Table, gyobu_Code, Chart) = True Then
 
                     ' Any failure in the lookup for one claimed line is swallowed, and Row still
@@ -154,8 +154,9 @@ Partial Public Class frmEDIBohoSimsa
                         ' this claim, not the one used for f0607.
                         gnDt = My_SELECT(myCon, WK_SQL1, inDBNm)
                         If gnDt.Rows.Count = 0 Then
-                            ' Leaves the loop before the Row advance below, so the next claimed
-                            ' line writes into this same row.
+                            ' Moves Row on before leaving the loop, so the next claimed line
+                            ' gets its own row.
+                            Row += 1
                             Continue For
                         End If
 
@@ -181,8 +182,8 @@ Partial Public Class frmEDIBohoSimsa
                     Catch ex As Exception
 
                     End Try
-                    Row += 1
                 End If
+                Row += 1
 
             Next
             ' Drops trailing rows that hold no data.
