@@ -271,6 +271,7 @@ Partial Public Class frmEDIBohoSimsaPrint
         End With
 
         pSpd.SafePrint(pSpd, 0)
+        pSpd.Sheets.Remove(ps) : pSpd.Dispose()
 
     End Sub
 
@@ -306,7 +307,7 @@ Partial Public Class frmEDIBohoSimsaPrint
                     .Columns(13).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Top
                     .Columns(13).Label = "관련근거"
                     .Columns(14).CellType = b
-                    .Columns(13).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+                    .Columns(14).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
                     .Columns(14).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Top
                     .Columns(14).Label = "조정내역"
 
@@ -400,7 +401,7 @@ Partial Public Class frmEDIBohoSimsaPrint
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         Dim pf As New frmEDIReceiveSeek
         ' If the lookup form can't load f0601, the dialog is never shown.
-        If pf.DataLoad("f0601") = False Then Exit Sub
+        If pf.DataLoad("f0601") = False Then pf.Dispose() : Exit Sub
 
         pf.StartPosition = FormStartPosition.CenterParent
         pf.ShowDialog()
@@ -474,7 +475,7 @@ Partial Public Class frmEDIBohoSimsaPrint
             Case Else
                 Exit Sub
         End Select
-        Call modComSpread.SaveExcel("의료급여비용 심사결과통보서(" & b & ")", Me.sprF, True)
+        Call modComSpread.SaveExcel("의료급여비용 심사결과통보서" & b, Me.sprF, True)
 
     End Sub
 
