@@ -111,7 +111,7 @@ Partial Public Class frmEDIBohumJungsan
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         ' Only one statement print window may be open at a time.
-        If FormActing("frmBohumJungsanPrint") = True Then
+        If FormActing("frmEDIBohumJungsanPrint") = True Then
             Call Msg("건강보험 정산심사내역서 출력은 이미 사용 중입니다.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
