@@ -240,15 +240,15 @@ Partial Public Class frmEDIBohumJungsan
             ' empty cell. Patterns ending in "0.00" always show digits, so zero gives "0.00".
             .Cells(1, 1).Text = Format(JinHaesu, "#,###,###")
             .Cells(2, 1).Text = Format(JinILsu, "###0.00")
-            ' Row 3 reads JinHaesu again, the same value as row 1, just with two decimals.
-            .Cells(3, 1).Text = Format(JinHaesu, "#0.00")
+            ' Row 3 shows the doctor count read from the record.
+            .Cells(3, 1).Text = Format(docCnt, "#0.00")
             .Cells(4, 1).Text = Format(JinKumak, "#,###")
             .Cells(5, 1).Text = Format(chaChung, "#,###")
 
             .Cells(0, 3).Text = Format(JchaJisu, "0.0000000")
             .Cells(1, 3).Text = Format(JJinHaesu, "#,###,###")
             .Cells(2, 3).Text = Format(JJinILsu, "###0.00")
-            .Cells(3, 3).Text = Format(JJinHaesu, "#0.00")
+            .Cells(3, 3).Text = Format(JDocCnt, "#0.00")
             .Cells(4, 3).Text = Format(JJinKumak, "#,###")
             .Cells(5, 3).Text = Format(JChaChung, "#,###")
 
