@@ -113,7 +113,7 @@ Partial Public Class frmEDIBohumJungsan
                 .Cells(myCount, 12).Text = Format(sMdrug, "#,###")
                 .Cells(myCount, 13).Text = Format(sJdrug, "#,###")
                 .Cells(myCount, 14).Text = Trim(jsayu)
-                .Cells(myCount, 15).Text = Trim(ssebusayu)
+                .Cells(myCount, 15).Text = Trim(jsebusayu)
                 .Cells(myCount, 16).Text = Format(jdanga, "#,##0.00##")
                 .Cells(myCount, 17).Text = Format(jilto, "#,##0.00")
                 .Cells(myCount, 18).Text = Format(jchongto, "##0")
