@@ -92,12 +92,16 @@ Partial Public Class frmEDIBohumJungsanPrint
         btnStart.Enabled = False
         btnPrint.Enabled = False
         btnPrinter.Enabled = False
+        btnExcel.Enabled = False
 
-        Call ListDisplay(Gubun, Ym)
-
-        btnStart.Enabled = True
-        btnPrint.Enabled = True
-        btnPrinter.Enabled = True
+        Try
+            Call ListDisplay(Gubun, Ym)
+        Finally
+            btnStart.Enabled = True
+            btnPrint.Enabled = True
+            btnPrinter.Enabled = True
+            btnExcel.Enabled = True
+        End Try
     End Sub
 
     Private Sub frmEDIBohumJungsanPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
