@@ -28,8 +28,8 @@ Partial Public Class frmEDIBohumJungsanPrint
         ' Keeps the lines of one receipt number together, in yeonno order.
         mSQL += vbCrLf + " ORDER BY f0401_jupsuno ASC, f0402_yeonno ASC "
         Dt = My_SELECT(myCon, mSQL, "")
-        ' An empty month returns before the progress bar is shown and leaves the grid as it was.
-        If Dt.Rows.Count = 0 Then Dt = Nothing : Exit Sub
+        ' An empty month clears the grid and returns before the progress bar is shown.
+        If Dt.Rows.Count = 0 Then sprJungsan.Sheets(0).RowCount = 0 : Dt = Nothing : Exit Sub
 
         '----------------------------------------------------------
         BarShow(sprJungsan, "")
@@ -84,7 +84,7 @@ Partial Public Class frmEDIBohumJungsanPrint
                 .Cells(Counter, 17).Value = Format(row("f0402_ssangkumak"), "#,###")
                 .Cells(Counter, 18).Value = Format(row("f0402_ssangchakumak"), "#,###")
                 .Cells(Counter, 19).Value = Format(row("f0402_schungkumak"), "#,###")
-                .Cells(Counter, 20).Value = Format(row("f0402_schungkumak"), "#,###")
+                .Cells(Counter, 20).Value = Format(row("f0402_sbchung"), "#,###")
                 .Cells(Counter, 21).Value = Format(row("f0402_ssimsakumak"), "#,###")
                 .Cells(Counter, 22).Value = Format(row("f0402_ssutakkumak"), "#,###")
 
@@ -103,8 +103,8 @@ Partial Public Class frmEDIBohumJungsanPrint
                 .Cells(Counter, 37).Value = Format(row("f0402_sjinhaesu"), "#,###,###")
                 .Cells(Counter, 38).Value = Format(row("f0402_sjinilsu"), "###0.00")
                 .Cells(Counter, 39).Value = Format(row("f0402_sdoccnt"), "#0.00")
-                .Cells(Counter, 41).Value = Format(row("f0402_sjinkumak"), "#,###")
-                .Cells(Counter, 42).Value = Format(row("f0402_schachung"), "#,###")
+                .Cells(Counter, 40).Value = Format(row("f0402_sjinkumak"), "#,###")
+                .Cells(Counter, 41).Value = Format(row("f0402_schachung"), "#,###")
 
 
                 ' The colour starts at column 4, so the key columns 0–3 keep the default colour.
@@ -160,6 +160,7 @@ Partial Public Class frmEDIBohumJungsanPrint
 
                 Counter += 1
                 ' mCount is passed as the current position against RecCount.
+                mCount += 1
                 BarValue(mCount, RecCount, "")
             Next
         End With
