@@ -26,9 +26,10 @@ Partial Public Class frmEDIBohumJungsanPrint
         SqlStr = SqlStr & vbCrLf & " AND LEFT(f0404_tymd, 6) = '" & Replace(Replace(Ym, "\", "\\"), "'", "''") & "' "
         SqlStr = SqlStr & vbCrLf & " ORDER BY f0404_jupsuno ASC, f0404_yeonno ASC, f0404_jilyun ASC, f0404_milyun ASC, f0404_julno ASC "
         dt = My_SELECT(myCon, SqlStr, "")
-        ' With no rows the sheet is not touched, so rows from an earlier load stay visible and the
-        ' progress bar is never shown.
+        ' With no rows the sheet is emptied, so rows from an earlier load do not stay visible, and
+        ' the progress bar is never shown.
         If dt.Rows.Count = 0 Then
+            sprJungsan.Sheets(2).RowCount = 0
             dt = Nothing
             Exit Sub
         End If
@@ -109,6 +110,7 @@ Partial Public Class frmEDIBohumJungsanPrint
         SqlStr = SqlStr & vbCrLf & " ORDER BY f0405_jupsuno ASC, f0405_yeonno ASC, f0405_jilyun ASC, f0405_milyun ASC, f0405_julno ASC "
         dt = My_SELECT(myCon, SqlStr, "")
         If dt.Rows.Count = 0 Then
+            sprJungsan.Sheets(3).RowCount = 0
             dt = Nothing
             Exit Sub
         End If
@@ -159,6 +161,7 @@ Partial Public Class frmEDIBohumJungsanPrint
         SqlStr = SqlStr & vbCrLf & " ORDER BY f0406_jupsuno ASC, f0406_yeonno ASC, f0406_jilyun ASC, f0406_milyun ASC, f0406_julno ASC, f0406_dup ASC "
         dt = My_SELECT(myCon, SqlStr, "")
         If dt.Rows.Count = 0 Then
+            sprJungsan.Sheets(4).RowCount = 0
             dt = Nothing
             Exit Sub
         End If
@@ -265,9 +268,9 @@ Partial Public Class frmEDIBohumJungsanPrint
 
         ' Index 0 is the view added above, because sprHead starts with no other sheets.
         sprHead.SafePrint(sprHead, 0)
+        sprHead.Sheets.Remove(sprView) : sprHead.Dispose()
     End Sub
 
     Private Sub frmEDIBohumJungsanPrint_FontChanged(sender As Object, e As EventArgs) Handles Me.FontChanged
-        Me.Close()
     End Sub
 End Class
