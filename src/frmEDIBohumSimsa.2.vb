@@ -187,6 +187,7 @@ Partial Public Class frmEDIBohumSimsa
 
         ' ShowDialog blocks until the list form closes.
         myF.ShowDialog()
+        myF.Dispose()
         myF = Nothing
     End Sub
 
@@ -205,8 +206,8 @@ Partial Public Class frmEDIBohumSimsa
 
         With Me
             mstring = .lblJupNum.Text
-            ' Val keeps only the leading number, so a blank count becomes "0".
-            mTmdQty = Val(.lblMiLyun.Text)
+            ' Val keeps only the leading number; a blank count stays blank.
+            mTmdQty = If(Trim(.lblMiLyun.Text) = "", "", CStr(Val(.lblMiLyun.Text)))
             If Trim(mstring) = "" Or Trim(mTmdQty) = "" Then Exit Sub
             ChNumQuery(mstring, mChNum)
             ' Review results can exist without a receipt. The claim number comes from the receipt,
@@ -275,6 +276,7 @@ Partial Public Class frmEDIBohumSimsa
         myForm.lblJupsuNum.Text = Trim(lblJupNum.Text)
 
         myForm.ShowDialog()
+        myForm.Dispose()
         myForm = Nothing
     End Sub
 
