@@ -6,11 +6,12 @@ Imports cspModCommon
 
 Partial Public Class frmEDIBohumSimsa
     Inherits DevComponents.DotNetBar.OfficeForm
+    Private DetailLoading As Boolean = False
 
 	'본인부담 대상자 수진 상세 조회
 	Private Sub sprF1_CellDoubleClick(sender As System.Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprF1.CellDoubleClick
-		' A double-click on the column header is ignored.
-		If e.ColumnHeader = True Then
+		' A double-click on the column header, or while a row is still loading, is ignored.
+		If e.ColumnHeader = True OrElse DetailLoading Then
 			Exit Sub
 		End If
 
@@ -40,10 +41,15 @@ Partial Public Class frmEDIBohumSimsa
             Exit Sub
         End If
 
-        Call F0201Load(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
-        Call F0204Load(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
-        Call F0207Load(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
-        Call F0202ListLoad(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
+        DetailLoading = True
+        Try
+            Call F0201Load(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
+            Call F0204Load(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
+            Call F0207Load(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
+            Call F0202ListLoad(Sub_Chasu, Sub_jupNum, Sub_mcNum, Sub_chilyun, Sub_chungguNO)
+        Finally
+            DetailLoading = False
+        End Try
 
 
     End Sub
@@ -234,7 +240,7 @@ Partial Public Class frmEDIBohumSimsa
     '원외처방 이의신청 취소
     Private Sub btnOutCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnOutCancel.Click
 
-        Dim ret As String = Msg("원외처방이의신청을 취소하시겠습니까?", MessageBoxButtons.OK, 1, "")
+        Dim ret As String = Msg("원외처방이의신청을 취소하시겠습니까?", MessageBoxButtons.OKCancel, 1, "")
         ' Only a Cancel result stops the delete, and any other result goes ahead. A key that
         ' matches no row deletes nothing.
         If ret = MsgBoxResult.Cancel Then
@@ -262,7 +268,7 @@ Partial Public Class frmEDIBohumSimsa
         sql = sql & " AND op_mcnum = '" & SqlText(jaeNum) & "' "
         sql = sql & " AND op_schasu = '" & SqlText(chasu) & "' "
         sql = sql & " AND op_tymd = '" & SqlText(tYmd) & "' "
-        sql = sql & " AND op_milyun  = '" & SqlText(milyun) & "' "
+        sql = sql & " AND op_milyun  = '" & SqlText(Format(Val(milyun), "00000")) & "' "
         sql = sql & " AND op_gyobu = '" & SqlText(gbun) & "' "
         sql = sql & " AND op_julnum = '" & SqlText(julnum) & "' "
 
@@ -274,7 +280,7 @@ Partial Public Class frmEDIBohumSimsa
     '이의신청 취소
     Private Sub btnCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnCancel.Click
 
-        Dim ret As String = Msg("이의신청을 취소하시겠습니까?", MessageBoxButtons.OK, 1, "")
+        Dim ret As String = Msg("이의신청을 취소하시겠습니까?", MessageBoxButtons.OKCancel, 1, "")
         If ret = MsgBoxResult.Cancel Then
             Exit Sub
         End If
@@ -296,7 +302,7 @@ Partial Public Class frmEDIBohumSimsa
         sql = sql & " AND op_mcnum = '" & SqlText(jaeNum) & "' "
         sql = sql & " AND op_schasu = '" & SqlText(chasu) & "' "
         sql = sql & " AND op_tymd = '" & SqlText(tYmd) & "' "
-        sql = sql & " AND op_milyun  = '" & SqlText(milyun) & "' "
+        sql = sql & " AND op_milyun  = '" & SqlText(Format(Val(milyun), "00000")) & "' "
         ' gbun is empty to match rows written by btnAdd, which always stores op_gyobu as "". Rows
         ' from btnOutAdd carry a gyobu value and are not removed here.
         sql = sql & " AND op_gyobu = '" & SqlText(gbun) & "' "
@@ -479,7 +485,7 @@ Partial Public Class frmEDIBohumSimsa
     '재심사조정청구 취소
     Private Sub btnJaeCancel_Click(sender As System.Object, e As System.EventArgs) Handles btnJaeCancel.Click
 
-        Dim ret As String = Msg("재심사조정청구를 취소하시겠습니까?", MessageBoxButtons.OK, 1, "")
+        Dim ret As String = Msg("재심사조정청구를 취소하시겠습니까?", MessageBoxButtons.OKCancel, 1, "")
         If ret = MsgBoxResult.Cancel Then
             Exit Sub
         End If
@@ -499,7 +505,7 @@ Partial Public Class frmEDIBohumSimsa
         sql = sql & " AND op_mcnum = '" & SqlText(jaeNum) & "' "
         sql = sql & " AND op_schasu = '" & SqlText(chasu) & "' "
         sql = sql & " AND op_tymd = '" & SqlText(tYmd) & "' "
-        sql = sql & " AND op_milyun  = '" & SqlText(milyun) & "' "
+        sql = sql & " AND op_milyun  = '" & SqlText(Format(Val(milyun), "00000")) & "' "
         sql = sql & " AND ( op_julnum = '" & SqlText(strJulNum) & "' "
         sql = sql & "   OR  op_julnum = '" & SqlText(julnum) & "'  ) "
 
