@@ -91,6 +91,7 @@ Partial Public Class frmEDIBohumSimsa
         Dim dt As DataTable
         Dim sChasu As String
         Dim sChungNo As Integer
+        Dim sNoText As String
         Dim sQry As String
 
         ' Every path below overwrites this, so the initial True never reaches the caller.
@@ -114,12 +115,20 @@ Partial Public Class frmEDIBohumSimsa
 
         ' With "D" in position 7, the number is the three digits after it: "202401D012" gives ym
         ' "202401" and number 12. Otherwise positions 7 to 10 are read: "2024010123" gives
-        ' "202401" and 123. CInt throws if those characters are not numeric.
+        ' "202401" and 123. If those characters are not numeric, the result is False.
         If UCase(Mid(dt.Rows(0).Item("f0102_chnum") & "", 7, 1)) = "D" Then
-            sChungNo = CInt(Mid(Trim(dt.Rows(0).Item("f0102_chnum") & ""), 8, 3))
+            sNoText = Mid(Trim(dt.Rows(0).Item("f0102_chnum") & ""), 8, 3)
         Else
-            sChungNo = CInt(Mid(Trim(dt.Rows(0).Item("f0102_chnum") & ""), 7, 4))
+            sNoText = Mid(Trim(dt.Rows(0).Item("f0102_chnum") & ""), 7, 4)
         End If
+
+        If Not IsNumeric(sNoText) Then
+            dt = Nothing
+            HanBangYes = False
+            Exit Function
+        End If
+
+        sChungNo = CInt(sNoText)
 
         dt = Nothing
 
