@@ -64,8 +64,8 @@ Partial Public Class frmEDIBohumSimsa
                     .Cells(rowStart, 0).Text = Trim("" & r("f0206_gyobu"))
                     .Cells(rowStart, 1).Text = Trim("" & r("f0206_julnum"))
                     .Cells(rowStart, 2).Text = Trim("" & r("f0206_sayu"))
-                    .Cells(rowStart, 3).Text = modEDIResult.SayuNameSeek("0", Trim(r("f0206_sayu")), "", "", False)
-                    .Cells(rowStart, 4).Text = r("f0206_johaesu")
+                    .Cells(rowStart, 3).Text = modEDIResult.SayuNameSeek("0", Trim("" & r("f0206_sayu")), "", "", False)
+                    .Cells(rowStart, 4).Text = Trim("" & r("f0206_johaesu"))
                     .Cells(rowStart, 5).Text = Trim("" & r("f0206_bigo"))
                     .Rows(rowStart).Height = .Rows(rowStart).GetPreferredHeight()
                     rowStart = rowStart + 1
