@@ -65,8 +65,8 @@ Partial Public Class frmEDIBohumSimsaPrint
                 ' The four key cells are written only when the key differs from the previous row,
                 ' so repeats show blank. This groups rows only if the query returns matching keys
                 ' next to each other.
-                If rShno <> dr("f0206_jupnum") Or RChilYun <> dr("f0206_chilyun") _
-                                               Or RMilYun <> dr("f0206_milyun") Or rMCNum <> dr("f0206_mcnum") Then
+                If rShno <> dr("f0206_jupnum") & "" Or RChilYun <> dr("f0206_chilyun") & "" _
+                                               Or RMilYun <> dr("f0206_milyun") & "" Or rMCNum <> dr("f0206_mcnum") & "" Then
                     If IsDBNull(dr("f0206_jupnum")) = False Then .Cells(lno, 0).Value = dr("f0206_jupnum")
                     If IsDBNull(dr("f0206_mcnum")) = False Then .Cells(lno, 1).Value = dr("f0206_mcnum")
                     If IsDBNull(dr("f0206_chilyun")) = False Then .Cells(lno, 2).Value = dr("f0206_chilyun")
@@ -88,13 +88,14 @@ Partial Public Class frmEDIBohumSimsaPrint
                 .Rows(lno).Height = .GetPreferredRowHeight(lno) * 1.1
 
                 ' Stores this row's key for the comparison on the next row.
-                rShno = dr("f0206_jupnum")
-                rMCNum = dr("f0206_mcnum")
-                RChilYun = dr("f0206_chilyun")
-                RMilYun = dr("f0206_milyun")
+                rShno = dr("f0206_jupnum") & ""
+                rMCNum = dr("f0206_mcnum") & ""
+                RChilYun = dr("f0206_chilyun") & ""
+                RMilYun = dr("f0206_milyun") & ""
 
 
                 lno += 1
+                tCntN += 1
 
                 Call cspModCommon.modCommon.BarValue(tCntN, tCntB, "")
             Next
@@ -166,8 +167,8 @@ Partial Public Class frmEDIBohumSimsaPrint
 
 
             For Each dr As DataRow In sdt.Rows
-                If rShno <> dr("f0205_jupnum") Or RChilYun <> dr("f0205_chilyun") _
-                                               Or RMilYun <> dr("f0205_milyun") Or rMCNum <> dr("f0205_mcnum") Then
+                If rShno <> dr("f0205_jupnum") & "" Or RChilYun <> dr("f0205_chilyun") & "" _
+                                               Or RMilYun <> dr("f0205_milyun") & "" Or rMCNum <> dr("f0205_mcnum") & "" Then
                     If IsDBNull(dr("f0205_jupnum")) = False Then .Cells(lno, 0).Value = dr("f0205_jupnum")
                     If IsDBNull(dr("f0205_mcnum")) = False Then .Cells(lno, 1).Value = dr("f0205_mcnum")
                     If IsDBNull(dr("f0205_chilyun")) = False Then .Cells(lno, 2).Value = dr("f0205_chilyun")
@@ -184,13 +185,14 @@ Partial Public Class frmEDIBohumSimsaPrint
                 .Cells(lno, 8).Value = If(Trim(dr("f0205_bigo") & "") <> "", Format(Val(dr("f0205_bigo")), "#,###"), Space(1))
                 .Rows(lno).Height = .GetPreferredRowHeight(lno) * 1.1
 
-                rShno = dr("f0205_jupnum")
-                rMCNum = dr("f0205_mcnum")
-                RChilYun = dr("f0205_chilyun")
-                RMilYun = dr("f0205_milyun")
+                rShno = dr("f0205_jupnum") & ""
+                rMCNum = dr("f0205_mcnum") & ""
+                RChilYun = dr("f0205_chilyun") & ""
+                RMilYun = dr("f0205_milyun") & ""
 
 
                 lno += 1
+                tCntN += 1
 
                 Call cspModCommon.modCommon.BarValue(tCntN, tCntB, "")
             Next
