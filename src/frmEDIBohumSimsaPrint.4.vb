@@ -139,6 +139,7 @@ Partial Public Class frmEDIBohumSimsaPrint
                 ' the printout.
                 BorderSet(sprF.Sheets(2), wRow, 0, wRow, .ColumnCount - 1, New FarPoint.Win.ComplexBorderSide(FarPoint.Win.ComplexBorderSideStyle.SolidExtraThick, Color.Blue), False, False, False, True)
                 wRow += 1
+                mRowInt += 1
 
                 BarValue(mRowInt, mRowCount, "")
 
@@ -174,6 +175,8 @@ Partial Public Class frmEDIBohumSimsaPrint
             End If
             frq.EvNum = ""
             frq = Nothing
+        Else
+            frq.Dispose()
         End If
 
     End Sub
