@@ -209,6 +209,8 @@ Partial Public Class frmEDIBohumSimsaPrint
                 If chkBul.CheckState = CheckState.Checked Then
                     If UCase(ReCode) <> "불능" Then
                         .RemoveRows(Record, 1)
+                        Record = Record - 1
+                        GoTo GotoSkip
                     Else
                         .Cells(Record, 8).Value = ReMsg
                     End If
@@ -218,6 +220,7 @@ Partial Public Class frmEDIBohumSimsaPrint
 
 GotoNext:
                 .Rows(Record).Height = .GetPreferredRowHeight(Record) * 1.1
+GotoSkip:
                 Record = Record + 1
                 rCount1 = rCount1 + 1
                 modCommon.BarValue(rCount1, rCount, "")
