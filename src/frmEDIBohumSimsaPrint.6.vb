@@ -53,6 +53,7 @@ Partial Public Class frmEDIBohumSimsaPrint
             ' False.
             If .Rows.Count = 0 Then
                 ds = Nothing
+                BarDispose()
                 F0202Load = False
                 Exit Function
             Else
@@ -232,6 +233,7 @@ Partial Public Class frmEDIBohumSimsaPrint
         SQL = SQL & vbCrLf & " AND f0208_milyun= f0202_milyun"
         SQL = SQL & vbCrLf & " AND f0208_schasu = '" & MySqlHelper.EscapeString(szSchasu_f) & "' "
         SQL = SQL & vbCrLf & " AND  f0208_jupnum = '" & MySqlHelper.EscapeString(szJupsuno) & "'  "
+        SQL = SQL & vbCrLf & " ORDER BY f0208_schasu, f0208_jupnum, f0208_mcnum, f0208_chilyun, f0208_cnum, f0208_milyun, f0208_julnum, f0208_dup "
 
         Dim ds As DataTable = My_SELECT(myCon, SQL, "")
 
@@ -292,6 +294,7 @@ Partial Public Class frmEDIBohumSimsaPrint
                     ' Each row is sized to its content plus 10%, so a wrapped reason or remark
                     ' is not clipped.
                     .Rows(norX).Height = .GetPreferredRowHeight(norX) * 1.1
+                    iLoopCount = iLoopCount + 1
                     BarValue(CInt(iLoopCount), CInt(LsCnt), "")
                     norX = norX + 1
                 Next
