@@ -23,7 +23,7 @@ Partial Public Class frmEDIBohun
         If Msg($"{cKeyname}를 출력하시겠습니까?", MessageBoxButtons.YesNo, 0, "") = DialogResult.No Then Exit Sub
         Saup = Trim(cmbSaup.Text)
         pYmd = dtpYmd.Value
-        pMonth = Replace(dtpMonth.Value, "-", "")
+        pMonth = Format(dtpMonth.Value, "yyyyMM")
         ' Val turns blank or non-numeric input into 0, so the header then reads "0 차수".
         pChasu = Val(txtChasu.Text)
         pChasu = pChasu & " 차수"
@@ -490,6 +490,7 @@ Partial Public Class frmEDIBohun
         For Each drX In dt.Rows
             ' Keeps the form painting during long loads. Other events can run mid-loop.
             System.Windows.Forms.Application.DoEvents()
+            If Me.IsDisposed OrElse sprList.IsDisposed Then Exit Sub
 
             subc = subc + 1
             Call blRecordClear(blR)
