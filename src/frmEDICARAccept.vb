@@ -403,7 +403,7 @@ Public Class frmEDICARAccept
         End If
         ' Unlike the screen list, this sorts by insurer and receipt date first, so the grouping
         ' below sees each notice's rows together.
-        sqlText = sqlText & vbCrLf & " ORDER BY n0102_jabokiho ASC, n0102_acdate ASC, n0102_acgubun DESC, n0102_acnumber ASC, n0102_chungguno ASC "
+        sqlText = sqlText & vbCrLf & " ORDER BY n0102_jabokiho ASC, n0102_acdate ASC, n0102_acgubun DESC, n0102_acindex ASC, n0102_acnumber ASC, n0102_chungguno ASC "
 
         dt = My_SELECT(myCon, sqlText, "")
 
@@ -435,10 +435,10 @@ Public Class frmEDICARAccept
             Gunsu = row.Item("n0102_gunsu")
             Chung = row.Item("n0102_chungkumak")
 
-            ' Rows of one notice share insurer code, receipt date and receipt kind. Only the first
+            ' Rows of one notice share insurer code, receipt date, receipt kind and notice index. Only the first
             ' row of each such group gets columns 0 to 4; later rows of the group leave them
             ' blank. This relies on the ORDER BY keeping each group's rows adjacent.
-            JupsuDate = jaboKiho & AcDate & acGubun
+            JupsuDate = jaboKiho & AcDate & acGubun & acIndex
             If Trim(Ilyun) <> Trim(JupsuDate) Then
                 sp1.Cells(no, 0).Text = Trim(row.Item("bymyung"))
                 sp1.Cells(no, 1).Text = Dtrim(AcDate)
@@ -512,16 +512,17 @@ Public Class frmEDICARAccept
         End If
 
         With sprPrint.Sheets(0)
-
+            Dim Lf As String = ""
             For Each ilyunRow As DataRow In dt.Rows
                 Milyun = Trim(ilyunRow.Item("n0103_milyun") & "")
                 Sayu = Trim(ilyunRow.Item("n0103_sayu") & "")
                 Bigo = Trim(ilyunRow.Item("n0103_bigo") & "")
                 If Trim(Bigo) = "" Then Bigo = " "
 
-                .Cells(Row, 13).Text = Milyun
-                .Cells(Row, 14).Text = Sayu & " " & SayuSeek("1", "", Sayu, "")
-                .Cells(Row, 15).Text = Bigo
+                .Cells(Row, 13).Text = .Cells(Row, 13).Text & Lf & Milyun
+                .Cells(Row, 14).Text = .Cells(Row, 14).Text & Lf & Sayu & " " & SayuSeek("1", "", Sayu, "")
+                .Cells(Row, 15).Text = .Cells(Row, 15).Text & Lf & Bigo
+                Lf = vbLf
                 .Rows(Row).Height = .GetPreferredRowHeight(Row) * 1.1
             Next
         End With
