@@ -274,7 +274,7 @@ FormEndCome:
     End Structure
     Private Sub N130Clear()
         lblJaboKiho.Text = "" : lblSeosik.Text = "" : lblVersion.Text = "" : lblYoyangKiho.Text = ""
-        lblYoyangKiho.Text = "" : lblSaup.Text = "" : lblChasu.Text = "" : lblTDate.Text = ""
+        lblYoyangName.Text = "" : lblSaup.Text = "" : lblChasu.Text = "" : lblTDate.Text = ""
         lblJChasu.Text = "" : lblAcNumber.Text = "" : lblCIlyun.Text = "" : lblTName.Text = ""
         lblBoGubun.Text = "" : lblSChasu.Text = "" : lblChungguNO.Text = "" : txtChamgo.Text = ""
         lblDocNumber.Text = "" : lblDocEDate.Text = "" : lblBuseo.Text = "" : lblDamdang.Text = ""
@@ -311,7 +311,7 @@ FormEndCome:
         lblCIlyun.Text = n1301R.cIlyun
         lblChungguNO.Text = n1301R.ChungguNO
         lblJChasu.Text = n1301R.jChasu
-        lblJaboKiho.Text = n1301R.jaboKiho
+        lblJaboKiho.Text = n1301R.jaboKiho & " " & n1301R.jaboMyung
         lblVersion.Text = n1301R.Version
         lblSeosik.Text = n1301R.Seosik
         lblYoyangKiho.Text = n1301R.Yoyangkiho
