@@ -43,7 +43,7 @@ Partial Public Class frmEDICARResult
         ' so tdate must begin with a four-digit year and two-digit month.
         sSql += ControlChars.NewLine & " AND LEFT(n0201_tdate, 6) = '" & Format(dtpYm.Value, "yyyyMM") & "' "
         sSql += ControlChars.NewLine & " AND n0204_jabokiho <> '99' "
-        sSql += ControlChars.NewLine & " ORDER BY n0201_jabokiho ASC, n0201_schasu, n0201_tdate ASC, n0201_acnumber ASC, n0201_cilyun ASC "
+        sSql += ControlChars.NewLine & " ORDER BY n0204_jabokiho ASC, n0201_schasu, n0201_tdate ASC, n0201_acnumber ASC, n0201_cilyun ASC "
         dt = My_SELECT(myCon, sSql, WSREC.DBDir)
 
         If dt.Rows.Count = 0 Then
@@ -235,7 +235,7 @@ Partial Public Class frmEDICARResult
             ' VB "/" divides as floating point, so the share is a fraction of the claimed count
             ' rounded by CInt, which rounds halves to even. For example, 5 of 40 is 12.5 and shows
             ' as "5(12%)", while 3 of 40 is 7.5 and shows as "3(8%)".
-            .Cells(8, 1).Value = Format(Bgunsu, "#,###") & "(" & CInt(Bgunsu / Cgunsu * 100) & "%)"
+            .Cells(8, 1).Value = Format(Bgunsu, "#,###") & "(" & If(Cgunsu = 0, 0, CInt(Bgunsu / Cgunsu * 100)) & "%)"
             .Cells(9, 1).Value = Format(dr("n0204_bchongkumak"), "#,###")
             .Cells(10, 1).Value = Format(dr("n0204_bbonkumak"), "#,###")
             .Cells(11, 1).Value = Format(dr("n0204_bchungkumak"), "#,###")
@@ -249,7 +249,7 @@ Partial Public Class frmEDICARResult
 
             ' The cut count is a share of the same claimed count Cgunsu, rounded the same way as
             ' the reviewed share.
-            .Cells(8, 3).Value = Format(Jgunsu, "#,###") & "(" & CInt(Jgunsu / Cgunsu * 100) & "%)"
+            .Cells(8, 3).Value = Format(Jgunsu, "#,###") & "(" & If(Cgunsu = 0, 0, CInt(Jgunsu / Cgunsu * 100)) & "%)"
             .Cells(9, 3).Value = Format(dr("n0204_jchongkumak"), "#,###")
             .Cells(10, 3).Value = Format(dr("n0204_jbonkumak"), "#,###")
             .Cells(11, 3).Value = Format(dr("n0204_jchungkumak"), "#,###")
