@@ -243,6 +243,7 @@ Partial Public Class frmEDICARResult
             Exit Sub
         Else
             With Me.sprN0206.Sheets(0)
+                .RowCount = iDt.Rows.Count
                 For Each iRow In iDt.Rows
                     .Cells(iRow4, 0).Value = Trim(iRow("n0206_gyobu") & "")
                     .Cells(iRow4, 1).Value = iRow("n0206_lineno")
