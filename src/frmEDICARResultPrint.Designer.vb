@@ -776,7 +776,9 @@ Partial Class frmEDICARResultPrint
         Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 6).Value = "진료개시일"
         Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 7).RowSpan = 2
         Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 7).Value = "상병분류기호"
+        Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 8).ColumnSpan = 4
         Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 8).Value = "청구사항"
+        Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 12).ColumnSpan = 6
         Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 12).Value = "심사결정사항"
         Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 18).RowSpan = 2
         Me.sprList_심결명단.ColumnHeader.Cells.Get(0, 18).Value = "초진횟수"
