@@ -232,7 +232,7 @@ Public Class frmEDICostComputation
         SgSql = " SELECT y.ys_code, j.ys_hcode, j.jk_ycode, j.jk_kormyung, y.ys_danwi, j.jk_bodanga, y.ys_gmcode, j.jk_bogu "
         SgSql &= " FROM " & If(sprYsList.ActiveSheetIndex = 0, " ys y, yj j ", " hys y, hyj j ")
         SgSql &= " WHERE y.ys_code = j.ys_code "
-        SgSql &= " AND y.ys_yakgu = '1' IN ( '1', '8' ) "
+        SgSql &= " AND y.ys_yakgu IN ( '1', '8' ) "
         SgSql &= " AND LEFT(y.ys_code, 3) <> 'ZZZ' "
         If sprYsList.ActiveSheetIndex <> 0 Then
             SgSql &= " AND MID(y.ys_etc3, 3, 1) = '1' "
@@ -478,9 +478,9 @@ Public Class frmEDICostComputation
         With sprLineList.Sheets(0)
             result.codeGubun = UCase(Strings.Left(.Cells(Row, 0).Value, 1))
             ' Only the first letter is kept, so the combo items must keep their code as the first
-            ' character. Only A and B pass here.
+            ' character. Only A, B and C pass here.
             Select Case UCase(result.codeGubun)
-                Case "A", "B"
+                Case "A", "B", "C"
                 Case Else
                     result.ysCode = ""
                     modCommon.Msg(Row + 1 & "번째줄의 코드 구분이 잘 못되었습니다.!!", MessageBoxButtons.OK, 1, "")
@@ -771,7 +771,7 @@ Public Class frmEDICostComputation
         SgSql &= " FROM " & If(sprYsList.ActiveSheetIndex = 0, " ys y, yj j ", " hys y, hyj j ")
         SgSql &= " WHERE y.ys_code = j.ys_code "
         SgSql &= " AND y.ys_code = '" & SqlText(ysCode) & "' "
-        SgSql &= " AND y.ys_yakgu = '1' IN ( '1', '8' ) "
+        SgSql &= " AND y.ys_yakgu IN ( '1', '8' ) "
         SgSql &= " AND LEFT(y.ys_code, 3) <> 'ZZZ' "
         SgSql &= If(sprYsList.ActiveSheetIndex = 0, " AND MID(y.ys_etc3, 9, 1) = '1' ", " AND MID(y.ys_etc3, 3, 1) = '1' ")
         SgSql &= " AND j.jk_ymd <= '" & Format(DateTime.Now, "yyyyMMdd") & "' "
