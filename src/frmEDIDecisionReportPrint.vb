@@ -289,7 +289,7 @@ Public Class frmEDIDecisionReportPrint
         vPrintTitl0 = tTh & "/c" & tTh & "/f1" & tTitle & "/n/n"
 
         ' nPage 대신 /p///pc 사용하면 프린트 미리보기나 인쇄시 현재페이지/전체페이지로 출력됨.
-        vPrintTitl1 = tTd & "/l" & tTd & "/f2출력일자 : " & Format(Date.Now, "yyyy-MM-dd") & "/c" & tTd & "해당년월 : " & Format(dtpYm.Value, "yyyy-MM-dd") & "/r" & tTd & "Page: /p///pc/n"
+        vPrintTitl1 = tTd & "/l" & tTd & "/f2출력일자 : " & Format(Date.Now, "yyyy-MM-dd") & "/c" & tTd & "해당년월 : " & Strings.Left(pYm, 4) & "-" & Mid(pYm, 5, 2) & "/r" & tTd & "Page: /p///pc/n"
 
         tSmartPrints = New SmartPrintRulesCollection
         ' The scale starts at 1.0 and steps down by 0.01 to no less than 0.4. Together with one
