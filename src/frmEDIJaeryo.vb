@@ -686,6 +686,7 @@ Public Class frmEDIJaeryo
 
         Dform.StartPosition = FormStartPosition.CenterParent
         Dform.ShowDialog()
+        Dform.Dispose()
 
         Dform = Nothing
 
@@ -834,7 +835,7 @@ Public Class frmEDIJaeryo
             Case "H060"
                 SQL += " AND y.ys_yakgu IN ( '4', '8' ) "
             Case "C060"
-                SQL += " AND (( y.ys_yakgu = '3' AND j.jk_jbgu = '3' ) OR y.ys_yakgu = '8' ) "
+                SQL += " AND (( y.ys_yakgu = '3' AND j.jk_bogu = '3' ) OR y.ys_yakgu = '8' ) "
         End Select
         SQL += " AND j.jk_bogasan = '1' "
         SQL += " AND j.jk_ymd <= '" & stDate & "' "
@@ -911,7 +912,7 @@ Public Class frmEDIJaeryo
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         With sprLineList.Sheets(0)
-            If .RowCount = 0 Then
+            If .GetLastNonEmptyRow(NonEmptyItemFlag.Data) = -1 Then
                 Msg("출력할 자료가 없습니다", MessageBoxButtons.OK, 1, "")
                 Exit Sub
             End If
