@@ -349,7 +349,7 @@ Public Class frmEDILineList
                 Next
             Else
                 For mRow = 0 To .RowCount - 1
-                    If Replace(Mid(Trim(.Cells(mRow, 1).Value), 2, 10), "/", "") = Ymd Then
+                    If Not TypeOf .Cells(mRow, 1).Value Is Image AndAlso Replace(Mid(Trim(.Cells(mRow, 1).Value), 2, 10), "/", "") = Ymd Then
                         Exit For
                     End If
                 Next
