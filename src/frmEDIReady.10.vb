@@ -308,6 +308,8 @@ Partial Public Class frmEDIReady
             Application.DoEvents()
 
             If _frmChungGu.subFormEnd = True Then
+                yusimsaSendFile.Close()
+                cBar.Visible = False
                 Exit Sub
             End If
 
@@ -355,6 +357,8 @@ Partial Public Class frmEDIReady
                 Application.DoEvents()
 
                 If _frmChungGu.subFormEnd = True Then
+                    yusimsaSendFile.Close()
+                    cBar.Visible = False
                     Exit Sub
                 End If
 
@@ -565,6 +569,8 @@ Partial Public Class frmEDIReady
             jcnt = UBound(C086)
             For i = 1 To jcnt
                 If _frmChungGu.subFormEnd = True Then
+                    yusimsaSendFile.Close()
+                    cBar.Visible = False
                     Exit Sub
                 End If
 
@@ -647,6 +653,8 @@ Partial Public Class frmEDIReady
                     Application.DoEvents()
 
                     If _frmChungGu.subFormEnd = True Then
+                        yusimsaSendFile.Close()
+                        cBar.Visible = False
                         Exit Sub
                     End If
 
@@ -776,6 +784,8 @@ Partial Public Class frmEDIReady
                     Application.DoEvents()
 
                     If _frmChungGu.subFormEnd = True Then
+                        yusimsaSendFile.Close()
+                        cBar.Visible = False
                         Exit Sub
                     End If
 
@@ -847,6 +857,8 @@ Partial Public Class frmEDIReady
                     Application.DoEvents()
 
                     If _frmChungGu.subFormEnd = True Then
+                        yusimsaSendFile.Close()
+                        cBar.Visible = False
                         Exit Sub
                     End If
 
