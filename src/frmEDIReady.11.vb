@@ -130,6 +130,7 @@ Partial Public Class frmEDIReady
             tDs = My_SELECT(myCon, sQry, dbGDbName)
             If tDs.Rows.Count > 0 Then
                 Dim gtRows() As DataRow = tDs.Select()
+                tDoctorcnt = gtRows(0)("gt_doctorcnt")
                 tSililsu = gtRows(0)("gt_Sililsu")
                 tChajisu = gtRows(0)("gt_chajisu")
                 wVersion = Trim(gtRows(0)("gt_version") & "")
@@ -146,6 +147,8 @@ Partial Public Class frmEDIReady
             fileName = EDISendDir & Trim(dbYm) & Format(Val(ChungNo), "0000") & ".ghp"
 
             wWriteLine = New IO.StreamWriter(fileName, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+
+            Try
 
             sQry = " SELECT SUM(gt_noontoyak + gt_yultoyak + gt_aektoyak + gt_oldtoyak + gt_santoyak ) AS gttoyak, "
             sQry = sQry & vbCrLf & " SUM(gt_noonilsu + gt_yulilsu  + gt_aekilsu  + gt_oldilsu  + gt_sanilsu ) AS gtilsu, "
@@ -1257,7 +1260,9 @@ Partial Public Class frmEDIReady
             '=================================================================================루프
             tDs = Nothing
 
+            Finally
             wWriteLine.Close()
+            End Try
 
             ediEnding = True
 
