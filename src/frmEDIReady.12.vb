@@ -114,8 +114,9 @@ Partial Public Class frmEDIReady
         ' An aggregate query with no GROUP BY returns a single row, so yYrow(0) holds every total
         ' used below.
         DrCheck = My_SELECT(myCon, Sql, deR.dbGDbName)
-        If DrCheck.Rows.Count = 0 Then
+        If DrCheck.Rows.Count = 0 OrElse IsDBNull(DrCheck.Rows(0)("gtcnt")) Then
             Msg("조건에 맞는 검색자료가 없습니다.!!")
+            SWR1.Close()
             DrCheck = Nothing
             Exit Sub
         End If
@@ -297,6 +298,7 @@ Partial Public Class frmEDIReady
         totalcnt = DrCheck.Rows.Count
         ncnt = 0
 
+        Try
         For Each rowM As DataRow In DrCheck.Rows
 
             Application.DoEvents()
@@ -864,15 +866,17 @@ SkipZZ:
             cBar.ProgressText = CLng(ncnt / totalcnt * 100) & "%"
 
         Next
-
-        DrCheck = Nothing
-        cBar.Visible = False
-        ' The detail writers are closed only on this normal path.
+        Finally
+        ' The detail writers are closed on every path out of the loop.
         SWR1.Close()
         SWR2.Close()
         SWR3.Close()
         SWR4.Close()
         SWR5.Close()
+        End Try
+
+        DrCheck = Nothing
+        cBar.Visible = False
 
         ediEnding = True
 
