@@ -222,7 +222,7 @@ Partial Public Class frmEDIReady
         rowCount = 0
         For Each iRow As DataRow In myDataSet.Rows
             System.Windows.Forms.Application.DoEvents()
-            If _frmChungGu.subFormEnd = True Then Exit Sub
+            If _frmChungGu.subFormEnd = True Then CloseWriters(fs04, fs04_2, fs04_3, fs04_4, fs04_5) : Exit Sub
             rowCount = rowCount + 1
             strData = ""
             sql2 = " SELECT * FROM gs" & deR.dbGFile & " "
@@ -238,13 +238,14 @@ Partial Public Class frmEDIReady
                 Msg("상병자료가 없습니다. 다시 검색 하세요..!!", MessageBoxButtons.OK, 1, "")
                 myDataSet = Nothing
                 myDataSet2 = Nothing
+                CloseWriters(fs04, fs04_2, fs04_3, fs04_4, fs04_5)
                 Return
             End If
             ReDim sang(0)
             k = 0
             For Each iRow2 As DataRow In myDataSet2.Rows
                 System.Windows.Forms.Application.DoEvents()
-                If _frmChungGu.subFormEnd = True Then Exit Sub
+                If _frmChungGu.subFormEnd = True Then CloseWriters(fs04, fs04_2, fs04_3, fs04_4, fs04_5) : Exit Sub
                 k = k + 1
                 If k > 11 Then
                     Exit For
@@ -353,7 +354,7 @@ Partial Public Class frmEDIReady
             strData = strData & HLeft(d20.hChong, 10, False)
             d20.Kikum = "0000000000"
             If Trim(deR.dbYm) >= "200904" And d20.Gongsang.ToUpper = "F" Then '--A 2009년 09차~
-                d20.Kikum = Format(Val(iRow("gi_jangkikum")), "00000000")
+                d20.Kikum = Format(Val(iRow("gi_jangkikum")), "0000000000")
             End If
             strData = strData & HLeft(d20.Kikum, 10, False)
             d20.Daebul = "0000000000"
@@ -420,7 +421,7 @@ Partial Public Class frmEDIReady
                 k = 0
                 For Each iRow2 As DataRow In myDataSet2.Rows
                     System.Windows.Forms.Application.DoEvents()
-                    If _frmChungGu.subFormEnd = True Then Exit Sub
+                    If _frmChungGu.subFormEnd = True Then CloseWriters(fs04, fs04_2, fs04_3, fs04_4, fs04_5) : Exit Sub
                     strSehCode = Trim(iRow2("gn_ehcode") & "")
                     strSebu = Strings.Left(Trim(iRow2("gn_ycode") & ""), 5)
                     Select Case Trim(strSehCode)
@@ -508,7 +509,7 @@ iRow2NextStep:
             If myDataSet2.Rows.Count > 0 Then
                 For Each iRow2 As DataRow In myDataSet2.Rows
                     System.Windows.Forms.Application.DoEvents()
-                    If _frmChungGu.subFormEnd = True Then Exit Sub
+                    If _frmChungGu.subFormEnd = True Then CloseWriters(fs04, fs04_2, fs04_3, fs04_4, fs04_5) : Exit Sub
                     strData = ""
                     D0204v60.ChungguNO = deR.dbYm & "D" & Format(Val(strChasuBuf), "000")
                     strData = strData & HLeft(D0204v60.ChungguNO, 10, False)
@@ -553,7 +554,7 @@ iRow2NextStep:
             If myDataSet2.Rows.Count > 0 Then
                 For Each iRow2 As DataRow In myDataSet2.Rows
                     System.Windows.Forms.Application.DoEvents()
-                    If _frmChungGu.subFormEnd = True Then Exit Sub
+                    If _frmChungGu.subFormEnd = True Then CloseWriters(fs04, fs04_2, fs04_3, fs04_4, fs04_5) : Exit Sub
                     strData = ""
                     D0205V86.ChungguNO = deR.dbYm & "D" & Format(Val(strChasuBuf), "000")
                     strData = strData & HLeft(D0205V86.ChungguNO, 10, False)
@@ -613,7 +614,7 @@ iRow2NextStep:
             End If
             myDataSet2 = Nothing
 
-            ediEnding = True
+            ediEnding = (rowCount = myRecordCount)
 
             cBar.ProgressText = CLng(rowCount / myRecordCount * 100) & "%"
         Next
@@ -630,6 +631,12 @@ iRow2NextStep:
         ediEnding = True
 
         Msg("EDI 준비작업이 완료되었습니다.!!!", MessageBoxButtons.OK, 1, "")
+    End Sub
+
+    Private Sub CloseWriters(ByVal ParamArray writers() As System.IO.StreamWriter)
+        For Each w As System.IO.StreamWriter In writers
+            If w IsNot Nothing Then w.Close()
+        Next
     End Sub
 
 End Class
