@@ -165,6 +165,7 @@ Partial Public Class frmEDIReady
             ' replaced before any later use.
             If dtGt.Rows.Count > 0 Then
                 Dim gtRows As DataRow() = dtGt.Select()
+                Doctorcnt = gtRows(0).Item("gt_doctorcnt")
                 Sililsu = gtRows(0).Item("gt_Sililsu")
                 Chajisu = gtRows(0).Item("gt_chajisu")
                 Version = Trim(gtRows(0).Item("gt_version") & "")
@@ -524,7 +525,7 @@ Partial Public Class frmEDIReady
 
                     If FOUND = True Then
                         ilen = ilen + 1
-                        If ilen > 99 Then Exit Do
+                        If ilen > 99 Then Exit For
                         ReDim Preserve SangBun(0 To ilen)
 
                         SangBun(ilen).skGubun = FGubun
