@@ -121,9 +121,10 @@ Partial Public Class frmEDIReady
         query += ControlChars.CrLf & " AND gt_sutak >= '50' "
         query += ControlChars.CrLf & " AND gt_sutak <= '51' "
 
+        Try
         dt = My_SELECT(myCon, query, deR.dbGDbName)
 
-        If dt.Rows.Count = 0 Then
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0).Item("gtcnt")) Then
             Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "")
             dt = Nothing
             Exit Sub
@@ -335,7 +336,9 @@ Partial Public Class frmEDIReady
 
         ' The header is written as a single line and closed before any detail file is opened.
         fsH010.WriteLine(lineString)
+        Finally
         fsH010.Close()
+        End Try
 
         lineString = ""
 
@@ -399,7 +402,7 @@ Partial Public Class frmEDIReady
         '----파일정의
         Dim fsH0401 As New StreamWriter(strH0401, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))       '//내역건 자료파일
         ' All five detail files are created empty (overwrite) before the loop. They are closed
-        ' only after the last row.
+        ' when the loop ends, also when it ends early.
         Dim fsH0402 As New StreamWriter(strH0402, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))       '//내역건 상병파일
         Dim fsH0403 As New StreamWriter(strH0403, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))       '//내역건 약품상세파일
         Dim fsH0404 As New StreamWriter(strH0404, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))       '//내역건 처치및수술투약상세파일
@@ -416,6 +419,7 @@ Partial Public Class frmEDIReady
 
         ' For Each reads dt.Rows once, when the loop starts. Reassigning dt inside the loop to the
         ' per-claim queries does not change which claim rows are visited.
+        Try
         For Each mRow As DataRow In dt.Rows
             ' DoEvents lets the form repaint and lets subFormEnd be set. A cancel returns with
             ' ediEnding still False.
@@ -540,7 +544,7 @@ Partial Public Class frmEDIReady
             lineString = ""
 
             '//청구번호
-            H0401.ChungguNO = deR.dbYm & Format(Val(strChunggu), "0000")
+            H0401.ChungguNO = Trim(deR.dbYm) & Format(Val(strChunggu), "0000")
             ' This line is written to H040.1, one per claim, keyed by claim number plus gi_ilyun.
             ' The H040.2 to H040.5 lines for the claim repeat the same key.
             lineString = lineString & HLeft(H0401.ChungguNO, 10, False)
@@ -1144,12 +1148,14 @@ Partial Public Class frmEDIReady
 
         Me.cBar.Visible = False
 
-        ' The detail files are closed only on this path. ediEnding is set after they are closed.
+        ' The detail files are closed on every path out of the loop. ediEnding is set after they are closed.
+        Finally
         fsH0401.Close()
         fsH0402.Close()
         fsH0403.Close()
         fsH0404.Close()
         fsH0405.Close()
+        End Try
 
         ediEnding = True
 
