@@ -315,6 +315,12 @@ Partial Public Class frmEDIReady
                 ' Every claim row needs at least one diagnosis, because the A record reads
                 ' TempSang(1) below.
                 If Gs_Rs.Rows.Count = 0 Then
+                    FLocal.Close()
+                    FLocal200.Close()
+                    FLocal300.Close()
+                    FLocal400.Close()
+                    FLocal500.Close()
+                    FLocal620.Close()
                     Msg("상병자료가 없습니다. 다시 검색 하세요..!!", MessageBoxButtons.OK, 1, "")
                     Gi_Rs = Nothing
                     Gs_Rs = Nothing
@@ -964,7 +970,7 @@ Partial Public Class frmEDIReady
 
             cBar.Visible = False
 
-            ' The writers are closed only after the last claim, so all six files end together.
+            ' On the normal path the writers are closed after the last claim, so all six files end together.
             FLocal.Close()
             FLocal200.Close()
             FLocal300.Close()
