@@ -117,9 +117,10 @@ Partial Public Class frmEDIReady
                 gs_rs = My_SELECT(myCon, sSql, .dbGDbName)
 
                 '자료 Check
-                If gs_rs.Rows.Count = 0 Then
+                If gs_rs.Rows.Count = 0 OrElse IsDBNull(gs_rs.Rows(0)("gtcnt")) Then
                     Msg("조건에 맞는 검색자료가 없습니다.!!")
                     gs_rs = Nothing
+                    stw.Close()
                     Exit Sub
                 End If
                 gtR = gs_rs.Select
@@ -235,7 +236,7 @@ Partial Public Class frmEDIReady
                 If gs_rs.Rows.Count > 0 Then
                     Application.DoEvents()
                     ' Cancelling here skips all remaining files and leaves ediEnding False.
-                    If (_frmChungGu.subFormEnd = True) Then GoTo Push_EDIEnd
+                    If (_frmChungGu.subFormEnd = True) Then stw.Close() : GoTo Push_EDIEnd
 
                     sWork = ""
                     M0102_braneTec.Initialize()
@@ -321,7 +322,7 @@ Partial Public Class frmEDIReady
                 For Each dRow As DataRow In gs_rs.Rows
                     Application.DoEvents()
 
-                    If _frmChungGu.subFormEnd = True Then Exit Sub
+                    If _frmChungGu.subFormEnd = True Then CloseWriters(stwM0201, stwM0202, stwM0203, stwM0204, stwM0205) : Exit Sub
                     gi_cnt += 1
 
                     '산재상병코드 배열로
@@ -360,7 +361,7 @@ Partial Public Class frmEDIReady
                     Dim lCount As Integer = 0
                     For Each sanrow As DataRow In SanR.Rows
                         Application.DoEvents()
-                        If _frmChungGu.subFormEnd = True Then Exit Sub
+                        If _frmChungGu.subFormEnd = True Then CloseWriters(stwM0201, stwM0202, stwM0203, stwM0204, stwM0205) : Exit Sub
                         lCount += 1
 
                         ' At most 30 diagnoses are kept per patient. The first row in gs_skgubun,
@@ -643,7 +644,7 @@ Partial Public Class frmEDIReady
                     If SanR.Rows.Count > 0 Then
                         For Each sanrow As DataRow In SanR.Rows
                             Application.DoEvents()
-                            If _frmChungGu.subFormEnd = True Then Exit Sub
+                            If _frmChungGu.subFormEnd = True Then CloseWriters(stwM0201, stwM0202, stwM0203, stwM0204, stwM0205) : Exit Sub
                             sWork = ""
                             M0203_braneTec.ChungguNO = Trim(sChungNo)
                             sWork &= HLeft(M0203_braneTec.ChungguNO, 10)
@@ -735,7 +736,7 @@ Partial Public Class frmEDIReady
                     If SanR.Rows.Count > 0 Then
                         For Each sanrow As DataRow In SanR.Rows
                             Application.DoEvents()
-                            If _frmChungGu.subFormEnd = True Then Exit Sub
+                            If _frmChungGu.subFormEnd = True Then CloseWriters(stwM0201, stwM0202, stwM0203, stwM0204, stwM0205) : Exit Sub
 
                             sWork = ""
                             M0204_braneTec.ChungguNO = Trim(sChungNo)
@@ -802,7 +803,7 @@ Partial Public Class frmEDIReady
                     If SanR.Rows.Count > 0 Then
                         For Each sanrow As DataRow In SanR.Rows
                             Application.DoEvents()
-                            If _frmChungGu.subFormEnd = True Then Exit Sub
+                            If _frmChungGu.subFormEnd = True Then CloseWriters(stwM0201, stwM0202, stwM0203, stwM0204, stwM0205) : Exit Sub
 
                             sWork = ""
                             M0205_braneTec.ChungguNO = Trim(sChungNo)
