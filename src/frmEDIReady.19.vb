@@ -112,9 +112,10 @@ Partial Public Class frmEDIReady
         ddQuery = ddQuery & vbCrLf & " AND gt_weibgu = '" & deR.dbWeibgu & "' "
 
         mTable = My_SELECT(myCon, ddQuery, deR.dbGDbName)
-        If mTable.Rows.Count = 0 Then
+        If mTable.Rows.Count = 0 OrElse IsDBNull(mTable.Rows(0).Item("gtcnt")) Then
             Call Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "")
             mTable = Nothing
+            sw.Close()
             Exit Sub
         End If
 
@@ -231,6 +232,7 @@ Partial Public Class frmEDIReady
         If mTable.Rows.Count > 0 Then
             Application.DoEvents()
             If _frmChungGu.subFormEnd = True Then
+                sw.Close()
                 Exit Sub
             End If
 
@@ -340,6 +342,11 @@ Partial Public Class frmEDIReady
             ' stops at the next check.
             Application.DoEvents()
             If _frmChungGu.subFormEnd = True Then
+                sw01.Close()
+                sw02.Close()
+                sw03.Close()
+                sw04.Close()
+                sw05.Close()
                 Exit Sub
             End If
 
@@ -393,6 +400,11 @@ Partial Public Class frmEDIReady
 
                 Application.DoEvents()
                 If _frmChungGu.subFormEnd = True Then
+                    sw01.Close()
+                    sw02.Close()
+                    sw03.Close()
+                    sw04.Close()
+                    sw05.Close()
                     Exit Sub
                 End If
 
@@ -659,6 +671,11 @@ Partial Public Class frmEDIReady
 
                     Application.DoEvents()
                     If _frmChungGu.subFormEnd = True Then
+                        sw01.Close()
+                        sw02.Close()
+                        sw03.Close()
+                        sw04.Close()
+                        sw05.Close()
                         Exit Sub
                     End If
 
@@ -738,6 +755,11 @@ Partial Public Class frmEDIReady
 
                     Application.DoEvents()
                     If _frmChungGu.subFormEnd = True Then
+                        sw01.Close()
+                        sw02.Close()
+                        sw03.Close()
+                        sw04.Close()
+                        sw05.Close()
                         Exit Sub
                     End If
 
@@ -792,6 +814,11 @@ Partial Public Class frmEDIReady
 
                     Application.DoEvents()
                     If _frmChungGu.subFormEnd = True Then
+                        sw01.Close()
+                        sw02.Close()
+                        sw03.Close()
+                        sw04.Close()
+                        sw05.Close()
                         Exit Sub
                     End If
 
