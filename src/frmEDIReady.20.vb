@@ -111,9 +111,10 @@ Partial Public Class frmEDIReady
 
         DbCur = My_SELECT(myCon, mCommand, dbGDbName)
 
-        If DbCur.Rows.Count = 0 Then
+        If DbCur.Rows.Count = 0 OrElse IsDBNull(DbCur.Rows(0)("gtcnt")) Then
             Msg("조건에 맞는 검색자료가 없습니다.!!")
             DbCur = Nothing
+            M010_StreamWriter.Close()
             Exit Sub
         Else
             CheopRows = DbCur.Select
@@ -204,13 +205,14 @@ Partial Public Class frmEDIReady
         ' This count is used only for the progress percentage.
         M0201RecordCount = DbCur.Rows.Count
         ' All four detail files are opened together and overwritten, and each stays open until
-        ' every claim has been processed.
+        ' the claim loop ends.
         M020_1_StreamWriter = New System.IO.StreamWriter(M020_1, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
         M020_2_StreamWriter = New System.IO.StreamWriter(M020_2, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
         M020_3_StreamWriter = New System.IO.StreamWriter(M020_3, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
         M020_4_StreamWriter = New System.IO.StreamWriter(M020_4, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
 
         MyIlyun = 0
+        Try
         For Each CRow As DataRow In DbCur.Rows
             ' DoEvents keeps the form responsive and gives subFormEnd a chance to be set. The same
             ' check appears in every loop so a stop request is seen between records.
@@ -559,10 +561,12 @@ Partial Public Class frmEDIReady
         DbCur = Nothing
         cBar.Visible = False
 
+        Finally
         M020_1_StreamWriter.Close()
         M020_2_StreamWriter.Close()
         M020_3_StreamWriter.Close()
         M020_4_StreamWriter.Close()
+        End Try
 
         Msg("EDI 준비작업이 완료되었습니다.!!!")
 
