@@ -29,7 +29,7 @@ Partial Public Class frmEDIReady
     ''' whatever was passed. A sub-code with no branch keeps its value, and an item code outside
     ''' "01".."19" changes neither value.
     ''' </summary>
-    Private Sub SanjaeHangMok(ByVal hCode As String, ByVal mCode As String)
+    Private Sub SanjaeHangMok(ByRef hCode As String, ByRef mCode As String)
 
         Select Case Trim(hCode)
 
@@ -207,7 +207,7 @@ Partial Public Class frmEDIReady
     ''' Maps prescription codes "1"-"4", "7" and "8" to the 7I series. The order is not numeric: "4"
     ''' gives "7I6" and "7" gives "7I4". Any other code is left as it is.
     ''' </summary>
-    Private Sub SanjaeYakgu(ByVal Yakgu As String)
+    Private Sub SanjaeYakgu(ByRef Yakgu As String)
 
         Select Case Trim(Yakgu)
 
