@@ -89,7 +89,7 @@ Partial Public Class frmEDIReady
             If docWorkingIlsuCheck(deR) = False Then GoTo exitX
         End If
 
-        ' The spread stays disabled while data is built and is re-enabled only on the normal path.
+        ' The spread stays disabled while data is built and is re-enabled when the build ends.
         sprChasu.Enabled = False
         If Trim(deR.dbWeibgu) = "1" And
             (_frmChungGu.optAll.CheckState = 1 _
@@ -186,6 +186,7 @@ Partial Public Class frmEDIReady
             _frmChungGu.txtTitle.Text = ""
         End If
 exitX:
+        sprChasu.Enabled = True
     End Sub
 
 #Region "Designer Control Definition"
