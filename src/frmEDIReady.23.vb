@@ -298,6 +298,7 @@ Partial Public Class frmEDIReady
         If rsgi.Rows.Count = 0 Then
             Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "")
             rsgi = Nothing
+            CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5)
             Exit Sub
         End If
 
@@ -306,7 +307,7 @@ Partial Public Class frmEDIReady
 
         For Each gitemp As DataRow In rsgi.Rows
             System.Windows.Forms.Application.DoEvents()
-            If _frmChungGu.subFormEnd = True Then Exit Sub
+            If _frmChungGu.subFormEnd = True Then CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5) : Exit Sub
             CurCnt = CurCnt + 1
 
             strTemp = ""
@@ -332,6 +333,7 @@ Partial Public Class frmEDIReady
                 K020Writer2.Close()
                 K020Writer3.Close()
                 K020Writer4.Close()
+                If K020Writer5 IsNot Nothing Then K020Writer5.Close()
                 rsgi = Nothing
                 rsgs = Nothing
                 Exit Sub
@@ -345,7 +347,7 @@ Partial Public Class frmEDIReady
             For Each gstemp As DataRow In rsgs.Rows
 
                 System.Windows.Forms.Application.DoEvents()
-                If _frmChungGu.subFormEnd = True Then Exit Sub
+                If _frmChungGu.subFormEnd = True Then CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5) : Exit Sub
 
                 mySanghaeChk = False
 
@@ -370,6 +372,7 @@ Partial Public Class frmEDIReady
                         Msg(Trim(gitemp("gi_suname") & "") & "(" & Trim(gitemp("gi_chart") & "") & ") 님의 자료중 상병분류구분이 없습니다. 다시 검색하세요.!!", MessageBoxButtons.OK, 1, "")
                         rsgs = Nothing
                         rsgi = Nothing
+                        CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5)
                         Exit Sub
                 End Select
 
@@ -643,7 +646,7 @@ Partial Public Class frmEDIReady
 
                     For Each gntemp As DataRow In rsGN.Rows
                         System.Windows.Forms.Application.DoEvents()
-                        If _frmChungGu.subFormEnd = True Then Exit Sub
+                        If _frmChungGu.subFormEnd = True Then CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5) : Exit Sub
 
                         strTemp = ""
 
@@ -742,7 +745,7 @@ Partial Public Class frmEDIReady
 
                     For Each gntemp As DataRow In rsGN.Rows
                         System.Windows.Forms.Application.DoEvents()
-                        If _frmChungGu.subFormEnd = True Then Exit Sub
+                        If _frmChungGu.subFormEnd = True Then CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5) : Exit Sub
 
                         strTemp = ""
 
@@ -818,7 +821,7 @@ Partial Public Class frmEDIReady
                             strTemp = strTemp & HLeft(.Chongto, 3, False)
 
                             If gntemp("gn_kumak") < 0 Then
-                                .Kumak = Format(Val(gntemp("gn_kumak")), "0000000000")
+                                .Kumak = RSet(Format(Val(gntemp("gn_kumak")), "#########0"), 10)
                             Else
                                 .Kumak = Format(Val(gntemp("gn_kumak")), "0000000000")
                             End If
@@ -864,7 +867,7 @@ Partial Public Class frmEDIReady
 
                 For Each gctemp As DataRow In rsgc.Rows
                     System.Windows.Forms.Application.DoEvents()
-                    If _frmChungGu.subFormEnd = True Then Exit Sub
+                    If _frmChungGu.subFormEnd = True Then CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5) : Exit Sub
 
                     strTemp = ""
                     '-------------------------------------------------------------------------------
@@ -914,7 +917,7 @@ Partial Public Class frmEDIReady
                 If rsge.Rows.Count > 0 Then
                     For Each getemp As DataRow In rsge.Rows
                         System.Windows.Forms.Application.DoEvents()
-                        If _frmChungGu.subFormEnd = True Then Exit Sub
+                        If _frmChungGu.subFormEnd = True Then CloseWriters(K020Writer1, K020Writer2, K020Writer3, K020Writer4, K020Writer5) : Exit Sub
 
                         strTemp = ""
                         '-------------------------------------------------------------------------------
