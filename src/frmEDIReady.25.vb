@@ -101,6 +101,8 @@ Partial Public Class frmEDIReady
             myFile4 = New StreamWriter(fileName4, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             myFile5 = New StreamWriter(fileName5, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
 
+            Try
+
             '거래명세
             MQ = " SELECT SUM(gt_noontoyak + gt_yultoyak + gt_aektoyak + gt_oldtoyak) AS gttoyak, "
             MQ += vbCrLf & " SUM(gt_noonilsu   + gt_yulilsu  + gt_aekilsu  + gt_oldilsu) AS gtilsu, "
@@ -117,7 +119,7 @@ Partial Public Class frmEDIReady
 
             myDt = My_SELECT(myCon, MQ, deR.dbGDbName)
 
-            If myDt.Rows.Count = 0 Then
+            If myDt.Rows.Count = 0 OrElse IsDBNull(myDt.Rows(0)("gtcnt")) Then
                 Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "")
                 myDt = Nothing
                 Exit Sub
@@ -687,6 +689,14 @@ Partial Public Class frmEDIReady
             ediEnding = True
 
             Msg("EDI 준비작업이 완료되었습니다.!!!", MessageBoxButtons.OK, 1, "")
+
+            Finally
+                myFile1.Close()
+                myFile2.Close()
+                myFile3.Close()
+                myFile4.Close()
+                myFile5.Close()
+            End Try
 
         End If
 
