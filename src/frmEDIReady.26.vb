@@ -76,7 +76,8 @@ Partial Public Class frmEDIReady
             WF = WF & vbCrLf & " WHERE gt_saup = '" & deR.dbSaup & "' "
             WF = WF & vbCrLf & " AND gt_weibgu = '" & deR.dbWeibgu & "' "
             Ri = My_SELECT(myCon, WF, deR.dbGDbName)
-            If Ri.Rows.Count = 0 Then
+            If Ri.Rows.Count = 0 OrElse IsDBNull(Ri.Rows(0)("gtcnt")) Then
+                M010F.Close() : M021F.Close() : M021F1.Close() : M021F2.Close() : M021F3.Close()
                 Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "") : Ri = Nothing : Exit Sub
             End If
             Dim Rtong() As DataRow = Ri.Select
@@ -156,6 +157,7 @@ Partial Public Class frmEDIReady
             End If
             Dt = My_SELECT(myCon, WF, deR.dbGDbName)
             If Dt.Rows.Count = 0 Then
+                M021F.Close() : M021F1.Close() : M021F2.Close() : M021F3.Close()
                 Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "") : Dt = Nothing : Exit Sub
             End If
 
@@ -166,7 +168,7 @@ Partial Public Class frmEDIReady
             For Each W0 As DataRow In Dt.Rows
                 ' DoEvents keeps the form responsive. When subFormEnd is set, the run stops at
                 ' once and lines already written stay in the files.
-                Application.DoEvents() : If _frmChungGu.subFormEnd Then Exit Sub
+                Application.DoEvents() : If _frmChungGu.subFormEnd Then M021F.Close() : M021F1.Close() : M021F2.Close() : M021F3.Close() : Exit Sub
                 RowCnt += 1
 
                 '2021.06.18 
@@ -183,6 +185,7 @@ Partial Public Class frmEDIReady
                 Dt = My_SELECT(myCon, WS, deR.dbGDbName)
                 ' A statement with no diagnosis aborts the whole run, not just that statement.
                 If Dt.Rows.Count = 0 Then
+                    M021F.Close() : M021F1.Close() : M021F2.Close() : M021F3.Close()
                     Msg("상병자료가 없습니다. 다시 검색 하세요..!!", MessageBoxButtons.OK, 1, "") : Dt = Nothing : Ri = Nothing : Exit Sub
                 End If
 
@@ -192,7 +195,7 @@ Partial Public Class frmEDIReady
 
                 Dim JukCount As Integer = 0
                 For Each dr1 As DataRow In Dt.Rows
-                    Application.DoEvents() : If _frmChungGu.subFormEnd Then Exit Sub
+                    Application.DoEvents() : If _frmChungGu.subFormEnd Then M021F.Close() : M021F1.Close() : M021F2.Close() : M021F3.Close() : Exit Sub
                     ' At most 30 diagnoses are kept per statement and later rows are dropped.
                     JukCount += 1 : If JukCount > 30 Then Exit For
                     ReDim Preserve Mo(JukCount)
@@ -339,7 +342,7 @@ Partial Public Class frmEDIReady
                 ' A statement with no medication lines simply writes none to M021.3.
                 If Dt.Rows.Count > 0 Then
                     For Each dr2 As DataRow In Dt.Rows
-                        Application.DoEvents() : If _frmChungGu.subFormEnd Then Exit Sub
+                        Application.DoEvents() : If _frmChungGu.subFormEnd Then M021F.Close() : M021F1.Close() : M021F2.Close() : M021F3.Close() : Exit Sub
                         S = ""
                         M0213.ChungguNO = Trim(Fname) : S = HLeft(M0213.ChungguNO, 10, False)      '청구번호
                         M0213.Ilyun = Format(Val(W0.Item("gi_ilyun")), "00000") : S = S & HLeft(M0213.Ilyun, 5, False)        '일련번호
@@ -374,7 +377,7 @@ Partial Public Class frmEDIReady
                 Dt = My_SELECT(myCon, WS, deR.dbGDbName)
                 If Dt.Rows.Count > 0 Then
                     For Each dr3 As DataRow In Dt.Rows
-                        Application.DoEvents() : If _frmChungGu.subFormEnd Then Exit Sub
+                        Application.DoEvents() : If _frmChungGu.subFormEnd Then M021F.Close() : M021F1.Close() : M021F2.Close() : M021F3.Close() : Exit Sub
                         S = ""
                         M0214.ChungguNO = Trim(Fname) : S = HLeft(M0214.ChungguNO, 10, False)     '청구번호
                         M0214.Ilyun = Format(Val(W0.Item("gi_ilyun")), "00000") : S = S & HLeft(M0214.Ilyun, 5, False)       '일련번호
