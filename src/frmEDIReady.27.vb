@@ -37,7 +37,7 @@ Partial Public Class frmEDIReady
         dt = Nothing
     End Function
 
-    Private Sub SanjaeHangMok_Han(ByVal hCode As String, ByVal mCode As String)
+    Private Sub SanjaeHangMok_Han(ByRef hCode As String, ByRef mCode As String)
         Select Case Trim(hCode)
             Case "01"
                 hCode = "70A"
@@ -138,7 +138,7 @@ Partial Public Class frmEDIReady
         End Select
     End Sub
 
-    Private Sub SanjaeYakgu_Han(ByVal Yakgu As String)
+    Private Sub SanjaeYakgu_Han(ByRef Yakgu As String)
         Select Case Trim(Yakgu)
             Case "1"
                 Yakgu = "7I1"
