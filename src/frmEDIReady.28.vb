@@ -70,7 +70,10 @@ Partial Public Class frmEDIReady
             ' DoEvents lets the owner form set subFormEnd during a long load. Returning then
             ' leaves only the rows filled so far.
             Application.DoEvents()
-            If _frmChungGu.subFormEnd Then Return
+            If _frmChungGu.subFormEnd Then
+                cBar.Visible = False
+                Return
+            End If
             Dim sChartNo As String = Trim(dR.Item("gi_chart") & "")
             Dim sYuhyung As String = Trim(dR.Item("gi_yuhyung") & "")
             Dim sSuName As String = Trim(dR.Item("gi_suname") & "")
