@@ -122,7 +122,7 @@ Public Sub ButtonSet()
             cmdCareIlsu.Visible = False
             cmdWDRGList.Visible = False
 
-        Case "OPTWDRG"
+        Case "OPTWDRG", "OPTWDRG4", "OPTWDRG5"
             If _frmChungGu.optIb.CheckState = CheckState.Checked Then
                 btnDivide.Enabled = True
                 btnReady.Enabled = False
