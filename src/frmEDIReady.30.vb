@@ -133,10 +133,10 @@ Partial Public Class frmEDIReady
                 End Select
                 ' For example, "20240315" is shown as "2024-03-15". An empty date gives
                 ' "0000-00-00".
-                .Cells(intRow, 10).Value = Format(Val(strChungYmd), "0000-00-00")
-                .Cells(intRow, 11).Value = Trim(strChamgo)
+                .Cells(intRow, 9).Value = Format(Val(strChungYmd), "0000-00-00")
+                .Cells(intRow, 10).Value = Trim(strChamgo)
                 If Trim(strEtc2) <> "" Then
-                    .Cells(intRow, 12).Value = brNameSeek("09" & strEtc2)
+                    .Cells(intRow, 11).Value = brNameSeek("09" & strEtc2)
                 End If
                 .Cells(intRow, 12).Value = Trim(strEtc1)
                 .Cells(intRow, 13).Value = Trim(strEtc3)
