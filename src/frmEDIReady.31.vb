@@ -135,9 +135,9 @@ Partial Public Class frmEDIReady
             sSql = sSql & vbCrLf & " msg4_canclientinfo, msg4_canclientjumin, msg4_etc1, msg4_etc2, msg4_etc3, msg4_etc4, msg4_etc5, msg4_pregyn, msg4_pregkumak, msg4_pregbigup, msg4_pregrest, msg4_admpregyn, msg4_admpregkumak, "
             sSql = sSql & vbCrLf & " msg4_admpregbigup, msg4_admpregrest, msg4_canpregrest, msg4_enctype )"
             sSql = sSql & vbCrLf & " VALUES ( "
-            sSql = sSql & vbCrLf & " NULL, '" & CareR.Saup & "', '" & CareR.Weibgu & "', '" & CareR.Chart & "', '" & CareR.Yuhyung & "', '" & CareR.Ibymd & "', '" & CareR.Chymd & "', '" & CareR.Teymd & "', '" & CareR.Jabo & "', '" & CareR.Kwamok & "', '0', "
-            sSql = sSql & vbCrLf & " " & Encryptsql(CareR.Jumin) & ", '" & CareR.Suname & "', '" & CareR.Jongbl & "', " & CareR.Ilsu & ", " & CareR.toyakIlsu & ", " & CareR.bonKumak & ", " & CareR.dmdKumak & ", " & CareR.chungKumak & ", " & CareR.dmdRest & ", "
-            sSql = sSql & vbCrLf & " '" & CareR.skCode & "', '', '" & CareR.inGubun & "', '" & CareR.GyobuYN & "', '', '', '', 'N', '', '', '', '', '', 0, 0, 0, 0, 0, 0, '', '1', 'N', '', '', '', '', '" & CareR.admProgram & "', '', 0, '', "
+            sSql = sSql & vbCrLf & " NULL, '" & SqlText(CareR.Saup) & "', '" & SqlText(CareR.Weibgu) & "', '" & SqlText(CareR.Chart) & "', '" & SqlText(CareR.Yuhyung) & "', '" & SqlText(CareR.Ibymd) & "', '" & SqlText(CareR.Chymd) & "', '" & SqlText(CareR.Teymd) & "', '" & SqlText(CareR.Jabo) & "', '" & SqlText(CareR.Kwamok) & "', '0', "
+            sSql = sSql & vbCrLf & " " & Encryptsql(CareR.Jumin) & ", '" & SqlText(CareR.Suname) & "', '" & SqlText(CareR.Jongbl) & "', " & CareR.Ilsu & ", " & CareR.toyakIlsu & ", " & CareR.bonKumak & ", " & CareR.dmdKumak & ", " & CareR.chungKumak & ", " & CareR.dmdRest & ", "
+            sSql = sSql & vbCrLf & " '" & SqlText(CareR.skCode) & "', '', '" & SqlText(CareR.inGubun) & "', '" & SqlText(CareR.GyobuYN) & "', '', '', '', 'N', '', '', '', '', '', 0, 0, 0, 0, 0, 0, '', '1', 'N', '', '', '', '', '" & SqlText(CareR.admProgram) & "', '', 0, '', "
             sSql = sSql & vbCrLf & " '', '', '', '', '', '', '', '0', 0, 0, 0, '0', 0, 0, 0, 0, '" & WSREC.Setup237 & "' ) "
             My_EXECUTE(myCon, sSql, WSREC.DBDir)
 
@@ -149,7 +149,7 @@ Partial Public Class frmEDIReady
             sSql = " UPDATE nmessage4in SET "
             sSql = sSql & vbCrLf & " msg4_enctype = '" & WSREC.Setup237 & "', "
             sSql = sSql & vbCrLf & " msg4_jumin = " & Encryptsql(CareR.Jumin) & ", "
-            sSql = sSql & vbCrLf & " msg4_suname = '" & Trim(CareR.Suname) & "', "
+            sSql = sSql & vbCrLf & " msg4_suname = '" & SqlText(Trim(CareR.Suname)) & "', "
             sSql = sSql & vbCrLf & " msg4_kwamok = '" & CareR.Kwamok & "', "
             sSql = sSql & vbCrLf & " msg4_ilsu = " & CareR.Ilsu & ", "
             sSql = sSql & vbCrLf & " msg4_toyakilsu = " & CareR.toyakIlsu & ", "
@@ -261,7 +261,7 @@ Partial Public Class frmEDIReady
             sSql = sSql & vbCrLf & " AND gc_chart = '" & CareR.Chart & "' "
             sSql = sSql & vbCrLf & " AND gc_yuhyung = '" & CareR.Yuhyung & "' "
             sSql = sSql & vbCrLf & " AND gc_ackgubun = '" & CareR.ackGubun & "' "
-            sSql = sSql & vbCrLf & " AND gc_inymd = '" & CareR.Inymd & "' "
+            sSql = sSql & vbCrLf & " AND gc_inymd = '" & Trim(myDataRow(0)("gc_inymd") & "") & "' "
             sSql = sSql & vbCrLf & " AND gc_gidup = " & CareR.giDup & " "
             sSql = sSql & vbCrLf & " AND gc_dup = " & incDup & " "
             My_EXECUTE(myCon, sSql, deR.dbGDbName)
