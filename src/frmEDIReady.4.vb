@@ -206,6 +206,7 @@ Partial Public Class frmEDIReady
                 .FormSetting(deR.dbSaup, deR.dbYm, myHeader)
                 .SubmitList(dt, deR.dbSaup, deR.dbYm, myHeader)
                 .ShowDialog()
+                .Dispose()
             End With
             dt = Nothing
 
@@ -252,6 +253,7 @@ Partial Public Class frmEDIReady
         If w_DrgList.firstSetting Then
             w_DrgList.ShowDialog()
         End If
+        w_DrgList.Dispose()
         w_DrgList = Nothing
 
     End Sub
