@@ -93,7 +93,10 @@ Partial Public Class frmEDIReady
             lblinfo.Text = "의료급여 진료확인번호 체크중...."
             chkFlag = False
             If _frmChungGu.chkNotAdmission.CheckState = CheckState.Checked Then chkFlag = True
-            If careAdmission(tmpYuhyung, chkFlag) = False Then Exit Sub
+            If careAdmission(tmpYuhyung, chkFlag) = False Then
+                sprChasu.Enabled = True
+                Exit Sub
+            End If
         End If
 
         If EDIDirSeek(deR.dbYm, deR.dbSYuhyung) = True Then
@@ -192,6 +195,8 @@ Partial Public Class frmEDIReady
             Else
                 _frmChungGu.txtTitle.Text = ""
             End If
+        Else
+            sprChasu.Enabled = True
         End If
     End Sub
 
