@@ -324,7 +324,7 @@ Partial Public Class frmEDIReady
         'ci_symd(입사일), ci_eymd(퇴사일), ci_field4(퇴사후재입사일)
         Qry = " SELECT * FROM careilsu "
         Qry = Qry & vbCrLf & " WHERE ci_saup = '00' "
-        Qry = Qry & vbCrLf & " AND ( mid(ci_symd, 6) = '" & deR.dbYm & "' OR mid(ci_eymd, 6) = '" & deR.dbYm & "' OR mid(ci_field4, 6) = '" & deR.dbYm & "' ) "
+        Qry = Qry & vbCrLf & " AND ( mid(ci_symd, 1, 6) = '" & deR.dbYm & "' OR mid(ci_eymd, 1, 6) = '" & deR.dbYm & "' OR mid(ci_field4, 1, 6) = '" & deR.dbYm & "' ) "
         careDt = My_SELECT(myCon, Qry, "")
         If careDt.Rows.Count = 0 Then
             Msg("등록된 간병인이 없습니다.!!", MessageBoxButtons.OK, 1, "")
@@ -371,7 +371,7 @@ Partial Public Class frmEDIReady
 
         Qry = " SELECT * FROM gh "
         Qry = Qry & vbCrLf & " WHERE gh_saup = '" & deR.dbSaup & "' "
-        Qry = Qry & vbCrLf & " AND mid(gh_ymd, 6) = '" & deR.dbYm & "' "
+        Qry = Qry & vbCrLf & " AND mid(gh_ymd, 1, 6) = '" & deR.dbYm & "' "
         If Trim(deR.dbWeek) > "0" Then
             Qry = Qry & vbCrLf & " AND gh_ymd >= '" & deR.dbSymd & "' "
             Qry = Qry & vbCrLf & " AND gh_ymd <= '" & deR.dbEymd & "' "
