@@ -52,6 +52,8 @@ Partial Public Class frmEDIReady
         Spt3 = My_SELECT(myCon, myString, deR.dbGDbName)
 
         If Spt3.Rows.Count = 0 Then
+            cBar.IsRunning = False
+            cBar.Visible = False
             Spt3 = Nothing
             Return False
         End If
@@ -160,6 +162,8 @@ Partial Public Class frmEDIReady
         Spt3 = My_SELECT(myCon, myString, deR.dbGDbName)
 
         If Spt3.Rows.Count = 0 Then
+            cBar.IsRunning = False
+            cBar.Visible = False
             Spt3 = Nothing
             Return False
         End If
