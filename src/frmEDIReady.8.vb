@@ -299,7 +299,7 @@ Partial Public Class frmEDIReady
         If od.Rows.Count < 1 Then
             od = Nothing
             rtnValue = True
-            Exit Function
+            Return rtnValue
         End If
 
         For Each od2Row As DataRow In od.Rows
