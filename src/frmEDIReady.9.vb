@@ -38,6 +38,7 @@ Partial Class frmEDIReady
 
         Filename = EDISendDir & Trim(deR.dbYm) & Format(Val(ChungguNO), "0000") & saupKiho & ".car"
         Sw = New System.IO.StreamWriter(Filename, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        Try
 
         sSql = " SELECT SUM(gt_noontoyak + gt_yultoyak + gt_aektoyak + gt_oldtoyak + gt_santoyak ) AS gttoyak, "
         sSql = sSql & vbCrLf & " SUM(gt_noonilsu   + gt_yulilsu  + gt_aekilsu  + gt_oldilsu  + gt_sanilsu ) AS gtilsu, "
@@ -61,7 +62,7 @@ Partial Class frmEDIReady
 
         Scnt = RtnDtTmp.Rows.Count
 
-        If Scnt = 0 Then
+        If Scnt = 0 OrElse IsDBNull(RtnDtTmp.Rows(0).Item("gtcnt")) Then
             Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "")
             RtnDtTmp = Nothing
             Sw.Close()
@@ -626,6 +627,9 @@ Partial Class frmEDIReady
 
         Return True
 
+        Finally
+            Sw.Close()
+        End Try
 
     End Function
 
