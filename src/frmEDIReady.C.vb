@@ -65,7 +65,7 @@ Partial Public Class frmEDIReady
         WK_SQL = WK_SQL & vbCrLf & " AND gt_saupkiho = '" & saupKiho & "' "
         WK_Table = My_SELECT(myCon, WK_SQL, dbGDbName)
 
-        If WK_Table.Rows.Count = 0 Then
+        If WK_Table.Rows.Count = 0 OrElse IsDBNull(WK_Table.Rows(0)("gtcnt")) Then
             Msg("조건에 맞는 검색자료가 없습니다.!!")
             WK_Table = Nothing
             V010JaboMaking_Han = False
@@ -165,6 +165,11 @@ Partial Public Class frmEDIReady
             Application.DoEvents()
             If _frmChungGu.subFormEnd Then
                 V010JaboMaking_Han = False
+                cBar.Visible = False
+                stWrite.Close()
+                stWrite2.Close()
+                stWrite3.Close()
+                stWrite4.Close()
                 Exit Function
             End If
             Loop_Count = Loop_Count + 1
@@ -202,6 +207,8 @@ Partial Public Class frmEDIReady
                 Application.DoEvents()
                 If _frmChungGu.subFormEnd Then
                     V010JaboMaking_Han = False
+                    cBar.Visible = False
+                    CloseWriters(stWrite, stWrite2, stWrite3, stWrite4)
                     Exit Function
                 End If
 
@@ -232,6 +239,7 @@ Partial Public Class frmEDIReady
                         Msg(Trim(drGi("gi_suname") & "") & "(" & Trim(drGi("gi_chart") & "") & ") 님의 자료중 상병분류구분이 없습니다. 다시 검색하세요.!!")
                         WK_Table3 = Nothing
                         V010JaboMaking_Han = False
+                        CloseWriters(stWrite, stWrite2, stWrite3, stWrite4)
                         Exit Function
 
                 End Select
@@ -281,7 +289,8 @@ Partial Public Class frmEDIReady
                 RecV110.Chunggu = dbChunggu : szLine = szLine & HLeft(RecV110.Chunggu, 1)
                 RecV110.Jupsuno = If(Trim(drGi!gi_etc3 & "") <> "", Trim(drGi!gi_etc3 & ""), Trim(drGi!gi_jupsuno & "")) : szLine = szLine & HLeft(RecV110.Jupsuno, 7)
                 RecV110.Myungilyun = Format(Val(drGi("gi_beforeilyun")), "00000") : szLine = szLine & HLeft(RecV110.Myungilyun, 5)
-                RecV110.Sayu = "" : If Trim(dbChunggu) = "1" Then RecV110.Sayu = Trim(drGi("gi_sayu") & "") : szLine = szLine & HLeft(RecV110.Sayu, 2)
+                RecV110.Sayu = "" : If Trim(dbChunggu) = "1" Then RecV110.Sayu = Trim(drGi("gi_sayu") & "")
+                szLine = szLine & HLeft(RecV110.Sayu, 2)
 
             Else
                 RecV110.Chunggu = Trim(drGi("gi_chunggu") & "")
@@ -360,6 +369,8 @@ Partial Public Class frmEDIReady
                     Application.DoEvents()
                     If _frmChungGu.subFormEnd Then
                         V010JaboMaking_Han = False
+                        cBar.Visible = False
+                        CloseWriters(stWrite, stWrite2, stWrite3, stWrite4)
                         Exit Function
                     End If
                     szLine = ""
@@ -398,6 +409,8 @@ Partial Public Class frmEDIReady
                     Application.DoEvents()
                     If _frmChungGu.subFormEnd Then
                         V010JaboMaking_Han = False
+                        cBar.Visible = False
+                        CloseWriters(stWrite, stWrite2, stWrite3, stWrite4)
                         Exit Function
                     End If
                     szLine = ""
