@@ -492,7 +492,7 @@ Partial Class frmEDIReady
         Me.cBar.BackgroundStyle.CornerType = DevComponents.DotNetBar.eCornerType.Square
         Me.cBar.Location = New System.Drawing.Point(462, 223)
         Me.cBar.Name = "cBar"
-        Me.cBar.ProgressTextFormat = "1%"
+        Me.cBar.ProgressTextFormat = "{0}%"
         Me.cBar.ProgressTextVisible = True
         Me.cBar.Size = New System.Drawing.Size(175, 124)
         Me.cBar.Style = DevComponents.DotNetBar.eDotNetBarStyle.OfficeXP
