@@ -95,9 +95,10 @@ Partial Public Class frmEDIReady
         wSql += vbCrLf & " AND gt_weibgu = '" & deR.dbWeibgu & "' "
 
         dt = My_SELECT(myCon, wSql, deR.dbGDbName)
-        If dt.Rows.Count = 0 Then
+        If dt.Rows.Count = 0 OrElse IsDBNull(dt.Rows(0)("gtcnt")) Then
             Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "")
             dt = Nothing
+            sFile.Close()
             Exit Sub
         End If
 
@@ -311,6 +312,7 @@ Partial Public Class frmEDIReady
 
         Dim tfile1 As New IO.StreamWriter(TFileName, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
 
+        Try
         RowGaesu = 0
 
         For Each dRow As DataRow In dt.Rows
@@ -1070,12 +1072,14 @@ Partial Public Class frmEDIReady
         cBar.Visible = False
 
 
-        ' The detail files are closed only after every statement has been processed.
+        Finally
+        ' The detail files are closed whether or not every statement has been processed.
         gFile.Close()
         gyFile.Close()
         sFile1.Close()
         jFile.Close()
         tfile1.Close()
+        End Try
 
         ediEnding = True
         Msg("EDI 준비작업이 완료되었습니다.!!!", MessageBoxButtons.OK, 1, "")
