@@ -87,9 +87,10 @@ Partial Public Class frmEDIReady
         wSql = wSql & vbCrLf & " AND gt_saup = '" & deR.dbSaup & "' "
         wSql = wSql & vbCrLf & " AND gt_weibgu = '" & deR.dbWeibgu & "' "
         mRs = My_SELECT(myCon, wSql, deR.dbGDbName)
-        If mRs.Rows.Count = 0 Then
+        If mRs.Rows.Count = 0 OrElse IsDBNull(mRs.Rows(0)("gtcnt")) Then
             Msg("조건에 맞는 검색자료가 없습니다.!!", MessageBoxButtons.OK, 1, "")
             mRs = Nothing
+            H010.Close()
             Exit Sub
         End If
         Dim R_row As DataRow() = mRs.Select()
@@ -230,6 +231,7 @@ Partial Public Class frmEDIReady
         Dim H040_4 As New StreamWriter(fileName4, False, Encoding.GetEncoding("ks_c_5601-1987"))
         '6. H040.5 특정코드 상세   
         Dim H040_5 As New StreamWriter(fileName5, False, Encoding.GetEncoding("ks_c_5601-1987"))
+        Try
 
         wDrop = 0
         For Each mk_row As DataRow In mRs.Rows
@@ -713,11 +715,13 @@ Partial Public Class frmEDIReady
         mRs = Nothing
         cBar.Visible = False
 
+        Finally
         H040_1.Close()
         H040_2.Close()
         H040_3.Close()
         H040_4.Close()
         H040_5.Close()
+        End Try
 
         ediSending = True
         Msg("EDI 준비작업이 완료되었습니다.!!!", MessageBoxButtons.OK, 1, "")
