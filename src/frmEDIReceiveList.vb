@@ -120,6 +120,7 @@ Public Class frmEDIReceiveList
         End If
 
         Dim frmSeek As New frmEDIReceiveSeek
+        Try
 
         If frmSeek.DataLoad(tmpTab) Then
             frmSeek.ShowDialog()
@@ -142,8 +143,11 @@ Public Class frmEDIReceiveList
                     adoRec = My_SELECT(myCon, SQL, WSREC.DBDir)
 
                     ' If the batch has no header row the method returns here, after the 차수, 통보일자
-                    ' and 접수번호 boxes were already updated, and the grid is not reloaded.
+                    ' and 접수번호 boxes were updated and the other header boxes and the grid were cleared.
                     If adoRec.Rows.Count = 0 Then
+                        TxtYoyangNum.Text = ""
+                        txtSnum.Text = ""
+                        spr.Sheets(0).RowCount = 0
                         adoRec = Nothing
                         Exit Sub
                     End If
@@ -162,6 +166,9 @@ Public Class frmEDIReceiveList
                     adoRec = My_SELECT(myCon, SQL, WSREC.DBDir)
 
                     If adoRec.Rows.Count = 0 Then
+                        TxtYoyangNum.Text = ""
+                        txtSnum.Text = ""
+                        spr.Sheets(0).RowCount = 0
                         adoRec = Nothing
                         Exit Sub
                     End If
@@ -183,8 +190,12 @@ Public Class frmEDIReceiveList
 
             End If
             adoRec = Nothing
+            frmSeek.Dispose()
             frmSeek = Nothing
         End If
+        Finally
+            If frmSeek IsNot Nothing Then frmSeek.Dispose()
+        End Try
 
     End Sub
 
@@ -218,9 +229,10 @@ Public Class frmEDIReceiveList
             SQL &= " ORDER BY f0202_jupnum DESC "
 
             adoRec = My_SELECT(myCon, SQL, WSREC.DBDir)
+            spr.Sheets(0).RowCount = 0
 
-            ' With no rows the grid keeps whatever list was shown before, since RowCount is only
-            ' changed after this check.
+            ' The grid is emptied before this check, so with no rows no earlier list or status
+            ' color remains.
             If adoRec.Rows.Count = 0 Then
                 adoRec = Nothing
                 Exit Sub
@@ -272,6 +284,7 @@ Public Class frmEDIReceiveList
             SQL &= " AND f0602_jupnum = '" & Replace(Gunseo, "'", "''") & "' "
 
             adoRec = My_SELECT(myCon, SQL, WSREC.DBDir)
+            spr.Sheets(0).RowCount = 0
 
             If adoRec.Rows.Count = 0 Then
                 adoRec = Nothing
