@@ -230,13 +230,12 @@ Public Class frmEDIReceiveSeek
                         With spr.Sheets(0)
                             If IsDBNull(rRow("f0611_schasu")) = False Then
                                 ' Rows whose round is null are skipped.
-                                .RowCount = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1
+                                .RowCount = i + 1
                                 .Cells(i, 0).Value = rRow("f0611_schasu")
                                 .Cells(i, 1).Value = Format(modCommon.myVal(rRow("f0611_tymd") & ""), "####-##-##")
+                                i = i + 1
                             End If
                         End With
-
-                        i = i + 1
 
                     Next
 
@@ -274,7 +273,7 @@ Public Class frmEDIReceiveSeek
 
                 With spr.Sheets(0)
                     If IsDBNull(rRow("f1101_tnum")) = False Then
-                        .RowCount = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1
+                        .RowCount = i + 1
                         .Cells(i, 0).Value = rRow("f1101_tnum")
                     End If
                 End With
@@ -308,7 +307,7 @@ Public Class frmEDIReceiveSeek
 
                 With spr.Sheets(0)
                     If IsDBNull(rRow("h0611_sinnum")) = False Then
-                        .RowCount = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) + 1
+                        .RowCount = i + 1
                         .Cells(i, 0).Value = rRow("h0611_sinnum")
                     End If
                 End With
