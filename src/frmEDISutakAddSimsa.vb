@@ -130,7 +130,7 @@ Partial Public Class frmEDISutakAddSimsa
         sprList.Sheets(0).RowCount = 0
 
         ' Clears rows 0 to 8 of column 1, the nine amount cells that F0802Display fills.
-        sprF0802.Sheets(0).ClearRange(0, 1, 8, 1, True)
+        sprF0802.Sheets(0).ClearRange(0, 1, 9, 1, True)
     End Sub
 
 
@@ -144,8 +144,8 @@ Partial Public Class frmEDISutakAddSimsa
         txtBigo.Text = ""
 
         tabF080.SelectedTabIndex = 0
-        ' Clears rows 0 to 5 of column 1.
-        sprF0803.Sheets(0).ClearRange(0, 1, 6, 1, True)
+        ' Clears rows 0 to 6 of column 1.
+        sprF0803.Sheets(0).ClearRange(0, 1, 7, 1, True)
 
         spr.Sheets(0).RowCount = 0
         spr.Sheets(1).RowCount = 0
