@@ -227,7 +227,7 @@ Partial Public Class frmEDISutakAddSimsaPrint
 
                 .Cells(ii, .Columns("심사차수").Index).Value = Trim(objRow("f0803_jchasu") & "")
                 .Cells(ii, .Columns("접수번호").Index).Value = Trim(objRow("f0803_jupsuno") & "")
-                .Cells(ii, .Columns("통보일자").Index).Value = Format(Trim(objRow("f0803_tymd") & ""), "0000-00-00")
+                .Cells(ii, .Columns("통보일자").Index).Value = Format(myVal(Trim(objRow("f0803_tymd") & "")), "0000-00-00")
                 .Cells(ii, .Columns("청구서일련").Index).Value = Trim(objRow("f0803_chilyun") & "")
                 .Cells(ii, .Columns("정산연번").Index).Value = Trim(objRow("f0803_yeonno") & "")
                 .Cells(ii, .Columns("정일련").Index).Value = Trim(objRow("f0803_jilyun") & "")
