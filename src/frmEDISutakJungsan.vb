@@ -124,8 +124,8 @@ Partial Public Class frmEDISutakJungsan
         lblDamdangTel.Text = ""
         txtChamgo.Text = ""
         sprList.Sheets(0).RowCount = 0
-        sprF0702.Sheets(0).ClearRange(0, 1, 9, 1, True)
-        sprF0702.Sheets(0).ClearRange(0, 3, 9, 1, True)
+        sprF0702.Sheets(0).ClearRange(0, 1, 10, 1, True)
+        sprF0702.Sheets(0).ClearRange(0, 3, 10, 1, True)
     End Sub
 
     Private Sub nClear()
@@ -141,7 +141,7 @@ Partial Public Class frmEDISutakJungsan
         ' left from the last one.
         tabF070.SelectedTabIndex = 0
         sprF0703.Sheets(0).ClearRange(0, 1, 7, 1, True)
-        sprF0703.Sheets(0).ClearRange(0, 3, 7, 1, True)
+        sprF0703.Sheets(0).ClearRange(0, 3, 8, 1, True)
         ' Both sheets of spr are emptied, not only the active one.
         spr.Sheets(0).RowCount = 0
         spr.Sheets(1).RowCount = 0
@@ -208,7 +208,7 @@ Partial Public Class frmEDISutakJungsan
             lblJupsuNO.Text = fR.JupsuNo
             lblChilyun.Text = fR.Chilyun
             lblTYmd.Text = Dtrim(fR.TYmd)
-            lblChungDanwi.Text = dbWeekSeek(CStr(.Item("f0701_chungdanwi")))
+            lblChungDanwi.Text = dbWeekSeek(CStr(.Item("f0701_chungdanwi") & ""))
             lblJChasu.Text = fR.JChasu
             lblYeonNO.Text = fR.YeonNO
 
