@@ -358,7 +358,7 @@ Partial Public Class frmEDISutakSimsa
         sprList.Sheets(0).RowCount = 0
 
         With sprF0902.Sheets(0)
-            .ClearRange(0, 1, 6, 1, True)
+            .ClearRange(0, 1, 8, 1, True)
         End With
     End Sub
 
@@ -372,7 +372,7 @@ Partial Public Class frmEDISutakSimsa
         tabF090.SelectedTabIndex = 0
 
         With sprF0903.Sheets(0)
-            .ClearRange(0, 1, 5, 1, True)
+            .ClearRange(0, 1, 6, 1, True)
         End With
 
         spr.Sheets(0).RowCount = 0
