@@ -148,9 +148,9 @@ Partial Public Class frmEDISutakSimsa
         jIlyun = jIlyun & " AND op_mcnum = '" & SqlLiteral(mcNumber) & "' "
         jIlyun = jIlyun & " AND op_schasu = '" & SqlLiteral(simsaChasu) & "' "
         jIlyun = jIlyun & " AND op_tymd = '" & SqlLiteral(TYmd) & "' "
-        ' This value is compared as the label shows it, without the "00000" padding the add
+        ' This value is compared with the same "00000" padding the add
         ' handler applies.
-        jIlyun = jIlyun & " AND op_milyun  = '" & SqlLiteral(mIlyun) & "' "
+        jIlyun = jIlyun & " AND op_milyun  = '" & SqlLiteral(Format(myVal(mIlyun), "00000")) & "' "
         jIlyun = jIlyun & " AND op_gyobu = '" & SqlLiteral(jGyobu) & "' "
         jIlyun = jIlyun & " AND op_julnum = '" & SqlLiteral(jJulnum) & "'  "
         My_EXECUTE(myCon, jIlyun, WSREC.DBDir)
