@@ -143,7 +143,7 @@ Partial Public Class frmEDISutakSimsaPrint
                 .Cells(intRow, .Columns("심사조정금액").Index).Value = Format(dr("f0902_jokumak"), "#,###")
                 .Cells(intRow, .Columns("요양기관환수금").Index).Value = Format(dr("f0902_addkumak"), "#,###")
                 .Cells(intRow, .Columns("본인부담환급금1").Index).Value = Format(dr("f0902_whankumak"), "#,###")
-                .Cells(intRow, .Columns("본인부담환급금2").Index).Value = Format(dr("f0902_whankumak"), "#,###")
+                .Cells(intRow, .Columns("본인부담환급금2").Index).Value = Format(dr("f0902_whankumak2"), "#,###")
                 .Cells(intRow, .Columns("보험자부담환수금").Index).Value = Format(dr("f0902_chungaddkumak"), "#,###")
                 .Cells(intRow, .Columns("보훈부담환수금").Index).Value = Format(dr("f0902_bchungaddkumak"), "#,###")
                 ' A blank note is stored as one space, so the cell always holds some data.
