@@ -69,6 +69,7 @@ Public Class frmEDIWDRGList
 
 
   public deR as DBEntri
+  Private prName As String = ""
   
   Public Function firstSetting() As Boolean
     SpreadSetCursor(Me)
@@ -88,6 +89,9 @@ Public Class frmEDIWDRGList
 
     Dim wdlR As wDRGListRecord
     wdlR = New wDRGListRecord
+
+    sprList.Sheets(0).RowCount = 0
+    sprList.Sheets(1).RowCount = 0
 
     cm = " SELECT * FROM gi" & deR.dbGFile & " "
     cm = cm & vbCrLf & " WHERE gi_saup = '" & deR.dbSaup & "' "
@@ -415,13 +419,7 @@ Public Class frmEDIWDRGList
     makeDir()
 
     excelFile1 = BasePath & "\wdrg\" & deR.dbYm & "\완화의료명세서_" & deR.dbChasu & "차.xls"
-    If Dir(excelFile1) <> "" Then
-      Kill(excelFile1)
-    End If
     excelFile2 = BasePath & "\wdrg\" & deR.dbYm & "\완화의료진료내역_" & deR.dbChasu & "차.xls"
-    If Dir(excelFile2) <> "" Then
-      Kill(excelFile2)
-    End If
 
     If sprList.Sheets(0).GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data) < 0 Then
       Msg("출력할 데이터가 없습니다.!!", MessageBoxButtons.OK, 1, "")
@@ -430,6 +428,13 @@ Public Class frmEDIWDRGList
 
     If Msg("엑셀로 저장하시겠습니까?", MessageBoxButtons.YesNo, 0, "") = DialogResult.No Then
       Exit Sub
+    End If
+
+    If Dir(excelFile1) <> "" Then
+      Kill(excelFile1)
+    End If
+    If Dir(excelFile2) <> "" Then
+      Kill(excelFile2)
     End If
 
     spreadToExcel(0, excelFile1)
@@ -483,6 +488,7 @@ Public Class frmEDIWDRGList
       .ShowBorder = True
       .ShowShadows = True
       .Margin.Top = 50
+      If prName <> "" Then .Printer = prName
 
       Dim rules As New FarPoint.Win.Spread.SmartPrintRulesCollection
       rules.Add(New FarPoint.Win.Spread.BestFitColumnRule(FarPoint.Win.Spread.ResetOption.All))
@@ -511,9 +517,11 @@ Public Class frmEDIWDRGList
     Dim pd As New System.Windows.Forms.PrintDialog
 
     Try
-      pd.ShowDialog()
+      If pd.ShowDialog() = DialogResult.OK Then
+        prName = pd.PrinterSettings.PrinterName
+      End If
     Catch ex As Exception
-
+      Msg(ex.Message, MessageBoxButtons.OK, 1, "")
     End Try
 
   End Sub
