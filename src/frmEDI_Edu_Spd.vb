@@ -133,7 +133,7 @@ Partial Public Class frmEDI
 
         Dim strYangsikNo As String
         Dim strTypeCode As String = Trim(HLeft(LineRec, 12, False))
-        strYangsikNo = Trim(HMid(LineRec, 12, 13, False))
+        strYangsikNo = Trim(HMid(LineRec, 13, 12, False))
         Dim strChasu As String = Trim(HMid(LineRec, 25, 1, False))
         Dim strJChasu As String = Trim(HMid(LineRec, 26, 3, False))
         Dim strCancelCode As String = Trim(HMid(LineRec, 29, 1, False))
@@ -168,7 +168,7 @@ Partial Public Class frmEDI
 
         Dim strYangsikNo As String
         Dim strTypeCode As String = Trim(HLeft(LineRec, 12, False))
-        strYangsikNo = Trim(HMid(LineRec, 12, 13, False))
+        strYangsikNo = Trim(HMid(LineRec, 13, 12, False))
         Dim strChasu As String = Trim(HMid(LineRec, 25, 1, False))
         Dim strJChasu As String = Trim(HMid(LineRec, 26, 3, False))
         Dim strKubun As String = Trim(HMid(LineRec, 29, 3, False))
