@@ -738,7 +738,7 @@ nextChDatRow:
 
             .Text = T_Text
 
-            .Items.Add("00       전체")
+            .Items.Add(LSet("00", 10) + " " + "전체")
 
             Dim Sql As String
             Dim dt As DataTable
