@@ -164,8 +164,8 @@ Partial Public Class frmObjectionSinchung
         Dim sSql As String = ""
         If sTbl = "op" Then
             If FieldExist(WSREC.DBDir, "op", "op_saup") = False Then
-                ' Each clause ends with a comma and relies on a later clause to close the list.
-                sSql = " ALTER  TABLE   op  ADD COLUMN op_saup CHAR(2) , "
+                ' Each clause ends with a comma; the last comma is trimmed before the statement runs.
+                sSql = "  ADD COLUMN op_saup CHAR(2) , "
             End If
             If FieldExist(WSREC.DBDir, "op", "op_etc1") = False Then
                 sSql &= "  ADD  COLUMN  op_etc1 VARCHAR(60) ,  "
@@ -174,15 +174,16 @@ Partial Public Class frmObjectionSinchung
                 sSql &= "  ADD  COLUMN  op_etc2 VARCHAR(60) , "
             End If
             If FieldExist(WSREC.DBDir, "op", "op_etc3") = False Then
-                sSql &= "  ADD  COLUMN  op_etc3 VARCHAR(60) "
-                ' The combined ALTER runs only when op_etc3 is missing, since that clause is the
-                ' only one without a trailing comma.
-                My_EXECUTE(myCon, sSql, WSREC.DBDir)
+                sSql &= "  ADD  COLUMN  op_etc3 VARCHAR(60) , "
+            End If
+            ' The combined ALTER runs when at least one of the columns is missing.
+            If sSql <> "" Then
+                My_EXECUTE(myCon, " ALTER  TABLE   op " & sSql.Trim().TrimEnd(","c), WSREC.DBDir)
                 Exit Sub
             End If
         Else
             If FieldExist(WSREC.DBDir, "resimsa", "op_saup") = False Then
-                sSql = " ALTER  TABLE   resimsa  ADD COLUMN op_saup CHAR(2) , "
+                sSql = "  ADD COLUMN op_saup CHAR(2) , "
             End If
             If FieldExist(WSREC.DBDir, "resimsa", "op_etc1") = False Then
                 sSql &= "  ADD  COLUMN  op_etc1 VARCHAR(60) ,  "
@@ -191,8 +192,10 @@ Partial Public Class frmObjectionSinchung
                 sSql &= "  ADD  COLUMN  op_etc2 VARCHAR(60) , "
             End If
             If FieldExist(WSREC.DBDir, "resimsa", "op_etc3") = False Then
-                sSql &= "  ADD  COLUMN  op_etc3 VARCHAR(60) "
-                My_EXECUTE(myCon, sSql, WSREC.DBDir)
+                sSql &= "  ADD  COLUMN  op_etc3 VARCHAR(60) , "
+            End If
+            If sSql <> "" Then
+                My_EXECUTE(myCon, " ALTER  TABLE   resimsa " & sSql.Trim().TrimEnd(","c), WSREC.DBDir)
             End If
         End If
 
