@@ -132,7 +132,7 @@ Partial Public Class frmObjectionSinchung
 
             For i As Integer = sCellTurnNum.Row.Index + 2 To sCellKijun.Row.Index - 1
 
-                If .Cells(i, 0).Value = VariantType.Empty Or IsNumeric(.Cells(i, 0).Value) = False Then
+                If IsNumeric(.Cells(i, 0).Value) = False OrElse .Cells(i, 0).Value = VariantType.Empty Then
                     SunbunCnt = SCnt
                     Exit Function
                 ElseIf .Cells(i, 0).Value <> VariantType.Empty Or IsNumeric(.Cells(i, 0).Value) = True Then
