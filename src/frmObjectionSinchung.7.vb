@@ -296,7 +296,7 @@ Partial Public Class frmObjectionSinchung
         ' The review-adjustment form has its own path. It uses the PrtR created above and reads no
         ' header cells.
         If Trim(sTbl) = "resimsa" Then
-            PrintResimsa()
+            PrintResimsa(Dialog)
             GoTo ExitSub
         End If
 
@@ -351,6 +351,7 @@ Partial Public Class frmObjectionSinchung
                     Case DialogResult.OK
                         PrintSetting = pDialog.PrinterSettings
                     Case DialogResult.Cancel
+                        modCommon.BarDispose()
                         GoTo ExitSub
                     Case Else
                 End Select
@@ -362,12 +363,14 @@ Partial Public Class frmObjectionSinchung
             pd.PrinterSettings = PrintSetting
             ' PrintDocument.Print runs every page before returning, so the grid is cleared only
             ' after all pages are drawn.
-            pd.Print()
+            Try
+                pd.Print()
 
-            DataRowClear()
-            Kibonset()
-
-            modCommon.BarDispose()
+                DataRowClear()
+                Kibonset()
+            Finally
+                modCommon.BarDispose()
+            End Try
         End With
 ExitSub:
     End Sub
@@ -405,6 +408,7 @@ ExitSub:
                     Case DialogResult.OK
                         PrintSetting = pDialog.PrinterSettings
                     Case DialogResult.Cancel
+                        modCommon.BarDispose()
                         Exit Sub
                     Case Else
                 End Select
@@ -413,12 +417,14 @@ ExitSub:
             ' This document gets the review-adjustment layout instead of ObjectionPrint.
             AddHandler pd.PrintPage, AddressOf ObjectionPrintResimsa
             pd.PrinterSettings = PrintSetting
-            pd.Print()
+            Try
+                pd.Print()
 
-            DataRowClear()
-            Kibonset()
-
-            modCommon.BarDispose()
+                DataRowClear()
+                Kibonset()
+            Finally
+                modCommon.BarDispose()
+            End Try
         End With
     End Sub
 
