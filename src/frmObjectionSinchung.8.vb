@@ -246,7 +246,7 @@ Partial Public Class frmObjectionSinchung
             Select Case e.KeyCode
                 Case System.Windows.Forms.Keys.Tab
                     ' Rows shorter than 100 are raised to 100, and taller rows keep their height.
-                    If (C = 8 Or C = 10) AndAlso (R > sCellTurnNum.Row.Index Or R < sCellKijun.Row.Index) Then
+                    If (C = 8 Or C = 10) AndAlso (R > sCellTurnNum.Row.Index And R < sCellKijun.Row.Index) Then
                         If CInt(.Rows(R).Height) < 100 Then
                             .Rows(R).Height = 100
                         End If
@@ -263,7 +263,7 @@ Partial Public Class frmObjectionSinchung
                         Case 8, 10
                             ' Moving right from columns 8 and 10 depends on the same row check as
                             ' the height change.
-                            If R > sCellTurnNum.Row.Index Or R < sCellKijun.Row.Index Then
+                            If R > sCellTurnNum.Row.Index And R < sCellKijun.Row.Index Then
                                 If CInt(.Rows(R).Height) < 100 Then
                                     .Rows(R).Height = 100
                                 End If
