@@ -102,7 +102,8 @@ Public Class frmOpenTime
         dt = My_SELECT(myCon, sSql, WSREC.DBDir)
         If dt.Rows.Count < 1 Then
             dt = Nothing
-            ' When the date has no row, the time and flag controls keep their current values.
+            ' When the date has no row, the time control keeps its current value and the flag is cleared.
+            chkJisu.Checked = False
             Exit Sub
         End If
 
@@ -113,7 +114,7 @@ Public Class frmOpenTime
         dt = Nothing
 
         dtpTime.Value = Format(Val(Ymd), "0000-00-00") & " " & Format(Val(Jisu), "00:00")
-        If Trim(Jisuf) = "1" Then chkJisu.Checked = True
+        chkJisu.Checked = (Trim(Jisuf) = "1")
     End Sub
 
 
