@@ -131,7 +131,7 @@ Public Class frmPT
             Return False
         End If
 
-        Dim Ymd As String = Replace(txtYmd.Text, "-", "")
+        Dim Ymd As String = Format(Val(Replace(txtYmd.Text, "-", "")), "00000000")
         ' Example: "20240315" formats to "2024-03-15". Empty text gives Val 0 and "0000-00-00",
         ' which is not a date.
         If Not IsDate(Format(Val(Ymd), "0000-00-00")) Then
@@ -176,7 +176,7 @@ Public Class frmPT
             Return False
         End If
 
-        Dim Ymd = Replace(txtYmd.Text, "-", "")
+        Dim Ymd = Format(Val(Replace(txtYmd.Text, "-", "")), "00000000")
         If Not IsDate(Format(Val(Ymd), "0000-00-00")) Then
             Msg("근무일자 입력이 잘 못되었습니다.!!", MessageBoxButtons.OK, 1, "")
             Return False
