@@ -39,6 +39,7 @@ Public Class frmPandokResultList
 
         Dim WSREC As csCom.gdRecord   'record 구조 변수
         Dim iRow As Integer
+        Dim sDone As New System.Collections.Generic.HashSet(Of String)
 
         ' Old rows are cleared before querying, so an empty result leaves an empty grid.
         If mySheet.RowCount > 0 Then
@@ -65,6 +66,7 @@ Public Class frmPandokResultList
             For Each myRow In Rs.Rows
                 System.Windows.Forms.Application.DoEvents()
                 WSREC = csCom.gdReadFromRs(myRow)   'record 구조 변수
+                If Not sDone.Add(WSREC.Saup & vbTab & WSREC.Chart & vbTab & WSREC.Ymd) Then Continue For
                 sQuery = " SELECT * FROM breport "
                 sQuery = sQuery & " WHERE bre_saup = '" & MySqlHelper.EscapeString(WSREC.Saup & "") & "' "
                 sQuery = sQuery & " AND bre_chart = '" & MySqlHelper.EscapeString(WSREC.Chart & "") & "' "     'Chart
