@@ -29,7 +29,9 @@ Public Class frmSelfSingo
         Dim selectedCode As String = Microsoft.VisualBasic.Left(CmbSaup.SelectedItem, 2)
         ' Combo items are built as doctor_saup followed by " 사업자", so the first two characters are
         ' the doctor_saup value. They index WKSREC.
-        TxtYoyangNum.Text = WKSREC(CInt(selectedCode)).Yoyangno
+        If selectedCode <> "" Then
+            TxtYoyangNum.Text = WKSREC(CInt(selectedCode)).Yoyangno
+        End If
 
         '// 신고일자는 일단 오늘날짜
         TxtSinYmd.Text = Date.Now.ToString("yyyyMMdd")
@@ -74,7 +76,7 @@ Public Class frmSelfSingo
 
         ' Selecting the first item guarantees the load code has a SelectedItem to take the code
         ' from.
-        CmbSaup.SelectedIndex = 0
+        If CmbSaup.Items.Count > 0 Then CmbSaup.SelectedIndex = 0
     End Sub
 
     '// 맥스를 구하는 함수
@@ -84,7 +86,7 @@ Public Class frmSelfSingo
 
         Dim sql As String
 
-        sql = " SELECT ifnull(max(h0702_sinnum), '') as maxx FROM h0702 "
+        sql = " SELECT ifnull(max(s), '') as maxx FROM ( SELECT h0701_sinnum as s FROM h0701 UNION ALL SELECT h0702_sinnum FROM h0702 ) t "
 
         Dim dt As DataTable
         dt = My_SELECT(myCon, sql, WSREC.DBDir)
@@ -96,7 +98,7 @@ Public Class frmSelfSingo
                 Else
                     ' Characters from position 9 onward are the 4-digit counter after the yyyyMMdd
                     ' prefix. For example, a maximum ending in "0041" gives Val = 41, so the next
-                    ' number is "0042". The maximum is taken over all of h0702, not per date, so
+                    ' number is "0042". The maximum is taken over all of h0701 and h0702, not per date, so
                     ' the counter keeps rising across days. Past 9999 the format yields five
                     ' digits. A non-numeric suffix gives Val = 0, so the result is "0001".
                     TxtSInNum.Text = Format(Val(Mid(dt.Rows(0)("maxx"), 9)) + 1, "0000")
@@ -296,7 +298,7 @@ Public Class frmSelfSingo
         Dim chongGunsu As Integer
 
         '// 신고일자가 없으면 신고번호를 추룰할 수 없음
-        If TxtSinYmd.Text = "" Then
+        If TxtSinYmd.Text = "" Or TxtSInNum.Text = "" Then
             MaxNumQuery()
         End If
 
