@@ -781,10 +781,11 @@ Public Class frmSend
                     Easy3.WriteLine(wChar)
                 Next
                 ' After a detail that has sub-rows, BunRecord jumps to the total sub-row count so
-                ' far. Example: detail 1 is numbered 1 and has 3 sub-rows, so Prog becomes 3 and
+                ' far when that is higher, and never moves backwards. Example: detail 1 is numbered
+                ' 1 and has 3 sub-rows, so Prog becomes 3 and
                 ' the next detail is numbered 4. Any change here must keep the .2 numbers and the
                 ' parent numbers in .3 in step.
-                BunRecord = Prog
+                BunRecord = Math.Max(BunRecord, Prog)
             End If
             BunData = Nothing
         Next
@@ -1182,7 +1183,6 @@ Public Class frmSend
                     Msg("KT EDI(VAN)를 설치하시고 작업하세요.!!", MessageBoxButtons.OK, 1, "")
                     Exit Sub
                 End If
-                Shell(wFileName, AppWinStyle.NormalFocus)
                 ProcessStart(wFileName, False)
         End Select
 
