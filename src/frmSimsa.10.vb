@@ -198,9 +198,10 @@ Partial Public Class frmSimsa
         sql += vbCrLf & " AND gn_gidup = " & gData.giDup & " "
         sql += vbCrLf & " AND gn_hcode = '" & SqlText(hCode) & "' "
         If Trim(smCode) <> "" Then sql += vbCrLf & " AND gn_mcode = '" & Format(Val(smCode), "00") & "' "
+        If Trim(emCode) <> "" Then sql += vbCrLf & " AND gn_emcode = @emcode "
         sql += vbCrLf & " AND gn_yakgu = '0' "
 
-        gnDt = My_SELECT(myCon, sql, deR.dbGDbName)
+        gnDt = My_SELECT(myCon, sql, deR.dbGDbName, New With {.emcode = Format(Val(emCode), "00")})
         Dim dr() As DataRow
         If gnDt.Rows.Count = 0 Then
             kumak7 = 0
