@@ -282,7 +282,7 @@ Partial Public Class frmSimsa
    '명단처리
    Private Sub mnuExchange_Click(sender As Object, e As EventArgs) Handles mnuExchange.Click
 
-      Dim i As Integer
+      Dim i As Integer = sprMyungdan.ActiveSheet.ActiveRowIndex
       Dim gData As New GumData
       GDataSet(NewMoni, True, gData)
 
@@ -300,6 +300,7 @@ Partial Public Class frmSimsa
             Me.sprMyungdan_CellDoubleClick(sprMyungdan, New CellClickEventArgs(Nothing, i, 0, 0, 0, MouseButtons.Left, False, False))
          End If
       End If
+      openForm.Dispose()
 
    End Sub
    Private Sub mnuDon_Click(sender As Object, e As EventArgs) Handles mnuDon.Click, mnuDon1.Click
@@ -582,7 +583,7 @@ Partial Public Class frmSimsa
             If Trim(fidText) <> "" Then
                ' Numeric serial input is zero-padded to five digits, so "42" becomes "00042".
                If IsNumeric(fidText) Then fidText = Format(Val(fidText), "00000")
-               SpreadSeek(sprMyungdan, 3, fidText, False, False)
+               SpreadSeek(sprMyungdan, 5, fidText, False, False)
                txtSilyun.Text = ""
                txtSilyun.Visible = False
             End If
