@@ -272,7 +272,7 @@ Next_Page:
         Dim pg As Integer = (Page - 1) * DDk
         Line = 0
         Lr = sprSk.Sheets(0).GetLastNonEmptyRow(NonEmptyItemFlag.Data)
-        For dr = pg To pg + DDk
+        For dr = pg To pg + DDk - 1
             Line = Line + 1
             SkInsert(Lk, sv, Line, dr, (dr = 0), (dr > Lr))
         Next
