@@ -93,9 +93,10 @@ Partial Public Class frmSimsa
             End If
             My_EXECUTE(myCon, Sql, WSREC.DBDir)
         Catch ex As Exception
-            ' The error is logged and not rethrown, so the status save below still runs after a
-            ' failed update.
+            ' The error is logged and the routine returns, so the status save below does not run
+            ' after a failed update.
             ErrLog2(If(Gubun = 0, "입원 화면심사 심사완료,완료취소", "입원 화면심사 삭제") & "시 오류 발생" & vbLf & Sql, False)
+            Exit Sub
         End Try
 
         ' The status save runs only when 청구마감.사용 is set.
@@ -386,6 +387,7 @@ Partial Public Class frmSimsa
                             If fSimsa.skChanged Then
                                 cmdGumsaek_Click(cmdGumsaek, Nothing)
                             End If
+                            fSimsa.Dispose()
                             fSimsa = Nothing
                         End If
                     End With
