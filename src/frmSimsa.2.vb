@@ -53,10 +53,12 @@ Partial Public Class frmSimsa
                     End If
             End Select
 
-            ' Every message, handled above or not, must still reach the base procedure.
-            MyBase.WndProc(m)
         Catch ex As Exception
+            System.Diagnostics.Debug.WriteLine(ex.ToString())
         End Try
+
+        ' Every message, handled above or not, must still reach the base procedure.
+        MyBase.WndProc(m)
     End Sub
 
     'frm결과
@@ -246,10 +248,10 @@ Partial Public Class frmSimsa
             Dim Stype As String
 
             With sprChasu.Sheets(0)
-                ' The lock flag comes from column 0 of the active row, while the claim type comes
-                ' from the clicked row.
+                ' The lock flag and the claim type both come from the active row, the row that the
+                ' menu items act on.
                 ChasuLock = .Cells(.ActiveRowIndex, 0).Value
-                Stype = Trim(.Cells(e.Row, .Columns("청구유형").Index).Value)
+                Stype = Trim(.Cells(.ActiveRowIndex, .Columns("청구유형").Index).Value)
             End With
 
 
@@ -290,7 +292,7 @@ Partial Public Class frmSimsa
         ChasuLock = CType(sprChasu.Sheets(0).Cells(e.Row, 0).Value, Boolean)
 
         '추가청구방식
-        ChasuLock = If(sprChasu.Sheets(0).Cells(e.Row, 4).Value = "추가청구", True, False)
+        ChasuLock = ChasuLock OrElse If(sprChasu.Sheets(0).Cells(e.Row, 4).Value = "추가청구", True, False)
 
         ' If Jogun rejects deR, leave now, before the claim screen or this screen has been
         ' changed.
