@@ -92,8 +92,12 @@ Public Class EDIReadyTests
                 Assert.True(main.EDIReadyJogun(f.deR, True, False))
                 OnePatient(f.deR)
                 Assert.True(modChunggu.EDIDirSeek(f.deR.dbYm, "08"))
+                ' A doctor count of the month (gh) goes into the first statement's MT025 notes.
+                My_EXECUTE(myCon, "INSERT INTO gh (gh_saup, gh_ymd, gh_doctor, gh_movesu) VALUES ('01', '20261102', '2', '2')", WSREC.DBDir)
                 Dim args = CallPrivate(f, "V090Ready", "091", "12345678", False)
+                My_EXECUTE(myCon, "DELETE FROM gh WHERE gh_ymd = '20261102'", WSREC.DBDir)
                 Assert.True(CBool(args(2)))
+                Assert.Equal(1, CInt(My_SELECT(myCon, $"SELECT COUNT(*) FROM gc{f.deR.dbGFile} WHERE gc_spcode = 'MT025' AND gc_ymd = '20261102'", f.deR.dbGDbName).Rows(0)(0)))
 
                 Dim file = Path.Combine(modChunggu.EDISendDir, "2026110001.ghp")
                 Assert.True(IO.File.Exists(file), file)
@@ -215,13 +219,15 @@ Public Class EDIReadyTests
             End Sub)
     End Sub
 
-    <Fact>
-    Public Sub Home_nurse_days_are_saved_for_the_claim_month()
+    <Theory>
+    <InlineData("12345")>
+    <InlineData("1234567")>
+    Public Sub Home_nurse_days_are_saved_for_the_claim_month(meonheo As String)
         TableExist(myCon, "", WSREC.DBDir, "docilsu", True)
         My_EXECUTE(myCon, "DELETE FROM docilsu WHERE di_ym = '202611'", WSREC.DBDir)
         My_EXECUTE(myCon, "DELETE FROM employee WHERE emp_code = 'N30'", WSREC.DBDir)
-        My_EXECUTE(myCon, "INSERT INTO employee (emp_code, emp_meonheo, emp_name, emp_bcode, emp_ymd, emp_eymd)
-                   VALUES ('N30', '12345', '간호사', '30', '20200101', '20991231')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO employee (emp_code, emp_meonheo, emp_name, emp_bcode, emp_ymd, emp_eymd)
+                   VALUES ('N30', '{meonheo}', '간호사', '30', '20200101', '20991231')", WSREC.DBDir)
         ' As the home nursing button (btnGajung) of the preparation screen opens it: home nurse working days (diIndex 2).
         Dim f As New frmDoctorIlsu With {.diIndex = "2"}
         Using New MessageCloser
@@ -229,12 +235,12 @@ Public Class EDIReadyTests
                 Assert.True(f.firstSetting("202611", "0", "2"))
                 f.Show()
                 Application.DoEvents()
-                Assert.Equal("12345", Ctl(Of Control)(f, "txtDoctorNO").Text)
+                Assert.Equal(meonheo, Ctl(Of Control)(f, "txtDoctorNO").Text)
                 Ctl(Of Control)(f, "txtJinilsu").Text = "20"
                 Ctl(Of Button)(f, "cmdSave").PerformClick()
                 Dim r = My_SELECT(myCon, "SELECT di_index, di_saup, di_week, di_jinchal, di_doctorno, di_jinilsu FROM docilsu WHERE di_ym = '202611'", WSREC.DBDir)
                 Assert.Equal(1, r.Rows.Count)
-                Assert.Equal("2 01 0 N30 12345 20", String.Join(" ", r.Rows(0).ItemArray.Select(Function(v) Trim(v & ""))))
+                Assert.Equal($"2 01 0 N30 {meonheo} 20", String.Join(" ", r.Rows(0).ItemArray.Select(Function(v) Trim(v & ""))))
             Finally
                 f.Close()
                 My_EXECUTE(myCon, "DELETE FROM docilsu WHERE di_ym = '202611'", WSREC.DBDir)
