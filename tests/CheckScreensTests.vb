@@ -291,6 +291,73 @@ Public Class CheckScreensTests
     End Sub
 
     <Fact>
+    Public Sub Open_time_shows_the_flag_of_the_day_picked()
+        My_EXECUTE(myCon, $"DELETE FROM gh WHERE gh_saup = '99' AND gh_ymd LIKE '{Ym}%'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gh (gh_saup, gh_ymd, gh_doctor, gh_movesu, gh_jinsu, gh_username) VALUES ('99', '{Ym}10', '0930', '1', '', ''), ('99', '{Ym}11', '0900', '0', '', '')", WSREC.DBDir)
+        Try
+            WithCheck(Sub(main, chk)
+                          OnDialog(Function(x) TypeOf x Is frmOpenTime,
+                                   Sub(f)
+                                       Dim ymd = Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpYmd")
+                                       ymd.Value = New Date(2026, 7, 10)
+                                       Invoke(f, "dtpYmd_Click", f, EventArgs.Empty)
+                                       ymd.Value = New Date(2026, 7, 11)
+                                       Invoke(f, "dtpYmd_Click", f, EventArgs.Empty)
+                                       Assert.False(Ctl(Of DevComponents.DotNetBar.Controls.CheckBoxX)(f, "chkJisu").Checked)
+                                       Invoke(f, "cmdSave_Click", f, EventArgs.Empty)
+                                   End Sub,
+                                   Sub() Invoke(chk, "cmdOpenTime_Click", chk, EventArgs.Empty))
+                      End Sub, runCheck:=False)
+            Assert.Equal({"20260710|0930|1", "20260711|0900|0"}, Lines(WSREC.DBDir, "gh_ymd, gh_doctor, gh_movesu", $"FROM gh WHERE gh_saup = '99' AND gh_ymd LIKE '{Ym}%' ORDER BY gh_ymd"))
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM gh WHERE gh_saup = '99' AND gh_ymd LIKE '{Ym}%'", WSREC.DBDir)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Error_list_excludes_the_error_of_the_row_right_clicked()
+        MakeOutpatient("jinryo01", "05")
+        Try
+            WithCheck(Sub(main, chk)
+                          My_EXECUTE(myCon, $"INSERT INTO {ErrorTable()} (err_index, err_saup, err_weibgu, err_chart, err_yuhyung, err_errorcode, err_errorname, err_ymd, err_jy, err_yscode, err_ycode) " &
+                                            $" VALUES ('A', '01', '2', '{Chart}', '04', '120', '면허', '{Ym}05', '1', '', ''), ('A', '01', '2', '{Chart}', '04', '73', '오류', '{Ym}05', '1', '', '')", "test")
+                          Invoke(chk, "cmdError_Click", chk, EventArgs.Empty)
+                          Dim f = Application.OpenForms.OfType(Of frmCheckErrorList)().Single()
+                          Dim sh = Ctl(Of FpSpread)(f, "sprError").ActiveSheet
+                          Dim rowOf = Function(code As String) Enumerable.Range(0, sh.RowCount).Single(Function(r) sh.Cells(r, 0).Text = Chart AndAlso sh.Cells(r, sh.Columns("에러코드").Index).Text = code)
+                          sh.ActiveRowIndex = rowOf("120")
+                          Invoke(f, "sprError_CellClick", f, New CellClickEventArgs(sh, rowOf("73"), 0, 0, 0, MouseButtons.Right, False, False))
+                          Dim menu = Field(Of ContextMenuStrip)(f, "ctmsMenu")
+                          menu.Close()
+                          Invoke(f, "mnuException_Click", menu.Items("mnuException"), EventArgs.Empty)
+                          Assert.Equal({"73|0"}, Lines(WSREC.DBDir, "eel_errorcode, eel_dc", $"FROM exerrorlist WHERE eel_chart = '{Chart}'"))
+                      End Sub)
+        Finally
+            ClearPatient()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Doctor_days_open_the_row_double_clicked()
+        ClearPatient()
+        My_EXECUTE(myCon, "INSERT INTO docilsu (di_index, di_saup, di_ym, di_weibgu, di_week, di_jinchal, di_doctorno, di_doctorname, di_doctorsu, di_movesu, di_jinilsu) " &
+                          $" VALUES ('0', '01', '{Ym}', '2', '0', '01', '12345', '김의사', '1', 0, 3), ('0', '01', '{Ym}', '2', '0', '02', '23456', '이의사', '1', 0, 7)", WSREC.DBDir)
+        Try
+            WithCheck(Sub(main, chk)
+                          OnDialog(Function(x) TypeOf x Is frmDocIlsu,
+                                   Sub(f)
+                                       Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(0)
+                                       Invoke(f, "sprList_CellDoubleClick", f, Click(sh, 1, 0))
+                                       Assert.Equal({"23456", "7"}, {Ctl(Of TextBox)(f, "txtDoctorNO").Text, Ctl(Of TextBox)(f, "txtJinilsu").Text})
+                                   End Sub,
+                                   Sub() Invoke(chk, "cmdDocIlsu_Click", chk, EventArgs.Empty))
+                      End Sub, runCheck:=False)
+        Finally
+            ClearPatient()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub Tongwon_periods_are_saved_for_the_year()
         My_EXECUTE(myCon, $"DELETE FROM tr WHERE tr_chart = '{Chart}'", WSREC.DBDir)
         Try
