@@ -12,8 +12,8 @@ Partial Public Class frmEDIBohoJungsanPrint
     ''' <summary>
     ''' Fills the grid with two lines per joined record for one month. The earlier review goes on
     ''' the first line and the settlement review on the second. Ym must match the first six
-    ''' characters of f0501_tymd. An empty result returns before RowCount is set, so the grid keeps
-    ''' whatever it showed before.
+    ''' characters of f0501_tymd. An empty result empties the grid, so it does not keep what it
+    ''' showed before.
     ''' </summary>
     Private Sub TotalList(ByVal Ym As String)
 
@@ -35,6 +35,7 @@ Partial Public Class frmEDIBohoJungsanPrint
         dt = My_SELECT(myCon, SQL, "")
 
         If dt.Rows.Count = 0 Then
+            sprJungsan.Sheets(0).RowCount = 0
             dt = Nothing
             Exit Sub
         End If
@@ -51,6 +52,7 @@ Partial Public Class frmEDIBohoJungsanPrint
             r = dt.Rows.Count
             ' Each record takes two sheet rows, so 150 records give 300 rows. Row must advance by
             ' exactly two per record to stay within this count.
+            .RowCount = 0
             .RowCount = r * 2
 
             lngCnt = 0
@@ -239,6 +241,7 @@ Partial Public Class frmEDIBohoJungsanPrint
                 Call BorderSet(sprJungsan.Sheets(0), Row, 0, Row, .ColumnCount - 1, New ComplexBorderSide(ComplexBorderSideStyle.DoubleLine, Color.Blue), False, False, False, True)
                 Row = Row + 1
 
+                lngCnt += 1
                 BarValue(lngCnt, r, "")
 
             Next dr
