@@ -25,9 +25,10 @@ Partial Public Class frmEDIBohumJungsanPrint
         SQL = SQL & ControlChars.CrLf & " ORDER BY f0403_jupsuno ASC, f0403_yeonno ASC, f0403_jilyun ASC, f0403_milyun ASC "
 
         Dim MyData As DataTable = My_SELECT(myCon, SQL, "")
-        ' With no matching records the method returns before the progress bar is shown, and the
-        ' sheet keeps whatever rows it already had.
+        ' With no matching records the sheet is emptied and the method returns before the
+        ' progress bar is shown.
         If MyData.Rows.Count = 0 Then
+            sprJungsan.Sheets(1).RowCount = 0
             MyData = Nothing
             Exit Sub
         End If
