@@ -92,6 +92,7 @@ Partial Public Class frmEDIBohumSimsaPrint
                 ' Adds 10% to the preferred height.
                 .Rows(Row).Height = .GetPreferredRowHeight(Row) * 1.1
                 Row += 1
+                DuringCount += 1
 
                 Call BarValue(DuringCount, NRowCount, "")
             Next
@@ -125,7 +126,7 @@ Partial Public Class frmEDIBohumSimsaPrint
             Case Else : Exit Sub
         End Select
 
-        SaveExcel("요양급여비용 심사결과통보서 (" + strTitle + ")", sprF, True)
+        SaveExcel("요양급여비용 심사결과통보서 " + strTitle, sprF, True)
     End Sub
 
 End Class
