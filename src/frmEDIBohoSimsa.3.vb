@@ -21,7 +21,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim OSNum As String
         Dim SQL As String
         ' Only a result of 2 from Msg skips the delete; any other result goes ahead.
-        If CStr(Msg("심사조정청구를 취소하시겠습니까?", MessageBoxButtons.OK, 1, "")) <> 2 Then
+        If CStr(Msg("심사조정청구를 취소하시겠습니까?", MessageBoxButtons.OKCancel, 1, "")) <> 2 Then
 
             JupNum = lblJupNum.Text
             McNum = lblMcNum.Text
@@ -42,7 +42,7 @@ Partial Public Class frmEDIBohoSimsa
             SQL = SQL & " AND op_mcnum = '" & SqlText(McNum) & "'  "
             SQL = SQL & " AND op_schasu = '" & SqlText(SChasu) & "'  "
             SQL = SQL & " AND op_tymd = '" & SqlText(Tymd) & "'  "
-            SQL = SQL & " AND op_milyun = '" & SqlText(Milyun) & "'  "
+            SQL = SQL & " AND op_milyun = '" & SqlText(Format(Val(Milyun), "00000")) & "'  "
             SQL = SQL & " AND ( op_julnum = '" & SqlText(OSNum) & "' OR op_julnum = '" & SqlText(OSNum2) & "'  ) "
             My_EXECUTE(myCon, SQL, "")
 
@@ -63,7 +63,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim SQL As String
         ' Only a result of 2 from Msg skips the delete. Matches the same keys as btnJaeCancel, but
         ' in table op.
-        If CStr(Msg("이의신청을 취소하시겠습니까?", MessageBoxButtons.OK, 1, "")) <> 2 Then
+        If CStr(Msg("이의신청을 취소하시겠습니까?", MessageBoxButtons.OKCancel, 1, "")) <> 2 Then
             JupNum = lblJupNum.Text
             McNum = lblMcNum.Text
             SChasu = lblSChasu.Text
@@ -80,7 +80,7 @@ Partial Public Class frmEDIBohoSimsa
             SQL = SQL & " AND op_mcnum = '" & SqlText(McNum) & "' "
             SQL = SQL & " AND op_schasu = '" & SqlText(SChasu) & "' "
             SQL = SQL & " AND op_tymd = '" & SqlText(Tymd) & "' "
-            SQL = SQL & " AND op_milyun  = '" & SqlText(Milyun) & "' "
+            SQL = SQL & " AND op_milyun  = '" & SqlText(Format(Val(Milyun), "00000")) & "' "
             SQL = SQL & " AND op_gyobu = '" & SqlText(OGubun) & "' "
             SQL = SQL & " AND ( op_julnum = '" & SqlText(OSNum) & "' "
             SQL = SQL & " OR op_julnum = '" & SqlText(OSNum2) & "' ) "
@@ -212,7 +212,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim Bunryu As String
 
         ' Only a result of 2 from Msg skips the delete.
-        If CStr(Msg("원외처방이의신청을 취소하시겠습니까?", MessageBoxButtons.OK, 1, "")) <> 2 Then
+        If CStr(Msg("원외처방이의신청을 취소하시겠습니까?", MessageBoxButtons.OKCancel, 1, "")) <> 2 Then
             JupNum = lblJupNum.Text
             McNum = lblMcNum.Text
             SChasu = lblSChasu.Text
@@ -231,7 +231,7 @@ Partial Public Class frmEDIBohoSimsa
             OSMunjin = OSMunjin & " AND op_mcnum = '" & SqlText(McNum) & "' "
             OSMunjin = OSMunjin & " AND op_schasu = '" & SqlText(SChasu) & "' "
             OSMunjin = OSMunjin & " AND op_tymd = '" & SqlText(Tymd) & "' "
-            OSMunjin = OSMunjin & " AND op_milyun  = '" & SqlText(Milyun) & "' "
+            OSMunjin = OSMunjin & " AND op_milyun  = '" & SqlText(Format(Val(Milyun), "00000")) & "' "
             OSMunjin = OSMunjin & " AND op_gyobu = '" & SqlText(Bunryu) & "' "
             OSMunjin = OSMunjin & " AND op_julnum = '" & SqlText(OSNum) & "' "
             My_EXECUTE(myCon, OSMunjin, "")
