@@ -149,9 +149,9 @@ Partial Public Class frmSimsa
 
                 End Try
 
+nextBun:
                 Row += 1
 
-nextBun:
             Next
 
             ' This drops the trailing blank rows left by the over-allocation above, so RowCount
