@@ -370,7 +370,7 @@ Public Class EDIMoreTests
     <InlineData("F060", 3403, "frmEDIBohoSimsa", "frmEDIBohoSimsaPrint")>
     Public Sub Review_result_opens_its_modal_list_and_print_screens(seosik As String, code As Long, screen As String, print As String)
         Dim t = "f0" & Mid(seosik, 3, 1) & "0"
-        ReceiveCleanup(t & "1", t & "2", "f0203")
+        ReceiveCleanup(t & "1", t & "2", "f0203", "f0603", "f0607")
         Dim chungguNo = Ym & "8801"
         Dim key = Rec("2026A077", 8, "7700020", 7, "00001", 5, "001", 3, chungguNo, 10, "00001", 5, "홍길동", 20)
         WriteSam(seosik & ".1", Rec("092", 3, "2026A077", 8, seosik, 4, Ymd, 8, "12345678", 8, "01", 2, "7700020", 7, "00001", 5, "001", 3,
@@ -384,6 +384,12 @@ Public Class EDIMoreTests
         Else
             WriteSam("F060.2", key & Rec("12345678", 8, "홍부모", 20, "1", 1, "2", 2, "", 13, "0", 1, "05", 2, "", 35, "M001", 4) & "0000020000" & Zeros(17) & "1" & Zeros(29) &
                      Rec("001", 3, "000", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
+            ' Two claimed items and two adjusted lines of the claim (run 7), whose statement tables hold neither.
+            Sql($"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801; INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han, chasu_week) VALUES ('{Ym}', 8801, '01', '2', 'b', 'e', '7', 'N', '0')")
+            For Each tb In {"f0603", "f0607"}
+                Sql($"INSERT INTO {tb} ({tb}_schasu, {tb}_jupnum, {tb}_mcnum, {tb}_chilyun, {tb}_cnum, {tb}_milyun, {tb}_julnum) VALUES " &
+                    $"('2026A077', '7700020', '00001', '001', '{chungguNo}', '00001', 1), ('2026A077', '7700020', '00001', '001', '{chungguNo}', '00001', 2)")
+            Next
         End If
         RunViewer(code, screen,
                   Sub(f)
@@ -403,6 +409,12 @@ Public Class EDIMoreTests
                           Handler(f, "sprList_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprList").Sheets(0), 0, 1, 0, 0, MouseButtons.Left, False, False))
                           Dim lines = Ctl(Of FpSpread)(f, "sprF").Sheets(0)
                           Assert.Equal({"1 줄1 조정", "10 줄10 조정", "11 줄11 조정"}, Enumerable.Range(0, lines.RowCount).Select(Function(i) lines.Cells(i, 0).Text & " " & lines.Cells(i, 20).Text))
+                      Else
+                          ' Each claimed item (with its check box) and each adjusted line keeps its own row.
+                          Handler(f, "sprList_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprList").Sheets(0), 0, 1, 0, 0, MouseButtons.Left, False, False))
+                          Dim sh = Ctl(Of FpSpread)(f, "sprF").Sheets
+                          Assert.Equal({"1 True", "2 True"}, Enumerable.Range(0, sh(0).RowCount).Select(Function(i) sh(0).Cells(i, 0).Text & " " & (TypeOf sh(0).Cells(i, 21).CellType Is CellType.CheckBoxCellType)))
+                          Assert.Equal({"1", "2"}, Enumerable.Range(0, sh(1).RowCount).Select(Function(i) sh(1).Cells(i, 0).Text))
                       End If
                       Dim shown As String = Nothing
                       Using New ModalDriver(print, Sub(p) shown = Ctl(Of Control)(p, "lblJupsuNum").Text)
@@ -410,7 +422,9 @@ Public Class EDIMoreTests
                       End Using
                       Assert.Equal("7700020", shown)
                   End Sub)
-        ReceiveCleanup(t & "1", t & "2", "f0203")
+        ReceiveCleanup(t & "1", t & "2", "f0203", "f0603", "f0607")
+        Sql($"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801")
+        Sql($"DROP TABLE IF EXISTS gieb7{Ym}, gneb7{Ym}", "gdisk01")
     End Sub
 
     ''' <summary>
