@@ -492,6 +492,8 @@ Public Class EDIMoreTests
                       Assert.Equal(1, Ctl(Of FpSpread)(f, "sprN1303").Sheets(0).RowCount)
                       Press(f, "btnPrint")
                       Dim p = Opened("frmEDICARDecisionPrint")
+                      ' The print form gets the insurer's name as the list shows it.
+                      Assert.Equal(list.Cells(r, 0).Text, Ctl(Of Control)(p, "lblJaboKiho").Text)
                       Press(p, "btnSearch")
                       Assert.Contains("30,000", AllText(Ctl(Of FpSpread)(p, "sprList").Sheets(0)))
                   End Sub, hira:=False, jabo:=True)

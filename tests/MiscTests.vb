@@ -242,6 +242,8 @@ Public Class ObjectionTests
                            s.Cells(r, 7).Value = "1,500"
                            s.Cells(r, 9).Value = "검사 필요성 인정 요청"
                            If table = "resimsa" Then s.Cells(r, 10).Value = "A1"
+                           ' A non-numeric 순번 ends the request's lines.
+                           If table = "op" Then s.Cells(r + 1, 0).Value = "-"
                        End Sub
             fill()
 
@@ -305,7 +307,12 @@ Public Class SelfSingoTests
             Call New clsChunggu().SelfSingoStart()
             Application.DoEvents()
             Dim f = Application.OpenForms.OfType(Of frmSelfSingo)().Single()
+            ' A report saved with its header alone keeps its number: the next report gets a new one.
+            Dim first = Ctl(Of Control)(f, "TxtSinYmd").Text & Ctl(Of Control)(f, "TxtSInNum").Text
+            Ctl(Of Control)(f, "TxtDamdang").Text = "이약사"
+            Ctl(Of Control)(f, "CmdSave").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "CmdSave"), Nothing)
             Dim sinNum = Ctl(Of Control)(f, "TxtSinYmd").Text & Ctl(Of Control)(f, "TxtSInNum").Text
+            Assert.NotEqual(first, sinNum)
             Ctl(Of Control)(f, "TxtDamdang").Text = "이약사"
             Ctl(Of Control)(f, "btnRowAdd").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "btnRowAdd"), Nothing)
             Dim s = Ctl(Of FpSpread)(f, "sprUseYs").Sheets(0)
