@@ -142,9 +142,8 @@ Partial Public Class frmDataMove
         For n1 As Integer = tDate To CInt(MovR.eYmd)
 
             With sprDataMove.Sheets(1)
-                ' Only "-" is stripped here, so the reset gives yyyyMMdd only where the short date
-                ' pattern is year-month-day with "-" separators.
-                If LfromDate.Day = "1" Then n1 = Replace(LfromDate.ToShortDateString, "-", "")
+                ' On the first of a month n1 is reset to that date as yyyyMMdd.
+                If LfromDate.Day = "1" Then n1 = Format(LfromDate, "yyyyMMdd")
                 .ColumnHeader.Cells(0, 8 + vCol).Text = LfromDate.Day
                 ' The header shows only the day number, and the full date is kept in the tag.
                 .Columns(8 + vCol).Tag = n1
