@@ -160,6 +160,8 @@ Partial Public Class frmChungMyungdan
                 Application.DoEvents()
 
                 If _frmChungGu.subFormEnd Then
+                    _frmChungGu.subFormIng = False
+                    cBar.Visible = False
                     Exit Sub
                 End If
 
@@ -191,7 +193,11 @@ Partial Public Class frmChungMyungdan
             With sprMyungdan.Sheets(1)
                 For inC = 0 To .RowCount - 1
                     Application.DoEvents()
-                    If _frmChungGu.subFormEnd Then Exit Sub
+                    If _frmChungGu.subFormEnd Then
+                        _frmChungGu.subFormIng = False
+                        cBar.Visible = False
+                        Exit Sub
+                    End If
                     ' The row Tag is used as a chungRecord, so SpreadDisplay must have set it for
                     ' every row.
                     motherRe = .Rows(inC).Tag
