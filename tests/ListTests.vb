@@ -227,6 +227,10 @@ Public Class ListTests
             Next
             Assert.StartsWith("%PDF", page)
             Assert.EndsWith("%%EOF", page)
+            ' An amount past single precision (2^24) is listed to the won.
+            Sql("UPDATE gieb1202611 SET gi_chung = 20000001 WHERE gi_chart = '7301'", "gdisk01")
+            Click(f, "btnOk")
+            Assert.Equal("20,000,001", sh.Cells(0, 10).Text)
             f.Close()
         End Using
         main.Close()
@@ -342,6 +346,12 @@ Public Class ListTests
             Assert.Equal(15000L, CLng(moved.Rows(0)("jr_chong")))
             Dim codes = My_SELECT(myCon, "SELECT jy_yscode FROM cjy202611 WHERE jy_chart LIKE '000076%' ORDER BY jy_dup", "jinryo01")
             Assert.Equal({"AA154", "643301"}, codes.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            f.Close()
+            ' An end date picked by hand keeps its time of day: the list is the same.
+            Ctl(Of DateTimePicker)(main, "dtpEymd").Value = New Date(2026, 11, 30, 15, 30, 0)
+            f = OpenScreen(Of frmDataMove)(main, "btnDataMove")
+            sh = Ctl(Of FpSpread)(f, "sprDataMove").Sheets(1)
+            Assert.Contains("00007602", Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text))
             f.Close()
         End Using
         main.Close()
