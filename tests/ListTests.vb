@@ -239,6 +239,30 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub ChungboPrint_groups_the_claims_by_benefit_number()
+        Sql("CALL make_claim_tables('gdisk01', 'eb1202611')")
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7311', '7312', '7313')", "gdisk01")
+        Dim main = OpenMain()
+        Using New MessageCloser
+            Ctl(Of CheckBox)(main, "optBo").Checked = True
+            Dim week = Ctl(Of ComboBox)(main, "cmbWeek").SelectedValue & ""
+            ' Benefit numbers B, A, B in chart order: the two B claims share one subtotal.
+            Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_inymd, gi_dup, gi_sutak, gi_chong, gi_jungno) VALUES
+                 ('{week}', '01', '2', '05', '7311', '20261103', 1, '50', 30000, 'B'),
+                 ('{week}', '01', '2', '05', '7312', '20261104', 1, '50', 20000, 'A'),
+                 ('{week}', '01', '2', '05', '7313', '20261105', 1, '50', 10000, 'B')", "gdisk01")
+            Dim f = OpenScreen(Of frmChungboPrint)(main, "btnChungboPrint")
+            Click(f, "btnOk")
+            Dim sh = Ctl(Of FpSpread)(f, "sprPrint").Sheets(0)
+            Assert.Equal({"7312", "", "7311", "7313", "", ""}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, 0).Text))
+            Assert.Equal("40,000", sh.Cells(4, 8).Text)
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7311', '7312', '7313')", "gdisk01")
+    End Sub
+
+    <Fact>
     Public Sub ChungHyunHyang_fills_the_claim_cover_sheet_from_the_run()
         Sql("CALL make_claim_tables('gdisk01', 'eb1202611')")
         Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7401', '7402', '7403')", "gdisk01")
