@@ -151,6 +151,25 @@ Public Class EDIReadyMoreTests
         BuildOne("optJabo", False, han, method, ver, "70", headFile, head, patFile, patRec, nameAt, juminAt)
     End Sub
 
+    ''' <summary>
+    ''' Oriental car insurance, additional claim (추가청구): C110.1 keeps its 2-place reason field, so the name stays at 97, and the
+    ''' batch list shows the claim date, the insurance kind and the insurer under their headers (9 청구일자, 10 보험유형, 11 자보기호).
+    ''' </summary>
+    <Fact>
+    Public Sub Car_insurance_additional_claim_keeps_its_layout_and_lists_the_insurer()
+        WithKind("optJabo", False, True,
+            Sub(main, f)
+                Patient(f.deR, f.deR.dbSYuhyung, "70", "0100001", "010")
+                f.deR.dbChunggu = 2
+                Assert.True(Build(f, "V010JaboReady_Han", "010"), String.Join(" / ", MessageCloser.Texts))
+                Assert.Equal("홍길동" & Space(14), Field(Records(SendFile("C110.1"))(0), 97, 20))
+                Assert.True(f.EDIChasuLoad(Ym))
+                Dim s = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprChasuList").Sheets(0)
+                Assert.Equal(Format(Val(f.deR.dbCymd), "0000-00-00") & " 자보 " & modChunggu.brNameSeek("090100001"),
+                             s.Cells(0, 9).Text & " " & s.Cells(0, 10).Text & " " & s.Cells(0, 11).Text)
+            End Sub)
+    End Sub
+
     ''' <summary>Oriental health insurance: H010 header and K020 details (made only with an oriental doctor's Saturday/holiday work).</summary>
     <Theory>
     <InlineData("V087Ready_Han", "0910912026100001H010123456781")>
