@@ -178,6 +178,18 @@ Public Class EDIReadyMoreTests
         BuildOne("optBohum", False, True, method, "091", "40", "H010", head, "K020.1", 0, 104, 124)
     End Sub
 
+    ''' <summary>Oriental K020.3 of a claim totalled before version 087: a negative amount is right-aligned in its 10 places ("     -1500").</summary>
+    <Fact>
+    Public Sub Hanbang_old_version_line_with_a_negative_amount_keeps_all_its_digits()
+        WithKind("optBohum", False, True,
+            Sub(main, f)
+                Patient(f.deR, "04", "40", ver:="086")
+                My_EXECUTE(myCon, $"UPDATE gn{f.deR.dbGFile} SET gn_kumak = -1500", f.deR.dbGDbName)
+                Assert.True(Build(f, "V087Ready_Han", "091"), String.Join(" / ", MessageCloser.Texts))
+                Assert.Contains("     -1500", KSC.GetString(Records(SendFile("K020.3"))(0)))
+            End Sub)
+    End Sub
+
     ''' <summary>
     ''' Comwel M010/M020 (western) and M010/M021 (oriental). Outpatient counts and amounts are right-aligned like the other fields (field 2),
     ''' the treatment lines' (M020.3) calculation kind takes one place even when empty. Oriental looks the diagnosis name up in sk.
