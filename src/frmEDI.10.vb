@@ -164,7 +164,7 @@ Partial Public Class frmEDI
 
     End Sub
 
-    Private Sub F0607Save(ByVal LineRec As String, ByVal Dup As Long, ByVal svKey As String)
+    Private Sub F0607Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
 
         Dim ChungguNO As String = Trim(HLeft(LineRec, 8))
         Dim JupsuNO As String = Trim(HMid(LineRec, 9, 7)) '접수번호(7)
@@ -255,7 +255,7 @@ Partial Public Class frmEDI
 
     End Sub
 
-    Private Sub F0608Save(ByVal LineRec As String, ByVal Dup As Long, ByVal svKey As String)
+    Private Sub F0608Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
 
         Dim ChungguNO As String = Trim(HLeft(LineRec, 8))
         Dim JupsuNO As String = Trim(HMid(LineRec, 9, 7)) '접수번호(7)
@@ -264,8 +264,6 @@ Partial Public Class frmEDI
         If Trim(Ret) = "" Then Return
 
         Dim SqlKey As String
-
-        Dup = 0
 
         If Trim(Ret) >= "089" Then
             Dim McNO As String = Trim(HMid(LineRec, 16, 5)) '목차번호 (5)
