@@ -71,7 +71,7 @@ Partial Public Class frmEDI
 
     End Sub
 
-    Private Sub F0406Save(LineRec As String, Dup As Long, svKey As String)
+    Private Sub F0406Save(LineRec As String, ByRef Dup As Long, ByRef svKey As String)
 
         Dim jChasu, Tymd, Jupsu, ChIlyun As String
         Dim Bunho, Julno, SutakKiho, SutakKumak As String
