@@ -20,7 +20,7 @@ Partial Public Class frmEDI
     ''' next 8. Each field's start plus its width gives the next field's start within every layout
     ''' below. Nothing is written when the version check returns blank.
     ''' </summary>
-    Private Sub F0504Save(ByVal LineRec As String, ByVal Dup As Long, ByVal svKey As String)
+    Private Sub F0504Save(ByVal LineRec As String, ByRef Dup As Long, ByRef svKey As String)
         Dim SL_f0504_jchasu As String = ""
         Dim SL_f0504_tymd As String = ""
         Dim SL_f0504_jupsuno As String = ""
