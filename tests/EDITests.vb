@@ -44,7 +44,7 @@ Public Class EDITests
     End Function
 
     Private Shared Sub Cleanup()
-        TableCreate(myCon, "", WSREC.DBDir, New String() {"chasu", "f0101", "f0102", "f0103", "f0201", "f0202", "f0601", "f0602", "n0101", "n0102", "n0103"})
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"chasu", "f0101", "f0102", "f0103", "f0201", "f0202", "f0203", "f0601", "f0602", "f0603", "f0604", "n0101", "n0102", "n0103"})
         My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno IN (8801, 8802)", WSREC.DBDir)
         My_EXECUTE(myCon, "DELETE FROM f0101 WHERE f0101_chamgo LIKE '%EDITEST%'", WSREC.DBDir)
         My_EXECUTE(myCon, "DELETE FROM f0102 WHERE f0102_jupnum LIKE '88000%'", WSREC.DBDir)
@@ -52,7 +52,7 @@ Public Class EDITests
         For Each t In {"f0201", "f0601"}
             My_EXECUTE(myCon, $"DELETE FROM {t} WHERE {t}_chamgo LIKE '%EDITEST%'", WSREC.DBDir)
         Next
-        For Each t In {"f0202", "f0602"}
+        For Each t In {"f0202", "f0602", "f0203", "f0603", "f0604"}
             My_EXECUTE(myCon, $"DELETE FROM {t} WHERE {t}_jupnum LIKE '88000%'", WSREC.DBDir)
         Next
         My_EXECUTE(myCon, "DELETE FROM n0101 WHERE n0101_acnumber LIKE '88000%'", WSREC.DBDir)
@@ -165,7 +165,12 @@ Public Class EDITests
             ' Site code(8) householder(20) coverage(1) care type(2) resident number(13) duty injury(1) type(2) detail(35) copay type(4) claimed amounts(18x10, first is the total) type(1) reviewed amounts(29x10)
             WriteSam("F060.2", key & Rec("12345678", 8, "홍부모", 20, "1", 1, "2", 2, "", 13, "0", 1, "05", 2, "", 35, "M001", 4) & "0000020000" & Zeros(17) & "1" & Zeros(29) &
                      Rec("001", 3, "000", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
+            ' Statement amounts (.4): counts and amounts of 6/12 places; the adjusted amount follows its count (733).
+            WriteSam("F060.4", Left(key, 33) & "1" & New String("0"c, 698) & "000001" & "000000012345" & New String("0"c, 50))
         End If
+        ' Two adjustments (.3) of one line: numbered 1 and 2, the second does not replace the first.
+        Dim adj = Function(sayu As String) Left(key, 38) & Rec("0001", 4, "1", 1, "", 9) & New String("0"c, 51) & Rec(sayu, 2, "", 4) & "0000001000" & Rec("", 2, "조정", 10)
+        WriteSam(seosik & ".3", adj("A1"), adj("B2"))
         Dim main = OpenMain()
         Using New MessageCloser
             EDIMenu(main, code)
@@ -178,6 +183,8 @@ Public Class EDITests
             Assert.Equal(1, det.Rows.Count)
             Assert.Equal("홍길동", det.Rows(0)($"{t}2_suname"))
             Assert.Equal(20000.0, CDbl(det.Rows(0)($"{t}2_cchongkumak")))
+            Assert.Equal({1.0, 2.0}, Rows($"SELECT {t}3_dup FROM {t}3 WHERE {t}3_jupnum = '8800002' ORDER BY 1").Rows.Cast(Of DataRow).Select(Function(r) CDbl(r(0))))
+            If seosik = "F060" Then Assert.Equal(12345.0, CDbl(Rows("SELECT f0604_jchongsogae FROM f0604 WHERE f0604_jupnum = '8800002'").Rows(0)(0)))
             Dim f = Opened(screen)
             Assert.NotNull(f)
             Dim spr = Ctl(Of FpSpread)(f, "sprF1").Sheets(0)
