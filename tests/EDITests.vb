@@ -210,7 +210,11 @@ Public Class EDITests
             Dim n2 = Rows("SELECT * FROM n0102 WHERE n0102_acnumber = '8800003'")
             Assert.Equal(1, n2.Rows.Count)
             Assert.Equal(54321.0, CDbl(n2.Rows(0)("n0102_chungkumak")))
-            Assert.Equal("보험사 확인 필요", Rows($"SELECT n0103_sayu FROM n0103 WHERE n0103_chungguno = '{ChungguNo}'").Rows(0)(0))
+            ' The site code comes from the header (n0101) and the insurer code from the receipt line, through the version lookups.
+            Assert.Equal("12345678", n2.Rows(0)("n0102_yoyangkiho"))
+            Dim n3 = Rows($"SELECT n0103_sayu, n0103_jabokiho FROM n0103 WHERE n0103_chungguno = '{ChungguNo}'").Rows(0)
+            Assert.Equal("보험사 확인 필요", n3(0))
+            Assert.Equal("10", n3(1))
             Assert.Equal("8800003", Rows($"SELECT chasu_acnumber FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801").Rows(0)(0))
             Dim f = Opened("frmEDICARAccept")
             Assert.NotNull(f)
