@@ -293,7 +293,7 @@ Public Class EDIMoreTests
     Public Sub DecisionReport_F130_is_read_shown_and_listed_for_print()
         ReceiveCleanup("f1301", "f1302", "f1303")
         Dim key = Rec("2026B001", 8, Ymd, 8, "F130", 4, "7700001", 7, "001", 3)
-        WriteSam("F130.1", Rec("085", 3) & key & Rec("12345678", 8, "테스트의원", 50, "01", 2, "S0000001", 8, Ym & "8801", 10, "4", 1, "김통보", 33, "EDIMORE", 350))
+        WriteSam("F130.1", Rec("085", 3) & key & Rec("12345678", 8, "테스트의원", 50, "01", 2, "S0000001", 8, Ym & "8801", 10, "4", 1, "김통보", 35, "EDIMORE", 350))
         WriteSam("F130.2", key & Rec("0000000001", 10, "심사-123", 60, Ymd, 8, "심사1부", 35, "이담당", 35, "0331234567", 20, "000000015000", 12, "과잉 청구", 350, "비고", 20))
         WriteSam("F130.3", key & Rec("0000000001", 10, "00001", 5, "홍길동", 20, "0000015000", 10) & Zeros(6) & Rec("환자 비고", 20))
         RunViewer(3701, "frmEDIDecisionReport",
