@@ -18,11 +18,10 @@ Partial Public Class frmSimsa
     '보험='01'인 row 위치 point
     Private Function gnRowSeekForBohum_Yang(ByVal hCode As String, ByVal mCode As String) As Integer
         ' Returns the grid row for the general insurance layout, trimming both codes before
-        ' matching. A pair not listed falls through to 0, which is also the row for header 01
-        ' detail 01, so a caller cannot tell an unknown code from that item. Row 13 is never
+        ' matching. A pair not listed returns -1, the not-found result. Row 13 is never
         ' returned. From row 41 on, the header 13, 16, 17 and 18 groups sit four rows apart: 41,
         ' 45, 49, 53, 57, 61, 65.
-        gnRowSeekForBohum_Yang = 0
+        gnRowSeekForBohum_Yang = -1
 
         With Me
 
@@ -180,7 +179,7 @@ Partial Public Class frmSimsa
     ''' </summary>
     Private Function gnRowSeekForBohum_Han(ByVal hCode As String, ByVal mCode As String, Optional ByVal omCode As String = "") As Integer
         ' This layout never returns rows 3 or 20 through 25.
-        gnRowSeekForBohum_Han = 0
+        gnRowSeekForBohum_Han = -1
 
         With Me
             If Trim(hCode) = "01" Then            '가.개인급여 -> 재가
@@ -218,8 +217,8 @@ Partial Public Class frmSimsa
             ElseIf Trim(hCode) = "03" Then           '다.특례
 
                 ' There is no Case Else here, so a detail code other than 1 or 2 leaves the result
-                ' at 0, the row for header 01 detail 1. The 16, 17 and 18 groups behave the same
-                ' way for codes outside 1 to 3.
+                ' at -1, the not-found result. The 16, 17 and 18 groups behave the same way for
+                ' codes outside 1 to 3.
                 Select Case Val(mCode)
                     Case 1    '재가
                         gnRowSeekForBohum_Han = 9
