@@ -12,9 +12,10 @@ Partial Public Class frmSimsa
 
     ''' <summary>
     ''' Maps a category code (hCode) and subcategory code (mCode) to a zero-based grid row. Any pair
-    ''' not listed falls through and returns 0, the same row as 01/01.
+    ''' not listed falls through and returns -1, the not-found result.
     ''' </summary>
     Private Function gnRowSeekForBoho_Yang(ByVal hCode As String, ByVal mCode As String) As Integer
+        gnRowSeekForBoho_Yang = -1
 
         If Trim(hCode) = "01" And Trim(mCode) = "01" Then : gnRowSeekForBoho_Yang = 0 : Exit Function
         ElseIf Trim(hCode) = "01" And Trim(mCode) = "02" Then : gnRowSeekForBoho_Yang = 1 : Exit Function
@@ -79,10 +80,11 @@ Partial Public Class frmSimsa
     End Function
     ''' <summary>
     ''' Val makes "1", "01" and " 1" equal, and a non-numeric mCode becomes 0 and falls to Case
-    ''' Else. Where a code has no Case Else (03, 16, 17, 18), an unlisted mCode returns 0. No code
-    ''' here returns row 3 or rows 20 to 25.
+    ''' Else. Where a code has no Case Else (03, 16, 17, 18), an unlisted mCode returns -1, the
+    ''' not-found result. No code here returns row 3 or rows 20 to 25.
     ''' </summary>
     Private Function gnRowSeekForBoho_Han(ByVal hCode As String, ByVal mCode As String) As Integer
+        gnRowSeekForBoho_Han = -1
 
         If Trim(hCode) = "01" Then
             Select Case Val(mCode)
