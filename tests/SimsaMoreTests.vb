@@ -200,6 +200,22 @@ Public Class SimsaMoreTests
             ClearResults()
         End Try
     End Sub
+
+    ''' <summary>An outpatient and an inpatient reading order on the same day show that day's reading once.</summary>
+    <Fact>
+    Public Sub Simsa_reading_tab_shows_a_days_reading_once()
+        MakeResults()
+        My_EXECUTE(myCon, $"INSERT INTO gd09 (gd_auto, gd_jrauto, gd_saup, gd_chart, gd_gubun, gd_ymd, gd_dc, gd_weibgu) VALUES (930019, 1, '01', '{C}', '09', '{Ymd}', '', '1')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Ctl(Of DevComponents.DotNetBar.SuperTabControl)(f, "sTabNaeyok").SelectedTabIndex = 3
+                    Application.DoEvents()
+                    Assert.Equal({"이상 없음"}, Column(Ctl(Of FpSpread)(f, "sprPandokResult").ActiveSheet, 6))
+                End Sub)
+        Finally
+            ClearResults()
+        End Try
+    End Sub
 #End Region
 
 #Region "Adding a diagnosis"
@@ -272,10 +288,19 @@ Public Class SimsaMoreTests
         Return My_SELECT(myCon, $"SELECT {col} FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01").Rows(0)(0) & ""
     End Function
 
-    ''' <summary>Payment list: entering the amount paid makes it the statement's co-payment.</summary>
+    ''' <summary>Payment list: entering the amount paid makes it the statement's co-payment; a negative amount changes nothing.</summary>
     <Fact>
     Public Sub Simsa_exchange_sets_the_paid_share()
         Run(Sub(f)
+                Using d As New DialogDriver("frmChungExchange",
+                                            Sub(dlg)
+                                                Ctl(Of Control)(dlg, "txtSunap").Text = "-1000"
+                                                Handler(dlg, "btnOk_Click", Nothing, EventArgs.Empty)
+                                            End Sub)
+                    Handler(f, "mnuExchange_Click", Nothing, EventArgs.Empty)
+                    Assert.True(d.Done)
+                End Using
+                Assert.Equal("3600", Gi("gi_bon"))
                 Using d As New DialogDriver("frmChungExchange",
                                             Sub(dlg)
                                                 Assert.Equal("3,600", Ctl(Of Control)(dlg, "txtBon").Text)
