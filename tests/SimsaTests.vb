@@ -129,6 +129,9 @@ Public Class SimsaTests
                 Handler(f, "btnChungLock_Click", Item(f, "btnChungLock"), EventArgs.Empty)
                 Assert.Equal("1", LockOf())
                 Assert.Equal(True, chasu.Sheets(0).Cells(0, 0).Value)
+                ' A locked batch opens with its editing buttons off.
+                OpenBatch(f)
+                Assert.False(Ctl(Of Control)(f, "cmdDelete").Enabled)
                 chasu.Sheets(0).ActiveRowIndex = 0
                 Handler(f, "btnChungLock_Click", Item(f, "btnChungLockCancel"), EventArgs.Empty)
                 Assert.Equal("0", LockOf())
