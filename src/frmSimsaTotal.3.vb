@@ -70,11 +70,13 @@ Partial Public Class frmSimsaTotal
         strSQL += vbLf & " SUM(st_bonadd) AS bonadd, SUM(st_boryu) AS boryu "
         strSQL += vbLf & " FROM " & stTable & " "
         strSQL += vbLf & " GROUP BY st_gubun, st_weibgu "
+        strSQL += vbLf & " ORDER BY st_gubun, st_weibgu "
 
         dt = modCommon.My_SELECT(myCon, strSQL, "test")
 
         If dt.Rows.Count = 0 Then
             dt = Nothing
+            sprList.ActiveSheet.RowCount = 0
             Exit Sub
         End If
 
