@@ -80,11 +80,13 @@ Partial Public Class frmSimsaTotal
         stSql = stSql & vbLf & " WHERE MID(kt_code, 3, 2) = st_kwamok "
         stSql = stSql & vbLf & " AND LEFT(kt_code, 2) = '16' "
         stSql = stSql & vbLf & " GROUP BY kt_myung, st_gubun, st_weibgu "
+        stSql = stSql & vbLf & " ORDER BY kt_myung, st_gubun, st_weibgu "
 
         dt = My_SELECT(myCon, stSql, "test")
         ' No rows: the loop, the department list and the grand total are all skipped.
         If dt.Rows.Count = 0 Then
             dt = Nothing
+            sprList.ActiveSheet.RowCount = 0
             Exit Sub
         End If
 
