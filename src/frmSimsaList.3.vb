@@ -123,6 +123,7 @@ Partial Public Class frmSimsaList
         End If
 
         sSql = sSql & vbLf & " sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode,  sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
+        sSql = sSql & vbLf & " ORDER BY " & If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") & "sr_hcode, sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
 
 
 
@@ -131,6 +132,7 @@ Partial Public Class frmSimsaList
         ' With no rows there is nothing to chart, so the graph option is turned off.
         If Dt.Rows.Count = 0 Then
             Dt = Nothing
+            sprList.Sheets(Index).RowCount = 0
             TongChkGraphChecked(False)
             Exit Sub
         End If
