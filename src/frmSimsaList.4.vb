@@ -83,11 +83,14 @@ Partial Public Class frmSimsaList
         ' appear on several rows.
         strSql += vbLf & " GROUP BY sr_sayu, sr_sayumyung, sr_hcode, sl_chart, sl_yuhyung, sl_ackgubun, "
         strSql += vbLf & "          sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga "
+        strSql += vbLf & " ORDER BY sr_sayu, sr_sayumyung, sr_hcode, sl_chart, sl_yuhyung, sl_ackgubun, "
+        strSql += vbLf & "          sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga "
 
         dt = My_SELECT(myCon, strSql, "test")
 
         If dt.Rows.Count = 0 Then
             dt = Nothing
+            sprList.Sheets(Index).RowCount = 0
             ' An empty result turns the graph option off, and SimList stays empty.
             TongChkGraphChecked(False)
             Exit Sub
