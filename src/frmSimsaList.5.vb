@@ -110,12 +110,14 @@ Partial Public Class frmSimsaList
         Else
             sSql = sSql + vbLf + " GROUP BY  sr_hcode, sr_yscode, sr_ycode, sr_myung, sr_danga "
         End If
+        sSql = sSql + vbLf + " ORDER BY " + If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") + "sr_hcode, sr_yscode, sr_ycode, sr_myung, sr_danga "
 
 
         dt = My_SELECT(myCon, sSql, "test")
         ' With no rows the grid stays cleared and the graph option is turned off.
         If dt.Rows.Count = 0 Then
             dt = Nothing
+            sprList.Sheets(Index).RowCount = 0
             Call TongChkGraphChecked(False)
             Exit Sub
         End If
