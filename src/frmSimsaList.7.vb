@@ -116,12 +116,14 @@ Partial Public Class frmSimsaList
         ' sl_ackgubun and sl_gidup are grouped but not selected, so the same chart and code can
         ' appear on more than one row.
         SqlQuery = SqlQuery & vbLf & "          sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
+        SqlQuery = SqlQuery & vbLf & " ORDER BY " & If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") & "sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
 
 
         rs = My_SELECT(cspModCommon.modCommon.myCon, SqlQuery, "test")
 
         If rs.Rows.Count = 0 Then
             rs = Nothing
+            sprList.Sheets(Index).RowCount = 0
             TongChkGraphChecked(False)
             Exit Sub
         End If
