@@ -62,6 +62,7 @@ Partial Public Class frmSimsaList
         ar = My_SELECT(myCon, sSql, "test")
         If ar.Rows.Count = 0 Then
             ar = Nothing
+            sprList.Sheets(Index).RowCount = 0
             TongChkGraphChecked(False)
             Exit Sub
         End If
