@@ -75,6 +75,12 @@ Public Class SimsaStatTests
             Assert.Equal(1000.0, CDbl(sr.Rows(0)("sr_jojung")))
             Assert.Equal("의학적 타당성 없음", sr.Rows(0)("sr_sayumyung"))
             Assert.True(Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount > 0)
+
+            ' With no batch ticked the list is empty.
+            chasu.Cells(0, 0).Value = False
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(0, Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount)
             f.Close()
         End Using
         Cleanup()
@@ -103,6 +109,12 @@ Public Class SimsaStatTests
             Assert.Equal(19000.0, CDbl(st.Rows(0)("st_rchong")))
             Assert.Equal(13000.0, CDbl(st.Rows(0)("st_rchung")))
             Assert.True(Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount > 0)
+
+            ' With no batch ticked the table is empty.
+            chasu.Cells(0, chasu.Columns("C").Index).Value = False
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(0, Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount)
             f.Close()
         End Using
         Cleanup()
