@@ -151,12 +151,43 @@ Public Class EDIReadyMoreTests
         BuildOne("optJabo", False, han, method, ver, "70", headFile, head, patFile, patRec, nameAt, juminAt)
     End Sub
 
+    ''' <summary>
+    ''' Oriental car insurance, additional claim (추가청구): C110.1 keeps its 2-place reason field, so the name stays at 97, and the
+    ''' batch list shows the claim date, the insurance kind and the insurer under their headers (9 청구일자, 10 보험유형, 11 자보기호).
+    ''' </summary>
+    <Fact>
+    Public Sub Car_insurance_additional_claim_keeps_its_layout_and_lists_the_insurer()
+        WithKind("optJabo", False, True,
+            Sub(main, f)
+                Patient(f.deR, f.deR.dbSYuhyung, "70", "0100001", "010")
+                f.deR.dbChunggu = 2
+                Assert.True(Build(f, "V010JaboReady_Han", "010"), String.Join(" / ", MessageCloser.Texts))
+                Assert.Equal("홍길동" & Space(14), Field(Records(SendFile("C110.1"))(0), 97, 20))
+                Assert.True(f.EDIChasuLoad(Ym))
+                Dim s = Ctl(Of FarPoint.Win.Spread.FpSpread)(f, "sprChasuList").Sheets(0)
+                Assert.Equal(Format(Val(f.deR.dbCymd), "0000-00-00") & " 자보 " & modChunggu.brNameSeek("090100001"),
+                             s.Cells(0, 9).Text & " " & s.Cells(0, 10).Text & " " & s.Cells(0, 11).Text)
+            End Sub)
+    End Sub
+
     ''' <summary>Oriental health insurance: H010 header and K020 details (made only with an oriental doctor's Saturday/holiday work).</summary>
     <Theory>
     <InlineData("V087Ready_Han", "0910912026100001H010123456781")>
     <InlineData("V561Ready_Han", "5615612026100001H010123456781")>
     Public Sub Hanbang_files_carry_the_claim_and_the_patient(method As String, head As String)
         BuildOne("optBohum", False, True, method, "091", "40", "H010", head, "K020.1", 0, 104, 124)
+    End Sub
+
+    ''' <summary>Oriental K020.3 of a claim totalled before version 087: a negative amount is right-aligned in its 10 places ("     -1500").</summary>
+    <Fact>
+    Public Sub Hanbang_old_version_line_with_a_negative_amount_keeps_all_its_digits()
+        WithKind("optBohum", False, True,
+            Sub(main, f)
+                Patient(f.deR, "04", "40", ver:="086")
+                My_EXECUTE(myCon, $"UPDATE gn{f.deR.dbGFile} SET gn_kumak = -1500", f.deR.dbGDbName)
+                Assert.True(Build(f, "V087Ready_Han", "091"), String.Join(" / ", MessageCloser.Texts))
+                Assert.Contains("     -1500", KSC.GetString(Records(SendFile("K020.3"))(0)))
+            End Sub)
     End Sub
 
     ''' <summary>

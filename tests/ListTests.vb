@@ -227,11 +227,39 @@ Public Class ListTests
             Next
             Assert.StartsWith("%PDF", page)
             Assert.EndsWith("%%EOF", page)
+            ' An amount past single precision (2^24) is listed to the won.
+            Sql("UPDATE gieb1202611 SET gi_chung = 20000001 WHERE gi_chart = '7301'", "gdisk01")
+            Click(f, "btnOk")
+            Assert.Equal("20,000,001", sh.Cells(0, 10).Text)
             f.Close()
         End Using
         main.Close()
         Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7301', '7302', '7303')", "gdisk01")
         Sql("DELETE FROM gseb1202611 WHERE gs_chart IN ('7301', '7302', '7303')", "gdisk01")
+    End Sub
+
+    <Fact>
+    Public Sub ChungboPrint_groups_the_claims_by_benefit_number()
+        Sql("CALL make_claim_tables('gdisk01', 'eb1202611')")
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7311', '7312', '7313')", "gdisk01")
+        Dim main = OpenMain()
+        Using New MessageCloser
+            Ctl(Of CheckBox)(main, "optBo").Checked = True
+            Dim week = Ctl(Of ComboBox)(main, "cmbWeek").SelectedValue & ""
+            ' Benefit numbers B, A, B in chart order: the two B claims share one subtotal.
+            Sql($"INSERT INTO gieb1202611 (gi_week, gi_saup, gi_weibgu, gi_yuhyung, gi_chart, gi_inymd, gi_dup, gi_sutak, gi_chong, gi_jungno) VALUES
+                 ('{week}', '01', '2', '05', '7311', '20261103', 1, '50', 30000, 'B'),
+                 ('{week}', '01', '2', '05', '7312', '20261104', 1, '50', 20000, 'A'),
+                 ('{week}', '01', '2', '05', '7313', '20261105', 1, '50', 10000, 'B')", "gdisk01")
+            Dim f = OpenScreen(Of frmChungboPrint)(main, "btnChungboPrint")
+            Click(f, "btnOk")
+            Dim sh = Ctl(Of FpSpread)(f, "sprPrint").Sheets(0)
+            Assert.Equal({"7312", "", "7311", "7313", "", ""}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, 0).Text))
+            Assert.Equal("40,000", sh.Cells(4, 8).Text)
+            f.Close()
+        End Using
+        main.Close()
+        Sql("DELETE FROM gieb1202611 WHERE gi_chart IN ('7311', '7312', '7313')", "gdisk01")
     End Sub
 
     <Fact>
@@ -342,6 +370,12 @@ Public Class ListTests
             Assert.Equal(15000L, CLng(moved.Rows(0)("jr_chong")))
             Dim codes = My_SELECT(myCon, "SELECT jy_yscode FROM cjy202611 WHERE jy_chart LIKE '000076%' ORDER BY jy_dup", "jinryo01")
             Assert.Equal({"AA154", "643301"}, codes.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            f.Close()
+            ' An end date picked by hand keeps its time of day: the list is the same.
+            Ctl(Of DateTimePicker)(main, "dtpEymd").Value = New Date(2026, 11, 30, 15, 30, 0)
+            f = OpenScreen(Of frmDataMove)(main, "btnDataMove")
+            sh = Ctl(Of FpSpread)(f, "sprDataMove").Sheets(1)
+            Assert.Contains("00007602", Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, sh.Columns("차트번호").Index).Text))
             f.Close()
         End Using
         main.Close()

@@ -75,6 +75,12 @@ Public Class SimsaStatTests
             Assert.Equal(1000.0, CDbl(sr.Rows(0)("sr_jojung")))
             Assert.Equal("의학적 타당성 없음", sr.Rows(0)("sr_sayumyung"))
             Assert.True(Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount > 0)
+
+            ' With no batch ticked the list is empty.
+            chasu.Cells(0, 0).Value = False
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(0, Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount)
             f.Close()
         End Using
         Cleanup()
@@ -103,6 +109,12 @@ Public Class SimsaStatTests
             Assert.Equal(19000.0, CDbl(st.Rows(0)("st_rchong")))
             Assert.Equal(13000.0, CDbl(st.Rows(0)("st_rchung")))
             Assert.True(Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount > 0)
+
+            ' With no batch ticked the table is empty.
+            chasu.Cells(0, chasu.Columns("C").Index).Value = False
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+            Assert.Equal(0, Ctl(Of FpSpread)(f, "sprList").Sheets(0).RowCount)
             f.Close()
         End Using
         Cleanup()
@@ -242,6 +254,8 @@ Public Class ObjectionTests
                            s.Cells(r, 7).Value = "1,500"
                            s.Cells(r, 9).Value = "검사 필요성 인정 요청"
                            If table = "resimsa" Then s.Cells(r, 10).Value = "A1"
+                           ' A non-numeric 순번 ends the request's lines.
+                           If table = "op" Then s.Cells(r + 1, 0).Value = "-"
                        End Sub
             fill()
 
@@ -305,7 +319,12 @@ Public Class SelfSingoTests
             Call New clsChunggu().SelfSingoStart()
             Application.DoEvents()
             Dim f = Application.OpenForms.OfType(Of frmSelfSingo)().Single()
+            ' A report saved with its header alone keeps its number: the next report gets a new one.
+            Dim first = Ctl(Of Control)(f, "TxtSinYmd").Text & Ctl(Of Control)(f, "TxtSInNum").Text
+            Ctl(Of Control)(f, "TxtDamdang").Text = "이약사"
+            Ctl(Of Control)(f, "CmdSave").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "CmdSave"), Nothing)
             Dim sinNum = Ctl(Of Control)(f, "TxtSinYmd").Text & Ctl(Of Control)(f, "TxtSInNum").Text
+            Assert.NotEqual(first, sinNum)
             Ctl(Of Control)(f, "TxtDamdang").Text = "이약사"
             Ctl(Of Control)(f, "btnRowAdd").GetType().GetMethod("PerformClick").Invoke(Ctl(Of Control)(f, "btnRowAdd"), Nothing)
             Dim s = Ctl(Of FpSpread)(f, "sprUseYs").Sheets(0)
