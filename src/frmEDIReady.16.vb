@@ -315,12 +315,7 @@ Partial Public Class frmEDIReady
                 ' Every claim row needs at least one diagnosis, because the A record reads
                 ' TempSang(1) below.
                 If Gs_Rs.Rows.Count = 0 Then
-                    FLocal.Close()
-                    FLocal200.Close()
-                    FLocal300.Close()
-                    FLocal400.Close()
-                    FLocal500.Close()
-                    FLocal620.Close()
+                    CloseWriters(FLocal, FLocal200, FLocal300, FLocal400, FLocal500, FLocal620)
                     Msg("상병자료가 없습니다. 다시 검색 하세요..!!", MessageBoxButtons.OK, 1, "")
                     Gi_Rs = Nothing
                     Gs_Rs = Nothing
