@@ -196,7 +196,7 @@ Partial Public Class frmSimsa
                 ' yul, "3" aek, "4" old, "5" san. All branches reduce the same shared columns as
                 ' well, from jinhaesu through pbchungkumak. The value is trimmed first, so " 3"
                 ' still reaches the aek branch.
-                Select Case Trim(ogData.ackGubun)
+                Select Case Trim(w("gi_ackgubun") & "")
                     Case "1"
                         Sql2 = " UPDATE gt" & dbGFile & " SET "
                         ' The new value is worked out from the stored one inside the statement.
