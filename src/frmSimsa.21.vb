@@ -15,7 +15,7 @@ Partial Public Class frmSimsa
         'gi
         dbFile = "gi" & deR.dbGFile
         SqlQuery = " DELETE FROM " & dbFile & " "
-        SqlQuery = SqlQuery & vbCrLf & " WHERE gi_saup = '" & SqlText(deR.dbSaup) & "' "
+        SqlQuery = SqlQuery & vbCrLf & " WHERE gi_saup = '" & SqlText(ogData.Saup) & "' "
         SqlQuery = SqlQuery & vbCrLf & " AND gi_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
         SqlQuery = SqlQuery & vbCrLf & " AND gi_chart = '" & SqlText(ogData.Chart) & "' "
         SqlQuery = SqlQuery & vbCrLf & " AND gi_yuhyung = '" & SqlText(ogData.Yuhyung) & "' "
@@ -423,8 +423,8 @@ Partial Public Class frmSimsa
                                 SprHeader_Ctrl(sprMyungdan, e.Column, txtSilyun, sprMyungdan.ActiveSheetIndex, -1)
                                 txtSchart.Visible = False
                                 txtSSuname.Visible = False
-                                txtSilyun.Focus()
                                 txtSilyun.Visible = True
+                                txtSilyun.Focus()
                         End Select
 
                 End Select
