@@ -328,7 +328,7 @@ Partial Public Class frmSimsa
             .sprDetail_자보.Cells(21, 6).Tag = "5기타2"
 
             .sprDetail_자보.Cells(22, 4).Tag = "환자납부액1"
-            .sprDetail_자보.Cells(22, 4).Tag = "환자납부액2"
+            .sprDetail_자보.Cells(22, 6).Tag = "환자납부액2"
 
             .sprDetail_자보.Cells(23, 4).Tag = "소계1"
             .sprDetail_자보.Cells(23, 6).Tag = "소계2"
