@@ -78,7 +78,7 @@ Partial Public Class frmSimsa
                 End If
 
                 DBjulnum = Trim(sRslt1Row("f0203_julnum") & "")
-                ' Row count grows one result at a time as rows are written.
+                ' Row count grows as rows are written.
                 .RowCount = YakRowidx + 1
 
                 .Cells(YakRowidx, 0).Text = DBjulnum
@@ -156,6 +156,8 @@ Partial Public Class frmSimsa
                     If sRslt.Rows.Count > 0 Then
 
                         For Each sRsltRow As DataRow In sRslt.Rows
+
+                            .RowCount = YakRowidx + 1
 
                             .Cells(YakRowidx, 5).Text = Trim(sRsltRow.Item("gn_ycode") & "")
 
@@ -473,6 +475,8 @@ Partial Public Class frmSimsa
 
 
         With sprResultList.Sheets(3)
+
+            .RowCount = sRslt.Rows.Count
 
             For Each rst As DataRow In sRslt.Rows
                 ' The number is padded to 13 digits with a hyphen after the eighth, e.g. 123
