@@ -269,7 +269,7 @@ Partial Public Class frmSimsa
                     ' out, so the height fit and the +1 below apply to the same record row.
                     ' Example: srow 3 becomes 4, then 3 again, the height is set on row 3, and the
                     ' next record starts at 4.
-                    srow = srow - 1
+                    If sdr.Rows.Count > 0 Then srow = srow - 1
                     sdr = Nothing
 
                 End If
