@@ -192,6 +192,8 @@ Partial Public Class frmSimsa
         If Gubun.ToUpper = "Y" Then
             If pnlDetail.Controls.Contains(frmDetail_H) Then
                 pnlDetail.Controls.Remove(frmDetail_H)
+                frmDetail_H.Close()
+                frmDetail_H.Dispose()
             End If
 
             If Not pnlDetail.Controls.Contains(frmDetail_Y) Then
@@ -207,6 +209,8 @@ Partial Public Class frmSimsa
         Else
             If pnlDetail.Controls.Contains(frmDetail_Y) Then
                 pnlDetail.Controls.Remove(frmDetail_Y)
+                frmDetail_Y.Close()
+                frmDetail_Y.Dispose()
             End If
 
             If Not pnlDetail.Controls.Contains(frmDetail_H) Then
