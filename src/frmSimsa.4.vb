@@ -50,9 +50,10 @@ Partial Public Class frmSimsa
         ' Nothing is loaded or cleared when the gi table is missing; the screen keeps the previous
         ' patient's values.
         If TableExist(myCon, Table1, deR.dbGDbName, "gi" & deR.dbGFile, False) Then
-            ' Drawing stays frozen until the IntPtr.Zero call at the end of this block, so an
-            ' early Return added inside it would leave the window unpainted.
+            ' Drawing stays frozen until the IntPtr.Zero call in the Finally at the end of this
+            ' block.
             LockWindowUpdate(Me.Handle)
+            Try
             StopDetail = False
 
             strSql = " SELECT gi_week, gi_inymd, gi_section, gi_sutak, gi_naewonil, gi_ilsu, gi_jupsuno, gi_gongsangchk, gi_kigan,  gi_balhanghaesu, "
@@ -124,6 +125,7 @@ Partial Public Class frmSimsa
                 gData.Naewonil = Trim(gArow(0)("gi_naewonil") & "")
                 ' Cleared so a claim that takes none of the date branches below does not show the
                 ' previous claim's dates.
+                gData.FIbymd = ""
                 gData.Ibymd = ""
                 gData.Chungymd = ""
                 gData.Teymd = ""
@@ -180,8 +182,8 @@ Partial Public Class frmSimsa
                         gData.Lastymd = Trim(gArow(0)("gi_teymd") & "")         '청구완료
                         gData.Chungymd = gData.Firstymd
                         gData.Teymd = gData.Lastymd
-                        lblSanJeaMyung.Text = Trim(gArow(0)("gi_simsachasu"))
-                        lblsanjaeYmd.Text = Dtrim(CStr(gArow(0)("gi_gongjeno")))
+                        lblSanJeaMyung.Text = Trim(gArow(0)("gi_simsachasu") & "")
+                        lblsanjaeYmd.Text = Dtrim(gArow(0)("gi_gongjeno") & "")
                 End Select
                 If Trim(deR.dbWeibgu) = "1" Then
                     txtItVCode.Text = Trim(gData.itVcode)
@@ -377,7 +379,9 @@ Partial Public Class frmSimsa
             ' Compared as the exact string "08", unlike the Val tests above; type 08 uses sheet 1,
             ' all others sheet 0.
             frmDetail2.sprYs.Sheets(If(deR.dbYuhyung = "08", 1, 0)).SetActiveCell(0, 0)
+            Finally
             LockWindowUpdate(IntPtr.Zero)
+            End Try
 
         End If
     End Sub
