@@ -30,7 +30,6 @@ Partial Public Class frmSimsa
             For i As Integer = 31 To 1 Step -1
                 If Trim(Mid(Naewonil, i, 1)) <> "0" Then
                     FirstDateSeek = Ym & Format(i, "00")
-                    FirstDateSeek = False
                     Exit Function
                 End If
             Next
@@ -38,13 +37,12 @@ Partial Public Class frmSimsa
             For i As Integer = 1 To 31
                 If Trim(Mid(Naewonil, i, 1)) <> "0" Then
                     FirstDateSeek = Ym & Format(i, "00")
-                    FirstDateSeek = False
                     Exit Function
                 End If
             Next
         End If
 
-        FirstDateSeek = True
+        FirstDateSeek = ""
     End Function
 
 
