@@ -10,16 +10,16 @@ Partial Public Class frmSimsa
     Private Sub gnTotalRead()
         Dim dt As DataTable
         Dim qry As String = " SELECT gn_hcode, gn_mcode, gn_haesu, gn_chongto, gn_kumak1, gn_kumak2, gn_etc1, gn_etc2, gn_ehcode, gn_emcode FROM gn" & deR.dbGFile & " "
-        qry = qry & vbCrLf & " WHERE gn_saup = '" & deR.dbSaup & "' "
-        qry = qry & vbCrLf & " AND gn_weibgu = '" & deR.dbWeibgu & "' "
-        qry = qry & vbCrLf & " AND gn_chart = '" & gData.Chart & "' "
-        qry = qry & vbCrLf & " AND gn_yuhyung = '" & gData.Yuhyung & "' "
-        qry = qry & vbCrLf & " AND gn_ackgubun = '" & gData.ackGubun & "' "
+        qry = qry & vbCrLf & " WHERE gn_saup = '" & SqlText(deR.dbSaup) & "' "
+        qry = qry & vbCrLf & " AND gn_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
+        qry = qry & vbCrLf & " AND gn_chart = '" & SqlText(gData.Chart) & "' "
+        qry = qry & vbCrLf & " AND gn_yuhyung = '" & SqlText(gData.Yuhyung) & "' "
+        qry = qry & vbCrLf & " AND gn_ackgubun = '" & SqlText(gData.ackGubun) & "' "
         qry = qry & vbCrLf & " AND gn_gidup = " & gData.giDup & " "
         qry = qry & vbCrLf & " AND gn_yakgu <> '0' "
 
         If deR.dbWeibgu = "2" Then
-            qry = qry & vbCrLf & " AND gn_week = '" & deR.dbWeek & "' "
+            qry = qry & vbCrLf & " AND gn_week = '" & SqlText(deR.dbWeek) & "' "
         End If
 
         '일단 미결사업은 전체가 보건만존재
@@ -83,10 +83,14 @@ Partial Public Class frmSimsa
                                 ValueToSpread(frmDetail_Y.sprDetail.Sheets(0), row, 2, haesu)
 
                                 Select Case UCase(eHcode)
-                                    Case "09" And Trim(mCode) = "03"
-                                        LastKumak = Kumak1 / 1.1
-                                        ValueToSpread(frmDetail_Y.sprDetail.Sheets(0), row - 1, 4, Kumak1 - LastKumak)
-                                        ValueToSpread(frmDetail_Y.sprDetail.Sheets(0), row, 4, LastKumak)
+                                    Case "09"
+                                        If Trim(mCode) = "03" Then
+                                            LastKumak = Kumak1 / 1.1
+                                            ValueToSpread(frmDetail_Y.sprDetail.Sheets(0), row - 1, 4, Kumak1 - LastKumak)
+                                            ValueToSpread(frmDetail_Y.sprDetail.Sheets(0), row, 4, LastKumak)
+                                        Else
+                                            ValueToSpread(frmDetail_Y.sprDetail.Sheets(0), row, 4, Kumak1)
+                                        End If
 
                                     Case "T"
                                         ValueToSpread(frmDetail_Y.sprDetail.Sheets(0), row, 4, Kumak1)
@@ -141,10 +145,14 @@ Partial Public Class frmSimsa
                             ValueToSpread(frmDetail_Y.sprDetail.Sheets(1), row, 2, haesu)
 
                             Select Case UCase(eHcode)
-                                Case "09" And Trim(mCode) = "03"
-                                    LastKumak = Kumak1 / 1.1
-                                    ValueToSpread(frmDetail_Y.sprDetail.Sheets(1), row - 1, 4, Kumak1 - LastKumak)
-                                    ValueToSpread(frmDetail_Y.sprDetail.Sheets(1), row, 4, LastKumak)
+                                Case "09"
+                                    If Trim(mCode) = "03" Then
+                                        LastKumak = Kumak1 / 1.1
+                                        ValueToSpread(frmDetail_Y.sprDetail.Sheets(1), row - 1, 4, Kumak1 - LastKumak)
+                                        ValueToSpread(frmDetail_Y.sprDetail.Sheets(1), row, 4, LastKumak)
+                                    Else
+                                        ValueToSpread(frmDetail_Y.sprDetail.Sheets(1), row, 4, Kumak1)
+                                    End If
 
                                 Case "T"
                                     ValueToSpread(frmDetail_Y.sprDetail.Sheets(1), row, 4, Kumak1)
