@@ -132,15 +132,15 @@ Partial Public Class frmSimsa
             Select Case Val(mCode)
                 Case 1 : gnRowSeekForBoho_Han = 26
                 Case 2 : gnRowSeekForBoho_Han = 27
-                ' Row 28 is shared by 16/03 and 17/01.
+                ' Row 28 holds 16/03.
                 Case 3 : gnRowSeekForBoho_Han = 28
             End Select
 
         ElseIf Trim(hCode) = "17" Then
             Select Case Val(mCode)
-                Case 1 : gnRowSeekForBoho_Han = 28
-                Case 2 : gnRowSeekForBoho_Han = 29
-                Case 3 : gnRowSeekForBoho_Han = 30
+                Case 1 : gnRowSeekForBoho_Han = 29
+                Case 2 : gnRowSeekForBoho_Han = 30
+                Case 3 : gnRowSeekForBoho_Han = 31
             End Select
 
         ElseIf Trim(hCode) = "18" Then
@@ -172,9 +172,9 @@ Partial Public Class frmSimsa
                 sum = CDec(.Cells(Row, Col).Value)
             End If
 
-            ' A zero or negative existing value is discarded instead of added, so a cell showing
-            ' "-50" plus 300 becomes "300".
-            If sum > 0 Then
+            ' Any non-zero existing value is added, so a cell showing
+            ' "-50" plus 300 becomes "250".
+            If sum <> 0 Then
                 Value = Value + sum
             End If
 
