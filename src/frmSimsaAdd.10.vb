@@ -107,6 +107,11 @@ Partial Public Class frmSimsaAdd
                     skCodeInsert = False
                     Exit Function
                 End If
+                If skCodeExist(Row, skCode, "") Then
+                    MsgBox("이미 등록된 코드입니다.!!!", MsgBoxStyle.Information, "예시컴퍼니")
+                    skCodeInsert = False
+                    Exit Function
+                End If
                 skCode = Replace(skCode, ".", "")
 
                 sql = " SELECT * FROM " & taFile & " "
@@ -496,7 +501,7 @@ Partial Public Class frmSimsaAdd
 
         With sprListOfBase.Sheets(0)
             lastRow = .GetLastNonEmptyRow(FarPoint.Win.Spread.NonEmptyItemFlag.Data)
-            If lastRow < 1 Then Exit Sub
+            If lastRow < 0 Then Exit Sub
         End With
 
         ' Controls stay disabled for the whole batch, because DoEvents inside the loop would
@@ -571,7 +576,7 @@ Partial Public Class frmSimsaAdd
         sql = sql & " AND gn_inymd = '" & scR.giR.Inymd & "' "
         dt = My_SELECT(myCon, sql, deR.dbGDbName)
 
-        If dt.Rows.Count < 1 Then
+        If dt.Rows.Count < 1 OrElse IsDBNull(dt.Rows(0).Item("symd")) Then
             dt.Dispose()
             dt = Nothing
             Return False
