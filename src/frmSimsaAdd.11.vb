@@ -252,7 +252,9 @@ Partial Public Class frmSimsaAdd
         End If
 
         sbR = batchInsertForm.sbR
-        Return batchInsertForm.Inserted
+        Dim nInserted As Boolean = batchInsertForm.Inserted
+        batchInsertForm.Dispose()
+        Return nInserted
     End Function
 
 
