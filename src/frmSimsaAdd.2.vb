@@ -268,6 +268,8 @@ Partial Public Class frmSimsaAdd
                 .Cells(count, .Columns("특정기호").Index).Value = ogiR.Etc15
             Next
 
+            .RowCount = count + 1
+
         End With
 
         giListLoad = True
