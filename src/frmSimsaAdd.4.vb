@@ -97,7 +97,7 @@ Partial Public Class frmSimsaAdd
                 End If
             Next
         End With
-        Return gnsR.Count >= 1
+        Return Seq >= 1
     End Function
 
     Private Function gnSpreadToStructure(ByRef ognR As cspCalculateStructure.clsCalculateStructure.gnRecord, ByVal Row As Integer) As Boolean
@@ -236,7 +236,7 @@ Partial Public Class frmSimsaAdd
                 gesR(Row).Ilsu = Ilsu
             Next
         End With
-        Return gesR.Count >= 1
+        Return Seq >= 1
     End Function
 
     Private Function geSpreadToStructure(ByRef ogeR As cspCalculateStructure.clsCalculateStructure.geRecord, ByVal Row As Integer) As Boolean
@@ -312,7 +312,7 @@ Partial Public Class frmSimsaAdd
                 End If
             Next
         End With
-        Return gcsR.Count >= 1
+        Return Seq >= 1
     End Function
 
     Private Function gcSpreadToStructure(ByRef ogcR As cspCalculateStructure.clsCalculateStructure.gcRecord, ByVal Row As Integer) As Boolean
