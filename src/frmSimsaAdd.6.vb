@@ -388,13 +388,13 @@ Partial Public Class frmSimsaAdd
                                                 If scR.totR.jinKumak > 0 Then
                                                     .bonKumak = ((.chongKumak - .CTkumak - scR.totR.jinKumak - .psyChongKumak) * ((scR.kbysR.KiYs(3) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((scR.kbysR.KiYs(262) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (scR.totR.jinKumak * ((scR.kbysR.KiYs(263) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.psyChongKumak * (0.1 * (scR.kbysR.KiYs(217) / 100)))
                                                 Else
-                                                    .bonKumak = ((.chongKumak - .CTkumak) * ((scR.kbysR.KiYs(3) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((scR.kbysR.KiYs(262) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.psyChongKumak * (0.1 * (scR.kbysR.KiYs(217) / 100)))
+                                                    .bonKumak = ((.chongKumak - .CTkumak - .psyChongKumak) * ((scR.kbysR.KiYs(3) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((scR.kbysR.KiYs(262) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.psyChongKumak * (0.1 * (scR.kbysR.KiYs(217) / 100)))
                                                 End If
                                             Else
                                                 If scR.totR.jinKumak > 0 Then
                                                     .bonKumak = ((.chongKumak - .CTkumak - scR.totR.jinKumak - .psyChongKumak) * (scR.kbysR.KiYs(3) / 100)) + (.CTkumak * (scR.kbysR.KiYs(262) / 100)) + (scR.totR.jinKumak * (scR.kbysR.KiYs(263) / 100)) + (.psyChongKumak * 0.1)
                                                 Else
-                                                    .bonKumak = ((.chongKumak - .CTkumak) * (scR.kbysR.KiYs(3) / 100)) + (.CTkumak * (scR.kbysR.KiYs(262) / 100)) + (.psyChongKumak * 0.1)
+                                                    .bonKumak = ((.chongKumak - .CTkumak - .psyChongKumak) * (scR.kbysR.KiYs(3) / 100)) + (.CTkumak * (scR.kbysR.KiYs(262) / 100)) + (.psyChongKumak * 0.1)
                                                 End If
                                             End If
                                         Else
@@ -719,7 +719,7 @@ Partial Public Class frmSimsaAdd
                                                     If Trim(scR.giR.Jy) = "4" Then
                                                         If Trim(scR.Symd) >= "20190101" And scR.swR.Nai = 1 Then
                                                             .bonKumak = .bonKumak + (.CTkumak * (0.05))
-                                                        ElseIf Trim(scR.Symd) >= "20010101" And UCase(scR.swR.Sw6) = "S" Then
+                                                        ElseIf Trim(scR.Symd) >= "20100101" And UCase(scR.swR.Sw6) = "S" Then
                                                             .bonKumak = .bonKumak + (.CTkumak * scR.kbysR.KiYs(110) / 100)
                                                         ElseIf UCase(scR.swR.Sw44) = "Y" Or UCase(scR.swR.Sw45) = "Y" Then
                                                             .bonKumak = .bonKumak + (.CTkumak * (1 / 20))
@@ -1530,7 +1530,7 @@ Partial Public Class frmSimsaAdd
                                                     End If
 
                                                 End If
-                                                If .coronaKumak > 0 Then .bonKumak = .bonKumak + (.coronaKumak * 0.2)
+                                                If .coronaKumak > 0 And UCase(Trim(WSREC.Local)) = "M" Then .bonKumak = .bonKumak + (.coronaKumak * 0.2)
                                             End If
                                         End If
                                     End If
