@@ -755,7 +755,12 @@ Public Class frmSimsaChamgo
         Me.Close()
     End Sub
     Private Sub chamgoLoad(ByVal spCode As String, ByVal Chamgo As String)
-        cmbChamgo.SelectedValue = spCode
+        For i As Int32 = 0 To cmbChamgo.Items.Count - 1
+            If UCase(Trim(Strings.Left(cmbChamgo.Items(i).ToString, 5))) = UCase(Trim(spCode)) Then
+                cmbChamgo.SelectedIndex = i
+                Exit For
+            End If
+        Next
         ' Set after the selection, because a selection change runs InfoDisplay, which clears
         ' txtChamgo.
         txtChamgo.Text = Chamgo
