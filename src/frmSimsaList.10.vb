@@ -344,7 +344,7 @@ Partial Public Class frmSimsaList
             SQL = SQL & " WHERE f0603_jupnum = '" & SqlText(JupNo) & "' "
             SQL = SQL & " AND f0603_chilyun = '" & SqlText(cnil) & "' "
             SQL = SQL & " AND f0603_milyun = '" & SqlText(wMilyun) & "' "
-            SQL = SQL & " AND f0603_milyun = '" & SqlText(wMilyun) & "' "
+            SQL = SQL & " AND f0603_mcnum = '" & SqlText(wMcnum) & "' "
             ' Lines come in julnum order, and julnum is matched against gn_dup to find the item.
             SQL = SQL & " ORDER BY f0603_julnum ASC "
 
@@ -393,7 +393,7 @@ Partial Public Class frmSimsaList
                     ' When gasangu is "2", JoGasan is the adjustment plus a surcharge of gasanYul
                     ' percent passed through RoundD. For example, 10000 at 20 gives 10000 + 2000 =
                     ' 12000. In every other case JoGasan equals the adjustment.
-                    If Trim(tdtC.Rows(0).Item("gn_gasangu")) = "2" Then
+                    If Trim(tdtC.Rows(0).Item("gn_gasangu") & "") = "2" Then
                         csKumak = csKumak + RoundD(tKumak * (gasanYul / 100), 0, True, "")
                     End If
 
