@@ -25,7 +25,7 @@ Partial Public Class frmSimsaList
 
         Dim Ys_yscode As String
         Dim Ys_ycode As String
-        Dim Ys_Danga As Single
+        Dim Ys_Danga As Double
         Dim Ys_myung As String
         Dim Ys_Hcode As String
         Dim Ys_McoDe As String
@@ -291,6 +291,7 @@ Partial Public Class frmSimsaList
             FileName = strJogun1 & "-" & strWeib & strYuhyung & "-" & strSymd
             Call modComSpread.SaveExcel(FileName & ".xls", spr, True)
         Catch ex As Exception
+            Call Msg("엑셀 파일 저장 중 오류가 발생했습니다.!!" & vbCrLf & ex.Message, vbOKOnly, 1, "")
         End Try
         spr = Nothing
     End Sub
@@ -386,7 +387,7 @@ Partial Public Class frmSimsaList
 
         Dim sp_Print As New FarPoint.Win.Spread.FpSpread
         Dim sp_Sheet As New FarPoint.Win.Spread.SheetView
-        sp_Sheet = sprList.ActiveSheet
+        sp_Sheet = sprList.ActiveSheet.Clone
         sp_Print.Sheets.Add(sp_Sheet)
         With sp_Print.Sheets(0).PrintInfo
             .Orientation = FarPoint.Win.Spread.PrintOrientation.Landscape
@@ -487,10 +488,13 @@ Partial Public Class frmSimsaList
         dtpPrintYmd.Value = Format(Today, "yyyy-MM-dd")
         '차수1, 2 클리어
         With sprList.Sheets(0)
-            .ClearRange(0, 0, .ColumnCount - 1, .RowCount - 1, True)
+            .ClearRange(0, 0, .RowCount, .ColumnCount, True)
         End With
         With sprList.Sheets(1)
-            .ClearRange(0, 0, .ColumnCount - 1, .RowCount - 1, True)
+            .ClearRange(0, 0, .RowCount, .ColumnCount, True)
+        End With
+        With sprList.Sheets(2)
+            .ClearRange(0, 0, .RowCount, .ColumnCount, True)
         End With
     End Sub
 
