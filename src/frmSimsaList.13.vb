@@ -114,7 +114,7 @@ Partial Public Class frmSimsaList
 
         ' Sorting by actual adjustment, largest first, makes the top-N box keep the largest
         ' values. The same applies to the other queries.
-        Dim SimListJinryo = From s In SimList Where s.JinryoName = cmbTxtLocal Order By s.Siljojeong Descending Select s.Myung, s.JoJeong, s.Siljojeong, s.SakGam, s.YCode, s.JinryoName
+        Dim SimListJinryo = From s In SimList Where s.Sayoo = JinryoCode AndAlso s.Myung = cmbTxtLocal Order By s.Siljojeong Descending Select s.Myung, s.JoJeong, s.Siljojeong, s.SakGam, s.YCode, s.JinryoName
         Dim SimListArr = SimListJinryo.ToArray
         Dim Row As Integer = 0
         Dim i As Integer = -1
