@@ -24,8 +24,8 @@ Partial Public Class frmSimsaList
         Dim nowSw As String = ""
         Dim Sw1 As Double, Sw2 As Double, Sw3 As Double, Sw4 As Double, Sw5 As Single
 
-        Dim tSw1 As Double, tSw2 As Double, tSw3 As Double, tSw4 As Long, tJoRate As Single
-        Dim tSh1 As Double, tSh2 As Double, tSh3 As Double, tSh4 As Long, hJoRate As Single
+        Dim tSw1 As Double, tSw2 As Double, tSw3 As Double, tSw4 As Double, tJoRate As Single
+        Dim tSh1 As Double, tSh2 As Double, tSh3 As Double, tSh4 As Double, hJoRate As Single
 
         Dim VarCnt As Integer = -1
         Dim Mlist() As String = Nothing
@@ -34,6 +34,7 @@ Partial Public Class frmSimsaList
         Dim m_yscode As String = ""
         Dim m_ycode As String = ""
         Dim m_myung As String = ""
+        Dim p_myung As String = ""
 
         Dim M_danga As Single
         Dim M_cheong_money As Single = 0
@@ -88,6 +89,7 @@ Partial Public Class frmSimsaList
             Sw3 = 0
             Sw4 = 0
             M_danga = 0
+            p_myung = m_myung
 
             With sprList.Sheets(Index)
                 ' The category label is written only on the first row of each ss_hcode group. This
@@ -147,7 +149,7 @@ Partial Public Class frmSimsaList
                 ' to SimList before being reset. The first row (sw = 0) is skipped because nothing
                 ' has been gathered yet.
                 If (Trim(rw("ss_yscode")) <> m_yscode Or m_ycode <> Trim(rw("ss_ycode"))) And sw <> 0 Then
-                    SimList.Add(New Simsa(m_myung, M_cheong_money, M_jo_money, M_jo_rate, m_yscode, m_ycode, ""))
+                    SimList.Add(New Simsa(p_myung, M_cheong_money, M_jo_money, M_jo_rate, m_yscode, m_ycode, ""))
 
                     m_yscode = Trim(rw("ss_yscode"))
                     m_ycode = Trim(rw("ss_ycode"))
@@ -212,8 +214,7 @@ Partial Public Class frmSimsaList
                 tSw1 = tSw1 + Sw2
                 tSw2 = tSw2 + Sw3
                 tSw3 = tSw3 + Sw4
-                ' tSw4 and tSh4 are Long, so the running adjusted quantity is rounded to a whole
-                ' number after every add.
+                ' tSw4 and tSh4 keep the running adjusted quantity with its fractions.
                 tSw4 = tSw4 + M_danga
 
                 tSh1 = tSh1 + Sw2
@@ -242,7 +243,7 @@ Partial Public Class frmSimsaList
                 '합계
                 If tSw1 > 0 Then
                     ' The subtotal row is written only when the category's claimed total is
-                    ' positive. The category totals are then reset for the next one.
+                    ' positive. The category totals are reset for the next one in either case.
                     sw = sw + 1
                     With sprList.Sheets(Index)
                         .Cells(sw, .Columns("명칭").Index).Value = " 합 계 〓〓〓〓〓〓〓〓▶"
@@ -264,11 +265,11 @@ Partial Public Class frmSimsaList
                         .Cells(sw, .Columns("차트번호").Index, sw, .Columns("조정사유명").Index).BackColor = Color.FromArgb(222, 242, 247)
 
                     End With
-                    tSw1 = 0
-                    tSw2 = 0
-                    tSw3 = 0
-                    tSw4 = 0
                 End If
+                tSw1 = 0
+                tSw2 = 0
+                tSw3 = 0
+                tSw4 = 0
 
                 bEnd = False
             End If
@@ -277,10 +278,10 @@ Partial Public Class frmSimsaList
             Bar.Text = CStr(Bar.Value) + " %"
         Next
         ' After the loop, the last pair's totals have not been flushed yet, so they are added here
-        ' with empty codes.
+        ' with their own codes.
         TongChkGraphChecked(True)
         TongCmbMyungItemAdd(Mlist)
-        SimList.Add(New Simsa(m_myung, M_cheong_money, M_jo_money, M_jo_rate, "", "", ""))
+        SimList.Add(New Simsa(m_myung, M_cheong_money, M_jo_money, M_jo_rate, m_yscode, m_ycode, ""))
 
         ar = Nothing
 
