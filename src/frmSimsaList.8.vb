@@ -279,7 +279,7 @@ Partial Public Class frmSimsaList
             dataColSaup = New DataColumn("chasu_saup")
             dataColSde = New DataColumn("chasu_sde")
             dataColGubun = New DataColumn("chasu_gubun")
-            dataColChasu = New DataColumn("chasu_chasu")
+            dataColChasu = New DataColumn("chasu_chasu", GetType(Integer))
             dataColWeib = New DataColumn("chasu_weibgu")
             dataColHan = New DataColumn("chasu_han")
             dataColYmd = New DataColumn("chasu_ymd")
@@ -350,8 +350,8 @@ Partial Public Class frmSimsaList
             ' removes the unused tail.
             sprChasu.Sheets(0).RowCount = dt.Rows.Count + 1
 
-            ' The chasu_* columns are untyped, so they hold strings and sort as text. For example,
-            ' chasu_chasu "10" sorts before "9". Select with a sort and no row-state argument
+            ' The other chasu_* columns are untyped, so they hold strings and sort as text, while
+            ' chasu_chasu is an Integer column, so 9 sorts before 10. Select with a sort and no row-state argument
             ' returns current rows, so deleted rows are left out.
             chasuRow = dt.Select("", " ym ASC, chasu_weibgu, chasu_gubun ASC, chasu_chasu ASC, chasu_week ASC ")
 
