@@ -133,8 +133,8 @@ Partial Public Class frmSimsaList
 
 
     Private Function ChasuRead(ByVal JupNo As String, ByVal Saup As String, ByVal tWeibgu As String, ByVal Gubun As String, ByVal ChungNO As Integer, ByRef Sde As String,
-                               ByRef dbGubun As String, ByRef Chasu As String, ByVal Ym As String, ByVal Weibgu As String,
-                               ByVal Sym As String, ByVal Eym As String, ByVal sChasu As String, ByVal eChasu As String, Optional ByVal Hanbang As String = "") As Boolean
+                               ByRef dbGubun As String, ByRef Chasu As String, ByVal Ym As String, ByRef Weibgu As String,
+                               ByVal Sym As String, ByVal Eym As String, ByVal sChasu As String, ByVal eChasu As String, Optional ByRef Hanbang As String = "") As Boolean
         Dim strSql As String
         Dim dt As DataTable
 
