@@ -284,6 +284,10 @@ Partial Public Class frmSimsaTotal
         SimL.jSimsa = 0
         SimL.jChung = 0
         SimL.pChungKumak = 0
+        SimL.rpChongKumak = 0
+        SimL.rpChungKumak = 0
+        SimL.rpBonKumak = 0
+        SimL.rpbChungKumak = 0
     End Sub
 
     ''' <summary>
@@ -304,7 +308,9 @@ Partial Public Class frmSimsaTotal
     Private Sub btnSetup_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetup.Click
         Dim PD As New PrintDialog
 
-        PD.ShowDialog()
+        If PD.ShowDialog() = DialogResult.OK Then
+            sprList.Sheets(0).PrintInfo.Printer = PD.PrinterSettings.PrinterName
+        End If
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click
@@ -356,7 +362,7 @@ Partial Public Class frmSimsaTotal
             Call SaveExcel(JobName & ".xls", TmpSheet1, True)
 
         Catch ee As Exception
-
+            Call Msg("엑셀 파일 저장 중 오류가 발생했습니다.!!" & vbCrLf & ee.Message, MessageBoxButtons.OK, 1, "")
         End Try
 
         TmpSheet1 = Nothing
