@@ -375,7 +375,7 @@ Public Class frmSkAdd
                             strSQL = strSQL & vbCrLf & " dd_gupyeo, dd_yewe, dd_gyobu, dd_username ) "
                             strSQL = strSQL & vbCrLf & " VALUES ( "
                             strSQL = strSQL & vbCrLf & " '" & gData.Saup & "', '" & gData.Weibgu & "', '" & gData.Chart & "', '" & gData.Yuhyung & "', '" & SqlText(ddJinchal) & "', '" & SqlText(.Gymd) & "', '" & ddDup & "', "
-                            strSQL = strSQL & vbCrLf & " '" & SqlText(ddChojae) & "', 'C' , '" & SqlText(.Code) & "', '" & SqlText(.Myung) & "', '" & SqlText(Mid(.Gymd, 1, 6)) & "', '" & SqlText(Mid(.Gymd, .Gymd.Length - 2, 2)) & "', '" & SqlText(.Kwamok) & "', '" & SqlText(.Gyul) & "', "
+                            strSQL = strSQL & vbCrLf & " '" & SqlText(ddChojae) & "', 'C' , '" & SqlText(.Code) & "', '" & SqlText(.Myung) & "', '" & SqlText(Mid(.Gymd, 1, 6)) & "', '" & SqlText(Mid(.Gymd, .Gymd.Length - 1, 2)) & "', '" & SqlText(.Kwamok) & "', '" & SqlText(.Gyul) & "', "
                             strSQL = strSQL & vbCrLf & " '', '', '" & SqlText(.Part) & "', '" & SqlText(cUsrR.ID) & "' ) "
 
                             My_EXECUTE(myCon, strSQL, WSREC.DBDir)
