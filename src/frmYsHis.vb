@@ -201,7 +201,10 @@ Public Class frmYsHis
 
                     dt = My_SELECT(myCon, sSql, deR.dbJDbName)
                     If dt.Rows.Count > 0 Then
-                        YeHam1 = RoundD(CSng(ilto) / chongto, 4, False, "")
+                        YeHam1 = ilto
+                        If haesu <> 0 Then
+                            YeHam1 = RoundD(CSng(ilto) / haesu, 4, False, "")
+                        End If
 
                         sSql = " UPDATE " + SqlName(jyTbl) + " SET "
                         sSql = sSql + vbCrLf + " jy_wecode = '" + SqlText(yewe) + "', "
@@ -217,6 +220,7 @@ Public Class frmYsHis
                         sSql = sSql + vbCrLf + " AND jy_chart = '" + gData.Chart + "'   "
                         sSql += vbCrLf + " AND jy_yuhyung = '" + gData.Yuhyung + "'   "
                         sSql = sSql + vbCrLf + " AND jy_jinchal = '" + SqlText(jinchal) + "'   "
+                        sSql = sSql + vbCrLf + " AND jy_yscode = '" + SqlText(ysCode) + "'   "
                         sSql = sSql + vbCrLf + " AND jy_ymd = '" + SqlText(Ymd) + "' "
                         If jyAuto > 0 Then
                             sSql = sSql + vbCrLf + " AND jy_auto = " + CStr(jyAuto) + " "
@@ -236,6 +240,7 @@ Public Class frmYsHis
                     sSql = sSql + vbCrLf + " AND jy_chart = '" + gData.Chart + "'  "
                     sSql += vbCrLf + " AND jy_yuhyung = '" + gData.Yuhyung + "'   "
                     sSql = sSql + vbCrLf + " AND jy_jinchal  = '" + SqlText(jinchal) + "'   "
+                    sSql = sSql + vbCrLf + " AND jy_yscode = '" + SqlText(ysCode) + "'   "
                     sSql = sSql + vbCrLf + " AND jy_ymd = '" + SqlText(Ymd) + "' "
                     If jyAuto > 0 Then
                         sSql = sSql + vbCrLf + " AND jy_auto = " + CStr(jyAuto) + " "
