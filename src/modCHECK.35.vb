@@ -17,7 +17,7 @@ Partial Module modCheck
         ' below '1'.
         Select Case Trim(Jabo)
             Case "1", "2", "3", "4", "5"
-                SQL = SQL & " AND ch_jabo = '" & EscapeSqlText(Jabo) & "' "
+                SQL = SQL & " AND ch_jabo = '" & EscapeSqlText(Trim(Jabo)) & "' "
             Case Else
                 SQL = SQL & " AND ch_jabo < '1' "
         End Select
