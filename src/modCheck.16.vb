@@ -435,7 +435,7 @@ Partial Module modCheck
                     If chamgoFinding(.Chamgo, "코로나19확진환자,코로나19의사환자,코로나19원인미상폐렴,코로나19유증상자") Then
                         ' Ymd is compared as text, which orders correctly only for 8-digit
                         ' yyyyMMdd values.
-                        If (Trim(.Ymd) < "20230831" And (Trim(giR.Weibgu) = "1" And UCase(ayR.itVCode) <> "Z002" And UCase(ayR.itVCode) <> "Z007" And UCase(ayR.itVCode) <> "Z009")) Or (Trim(giR.Weibgu) = "2" And UCase(ayR.choronaSupport) = "Y" And UCase(ayR.testWorkStatus) <> "R") Then
+                        If (Trim(.Ymd) < "20230831" And (Trim(giR.Weibgu) = "1" And UCase(ayR.itVCode) <> "Z002" And UCase(ayR.itVCode) <> "Z005" And UCase(ayR.itVCode) <> "Z007" And UCase(ayR.itVCode) <> "Z009")) Or (Trim(giR.Weibgu) = "2" And UCase(ayR.choronaSupport) = "Y" And UCase(ayR.testWorkStatus) <> "R") Then
                             Continue For
                         End If
                     End If
