@@ -570,17 +570,17 @@ Partial Module modCheck
 											End If
 										End If
 										
-										' The base left after jaeryoKumak, jinKumak, psyChongKumak
-										' and requestKumak is charged at KiYs(3) percent.
+										' The base left after CTkumak, jinKumak, psyChongKumak
+										' and requestKumak is charged at KiYs(3) percent. CTkumak,
 										' jinKumak, psyChongKumak and requestKumak carry
-										' KiYs(263), 10 and 30 percent. Example with no scaling,
+										' KiYs(262), KiYs(263), 10 and 30 percent. Example with no scaling,
 										' KiYs(3) at 30 and all other parts zero: chongKumak
 										' 100,000 with requestKumak 20,000 gives 24,000 + 6,000 =
 										' 30,000.
 										If ayR.swNai >= 1 And ayR.swNai <= 3 Then
-											.bonKumak = (((.chongKumak - .jaeryoKumak - ayR.jinKumak - .psyChongKumak - .requestKumak) * ((ayR.kbysR.KiYs(3) * (ayR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((ayR.kbysR.KiYs(262) * (ayR.kbysR.KiYs(217) / 100)) / 100)) + (ayR.jinKumak * ((ayR.kbysR.KiYs(263) * (ayR.kbysR.KiYs(217) / 100)) / 100))) + (.psyChongKumak * (0.1 * (ayR.kbysR.KiYs(217) / 100))) + (.requestKumak * (0.3 * (ayR.kbysR.KiYs(217) / 100)))
+											.bonKumak = (((.chongKumak - .CTkumak - ayR.jinKumak - .psyChongKumak - .requestKumak) * ((ayR.kbysR.KiYs(3) * (ayR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((ayR.kbysR.KiYs(262) * (ayR.kbysR.KiYs(217) / 100)) / 100)) + (ayR.jinKumak * ((ayR.kbysR.KiYs(263) * (ayR.kbysR.KiYs(217) / 100)) / 100))) + (.psyChongKumak * (0.1 * (ayR.kbysR.KiYs(217) / 100))) + (.requestKumak * (0.3 * (ayR.kbysR.KiYs(217) / 100)))
 										Else
-											.bonKumak = (((.chongKumak - .jaeryoKumak - ayR.jinKumak - .psyChongKumak - .requestKumak) * (ayR.kbysR.KiYs(3) / 100)) + (.CTkumak * (ayR.kbysR.KiYs(262) / 100)) + (ayR.jinKumak * (ayR.kbysR.KiYs(263) / 100))) + (.psyChongKumak * 0.1) + (.requestKumak * 0.3)
+											.bonKumak = (((.chongKumak - .CTkumak - ayR.jinKumak - .psyChongKumak - .requestKumak) * (ayR.kbysR.KiYs(3) / 100)) + (.CTkumak * (ayR.kbysR.KiYs(262) / 100)) + (ayR.jinKumak * (ayR.kbysR.KiYs(263) / 100))) + (.psyChongKumak * 0.1) + (.requestKumak * 0.3)
 										End If
 bon1Cal:
 										
@@ -2061,7 +2061,7 @@ bCal2End:
 											If .CTkumak > 0 Then
 												
 												If Trim(ayR.Jy) = "4" Then
-													If Trim(ayR.Ymd) >= "20190101" And ayR.swNai = 1 Then
+													If Trim(ayR.Symd) >= "20190101" And ayR.swNai = 1 Then
 														.bonKumak = .bonKumak + (.CTkumak * (5 / 100))
 													ElseIf Trim(ayR.Symd) >= "20091201" And UCase(ayR.Sw6) = "S" Then
 														.bonKumak = .bonKumak + (.CTkumak * (ayR.kbysR.KiYs(110) / 100))
@@ -2189,6 +2189,7 @@ bCal3End:
 							If .diffChongKumak > 0 Then
 								.bonKumak = .bonKumak + .diffBonKumak
 							End If
+							.chongKumak = .chongKumak + .opChongKumak + .msChongKumak + .laChongKumak
 										
 						End If
 					End If
