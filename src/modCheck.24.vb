@@ -485,7 +485,7 @@ Partial Module modCheck
                                 Exit Sub
                             Case "3"
                                 otrR.ibwon3RoomKumakNP = RoundD(LDblDanga * otrR.Ilto * otrR.Chongto, 0, False, "")
-                                otrR.bedIndex = "2"
+                                otrR.bedIndex = "1"
                                 Exit Sub
                         End Select
                     Else
