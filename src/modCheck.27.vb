@@ -136,7 +136,7 @@ Partial Module modCheck
 		
 		
 		pcR.Ymd = adR.jrR.Ymd
-		pcR.Dup = insCount
+		pcR.Dup = UBound(cdR.pcR) + 1
 		pcR.Gyobu = CStr(jyR.kbGyobu)
 		pcR.ysCode = jyR.ysCode
 		pcR.yCode = jyR.yCode
@@ -253,7 +253,7 @@ Partial Module modCheck
 		End If
 		
 		hyCodes = codes(1)
-		hyCode2 = codes(2)
+		If codes.Count > 2 Then hyCode2 = codes(2)
 		
 		complexHyulSeek = hyCodes
 		
