@@ -187,6 +187,7 @@ Partial Module modCheck
                     ' reference note.
                     If Trim(.hCode) = "01" And (Trim(.omCode) = "10" Or Trim(.omCode) = "14" Or Trim(.omCode) = "20" Or Trim(.omCode) = "21" Or Trim(.omCode) = "22" Or Trim(.omCode) = "23" Or Trim(.omCode) = "24") Then
                         ' The "S" format puts the code and name in front of the note text.
+                        nYmd = oldKey
                         If UCase(odeR.dbSde) = "S" Then
                             nYmd = .yCode & " " & Trim(.ysMyung) + ",진찰료," + nYmd
                         End If
