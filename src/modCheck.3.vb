@@ -79,6 +79,7 @@ Partial Module modCheck
         Dim doc_sys As String
         Dim docR2 As New doctorIlsuRecord
         Dim doc_ymd, doc_eymd As String
+        Dim doc_next As String = docR.Symd
         doc_ymd = ""
         doc_eymd = ""
         ' Dates are fixed-width yyyyMMdd text, so string comparison here and below orders them
@@ -107,13 +108,14 @@ Partial Module modCheck
                 doc_eymd = docR.Eymd
             End If
 
-            ' The query only returns rows that start after docR.Symd, so every row also credits
-            ' the span from docR.Symd to the day before its own start to the incoming doctor code.
+            ' The query only returns rows that start after docR.Symd, so a row also credits the
+            ' uncovered span before its own start, from docR.Symd or the day after the previous
+            ' row ends, to the incoming doctor code.
             ' For example, a period starting on day 1 with a row starting on day 10 gives a 9-day
             ' span.
-            If Trim$(doc_ymd) > docR.Symd Then
+            If Trim$(doc_ymd) > doc_next Then
                 docR2.Initialize()
-                docR2.Symd = docR.Symd
+                docR2.Symd = doc_next
                 ' yyyyMMdd digits are formatted as yyyy-MM-dd so DateAdd can parse them, then
                 ' turned back into yyyyMMdd.
                 docR2.Eymd = Format(DateAdd("d", -1, Format(Val(doc_ymd), "0000-00-00")), "yyyyMMdd")
@@ -134,6 +136,8 @@ Partial Module modCheck
             docR2.Ilsu = DateDiff("d", Format(myVal(docR2.Symd), "0000-00-00"),
                                Format(myVal(docR2.Eymd), "0000-00-00")) + 1
             diRecordAdd(docsR, docR2)
+            Dim doc_after As String = Format(DateAdd("d", 1, Format(Val(doc_eymd), "0000-00-00")), "yyyyMMdd")
+            If doc_after > doc_next Then doc_next = doc_after
 
         Next
 
