@@ -381,10 +381,10 @@ Partial Module modCheck
                 If adR.chkR.teMedDay > 0 Or adR.chkR.teMedDay2 > 0 Or adR.chkR.etcInjDay > 0 Or adR.chkR.weTotDay > 0 Or adR.chkR.weEmMedDay Then
                     If Trim(adR.jrR.Weibgu) = "2" Then
                         ' Yuhyung "05" with Tusukyn "Y" adds no medication days. Otherwise the
-                        ' larger of weTotDay and etcInjDay, minus one, is added.
+                        ' larger of weTotDay and etcInjDay, minus one, is added; nothing is added when both are zero.
                         If Not (Trim(adR.jrR.Yuhyung) = "05" And UCase(adR.swR.Tusukyn) = "Y") Then
                             If adR.chkR.weTotDay >= adR.chkR.etcInjDay Then
-                                .ToyakIlsu = .ToyakIlsu + adR.chkR.weTotDay - 1
+                                If adR.chkR.weTotDay > 0 Then .ToyakIlsu = .ToyakIlsu + adR.chkR.weTotDay - 1
                             Else
                                 .ToyakIlsu = .ToyakIlsu + adR.chkR.etcInjDay - 1
                             End If
