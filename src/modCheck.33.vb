@@ -236,7 +236,7 @@ Partial Module modCheck
 
                 End If
 
-                If Left(Sungbun, 4) = "2323" And Mid(Sungbun, 7) = "A" Then
+                If Left(Sungbun, 4) = "2323" And Mid(Sungbun, 7, 1) = "A" Then
                     '비보험 확인 (마취제 수가분류코드 A)
                     outPut = False
                 End If
