@@ -137,7 +137,7 @@ Partial Module modCheck
             ' With no record, the admission time is used only when the period starts on the
             ' admission day. Otherwise the start is midnight.
             If Trim(Ibymd) = Trim(Fymd) And Trim(ibTime) <> "" Then
-                tTime = Trim(ibTime)
+                tTime = Left(Trim(ibTime), 4)
             Else
                 tTime = "0000"
             End If
@@ -148,7 +148,7 @@ Partial Module modCheck
             ' an earlier day always starts the period at "0000".
             If Trim(Ibymd) = Trim(Fymd) Then
                 If Trim(ibTime) <> "" Then
-                    tTime = ibTime
+                    tTime = Left(Trim(ibTime), 4)
                 End If
                 If Trim(tTime) = "" Then
                     tTime = "0000"
