@@ -21,6 +21,7 @@ Partial Module modCheck
 
         msSQL = $" SELECT *, {Decryptsql("gi_jumin", "gijumin")} FROM {"gi" & odeR.dbGFile}
      WHERE 1=1 "
+        msSQL = msSQL & $" AND gi_saup = '{SqlValue(odeR.dbSaup)}' "
         If Trim(Yuhyung) <> "" Then msSQL = msSQL & $" AND gi_yuhyung = '{SqlValue(Yuhyung)}' "
         If onlyEnd Then msSQL = msSQL & " AND gi_okchk = '1' "
         dt1 = My_SELECT(myCon, msSQL, odeR.dbGDbName)
