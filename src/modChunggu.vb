@@ -712,7 +712,7 @@ Public Module modChunggu
     Public Function jrAutoSeek(ByVal tCon As MySql.Data.MySqlClient.MySqlConnection, ByVal jrTbl As String,
                                ByVal Saup As String, ByVal Weibgu As String, ByVal Chart As String,
                                ByVal Yuhyung As String, ByRef Jinchal As String, ByVal Ymd As String,
-                               ByVal dBName As String, Optional chamgoAdd As Boolean = False, Optional ByVal Chojae As String = "") As Double
+                               ByVal dBName As String, Optional chamgoAdd As Boolean = False, Optional ByRef Chojae As String = "") As Double
         Dim jrR As DataTable
         Dim SqlStr As String
 
@@ -756,12 +756,12 @@ Public Module modChunggu
         strSql = ""
         With dR.Table
             For I = 0 To .Columns.Count - 1
-                Select Case .Columns(I).DataType.GetType.ToString()
+                Select Case .Columns(I).DataType.ToString()
                     Case "System.Int16", "System.Int32", "System.Int64", "System.Decimal", "System.Double", "System.Single"
                         If I = 0 Then
-                            strSql = " " & dR(I) & " "
+                            strSql = " " & If(IsDBNull(dR(I)), "NULL", dR(I).ToString()) & " "
                         Else
-                            strSql = strSql & vbCrLf & ", " & dR(I) & " "
+                            strSql = strSql & vbCrLf & ", " & If(IsDBNull(dR(I)), "NULL", dR(I).ToString()) & " "
                         End If
                     Case Else
                         ' The first column gets no leading comma. Each text value is trimmed and
@@ -919,10 +919,11 @@ Public Module modChunggu
             ' above.
             Call HIRASetup()
         Catch ex As Exception
+            ErrLog2(ex.Message, True)
+            Return False
         End Try
 
-        ' Also reached after any exception in the block above, because the exception is swallowed.
-        ' True therefore does not guarantee that the folders exist.
+        ' Not reached after an exception in the block above, which returns False instead.
         Return True
     End Function
 
@@ -1005,6 +1006,7 @@ Public Module modChunggu
             myDR = My_SELECT(myCon, SqlStr, WSREC.DBDir)
         Catch ex As Exception
             ErrLog2(SqlStr, True)
+            Throw
         End Try
 
         ' Only the first matching row is used. titR is left unchanged when no row is found.
@@ -1032,6 +1034,7 @@ Public Module modChunggu
             myDR = My_SELECT(myCon, SqlStr, WSREC.DBDir)
         Catch ex As Exception
             ErrLog2(SqlStr, True)
+            Throw
         End Try
 
         If myDR.Rows.Count = 0 Then
@@ -1057,6 +1060,7 @@ Public Module modChunggu
             myDR = My_SELECT(myCon, SqlStr, WSREC.DBDir)
         Catch ex As Exception
             ErrLog2(SqlStr, True)
+            Throw
         End Try
 
         If myDR.Rows.Count = 0 Then
@@ -1083,6 +1087,7 @@ Public Module modChunggu
             myDR = My_SELECT(myCon, SqlStr, WSREC.DBDir)
         Catch ex As Exception
             ErrLog2(SqlStr, True)
+            Throw
         End Try
 
         If myDR.Rows.Count = 0 Then
@@ -1101,13 +1106,14 @@ Public Module modChunggu
         Dim SqlStr As String = ""
 
         Try
-            SqlStr = " SELECT LAST_INSERT_ID() AS chauto FROM ich "
+            SqlStr = " SELECT ch_auto AS chauto FROM ich "
             SqlStr = SqlStr & " WHERE ch_itauto = " & itAuto & " "
             SqlStr = SqlStr & " AND ch_chart = '" & SqlText(Chart) & "' "
             SqlStr = SqlStr & " AND ch_ibymd = '" & SqlText(Ibymd) & "' "
             myDR = My_SELECT(myCon, SqlStr, WSREC.DBDir)
         Catch ex As Exception
             ErrLog2(SqlStr, True)
+            Throw
         End Try
         If myDR.Rows.Count = 0 Then
             ichAutoSeek = 0
@@ -1297,9 +1303,9 @@ Public Module modChunggu
             Case "p"
                 ChungCodeMyungSeek = "NP낮병동"    ' 2009'03'23 ADD
             Case "w"
-                ' CDbl throws on an empty or non-numeric boGu. In the "b" and "l" branches, Val
-                ' returns 0 for such input and the second name is used.
-                ChungCodeMyungSeek = If(CDbl(boGu) = 4, "완화(보험)", "완화(급여)")
+                ' As in the "b" and "l" branches, Val returns 0 for an empty or non-numeric boGu
+                ' and the second name is used.
+                ChungCodeMyungSeek = If(Val(boGu) = 4, "완화(보험)", "완화(급여)")
             Case "j"
                 ChungCodeMyungSeek = "자보"
             Case "k"
@@ -1497,9 +1503,9 @@ Public Module modChunggu
                 End If
             Case "D"
                 returnString = "DRG"
-            ' This matches the digit zero. The letter "O" used by gubunNameSeek and
-            ' ChungCodeMyungSeek falls through here and gives an empty name.
-            Case "0"    '2009'06'26 ADD
+            ' This matches the digit zero and the letter "O" used by gubunNameSeek and
+            ' ChungCodeMyungSeek.
+            Case "0", "O"    '2009'06'26 ADD
                 returnString = "DRG(보훈)"
             Case "C"
                 returnString = "외국인/노숙자"
