@@ -118,6 +118,7 @@ Partial Module modSimsa
                             End Select
                         End If
                         Find = True
+                        Exit For
                     End If
                 ElseIf Trim(gnR(x).Ymd) <> Trim(ognR.Ymd) And gnR(x).Ilto = ognR.Ilto Then
                     gnR(x).Chongto = gnR(x).Chongto + ognR.Chongto
