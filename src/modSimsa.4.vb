@@ -296,7 +296,7 @@ Partial Module modSimsa
         ' Returns Ym plus the first day whose flag is not "0", e.g. "201311" with "0010..." gives
         ' "20131103"; "" if all 31 flags are "0".
         For ix = 1 To 31
-            If Not Mid(Naewonil, ix, 1) = "0" Then
+            If Not Mid(Naewonil, ix, 1) = "0" AndAlso Not Mid(Naewonil, ix, 1) = "" Then
                 wFirstYmd = Ym & Format(ix, "00")
                 Exit For
             End If
@@ -420,7 +420,7 @@ Partial Module modSimsa
 
         ' With Ym "201311" and "1000101000000" the first day found is 1, giving "20131101".
         For i = array._start To array._end Step array._step
-            If Not Mid(Naewonil, i, 1) = "0" Then
+            If Not Mid(Naewonil, i, 1) = "0" AndAlso Not Mid(Naewonil, i, 1) = "" Then
                 wFirstYmd = Ym & Format(i, "00")
                 Exit For
             End If
