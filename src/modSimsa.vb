@@ -730,7 +730,7 @@ Partial Module modSimsa
                                             If Trim(.giR.Jy) = "4" Then
                                                 If Trim(.Symd) >= "20190101" And .swR.Nai = 1 Then
                                                     .totR.bonKumak = .totR.bonKumak + .totR.CTkumak * (0.05)
-                                                ElseIf Trim(.Symd) >= "20010101" And UCase(.swR.Sw6) = "S" Then
+                                                ElseIf Trim(.Symd) >= "20100101" And UCase(.swR.Sw6) = "S" Then
                                                     .totR.bonKumak = .totR.bonKumak + .totR.CTkumak * (.kbysR.KiYs(110) / 100)
                                                 ElseIf UCase(.swR.Sw44) = "Y" Or UCase(.swR.Sw45) = "Y" Then
                                                     .totR.bonKumak = .totR.bonKumak + .totR.CTkumak * (0.05)
