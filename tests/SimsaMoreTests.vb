@@ -477,4 +477,32 @@ Public Class SimsaMoreTests
     End Sub
 #End Region
 
+    ''' <summary>Remark entry also writes a history line (dd) that carries the visit's first/revisit code (jr_chojae) read by jrAutoSeek.</summary>
+    <Fact>
+    Public Sub Simsa_remark_history_line_keeps_the_visit_chojae()
+        MakeTreatment()
+        My_EXECUTE(myCon, "REPLACE INTO br (br_code, br_myung) VALUES ('07T9301', '시험 참고')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Handler(Detail(f), "mnuChamgo_Click", Nothing, EventArgs.Empty)
+                    Dim ci = Application.OpenForms.OfType(Of frmChamgoInsert)().Single()
+                    Try
+                        Dim cmb = Ctl(Of ComboBox)(ci, "cmbChamgo")
+                        cmb.SelectedIndex = cmb.Items.Cast(Of Object)().ToList().FindIndex(Function(x) CStr(x).StartsWith("T9301"))
+                        Ctl(Of Control)(ci, "txtChamgo").Text = "타 병원 검사 결과 참고"
+                        Handler(ci, "cmdAdd_Click", Nothing, EventArgs.Empty)
+                    Finally
+                        ci.Close()
+                    End Try
+                    Dim dd = My_SELECT(myCon, $"SELECT dd_chojae FROM dd WHERE dd_chart = '{C}' AND dd_gubun = 'A'", WSREC.DBDir)
+                    Assert.Equal(1, dd.Rows.Count)
+                    Assert.Equal("A", dd.Rows(0)(0) & "")
+                End Sub)
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM jc{Ym} WHERE jc_chart = '{C}'", "jinryo01")
+            My_EXECUTE(myCon, "DELETE FROM br WHERE br_code = '07T9301'", WSREC.DBDir)
+            ClearTreatment()
+        End Try
+    End Sub
+
 End Class
