@@ -165,7 +165,7 @@ Partial Public Class frmSimsa
 
                 'spread 시트에 quert 한 rowj 내용을 입력...
                 julNum = Trim(Row("f0603_julnum") & "")  '줄번호
-                ' The sheet grows by one row per record, so rows left over from a longer earlier
+                ' The sheet grows as rows are written, so rows left over from a longer earlier
                 ' load are cut off.
                 .RowCount = srow + 1
                 .Cells(srow, 0).Text = julNum            '줄번호
@@ -244,6 +244,7 @@ Partial Public Class frmSimsa
                         ' forward. Column 5 here replaces the claim code taken from the f0603
                         ' record.
                         For Each subRow As DataRow In sdr.Rows
+                            .RowCount = srow + 1
                             .Cells(srow, 5).Text = Trim(subRow("gn_ycode") & "")
                             .Cells(srow, 6).Text = Trim(subRow("gn_myung") & "")
                             .Cells(srow, 13).Text = Format(subRow("gn_kumak"), "#,###")
