@@ -505,4 +505,49 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Review result of a statement with two visit days (5 and 12 July), each with a line 1: the adjustment of line 1
+    ''' (f0203, found in the claim tables through the claim number's chasu row) lists both days' lines, one row each;
+    ''' all eleven rehabilitation lines (f0209) show.
+    ''' </summary>
+    <Fact>
+    Public Sub Simsa_review_result_shows_every_adjustment_line()
+        Const Jup As String = "T93J0002"
+        Const Cnum As String = "202607930002"
+        TableCreate(myCon, "", WSREC.DBDir, {"f0102", "f0202", "f0203", "f0209", "chasu"})
+        Dim clear = Sub()
+                        For Each t In {"f0102", "f0202", "f0203", "f0209"}
+                            My_EXECUTE(myCon, $"DELETE FROM {t} WHERE {t}_jupnum = '{Jup}'", WSREC.DBDir)
+                        Next
+                        My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 930002", WSREC.DBDir)
+                    End Sub
+        clear()
+        My_EXECUTE(myCon, $"INSERT INTO f0102 (f0102_jupnum, f0102_ym, f0102_chnum) VALUES ('{Jup}', '{Ym}', '{Cnum}')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO f0202 (f0202_cnum, f0202_jupnum, f0202_milyun, f0202_schasu, f0202_mcnum, f0202_chilyun, f0202_bonhwankumak, f0202_bigo) VALUES ('{Cnum}', '{Jup}', '00001', '1', 'M1', '00001', 1200, '재진 산정 조정')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO f0203 (f0203_schasu, f0203_jupnum, f0203_mcnum, f0203_chilyun, f0203_cnum, f0203_milyun, f0203_julnum, f0203_ycode, f0203_jokumak, f0203_ilto, f0203_chongto, f0203_htoyak) VALUES ('1', '{Jup}', 'M1', '00001', '{Cnum}', '00001', '0001', 'AA154', 4000, 1, 1, '0')", WSREC.DBDir)
+        For i = 1 To 11
+            My_EXECUTE(myCon, $"INSERT INTO f0209 (f0209_schasu, f0209_jupnum, f0209_mcnum, f0209_chilyun, f0209_cnum, f0209_milyun, f0209_gyobu, f0209_julnum, f0209_dup, f0209_sayu, f0209_haesu, f0209_bigo) VALUES ('1', '{Jup}', 'M1', '00001', '{Cnum}', '00001', '1', '{i}', 1, '', 1, '')", WSREC.DBDir)
+        Next
+        Try
+            Run(Sub(f)
+                    Dim sheets = Ctl(Of FpSpread)(f, "sprResultList").Sheets
+                    Assert.Equal({"AA154", "AA254"}, Column(sheets(0), 5).OrderBy(Function(x) x).ToArray())
+                    Assert.Equal(Enumerable.Range(1, 11).ToArray(), Column(sheets(3), 1).Select(Function(x) CInt(x)).OrderBy(Function(x) x).ToArray())
+                End Sub,
+                Sub()
+                    My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_suname, gi_piboname, gi_jungno, gi_jumin, " &
+                                      " gi_ilsu, gi_naewonil, gi_chong, gi_bon, gi_chung, gi_chongkumak, gi_ilyun, gi_okchk, gi_chymd, gi_teymd, gi_jy, gi_yulaek, gi_sutak) " &
+                                      $" SELECT gi_week, '', '01', '2', '{C}', '04', '000', '{Ym}12', 1, '환자1', '환자1', '12345678901', '8001011234561', " &
+                                      $" 1, '12', 12000, 3600, 8400, 12000, '00001', '0', '{Ym}12', '{Ym}12', '1', '9', '40' FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01")
+                    My_EXECUTE(myCon, $"INSERT INTO gn{GFile} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_haesu) " &
+                                      $" SELECT gi_week, '', '01', '2', '{C}', '04', '000', '{Ym}12', 1, 1, 'AA254', '재진진찰료', '01', 'AA254', 12000, 1, 1, 12000, '{Ym}12', 1 FROM gi{GFile} WHERE gi_chart = '{C}' AND gi_inymd = '{Ym}12'", "gdisk01")
+                    My_EXECUTE(myCon, $"UPDATE gi{GFile} SET gi_jupsuno = '{Jup}' WHERE gi_chart = '{C}'", "gdisk01")
+                    My_EXECUTE(myCon, "INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_sde, chasu_gubun, chasu_chasu, chasu_week, chasu_han) " &
+                                      $" SELECT '{Ym}', 930002, '01', '2', 'e', 'b', 2, gi_week, '' FROM gdisk01.gi{GFile} WHERE gi_chart = '{C}' AND gi_inymd = '{Ymd}'", WSREC.DBDir)
+                End Sub)
+        Finally
+            clear()
+        End Try
+    End Sub
+
 End Class
