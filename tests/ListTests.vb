@@ -742,4 +742,12 @@ Public Class ListTests
         Sql("DELETE FROM br WHERE br_code = '07MX999'")
         Sql("DELETE FROM so WHERE so_code = 'T9001'")
     End Sub
+
+    <Fact>
+    Public Sub SimsaChamgo_period_of_a_short_visit_flag_string_ends_on_its_last_visit()
+        ' A statement's visit flags, one character a day and here ten days long: visits on the 3rd and the 5th.
+        Dim seek = GetType(frmSimsaChamgo).Assembly.GetType("braneTec.modSimsa").GetMethod("naewonilToDate")
+        Assert.Equal("20261103", seek.Invoke(Nothing, {"202611", "0010100000", False}))
+        Assert.Equal("20261105", seek.Invoke(Nothing, {"202611", "0010100000", True}))
+    End Sub
 End Class
