@@ -261,4 +261,21 @@ Public Class SimsaTests
                 End Try
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Simsa_statement_detail_adds_negative_amounts_and_splits_the_09_03_line()
+        Run(Sub(f)
+                ' Item 01/01 twice with no extra code (-5000, then 12000) and item 01/03 with extra code 09 (11000).
+                For Each x In {(2, "01", "", -5000), (3, "01", "", 12000), (4, "03", "09", 11000)}
+                    My_EXECUTE(myCon, $"INSERT INTO gn{GFile} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_hcode, gn_mcode, gn_ehcode, gn_yakgu, gn_haesu, gn_chongto, gn_kumak1) " &
+                                      $" SELECT gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, {x.Item1}, '01', '{x.Item2}', '{x.Item3}', '1', 1, 1, {x.Item4} FROM gn{GFile} WHERE gn_chart = '{Charts(0)}' AND gn_dup = 1", "gdisk01")
+                Next
+                Dim md = OpenBatch(f)
+                md.ActiveSheet.ActiveRowIndex = 0
+                OpenPatient(f, md, 0)
+                Dim detail = Ctl(Of FpSpread)(Ctl(Of Form)(f, "frmDetail_Yang"), "sprDetail").Sheets("보험")
+                ' Rows 0, 1 and 2 hold items 01/01, 01/02 and 01/03; the 09/03 line puts its tax part (1/11) on the row above.
+                Assert.Equal({"7,000", "1,000", "10,000"}, {detail.Cells(0, 4).Text, detail.Cells(1, 4).Text, detail.Cells(2, 4).Text})
+            End Sub)
+    End Sub
 End Class
