@@ -444,7 +444,7 @@ Partial Public Class frmSimsaAdd
         Next
 
         ' This is reached only when the loop above kept no row.
-        If gssR.Count < 1 Then
+        If intCount < 1 Then
             Msg("등록된 상병이 없습니다.!!", MessageBoxButtons.OK, 1, "")
             Return False
         End If
