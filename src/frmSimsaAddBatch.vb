@@ -167,7 +167,7 @@ Public Class frmSimsaAddBatch
             Next
 
         End With
-        If gcsR.Count < 1 Then
+        If gCount < 1 Then
             gcSpreadToStructures = False
         Else
             gcSpreadToStructures = True
@@ -815,7 +815,7 @@ Public Class frmSimsaAddBatch
             Next
 
         End With
-        If gnsR.Count < 1 Then
+        If iCount < 1 Then
             gnSpreadToStructures = False
         Else
             gnSpreadToStructures = True
