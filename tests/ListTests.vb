@@ -750,4 +750,34 @@ Public Class ListTests
         Assert.Equal("20261103", seek.Invoke(Nothing, {"202611", "0010100000", False}))
         Assert.Equal("20261105", seek.Invoke(Nothing, {"202611", "0010100000", True}))
     End Sub
+
+
+    <Fact>
+    Public Sub SimsaAdd_saves_the_only_drug_management_patient_of_the_list()
+        Dim codes = "('AL010', 'T643301')"
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+        Sql("INSERT INTO ys (ys_code, ys_yakgu, ys_hmcode, ys_etc2) VALUES ('AL010', '0', '0102', ''), ('T643301', '3', '0301', '1')")
+        Sql("INSERT INTO jk (jk_code, jk_ymd, jk_ycode, jk_kormyung, jk_bodanga, jk_bogu) VALUES ('AL010', '20260101', 'AL010', '마약류관리료', '3000', '0')")
+        Dim main = OpenMain(month:=10)
+        Try
+            Using New MessageCloser
+                Dim f = OpenSimsaAdd(main)
+                ' Only the second patient got a managed narcotic (ys_etc2 1), for 3 days: the list holds one row.
+                Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_yakgu, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_symd, gn_haesu)
+                      SELECT gi_week, '01', '2', gi_chart, '04', '0', '20261005', 1, 2, 'T643301', '마약', '03', 'T643301', '3', 100, 1, 3, 300, '20261005', '20261005', 1 FROM gieb1202610 WHERE gi_chart = '7802'", "gdisk01")
+                Ctl(Of CheckBox)(f, "chkDrugMangement").Checked = True
+                Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+                Assert.Equal(1, base.RowCount)
+                Click(f, "cmdCheckAll")
+                Assert.Equal("7802", My_SELECT(myCon, "SELECT GROUP_CONCAT(gi_chart) FROM giebA202610", "gdisk01").Rows(0)(0) & "")
+                Assert.Equal(2, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM gnebA202610 WHERE gn_yscode = 'AL010'", "gdisk01").Rows(0)(0)))
+            End Using
+        Finally
+            CloseSimsa(main)
+        End Try
+        Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
+        Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
+    End Sub
+
 End Class
