@@ -780,4 +780,27 @@ Public Class ListTests
         Sql($"DELETE FROM jk WHERE jk_code IN {codes}")
     End Sub
 
+
+    <Fact>
+    Public Sub SimsaAdd_does_not_save_a_statement_without_a_diagnosis()
+        Dim main = OpenMain(month:=10)
+        Try
+            Using New MessageCloser
+                Dim f = OpenSimsaAdd(main)
+                Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+                Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 1, 1, 0, 0, MouseButtons.Left, False, False))
+                ' The loaded diagnosis J00 is taken off: no line of the diagnosis list has a code.
+                Dim sk = Ctl(Of FpSpread)(f, "sprSk").Sheets(0)
+                Assert.Equal("J00", sk.Cells(0, sk.Columns("상병코드").Index).Text.Trim())
+                sk.Cells(0, sk.Columns("상병코드").Index).Text = ""
+                Ctl(Of Control)(f, "txtIlyun").Text = "7802"
+                Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
+                Click(f, "cmdCheck")
+                Assert.Equal(0, CInt(My_SELECT(myCon, "SELECT COUNT(*) FROM giebA202610", "gdisk01").Rows(0)(0)))
+            End Using
+        Finally
+            CloseSimsa(main)
+        End Try
+    End Sub
+
 End Class
