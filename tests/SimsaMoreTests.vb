@@ -550,4 +550,32 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
+    ''' <summary>Saving a diagnosis added in the add window writes its start month and day to the day record (dd): 202607 and 05.</summary>
+    <Fact>
+    Public Sub Simsa_added_diagnosis_keeps_its_start_day_in_the_day_record()
+        MakeTreatment()
+        Try
+            Run(Sub(f)
+                    Dim sk = Ctl(Of FpSpread)(f, "sprSk")
+                    Using d As New DialogDriver("frmSkAdd",
+                                                Sub(dlg)
+                                                    Dim sh = Ctl(Of FpSpread)(dlg, "sprSKAdd").Sheets(0)
+                                                    sh.Cells(1, sh.Columns("상병코드").Index).Text = "T93J20"
+                                                    sh.SetActiveCell(1, 0)
+                                                    Handler(dlg, "sprSKAdd_DialogKey", Ctl(Of FpSpread)(dlg, "sprSKAdd"), New DialogKeyEventArgs(Keys.Enter))
+                                                    Handler(dlg, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                End Sub)
+                        Handler(f, "sprSk_CellDoubleClick", sk, Click(sk.Sheets(0), 0, 1))
+                        Assert.True(d.Done)
+                        Assert.Null(d.Failure)
+                    End Using
+                    Dim dd = My_SELECT(myCon, $"SELECT dd_ilto, dd_haesu FROM dd WHERE dd_chart = '{C}' AND dd_gubun = 'C' AND dd_code = 'T93J20'", WSREC.DBDir)
+                    Assert.Equal(1, dd.Rows.Count)
+                    Assert.Equal({Ym, "05"}, {dd.Rows(0)(0) & "", dd.Rows(0)(1) & ""})
+                End Sub)
+        Finally
+            ClearTreatment()
+        End Try
+    End Sub
+
 End Class
