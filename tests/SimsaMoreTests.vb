@@ -578,4 +578,34 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
+
+    ''' <summary>Code history: 3 a day taken in 3 doses over 1 day stores a per-dose amount of 1 (daily dose / times a day).</summary>
+    <Fact>
+    Public Sub Simsa_code_history_stores_the_per_dose_amount()
+        MakeTreatment()
+        Try
+            Run(Sub(f)
+                    Dim jyAuto = My_SELECT(myCon, $"SELECT jy_auto FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01").Rows(0)(0)
+                    My_EXECUTE(myCon, $"INSERT INTO gy{GFile} (gy_week, gy_saup, gy_weibgu, gy_chart, gy_yuhyung, gy_ackgubun, gy_inymd, gy_gidup, gy_ymd, gy_jinchal, gy_dup, gy_yscode, gy_ycode, gy_ilto, gy_haesu, gy_chongto, gy_yulaek, gy_etc1) " &
+                                      $" SELECT gi_week, '01', '2', '{C}', '04', '000', '{Ymd}', 1, '{Ymd}', '01', 1, 'AA154', 'AA154', 1, 1, 1, gi_yulaek, '{jyAuto}' FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01")
+                    Dim ys = Ctl(Of FpSpread)(Detail(f), "sprYs")
+                    Using d As New DialogDriver("frmYsHis",
+                                                Sub(dlg)
+                                                    Dim sh = Ctl(Of FpSpread)(dlg, "sprYsHis").Sheets(0)
+                                                    sh.Cells(0, sh.Columns("일투").Index).Text = "3"
+                                                    sh.Cells(0, sh.Columns("횟수").Index).Text = "3"
+                                                    Handler(dlg, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                End Sub)
+                        Handler(Detail(f), "sprYs_CellDoubleClick", ys, Click(ys.Sheets(0), 1, 1))
+                        Assert.True(d.Done)
+                        Assert.Null(d.Failure)
+                    End Using
+                    Dim jy = My_SELECT(myCon, $"SELECT jy_ilto, jy_haesu, jy_htoyak FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01")
+                    Assert.Equal({3.0, 3.0, 1.0}, {CDbl(jy.Rows(0)(0)), CDbl(jy.Rows(0)(1)), CDbl(jy.Rows(0)(2))})
+                End Sub)
+        Finally
+            ClearTreatment()
+        End Try
+    End Sub
+
 End Class
