@@ -35,14 +35,14 @@ Partial Public Class frmSimsaList
         Dim Tot_nSysang As Double
         Dim Tot_nJoJung As Double
         Dim Tot_GaSan As Double
-        Dim Tot_JoJungRyang As Long
+        Dim Tot_JoJungRyang As Double
 
         Dim sYul As Single
 
         Dim Tot_nSysang2 As Double
         Dim Tot_nJoJung2 As Double
         Dim Tot_Gasan2 As Double
-        Dim Tot_JoJungRyang2 As Long
+        Dim Tot_JoJungRyang2 As Double
 
         Dim bLast As Boolean
 
@@ -123,7 +123,7 @@ Partial Public Class frmSimsaList
         End If
 
         sSql = sSql & vbLf & " sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode,  sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
-        sSql = sSql & vbLf & " ORDER BY " & If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") & "sr_hcode, sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
+        sSql = sSql & vbLf & " ORDER BY sr_hcode, " & If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") & "sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
 
 
 
@@ -321,13 +321,13 @@ Partial Public Class frmSimsaList
                         ' adjusted sum and the rate, all as formatted text.
                         SimList.Add(New Simsa(sGubun, s청구, s조정, s삭감율, "", "", ""))
                     End With
-                    ' Category totals restart here so the next subtotal counts only its own rows.
-                    Tot_nSysang = 0
-                    Tot_nJoJung = 0
-                    Tot_GaSan = 0
-                    Tot_JoJungRyang = 0
 
                 End If
+                ' Category totals restart here so the next subtotal counts only its own rows.
+                Tot_nSysang = 0
+                Tot_nJoJung = 0
+                Tot_GaSan = 0
+                Tot_JoJungRyang = 0
                 bLast = False
             End If
             ' Percent of rows processed. For example, 50 of 200 rows gives 25.
