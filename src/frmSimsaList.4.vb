@@ -28,8 +28,8 @@ Partial Public Class frmSimsaList
         Dim nDanga As Double, nKumak As Double, nJojung As Double, nJogasan As Double
 
         Dim nYulJojung As Single, nBoninbu As Single
-        Dim nSsKumak As Double, nSsJojung As Double, nSsJogasan As Double, nSsIlsu As Long
-        Dim nTsKumak As Double, nTsJojung As Double, nTsJogasan As Double, nTsIlsu As Long
+        Dim nSsKumak As Double, nSsJojung As Double, nSsJogasan As Double, nSsIlsu As Double
+        Dim nTsKumak As Double, nTsJojung As Double, nTsJogasan As Double, nTsIlsu As Double
         Dim nEncTypeFlag As Boolean
 
         Dim strSayuName As String = ""
@@ -249,8 +249,8 @@ Partial Public Class frmSimsaList
             End With
 
 
-            ' A category group ends at the last row or when the next row has a different sr_hcode.
-            ' Only the category code is compared, not the reason.
+            ' A category group ends at the last row or when the next row has a different sr_hcode
+            ' or a different reason.
             If dt.Rows.IndexOf(row) = dt.Rows.Count - 1 Then
                 nEncTypeFlag = True
             Else
@@ -258,7 +258,8 @@ Partial Public Class frmSimsaList
                 If indexNum > dt.Rows.Count Then
                     nEncTypeFlag = True
                 Else
-                    If Trim(sHcode) <> Trim(dt.Rows(indexNum)("sr_hcode")) Then
+                    If Trim(sHcode) <> Trim(dt.Rows(indexNum)("sr_hcode")) Or
+                       Trim(strSayuName) <> Trim(dt.Rows(indexNum)("sr_sayu")) Then
                         nEncTypeFlag = True
                     End If
                 End If
@@ -266,8 +267,8 @@ Partial Public Class frmSimsaList
 
             If nEncTypeFlag = True Then
 
-                ' If the group's adjustment sum is not above zero, no subtotal row is written and
-                ' the running sums are not reset, so they carry into the next group.
+                ' If the group's adjustment sum is not above zero, no subtotal row is written, and
+                ' the running sums are reset either way.
                 If nSsJojung > 0 Then
                     I = I + 1
 
@@ -299,13 +300,12 @@ Partial Public Class frmSimsaList
                         ' reason most recently added to arrSayu.
                         SimList.Add(New Simsa(sOrderCode, strKyung, strJin, strYungi, arrSayu(intSayuIndex), "", ""))
 
-                        nSsKumak = 0
-                        nSsJojung = 0
-                        nSsJogasan = 0
-                        nSsIlsu = 0
-
                     End With
                 End If
+                nSsKumak = 0
+                nSsJojung = 0
+                nSsJogasan = 0
+                nSsIlsu = 0
                 nEncTypeFlag = False
 
             End If
