@@ -35,11 +35,11 @@ Partial Public Class frmSimsaList
         Dim Y_Nal As Double             '유형별 소계 
         Dim TK_Nal As Double            '유형별 소계 
         Dim TJ_Nal As Double            '유형별 소계 
-        Dim Tjoruk As Long            '유형별 소계 
+        Dim Tjoruk As Double            '유형별 소계 
         Dim t_Nal As Double             '총합계
         Dim t_Kumak As Double           '총합계
         Dim t_JoJung As Double          '총합계
-        Dim t_Joruk As Long            '총합계
+        Dim t_Joruk As Double            '총합계
         Dim sHcode As String = ""
         Dim Danga As Double
         Dim GetSudanHo As Boolean
@@ -110,7 +110,7 @@ Partial Public Class frmSimsaList
         Else
             sSql = sSql + vbLf + " GROUP BY  sr_hcode, sr_yscode, sr_ycode, sr_myung, sr_danga "
         End If
-        sSql = sSql + vbLf + " ORDER BY " + If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") + "sr_hcode, sr_yscode, sr_ycode, sr_myung, sr_danga "
+        sSql = sSql + vbLf + " ORDER BY sr_hcode, " + If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") + "sr_yscode, sr_ycode, sr_myung, sr_danga "
 
 
         dt = My_SELECT(myCon, sSql, "test")
@@ -243,9 +243,8 @@ Partial Public Class frmSimsaList
                 TK_Nal = TK_Nal + Kumak
                 TJ_Nal = TJ_Nal + JoJung
                 Y_Nal = Y_Nal + Joruk
-                ' Tjoruk and t_Joruk are Long, so each running quantity sum is rounded to a whole
-                ' number after every addition, and the "0.00" format shows only zeros after the
-                ' point.
+                ' Tjoruk and t_Joruk keep the fractional part of each adjusted quantity, so the
+                ' "0.00" format shows the summed fractions.
                 Tjoruk = Tjoruk + fJoruk
                 ' The grand-total names are shifted: t_Nal sums claimed, t_Kumak sums adjusted and
                 ' t_JoJung sums actual adjusted amounts.
