@@ -39,9 +39,9 @@ Partial Public Class frmSimsaList
         Dim danga As Double
 
         Dim kyul_TotalCha As Double, kyul_TotalMin As Double, kyul_TotalMax As Double
-        Dim kyul_Total1 As Long
+        Dim kyul_Total1 As Double
 
-        Dim jul_TotalMin As Long
+        Dim jul_TotalMin As Double
         Dim jul_Total1 As Double, jul_Total2 As Double, jul_Total3 As Double
 
         Dim sumKumak As Double
@@ -116,7 +116,7 @@ Partial Public Class frmSimsaList
         ' sl_ackgubun and sl_gidup are grouped but not selected, so the same chart and code can
         ' appear on more than one row.
         SqlQuery = SqlQuery & vbLf & "          sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
-        SqlQuery = SqlQuery & vbLf & " ORDER BY " & If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") & "sl_chart, sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
+        SqlQuery = SqlQuery & vbLf & " ORDER BY sl_chart, " & If(chkDup.CheckState = CheckState.Checked, "sl_ym, ", "") & "sl_yuhyung, sl_ackgubun, sl_gidup, sr_yscode, sr_ycode, sr_myung, sr_danga, sr_sayu, sr_sayumyung "
 
 
         rs = My_SELECT(cspModCommon.modCommon.myCon, SqlQuery, "test")
@@ -167,6 +167,7 @@ Partial Public Class frmSimsaList
 
                     JooyangHyupja = Trim(TnRow("sl_chart"))
                     nameName = Trim(TnRow("sl_suname"))
+                    sChart = Trim(TnRow("sl_chart"))
 
                 Else
 
@@ -238,8 +239,8 @@ Partial Public Class frmSimsaList
                 kyul_TotalCha = kyul_TotalCha + sumKumak
                 kyul_TotalMin = kyul_TotalMin + sumQty
                 kyul_TotalMax = kyul_TotalMax + sumDanga
-                ' Both quantity totals are Long, so each addition rounds the running total to a
-                ' whole number. The ".00" shown for them is therefore always zero.
+                ' Both quantity totals are Double, so fractional quantities are kept in the
+                ' running totals.
                 kyul_Total1 = kyul_Total1 + sumQty2
 
                 jul_Total1 = jul_Total1 + sumKumak
@@ -268,7 +269,7 @@ Partial Public Class frmSimsaList
             If isLastRow = True Then
 
                 ' A subtotal row is written only when the chart's adjusted total is positive. The
-                ' running totals are reset only inside this block.
+                ' running totals are reset after every chart.
                 If kyul_TotalMin > 0 Then
 
                     RowIdx = RowIdx + 1
@@ -304,12 +305,12 @@ Partial Public Class frmSimsaList
 
                     End With
 
-                    kyul_TotalCha = 0
-                    kyul_TotalMin = 0
-                    kyul_TotalMax = 0
-                    kyul_Total1 = 0
-
                 End If
+
+                kyul_TotalCha = 0
+                kyul_TotalMin = 0
+                kyul_TotalMax = 0
+                kyul_Total1 = 0
 
                 isLastRow = False
 
