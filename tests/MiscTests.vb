@@ -119,6 +119,32 @@ Public Class SimsaStatTests
         End Using
         Cleanup()
     End Sub
+
+    <Fact>
+    Public Sub SimsaList_category_totals_keep_a_fractional_adjusted_quantity()
+        MakeReviewRows()
+        ' 500 adjusted on a unit price of 1,000: an adjusted quantity of 0.5 (reason "A" always shows 0).
+        My_EXECUTE(myCon, "UPDATE f0203 SET f0203_jokumak = 500, f0203_sayu = 'D1' WHERE f0203_jupnum = '9900001'", WSREC.DBDir)
+        Using New MessageCloser
+            Dim f As New frmSimsaList
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+
+            Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(0)
+            Dim totals = Enumerable.Range(0, sh.RowCount).Where(Function(r) sh.Cells(r, sh.Columns("명칭").Index).Text.Contains("합계") OrElse sh.Cells(r, sh.Columns("명칭").Index).Text.Contains("합 계")).ToList()
+            Assert.Equal(2, totals.Count)
+            Assert.Equal("0.50", sh.Cells(0, sh.Columns("조정량").Index).Text)
+            For Each r In totals
+                Assert.Equal("0.50", sh.Cells(r, sh.Columns("조정량").Index).Text)
+            Next
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
 End Class
 
 ''' <summary>Comwel API (frmComwelAPI + clsComwelAPI): pre-check results and receipt registration, against the stand-in at [Comwel] ApiUrl.</summary>
