@@ -386,7 +386,7 @@ Partial Public Class frmSimsaList
                                     ' of the adjusted amount, rounded by RoundD to 0 places. For
                                     ' example, 10000 at a rate of 20 gives 10000 + 2000 = 12000.
                                     ' Any other value keeps the plain amount.
-                                    If Trim(dt.Rows(0).Item("gn_gasangu")) = "2" Then tmpHKumak = tmpHKumak + RoundD(tmpJokumak * (gasanYul / 100), 0, True, "")
+                                    If Trim(dt.Rows(0).Item("gn_gasangu") & "") = "2" Then tmpHKumak = tmpHKumak + RoundD(tmpJokumak * (gasanYul / 100), 0, True, "")
 
                                     SrTableInsert(objList, dt, intJulnum, tmpJokumak, strJSayu, tmpHKumak, tmpSayuCode)
                                 End If
