@@ -356,7 +356,7 @@ Partial Public Class frmSimsaList
                                 Dt02 = My_SELECT(myCon, sSql, giDir)
                                 If Dt02.Rows.Count > 0 Then
                                     Kumak = Gan
-                                    If Trim$(Dt02.Rows(0).Item("gn_gasangu")) = "2" Then
+                                    If Trim$(Dt02.Rows(0).Item("gn_gasangu") & "") = "2" Then
                                         ' With gn_gasangu "2" the surcharge rate is added on top,
                                         ' e.g. Gan 10000 and gasanYul 20 give 10000 + 2000 =
                                         ' 12000; other lines keep Kumak equal to Gan.
