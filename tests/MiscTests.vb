@@ -145,6 +145,29 @@ Public Class SimsaStatTests
         End Using
         Cleanup()
     End Sub
+
+    <Fact>
+    Public Sub SimsaList_lists_an_adjusted_line_whose_item_has_no_surcharge_type()
+        MakeReviewRows()
+        My_EXECUTE(myCon, $"UPDATE gn{GFile} SET gn_gasangu = NULL", "gdisk01")
+        Using New MessageCloser
+            Dim f As New frmSimsaList
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+
+            Dim sr = My_SELECT(myCon, "SELECT sr_yscode, sr_jojung, sr_jogasan FROM simrlt" & COMNAME, "test")
+            Assert.Equal(1, sr.Rows.Count)
+            Assert.Equal("AA154", sr.Rows(0)("sr_yscode"))
+            Assert.Equal(1000.0, CDbl(sr.Rows(0)("sr_jogasan")))
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
+
 End Class
 
 ''' <summary>Comwel API (frmComwelAPI + clsComwelAPI): pre-check results and receipt registration, against the stand-in at [Comwel] ApiUrl.</summary>
@@ -389,4 +412,5 @@ Public Class SelfSingoTests
         End Using
         My_EXECUTE(myCon, "DELETE FROM h0701 WHERE h0701_damdangname = '이약사'; DELETE FROM h0702 WHERE h0702_pummyung = '아스피린정'; DELETE FROM h0703 WHERE h0703_sangho = '한빛약품'; DELETE FROM doctor WHERE doctor_code = 'D901'", WSREC.DBDir)
     End Sub
+
 End Class
