@@ -168,6 +168,43 @@ Public Class SimsaStatTests
         Cleanup()
     End Sub
 
+    <Fact>
+    Public Sub SimsaTotal_gives_a_held_statement_no_reviewed_amounts_of_the_one_before()
+        MakeReviewRows()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"f0602", "f0603"})
+        ' Medical aid (05): statement 00001 was reviewed (f0602), statement 00002 is held (reason B on line 0).
+        My_EXECUTE(myCon, "UPDATE f0102 SET f0102_bojonggubun = '5' WHERE f0102_jupnum = '9900001'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_dup, gi_ilyun, gi_week, gi_chong, gi_chung, gi_bon)
+            VALUES ('01', '2', '00000777', '05', '0', 1, '00001', '0', 20000, 14000, 6000), ('01', '2', '00000778', '05', '0', 1, '00002', '0', 10000, 7000, 3000)", "gdisk01")
+        My_EXECUTE(myCon, "INSERT INTO f0602 (f0602_jupnum, f0602_cnum, f0602_milyun, f0602_mcnum, f0602_chilyun, f0602_schongkumak, f0602_sbohokumak, f0602_spchongkumak, f0602_spchungkumak)
+            VALUES ('9900001', '2025030907', '00001', '0000000001', '0001', 19000, 13000, 700, 500)", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO f0603 (f0603_jupnum, f0603_cnum, f0603_mcnum, f0603_chilyun, f0603_milyun, f0603_julnum, f0603_sayu)
+            VALUES ('9900001', '2025030907', '0000000002', '0001', '00002', 0, 'B1')", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO ed (ed_site, ed_index, ed_code, ed_gubun, ed_myung) VALUES ('0', '0', 'B', 'B', '보류(시험)')", WSREC.DBDir)
+        Try
+            Using New MessageCloser
+                Dim f As New frmSimsaTotal
+                f.Show()
+                Application.DoEvents()
+                Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+                Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+                Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+                Application.DoEvents()
+
+                Dim st = My_SELECT(myCon, "SELECT SUM(st_boryu) AS boryu, SUM(st_r_pchongkumak) AS rpchong, SUM(st_r_pchungkumak) AS rpchung FROM simtotal" & COMNAME, "test")
+                Assert.Equal(7000.0, CDbl(st.Rows(0)("boryu")))
+                Assert.Equal(700.0, CDbl(st.Rows(0)("rpchong")))
+                Assert.Equal(500.0, CDbl(st.Rows(0)("rpchung")))
+                f.Close()
+            End Using
+        Finally
+            My_EXECUTE(myCon, "DELETE FROM f0602 WHERE f0602_jupnum = '9900001'", WSREC.DBDir)
+            My_EXECUTE(myCon, "DELETE FROM f0603 WHERE f0603_jupnum = '9900001'", WSREC.DBDir)
+            My_EXECUTE(myCon, "DELETE FROM ed WHERE ed_myung = '보류(시험)'", WSREC.DBDir)
+            Cleanup()
+        End Try
+    End Sub
+
 End Class
 
 ''' <summary>Comwel API (frmComwelAPI + clsComwelAPI): pre-check results and receipt registration, against the stand-in at [Comwel] ApiUrl.</summary>
