@@ -1423,8 +1423,7 @@ Partial Public Class frmSimsaAdd
                                             End If
                                         Else
                                             ' The op, ms and la totals added at 887 are taken out
-                                            ' here and not added back in this path. They stay out
-                                            ' of chongKumak and of the split below.
+                                            ' here for the split below and added back after it.
                                             .chongKumak = .chongKumak - .opChongKumak - .msChongKumak - .laChongKumak
                                             If .chongKumak > 0 Then
                                                 If UCase(Trim(WSREC.Local)) <> "M" Then
@@ -1532,6 +1531,7 @@ Partial Public Class frmSimsaAdd
                                                 End If
                                                 If .coronaKumak > 0 And UCase(Trim(WSREC.Local)) = "M" Then .bonKumak = .bonKumak + (.coronaKumak * 0.2)
                                             End If
+                                            .chongKumak = .chongKumak + .opChongKumak + .msChongKumak + .laChongKumak
                                         End If
                                     End If
                                     ' Puts back corona and hideTuber set aside at 1061 and 1063,
