@@ -268,10 +268,10 @@ Public Class frmChamgoInsert
                 Sqlstr = ""
                 Sqlstr = Sqlstr & vbLf & "SELECT jc_jinchal, jc_ymd, jc_dup, jc_spgubun, jc_spcode, jc_yscode, jc_jydup, jc_chamgo "
                 Sqlstr = Sqlstr & vbLf & "FROM " & tlYmd & " "
-                Sqlstr = Sqlstr & vbLf & "WHERE jc_saup = '" & gData.Saup & "' "
-                Sqlstr = Sqlstr & vbLf & "  AND jc_weibgu = '" & gData.Weibgu & "' "
-                Sqlstr = Sqlstr & vbLf & "  AND jc_chart = '" & gData.Chart & "' "
-                Sqlstr = Sqlstr & vbLf & "  AND jc_yuhyung = '" & gData.Yuhyung & "' "
+                Sqlstr = Sqlstr & vbLf & "WHERE jc_saup = '" & modCommon.SqlStr(gData.Saup) & "' "
+                Sqlstr = Sqlstr & vbLf & "  AND jc_weibgu = '" & modCommon.SqlStr(gData.Weibgu) & "' "
+                Sqlstr = Sqlstr & vbLf & "  AND jc_chart = '" & modCommon.SqlStr(gData.Chart) & "' "
+                Sqlstr = Sqlstr & vbLf & "  AND jc_yuhyung = '" & modCommon.SqlStr(gData.Yuhyung) & "' "
                 Sqlstr = Sqlstr & vbLf & "  AND jc_ymd >= '" & hYmd & "' "
                 Sqlstr = Sqlstr & vbLf & "  AND jc_ymd <= '" & kYmd & "' "
                 Sqlstr = Sqlstr & vbLf & "  AND jc_chgubun = '1' "
@@ -961,19 +961,24 @@ Public Class frmChamgoInsert
         End If
 
         Sqlstr = " DELETE FROM " & jcTable & " "
-        Sqlstr = Sqlstr & vbLf & " WHERE jc_saup = '" & gData.Saup & "' "
-        Sqlstr = Sqlstr & vbLf & " AND jc_weibgu = '" & gData.Weibgu & "' "
-        Sqlstr = Sqlstr & vbLf & " AND jc_chart = '" & gData.Chart & "' "
-        Sqlstr = Sqlstr & vbLf & " AND jc_yuhyung = '" & gData.Yuhyung & "' "
-        Sqlstr = Sqlstr & vbLf & " AND jc_jinchal = '" & Jinchal & "' "
-        Sqlstr = Sqlstr & vbLf & " AND jc_ymd = '" & Ymd & "' "
+        Sqlstr = Sqlstr & vbLf & " WHERE jc_saup = '" & modCommon.SqlStr(gData.Saup) & "' "
+        Sqlstr = Sqlstr & vbLf & " AND jc_weibgu = '" & modCommon.SqlStr(gData.Weibgu) & "' "
+        Sqlstr = Sqlstr & vbLf & " AND jc_chart = '" & modCommon.SqlStr(gData.Chart) & "' "
+        Sqlstr = Sqlstr & vbLf & " AND jc_yuhyung = '" & modCommon.SqlStr(gData.Yuhyung) & "' "
+        Sqlstr = Sqlstr & vbLf & " AND jc_jinchal = '" & modCommon.SqlStr(Jinchal) & "' "
+        Sqlstr = Sqlstr & vbLf & " AND jc_ymd = '" & modCommon.SqlStr(Ymd) & "' "
         Sqlstr = Sqlstr & vbLf & " AND jc_dup = " & jcDup & " "
         My_EXECUTE(myCon, Sqlstr, deR.dbJDbName)
 
     End Sub
 
     Private Sub chamgoLoad(ByVal spCode As String, ByVal Chamgo As String)
-        cmbChamgo.SelectedValue = spCode
+        For i As Int32 = 0 To cmbChamgo.Items.Count - 1
+            If UCase(Trim(Strings.Left(cmbChamgo.Items(i).ToString, 5))) = UCase(Trim(spCode)) Then
+                cmbChamgo.SelectedIndex = i
+                Exit For
+            End If
+        Next
         txtChamgo.Text = Chamgo
     End Sub
 
