@@ -62,8 +62,8 @@ Partial Public Class frmSimsa
         mWeibgu = Mid(giTbl, 5, 1)
 
         mSql = " SELECT DISTINCT gi_week, gi_yuhyung, gi_chunggu FROM " & giTbl & " "
-        mSql += " WHERE gi_saup = '" & deR.dbSaup & "' "
-        mSql += " And gi_weibgu = '" & deR.dbWeibgu & "' "
+        mSql += " WHERE gi_saup = '" & SqlText(deR.dbSaup) & "' "
+        mSql += " And gi_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
         mSql += " ORDER BY gi_week, gi_yuhyung, gi_chunggu"
 
         dTables = My_SELECT(cspModCommon.modCommon.myCon, mSql, deR.dbGDbName)
