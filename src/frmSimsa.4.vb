@@ -78,7 +78,7 @@ Partial Public Class frmSimsa
                 strSql = strSql & vbCrLf & " IFNULL( (SELECT br_myung FROM " & WSREC.DBDir & ".br WHERE br_code = CONCAT('09', gi_saupkiho)) , '') "
             ElseIf Trim(gData.Yuhyung) = "08" Then
                 ' Takes the earliest bh row whose bh_chymd is on or after the claim start date.
-                strSql = strSql & vbCrLf & " IFNULL( (SELECT bh_upchemyung FROM " & WSREC.DBDir & ".bh WHERE bh_chart = '" & gData.Chart & "' AND bh_yuhyung = '08' AND bh_chymd >= gi_chymd ORDER BY bh_chymd LIMIT 1) , '') "
+                strSql = strSql & vbCrLf & " IFNULL( (SELECT bh_upchemyung FROM " & WSREC.DBDir & ".bh WHERE bh_chart = '" & SqlText(gData.Chart) & "' AND bh_yuhyung = '08' AND bh_chymd >= gi_chymd ORDER BY bh_chymd LIMIT 1) , '') "
             Else
                 strSql = strSql & vbCrLf & " IFNULL( (SELECT jh_saupmyung FROM " & WSREC.DBDir & ".jh WHERE jh_saupkiho =  gi_saupkiho) , '' ) "
             End If
@@ -94,15 +94,15 @@ Partial Public Class frmSimsa
             End If
             strSql = strSql & vbLf & ",gi_gongjeno, gi_simsachasu, gi_nextilyun, gi_drgkumak, gi_dchongkumak, gi_etc15, gi_itsanghae "
             strSql = strSql & "  FROM  gi" & deR.dbGFile & " "
-            strSql = strSql & vbCrLf & " WHERE gi_saup = '" & deR.dbSaup & "' "
-            strSql = strSql & vbCrLf & " AND gi_weibgu = '" & deR.dbWeibgu & "' "
-            strSql = strSql & vbCrLf & " AND gi_chart = '" & gData.Chart & "' "
-            strSql = strSql & vbCrLf & " AND gi_yuhyung = '" & gData.Yuhyung & "'  "
-            strSql = strSql & vbCrLf & " AND gi_ackgubun = '" & gData.ackGubun & "' "
+            strSql = strSql & vbCrLf & " WHERE gi_saup = '" & SqlText(deR.dbSaup) & "' "
+            strSql = strSql & vbCrLf & " AND gi_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
+            strSql = strSql & vbCrLf & " AND gi_chart = '" & SqlText(gData.Chart) & "' "
+            strSql = strSql & vbCrLf & " AND gi_yuhyung = '" & SqlText(gData.Yuhyung) & "'  "
+            strSql = strSql & vbCrLf & " AND gi_ackgubun = '" & SqlText(gData.ackGubun) & "' "
             ' Concatenated without quotes, so giDup must hold a number.
             strSql = strSql & vbCrLf & " AND gi_dup =  " & gData.giDup & " "
             If deR.dbWeibgu = "2" Then
-                strSql = strSql & vbCrLf & " AND gi_week = '" & deR.dbWeek & "' "
+                strSql = strSql & vbCrLf & " AND gi_week = '" & SqlText(deR.dbWeek) & "' "
             End If
 
             Dt1 = My_SELECT(myCon, strSql, deR.dbGDbName)
