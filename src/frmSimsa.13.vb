@@ -119,11 +119,11 @@ Partial Public Class frmSimsa
         MyFields = MyFields & vbCrLf & vbTab & vbTab & vbTab & "ELSE '' END as yulaekMyung, "
         MyFields = MyFields & vbCrLf & " gi_okchk, gi_etc11, gi_kigan, gi_jupsuno, gi_sayu "
         MyFields = MyFields & vbCrLf & " FROM gi" & deR.dbGFile & "    "
-        MyFields = MyFields & vbCrLf & " WHERE gi_week = '" & deR.dbWeek & "' "
-        MyFields = MyFields & vbCrLf & " AND gi_saup = '" & deR.dbSaup & "' "
-        MyFields = MyFields & vbCrLf & " AND gi_weibgu = '" & deR.dbWeibgu & "' "
-        MyFields = MyFields & vbCrLf & " AND gi_chart = '" & gData.Chart & "' "
-        MyFields = MyFields & vbCrLf & " AND gi_yuhyung = '" & gData.Yuhyung & "'  "
+        MyFields = MyFields & vbCrLf & " WHERE gi_week = '" & SqlText(deR.dbWeek) & "' "
+        MyFields = MyFields & vbCrLf & " AND gi_saup = '" & SqlText(deR.dbSaup) & "' "
+        MyFields = MyFields & vbCrLf & " AND gi_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
+        MyFields = MyFields & vbCrLf & " AND gi_chart = '" & SqlText(gData.Chart) & "' "
+        MyFields = MyFields & vbCrLf & " AND gi_yuhyung = '" & SqlText(gData.Yuhyung) & "'  "
         MyFields = MyFields & vbCrLf & " ORDER BY gi_inymd ASC, gi_dup ASC "
 
         reader = My_SELECT(myCon, MyFields, deR.dbGDbName)
@@ -467,11 +467,11 @@ Partial Public Class frmSimsa
 
             myQry = myQry & vbLf & " jr_update = DATE_FORMAT(now(),'%Y%m%d%H%i%s'), "
             myQry = myQry & vbLf & " jr_upuser = '" & cUsrR.ID & "' "
-            myQry = myQry & vbLf & " WHERE jr_saup = '" & Saup & "' "
-            myQry = myQry & vbLf & " AND jr_weibgu = '" & Weibgu & "'  "
-            myQry = myQry & vbLf & " AND jr_chart = '" & Chart & "'  "
-            myQry = myQry & vbLf & " AND jr_yuhyung = '" & Yuhyung & "'  "
-            myQry = myQry & vbLf & " AND jr_ymd = '" & Ymd & "' "
+            myQry = myQry & vbLf & " WHERE jr_saup = '" & SqlText(Saup) & "' "
+            myQry = myQry & vbLf & " AND jr_weibgu = '" & SqlText(Weibgu) & "'  "
+            myQry = myQry & vbLf & " AND jr_chart = '" & SqlText(Chart) & "'  "
+            myQry = myQry & vbLf & " AND jr_yuhyung = '" & SqlText(Yuhyung) & "'  "
+            myQry = myQry & vbLf & " AND jr_ymd = '" & SqlText(Ymd) & "' "
 
             My_EXECUTE(myCon, myQry, jinryoDB)
 
@@ -521,11 +521,11 @@ Partial Public Class frmSimsa
         Dim gMyQuery = "UPDATE gi" & deR.dbGFile & "  SET  "
 
         gMyQuery = gMyQuery & vbCrLf & "  gi_kigan =  " & Kigan & " "
-        gMyQuery = gMyQuery & vbCrLf & " WHERE  gi_saup = '" & deR.dbSaup & "'  AND gi_weibgu = '" & deR.dbWeibgu & "' "
-        gMyQuery = gMyQuery & vbCrLf & " AND gi_jy=  '" & gData.Jy & "'  AND gi_yulaek = '" & gData.Yulaek & "'   AND gi_ackgubun = '" & gData.ackGubun & "'  "
-        gMyQuery = gMyQuery & vbCrLf & " AND left(gi_sutak,1)  = '" & Val(deR.dbYuhyung) & "'   AND gi_chart = '" & gData.Chart & "'  "
+        gMyQuery = gMyQuery & vbCrLf & " WHERE  gi_saup = '" & SqlText(deR.dbSaup) & "'  AND gi_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
+        gMyQuery = gMyQuery & vbCrLf & " AND gi_jy=  '" & SqlText(gData.Jy) & "'  AND gi_yulaek = '" & SqlText(gData.Yulaek) & "'   AND gi_ackgubun = '" & SqlText(gData.ackGubun) & "'  "
+        gMyQuery = gMyQuery & vbCrLf & " AND left(gi_sutak,1)  = '" & Val(deR.dbYuhyung) & "'   AND gi_chart = '" & SqlText(gData.Chart) & "'  "
         gMyQuery = gMyQuery & vbCrLf & " AND  gi_dup = " & gData.giDup & "  "
-        gMyQuery = gMyQuery & vbCrLf & " AND gi_week = '" & deR.dbWeek & "' "
+        gMyQuery = gMyQuery & vbCrLf & " AND gi_week = '" & SqlText(deR.dbWeek) & "' "
 
         My_EXECUTE(myCon, gMyQuery, deR.dbGDbName)
 
