@@ -370,18 +370,18 @@ Next_Page:
         sSql = "UPDATE gi" & deR.dbGFile & "  SET "
         sSql += vbCrLf + "  gi_okchk =   '" & chk & "'  ,  "
         sSql += vbCrLf + "  gi_username   = '" & cUsrR.ID & "'"
-        sSql += vbCrLf + " WHERE gi_saup = '" & deR.dbSaup & "' " & ""
-        sSql += vbCrLf + "  AND gi_weibgu = '" & deR.dbWeibgu & "' "
-        sSql += vbCrLf + "  AND gi_chart = '" & gData.Chart & "'  "
-        sSql += vbCrLf + "  AND gi_yuhyung = '" & gData.Yuhyung & "'  "
+        sSql += vbCrLf + " WHERE gi_saup = '" & SqlText(deR.dbSaup) & "' " & ""
+        sSql += vbCrLf + "  AND gi_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
+        sSql += vbCrLf + "  AND gi_chart = '" & SqlText(gData.Chart) & "'  "
+        sSql += vbCrLf + "  AND gi_yuhyung = '" & SqlText(gData.Yuhyung) & "'  "
         If deR.dbWeibgu = "2" Then
             If Ymd <> "" Then
-                sSql += vbCrLf + "  AND gi_inymd = '" & gData.Ymd & "' "
+                sSql += vbCrLf + "  AND gi_inymd = '" & SqlText(gData.Ymd) & "' "
             End If
-            sSql += vbCrLf + "  AND gi_week = '" & deR.dbWeek & "' "
+            sSql += vbCrLf + "  AND gi_week = '" & SqlText(deR.dbWeek) & "' "
 
         Else
-            sSql += vbCrLf + "  AND gi_ackgubun = '" & gData.ackGubun & "'  "
+            sSql += vbCrLf + "  AND gi_ackgubun = '" & SqlText(gData.ackGubun) & "'  "
             sSql += vbCrLf + "  AND gi_dup = " & gData.giDup & " "
         End If
 
