@@ -20,9 +20,9 @@ Partial Public Class frmSimsa
         ' Both table names take the same dbGFile suffix, so the totals being reduced always belong
         ' to the same file set as the detail rows read here.
         Dim Sql As String = " SELECT * FROM gi" & dbGFile & " "
-        Sql = Sql & ControlChars.CrLf & " WHERE gi_week = '" & dbWeek & "' "
-        Sql = Sql & ControlChars.CrLf & " AND gi_saup = '" & dbSaup & "' "
-        Sql = Sql & ControlChars.CrLf & " AND gi_weibgu = '" & dbWeibgu & "' "
+        Sql = Sql & ControlChars.CrLf & " WHERE gi_week = '" & SqlText(dbWeek) & "' "
+        Sql = Sql & ControlChars.CrLf & " AND gi_saup = '" & SqlText(dbSaup) & "' "
+        Sql = Sql & ControlChars.CrLf & " AND gi_weibgu = '" & SqlText(dbWeibgu) & "' "
         ' Appending "" turns a Nothing field into an empty string before escaping. A missing chart
         ' then matches rows with an empty gi_chart instead of failing.
         Sql = Sql & ControlChars.CrLf & " AND gi_chart = '" & MySqlHelper.EscapeString(ogData.Chart & "") & "' "
@@ -233,13 +233,13 @@ Partial Public Class frmSimsa
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbchungkumak = gt_pbchungkumak - " & StrPbchungkumak & " "
                         ' The totals row is found by saup, weibgu, sutak, saupkiho and week. If no
                         ' such row exists, the UPDATE changes nothing, and no row is created.
-                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & dbSaup & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & SqlText(dbSaup) & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & SqlText(dbWeibgu) & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_sutak = '" & Sutak & "' "
                         ' SaupKiho is "0" for categories below "05", so those claims are taken out
                         ' of the combined row, not a per-facility one.
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_saupkiho = '" & SaupKiho & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & dbWeek & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & SqlText(dbWeek) & "' "
                         My_EXECUTE(myCon, Sql2, dbGDbName)
                     Case "2"
                         ' Same column set as the "1" branch, with yul in place of noon for the
@@ -270,11 +270,11 @@ Partial Public Class frmSimsa
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbonkumak = gt_pbonkumak - " & StrPbonkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pchungkumak = gt_pchungkumak - " & StrPchungkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbchungkumak = gt_pbchungkumak - " & StrPbchungkumak & " "
-                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & dbSaup & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & SqlText(dbSaup) & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & SqlText(dbWeibgu) & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_sutak = '" & Sutak & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_saupkiho = '" & SaupKiho & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & dbWeek & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & SqlText(dbWeek) & "' "
                         My_EXECUTE(myCon, Sql2, dbGDbName)
                     Case "3"
                         ' Same column set as the "1" branch, with aek in place of noon for the
@@ -304,11 +304,11 @@ Partial Public Class frmSimsa
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbonkumak = gt_pbonkumak - " & StrPbonkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pchungkumak = gt_pchungkumak - " & StrPchungkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbchungkumak = gt_pbchungkumak - " & StrPbchungkumak & " "
-                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & dbSaup & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & SqlText(dbSaup) & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & SqlText(dbWeibgu) & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_sutak = '" & Sutak & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_saupkiho = '" & SaupKiho & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & dbWeek & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & SqlText(dbWeek) & "' "
                         My_EXECUTE(myCon, Sql2, dbGDbName)
                     Case "4"
                         ' Same column set as the "1" branch, with old in place of noon for the
@@ -338,11 +338,11 @@ Partial Public Class frmSimsa
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbonkumak = gt_pbonkumak - " & StrPbonkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pchungkumak = gt_pchungkumak - " & StrPchungkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbchungkumak = gt_pbchungkumak - " & StrPbchungkumak & " "
-                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & dbSaup & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & SqlText(dbSaup) & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & SqlText(dbWeibgu) & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_sutak = '" & Sutak & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_saupkiho = '" & SaupKiho & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & dbWeek & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & SqlText(dbWeek) & "' "
                         My_EXECUTE(myCon, Sql2, dbGDbName)
                     Case "5"
                         ' Same column set as the "1" branch, with san in place of noon for the
@@ -372,11 +372,11 @@ Partial Public Class frmSimsa
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbonkumak = gt_pbonkumak - " & StrPbonkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pchungkumak = gt_pchungkumak - " & StrPchungkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbchungkumak = gt_pbchungkumak - " & StrPbchungkumak & " "
-                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & dbSaup & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & SqlText(dbSaup) & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & SqlText(dbWeibgu) & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_sutak = '" & Sutak & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_saupkiho = '" & SaupKiho & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & dbWeek & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & SqlText(dbWeek) & "' "
                         My_EXECUTE(myCon, Sql2, dbGDbName)
                     ' Any other ackGubun value, including an empty one, is subtracted from the yul
                     ' columns exactly as "2" is. Totals for those claims are therefore mixed into
@@ -409,14 +409,14 @@ Partial Public Class frmSimsa
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbonkumak = gt_pbonkumak - " & StrPbonkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pchungkumak = gt_pchungkumak - " & StrPchungkumak & ", "
                         Sql2 = Sql2 & ControlChars.CrLf & " gt_pbchungkumak = gt_pbchungkumak - " & StrPbchungkumak & " "
-                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & dbSaup & "' "
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " WHERE gt_saup = '" & SqlText(dbSaup) & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_weibgu = '" & SqlText(dbWeibgu) & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_sutak = '" & Sutak & "' "
                         Sql2 = Sql2 & ControlChars.CrLf & " AND gt_saupkiho = '" & SaupKiho & "' "
                         ' Week is the last key, so only the totals for the week in dbWeek are
                         ' changed. Totals for other weeks are left as they are, even under
                         ' Alldelete.
-                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & dbWeek & "' "
+                        Sql2 = Sql2 & ControlChars.CrLf & " AND gt_week = '" & SqlText(dbWeek) & "' "
                         ' Each matched row's UPDATE runs before the next row is read from the
                         ' already loaded table, so the order of rows does not change the final
                         ' totals.
