@@ -608,4 +608,40 @@ Public Class SimsaMoreTests
         End Try
     End Sub
 
+    ''' <summary>Remark entry: double-clicking a saved remark in the list selects its kind in the combo ("code name" items) and shows its text.</summary>
+    <Fact>
+    Public Sub Simsa_remark_list_double_click_selects_the_saved_kind()
+        MakeTreatment()
+        My_EXECUTE(myCon, "REPLACE INTO br (br_code, br_myung) VALUES ('07T9301', '시험 참고'), ('07T9302', '시험 참고2')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Handler(Detail(f), "mnuChamgo_Click", Nothing, EventArgs.Empty)
+                    Dim ci = Application.OpenForms.OfType(Of frmChamgoInsert)().Single()
+                    Try
+                        Dim cmb = Ctl(Of ComboBox)(ci, "cmbChamgo")
+                        cmb.SelectedIndex = cmb.Items.Cast(Of Object)().ToList().FindIndex(Function(x) CStr(x).StartsWith("T9301"))
+                        Ctl(Of Control)(ci, "txtChamgo").Text = "타 병원 검사 결과 참고"
+                        Handler(ci, "cmdAdd_Click", Nothing, EventArgs.Empty)
+                    Finally
+                        ci.Close()
+                    End Try
+                    Handler(Detail(f), "mnuChamgo_Click", Nothing, EventArgs.Empty)
+                    ci = Application.OpenForms.OfType(Of frmChamgoInsert)().Single()
+                    Try
+                        Dim spr = Ctl(Of FpSpread)(ci, "sprChamgo")
+                        Assert.Equal(1, spr.ActiveSheet.RowCount)
+                        Handler(ci, "sprChamgo_CellDoubleClick", spr, Click(spr.ActiveSheet, 0, 1))
+                        Assert.Equal("T9301 시험 참고", Ctl(Of ComboBox)(ci, "cmbChamgo").Text)
+                        Assert.Equal("타 병원 검사 결과 참고", Ctl(Of Control)(ci, "txtChamgo").Text)
+                    Finally
+                        ci.Close()
+                    End Try
+                End Sub)
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM jc{Ym} WHERE jc_chart = '{C}'", "jinryo01")
+            My_EXECUTE(myCon, "DELETE FROM br WHERE br_code IN ('07T9301', '07T9302')", WSREC.DBDir)
+            ClearTreatment()
+        End Try
+    End Sub
+
 End Class
