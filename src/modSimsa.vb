@@ -382,7 +382,7 @@ Partial Module modSimsa
                                                                          .totR.CTkumak * (.kbysR.KiYs(262) * (.kbysR.KiYs(217) / 100) / 100) + .totR.jinKumak * (.kbysR.KiYs(263) * (.kbysR.KiYs(217) / 100) / 100) + _
                                                                          .totR.psyChongKumak * ((0.1 * (.kbysR.KiYs(217) / 100)))
                                                     Else
-                                                        .totR.bonKumak = (.totR.chongKumak - .totR.CTkumak) * (.kbysR.KiYs(3) * (.kbysR.KiYs(217) / 100) / 100) + _
+                                                        .totR.bonKumak = (.totR.chongKumak - .totR.CTkumak - .totR.psyChongKumak) * (.kbysR.KiYs(3) * (.kbysR.KiYs(217) / 100) / 100) + _
                                                                          .totR.CTkumak * (.kbysR.KiYs(262) * (.kbysR.KiYs(217) / 100) / 100) + _
                                                                          .totR.psyChongKumak * ((0.1 * (.kbysR.KiYs(217) / 100)))
                                                     End If
@@ -392,7 +392,7 @@ Partial Module modSimsa
                                                                          .totR.CTkumak * (.kbysR.KiYs(262) / 100) + .totR.jinKumak * (.kbysR.KiYs(263) / 100) + _
                                                                          .totR.psyChongKumak * (0.1)
                                                     Else
-                                                        .totR.bonKumak = (.totR.chongKumak - .totR.CTkumak) * (.kbysR.KiYs(3) / 100) + _
+                                                        .totR.bonKumak = (.totR.chongKumak - .totR.CTkumak - .totR.psyChongKumak) * (.kbysR.KiYs(3) / 100) + _
                                                                          .totR.CTkumak * (.kbysR.KiYs(262) / 100) + _
                                                                          .totR.psyChongKumak * (0.1)
                                                     End If
@@ -1620,6 +1620,7 @@ Partial Module modSimsa
                                 End If
                             End If
                         End If
+                        .totR.chongKumak = .totR.chongKumak + .totR.opChongKumak + .totR.msChongKumak + .totR.laChongKumak
 
                         .totR.bonKumak = RoundD(.totR.bonKumak, 1, True, "-")
                         .totR.jangKumak = RoundD(.totR.jangKumak, 1, True, "-")
