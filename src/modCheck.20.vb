@@ -970,7 +970,7 @@ bCal1End:
 									If Trim(ayR.Jy) = "3" Or Trim(ayR.Jy) = "4" Then
 										If .CTkumak > 0 Then
 											If Trim(ayR.Jy) = "4" Then
-												If Trim(ayR.Symd) >= "20010101" And UCase(ayR.Sw6) = "S" Then
+												If Trim(ayR.Symd) >= "20100101" And UCase(ayR.Sw6) = "S" Then
 													.bonKumak = .bonKumak + (.CTkumak * (ayR.kbysR.KiYs(110) / 100))
 												ElseIf UCase(ayR.Sw44) = "Y" Or UCase(ayR.Sw45) = "Y" Then
 													.bonKumak = .bonKumak + (.CTkumak * (5 / 100))
