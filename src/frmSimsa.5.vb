@@ -21,21 +21,21 @@ Partial Public Class frmSimsa
 
     ''' <summary>
     ''' Naewonil holds one character per day of the month; a day counts when its character, trimmed,
-    ''' is not "0".
+    ''' is neither "0" nor empty (a day past the string's end is no visit).
     ''' </summary>
     Private Function FirstDateSeek(Naewonil As String, Ym As String, Optional LastDate As Boolean = False) As String
         If LastDate Then
             ' With LastDate the scan runs from day 31 down, so the latest marked day is found
             ' first.
             For i As Integer = 31 To 1 Step -1
-                If Trim(Mid(Naewonil, i, 1)) <> "0" Then
+                If Trim(Mid(Naewonil, i, 1)) <> "0" AndAlso Trim(Mid(Naewonil, i, 1)) <> "" Then
                     FirstDateSeek = Ym & Format(i, "00")
                     Exit Function
                 End If
             Next
         Else
             For i As Integer = 1 To 31
-                If Trim(Mid(Naewonil, i, 1)) <> "0" Then
+                If Trim(Mid(Naewonil, i, 1)) <> "0" AndAlso Trim(Mid(Naewonil, i, 1)) <> "" Then
                     FirstDateSeek = Ym & Format(i, "00")
                     Exit Function
                 End If
