@@ -592,7 +592,7 @@ Partial Public Class frmSimsaAdd
 
             For intLoop = 1 To 31
                 strSubString = Trim(Mid(Naewonil, intLoop, 1))
-                If Not strSubString = "0" Then
+                If Not strSubString = "0" AndAlso Not strSubString = "" Then
                     strRYmd = Ym & Format(intLoop, "00")
                     If Trim(Symd) = "" Then Symd = strRYmd
                     Eymd = strRYmd
@@ -601,7 +601,7 @@ Partial Public Class frmSimsaAdd
                     .Items.Add(Format(myVal(strRYmd), "0000-00-00"))
                 End If
             Next
-            .SelectedIndex = 0
+            If .Items.Count > 0 Then .SelectedIndex = 0
         End With
 
     End Sub
