@@ -34,17 +34,17 @@ Partial Public Class frmSimsaList
         Dim mdbKumak1 As Double
         Dim mdbDanga As Double
         Dim mdbJohap As Double
-        Dim msKumak1 As Long
+        Dim msKumak1 As Double
         Dim msJohap As Single
         Dim mdbSubset1 As Double
         Dim mdbSubset2 As Double
         Dim mdbSubset3 As Double
-        Dim msSubset As Long
+        Dim msSubset As Double
         Dim msTotJohap As Single
         Dim mdbTotKumak As Double
         Dim mdbTotDanga As Double
         Dim mdbTotJohap As Double
-        Dim msTotDanga As Long
+        Dim msTotDanga As Double
         Dim msAllJohap As Single
         Dim mbDayChange As Boolean
         Dim mbGroup1Change As Boolean
@@ -287,9 +287,8 @@ Partial Public Class frmSimsaList
                 mdbSubset1 = mdbSubset1 + mdbKumak
                 mdbSubset2 = mdbSubset2 + mdbJoAmt
                 mdbSubset3 = mdbSubset3 + mdbJogasan
-                ' msSubset, msKumak1 and msTotDanga are Long, so each Single quantity is rounded
-                ' to a whole number when added. Their totals therefore differ from the sum of the
-                ' column 13 values shown with decimals.
+                ' msSubset, msKumak1 and msTotDanga are Double, so fractional quantities are kept
+                ' in the totals.
                 msSubset = msSubset + msKumak
                 '----------------------------------------------------------
                 mdbKumak1 = mdbKumak1 + mdbKumak
