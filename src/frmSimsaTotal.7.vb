@@ -88,7 +88,7 @@ Partial Public Class frmSimsaTotal
         Dim mSaup_DCol As New System.Data.DataColumn("chasu_saup")
         Dim mSde_DCol As New System.Data.DataColumn("chasu_sde")
         Dim mGubun_DCol As New System.Data.DataColumn("chasu_gubun")
-        Dim mChasu_DCol As New System.Data.DataColumn("chasu_chasu")
+        Dim mChasu_DCol As New System.Data.DataColumn("chasu_chasu", GetType(Integer))
         Dim mWeibgu_DCol As New System.Data.DataColumn("chasu_weibgu")
         Dim mHan_DCol As New System.Data.DataColumn("chasu_han")
         Dim mYmd_DCol As New System.Data.DataColumn("chasu_ymd")
@@ -292,7 +292,7 @@ Partial Public Class frmSimsaTotal
 
             Dim mSde_DCol As New System.Data.DataColumn("chasu_sde")
             Dim mGubun_DCol As New System.Data.DataColumn("chasu_gubun")
-            Dim mChasu_DCol As New System.Data.DataColumn("chasu_chasu")
+            Dim mChasu_DCol As New System.Data.DataColumn("chasu_chasu", GetType(Integer))
             Dim mWeibgu_DCol As New System.Data.DataColumn("chasu_weibgu")
             Dim mHan_DCol As New System.Data.DataColumn("chasu_han")
 
