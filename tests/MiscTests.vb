@@ -205,6 +205,34 @@ Public Class SimsaStatTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SimsaList_clinic_totals_keep_a_fractional_adjusted_quantity()
+        MakeReviewRows()
+        ' 500 adjusted on a unit price of 1,000: an adjusted quantity of 0.5.
+        My_EXECUTE(myCon, "UPDATE f0203 SET f0203_jokumak = 500, f0203_sayu = 'D1' WHERE f0203_jupnum = '9900001'", WSREC.DBDir)
+        Using New MessageCloser
+            Dim f As New frmSimsaList
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+            ' The listing by clinic (sheet 2), all clinics.
+            CallPrivate(f, "JinchalDisplay", 2, "00")
+
+            Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(2)
+            Dim totals = Enumerable.Range(0, sh.RowCount).Where(Function(r) sh.Cells(r, 7).Text.Contains("합계") OrElse sh.Cells(r, 7).Text.Contains("합 계")).ToList()
+            Assert.Equal(3, totals.Count)
+            Assert.Equal("0.50", sh.Cells(0, 13).Text)
+            For Each r In totals
+                Assert.Equal("0.50", sh.Cells(r, 13).Text)
+            Next
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
+
 End Class
 
 ''' <summary>Comwel API (frmComwelAPI + clsComwelAPI): pre-check results and receipt registration, against the stand-in at [Comwel] ApiUrl.</summary>
