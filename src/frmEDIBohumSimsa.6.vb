@@ -182,6 +182,7 @@ Partial Public Class frmEDIBohumSimsa
                         ' Each match fills the original-claim columns 5, 6 and 13 to 19, then
                         ' moves i down one row.
                         For Each dr1 As DataRow In myTable2.Rows
+                            .RowCount = i + 1
                             .Cells(i, 5).Text = Trim(dr1("gn_ycode") & "")
                             .Cells(i, 6).Text = Trim(dr1("gn_myung") & "")
                             .Cells(i, 13).Text = Format(Val(dr1("gn_kumak")), "#,###")
