@@ -252,6 +252,7 @@ Partial Public Class frmEDIBohumSimsa
             rowStart = 0
 
             With sprF.Sheets(3)
+                .RowCount = dt.Rows.Count
                 For Each r As DataRow In dt.Rows
 
                     .Cells(rowStart, 0).Text = Format(Val(Trim("" & r("f0209_gyobu"))), "00000000-00000")
