@@ -40,8 +40,9 @@ Partial Public Class frmEDIBohoSimsa
 
 #Region "f0603 테이블 READ"
     ''' <summary>
-    ''' Fills sheet 0 of sprF with one row per claimed item, overlays the matching review result,
-    ''' and returns False when the submission has no items.
+    ''' Fills sheet 0 of sprF with one row per claimed item, overlays the matching review result
+    ''' (each further result line gets a row of its own), and returns False when the submission has
+    ''' no items.
     ''' </summary>
     Private Function F0603Load(ByVal Chasu As String, ByVal jupNum As String, ByVal mcNum As String, ByVal Chilyun As String, ByVal mIlyun As String, ByVal cNum As String) As Boolean
         Dim strQuery As String
@@ -208,6 +209,7 @@ Partial Public Class frmEDIBohoSimsa
                     If lastds.Rows.Count > 0 Then
 
                         For Each Row As DataRow In lastds.Rows
+                            .RowCount = rowCnt + 1
                             ' The label always takes gi_dup from the first result row, however
                             ' many rows come back.
                             lblDup.Text = lastds.Rows(0).Item("gi_dup")
