@@ -370,22 +370,31 @@ Public Class EDIMoreTests
     <InlineData("F060", 3403, "frmEDIBohoSimsa", "frmEDIBohoSimsaPrint")>
     Public Sub Review_result_opens_its_modal_list_and_print_screens(seosik As String, code As Long, screen As String, print As String)
         Dim t = "f0" & Mid(seosik, 3, 1) & "0"
-        ReceiveCleanup(t & "1", t & "2", "f0203", "f0603", "f0607")
+        ReceiveCleanup(t & "1", t & "2", "f0203", "f0209", "f0603", "f0607")
         Dim chungguNo = Ym & "8801"
         Dim key = Rec("2026A077", 8, "7700020", 7, "00001", 5, "001", 3, chungguNo, 10, "00001", 5, "홍길동", 20)
         WriteSam(seosik & ".1", Rec("092", 3, "2026A077", 8, seosik, 4, Ymd, 8, "12345678", 8, "01", 2, "7700020", 7, "00001", 5, "001", 3,
                                     chungguNo, 10, Ymd & Ymd, 16, If(seosik = "F020", "4", ""), If(seosik = "F020", 1, 0), "심사1팀", 35, "1조", 35, "김담당", 35, "0331234567", 20, "EDIMORE", 20))
+        ' The claim (run 7); its statement's last line (F020: 11, F060: 2) stands in two sections.
+        Sql($"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801; INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han, chasu_week) VALUES ('{Ym}', 8801, '01', '2', 'b', 'e', '7', 'N', '0')")
+        Sql($"DROP TABLE IF EXISTS gieb7{Ym}, gneb7{Ym}", "gdisk01")
+        Sql($"CALL clone_table('gdisk01', 'gieb7{Ym}', 'gi'); CALL clone_table('gdisk01', 'gneb7{Ym}', 'gn')")
+        Dim yh = If(seosik = "F020", "04", "05"), last = If(seosik = "F020", 11, 2)
+        Sql($"INSERT INTO gieb7{Ym} (gi_week, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_dup, gi_ilyun) VALUES ('0', '01', '2', '00000777', '{yh}', 1, '00001');" &
+            $"INSERT INTO gneb7{Ym} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_gidup, gn_dup, gn_myung) VALUES " &
+            $"('0', '1', '01', '2', '00000777', '{yh}', 1, {last}, '구간1'), ('0', '2', '01', '2', '00000777', '{yh}', 1, {last}, '구간2')", "gdisk01")
         If seosik = "F020" Then
             WriteSam("F020.2", key & Rec("12345678901", 11) & Zeros(8) & Rec("2", 2, "0", 1, "", 20) & Zeros(2) & "0000020000" & Zeros(19) & "1" & Zeros(22) &
                      Rec("01", 2, "00", 2, "00", 2, "00", 2, "001", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
             ' Its reviewed lines 1, 10 and 11, each with its own note (비고).
             Sql("INSERT INTO f0203 (f0203_schasu, f0203_jupnum, f0203_mcnum, f0203_chilyun, f0203_cnum, f0203_milyun, f0203_julnum, f0203_bigo) VALUES " &
                 String.Join(", ", {1, 10, 11}.Select(Function(n) $"('2026A077', '7700020', '00001', '001', '{chungguNo}', '00001', {n}, '줄{n} 조정')")))
+            ' One error line (F0209).
+            Sql($"INSERT INTO f0209 (f0209_schasu, f0209_jupnum, f0209_mcnum, f0209_chilyun, f0209_cnum, f0209_milyun, f0209_gyobu, f0209_julnum, f0209_bigo) VALUES ('2026A077', '7700020', '00001', '001', '{chungguNo}', '00001', '123', '1', '오류')")
         Else
             WriteSam("F060.2", key & Rec("12345678", 8, "홍부모", 20, "1", 1, "2", 2, "", 13, "0", 1, "05", 2, "", 35, "M001", 4) & "0000020000" & Zeros(17) & "1" & Zeros(29) &
                      Rec("001", 3, "000", 3, "000", 3, "000", 3, Ymd, 8, "01", 2, "", 4, "", 6, "비고", 10))
-            ' Two claimed items and two adjusted lines of the claim (run 7), whose statement tables hold neither.
-            Sql($"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801; INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_gubun, chasu_sde, chasu_chasu, chasu_han, chasu_week) VALUES ('{Ym}', 8801, '01', '2', 'b', 'e', '7', 'N', '0')")
+            ' Two claimed items and two adjusted lines of the claim.
             For Each tb In {"f0603", "f0607"}
                 Sql($"INSERT INTO {tb} ({tb}_schasu, {tb}_jupnum, {tb}_mcnum, {tb}_chilyun, {tb}_cnum, {tb}_milyun, {tb}_julnum) VALUES " &
                     $"('2026A077', '7700020', '00001', '001', '{chungguNo}', '00001', 1), ('2026A077', '7700020', '00001', '001', '{chungguNo}', '00001', 2)")
@@ -405,16 +414,19 @@ Public Class EDIMoreTests
                       Application.DoEvents()
                       Assert.Null(Opened("frmEDIReceiveList"))
                       If seosik = "F020" Then
-                          ' The patient's detail lines each show their own note.
+                          ' The patient's detail lines each show their own note, and line 11 both its statement lines.
                           Handler(f, "sprList_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprList").Sheets(0), 0, 1, 0, 0, MouseButtons.Left, False, False))
                           Dim lines = Ctl(Of FpSpread)(f, "sprF").Sheets(0)
-                          Assert.Equal({"1 줄1 조정", "10 줄10 조정", "11 줄11 조정"}, Enumerable.Range(0, lines.RowCount).Select(Function(i) lines.Cells(i, 0).Text & " " & lines.Cells(i, 20).Text))
+                          Assert.Equal({"1 줄1 조정 ", "10 줄10 조정 ", "11 줄11 조정 구간1", "  구간2"}, Enumerable.Range(0, lines.RowCount).Select(Function(i) lines.Cells(i, 0).Text & " " & lines.Cells(i, 20).Text & " " & lines.Cells(i, 6).Text))
+                          ' The error line shows on sheet 3.
+                          Dim errs = Ctl(Of FpSpread)(f, "sprF").Sheets(3)
+                          Assert.Equal({"00000000-00123 1 오류"}, Enumerable.Range(0, errs.RowCount).Select(Function(i) errs.Cells(i, 0).Text & " " & errs.Cells(i, 1).Text & " " & errs.Cells(i, 5).Text))
                       Else
-                          ' Each claimed item (with its check box) and each adjusted line keeps its own row.
+                          ' Each claimed item (with its check box), each of item 2's statement lines and each adjusted line keeps its own row.
                           Handler(f, "sprList_CellDoubleClick", New CellClickEventArgs(Ctl(Of FpSpread)(f, "sprList").Sheets(0), 0, 1, 0, 0, MouseButtons.Left, False, False))
                           Dim sh = Ctl(Of FpSpread)(f, "sprF").Sheets
-                          Assert.Equal({"1 True", "2 True"}, Enumerable.Range(0, sh(0).RowCount).Select(Function(i) sh(0).Cells(i, 0).Text & " " & (TypeOf sh(0).Cells(i, 21).CellType Is CellType.CheckBoxCellType)))
-                          Assert.Equal({"1", "2"}, Enumerable.Range(0, sh(1).RowCount).Select(Function(i) sh(1).Cells(i, 0).Text))
+                          Assert.Equal({"1 True ", "2 True 구간1", " False 구간2"}, Enumerable.Range(0, sh(0).RowCount).Select(Function(i) sh(0).Cells(i, 0).Text & " " & (TypeOf sh(0).Cells(i, 21).CellType Is CellType.CheckBoxCellType) & " " & sh(0).Cells(i, 6).Text))
+                          Assert.Equal({"1 ", "2 구간1", " 구간2"}, Enumerable.Range(0, sh(1).RowCount).Select(Function(i) sh(1).Cells(i, 0).Text & " " & sh(1).Cells(i, 4).Text))
                       End If
                       Dim shown As String = Nothing
                       Using New ModalDriver(print, Sub(p) shown = Ctl(Of Control)(p, "lblJupsuNum").Text)
@@ -422,7 +434,7 @@ Public Class EDIMoreTests
                       End Using
                       Assert.Equal("7700020", shown)
                   End Sub)
-        ReceiveCleanup(t & "1", t & "2", "f0203", "f0603", "f0607")
+        ReceiveCleanup(t & "1", t & "2", "f0203", "f0209", "f0603", "f0607")
         Sql($"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 8801")
         Sql($"DROP TABLE IF EXISTS gieb7{Ym}, gneb7{Ym}", "gdisk01")
     End Sub
