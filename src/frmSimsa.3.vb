@@ -62,8 +62,8 @@ Partial Public Class frmSimsa
         mWeibgu = Mid(giTbl, 5, 1)
 
         mSql = " SELECT DISTINCT gi_week, gi_yuhyung, gi_chunggu FROM " & giTbl & " "
-        mSql += " WHERE gi_saup = '" & deR.dbSaup & "' "
-        mSql += " And gi_weibgu = '" & deR.dbWeibgu & "' "
+        mSql += " WHERE gi_saup = '" & SqlText(deR.dbSaup) & "' "
+        mSql += " And gi_weibgu = '" & SqlText(deR.dbWeibgu) & "' "
         mSql += " ORDER BY gi_week, gi_yuhyung, gi_chunggu"
 
         dTables = My_SELECT(cspModCommon.modCommon.myCon, mSql, deR.dbGDbName)
@@ -192,6 +192,8 @@ Partial Public Class frmSimsa
         If Gubun.ToUpper = "Y" Then
             If pnlDetail.Controls.Contains(frmDetail_H) Then
                 pnlDetail.Controls.Remove(frmDetail_H)
+                frmDetail_H.Close()
+                frmDetail_H.Dispose()
             End If
 
             If Not pnlDetail.Controls.Contains(frmDetail_Y) Then
@@ -207,6 +209,8 @@ Partial Public Class frmSimsa
         Else
             If pnlDetail.Controls.Contains(frmDetail_Y) Then
                 pnlDetail.Controls.Remove(frmDetail_Y)
+                frmDetail_Y.Close()
+                frmDetail_Y.Dispose()
             End If
 
             If Not pnlDetail.Controls.Contains(frmDetail_H) Then

@@ -388,13 +388,13 @@ Partial Public Class frmSimsaAdd
                                                 If scR.totR.jinKumak > 0 Then
                                                     .bonKumak = ((.chongKumak - .CTkumak - scR.totR.jinKumak - .psyChongKumak) * ((scR.kbysR.KiYs(3) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((scR.kbysR.KiYs(262) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (scR.totR.jinKumak * ((scR.kbysR.KiYs(263) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.psyChongKumak * (0.1 * (scR.kbysR.KiYs(217) / 100)))
                                                 Else
-                                                    .bonKumak = ((.chongKumak - .CTkumak) * ((scR.kbysR.KiYs(3) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((scR.kbysR.KiYs(262) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.psyChongKumak * (0.1 * (scR.kbysR.KiYs(217) / 100)))
+                                                    .bonKumak = ((.chongKumak - .CTkumak - .psyChongKumak) * ((scR.kbysR.KiYs(3) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.CTkumak * ((scR.kbysR.KiYs(262) * (scR.kbysR.KiYs(217) / 100)) / 100)) + (.psyChongKumak * (0.1 * (scR.kbysR.KiYs(217) / 100)))
                                                 End If
                                             Else
                                                 If scR.totR.jinKumak > 0 Then
                                                     .bonKumak = ((.chongKumak - .CTkumak - scR.totR.jinKumak - .psyChongKumak) * (scR.kbysR.KiYs(3) / 100)) + (.CTkumak * (scR.kbysR.KiYs(262) / 100)) + (scR.totR.jinKumak * (scR.kbysR.KiYs(263) / 100)) + (.psyChongKumak * 0.1)
                                                 Else
-                                                    .bonKumak = ((.chongKumak - .CTkumak) * (scR.kbysR.KiYs(3) / 100)) + (.CTkumak * (scR.kbysR.KiYs(262) / 100)) + (.psyChongKumak * 0.1)
+                                                    .bonKumak = ((.chongKumak - .CTkumak - .psyChongKumak) * (scR.kbysR.KiYs(3) / 100)) + (.CTkumak * (scR.kbysR.KiYs(262) / 100)) + (.psyChongKumak * 0.1)
                                                 End If
                                             End If
                                         Else
@@ -719,7 +719,7 @@ Partial Public Class frmSimsaAdd
                                                     If Trim(scR.giR.Jy) = "4" Then
                                                         If Trim(scR.Symd) >= "20190101" And scR.swR.Nai = 1 Then
                                                             .bonKumak = .bonKumak + (.CTkumak * (0.05))
-                                                        ElseIf Trim(scR.Symd) >= "20010101" And UCase(scR.swR.Sw6) = "S" Then
+                                                        ElseIf Trim(scR.Symd) >= "20100101" And UCase(scR.swR.Sw6) = "S" Then
                                                             .bonKumak = .bonKumak + (.CTkumak * scR.kbysR.KiYs(110) / 100)
                                                         ElseIf UCase(scR.swR.Sw44) = "Y" Or UCase(scR.swR.Sw45) = "Y" Then
                                                             .bonKumak = .bonKumak + (.CTkumak * (1 / 20))
@@ -1423,8 +1423,7 @@ Partial Public Class frmSimsaAdd
                                             End If
                                         Else
                                             ' The op, ms and la totals added at 887 are taken out
-                                            ' here and not added back in this path. They stay out
-                                            ' of chongKumak and of the split below.
+                                            ' here for the split below and added back after it.
                                             .chongKumak = .chongKumak - .opChongKumak - .msChongKumak - .laChongKumak
                                             If .chongKumak > 0 Then
                                                 If UCase(Trim(WSREC.Local)) <> "M" Then
@@ -1530,8 +1529,9 @@ Partial Public Class frmSimsaAdd
                                                     End If
 
                                                 End If
-                                                If .coronaKumak > 0 Then .bonKumak = .bonKumak + (.coronaKumak * 0.2)
+                                                If .coronaKumak > 0 And UCase(Trim(WSREC.Local)) = "M" Then .bonKumak = .bonKumak + (.coronaKumak * 0.2)
                                             End If
+                                            .chongKumak = .chongKumak + .opChongKumak + .msChongKumak + .laChongKumak
                                         End If
                                     End If
                                     ' Puts back corona and hideTuber set aside at 1061 and 1063,

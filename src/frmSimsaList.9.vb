@@ -133,8 +133,8 @@ Partial Public Class frmSimsaList
 
 
     Private Function ChasuRead(ByVal JupNo As String, ByVal Saup As String, ByVal tWeibgu As String, ByVal Gubun As String, ByVal ChungNO As Integer, ByRef Sde As String,
-                               ByRef dbGubun As String, ByRef Chasu As String, ByVal Ym As String, ByVal Weibgu As String,
-                               ByVal Sym As String, ByVal Eym As String, ByVal sChasu As String, ByVal eChasu As String, Optional ByVal Hanbang As String = "") As Boolean
+                               ByRef dbGubun As String, ByRef Chasu As String, ByVal Ym As String, ByRef Weibgu As String,
+                               ByVal Sym As String, ByVal Eym As String, ByVal sChasu As String, ByVal eChasu As String, Optional ByRef Hanbang As String = "") As Boolean
         Dim strSql As String
         Dim dt As DataTable
 
@@ -386,7 +386,7 @@ Partial Public Class frmSimsaList
                                     ' of the adjusted amount, rounded by RoundD to 0 places. For
                                     ' example, 10000 at a rate of 20 gives 10000 + 2000 = 12000.
                                     ' Any other value keeps the plain amount.
-                                    If Trim(dt.Rows(0).Item("gn_gasangu")) = "2" Then tmpHKumak = tmpHKumak + RoundD(tmpJokumak * (gasanYul / 100), 0, True, "")
+                                    If Trim(dt.Rows(0).Item("gn_gasangu") & "") = "2" Then tmpHKumak = tmpHKumak + RoundD(tmpJokumak * (gasanYul / 100), 0, True, "")
 
                                     SrTableInsert(objList, dt, intJulnum, tmpJokumak, strJSayu, tmpHKumak, tmpSayuCode)
                                 End If

@@ -119,6 +119,120 @@ Public Class SimsaStatTests
         End Using
         Cleanup()
     End Sub
+
+    <Fact>
+    Public Sub SimsaList_category_totals_keep_a_fractional_adjusted_quantity()
+        MakeReviewRows()
+        ' 500 adjusted on a unit price of 1,000: an adjusted quantity of 0.5 (reason "A" always shows 0).
+        My_EXECUTE(myCon, "UPDATE f0203 SET f0203_jokumak = 500, f0203_sayu = 'D1' WHERE f0203_jupnum = '9900001'", WSREC.DBDir)
+        Using New MessageCloser
+            Dim f As New frmSimsaList
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+
+            Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(0)
+            Dim totals = Enumerable.Range(0, sh.RowCount).Where(Function(r) sh.Cells(r, sh.Columns("명칭").Index).Text.Contains("합계") OrElse sh.Cells(r, sh.Columns("명칭").Index).Text.Contains("합 계")).ToList()
+            Assert.Equal(2, totals.Count)
+            Assert.Equal("0.50", sh.Cells(0, sh.Columns("조정량").Index).Text)
+            For Each r In totals
+                Assert.Equal("0.50", sh.Cells(r, sh.Columns("조정량").Index).Text)
+            Next
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
+
+    <Fact>
+    Public Sub SimsaList_lists_an_adjusted_line_whose_item_has_no_surcharge_type()
+        MakeReviewRows()
+        My_EXECUTE(myCon, $"UPDATE gn{GFile} SET gn_gasangu = NULL", "gdisk01")
+        Using New MessageCloser
+            Dim f As New frmSimsaList
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+
+            Dim sr = My_SELECT(myCon, "SELECT sr_yscode, sr_jojung, sr_jogasan FROM simrlt" & COMNAME, "test")
+            Assert.Equal(1, sr.Rows.Count)
+            Assert.Equal("AA154", sr.Rows(0)("sr_yscode"))
+            Assert.Equal(1000.0, CDbl(sr.Rows(0)("sr_jogasan")))
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
+
+    <Fact>
+    Public Sub SimsaTotal_gives_a_held_statement_no_reviewed_amounts_of_the_one_before()
+        MakeReviewRows()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"f0602", "f0603"})
+        ' Medical aid (05): statement 00001 was reviewed (f0602), statement 00002 is held (reason B on line 0).
+        My_EXECUTE(myCon, "UPDATE f0102 SET f0102_bojonggubun = '5' WHERE f0102_jupnum = '9900001'", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_dup, gi_ilyun, gi_week, gi_chong, gi_chung, gi_bon)
+            VALUES ('01', '2', '00000777', '05', '0', 1, '00001', '0', 20000, 14000, 6000), ('01', '2', '00000778', '05', '0', 1, '00002', '0', 10000, 7000, 3000)", "gdisk01")
+        My_EXECUTE(myCon, "INSERT INTO f0602 (f0602_jupnum, f0602_cnum, f0602_milyun, f0602_mcnum, f0602_chilyun, f0602_schongkumak, f0602_sbohokumak, f0602_spchongkumak, f0602_spchungkumak)
+            VALUES ('9900001', '2025030907', '00001', '0000000001', '0001', 19000, 13000, 700, 500)", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO f0603 (f0603_jupnum, f0603_cnum, f0603_mcnum, f0603_chilyun, f0603_milyun, f0603_julnum, f0603_sayu)
+            VALUES ('9900001', '2025030907', '0000000002', '0001', '00002', 0, 'B1')", WSREC.DBDir)
+        My_EXECUTE(myCon, "INSERT INTO ed (ed_site, ed_index, ed_code, ed_gubun, ed_myung) VALUES ('0', '0', 'B', 'B', '보류(시험)')", WSREC.DBDir)
+        Try
+            Using New MessageCloser
+                Dim f As New frmSimsaTotal
+                f.Show()
+                Application.DoEvents()
+                Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+                Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+                Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+                Application.DoEvents()
+
+                Dim st = My_SELECT(myCon, "SELECT SUM(st_boryu) AS boryu, SUM(st_r_pchongkumak) AS rpchong, SUM(st_r_pchungkumak) AS rpchung FROM simtotal" & COMNAME, "test")
+                Assert.Equal(7000.0, CDbl(st.Rows(0)("boryu")))
+                Assert.Equal(700.0, CDbl(st.Rows(0)("rpchong")))
+                Assert.Equal(500.0, CDbl(st.Rows(0)("rpchung")))
+                f.Close()
+            End Using
+        Finally
+            My_EXECUTE(myCon, "DELETE FROM f0602 WHERE f0602_jupnum = '9900001'", WSREC.DBDir)
+            My_EXECUTE(myCon, "DELETE FROM f0603 WHERE f0603_jupnum = '9900001'", WSREC.DBDir)
+            My_EXECUTE(myCon, "DELETE FROM ed WHERE ed_myung = '보류(시험)'", WSREC.DBDir)
+            Cleanup()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SimsaList_clinic_totals_keep_a_fractional_adjusted_quantity()
+        MakeReviewRows()
+        ' 500 adjusted on a unit price of 1,000: an adjusted quantity of 0.5.
+        My_EXECUTE(myCon, "UPDATE f0203 SET f0203_jokumak = 500, f0203_sayu = 'D1' WHERE f0203_jupnum = '9900001'", WSREC.DBDir)
+        Using New MessageCloser
+            Dim f As New frmSimsaList
+            f.Show()
+            Application.DoEvents()
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpSymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.Editors.DateTimeAdv.DateTimeInput)(f, "dtpEymd").Value = New Date(2025, 3, 1)
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "btnStart").PerformClick()
+            Application.DoEvents()
+            ' The listing by clinic (sheet 2), all clinics.
+            CallPrivate(f, "JinchalDisplay", 2, "00")
+
+            Dim sh = Ctl(Of FpSpread)(f, "sprList").Sheets(2)
+            Dim totals = Enumerable.Range(0, sh.RowCount).Where(Function(r) sh.Cells(r, 7).Text.Contains("합계") OrElse sh.Cells(r, 7).Text.Contains("합 계")).ToList()
+            Assert.Equal(3, totals.Count)
+            Assert.Equal("0.50", sh.Cells(0, 13).Text)
+            For Each r In totals
+                Assert.Equal("0.50", sh.Cells(r, 13).Text)
+            Next
+            f.Close()
+        End Using
+        Cleanup()
+    End Sub
+
 End Class
 
 ''' <summary>Comwel API (frmComwelAPI + clsComwelAPI): pre-check results and receipt registration, against the stand-in at [Comwel] ApiUrl.</summary>
@@ -363,4 +477,5 @@ Public Class SelfSingoTests
         End Using
         My_EXECUTE(myCon, "DELETE FROM h0701 WHERE h0701_damdangname = '이약사'; DELETE FROM h0702 WHERE h0702_pummyung = '아스피린정'; DELETE FROM h0703 WHERE h0703_sangho = '한빛약품'; DELETE FROM doctor WHERE doctor_code = 'D901'", WSREC.DBDir)
     End Sub
+
 End Class

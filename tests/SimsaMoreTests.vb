@@ -477,4 +477,171 @@ Public Class SimsaMoreTests
     End Sub
 #End Region
 
+    ''' <summary>Remark entry also writes a history line (dd) that carries the visit's first/revisit code (jr_chojae) read by jrAutoSeek.</summary>
+    <Fact>
+    Public Sub Simsa_remark_history_line_keeps_the_visit_chojae()
+        MakeTreatment()
+        My_EXECUTE(myCon, "REPLACE INTO br (br_code, br_myung) VALUES ('07T9301', '시험 참고')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Handler(Detail(f), "mnuChamgo_Click", Nothing, EventArgs.Empty)
+                    Dim ci = Application.OpenForms.OfType(Of frmChamgoInsert)().Single()
+                    Try
+                        Dim cmb = Ctl(Of ComboBox)(ci, "cmbChamgo")
+                        cmb.SelectedIndex = cmb.Items.Cast(Of Object)().ToList().FindIndex(Function(x) CStr(x).StartsWith("T9301"))
+                        Ctl(Of Control)(ci, "txtChamgo").Text = "타 병원 검사 결과 참고"
+                        Handler(ci, "cmdAdd_Click", Nothing, EventArgs.Empty)
+                    Finally
+                        ci.Close()
+                    End Try
+                    Dim dd = My_SELECT(myCon, $"SELECT dd_chojae FROM dd WHERE dd_chart = '{C}' AND dd_gubun = 'A'", WSREC.DBDir)
+                    Assert.Equal(1, dd.Rows.Count)
+                    Assert.Equal("A", dd.Rows(0)(0) & "")
+                End Sub)
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM jc{Ym} WHERE jc_chart = '{C}'", "jinryo01")
+            My_EXECUTE(myCon, "DELETE FROM br WHERE br_code = '07T9301'", WSREC.DBDir)
+            ClearTreatment()
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Review result of a statement with two visit days (5 and 12 July), each with a line 1: the adjustment of line 1
+    ''' (f0203, found in the claim tables through the claim number's chasu row) lists both days' lines, one row each;
+    ''' all eleven rehabilitation lines (f0209) show.
+    ''' </summary>
+    <Fact>
+    Public Sub Simsa_review_result_shows_every_adjustment_line()
+        Const Jup As String = "T93J0002"
+        Const Cnum As String = "202607930002"
+        TableCreate(myCon, "", WSREC.DBDir, {"f0102", "f0202", "f0203", "f0209", "chasu"})
+        Dim clear = Sub()
+                        For Each t In {"f0102", "f0202", "f0203", "f0209"}
+                            My_EXECUTE(myCon, $"DELETE FROM {t} WHERE {t}_jupnum = '{Jup}'", WSREC.DBDir)
+                        Next
+                        My_EXECUTE(myCon, $"DELETE FROM chasu WHERE chasu_ym = '{Ym}' AND chasu_chungno = 930002", WSREC.DBDir)
+                    End Sub
+        clear()
+        My_EXECUTE(myCon, $"INSERT INTO f0102 (f0102_jupnum, f0102_ym, f0102_chnum) VALUES ('{Jup}', '{Ym}', '{Cnum}')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO f0202 (f0202_cnum, f0202_jupnum, f0202_milyun, f0202_schasu, f0202_mcnum, f0202_chilyun, f0202_bonhwankumak, f0202_bigo) VALUES ('{Cnum}', '{Jup}', '00001', '1', 'M1', '00001', 1200, '재진 산정 조정')", WSREC.DBDir)
+        My_EXECUTE(myCon, $"INSERT INTO f0203 (f0203_schasu, f0203_jupnum, f0203_mcnum, f0203_chilyun, f0203_cnum, f0203_milyun, f0203_julnum, f0203_ycode, f0203_jokumak, f0203_ilto, f0203_chongto, f0203_htoyak) VALUES ('1', '{Jup}', 'M1', '00001', '{Cnum}', '00001', '0001', 'AA154', 4000, 1, 1, '0')", WSREC.DBDir)
+        For i = 1 To 11
+            My_EXECUTE(myCon, $"INSERT INTO f0209 (f0209_schasu, f0209_jupnum, f0209_mcnum, f0209_chilyun, f0209_cnum, f0209_milyun, f0209_gyobu, f0209_julnum, f0209_dup, f0209_sayu, f0209_haesu, f0209_bigo) VALUES ('1', '{Jup}', 'M1', '00001', '{Cnum}', '00001', '1', '{i}', 1, '', 1, '')", WSREC.DBDir)
+        Next
+        Try
+            Run(Sub(f)
+                    Dim sheets = Ctl(Of FpSpread)(f, "sprResultList").Sheets
+                    Assert.Equal({"AA154", "AA254"}, Column(sheets(0), 5).OrderBy(Function(x) x).ToArray())
+                    Assert.Equal(Enumerable.Range(1, 11).ToArray(), Column(sheets(3), 1).Select(Function(x) CInt(x)).OrderBy(Function(x) x).ToArray())
+                End Sub,
+                Sub()
+                    My_EXECUTE(myCon, $"INSERT INTO gi{GFile} (gi_week, gi_section, gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gi_suname, gi_piboname, gi_jungno, gi_jumin, " &
+                                      " gi_ilsu, gi_naewonil, gi_chong, gi_bon, gi_chung, gi_chongkumak, gi_ilyun, gi_okchk, gi_chymd, gi_teymd, gi_jy, gi_yulaek, gi_sutak) " &
+                                      $" SELECT gi_week, '', '01', '2', '{C}', '04', '000', '{Ym}12', 1, '환자1', '환자1', '12345678901', '8001011234561', " &
+                                      $" 1, '12', 12000, 3600, 8400, 12000, '00001', '0', '{Ym}12', '{Ym}12', '1', '9', '40' FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01")
+                    My_EXECUTE(myCon, $"INSERT INTO gn{GFile} (gn_week, gn_section, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_ymd, gn_haesu) " &
+                                      $" SELECT gi_week, '', '01', '2', '{C}', '04', '000', '{Ym}12', 1, 1, 'AA254', '재진진찰료', '01', 'AA254', 12000, 1, 1, 12000, '{Ym}12', 1 FROM gi{GFile} WHERE gi_chart = '{C}' AND gi_inymd = '{Ym}12'", "gdisk01")
+                    My_EXECUTE(myCon, $"UPDATE gi{GFile} SET gi_jupsuno = '{Jup}' WHERE gi_chart = '{C}'", "gdisk01")
+                    My_EXECUTE(myCon, "INSERT INTO chasu (chasu_ym, chasu_chungno, chasu_saup, chasu_weibgu, chasu_sde, chasu_gubun, chasu_chasu, chasu_week, chasu_han) " &
+                                      $" SELECT '{Ym}', 930002, '01', '2', 'e', 'b', 2, gi_week, '' FROM gdisk01.gi{GFile} WHERE gi_chart = '{C}' AND gi_inymd = '{Ymd}'", WSREC.DBDir)
+                End Sub)
+        Finally
+            clear()
+        End Try
+    End Sub
+
+    ''' <summary>Saving a diagnosis added in the add window writes its start month and day to the day record (dd): 202607 and 05.</summary>
+    <Fact>
+    Public Sub Simsa_added_diagnosis_keeps_its_start_day_in_the_day_record()
+        MakeTreatment()
+        Try
+            Run(Sub(f)
+                    Dim sk = Ctl(Of FpSpread)(f, "sprSk")
+                    Using d As New DialogDriver("frmSkAdd",
+                                                Sub(dlg)
+                                                    Dim sh = Ctl(Of FpSpread)(dlg, "sprSKAdd").Sheets(0)
+                                                    sh.Cells(1, sh.Columns("상병코드").Index).Text = "T93J20"
+                                                    sh.SetActiveCell(1, 0)
+                                                    Handler(dlg, "sprSKAdd_DialogKey", Ctl(Of FpSpread)(dlg, "sprSKAdd"), New DialogKeyEventArgs(Keys.Enter))
+                                                    Handler(dlg, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                End Sub)
+                        Handler(f, "sprSk_CellDoubleClick", sk, Click(sk.Sheets(0), 0, 1))
+                        Assert.True(d.Done)
+                        Assert.Null(d.Failure)
+                    End Using
+                    Dim dd = My_SELECT(myCon, $"SELECT dd_ilto, dd_haesu FROM dd WHERE dd_chart = '{C}' AND dd_gubun = 'C' AND dd_code = 'T93J20'", WSREC.DBDir)
+                    Assert.Equal(1, dd.Rows.Count)
+                    Assert.Equal({Ym, "05"}, {dd.Rows(0)(0) & "", dd.Rows(0)(1) & ""})
+                End Sub)
+        Finally
+            ClearTreatment()
+        End Try
+    End Sub
+
+
+    ''' <summary>Code history: 3 a day taken in 3 doses over 1 day stores a per-dose amount of 1 (daily dose / times a day).</summary>
+    <Fact>
+    Public Sub Simsa_code_history_stores_the_per_dose_amount()
+        MakeTreatment()
+        Try
+            Run(Sub(f)
+                    Dim jyAuto = My_SELECT(myCon, $"SELECT jy_auto FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01").Rows(0)(0)
+                    My_EXECUTE(myCon, $"INSERT INTO gy{GFile} (gy_week, gy_saup, gy_weibgu, gy_chart, gy_yuhyung, gy_ackgubun, gy_inymd, gy_gidup, gy_ymd, gy_jinchal, gy_dup, gy_yscode, gy_ycode, gy_ilto, gy_haesu, gy_chongto, gy_yulaek, gy_etc1) " &
+                                      $" SELECT gi_week, '01', '2', '{C}', '04', '000', '{Ymd}', 1, '{Ymd}', '01', 1, 'AA154', 'AA154', 1, 1, 1, gi_yulaek, '{jyAuto}' FROM gi{GFile} WHERE gi_chart = '{C}'", "gdisk01")
+                    Dim ys = Ctl(Of FpSpread)(Detail(f), "sprYs")
+                    Using d As New DialogDriver("frmYsHis",
+                                                Sub(dlg)
+                                                    Dim sh = Ctl(Of FpSpread)(dlg, "sprYsHis").Sheets(0)
+                                                    sh.Cells(0, sh.Columns("일투").Index).Text = "3"
+                                                    sh.Cells(0, sh.Columns("횟수").Index).Text = "3"
+                                                    Handler(dlg, "btnSave_Click", Nothing, EventArgs.Empty)
+                                                End Sub)
+                        Handler(Detail(f), "sprYs_CellDoubleClick", ys, Click(ys.Sheets(0), 1, 1))
+                        Assert.True(d.Done)
+                        Assert.Null(d.Failure)
+                    End Using
+                    Dim jy = My_SELECT(myCon, $"SELECT jy_ilto, jy_haesu, jy_htoyak FROM jy{Ym} WHERE jy_chart = '{C}'", "jinryo01")
+                    Assert.Equal({3.0, 3.0, 1.0}, {CDbl(jy.Rows(0)(0)), CDbl(jy.Rows(0)(1)), CDbl(jy.Rows(0)(2))})
+                End Sub)
+        Finally
+            ClearTreatment()
+        End Try
+    End Sub
+
+    ''' <summary>Remark entry: double-clicking a saved remark in the list selects its kind in the combo ("code name" items) and shows its text.</summary>
+    <Fact>
+    Public Sub Simsa_remark_list_double_click_selects_the_saved_kind()
+        MakeTreatment()
+        My_EXECUTE(myCon, "REPLACE INTO br (br_code, br_myung) VALUES ('07T9301', '시험 참고'), ('07T9302', '시험 참고2')", WSREC.DBDir)
+        Try
+            Run(Sub(f)
+                    Handler(Detail(f), "mnuChamgo_Click", Nothing, EventArgs.Empty)
+                    Dim ci = Application.OpenForms.OfType(Of frmChamgoInsert)().Single()
+                    Try
+                        Dim cmb = Ctl(Of ComboBox)(ci, "cmbChamgo")
+                        cmb.SelectedIndex = cmb.Items.Cast(Of Object)().ToList().FindIndex(Function(x) CStr(x).StartsWith("T9301"))
+                        Ctl(Of Control)(ci, "txtChamgo").Text = "타 병원 검사 결과 참고"
+                        Handler(ci, "cmdAdd_Click", Nothing, EventArgs.Empty)
+                    Finally
+                        ci.Close()
+                    End Try
+                    Handler(Detail(f), "mnuChamgo_Click", Nothing, EventArgs.Empty)
+                    ci = Application.OpenForms.OfType(Of frmChamgoInsert)().Single()
+                    Try
+                        Dim spr = Ctl(Of FpSpread)(ci, "sprChamgo")
+                        Assert.Equal(1, spr.ActiveSheet.RowCount)
+                        Handler(ci, "sprChamgo_CellDoubleClick", spr, Click(spr.ActiveSheet, 0, 1))
+                        Assert.Equal("T9301 시험 참고", Ctl(Of ComboBox)(ci, "cmbChamgo").Text)
+                        Assert.Equal("타 병원 검사 결과 참고", Ctl(Of Control)(ci, "txtChamgo").Text)
+                    Finally
+                        ci.Close()
+                    End Try
+                End Sub)
+        Finally
+            My_EXECUTE(myCon, $"DELETE FROM jc{Ym} WHERE jc_chart = '{C}'", "jinryo01")
+            My_EXECUTE(myCon, "DELETE FROM br WHERE br_code IN ('07T9301', '07T9302')", WSREC.DBDir)
+            ClearTreatment()
+        End Try
+    End Sub
+
 End Class
