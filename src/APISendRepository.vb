@@ -12,7 +12,7 @@ Public Class APISendRepository
     End Property
 
     '// 보양원 서비스정의
-    Public Sub APISendIxnenex(dbName As String, gFile As String,
+    Public Sub APISendUpload(dbName As String, gFile As String,
                                 Optional tHanbang As Boolean = False,
                                 Optional Week As String = "",
                                 Optional Yuhyung As String = "")

@@ -6,7 +6,7 @@ Public Class APISendService
         ' Start returns at once, and errors inside the task never reach the caller.
         Task.Run(Sub()
                      Using rep As New APISendRepository
-                         rep.APISendIxnenex(dbName, gFile, tHanbang, Week, Yuhyung)
+                         rep.APISendUpload(dbName, gFile, tHanbang, Week, Yuhyung)
                      End Using
                  End Sub)
     End Sub
