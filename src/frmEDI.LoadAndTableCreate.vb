@@ -116,7 +116,6 @@ Partial Public Class frmEDI
     End Sub
 
 
-    '''#1134, UC#1134, 2.7.9 EDI 송수신 작업
     Private Sub EDIDirSeek()
         With edR
             ' Cutting "TR\GEN_IN\" from the send folder gives the program root, e.g.
