@@ -135,7 +135,7 @@ Partial Public Class frmEDIReady
 
         ' A round of "0" is written as a blank.
         If Trim(H010.Chunggu) = "0" Then
-            '###3058.차수(최근차수 -1)를 넘지 않아야	
+            '차수(최근차수 -1)를 넘지 않아야	
             H010.Chunggu = ""
         End If
 
@@ -404,7 +404,7 @@ Partial Public Class frmEDIReady
                 ' later "2" row is dropped as well. For example, 35 secondary rows keep the first
                 ' 29.
                 If ChkSang > 29 Then
-                    '###3169.청구SW 데이터 오류수정(상병이 부상병 1-29-10(입원), 1-9-10(외래) 초과시 오류처리)	
+                    '청구SW 데이터 오류수정(상병이 부상병 1-29-10(입원), 1-9-10(외래) 초과시 오류처리)	
                     ChkSang = 29
                     SanghaeChk = False
                 End If
@@ -413,7 +413,7 @@ Partial Public Class frmEDIReady
                 ' At most 10 "3" entries are kept, with the same pinning. Rows dropped here do not
                 ' advance ArrCount.
                 If ChkBuga > 10 Then
-                    '###3169.청구SW 데이터 오류수정(상병이 부상병 1-29-10(입원), 1-9-10(외래) 초과시 오류처리)	
+                    '청구SW 데이터 오류수정(상병이 부상병 1-29-10(입원), 1-9-10(외래) 초과시 오류처리)	
                     ChkBuga = 10
                     SanghaeChk = False
                 End If
@@ -524,8 +524,8 @@ Partial Public Class frmEDIReady
             ' back from gi_etc3 to gi_jupsuno. Myungilyun is always written zero-padded, and Sayu
             ' is filled only for round "1".
             If Trim(deR.dbChunggu) > "0" Then   '분리청구만 Return처리 하고, 나머지는 일반 처리
-                '###3190.청구SW 보험자부담액 변경(상세내역에서 금액을 보험자부담액을 입력해야 청구 가능함)
-                '###2876.청구SW 개선요청(전문핸들러 청구서 출력기능) - file add	
+                '청구SW 보험자부담액 변경(상세내역에서 금액을 보험자부담액을 입력해야 청구 가능함)
+                '청구SW 개선요청(전문핸들러 청구서 출력기능) - file add	
                 '★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★★
                 H0401.Chunggu = deR.dbChunggu
                 txtFormHead = txtFormHead & HLeft(H0401.Chunggu, 1, False)
@@ -786,7 +786,7 @@ Partial Public Class frmEDIReady
                     If IsNumeric(sRow.Item("gn_hcode")) = True Then
                         H0403.hCode = Format(Val(Trim(sRow.Item("gn_hcode") & "")), "00")
                     Else
-                        '###4501.약품등의실제한글명은맞게나오는데한방명칭코드번호가틀리게나오는현상.
+                        '약품등의실제한글명은맞게나오는데한방명칭코드번호가틀리게나오는현상.
                         H0403.hCode = Trim(sRow.Item("gn_hcode") & "")
                     End If
                     H0403.mCode = Format(Val(Trim(sRow.Item("gn_mcode") & "")), "00")
@@ -801,7 +801,6 @@ Partial Public Class frmEDIReady
                             If HLeft(strClaimno, 1, False) = "9" Then
                                 If Trim(strClaimno) = "95" Then
                                     '****************************************************************************************
-                                    '###6337	
                                     '2014년 건강보험 보건복지부 고시 제2013-171호 첨부파일 2014년 건강보험 행위급여 상대가치점수 중 '정신보건시설물 관리료(1) 95점'으로 변경된 내용을 추가해주시면 감사하겠습니다.	
                                     'ps. 강보험 보건복지부 고시 제2013-171호에 의거 EDI 작성시 2014.07 귀속월부터 상병 뒤에 붙는 "상세코드" 기재내역(예) 9010, 9095 등 코드가 변경되는 부분 업데이트 요청드립니다.	
                                     '****************************************************************************************		
@@ -891,12 +890,11 @@ Partial Public Class frmEDIReady
                             H0403.hToyak = Replace(Format(Val(sRow.Item("gn_toyak")), "00000.0000"), ".", "")
                         End If
                     Else
-                        '###4501.정신과 약품등의 실제한글명은맞게나오는데한방명칭코드번호가틀리게나오는현상.
+                        '정신과 약품등의 실제한글명은맞게나오는데한방명칭코드번호가틀리게나오는현상.
                         H0403.Ilto = Replace(Format(Val(sRow.Item("gn_ilto")), "00000.00"), ".", "")    '1회분량
                     End If
-                    '###4081.청구SW 수정요청사항(EDI (처방일자 중간에 품목구분 변경이 가능하도록 수정)
+                    '청구SW 수정요청사항(EDI (처방일자 중간에 품목구분 변경이 가능하도록 수정)
                     H0403.Chongto = Format(Val(sRow.Item("gn_chongto")), "000")  '일투여 횟수
-                    '###4919	
                     txtFormHead = txtFormHead & HLeft(H0403.Ilto, 7, False)
                     txtFormHead = txtFormHead & HLeft(H0403.Chongto, 3, False)
 
@@ -978,8 +976,7 @@ Partial Public Class frmEDIReady
                     H0404.Code = Trim(sRow.Item("ge_ycode") & "")
                     txtFormHead = txtFormHead & HLeft(H0404.Code, 9, False)
 
-                    '###4081.청구SW 수정요청사항(EDI (처방일자 중간에 품목구분 변경이 가능하도록 수정)
-                    '###4919	
+                    '청구SW 수정요청사항(EDI (처방일자 중간에 품목구분 변경이 가능하도록 수정)
                     H0404.hToyak = Replace(Format(Val(sRow.Item("ge_ilto")), "00000.0000"), ".", "")
                     txtFormHead = txtFormHead & HLeft(H0404.hToyak, 9, False)
 

@@ -4,7 +4,7 @@ Imports cspCalculateStructure
 Partial Public Class frmEDIReady
     Inherits System.Windows.Forms.Form
 
-    Private Sub V087DrgReady(ByVal SAMVersion As String, ByVal Yoyangkiho As String, Optional ByRef ediEnding As Boolean = False) '--C20238
+    Private Sub V087DrgReady(ByVal SAMVersion As String, ByVal Yoyangkiho As String, Optional ByRef ediEnding As Boolean = False)
         Dim sql As String
         Dim sql2 As String
         Dim myDataSet As DataTable
@@ -342,7 +342,7 @@ Partial Public Class frmEDIReady
             d20.Bon = Format(Val(iRow("gi_bon")), "0000000000")
             strData = strData & HLeft(d20.Bon, 10, False)
             d20.Sang = "0000000000"
-            If Trim(deR.dbWeibgu) = "1" Then '2013.01.10 추가--C20238
+            If Trim(deR.dbWeibgu) = "1" Then '2013.01.10 추가
                 d20.Sang = Format(Val(iRow("gi_daebulkum")), "0000000000")
             End If
             strData = strData & HLeft(d20.Sang, 10, False)
