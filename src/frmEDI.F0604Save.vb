@@ -23,21 +23,21 @@ Partial Public Class frmEDI
     ''' from the previous field, e.g. 9 + 7 = 16 and 16 + 5 = 21.
     ''' </summary>
     Private Sub F0604Save(LineRec As String)
-        Dim FY As String
-        Dim Versions As String
+        Dim sChasu As String
+        Dim JupsuNO As String
         Dim RecCode As String
 
         ' The first 8 positions and the 7 after them (9 to 15) are read before the layout is
         ' known. Every layout keeps them here, and the two values pick the layout.
-        FY = Trim(HLeft(LineRec, 8, False))
-        Versions = Trim(HMid(LineRec, 9, 7, False))
+        sChasu = Trim(HLeft(LineRec, 8, False))
+        JupsuNO = Trim(HMid(LineRec, 9, 7, False))
 
-        Dim KVSU0045 As String
+        Dim sVersion As String
 
         ' A blank code means the version was not recognised. The record is then skipped with
         ' nothing written and no error raised.
-        KVSU0045 = F060VersionCheck(FY, Versions)
-        If Trim(KVSU0045) = "" Then
+        sVersion = F060VersionCheck(sChasu, JupsuNO)
+        If Trim(sVersion) = "" Then
             Exit Sub
         End If
 
@@ -102,13 +102,13 @@ Partial Public Class frmEDI
 
         ' The codes below are compared as text, not as numbers. They only order correctly while
         ' every code is three characters with leading zeros.
-        RecCode = Trim(KVSU0045)
+        RecCode = Trim(sVersion)
 
         ' This branch is tested first and uses ">=", so any code that sorts at or above "089" gets
         ' this layout, including codes not listed anywhere. Codes below "089" that match no branch
         ' (for example "084" or "070") fall through to the last, oldest layout.
         If RecCode >= "089" Then
-            Versions = Trim(HMid(LineRec, 9, 7, False))
+            JupsuNO = Trim(HMid(LineRec, 9, 7, False))
             ' The header up to position 112 is the same in every layout from "060" up. Position 16
             ' holds the 5-character field, 21 the 3-character one, 24 the 10-character claim
             ' number and 34 the 1-character field.
@@ -182,7 +182,7 @@ Partial Public Class frmEDI
             f0604_ggunsu = Trim(HMid(LineRec, 764, 6, False))
             f0604_gjosogae = Trim(HMid(LineRec, 782, 12, False))
         ElseIf RecCode = "085" Then
-            Versions = Trim(HMid(LineRec, 9, 7, False))
+            JupsuNO = Trim(HMid(LineRec, 9, 7, False))
             jupnum = Trim(HMid(LineRec, 16, 5, False))
             jupseq = Trim(HMid(LineRec, 21, 3, False))
             ChungguNO = Trim(HMid(LineRec, 24, 10, False))
@@ -233,7 +233,7 @@ Partial Public Class frmEDI
             f0604_gjosogae = Trim(HMid(LineRec, 590, 12, False))
         ElseIf RecCode = "083" Then
             '---- 2010.01.05 의료보호 삭제
-            Versions = Trim(HMid(LineRec, 9, 7, False))
+            JupsuNO = Trim(HMid(LineRec, 9, 7, False))
             ' The "083" layout reads no bhbon fields, so f0604_sbhbonminus, f0604_sbhbonadd,
             ' f0604_cbhbonkumak and f0604_sbhbonkumak stay at "0".
             jupnum = Trim(HMid(LineRec, 16, 5, False))
@@ -278,7 +278,7 @@ Partial Public Class frmEDI
             f0604_gjosogae = Trim(HMid(LineRec, 518, 12, False))
         ElseIf RecCode = "080" Or RecCode = "081" Or RecCode = "082" Then
             '---- 2010.01.05 의료보호 삭제
-            Versions = Trim(HMid(LineRec, 9, 7, False))
+            JupsuNO = Trim(HMid(LineRec, 9, 7, False))
             ' The "080" to "082" layouts read neither f0604_cachongkumak nor f0604_sachongkumak,
             ' so both stay at "0".
             jupnum = Trim(HMid(LineRec, 16, 5, False))
@@ -321,7 +321,7 @@ Partial Public Class frmEDI
             f0604_gjosogae = Trim(HMid(LineRec, 494, 12, False))
         ElseIf RecCode = "062" Or RecCode = "063" Or RecCode = "064" Or RecCode = "065" Or RecCode = "066" Or RecCode = "067" Or RecCode = "068" Or RecCode = "069" Then
             '---- 2010.01.25 의료보호 상수개인 항목 추가
-            Versions = Trim(HMid(LineRec, 9, 7, False))
+            JupsuNO = Trim(HMid(LineRec, 9, 7, False))
             ' The "062" to "069" layouts read no drug-margin amounts, so f0604_cdrugmargin,
             ' f0604_cschong, f0604_sdrugmargin, f0604_sschong and f0604_jdrugmargin stay at "0".
             jupnum = Trim(HMid(LineRec, 16, 5, False))
@@ -360,7 +360,7 @@ Partial Public Class frmEDI
             ' -------------------------------------------------------------
         ElseIf RecCode = "060" Or RecCode = "061" Then
             ' ---------------------------
-            Versions = Trim(HMid(LineRec, 9, 7, False))
+            JupsuNO = Trim(HMid(LineRec, 9, 7, False))
             ' The "060" and "061" layouts carry neither the three claimed or reviewed amount
             ' fields nor f0604_cjangkumak, which stay at "0". The review block starts at 167.
             jupnum = Trim(HMid(LineRec, 16, 5, False))
@@ -393,7 +393,7 @@ Partial Public Class frmEDI
             ' This is the fallback for every code not matched above. It has no claim-number field
             ' at 24, so the one-character field moves to 24 and every later field starts 10
             ' positions earlier than in "060".
-            Versions = Trim(HMid(LineRec, 9, 7, False))
+            JupsuNO = Trim(HMid(LineRec, 9, 7, False))
             jupnum = Trim(HMid(LineRec, 16, 5, False))
             jupseq = Trim(HMid(LineRec, 21, 3, False))
             MCNum = Trim(HMid(LineRec, 24, 1, False))
@@ -421,7 +421,7 @@ Partial Public Class frmEDI
             f0604_gjosogae = Trim(HMid(LineRec, 316, 12, False))
             ' Only this layout takes the claim number from ChungguNORead instead of the record.
             ' The result is coalesced to "" when the statement is built.
-            ChungguNO = ChungguNORead(Versions)
+            ChungguNO = ChungguNORead(JupsuNO)
         End If
         '---------------- 3.4. 요양기관번호 세부번호 누락되는 경우에 대비 방어로직 추가 ------------------------------------- sta --
         If IsNumeric(f0604_cgunsusogae) = False Then
@@ -595,10 +595,10 @@ Partial Public Class frmEDI
         SQLCmd = SQLCmd & " f0604_cpchungkumak, f0604_cpbchungkumak, f0604_spchongkumak, f0604_spbonkumak, f0604_spchungkumak, f0604_spbchungkumak, f0604_sbonminus, f0604_sbonadd ) "
         SQLCmd = SQLCmd & " VALUES ( "
         ' The values are matched to the column list by position only. The first five go in this
-        ' order: FY to f0604_schasu, Versions to f0604_jupnum, jupnum to f0604_mcnum, jupseq to
+        ' order: sChasu to f0604_schasu, JupsuNO to f0604_jupnum, jupnum to f0604_mcnum, jupseq to
         ' f0604_chilyun, ChungguNO to f0604_cnum. Adding or moving a column means editing both
         ' lists in step.
-        SQLCmd = SQLCmd & " '" & MySqlHelper.EscapeString(FY) & "', '" & MySqlHelper.EscapeString(Versions) & "', '" & MySqlHelper.EscapeString(jupnum) & "', '" & MySqlHelper.EscapeString(jupseq) & "', '" & MySqlHelper.EscapeString(If(ChungguNO, "")) & "', " & f0604_cgunsusogae & ", " & f0604_cchongsogae & ", " & f0604_cbonsogae & ", "
+        SQLCmd = SQLCmd & " '" & MySqlHelper.EscapeString(sChasu) & "', '" & MySqlHelper.EscapeString(JupsuNO) & "', '" & MySqlHelper.EscapeString(jupnum) & "', '" & MySqlHelper.EscapeString(jupseq) & "', '" & MySqlHelper.EscapeString(If(ChungguNO, "")) & "', " & f0604_cgunsusogae & ", " & f0604_cchongsogae & ", " & f0604_cbonsogae & ", "
         ' Every value from here on is an unquoted number, so each must have passed the IsNumeric
         ' step above.
         SQLCmd = SQLCmd & " " & f0604_csangkumak & ", " & f0604_cbohosogae & ", " & f0604_sgunsusogae & ", " & f0604_schongsogae & ", " & f0604_sbonsogae & ", " & f0604_ssangkumak & ", " & f0604_sdaebulkumak & ", " & f0604_sjangkumak & ", "

@@ -14,28 +14,28 @@ Partial Public Class frmEDI
     ''' version. If the version check returns nothing, the record is skipped and nothing is written.
     ''' </summary>
     Private Sub F0902Save(ByVal LineRec As String)
-        Dim jupsubu As String = "", tymd As String = "", chungguno As String = "", chilyun As String = "", jokumak As String = ""
+        Dim simsachasu As String = "", tymd As String = "", jupsuno As String = "", chilyun As String = "", jokumak As String = ""
         Dim gunsucnt As String = "", addkumak As String = "", whankumak As String = "", chungaddkumak As String = "", bchungaddkumak As String = ""
-        Dim sayy As String = "", a0902 As String = "", chungguno2 As String = "", bhbonminus As String = "0", whankumak2 As String = "0"
+        Dim sVersion As String = "", a0902 As String = "", chungguno As String = "", bhbonminus As String = "0", whankumak2 As String = "0"
 
         ' These key fields come first because the version check needs them. They sit in the same
         ' places in every layout: 1-8, 9-16, 17-23, 24-26.
-        jupsubu = Trim(modCommon.HLeft(LineRec, 8, False))
+        simsachasu = Trim(modCommon.HLeft(LineRec, 8, False))
         tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-        chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+        jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
         chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
 
-        sayy = F090VersionCheck(jupsubu, tymd, chungguno, chilyun)
+        sVersion = F090VersionCheck(simsachasu, tymd, jupsuno, chilyun)
         ' An empty version means the record is dropped without writing.
-        If Trim(sayy) = "" Then Exit Sub
+        If Trim(sVersion) = "" Then Exit Sub
 
         ' Versions are three-digit strings compared as text, so ">= 090" also matches "100" and
         ' up. A version that matches no case still gets written, with only the key fields filled
         ' in and every amount set to zero.
-        Select Case Trim(sayy)
+        Select Case Trim(sVersion)
             Case Is >= "090"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 gunsucnt = Trim(modCommon.HMid(LineRec, 27, 10, False))
 
@@ -54,7 +54,7 @@ Partial Public Class frmEDI
 
             Case "085", "088"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 gunsucnt = Trim(modCommon.HMid(LineRec, 27, 10, False))
 
@@ -71,7 +71,7 @@ Partial Public Class frmEDI
 
             Case "063", "064", "065", "066", "067", "068", "081", "082"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 gunsucnt = Trim(modCommon.HMid(LineRec, 27, 10, False))
 
@@ -96,18 +96,18 @@ Partial Public Class frmEDI
         If IsNumeric(bhbonminus) = False Then bhbonminus = "0"
         If IsNumeric(whankumak2) = False Then whankumak2 = "0"
 
-        chungguno2 = ChungguNORead(chungguno)
+        chungguno = ChungguNORead(jupsuno)
 
         ' REPLACE INTO removes any row with the same key before inserting, so importing a file
-        ' again overwrites the earlier copy. Note the column mapping: jupsubu goes into
-        ' f0902_simsachasu, chungguno into f0902_jupsuno, and the looked-up chungguno2 into
+        ' again overwrites the earlier copy. Note the column mapping: simsachasu goes into
+        ' f0902_simsachasu, jupsuno into f0902_jupsuno, and the looked-up chungguno into
         ' f0902_chungguno.
         a0902 = " REPLACE INTO f0902 "
         a0902 = a0902 & " ( f0902_simsachasu, f0902_tymd, f0902_jupsuno, f0902_chilyun, f0902_gunsu, f0902_jokumak, f0902_addkumak, f0902_whankumak, f0902_chungaddkumak, f0902_bchungaddkumak, "
         a0902 = a0902 & " f0902_chungguno, f0902_bhbonminus, f0902_whankumak2 ) "
         a0902 = a0902 & " VALUES ( "
-        a0902 = a0902 & " '" & MySqlHelper.EscapeString(jupsubu) & "', '" & MySqlHelper.EscapeString(tymd) & "', '" & MySqlHelper.EscapeString(chungguno) & "', '" & MySqlHelper.EscapeString(chilyun) & "', " & SqlNumber(gunsucnt) & ", " & SqlNumber(jokumak) & ", " & SqlNumber(addkumak) & ", " & SqlNumber(whankumak) & ", " & SqlNumber(chungaddkumak) & ", "
-        a0902 = a0902 & " " & SqlNumber(bchungaddkumak) & ", '" & MySqlHelper.EscapeString(If(chungguno2, "")) & "', " & SqlNumber(bhbonminus) & ", " & SqlNumber(whankumak2) & "  ) "
+        a0902 = a0902 & " '" & MySqlHelper.EscapeString(simsachasu) & "', '" & MySqlHelper.EscapeString(tymd) & "', '" & MySqlHelper.EscapeString(jupsuno) & "', '" & MySqlHelper.EscapeString(chilyun) & "', " & SqlNumber(gunsucnt) & ", " & SqlNumber(jokumak) & ", " & SqlNumber(addkumak) & ", " & SqlNumber(whankumak) & ", " & SqlNumber(chungaddkumak) & ", "
+        a0902 = a0902 & " " & SqlNumber(bchungaddkumak) & ", '" & MySqlHelper.EscapeString(If(chungguno, "")) & "', " & SqlNumber(bhbonminus) & ", " & SqlNumber(whankumak2) & "  ) "
         modCommon.My_EXECUTE(modCommon.myCon, a0902, modCommon.WSREC.DBDir)
     End Sub
 
@@ -116,25 +116,25 @@ Partial Public Class frmEDI
     ''' record has five distinct layouts.
     ''' </summary>
     Private Sub F0903Save(ByVal LineRec As String)
-        Dim jupsubu As String = "", tymd As String = "", chungguno As String = "", chilyun As String = "", milyun As String = ""
+        Dim simsachasu As String = "", tymd As String = "", jupsuno As String = "", chilyun As String = "", milyun As String = ""
         Dim suname As String = "", saupkiho As String = "", chkjungno As String = "", jongbl As String = "", damdangjo As String = ""
         Dim addkumak As String = "", whankumak As String = "", chungaddkumak As String = "", bchungaddkumak As String = "", bigo As String = ""
         ' These default to "0" because the older layouts do not carry these fields at all.
         Dim bhbonminus As String = "0", whankumak2 As String = "0", jychunggubn As String = "0"
-        Dim sayy As String = "", a0903 As String = ""
+        Dim sVersion As String = "", a0903 As String = ""
 
-        jupsubu = Trim(modCommon.HLeft(LineRec, 8, False))
+        simsachasu = Trim(modCommon.HLeft(LineRec, 8, False))
         tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-        chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+        jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
         chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
 
-        sayy = F090VersionCheck(jupsubu, tymd, chungguno, chilyun)
-        If Trim(sayy) = "" Then Exit Sub
+        sVersion = F090VersionCheck(simsachasu, tymd, jupsuno, chilyun)
+        If Trim(sVersion) = "" Then Exit Sub
 
-        Select Case Trim(sayy)
+        Select Case Trim(sVersion)
             Case Is >= "090"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 milyun = Trim(modCommon.HMid(LineRec, 27, 5, False))
                 suname = Trim(modCommon.HMid(LineRec, 32, 20, False))
@@ -162,7 +162,7 @@ Partial Public Class frmEDI
 
             Case "085", "088"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 milyun = Trim(modCommon.HMid(LineRec, 27, 5, False))
                 suname = Trim(modCommon.HMid(LineRec, 32, 20, False))
@@ -183,7 +183,7 @@ Partial Public Class frmEDI
 
             Case "066", "067", "068", "081", "082"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 milyun = Trim(modCommon.HMid(LineRec, 27, 5, False))
                 suname = Trim(modCommon.HMid(LineRec, 32, 20, False))
@@ -205,7 +205,7 @@ Partial Public Class frmEDI
             ' one place earlier than in 066 and later.
             Case "065"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 milyun = Trim(modCommon.HMid(LineRec, 27, 5, False))
                 suname = Trim(modCommon.HMid(LineRec, 32, 20, False))
@@ -227,7 +227,7 @@ Partial Public Class frmEDI
             ' example, addkumak starts at 83 instead of 87.
             Case "063", "064"
                 tymd = Trim(modCommon.HMid(LineRec, 9, 8, False))
-                chungguno = Trim(modCommon.HMid(LineRec, 17, 7, False))
+                jupsuno = Trim(modCommon.HMid(LineRec, 17, 7, False))
                 chilyun = Trim(modCommon.HMid(LineRec, 24, 3, False))
                 milyun = Trim(modCommon.HMid(LineRec, 27, 5, False))
                 suname = Trim(modCommon.HMid(LineRec, 32, 20, False))
@@ -257,13 +257,13 @@ Partial Public Class frmEDI
 
         bigo = modCommon.GetStr(bigo, 0)
 
-        ' As with f0902, jupsubu is stored in f0903_simsachasu and chungguno in f0903_jupsuno. An
+        ' As with f0902, simsachasu is stored in f0903_simsachasu and jupsuno in f0903_jupsuno. An
         ' existing row with the same key is replaced.
         a0903 = " REPLACE INTO f0903 "
         a0903 = a0903 & " ( f0903_simsachasu, f0903_tymd, f0903_jupsuno, f0903_chilyun, f0903_milyun, f0903_suname, f0903_saupkiho, f0903_jungno, f0903_jongbl, f0903_damdangjo, f0903_addkumak, "
         a0903 = a0903 & " f0903_whankumak, f0903_chungaddkumak, f0903_bchungaddkumak, f0903_bigo, f0903_gongsang, f0903_bhbonminus, f0903_whankumak2 ) "
         a0903 = a0903 & " VALUES ( "
-        a0903 = a0903 & " '" & MySqlHelper.EscapeString(jupsubu) & "', '" & MySqlHelper.EscapeString(tymd) & "', '" & MySqlHelper.EscapeString(chungguno) & "', '" & MySqlHelper.EscapeString(chilyun) & "', '" & MySqlHelper.EscapeString(milyun) & "', '" & MySqlHelper.EscapeString(suname) & "', '" & MySqlHelper.EscapeString(saupkiho) & "', '" & MySqlHelper.EscapeString(chkjungno) & "', '" & MySqlHelper.EscapeString(jongbl) & "', "
+        a0903 = a0903 & " '" & MySqlHelper.EscapeString(simsachasu) & "', '" & MySqlHelper.EscapeString(tymd) & "', '" & MySqlHelper.EscapeString(jupsuno) & "', '" & MySqlHelper.EscapeString(chilyun) & "', '" & MySqlHelper.EscapeString(milyun) & "', '" & MySqlHelper.EscapeString(suname) & "', '" & MySqlHelper.EscapeString(saupkiho) & "', '" & MySqlHelper.EscapeString(chkjungno) & "', '" & MySqlHelper.EscapeString(jongbl) & "', "
         a0903 = a0903 & " '" & MySqlHelper.EscapeString(damdangjo) & "', " & SqlNumber(addkumak) & ", " & SqlNumber(whankumak) & ", " & SqlNumber(chungaddkumak) & ", " & SqlNumber(bchungaddkumak) & ", '" & MySqlHelper.EscapeString(If(bigo, "")) & "', '" & MySqlHelper.EscapeString(jychunggubn) & "', " & SqlNumber(bhbonminus) & ",  "
         a0903 = a0903 & "  " & SqlNumber(whankumak2) & " )"
         modCommon.My_EXECUTE(modCommon.myCon, a0903, modCommon.WSREC.DBDir)
