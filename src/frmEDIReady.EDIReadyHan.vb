@@ -92,14 +92,14 @@ Partial Public Class frmEDIReady
         ' The spread stays disabled while data is built and is re-enabled when the build ends.
         sprChasu.Enabled = False
         If Trim(deR.dbWeibgu) = "1" And
-            (_frmChungGu.optAll.CheckState = 1 _
-            Or _frmChungGu.optBoho.CheckState = 1 _
-            Or _frmChungGu.optNpboho.CheckState = 1 _
-            Or _frmChungGu.optNpNoon.CheckState = 1 _
-            Or _frmChungGu.optLDRG5.CheckState = 1 _
-            Or _frmChungGu.optLDRG.CheckState = 1 _
-            Or _frmChungGu.optWDRG5.CheckState = 1 _
-            Or _frmChungGu.optWDRG.CheckState = 1) And
+            (_frmChungGu.optAll.CheckState = CheckState.Checked _
+            Or _frmChungGu.optBoho.CheckState = CheckState.Checked _
+            Or _frmChungGu.optNpboho.CheckState = CheckState.Checked _
+            Or _frmChungGu.optNpNoon.CheckState = CheckState.Checked _
+            Or _frmChungGu.optLDRG5.CheckState = CheckState.Checked _
+            Or _frmChungGu.optLDRG.CheckState = CheckState.Checked _
+            Or _frmChungGu.optWDRG5.CheckState = CheckState.Checked _
+            Or _frmChungGu.optWDRG.CheckState = CheckState.Checked) And
         Trim(deR.dbYm) >= "200707" Then
 
             lblinfo.Text = "의료급여 진료확인번호 체크중...."
