@@ -20,14 +20,14 @@ Partial Public Class frmEDI
     End Function
 
     ''' <summary>
-    ''' Parses one claim-summary line and stores it. The first 8 characters (CO) and the 7 starting
+    ''' Parses one claim-summary line and stores it. The first 8 characters (sChasu) and the 7 starting
     ''' at position 9 (JupNum) select the layout version through F060VersionCheck. Every other field
     ''' is cut at fixed positions that depend on that version. For "060" and for unlisted versions
-    ''' the f0601 header row for CO is updated first. Then one f0602 row is written with REPLACE,
+    ''' the f0601 header row for sChasu is updated first. Then one f0602 row is written with REPLACE,
     ''' and rows with an empty JinyuHyung for the same key are deleted.
     ''' </summary>
     Private Sub F0602Save(ByVal LineRec As String)
-        Dim CO As String = ""
+        Dim sChasu As String = ""
         Dim JupNum As String = ""
         Dim MCNum As String = ""
         Dim ChilYun As String = ""
@@ -74,7 +74,7 @@ Partial Public Class frmEDI
         Dim Bigo As String = ""
         Dim MRIKumak As String = ""
         Dim SQL As String = ""
-        Dim TestReqVer As String = ""
+        Dim sVersion As String = ""
         Dim RsTemp As DataTable
         Dim tSQL As String = ""
         Dim CChong As String = ""
@@ -112,17 +112,17 @@ Partial Public Class frmEDI
 
         ' Field offsets are consecutive, each field starting at the previous start plus its width.
         ' For example JupNum 9 + 7 gives MCNum at 16, and MCNum 16 + 5 gives ChilYun at 21.
-        CO = Trim(HLeft(LineRec, 8, False))
+        sChasu = Trim(HLeft(LineRec, 8, False))
         JupNum = Trim(HMid(LineRec, 9, 7, False))
 
-        ' The version lookup uses the same CO and JupNum slices that are stored later. Every Case
+        ' The version lookup uses the same sChasu and JupNum slices that are stored later. Every Case
         ' re-cuts JupNum from positions 9 to 15, so the stored JupNum always equals the one used
         ' for the lookup.
-        TestReqVer = F060VersionCheck(CO, JupNum)
+        sVersion = F060VersionCheck(sChasu, JupNum)
 
         ' A blank version skips the record entirely: f0601 is not updated and no f0602 row is
         ' written or deleted.
-        If Trim(TestReqVer) <> "" Then
+        If Trim(sVersion) <> "" Then
             GiGan = ""
             DamdangTim = ""
             DamdangName = ""
@@ -183,7 +183,7 @@ Partial Public Class frmEDI
             ' "089" test and the >= "061" test further down rely on that padding. Codes not listed
             ' below, for example "070" to "079", "084" and "086" to "088", fall to Case Else. They
             ' are cut with that layout and also update f0601.
-            Select Case Trim(TestReqVer)
+            Select Case Trim(sVersion)
                 ' Every version from "089" upward shares this layout, the widest one. The C
                 ' amounts are 18 fields of 10 characters from 145 to 324, SGubun sits at 325, and
                 ' 29 S amounts follow from 326 to 615. The day counts and codes come next, with
@@ -1041,7 +1041,7 @@ Partial Public Class frmEDI
 
                     '-------------------------------------------------------------------------------
                     SQL = " UPDATE f0601 SET "
-                    ' The header fields just cut are copied into the f0601 row for this CO. "060"
+                    ' The header fields just cut are copied into the f0601 row for this sChasu. "060"
                     ' compares below "061", so the block after the Select does not read them back.
                     ' The values cut here are the ones stored in f0602.
                     SQL = SQL & " f0601_jupnum = '" & EscapeSqlValue(JupNum) & "', "
@@ -1053,9 +1053,9 @@ Partial Public Class frmEDI
                     SQL = SQL & " f0601_damdangjo = '" & EscapeSqlValue(DamdangJo) & "', "
                     SQL = SQL & " f0601_damdangname = '" & EscapeSqlValue(DamdangName) & "', "
                     SQL = SQL & " f0601_tel = '" & EscapeSqlValue(TelNo) & "' "
-                    SQL = SQL & " WHERE f0601_schasu = '" & EscapeSqlValue(CO) & "' "
-                    ' Only f0601 rows for this CO whose JupNum is still empty are updated. Once a
-                    ' non-empty JupNum has been written, later records for the same CO no longer
+                    SQL = SQL & " WHERE f0601_schasu = '" & EscapeSqlValue(sChasu) & "' "
+                    ' Only f0601 rows for this sChasu whose JupNum is still empty are updated. Once a
+                    ' non-empty JupNum has been written, later records for the same sChasu no longer
                     ' match and leave the header row as it is.
                     SQL = SQL & " AND f0601_jupnum = '' "
 
@@ -1129,7 +1129,7 @@ Partial Public Class frmEDI
                     SQL = SQL & " f0601_damdangjo = '" & EscapeSqlValue(DamdangJo) & "', "
                     SQL = SQL & " f0601_damdangname = '" & EscapeSqlValue(DamdangName) & "', "
                     SQL = SQL & " f0601_tel = '" & EscapeSqlValue(TelNo) & "' "
-                    SQL = SQL & " WHERE f0601_schasu = '" & EscapeSqlValue(CO) & "' "
+                    SQL = SQL & " WHERE f0601_schasu = '" & EscapeSqlValue(sChasu) & "' "
                     SQL = SQL & " AND f0601_jupnum = '' "
 
                     My_EXECUTE(myCon, SQL, WSREC.DBDir)
@@ -1141,14 +1141,14 @@ Partial Public Class frmEDI
             ' which went through Case Else, so their parsed contacts are replaced. "060" and lower
             ' versions keep the values cut from the record. DamdangJo is not read back, so it
             ' always comes from the record or stays empty.
-            If Trim(TestReqVer) >= "061" Then
+            If Trim(sVersion) >= "061" Then
                 tSQL = " SELECT * FROM f0601 "
-                tSQL = tSQL & vbCrLf & " WHERE f0601_schasu = '" & EscapeSqlValue(CO) & "' "
+                tSQL = tSQL & vbCrLf & " WHERE f0601_schasu = '" & EscapeSqlValue(sChasu) & "' "
                 RsTemp = My_SELECT(myCon, tSQL, "")
-                ' If f0601 has no row for this CO, the four fields keep their current values,
+                ' If f0601 has no row for this sChasu, the four fields keep their current values,
                 ' which are empty for the listed layouts from "061" up.
                 If RsTemp.Rows.Count > 0 Then
-                    ' The query has no ORDER BY, so when several f0601 rows share the CO, the row
+                    ' The query has no ORDER BY, so when several f0601 rows share the sChasu, the row
                     ' used is whichever MySQL returns first. Select() with no filter returns every
                     ' row of the table.
                     Dim TempRows As DataRow() = RsTemp.Select()
@@ -1348,7 +1348,7 @@ Partial Public Class frmEDI
             SQL = SQL & " f0602_spbonkumak, f0602_spchungkumak, f0602_spbchungkumak, f0602_sbonminus, f0602_sbonadd, f0602_enctype ) "
             SQL = SQL & " VALUES ( "
 
-            SQL = SQL & " '" & EscapeSqlValue(CO) & "', '" & EscapeSqlValue(JupNum) & "', '" & EscapeSqlValue(MCNum) & "', '" & EscapeSqlValue(ChilYun) & "', '" & EscapeSqlValue(CNum) & "', '" & EscapeSqlValue(MilYun) & "', '" & EscapeSqlValue(GiGan) & "', '" & EscapeSqlValue(BojonggubunCode) & "', "
+            SQL = SQL & " '" & EscapeSqlValue(sChasu) & "', '" & EscapeSqlValue(JupNum) & "', '" & EscapeSqlValue(MCNum) & "', '" & EscapeSqlValue(ChilYun) & "', '" & EscapeSqlValue(CNum) & "', '" & EscapeSqlValue(MilYun) & "', '" & EscapeSqlValue(GiGan) & "', '" & EscapeSqlValue(BojonggubunCode) & "', "
             ' The Encryptsql result is placed without surrounding quotes, so it must supply a
             ' complete SQL expression for f0602_jumin.
             SQL = SQL & " '" & EscapeSqlValue(DamdangTim) & "', '" & EscapeSqlValue(DamdangJo) & "', '" & EscapeSqlValue(DamdangName) & "', '" & EscapeSqlValue(TelNo) & "', '" & EscapeSqlValue(SuName) & "', '" & EscapeSqlValue(SaupKiho) & "', '" & EscapeSqlValue(SEName) & "', " & Encryptsql(JuminNo) & ", "
@@ -1369,10 +1369,10 @@ Partial Public Class frmEDI
 
             '--------------------------------------------------------------------------------------
             SQL = " DELETE FROM f0602 "
-            ' This runs after the REPLACE above. It removes the f0602 rows for this CO, JupNum and
+            ' This runs after the REPLACE above. It removes the f0602 rows for this sChasu, JupNum and
             ' CNum whose JinyuHyung is empty. If the record's own JinyuHyung slice was blank, the
             ' row just written matches this condition and is removed too.
-            SQL = SQL & " WHERE f0602_schasu = '" & EscapeSqlValue(CO) & "' "
+            SQL = SQL & " WHERE f0602_schasu = '" & EscapeSqlValue(sChasu) & "' "
             SQL = SQL & " AND f0602_jupnum = '" & EscapeSqlValue(JupNum) & "' "
             SQL = SQL & " AND f0602_cnum = '" & EscapeSqlValue(CNum) & "' "
             SQL = SQL & " AND f0602_jinyuhyung = '' "
