@@ -1,4 +1,0 @@
-Partial Class frmCheck
-    Inherits DevComponents.DotNetBar.OfficeForm
-
-End Class
