@@ -130,20 +130,20 @@ Partial Public Class frmCheck
         Dim DelChasu As String = ""
         Dim wChasu As String = ""
         Dim wWeek As String = ""
-        Dim BigO As FarPoint.Win.Spread.SheetView
+        Dim chasuSheet As FarPoint.Win.Spread.SheetView
 
-        BigO = sprChasu.ActiveSheet
+        chasuSheet = sprChasu.ActiveSheet
 
         ' Column 1 holds the old chasu, 8 the acknowledgement number, 13 the yuhyung (first two
         ' characters) and 14 the week (first character).
-        DelChasu = BigO.Cells(BigO.ActiveRowIndex, 1).Value
+        DelChasu = chasuSheet.Cells(chasuSheet.ActiveRowIndex, 1).Value
         If Trim(DelChasu) = "" Then Exit Sub
 
-        Dim ackNo As String = Trim(BigO.Cells(BigO.ActiveRowIndex, 8).Value)
-        wChasu = Microsoft.VisualBasic.Left(BigO.Cells(BigO.ActiveRowIndex, 13).Value, 2)
-        wWeek = Microsoft.VisualBasic.Left(BigO.Cells(BigO.ActiveRowIndex, 14).Value, 1)
+        Dim ackNo As String = Trim(chasuSheet.Cells(chasuSheet.ActiveRowIndex, 8).Value)
+        wChasu = Microsoft.VisualBasic.Left(chasuSheet.Cells(chasuSheet.ActiveRowIndex, 13).Value, 2)
+        wWeek = Microsoft.VisualBasic.Left(chasuSheet.Cells(chasuSheet.ActiveRowIndex, 14).Value, 1)
 
-        BigO = Nothing
+        chasuSheet = Nothing
 
         ' A missing acknowledgement number is only a warning. The user may carry on.
         If Trim(ackNo) = "" Then

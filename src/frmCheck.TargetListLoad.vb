@@ -26,7 +26,7 @@ Partial Public Class frmCheck
         Dim inChojae As String
 
         Dim checkSubjectListRec As checkSubjectListRecord
-        Dim cMisSuber As String
+        Dim jrDbName As String
         Dim bChart As String
         Dim pChart As String
         Dim sDate As String
@@ -48,17 +48,17 @@ Partial Public Class frmCheck
         pnlListCenter.Visible = False
         lblChasuMessage.Text = ""
         Try
-            cMisSuber = modCommon.WSREC.JinryoDir & dbSaup
+            jrDbName = modCommon.WSREC.JinryoDir & dbSaup
 
             If UCase(dbYh) = "H" Then
-                cMisSuber = modCommon.WSREC.MisDir & dbSaup
+                jrDbName = modCommon.WSREC.MisDir & dbSaup
             End If
 
             If Trim(dbWeibgu) = "2" Then
                 If UCase(dbGubun) = "B" And Trim(dbSYuhyung) <> Trim(dbEYuhyung) Then '외래전자
                     addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                      & " '' AS itvcode, '' AS itsanghae "
-                    addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                    addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                     addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                     addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                     addQuery = addQuery & " AND jr_yuhyung < '06' "
@@ -112,7 +112,7 @@ Partial Public Class frmCheck
                     End If
                     addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                          & " '' AS itvcode, '' AS itsanghae "
-                    addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                    addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                     addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                     addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                     addQuery = addQuery & " AND jr_yuhyung = '05' "
@@ -151,7 +151,7 @@ Partial Public Class frmCheck
                 ElseIf UCase(dbGubun) = "T" Then '처치 (정액)
                     addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                       & " '' AS itvcode, '' AS itsanghae "
-                    addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                    addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                     addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                     addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                     addQuery = addQuery & " AND jr_yuhyung = '05' "
@@ -179,7 +179,7 @@ Partial Public Class frmCheck
                 ElseIf UCase(dbGubun) = "S" Then
                     addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                         & " '' AS itvcode, '' AS itsanghae "
-                    addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                    addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                     addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                     addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                     addQuery = addQuery & " AND jr_yuhyung = '08' " '외래 특수
@@ -199,7 +199,7 @@ Partial Public Class frmCheck
                 ElseIf UCase(dbGubun) = "F" Then '제왕절개
                     addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                          & " '' AS itvcode, '' AS itsanghae "
-                    addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                    addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                     addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                     addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                     addQuery = addQuery & " AND jr_yuhyung = '08' " '외래  특수
@@ -219,7 +219,7 @@ Partial Public Class frmCheck
                 ElseIf UCase(dbGubun) = "M" Then
                     addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                          & " '' AS itvcode, '' AS itsanghae "
-                    addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                    addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                     addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                     addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                     addQuery = addQuery & " AND jr_yuhyung < '05' "
@@ -244,7 +244,7 @@ Partial Public Class frmCheck
                     If UCase(dbGubun) = "X" Then '모든내원환자 - 외래&원외
                         addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                             & " '' AS itvcode, '' AS itsanghae "
-                        addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                        addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                         addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                         addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                         If Trim(dbYuhyung) <> "" Then
@@ -269,7 +269,7 @@ Partial Public Class frmCheck
                     ElseIf UCase(dbGubun) = "Q" Then '한약재
                         addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                             & " '' AS itvcode, '' AS itsanghae "
-                        addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                        addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                         addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                         addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                         addQuery = addQuery & " AND jr_yuhyung = '" & dbYuhyung & "' "
@@ -290,7 +290,7 @@ Partial Public Class frmCheck
                     ElseIf UCase(dbGubun) = "B" And Trim(dbYuhyung) = "04" Then '외래  물리
                         addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                             & " '' AS itvcode, '' AS itsanghae "
-                        addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                        addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                         addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                         addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                         addQuery = addQuery & " AND jr_yuhyung  < '05' "
@@ -329,7 +329,7 @@ Partial Public Class frmCheck
                     Else
                         addQuery = " SELECT DISTINCT jr_chart AS chart, jr_yuhyung AS yuhyung, jr_suname AS suname, jr_ymd AS ymd, jr_simsa AS simsaend, jr_etc20 AS checkend, '' AS ldrggubun, '' AS ldrgindex, " _
                             & " '' AS itvcode, '' AS itsanghae "
-                        addQuery = addQuery & " FROM " & cMisSuber & "." & dbJr & " "
+                        addQuery = addQuery & " FROM " & jrDbName & "." & dbJr & " "
                         addQuery = addQuery & " WHERE jr_saup = '" & dbSaup & "' "
                         addQuery = addQuery & " AND jr_weibgu = '" & dbWeibgu & "' "
                         addQuery = addQuery & " AND jr_yuhyung  = '" & dbYuhyung & "' "
@@ -376,7 +376,7 @@ Partial Public Class frmCheck
                     End If
                 End If
 
-                DT = My_SELECT(myCon, addQuery, cMisSuber)
+                DT = My_SELECT(myCon, addQuery, jrDbName)
             Else '입원전자
 
                 If UCase(dbGubun) = "B" And Trim(dbSYuhyung) <> Trim(dbEYuhyung) Then '입원환자 전자
