@@ -502,7 +502,7 @@ Partial Module modCheck
     Public Function JT007ChamgoCheck(ByVal Chamgo As String) As String
         Dim Out_Chamgo As String
         Dim Chamgos() As String
-        Dim Chkami As Integer = 0
+        Dim fieldIndex As Integer = 0
         Chamgos = Split(Chamgo, "/")
 
         Out_Chamgo = Chamgo
@@ -510,17 +510,17 @@ Partial Module modCheck
         ' Only six-field notes are rewritten. Any other shape is returned unchanged.
         If UBound(Chamgos) = 5 Then
 
-            For Chkami = 0 To 5
+            For fieldIndex = 0 To 5
                 ' Non-numeric fields, including dates written with separators, are blanked rather
                 ' than kept.
-                If Not IsNumeric(Chamgos(Chkami)) Then
+                If Not IsNumeric(Chamgos(fieldIndex)) Then
 
-                    Chamgos(Chkami) = ""
+                    Chamgos(fieldIndex) = ""
                 Else
 
-                    Select Case Chkami
+                    Select Case fieldIndex
                         Case 0
-                            Chamgos(0) = Format(Val(Chamgos(Chkami)), "00")
+                            Chamgos(0) = Format(Val(Chamgos(fieldIndex)), "00")
                         Case 2
                             ' A CDR entered without a point gets one after the first digit, so 05
                             ' becomes 0.5. Output from dementiaResultSeek already has the point

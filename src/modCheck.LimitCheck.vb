@@ -107,7 +107,7 @@ Partial Module modCheck
         Dim i As Integer, sYe1 As Double
 
         Dim tmpDate As String, tmpDate1 As String, tmpYmd As String, tmpYmd1 As String, tempYmd As String
-        Dim OkukDate As Double, ioReturn As Boolean
+        Dim limitKumak As Double, ioReturn As Boolean
 
         Dim stdDate As String = "", fromYmd As String, i171Check As Boolean
 
@@ -279,20 +279,20 @@ Partial Module modCheck
             End If
 
             ichTable = Nothing
-            OkukDate = LimitKumakSeek(stdDate, giR.Saup, sangGubun)
+            limitKumak = LimitKumakSeek(stdDate, giR.Saup, sangGubun)
 
             ' prevKumak is added only when the period starts on the admission date.
             If Trim(giR.Ibymd) = Trim(stdDate) Then
                 sSum = sSum + prevKumak
             End If
 
-            If sSum > OkukDate Then
+            If sSum > limitKumak Then
                 If i171Check = True Then
                     errorCode = "51"
                     ioReturn = False
                     Exit Function
                 Else
-                    kumak = sSum - OkukDate
+                    kumak = sSum - limitKumak
 
                     ' Example: ceiling 1,000,000, sSum 1,200,000, Bon 300,000, sSum1 0 gives kumak
                     ' 200,000, so all of Bon is reimbursed. If kumak + Bon does not exceed sSum1,
@@ -308,7 +308,7 @@ Partial Module modCheck
                         giR.Jupsuno = "9999999"
                     End If
                 End If
-            ElseIf sSum + giR.Bon > OkukDate Then
+            ElseIf sSum + giR.Bon > limitKumak Then
                 If i171Check = True Then
                     errorCode = "51"
                     ioReturn = False
@@ -316,7 +316,7 @@ Partial Module modCheck
                 Else
                     ' Example: ceiling 1,000,000, sSum 900,000, Bon 300,000 gives kumak 200,000;
                     ' with sSum1 50,000 Daebulkum becomes 150,000.
-                    kumak = sSum + giR.Bon - OkukDate
+                    kumak = sSum + giR.Bon - limitKumak
                     If kumak > sSum1 Then
                         giR.Daebulkum = kumak - sSum1
                     End If
