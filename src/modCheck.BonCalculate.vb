@@ -786,7 +786,7 @@ bCalcEnd:
 									End If
 								End If
 							End If
-						ElseIf wSrEc.CityYn = True Then
+						ElseIf WSREC.CityYn = True Then
 							If Trim(giR.Yuhyung) < "05" Then
 								If Trim(ayR.Symd) >= "20070801" Then
 									
