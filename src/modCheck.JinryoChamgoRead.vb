@@ -160,9 +160,9 @@ Partial Module modCheck
     Private Function liquidToMedSeek(ByVal Sungbun As String, ByVal Ymd As String) As Boolean
 
         Dim strGubun As String
-        Dim tmpGubun As String = ""
+        Dim prevYakgaCode As String = ""
 
-        Dim strGee As String
+        Dim yakgaCode As String
 
         Dim chk As Boolean = False
 
@@ -188,11 +188,11 @@ Partial Module modCheck
             End If
 
             For Each row In lst
-                strGee = Trim(row.Code)
+                yakgaCode = Trim(row.Code)
 
                 ' Only the first, latest row of each code is tested. Older entries for the same
                 ' code are skipped. Any code whose latest entry is 급여 makes the result True.
-                If Trim(tmpGubun) <> Trim(strGee) Then
+                If Trim(prevYakgaCode) <> Trim(yakgaCode) Then
                     strGubun = Trim(Trim(row.Bigub))
 
                     If strGubun = "급여" Then
@@ -200,7 +200,7 @@ Partial Module modCheck
                         Exit For
                     End If
 
-                    tmpGubun = Trim(strGee)
+                    prevYakgaCode = Trim(yakgaCode)
                 End If
 
             Next
