@@ -160,9 +160,9 @@ Partial Module modCheck
     Private Function liquidToMedSeek(ByVal Sungbun As String, ByVal Ymd As String) As Boolean
 
         Dim strGubun As String
-        Dim tmpGubun As String = ""
+        Dim prevYakgaCode As String = ""
 
-        Dim strGee As String
+        Dim yakgaCode As String
 
         Dim chk As Boolean = False
 
@@ -188,11 +188,11 @@ Partial Module modCheck
             End If
 
             For Each row In lst
-                strGee = Trim(row.Code)
+                yakgaCode = Trim(row.Code)
 
                 ' Only the first, latest row of each code is tested. Older entries for the same
                 ' code are skipped. Any code whose latest entry is 급여 makes the result True.
-                If Trim(tmpGubun) <> Trim(strGee) Then
+                If Trim(prevYakgaCode) <> Trim(yakgaCode) Then
                     strGubun = Trim(Trim(row.Bigub))
 
                     If strGubun = "급여" Then
@@ -200,7 +200,7 @@ Partial Module modCheck
                         Exit For
                     End If
 
-                    tmpGubun = Trim(strGee)
+                    prevYakgaCode = Trim(yakgaCode)
                 End If
 
             Next
@@ -502,7 +502,7 @@ Partial Module modCheck
     Public Function JT007ChamgoCheck(ByVal Chamgo As String) As String
         Dim Out_Chamgo As String
         Dim Chamgos() As String
-        Dim Chkami As Integer = 0
+        Dim fieldIndex As Integer = 0
         Chamgos = Split(Chamgo, "/")
 
         Out_Chamgo = Chamgo
@@ -510,17 +510,17 @@ Partial Module modCheck
         ' Only six-field notes are rewritten. Any other shape is returned unchanged.
         If UBound(Chamgos) = 5 Then
 
-            For Chkami = 0 To 5
+            For fieldIndex = 0 To 5
                 ' Non-numeric fields, including dates written with separators, are blanked rather
                 ' than kept.
-                If Not IsNumeric(Chamgos(Chkami)) Then
+                If Not IsNumeric(Chamgos(fieldIndex)) Then
 
-                    Chamgos(Chkami) = ""
+                    Chamgos(fieldIndex) = ""
                 Else
 
-                    Select Case Chkami
+                    Select Case fieldIndex
                         Case 0
-                            Chamgos(0) = Format(Val(Chamgos(Chkami)), "00")
+                            Chamgos(0) = Format(Val(Chamgos(fieldIndex)), "00")
                         Case 2
                             ' A CDR entered without a point gets one after the first digit, so 05
                             ' becomes 0.5. Output from dementiaResultSeek already has the point
