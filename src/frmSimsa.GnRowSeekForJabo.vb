@@ -31,26 +31,26 @@ Partial Public Class frmSimsa
 
         ' The -1 start value is the not-found result, so every branch that sets no row returns -1.
         Dim nRow As Integer
-10:     nRow = -1
+        nRow = -1
 
 
-15:     If Trim(ehCode) <> "" Then
-20:         Select Case Trim(ehCode)
+        If Trim(ehCode) <> "" Then
+            Select Case Trim(ehCode)
             Case "01"
-25:             Select Case Trim(emCode)
+                Select Case Trim(emCode)
                     Case "01"
-30:                     nRow = 0
+                        nRow = 0
                     Case "02"
-40:                     nRow = 1
+                        nRow = 1
                     Case Else
-45:                     nRow = 2
+                        nRow = 2
                 End Select
             Case "02"
-50:             Select Case Trim(emCode)
+                Select Case Trim(emCode)
                     Case "01"
-55:                     nRow = 8
+                        nRow = 8
                     Case "02"
-65:                     nRow = 9
+                        nRow = 9
                     Case "03"
                         nRow = 10
                     Case "04"
@@ -85,11 +85,11 @@ Partial Public Class frmSimsa
                 Select Case Trim(emCode)
                     ' Items 01 and 02 share row 30, and row 32 cannot be reached through ehCode.
                     Case "01", "02"
-145:                    nRow = 30
+                        nRow = 30
                     Case "03"
                         nRow = 31
                     Case Else
-155:                    nRow = 33
+                        nRow = 33
                 End Select
             ' Row 35 cannot be reached here, because any item other than 02 falls back to row 34.
             Case "09"
@@ -166,7 +166,7 @@ Partial Public Class frmSimsa
         ' row 14 on the third sheet of the detail form. frmDetail_Y must already be assigned, or
         ' this call fails.
         nRow = 14
-245:    Boibsik(frmDetail_Y.sprDetail.Sheets(2), 14)
+        Boibsik(frmDetail_Y.sprDetail.Sheets(2), 14)
     ElseIf Trim(hCode) = "02" And Trim(mCode) = "09" Then
         nRow = 16
     ElseIf Trim(hCode) = "03" And Trim(mCode) = "01" Then
@@ -223,7 +223,7 @@ Partial Public Class frmSimsa
         nRow = 43
     End If
 
-250:    gnRowSeekForJabo_Yang = nRow
+        gnRowSeekForJabo_Yang = nRow
     End Function
 
     ''' <summary>
@@ -234,26 +234,26 @@ Partial Public Class frmSimsa
 
         ' The -1 start value is the not-found result, so every branch that sets no row returns -1.
         Dim nRow As Integer
-10:     nRow = -1
+        nRow = -1
 
 
-15:     If Trim(ehCode) <> "" Then
-20:         Select Case Trim(ehCode)
+        If Trim(ehCode) <> "" Then
+            Select Case Trim(ehCode)
             Case "01"
-25:             Select Case Trim(emCode)
+                Select Case Trim(emCode)
                     Case "01"
-30:                     nRow = 0
+                        nRow = 0
                     Case "02"
-40:                     nRow = 1
+                        nRow = 1
                     Case Else
-45:                     nRow = 2
+                        nRow = 2
                 End Select
             Case "02"
-50:             Select Case Trim(emCode)
+                Select Case Trim(emCode)
                     Case "01"
-55:                     nRow = 5
+                        nRow = 5
                     Case "02"
-65:                     nRow = 6
+                        nRow = 6
                     Case "03"
                         nRow = 7
                     Case "04"
@@ -358,7 +358,7 @@ Partial Public Class frmSimsa
             End Select
         End If
 
-250:    gnRowSeekForJabo_Han = nRow
+        gnRowSeekForJabo_Han = nRow
     End Function
 
 End Class
