@@ -144,7 +144,7 @@ Partial Public Class frmSimsa
     Private Structure COPYDATASTRUCTURE
         Public dwData As IntPtr
         Public cbData As Integer
-        <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> Public IpData As String
+        <Runtime.InteropServices.MarshalAs(Runtime.InteropServices.UnmanagedType.LPStr)> Public lpData As String
     End Structure
 
     Private lockedControl As Control

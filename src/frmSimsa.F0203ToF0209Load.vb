@@ -324,7 +324,7 @@ Partial Public Class frmSimsa
         Dim DBCode As String = ""
         Dim weekNum As String = "" : Dim saupNum As String = "" : Dim Weibgu As String = ""
         Dim ackgb As String = ""
-        Dim YONGBEe As String
+        Dim rowCNum As String
         Dim genTable As String = "" : Dim genSebu As String = ""
         Dim sayuSebu As String = ""
 
@@ -372,11 +372,11 @@ Partial Public Class frmSimsa
 
                 .Cells(intTarRow, 15).Text = Trim(sRslt1Row("f0208_bigo") & "")
 
-                YONGBEe = Trim(sRslt1Row.Item("f0208_cnum") & "")
+                rowCNum = Trim(sRslt1Row.Item("f0208_cnum") & "")
 
                 ' sayuSebu sits in the argument position where F0203Load passes weekNum, so the
                 ' table suffix below comes from it, and weekNum here takes the position of Dup.
-                If modEDIResult.ChasuChk(YONGBEe, sayuSebu, saupNum, Weibgu, weekNum, ackgb, str_GenName) Then
+                If modEDIResult.ChasuChk(rowCNum, sayuSebu, saupNum, Weibgu, weekNum, ackgb, str_GenName) Then
 
                     DBCode = modEDIResult.EDIResultDBNmsetting(Weibgu, saupNum, str_GenName)
                     genTable = "gi" & Mid(sayuSebu, 3)

@@ -36,15 +36,15 @@ Partial Public Class frmSimsa
                                 lpCopy = CType(m.GetLParam(GetType(COPYDATASTRUCTURE)),
                                     COPYDATASTRUCTURE)
 
-                                If Trim(lpCopy.IpData) <> "" Then
+                                If Trim(lpCopy.lpData) <> "" Then
                                     ' The first character selects the kind of message. For "A",
                                     ' the ten characters starting at position 3 go to
                                     ' beforeCheckBatchUpdate, and a shorter payload passes
                                     ' whatever is there.
-                                    strGubun = UCase(Strings.Left(lpCopy.IpData, 1))
+                                    strGubun = UCase(Strings.Left(lpCopy.lpData, 1))
 
                                     If strGubun = "A" Then
-                                        strMsg = Mid(lpCopy.IpData, 3, 10)
+                                        strMsg = Mid(lpCopy.lpData, 3, 10)
                                         If Trim(strMsg) <> "" Then beforeCheckBatchUpdate(strMsg)
                                     End If
 
