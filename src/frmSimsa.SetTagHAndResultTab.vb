@@ -437,7 +437,7 @@ Partial Public Class frmSimsa
         With New My.MySettings
             ' Stores the current sizes of the form's controls under Simsa_ControlsSize, and Save
             ' persists them.
-            ControlsSize_MakeCollection(CType(Me, Control), .Simsa_ControlsSize)
+            ControlsSize_MakeCollection(Me, .Simsa_ControlsSize)
             .Save()
         End With
         Msg("현재 화면구성이 저장되었습니다.", MessageBoxButtons.OK, 1, "")
