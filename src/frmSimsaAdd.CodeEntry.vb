@@ -8,8 +8,8 @@ Imports cspModCommon.modCommon
 Partial Public Class frmSimsaAdd
 
     ''' <summary>Holds the active sheet for KeyDownEvent.</summary>
-    Private Class al
-        Public hz As SheetView
+    Private Class ActiveSheetHolder
+        Public Sheet As SheetView
     End Class
 
     ' The code chosen in the code search (frmYscodes) and the row it goes to

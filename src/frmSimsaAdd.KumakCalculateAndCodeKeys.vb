@@ -338,10 +338,10 @@ Partial Public Class frmSimsaAdd
     Private Sub KeyDownEvent(e As Object, Optional EventOut As Boolean = False)
         Dim tCode As String = ""
 
-        Dim sheetHolder As New al
-        sheetHolder.hz = sprCode.ActiveSheet
+        Dim sheetHolder As New ActiveSheetHolder
+        sheetHolder.Sheet = sprCode.ActiveSheet
         ' An empty sheet has no active row to act on.
-        If sheetHolder.hz.RowCount = 0 Then Exit Sub
+        If sheetHolder.Sheet.RowCount = 0 Then Exit Sub
 
         With sprCode.ActiveSheet
             If (e.KeyCode = Keys.Delete OrElse e.KeyCode = Keys.Insert OrElse e.KeyCode = Keys.F5 OrElse e.KeyCode = Keys.F9) Then
@@ -355,7 +355,7 @@ Partial Public Class frmSimsaAdd
                 Case Keys.Return
                     Select Case nCol
                         Case 0, 2
-                            sheetHolder.hz.SetActiveCell(nRow, nCol + 1)
+                            sheetHolder.Sheet.SetActiveCell(nRow, nCol + 1)
                         Case 1
                             ' If the code lookup fails, a code starting with "." is left in the
                             ' cell and any other code is cleared. Either way the cursor stays on
@@ -368,30 +368,30 @@ Partial Public Class frmSimsaAdd
                                 .Cells(nRow, .Columns("코드").Index).Text = ""
                                 Exit Sub
                             End If
-                            sheetHolder.hz.SetActiveCell(nRow, 5)
+                            sheetHolder.Sheet.SetActiveCell(nRow, 5)
                         Case 3
                             Call kumakCalculate(nRow)
-                            sheetHolder.hz.SetActiveCell(nRow, 5)
+                            sheetHolder.Sheet.SetActiveCell(nRow, 5)
                         Case 4
                             Call kumakCalculate(nRow)
-                            sheetHolder.hz.SetActiveCell(nRow, 5)
+                            sheetHolder.Sheet.SetActiveCell(nRow, 5)
                         Case 5
                             Call kumakCalculate(nRow)
-                            sheetHolder.hz.SetActiveCell(nRow, 6)
+                            sheetHolder.Sheet.SetActiveCell(nRow, 6)
                         Case 6
                             Call kumakCalculate(nRow)
-                            sheetHolder.hz.SetActiveCell(nRow, 7)
+                            sheetHolder.Sheet.SetActiveCell(nRow, 7)
                         Case 7
                             Call kumakCalculate(nRow)
                             '연속적인 입력이 가능하도록
-                            sheetHolder.hz.SetActiveCell(nRow + 1, 1)
+                            sheetHolder.Sheet.SetActiveCell(nRow + 1, 1)
                     End Select
                 Case Keys.Delete
                     deleteCodeOne(sprCode, nRow)
                 Case Keys.Insert
                     ' A row is inserted only above a row that already has a code.
-                    If Trim(sheetHolder.hz.Cells(nRow, sheetHolder.hz.Columns("코드").Index).Value) = "" Then Exit Sub
-                    sheetHolder.hz.Rows.Add(nRow, 1)
+                    If Trim(sheetHolder.Sheet.Cells(nRow, sheetHolder.Sheet.Columns("코드").Index).Value) = "" Then Exit Sub
+                    sheetHolder.Sheet.Rows.Add(nRow, 1)
             End Select
         End With
     End Sub

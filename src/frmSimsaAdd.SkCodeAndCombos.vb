@@ -13,7 +13,7 @@ Partial Public Class frmSimsaAdd
         ' code is already in the grid, no master row exists, the code has been withdrawn, or the
         ' complete-code lookup is declined or finds nothing. It returns True only after
         ' gsSpreadInsert has run.
-        Dim s63 As New cspCalculateStructure.clsCalculateStructure.gsRecord
+        Dim ogsR As New cspCalculateStructure.clsCalculateStructure.gsRecord
         Dim Ymd As String
         Dim sql As String
         Dim dt As DataTable
@@ -132,45 +132,45 @@ Partial Public Class frmSimsaAdd
         End If
 
         ' Initialize runs first so that fields not set below keep their defaults.
-        s63.Initialize()
+        ogsR.Initialize()
 
-        s63.Week = scR.giR.Week
-        s63.Section = scR.giR.Section
-        s63.Saup = scR.giR.Saup
-        s63.Weibgu = scR.giR.Weibgu
-        s63.Chart = scR.giR.Chart
+        ogsR.Week = scR.giR.Week
+        ogsR.Section = scR.giR.Section
+        ogsR.Saup = scR.giR.Saup
+        ogsR.Weibgu = scR.giR.Weibgu
+        ogsR.Chart = scR.giR.Chart
 
-        s63.Yuhyung = scR.giR.Yuhyung
-        s63.ackGubun = scR.giR.ackGubun
-        s63.Inymd = scR.giR.Inymd
-        s63.giDup = scR.giR.Dup
+        ogsR.Yuhyung = scR.giR.Yuhyung
+        ogsR.ackGubun = scR.giR.ackGubun
+        ogsR.Inymd = scR.giR.Inymd
+        ogsR.giDup = scR.giR.Dup
         ' giDup carries the claim's dup value. Dup on the diagnosis record itself always starts at
         ' 0.
-        s63.Dup = 0
-        s63.yulAek = scR.giR.yulAek
-        s63.Sutak = scR.giR.Sutak
+        ogsR.Dup = 0
+        ogsR.yulAek = scR.giR.yulAek
+        ogsR.Sutak = scR.giR.Sutak
 
         ' The code and name come from the master row, not the typed text. After a complete-code
         ' search, the chosen complete code is the one stored.
-        s63.skCode = Trim(dt.Rows(0).Item("sk_code") & "")
-        s63.Etc3 = Trim(dt.Rows(0).Item("sk_kormyung") & "")
-        s63.skMyung = s63.Etc3
-        s63.Ymd = Ymd
-        s63.Susul = ""
-        s63.Kwamok = Trim(dt.Rows(0).Item("sk_kwamok") & "")
+        ogsR.skCode = Trim(dt.Rows(0).Item("sk_code") & "")
+        ogsR.Etc3 = Trim(dt.Rows(0).Item("sk_kormyung") & "")
+        ogsR.skMyung = ogsR.Etc3
+        ogsR.Ymd = Ymd
+        ogsR.Susul = ""
+        ogsR.Kwamok = Trim(dt.Rows(0).Item("sk_kwamok") & "")
         ' The master table's subject takes precedence. The subject inherited from the previous row
         ' is only a fallback when the master has none.
-        If Trim(s63.Kwamok) = "" Then s63.Kwamok = Kwamok
-        s63.Sanghae = ""
-        s63.specialCode = ""
-        s63.Result = Result
-        s63.skGubun = ""
-        s63.Etc1 = ""
-        s63.Etc2 = ""
-        s63.Chakgyungro = scR.itR.Doload
-        s63.Ibgyungro = scR.itR.Ibload
+        If Trim(ogsR.Kwamok) = "" Then ogsR.Kwamok = Kwamok
+        ogsR.Sanghae = ""
+        ogsR.specialCode = ""
+        ogsR.Result = Result
+        ogsR.skGubun = ""
+        ogsR.Etc1 = ""
+        ogsR.Etc2 = ""
+        ogsR.Chakgyungro = scR.itR.Doload
+        ogsR.Ibgyungro = scR.itR.Ibload
 
-        gsSpreadInsert(s63, Row, scR.giR.Kigan)
+        gsSpreadInsert(ogsR, Row, scR.giR.Kigan)
 
         skCodeInsert = True
     End Function
