@@ -568,7 +568,7 @@ Partial Public Class frmSimsaAdd
         With cmbYmd
             .Items.Clear()
             strLoop = Symd
-            Do While Trim(CStr(strLoop)) <= Trim(CStr(Eymd))
+            Do While Trim(strLoop) <= Trim(Eymd)
                 ' 급여지급일자 콤보박스
                 .Items.Add(Format(myVal(strLoop), "0000-00-00"))
                 ' 설정된 날짜에서 1을 더함
