@@ -70,7 +70,7 @@ Partial Public Class frmSimsaList
             ' Oversized so cells can be written by index without growing the sheet. It is trimmed
             ' to the rows actually used at the end.
             .RowCount = 9999999
-            If chkDup.CheckState = 1 Then
+            If chkDup.CheckState = CheckState.Checked Then
                 .Columns(.Columns("해당월").Index).Visible = True
             Else
                 .Columns(.Columns("해당월").Index).Visible = False
