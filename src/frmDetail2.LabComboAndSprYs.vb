@@ -74,18 +74,18 @@ Partial Public Class frmDetail2
 
         If e.Button.Equals(Windows.Forms.MouseButtons.Right) Then
             Dim ys As String
-            Dim stCol As Integer
+            Dim sheetIndex As Integer
 
             ' Rows sit on the second sheet when the claim type is "08" and on the first otherwise.
             ' The double-click handler picks its sheet the same way, so the two must change
             ' together.
             If deR.dbYuhyung = "08" Then
-                stCol = 1
+                sheetIndex = 1
             Else
-                stCol = 0
+                sheetIndex = 0
             End If
 
-            With sprYs.Sheets(stCol)
+            With sprYs.Sheets(sheetIndex)
                 ys = Trim(.Cells(e.Row, .Columns("구분").Index).Value)
 
                 Select Case ys.ToUpper
@@ -163,28 +163,28 @@ Partial Public Class frmDetail2
         Dim Guan As String
         Dim DuDay As String
         Dim DuNo As String
-        Dim stCol As Integer
+        Dim sheetIndex As Integer
 
         If deR.dbYuhyung = "08" Then
-            stCol = 1
+            sheetIndex = 1
         Else
-            stCol = 0
+            sheetIndex = 0
         End If
 
-        Dim csF As SheetView = sprYs.Sheets(stCol)
+        Dim ysSheet As SheetView = sprYs.Sheets(sheetIndex)
 
         ' These cells are read by fixed position (1, 2, 21, 22), not by column name, so moving a
         ' column breaks this lookup.
-        Guan = csF.Cells(e.Row, 1).Text
+        Guan = ysSheet.Cells(e.Row, 1).Text
 
         ' Rows labelled "교부번호:" or "점검번호:", and blank rows, carry no history and are skipped.
         If (Trim(Guan) = "교부번호:" Or Trim(Guan) = "점검번호:" Or Trim(Guan) = "") Then GoTo SubExit
 
-        DuDay = csF.Cells(e.Row, 2).Text
-        GuanCode = csF.Cells(e.Row, 21).Text
-        DuNo = csF.Cells(e.Row, 22).Text
+        DuDay = ysSheet.Cells(e.Row, 2).Text
+        GuanCode = ysSheet.Cells(e.Row, 21).Text
+        DuNo = ysSheet.Cells(e.Row, 22).Text
 
-        csF = Nothing
+        ysSheet = Nothing
 
         Dim oFrm As New frmYsHis
         With oFrm
