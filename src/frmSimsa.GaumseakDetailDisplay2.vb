@@ -171,7 +171,7 @@ Partial Public Class frmSimsa
                             End If
 
                         End If
-                        If CDbl(Val(deR.dbYuhyung)) = 7 Then
+                        If Val(deR.dbYuhyung) = 7 Then
                             lblacceptNo.Text = Trim(gArow(0)("gi_acceptno") & "")
                             lblVouchNo.Text = Trim(gArow(0)("gi_vouchno") & "")
                         End If
