@@ -13,7 +13,7 @@ Partial Public Class frmEDISutakSimsa
     End Function
 
     Private Sub 이의신청추가_Click(sender As Object, e As EventArgs) Handles 이의신청추가.Click
-        Dim jStart As New ap
+        Dim opSet As New OpWorkSet
         Dim SaupNO As String = Trim(lblSaup.Text)
         ' An empty or non-positive business number stops here before any query runs.
         If myVal(SaupNO) < 1 Then
@@ -46,10 +46,10 @@ Partial Public Class frmEDISutakSimsa
             Exit Sub
         End If
         Dim YoyangKiho As String = Trim(lblYoyangKiho.Text)
-        Dim NumberSeek As New Func(Of String)(AddressOf jStart.ir)
+        Dim NumberSeek As New Func(Of String)(AddressOf opSet.NextOpNum)
 
         Dim Chasu, suName, weibgu As String
-        With jStart
+        With opSet
             weibgu = Trim(lblWeibgu.Text)
             ' Anything other than "1", "입원" or "8", including an empty label, is stored as "2".
             If weibgu = "1" Or weibgu = "입원" Or weibgu = "8" Then weibgu = "1" Else weibgu = "2"
@@ -87,7 +87,7 @@ Partial Public Class frmEDISutakSimsa
             ' Pads the serial for storage. For example, "12" becomes "00012".
             mIlyun = Format(myVal(mIlyun), "00000")
 
-            With jStart
+            With opSet
                 ' REPLACE INTO makes MySQL delete any existing op row with the same primary or
                 ' unique key before inserting. Adding the same line twice therefore rewrites the
                 ' row instead of failing.

@@ -4,14 +4,14 @@ Option Explicit On
 Partial Public Class frmEDISutakSimsa
 
     ''' <summary>
-    ''' Objection (op) work set: holds the SQL and its result table; ir gives the next objection
+    ''' Objection (op) work set: holds the SQL and its result table; NextOpNum gives the next objection
     ''' number of op.
     ''' </summary>
-    Private Class ap
+    Private Class OpWorkSet
         Public SQL As String
         Public RecordSet As DataTable
 
-        Public Function ir() As String
+        Public Function NextOpNum() As String
             Dim Num As String = ""
             Call OpMaxNum("", "", "", "", Num)
             Return Num
