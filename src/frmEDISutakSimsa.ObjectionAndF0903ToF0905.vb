@@ -133,7 +133,7 @@ Partial Public Class frmEDISutakSimsa
             Exit Sub
         End If
 
-        Dim jIlyun, jGyobu, jJulnum As String
+        Dim SQL, jGyobu, jJulnum As String
         ' The user is asked only after every required label has passed its check.
         If Msg("이의신청을 취소하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
         With spr.Sheets(0)
@@ -143,17 +143,17 @@ Partial Public Class frmEDISutakSimsa
             jJulnum = Format(myVal(.Cells(.ActiveRowIndex, 1).Value), "000")
         End With
 
-        jIlyun = " DELETE FROM op "
-        jIlyun = jIlyun & " WHERE op_jupnum = '" & SqlLiteral(jupsuNO) & "' "
-        jIlyun = jIlyun & " AND op_mcnum = '" & SqlLiteral(mcNumber) & "' "
-        jIlyun = jIlyun & " AND op_schasu = '" & SqlLiteral(simsaChasu) & "' "
-        jIlyun = jIlyun & " AND op_tymd = '" & SqlLiteral(TYmd) & "' "
+        SQL = " DELETE FROM op "
+        SQL = SQL & " WHERE op_jupnum = '" & SqlLiteral(jupsuNO) & "' "
+        SQL = SQL & " AND op_mcnum = '" & SqlLiteral(mcNumber) & "' "
+        SQL = SQL & " AND op_schasu = '" & SqlLiteral(simsaChasu) & "' "
+        SQL = SQL & " AND op_tymd = '" & SqlLiteral(TYmd) & "' "
         ' This value is compared with the same "00000" padding the add
         ' handler applies.
-        jIlyun = jIlyun & " AND op_milyun  = '" & SqlLiteral(Format(myVal(mIlyun), "00000")) & "' "
-        jIlyun = jIlyun & " AND op_gyobu = '" & SqlLiteral(jGyobu) & "' "
-        jIlyun = jIlyun & " AND op_julnum = '" & SqlLiteral(jJulnum) & "'  "
-        My_EXECUTE(myCon, jIlyun, WSREC.DBDir)
+        SQL = SQL & " AND op_milyun  = '" & SqlLiteral(Format(myVal(mIlyun), "00000")) & "' "
+        SQL = SQL & " AND op_gyobu = '" & SqlLiteral(jGyobu) & "' "
+        SQL = SQL & " AND op_julnum = '" & SqlLiteral(jJulnum) & "'  "
+        My_EXECUTE(myCon, SQL, WSREC.DBDir)
     End Sub
 
     Private Sub sprList_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprList.CellDoubleClick
