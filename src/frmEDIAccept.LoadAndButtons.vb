@@ -32,12 +32,12 @@ Partial Public Class frmEDIAccept
         ' Dashes are stripped so the month reads as year digits followed by month digits, such as
         ' yyyyMM. The message below takes characters 1-4 as the year and 5-6 as the month, so the
         ' picker text must keep that order.
-        Dim Date_Renamed As String = VB.Replace(dtpYM.Text, "-", "")
+        Dim Ym As String = VB.Replace(dtpYM.Text, "-", "")
 
         ' A False result means no receipt exists for the chosen month. The user is told and
         ' nothing is printed, so JupsuPrint only runs after a successful PrintData.
-        If PrintData(status, Date_Renamed) = False Then
-            Call Msg(VB.Left(Date_Renamed, 4) & "년 " & VB.Mid(Date_Renamed, 5, 2) & "월 접수증이 없습니다.!!", MessageBoxButtons.OK, 1, "")
+        If PrintData(status, Ym) = False Then
+            Call Msg(VB.Left(Ym, 4) & "년 " & VB.Mid(Ym, 5, 2) & "월 접수증이 없습니다.!!", MessageBoxButtons.OK, 1, "")
 
             Exit Sub
         End If
