@@ -33,16 +33,16 @@ Partial Public Class frmEDIBohoJungsan
 
         ' Appending "" turns a DBNull stage into an empty string, so Trim and IsNumeric see text
         ' rather than DBNull.
-        Dim lblSim As String = Trim(Ds.Rows(0).Item("f0502_simsagubun") & "")
-        Select Case Trim(lblSim)
+        Dim SimsaGubun As String = Trim(Ds.Rows(0).Item("f0502_simsagubun") & "")
+        Select Case Trim(SimsaGubun)
             Case "1"
                 Me.lblSimsaGubun.Text = "재심"
             ' Any other number shows as the next stage, e.g. "2" becomes 3 & "심" = "3심" and "0"
             ' becomes "1심". Empty or non-numeric text leaves the previous label unchanged.
             Case Else
 
-                If IsNumeric(lblSim) Then
-                    Me.lblSimsaGubun.Text = CDbl(lblSim) + 1 & "심"
+                If IsNumeric(SimsaGubun) Then
+                    Me.lblSimsaGubun.Text = CDbl(SimsaGubun) + 1 & "심"
                 End If
         End Select
 
