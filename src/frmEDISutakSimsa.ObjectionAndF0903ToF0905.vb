@@ -13,7 +13,7 @@ Partial Public Class frmEDISutakSimsa
     End Function
 
     Private Sub 이의신청추가_Click(sender As Object, e As EventArgs) Handles 이의신청추가.Click
-        Dim jStart As New ap
+        Dim opSet As New OpWorkSet
         Dim SaupNO As String = Trim(lblSaup.Text)
         ' An empty or non-positive business number stops here before any query runs.
         If myVal(SaupNO) < 1 Then
@@ -46,10 +46,10 @@ Partial Public Class frmEDISutakSimsa
             Exit Sub
         End If
         Dim YoyangKiho As String = Trim(lblYoyangKiho.Text)
-        Dim NumberSeek As New Func(Of String)(AddressOf jStart.ir)
+        Dim NumberSeek As New Func(Of String)(AddressOf opSet.NextOpNum)
 
         Dim Chasu, suName, weibgu As String
-        With jStart
+        With opSet
             weibgu = Trim(lblWeibgu.Text)
             ' Anything other than "1", "입원" or "8", including an empty label, is stored as "2".
             If weibgu = "1" Or weibgu = "입원" Or weibgu = "8" Then weibgu = "1" Else weibgu = "2"
@@ -87,7 +87,7 @@ Partial Public Class frmEDISutakSimsa
             ' Pads the serial for storage. For example, "12" becomes "00012".
             mIlyun = Format(myVal(mIlyun), "00000")
 
-            With jStart
+            With opSet
                 ' REPLACE INTO makes MySQL delete any existing op row with the same primary or
                 ' unique key before inserting. Adding the same line twice therefore rewrites the
                 ' row instead of failing.
@@ -133,7 +133,7 @@ Partial Public Class frmEDISutakSimsa
             Exit Sub
         End If
 
-        Dim jIlyun, jGyobu, jJulnum As String
+        Dim SQL, jGyobu, jJulnum As String
         ' The user is asked only after every required label has passed its check.
         If Msg("이의신청을 취소하시겠습니까?", MessageBoxButtons.YesNo) = DialogResult.No Then Exit Sub
         With spr.Sheets(0)
@@ -143,17 +143,17 @@ Partial Public Class frmEDISutakSimsa
             jJulnum = Format(myVal(.Cells(.ActiveRowIndex, 1).Value), "000")
         End With
 
-        jIlyun = " DELETE FROM op "
-        jIlyun = jIlyun & " WHERE op_jupnum = '" & SqlLiteral(jupsuNO) & "' "
-        jIlyun = jIlyun & " AND op_mcnum = '" & SqlLiteral(mcNumber) & "' "
-        jIlyun = jIlyun & " AND op_schasu = '" & SqlLiteral(simsaChasu) & "' "
-        jIlyun = jIlyun & " AND op_tymd = '" & SqlLiteral(TYmd) & "' "
+        SQL = " DELETE FROM op "
+        SQL = SQL & " WHERE op_jupnum = '" & SqlLiteral(jupsuNO) & "' "
+        SQL = SQL & " AND op_mcnum = '" & SqlLiteral(mcNumber) & "' "
+        SQL = SQL & " AND op_schasu = '" & SqlLiteral(simsaChasu) & "' "
+        SQL = SQL & " AND op_tymd = '" & SqlLiteral(TYmd) & "' "
         ' This value is compared with the same "00000" padding the add
         ' handler applies.
-        jIlyun = jIlyun & " AND op_milyun  = '" & SqlLiteral(Format(myVal(mIlyun), "00000")) & "' "
-        jIlyun = jIlyun & " AND op_gyobu = '" & SqlLiteral(jGyobu) & "' "
-        jIlyun = jIlyun & " AND op_julnum = '" & SqlLiteral(jJulnum) & "'  "
-        My_EXECUTE(myCon, jIlyun, WSREC.DBDir)
+        SQL = SQL & " AND op_milyun  = '" & SqlLiteral(Format(myVal(mIlyun), "00000")) & "' "
+        SQL = SQL & " AND op_gyobu = '" & SqlLiteral(jGyobu) & "' "
+        SQL = SQL & " AND op_julnum = '" & SqlLiteral(jJulnum) & "'  "
+        My_EXECUTE(myCon, SQL, WSREC.DBDir)
     End Sub
 
     Private Sub sprList_CellDoubleClick(sender As Object, e As FarPoint.Win.Spread.CellClickEventArgs) Handles sprList.CellDoubleClick
