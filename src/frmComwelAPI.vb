@@ -183,19 +183,19 @@ Partial Public Class frmComwelAPI
         ' because each insert goes after the last row holding data.
         spr사전점검결과.Sheets(0).RowCount = Lsplit.Count
         For iRow As Integer = 0 To UBound(Lsplit)
-            Dim compoolSwaju As New comwelCheckResultRecord
-            compoolSwaju.dataSettingFromStr(Lsplit(iRow))
-            If Trim(compoolSwaju.jeonsongNo) = "" Then Continue For
+            Dim ccrR As New comwelCheckResultRecord
+            ccrR.dataSettingFromStr(Lsplit(iRow))
+            If Trim(ccrR.jeonsongNo) = "" Then Continue For
 
             ' Only types 1, 2 and 3 get local details; other types show the agency fields alone.
-            Select Case Trim(compoolSwaju.minwonFg)
+            Select Case Trim(ccrR.minwonFg)
                 Case "1"    '차수
-                    compoolSwaju = chasuRecordSeek(compoolSwaju)
+                    ccrR = chasuRecordSeek(ccrR)
                 Case "2", "3"    '산정결과조회, 청구결과조회
-                    compoolSwaju = sjReqListRecordSeek(compoolSwaju)
+                    ccrR = sjReqListRecordSeek(ccrR)
             End Select
 
-            spreadInsert사전점검결과(compoolSwaju)
+            spreadInsert사전점검결과(ccrR)
         Next
 
     End Sub
