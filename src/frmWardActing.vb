@@ -265,9 +265,9 @@ skip:
                 sqlQuery = sqlQuery & " WHERE br_code = '13" & SqlText(brCode) & "' "
                 tsDt = My_SELECT(myCon, sqlQuery, "")
                 If tsDt.Rows.Count > 0 Then
-                    Dim tstJy8R() As DataRow
-                    tstJy8R = tsDt.Select()
-                    brToyak = Trim(tstJy8R(0)("br_username") & "")
+                    Dim brRows() As DataRow
+                    brRows = tsDt.Select()
+                    brToyak = Trim(brRows(0)("br_username") & "")
 
                     If Trim(brToyak) <> "1" Then
                         brToyak = "2"
@@ -276,7 +276,7 @@ skip:
 
                     ' The br_toyak value replaces the Haesu mask. Positions past its end read as
                     ' not "1", so those slots stay blank.
-                    tsChk = Trim(tstJy8R(0)("br_toyak") & "") & "00"
+                    tsChk = Trim(brRows(0)("br_toyak") & "") & "00"
 
                 ElseIf Haesu = 2 Then
                     ' Used only when no br row matches: two administrations go to slots 1 and 3.
