@@ -7,7 +7,7 @@ Partial Public Class frmObjectionSinchung
     ''' Column numbers of a statement line on the objection (op) sheet (same places for RowAdd's
     ''' spans and cell types and for the data).
     ''' </summary>
-    Private Enum sEnum
+    Private Enum OpColumn
         순번 = 0
         명세서일련번호 = 1
         수진자성명 = 2

@@ -130,19 +130,19 @@ Partial Public Class frmObjectionSinchung
                 PrtR.sCellGyobu(i - stRow) = ""
 
                 '순번
-                If Not IsNothing(.Cells(i, sEnum.순번).value) And IsNumeric(.Cells(i, sEnum.순번).value) = True Then
-                    PrtR.sCellDup(i - stRow) = CInt(.Cells(i, sEnum.순번).value)
+                If Not IsNothing(.Cells(i, OpColumn.순번).value) And IsNumeric(.Cells(i, OpColumn.순번).value) = True Then
+                    PrtR.sCellDup(i - stRow) = CInt(.Cells(i, OpColumn.순번).value)
                 Else
                     Call Msg("순번은 숫자로 순서대로 입력하세요.!!!", MessageBoxButtons.OK, 1, "")
                     RequestSave = False
                     Exit Function
                 End If
                 '명세서일련번호 
-                PrtR.sCellMilyun(i - stRow) = CStr(.Cells(i, sEnum.명세서일련번호).value)
+                PrtR.sCellMilyun(i - stRow) = CStr(.Cells(i, OpColumn.명세서일련번호).value)
                 '수진자성명
-                PrtR.sCellSuname(i - stRow) = CStr(.Cells(i, sEnum.수진자성명).value)
+                PrtR.sCellSuname(i - stRow) = CStr(.Cells(i, OpColumn.수진자성명).value)
                 '진료구분
-                If .Cells(i, sEnum.진료구분).value = "외래" Then
+                If .Cells(i, OpColumn.진료구분).value = "외래" Then
                     ' Only the exact text "외래" maps to "2" and anything else, blank included, maps
                     ' to "1". prtSubRecordSetting does the reverse: only "입원" maps to "1", so a
                     ' blank cell is stored differently in the two paths.
@@ -151,36 +151,36 @@ Partial Public Class frmObjectionSinchung
                     PrtR.sCellWeibgu(i - stRow) = "1"
                 End If
                 'I항금액
-                If (Not IsNumeric(.Cells(i, sEnum.I항금액).value()) And Trim(CStr(.Cells(i, sEnum.I항금액).value())) <> "") Then
+                If (Not IsNumeric(.Cells(i, OpColumn.I항금액).value()) And Trim(CStr(.Cells(i, OpColumn.I항금액).value())) <> "") Then
                     Call Msg("금액은 숫자로 입력해주세요.", MessageBoxButtons.OK, 1, "")
                     RequestSave = False
                     Exit Function
                 End If
-                If Not IsNothing(.Cells(i, sEnum.I항금액).value) Then
-                    PrtR.sCellKumak1(i - stRow) = CDbl(Trim(CStr(Val(Replace(.Cells(i, sEnum.I항금액).value, ",", "")))))
+                If Not IsNothing(.Cells(i, OpColumn.I항금액).value) Then
+                    PrtR.sCellKumak1(i - stRow) = CDbl(Trim(CStr(Val(Replace(.Cells(i, OpColumn.I항금액).value, ",", "")))))
                 End If
                 'II항금액
-                If (Not IsNumeric(.Cells(i, sEnum.II항금액).value()) And Trim(CStr(.Cells(i, sEnum.II항금액).value())) <> "") Then
+                If (Not IsNumeric(.Cells(i, OpColumn.II항금액).value()) And Trim(CStr(.Cells(i, OpColumn.II항금액).value())) <> "") Then
                     Call Msg("금액은 숫자로 입력해주세요.", MessageBoxButtons.OK, 1, "")
                     RequestSave = False
                     Exit Function
                 End If
-                If Not IsNothing(.Cells(i, sEnum.II항금액).value) Then
-                    PrtR.sCellKumak2(i - stRow) = CDbl(Trim(CStr(Val(Replace(.Cells(i, sEnum.II항금액).value, ",", "")))))
+                If Not IsNothing(.Cells(i, OpColumn.II항금액).value) Then
+                    PrtR.sCellKumak2(i - stRow) = CDbl(Trim(CStr(Val(Replace(.Cells(i, OpColumn.II항금액).value, ",", "")))))
                 End If
                 '사유
-                PrtR.sCellSayu(i - stRow) = CStr(.Cells(i, sEnum.사유).value)
+                PrtR.sCellSayu(i - stRow) = CStr(.Cells(i, OpColumn.사유).value)
                 '선호출인경우
-                .Cells(i, sEnum.첨부서류).CellType = CmbChumbu
-                If (.Cells(i, sEnum.첨부서류).value) <> vbEmpty Then
+                .Cells(i, OpColumn.첨부서류).CellType = CmbChumbu
+                If (.Cells(i, OpColumn.첨부서류).value) <> vbEmpty Then
                     ' Only the first character of the chosen attachment item is stored as its
                     ' code.
-                    PrtR.sCellChumbu(i - stRow) = Strings.Left(CStr(.Cells(i, sEnum.첨부서류).value), 1)
+                    PrtR.sCellChumbu(i - stRow) = Strings.Left(CStr(.Cells(i, OpColumn.첨부서류).value), 1)
                 End If
                 '줄번호
-                PrtR.sCellJulNum(i - stRow) = CStr(.Cells(i, sEnum.줄번호).value)
+                PrtR.sCellJulNum(i - stRow) = CStr(.Cells(i, OpColumn.줄번호).value)
                 '교부번호
-                PrtR.sCellGyobu(i - stRow) = CStr(.Cells(i, sEnum.교부번호).value)
+                PrtR.sCellGyobu(i - stRow) = CStr(.Cells(i, OpColumn.교부번호).value)
                 '****DB Table에 저장
 
                 SQL = " REPLACE INTO " & sTbl & " (op_num, op_jupnum, op_mcnum, op_schasu, op_tymd, op_milyun, " & If(sTbl = "op", "op_gyobu, ", "") & " op_julnum, op_yoyangno, "
