@@ -353,30 +353,30 @@ Partial Public Class frmObjectionSinchung
                 If SearchCancel = True Then Exit For
 
                 ' Numbers rows from 1 in query order and does not use a stored value.
-                .Cells(xRow, 0).Value = Sunbun
-                .Cells(xRow, 1).Value = xOp.Milyun
-                .Cells(xRow, 2).Value = xOp.Suname
+                .Cells(xRow, OpColumn.순번).Value = Sunbun
+                .Cells(xRow, OpColumn.명세서일련번호).Value = xOp.Milyun
+                .Cells(xRow, OpColumn.수진자성명).Value = xOp.Suname
 
-                .Cells(xRow, 5).Value = If(Trim(xOp.Weibgu) = "1", "입원", "외래")
+                .Cells(xRow, OpColumn.진료구분).Value = If(Trim(xOp.Weibgu) = "1", "입원", "외래")
 
                 ' "###,###,###" shows 1234567 as 1,234,567 and shows 0 as an empty cell.
-                .Cells(xRow, 7).Value = Format(xOp.Kumak1, "###,###,###")
-                .Cells(xRow, 8).Value = Format(xOp.Kumak2, "###,###,###")
+                .Cells(xRow, OpColumn.I항금액).Value = Format(xOp.Kumak1, "###,###,###")
+                .Cells(xRow, OpColumn.II항금액).Value = Format(xOp.Kumak2, "###,###,###")
 
-                .Cells(xRow, 7).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
-                .Cells(xRow, 8).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
+                .Cells(xRow, OpColumn.I항금액).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
+                .Cells(xRow, OpColumn.II항금액).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Right
 
                 ' TextBox.Lines splits Sayu into lines. Trailing blank lines are trimmed before
                 ' the lines are rejoined with vbNewLine, and then the row is fitted to the text.
                 Dim tb As New System.Windows.Forms.TextBox
                 tb.Text = xOp.Sayu
                 Dim tbText() As String = RemoveLastEnter_ToStrArr(tb.Lines)
-                .Cells(xRow, 9).Value = Join(tbText, vbNewLine)
+                .Cells(xRow, OpColumn.사유).Value = Join(tbText, vbNewLine)
                 .Rows(xRow).Height = .GetPreferredRowHeight(xRow)
 
-                .Cells(xRow, 21).Value = Trim(xOp.Chumbu)
-                .Cells(xRow, 22).Value = Trim(xOp.Julnum)
-                .Cells(xRow, 23).Value = Trim(xOp.Gyobu)
+                .Cells(xRow, OpColumn.첨부서류).Value = Trim(xOp.Chumbu)
+                .Cells(xRow, OpColumn.줄번호).Value = Trim(xOp.Julnum)
+                .Cells(xRow, OpColumn.교부번호).Value = Trim(xOp.Gyobu)
 
                 xRow += 1
                 Sunbun += 1

@@ -283,10 +283,10 @@ Partial Public Class frmObjectionSinchung
    
     Private Sub Print(Optional Dialog As Boolean = False)
         PrtR = New ObjectionPrtRecord
-        ' 2 is DialogResult.Cancel. With Dialog True the confirmation is skipped because the print
+        ' With Dialog True the confirmation is skipped because the print
         ' dialog asks instead.
         If Dialog = False AndAlso CInt(modCommon.Msg("출력하시겠습니까?",
-                    MessageBoxButtons.OKCancel, 1, "")) = 2 Then Exit Sub
+                    MessageBoxButtons.OKCancel, 1, "")) = DialogResult.Cancel Then Exit Sub
 
         ' Nothing prints unless the request is saved first.
         If RequestSave = False Then

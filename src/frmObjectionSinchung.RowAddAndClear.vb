@@ -51,7 +51,7 @@ Partial Public Class frmObjectionSinchung
                 .Cells(i, 5).HorizontalAlignment = CellHorizontalAlignment.Right  '조정일수
 
                 .Cells(i, 1).CellType = CellText '수진자명
-                .Cells(i, 9).CellType = CellMultiLine '사유
+                .Cells(i, OpColumn.사유).CellType = CellMultiLine '사유
 
                 ' CellMultiLine is one shared cell type, so these settings apply to every cell
                 ' already given this type.
@@ -59,7 +59,7 @@ Partial Public Class frmObjectionSinchung
                 CellMultiLine.Multiline = True
                 CellMultiLine.WordWrap = True
 
-                .Cells(i, 21).CellType = CmbChumbu '첨부서류
+                .Cells(i, OpColumn.첨부서류).CellType = CmbChumbu '첨부서류
                 .Cells(i, 22).CellType = CellText ' 비지정
 
 
