@@ -330,7 +330,7 @@ Partial Public Class frmObjectionSinchung
             PrtR.SayuCnt = UBound(PrtR.opsR)
             ' Pages are the row count divided by 33, rounded up. 33 rows give 1 page and 34 give
             ' 2.
-            PrtR.MaxPage = CInt(PrtR.SayuCnt \ 33)
+            PrtR.MaxPage = PrtR.SayuCnt \ 33
             If PrtR.SayuCnt Mod 33 > 0 Then PrtR.MaxPage += 1
 
             PrtR.NextIndex = 1
@@ -388,7 +388,7 @@ ExitSub:
 
             '출력할 셀포함형 데이터셋 만들기
             PrtR.SayuCnt = UBound(PrtR.opsR)
-            PrtR.MaxPage = CInt(PrtR.SayuCnt \ 33)
+            PrtR.MaxPage = PrtR.SayuCnt \ 33
             If PrtR.SayuCnt Mod 33 > 0 Then PrtR.MaxPage += 1
 
             PrtR.NextIndex = 1
