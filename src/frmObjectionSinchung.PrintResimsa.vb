@@ -283,10 +283,10 @@ Partial Public Class frmObjectionSinchung
    
     Private Sub Print(Optional Dialog As Boolean = False)
         PrtR = New ObjectionPrtRecord
-        ' 2 is DialogResult.Cancel. With Dialog True the confirmation is skipped because the print
+        ' With Dialog True the confirmation is skipped because the print
         ' dialog asks instead.
         If Dialog = False AndAlso CInt(modCommon.Msg("출력하시겠습니까?",
-                    MessageBoxButtons.OKCancel, 1, "")) = 2 Then Exit Sub
+                    MessageBoxButtons.OKCancel, 1, "")) = DialogResult.Cancel Then Exit Sub
 
         ' Nothing prints unless the request is saved first.
         If RequestSave = False Then
@@ -330,7 +330,7 @@ Partial Public Class frmObjectionSinchung
             PrtR.SayuCnt = UBound(PrtR.opsR)
             ' Pages are the row count divided by 33, rounded up. 33 rows give 1 page and 34 give
             ' 2.
-            PrtR.MaxPage = CInt(PrtR.SayuCnt \ 33)
+            PrtR.MaxPage = PrtR.SayuCnt \ 33
             If PrtR.SayuCnt Mod 33 > 0 Then PrtR.MaxPage += 1
 
             PrtR.NextIndex = 1
@@ -388,7 +388,7 @@ ExitSub:
 
             '출력할 셀포함형 데이터셋 만들기
             PrtR.SayuCnt = UBound(PrtR.opsR)
-            PrtR.MaxPage = CInt(PrtR.SayuCnt \ 33)
+            PrtR.MaxPage = PrtR.SayuCnt \ 33
             If PrtR.SayuCnt Mod 33 > 0 Then PrtR.MaxPage += 1
 
             PrtR.NextIndex = 1
