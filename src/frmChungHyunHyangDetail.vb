@@ -108,11 +108,11 @@ Public Class frmChungHyunHyangDetail
         Dim rsChasu As DataTable = Nothing
         Dim searchTxt As String = ""
         Dim totalChasuR As New gtTotalRecord
-        Dim yngGr1tR As New gtTotalRecord
-        Dim ynjppgCTR As New gtTotalRecord
-        Dim gaJTR As New gtTotalRecord
-        Dim sDbllCTR As New gtTotalRecord
-        Dim sAdmitCTR As New gtTotalRecord
+        Dim yhTotalR As New gtTotalRecord
+        Dim saupTotalR As New gtTotalRecord
+        Dim grandTotalR As New gtTotalRecord
+        Dim weibguTotalR As New gtTotalRecord
+        Dim gubunTotalR As New gtTotalRecord
         Dim oYBefore As String = ""
         Dim oSBefore As String = ""
         Dim oCBefore As String = ""
@@ -131,19 +131,19 @@ Public Class frmChungHyunHyangDetail
         With totalChasuR
             Call .Initialize()
         End With
-        With yngGr1tR
+        With yhTotalR
             Call .Initialize()
         End With
-        With ynjppgCTR
+        With saupTotalR
             Call .Initialize()
         End With
-        With gaJTR
+        With grandTotalR
             Call .Initialize()
         End With
-        With sDbllCTR
+        With weibguTotalR
             Call .Initialize()
         End With
-        With sAdmitCTR
+        With gubunTotalR
             Call .Initialize()
         End With
         q = " SELECT * FROM chasulist "
@@ -186,13 +186,13 @@ Public Class frmChungHyunHyangDetail
                     If Trim(oYBefore) <> Trim(clR.Yh) Then
                         If Trim(oYBefore) <> "" Then
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, sAdmitCTR, "1", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, gubunTotalR, "1", oYBefore, oWBefore)
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, sDbllCTR, "2", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, weibguTotalR, "2", oYBefore, oWBefore)
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, ynjppgCTR, "3", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, saupTotalR, "3", oYBefore, oWBefore)
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, yngGr1tR, "4", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, yhTotalR, "4", oYBefore, oWBefore)
                         End If
                         ' Setting the lower keys to "" keeps the Saup, Weibgu and Gubun checks
                         ' below from flushing a second time. Those checks then start new groups
@@ -201,88 +201,88 @@ Public Class frmChungHyunHyangDetail
                         oSBefore = ""
                         oWBefore = ""
                         oCBefore = ""
-                        With yngGr1tR
+                        With yhTotalR
                             Call .Initialize()
                         End With
-                        With ynjppgCTR
+                        With saupTotalR
                             Call .Initialize()
                         End With
-                        With sDbllCTR
+                        With weibguTotalR
                             Call .Initialize()
                         End With
-                        With sAdmitCTR
+                        With gubunTotalR
                             Call .Initialize()
                         End With
                     End If
                     If Trim(oSBefore) <> Trim(clR.Saup) Then
                         If Trim(oSBefore) <> "" Then
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, sAdmitCTR, "1", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, gubunTotalR, "1", oYBefore, oWBefore)
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, sDbllCTR, "2", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, weibguTotalR, "2", oYBefore, oWBefore)
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, ynjppgCTR, "3", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, saupTotalR, "3", oYBefore, oWBefore)
                         End If
                         oSBefore = Trim(clR.Saup)
                         oWBefore = ""
                         oCBefore = ""
-                        With ynjppgCTR
+                        With saupTotalR
                             Call .Initialize()
                         End With
-                        With sDbllCTR
+                        With weibguTotalR
                             Call .Initialize()
                         End With
-                        With sAdmitCTR
+                        With gubunTotalR
                             Call .Initialize()
                         End With
                     End If
                     If Trim(oWBefore) <> Trim(clR.Weibgu) Then
                         If Trim(oWBefore) <> "" Then
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, sAdmitCTR, "1", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, gubunTotalR, "1", oYBefore, oWBefore)
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, sDbllCTR, "2", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, weibguTotalR, "2", oYBefore, oWBefore)
                         End If
                         oWBefore = Trim(clR.Weibgu)
                         oCBefore = ""
-                        With sDbllCTR
+                        With weibguTotalR
                             Call .Initialize()
                         End With
-                        With sAdmitCTR
+                        With gubunTotalR
                             Call .Initialize()
                         End With
                     End If
                     If Trim(oCBefore) <> Trim(clR.Gubun) Then
                         If Trim(oCBefore) <> "" Then
                             SheetRow += 1
-                            Call spreadDisplay(SheetRow, sAdmitCTR, "1", oYBefore, oWBefore)
+                            Call spreadDisplay(SheetRow, gubunTotalR, "1", oYBefore, oWBefore)
                         End If
                         oCBefore = Trim(clR.Gubun)
-                        With sAdmitCTR
+                        With gubunTotalR
                             Call .Initialize()
                         End With
                     End If
                     SheetRow += 1
                     Call spreadDisplay(SheetRow, totalChasuR)
-                    gaJTR = gtStructureJoin(gaJTR, totalChasuR, clR, "5")
-                    yngGr1tR = gtStructureJoin(yngGr1tR, totalChasuR, clR, "4")
-                    ynjppgCTR = gtStructureJoin(ynjppgCTR, totalChasuR, clR, "3")
-                    sDbllCTR = gtStructureJoin(sDbllCTR, totalChasuR, clR, "2")
-                    sAdmitCTR = gtStructureJoin(sAdmitCTR, totalChasuR, clR, "1")
+                    grandTotalR = gtStructureJoin(grandTotalR, totalChasuR, clR, "5")
+                    yhTotalR = gtStructureJoin(yhTotalR, totalChasuR, clR, "4")
+                    saupTotalR = gtStructureJoin(saupTotalR, totalChasuR, clR, "3")
+                    weibguTotalR = gtStructureJoin(weibguTotalR, totalChasuR, clR, "2")
+                    gubunTotalR = gtStructureJoin(gubunTotalR, totalChasuR, clR, "1")
                 End If
             Next
             ' After the loop, closes the last open groups in the same innermost-first order, then
             ' adds the grand total. These rows are written even when every batch was skipped.
             SheetRow += 1
-            Call spreadDisplay(SheetRow, sAdmitCTR, "1", oYBefore, oWBefore)
+            Call spreadDisplay(SheetRow, gubunTotalR, "1", oYBefore, oWBefore)
             SheetRow += 1
-            Call spreadDisplay(SheetRow, sDbllCTR, "2", oYBefore, oWBefore)
+            Call spreadDisplay(SheetRow, weibguTotalR, "2", oYBefore, oWBefore)
             SheetRow += 1
-            Call spreadDisplay(SheetRow, ynjppgCTR, "3", oYBefore, oWBefore)
+            Call spreadDisplay(SheetRow, saupTotalR, "3", oYBefore, oWBefore)
             SheetRow += 1
-            Call spreadDisplay(SheetRow, yngGr1tR, "4", oYBefore, oWBefore)
+            Call spreadDisplay(SheetRow, yhTotalR, "4", oYBefore, oWBefore)
             SheetRow += 1
-            Call spreadDisplay(SheetRow, gaJTR, "5", oYBefore, oWBefore)
+            Call spreadDisplay(SheetRow, grandTotalR, "5", oYBefore, oWBefore)
             Call GraphEnabled(True)
             ' Drops trailing empty rows.
             .RowCount = .GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
