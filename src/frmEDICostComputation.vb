@@ -323,7 +323,7 @@ Public Class frmEDICostComputation
             Dim rules As New SmartPrintRulesCollection
             ' This shrinks the output down to 0.4 scale in 0.01 steps to fit one page wide.
             ' PagesTall of 1000 lets the rows run over as many pages as needed.
-            rules.Add(New ScaleRule(CType(2, FarPoint.Win.Spread.ResetOption), 1, 0.4F, 0.01F))
+            rules.Add(New ScaleRule(FarPoint.Win.Spread.ResetOption.All, 1, 0.4F, 0.01F))
             .PrintInfo.SmartPrintRules = rules
             .PrintInfo.SmartPrintRules = rules
             .PrintInfo.SmartPrintPagesWide = 1
