@@ -269,7 +269,7 @@ Public Class frmEDILineList
                     .Cells(mRow, 1).Value = "      M.      M R I"
 
             End Select
-            .Cells(mRow, 0, mRow, 8).BackColor = System.Drawing.Color.FromArgb(CType(CType(210, Byte), Integer), CType(CType(211, Byte), Integer), CType(CType(234, Byte), Integer))
+            .Cells(mRow, 0, mRow, 8).BackColor = System.Drawing.Color.FromArgb(210, 211, 234)
             For Each mRowData As DataRow In mRecord.Rows
                 mRow = mRow + 1
                 .RowCount = mRow + 1
