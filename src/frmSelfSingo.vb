@@ -698,16 +698,16 @@ Public Class frmSelfSingo
                     '//--------------- 2011/3/18 추가부분---------------------    
                     '//콤보박스에 문자형식으로 입력되있는 코드와 문자를 구분
                     '//텍스트 앞에 강제로 숫자형태를 입력시켜주어야 보험심사원 업로드시 오류가 나지않음.
-                    Dim obodiv As New FarPoint.Win.Spread.CellType.ComboBoxCellType
-                    Dim oTypeObo As New FarPoint.Win.Spread.CellType.ComboBoxCellType
+                    Dim julGubunCombo As New FarPoint.Win.Spread.CellType.ComboBoxCellType
+                    Dim typeCombo As New FarPoint.Win.Spread.CellType.ComboBoxCellType
                     Dim objRubric As New FarPoint.Win.Spread.CellType.ComboBoxCellType
 
-                    Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("조제구분").Index).CellType = obodiv
-                    Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("형태").Index).CellType = oTypeObo
+                    Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("조제구분").Index).CellType = julGubunCombo
+                    Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("형태").Index).CellType = typeCombo
                     Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("구분").Index).CellType = objRubric
 
-                    obodiv.Items = New String() {"1 조제(자체조제,제제신고)", "2 제제"}
-                    oTypeObo.Items = New String() {"1 내복약(자체조제, 제제신고)", "2 주사약", "3 외용약"}
+                    julGubunCombo.Items = New String() {"1 조제(자체조제,제제신고)", "2 제제"}
+                    typeCombo.Items = New String() {"1 내복약(자체조제, 제제신고)", "2 주사약", "3 외용약"}
                     objRubric.Items = New String() {"3 보험등재약", "4 원료약, 요양기관 자체조제.제제약"}
 
                     ' JulGubun is a string compared with integer cases, so VB converts it to a
@@ -715,18 +715,18 @@ Public Class frmSelfSingo
                     ' blank.
                     Select Case JulGubun
                         Case 1
-                            .Cells(i, .Columns("조제구분").Index).Value = obodiv.Items(0)
+                            .Cells(i, .Columns("조제구분").Index).Value = julGubunCombo.Items(0)
                         Case 2
-                            .Cells(i, .Columns("조제구분").Index).Value = obodiv.Items(1)
+                            .Cells(i, .Columns("조제구분").Index).Value = julGubunCombo.Items(1)
                     End Select
 
                     Select Case [Type]
                         Case 1
-                            .Cells(i, .Columns("형태").Index).Value = oTypeObo.Items(0)
+                            .Cells(i, .Columns("형태").Index).Value = typeCombo.Items(0)
                         Case 2
-                            .Cells(i, .Columns("형태").Index).Value = oTypeObo.Items(1)
+                            .Cells(i, .Columns("형태").Index).Value = typeCombo.Items(1)
                         Case 3
-                            .Cells(i, .Columns("형태").Index).Value = oTypeObo.Items(2)
+                            .Cells(i, .Columns("형태").Index).Value = typeCombo.Items(2)
                     End Select
 
                     .Cells(i, .Columns("구입사업장기호").Index).Value = SaupCode
@@ -787,29 +787,29 @@ Public Class frmSelfSingo
                         '//--------------- 2011/3/18 추가부분---------------------    
                         '//콤보박스에 문자형식으로 입력되있는 코드와 문자를 구분
                         '//텍스트 앞에 강제로 숫자형태를 입력시켜주어야 보험심사원 업로드시 오류가 나지않음.
-                        Dim obodiv As New FarPoint.Win.Spread.CellType.ComboBoxCellType
-                        Dim oTypeObo As New FarPoint.Win.Spread.CellType.ComboBoxCellType
+                        Dim julGubunCombo As New FarPoint.Win.Spread.CellType.ComboBoxCellType
+                        Dim typeCombo As New FarPoint.Win.Spread.CellType.ComboBoxCellType
 
-                        Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("조제구분").Index).CellType = obodiv
-                        Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("형태").Index).CellType = oTypeObo
+                        Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("조제구분").Index).CellType = julGubunCombo
+                        Me.sprUseYs.Sheets(0).Cells(i, Me.sprUseYs.Sheets(0).Columns("형태").Index).CellType = typeCombo
 
-                        obodiv.Items = New String() {"1 조제(자체조제,제제신고)", "2 제제"}
-                        oTypeObo.Items = New String() {"1 내복약(자체조제, 제제신고)", "2 주사약", "3 외용약"}
+                        julGubunCombo.Items = New String() {"1 조제(자체조제,제제신고)", "2 제제"}
+                        typeCombo.Items = New String() {"1 내복약(자체조제, 제제신고)", "2 주사약", "3 외용약"}
 
                         Select Case JulGubun
                             Case 1
-                                .Cells(i, .Columns("조제구분").Index).Value = obodiv.Items(0)
+                                .Cells(i, .Columns("조제구분").Index).Value = julGubunCombo.Items(0)
                             Case 2
-                                .Cells(i, .Columns("조제구분").Index).Value = obodiv.Items(1)
+                                .Cells(i, .Columns("조제구분").Index).Value = julGubunCombo.Items(1)
                         End Select
 
                         Select Case [Type]
                             Case 1
-                                .Cells(i, .Columns("형태").Index).Value = oTypeObo.Items(0)
+                                .Cells(i, .Columns("형태").Index).Value = typeCombo.Items(0)
                             Case 2
-                                .Cells(i, .Columns("형태").Index).Value = oTypeObo.Items(1)
+                                .Cells(i, .Columns("형태").Index).Value = typeCombo.Items(1)
                             Case 3
-                                .Cells(i, .Columns("형태").Index).Value = oTypeObo.Items(2)
+                                .Cells(i, .Columns("형태").Index).Value = typeCombo.Items(2)
                         End Select
 
                         .Cells(i, .Columns("주요효능군").Index).Value = JuHyo
