@@ -249,7 +249,7 @@ Public Class frmSend
     Private Sub MedLogCreate()
         Dim FName As String = EDISendDIR & "medlog.enc"
 
-        Dim oJUICE = New System.IO.StreamWriter(FName, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
+        Dim medLogWriter = New System.IO.StreamWriter(FName, False, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
 
         Dim wYKiho As String
         Dim wBuYKiho As String
@@ -259,12 +259,12 @@ Public Class frmSend
         wBuYKiho = Trim(txtBu.Text)
         wKihoMyung = Trim(txtTitle.Text)
 
-        oJUICE.WriteLine(wYKiho)
-        oJUICE.WriteLine(wBuYKiho)
+        medLogWriter.WriteLine(wYKiho)
+        medLogWriter.WriteLine(wBuYKiho)
         ' The width passed for the title is HLen of the title itself, not a fixed number.
-        oJUICE.WriteLine(HLeft(wKihoMyung, HLen(wKihoMyung), False))
+        medLogWriter.WriteLine(HLeft(wKihoMyung, HLen(wKihoMyung), False))
 
-        oJUICE.Close()
+        medLogWriter.Close()
     End Sub
     ''' <summary>
     ''' Writes H060.* or C060.*, depending on Seosik. Returns False when the header or detail query
