@@ -300,8 +300,7 @@ FormEndCome:
         ' before any query.
         Dim dr As Object = sprJList.Sheets(0).Rows(Row).Tag
         If dr Is Nothing Then
-            Dim df As n1301Record = Nothing
-            n1301R = df
+            n1301R = Nothing
         Else
             n1301R = dr
         End If
@@ -393,9 +392,8 @@ FormEndCome:
         If dt.Rows.Count = 0 Then
             dt = Nothing : Exit Sub
         End If
-        Dim sheet45 = sprN1303.Sheets(0)
         ' The sheet is bound to the table. An empty result keeps the zero rows left by N130Clear.
-        sheet45.DataSource = dt
+        sprN1303.Sheets(0).DataSource = dt
         dt = Nothing
     End Sub
 
