@@ -1,4 +1,0 @@
-Partial Class frmEDISutakAddSimsa
-    Inherits DevComponents.DotNetBar.OfficeForm
-
-End Class

@@ -1,4 +1,0 @@
-Partial Class frmEDISutakJungsan
-    Inherits DevComponents.DotNetBar.OfficeForm
-
-End Class
