@@ -33,17 +33,17 @@ Partial Public Class frmSimsa
         Dim Dv As Cell = Nothing,
             UnitPrice As Cell = Nothing,
             Total As Cell = Nothing,
-            GiRange As Cell = Nothing,
-            GiDays As Cell = Nothing,
+            MeonheoKindCell As Cell = Nothing,
+            MeonheoNoCell As Cell = Nothing,
             GiCount As Cell = Nothing,
             ReCount As Cell = Nothing, ReTotal As Cell = Nothing
 
         '상병
         Dim sv_Ds As New SheetView
 
-        Dim Siny As Cell = Nothing,
-            Limit_ As Cell = Nothing,
-            Gigans As Cell = Nothing,
+        Dim GiganCell As Cell = Nothing,
+            IlsuCell As Cell = Nothing,
+            DanwiCell As Cell = Nothing,
             Giqty As Cell = Nothing
 
         Dim Change_Line As Integer = 1
@@ -62,14 +62,14 @@ Partial Public Class frmSimsa
             ReTotal = .GetCellFromTag(Nothing, "총투약일수")
             Total = .GetCellFromTag(Nothing, "금액")
 
-            GiRange = .GetCellFromTag(Nothing, "면허종류")
+            MeonheoKindCell = .GetCellFromTag(Nothing, "면허종류")
 
-            GiDays = .GetCellFromTag(Nothing, "면허번호")
+            MeonheoNoCell = .GetCellFromTag(Nothing, "면허번호")
 
             If deR.dbYuhyung = "08" Then
-                Siny = .GetCellFromTag(Nothing, "기간")
-                Limit_ = .GetCellFromTag(Nothing, "일수")
-                Gigans = .GetCellFromTag(Nothing, "단위")
+                GiganCell = .GetCellFromTag(Nothing, "기간")
+                IlsuCell = .GetCellFromTag(Nothing, "일수")
+                DanwiCell = .GetCellFromTag(Nothing, "단위")
                 Giqty = .GetCellFromTag(Nothing, "수량")
             End If
 
@@ -123,16 +123,16 @@ Partial Public Class frmSimsa
                     If Total IsNot Nothing Then .Cells(Total.Row.Index + Row, Total.Column.Index).Value = sv_Ds.Cells(dsr, 9).Value
 
                     If deR.dbYuhyung = "08" Then
-                        If Siny IsNot Nothing Then .Cells(Siny.Row.Index + Row, Siny.Column.Index).Value = sv_Ds.Cells(dsr, 4).Value
-                        If Limit_ IsNot Nothing Then .Cells(Limit_.Row.Index + Row, Limit_.Column.Index).Value = sv_Ds.Cells(dsr, 5).Value
-                        If Gigans IsNot Nothing Then .Cells(Gigans.Row.Index + Row, Gigans.Column.Index).Value = sv_Ds.Cells(dsr, 6).Value
+                        If GiganCell IsNot Nothing Then .Cells(GiganCell.Row.Index + Row, GiganCell.Column.Index).Value = sv_Ds.Cells(dsr, 4).Value
+                        If IlsuCell IsNot Nothing Then .Cells(IlsuCell.Row.Index + Row, IlsuCell.Column.Index).Value = sv_Ds.Cells(dsr, 5).Value
+                        If DanwiCell IsNot Nothing Then .Cells(DanwiCell.Row.Index + Row, DanwiCell.Column.Index).Value = sv_Ds.Cells(dsr, 6).Value
                         If Giqty IsNot Nothing Then .Cells(Giqty.Row.Index + Row, Giqty.Column.Index).Value = Val(sv_Ds.Cells(dsr, 5).Value) * Val(sv_Ds.Cells(dsr, 7).Value)
                         If UnitPrice IsNot Nothing Then .Cells(UnitPrice.Row.Index + Row, UnitPrice.Column.Index).Value = sv_Ds.Cells(dsr, 9).Value
                         If Total IsNot Nothing Then .Cells(Total.Row.Index + Row, Total.Column.Index).Value = sv_Ds.Cells(dsr, 10).Value
                     Else
                         .Cells(UnitPrice.Row.Index + Row, UnitPrice.Column.Index).Value = If((sv_Ds.Cells(dsr, 4).Value <> ""), sv_Ds.Cells(dsr, 4).Value, sv_Ds.Cells(dsr, 8).Value)
-                        If GiRange IsNot Nothing Then .Cells(GiRange.Row.Index + Row, GiRange.Column.Index).Value = sv_Ds.Cells(dsr, 12).Value
-                        If GiDays IsNot Nothing Then .Cells(GiDays.Row.Index + Row, GiDays.Column.Index).Value = sv_Ds.Cells(dsr, 13).Value
+                        If MeonheoKindCell IsNot Nothing Then .Cells(MeonheoKindCell.Row.Index + Row, MeonheoKindCell.Column.Index).Value = sv_Ds.Cells(dsr, 12).Value
+                        If MeonheoNoCell IsNot Nothing Then .Cells(MeonheoNoCell.Row.Index + Row, MeonheoNoCell.Column.Index).Value = sv_Ds.Cells(dsr, 13).Value
                     End If
 
                 End If
@@ -159,8 +159,8 @@ Next_Page:
                                 If ReCount IsNot Nothing Then .AddSpanCell(ReCount.Row.Index + cde, ReCount.Column.Index, AddRow, 2)
                                 If ReTotal IsNot Nothing Then .AddSpanCell(ReTotal.Row.Index + cde, ReTotal.Column.Index, AddRow, 2)
                                 If Total IsNot Nothing Then .AddSpanCell(Total.Row.Index + cde, Total.Column.Index, AddRow, 2)
-                                If GiRange IsNot Nothing Then .AddSpanCell(GiRange.Row.Index + cde, GiRange.Column.Index, AddRow, 1)
-                                If GiDays IsNot Nothing Then .AddSpanCell(GiDays.Row.Index + cde, GiDays.Column.Index, AddRow, 2)
+                                If MeonheoKindCell IsNot Nothing Then .AddSpanCell(MeonheoKindCell.Row.Index + cde, MeonheoKindCell.Column.Index, AddRow, 1)
+                                If MeonheoNoCell IsNot Nothing Then .AddSpanCell(MeonheoNoCell.Row.Index + cde, MeonheoNoCell.Column.Index, AddRow, 2)
                             Next
                         Case "05"
                             For cde As Integer = 0 To MaxLine - Myung.Row.Index Step AddRow
@@ -170,8 +170,8 @@ Next_Page:
                                 If ReCount IsNot Nothing Then .AddSpanCell(ReCount.Row.Index + cde, ReCount.Column.Index, AddRow, 2)
                                 If ReTotal IsNot Nothing Then .AddSpanCell(ReTotal.Row.Index + cde, ReTotal.Column.Index, AddRow, 2)
                                 If Total IsNot Nothing Then .AddSpanCell(Total.Row.Index + cde, Total.Column.Index, AddRow, 2)
-                                If GiRange IsNot Nothing Then .AddSpanCell(GiRange.Row.Index + cde, GiRange.Column.Index, AddRow, 1)
-                                If GiDays IsNot Nothing Then .AddSpanCell(GiDays.Row.Index + cde, GiDays.Column.Index, AddRow, 2)
+                                If MeonheoKindCell IsNot Nothing Then .AddSpanCell(MeonheoKindCell.Row.Index + cde, MeonheoKindCell.Column.Index, AddRow, 1)
+                                If MeonheoNoCell IsNot Nothing Then .AddSpanCell(MeonheoNoCell.Row.Index + cde, MeonheoNoCell.Column.Index, AddRow, 2)
                             Next
                         Case "07"
                             For cde As Integer = 0 To MaxLine - Myung.Row.Index Step AddRow
@@ -188,9 +188,9 @@ Next_Page:
                                 .AddSpanCell(Code.Row.Index + cde, Code.Column.Index, AddRow, CodeCol)
                                 .AddSpanCell(Myung.Row.Index + cde, Myung.Column.Index, AddRow, MyungCol)
                                 If UnitPrice IsNot Nothing Then .AddSpanCell(UnitPrice.Row.Index + cde, UnitPrice.Column.Index, AddRow, 3)
-                                If Siny IsNot Nothing Then .AddSpanCell(Siny.Row.Index + cde, Siny.Column.Index, AddRow, 3)
-                                If Limit_ IsNot Nothing Then .AddSpanCell(Limit_.Row.Index + cde, Limit_.Column.Index, AddRow, 2)
-                                If Gigans IsNot Nothing Then .AddSpanCell(Gigans.Row.Index + cde, Gigans.Column.Index, AddRow, 2)
+                                If GiganCell IsNot Nothing Then .AddSpanCell(GiganCell.Row.Index + cde, GiganCell.Column.Index, AddRow, 3)
+                                If IlsuCell IsNot Nothing Then .AddSpanCell(IlsuCell.Row.Index + cde, IlsuCell.Column.Index, AddRow, 2)
+                                If DanwiCell IsNot Nothing Then .AddSpanCell(DanwiCell.Row.Index + cde, DanwiCell.Column.Index, AddRow, 2)
                             Next
                     End Select
 
