@@ -124,7 +124,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim Sokc As Single
         Dim Boha As Single
         Dim YBuni As String
-        Dim JoteSik As String
+        Dim Suname As String
         Dim OutSuname As String
         Dim WSaup As String = Trim(lblSaup.Text)
         Dim Remark As String
@@ -151,7 +151,7 @@ Partial Public Class frmEDIBohoSimsa
             Kgubun = "2"
         End If
 
-        JoteSik = Trim(lblSuname.Text)
+        Suname = Trim(lblSuname.Text)
 
         ' The MaxNum left after these calls is written as op_num in the REPLACE below.
         If OpAddChk(JupNum, McNum, SChasu, Tymd, Milyun, OGubun, MaxNum) = False Then
@@ -193,7 +193,7 @@ Partial Public Class frmEDIBohoSimsa
             ' There are 23 values in column-list order. Knum goes to op_gyobu, the padded line to
             ' op_julnum, Remark to op_sayu and YBuni to op_etc1.
             OSMunjin = OSMunjin & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', "
-            OSMunjin = OSMunjin & " '" & SqlText(Milyun) & "', '" & SqlText(Knum) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(JoteSik) & "', "
+            OSMunjin = OSMunjin & " '" & SqlText(Milyun) & "', '" & SqlText(Knum) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', "
             OSMunjin = OSMunjin & " '" & SqlText(Kgubun) & "' , " & Sokc & ", " & Boha & ", '" & SqlText(Remark) & "', '', '', '', '', "
             OSMunjin = OSMunjin & " '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
             My_EXECUTE(myCon, OSMunjin, "")
@@ -256,7 +256,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim Boha As Single = Nothing
         Dim YBuni As String
         Dim Remark As String = ""
-        Dim JoteSik As String
+        Dim Suname As String
         Dim Sayu As String
         Dim WSaup As String
 
@@ -282,7 +282,7 @@ Partial Public Class frmEDIBohoSimsa
             Kgubun = "2"
         End If
 
-        JoteSik = Trim(lblSuname.Text)
+        Suname = Trim(lblSuname.Text)
 
 
         ' The MaxNum left after these calls is written as op_num below.
@@ -327,7 +327,7 @@ Partial Public Class frmEDIBohoSimsa
             OSMunjin = OSMunjin & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', '" & SqlText(Milyun) & "', "
             ' Remark is still empty here, so op_gyobu is stored empty. btnCancel relies on that to
             ' find claim-line rows.
-            OSMunjin = OSMunjin & " '" & SqlText(Remark) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(JoteSik) & "', '" & SqlText(Kgubun) & "', "
+            OSMunjin = OSMunjin & " '" & SqlText(Remark) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', '" & SqlText(Kgubun) & "', "
             OSMunjin = OSMunjin & " " & Sokc & ", " & Boha & ", '" & SqlText(Sayu) & "', '', '', '', '', '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
             My_EXECUTE(myCon, OSMunjin, "")
 
