@@ -210,11 +210,11 @@ Public Class frmEDIReceiveList
         Dim SQL As String
         Dim GetSayu As String
         Dim GetSayuNo As String
-        Dim Gunseo As String
+        Dim JupsuNum As String
 
         GetSayu = ""
         GetSayuNo = ""
-        Gunseo = TxtJupsuNum.Text
+        JupsuNum = TxtJupsuNum.Text
         Chasu = txtSChasu.Text
 
         If TbName = "f0202" Then
@@ -225,7 +225,7 @@ Public Class frmEDIReceiveList
                   " f0202_jungno, f0202_saupkiho, f0202_bojonggubun "
             SQL &= " FROM f0202 "
             SQL &= " WHERE f0202_schasu = '" & Replace(Chasu, "'", "''") & "' "
-            SQL &= " AND f0202_jupnum = '" & Replace(Gunseo, "'", "''") & "'  "
+            SQL &= " AND f0202_jupnum = '" & Replace(JupsuNum, "'", "''") & "'  "
             SQL &= " ORDER BY f0202_jupnum DESC "
 
             adoRec = My_SELECT(myCon, SQL, WSREC.DBDir)
@@ -281,7 +281,7 @@ Public Class frmEDIReceiveList
                   " f0602_sename, f0602_saupkiho, f0602_bojonggubun " & _
                   " FROM f0602  "
             SQL &= " WHERE f0602_schasu = '" & Replace(Chasu, "'", "''") & "' "
-            SQL &= " AND f0602_jupnum = '" & Replace(Gunseo, "'", "''") & "' "
+            SQL &= " AND f0602_jupnum = '" & Replace(JupsuNum, "'", "''") & "' "
 
             adoRec = My_SELECT(myCon, SQL, WSREC.DBDir)
             spr.Sheets(0).RowCount = 0
