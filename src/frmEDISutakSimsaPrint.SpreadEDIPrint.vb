@@ -71,7 +71,7 @@ Partial Public Class frmEDISutakSimsaPrint
 
     Friend Shared Sub SpreadEDIPrint(ByVal Spread As FarPoint.Win.Spread.FpSpread, ByVal nSheet As Integer, ByVal tTitle As String)
         Dim FileNames As String
-        Dim Pgm As String
+        Dim sFont As String
 
         With Spread.Sheets(nSheet)
             If .RowCount = 0 Then
@@ -79,12 +79,12 @@ Partial Public Class frmEDISutakSimsaPrint
                 Exit Sub
             End If
             FileNames = "/fn""돋움""/fz""16""/fb1/fi0/fu1/fk0/fs1"
-            Pgm = "/fn""돋움""/fz""10""/fb1/fi0/fu0/fk0/fs2"
+            sFont = "/fn""돋움""/fz""10""/fb1/fi0/fu0/fk0/fs2"
 
             ' Title and date/page line share one Header string; "/n" breaks lines and each /fn...
             ' prefix sets the font of the segment after it.
             Dim myTitle As String = FileNames + "/c" + FileNames + "/f1" + tTitle + "/n/n"
-            Dim myFooter As String = Pgm + "/l" + Pgm + "/f2" + "출력일자 : " + Format(DateTime.Now, "yyyy-MM-dd") + "/r" + Pgm + "Page: /p" + "/" + "/" + "/pc/n"
+            Dim myFooter As String = sFont + "/l" + sFont + "/f2" + "출력일자 : " + Format(DateTime.Now, "yyyy-MM-dd") + "/r" + sFont + "Page: /p" + "/" + "/" + "/pc/n"
 
             Dim smartRules As New FarPoint.Win.Spread.SmartPrintRulesCollection()
             ' The sheet is scaled from 100% down to 40% in 1% steps until it fits one page wide;
