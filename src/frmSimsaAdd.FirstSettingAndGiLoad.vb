@@ -501,14 +501,14 @@ Partial Public Class frmSimsaAdd
     ' 기타화면 - 자료데이터 조회
     Private Sub giChartDisplay(ByVal ogiR As giRecord, Optional ByVal addList As Boolean = False)
 
-        Dim strHana411 As String = ""
+        Dim strSaupkiho As String = ""
 
-        strHana411 = ogiR.Saupkiho
+        strSaupkiho = ogiR.Saupkiho
 
         ' gn_scode41:의해과의 경우 단일입력창에서 기관변경한 경우 
         ' 관리내역코드 설정한 다음의 사업장기호01 우선함(가입한사람+거주지증명서 Ding^^)
         If Trim(ogiR.Yuhyung) = "07" And Trim(ogiR.jaboKiho) <> "" Then
-            strHana411 = ogiR.jaboKiho
+            strSaupkiho = ogiR.jaboKiho
         End If
 
         txtChart.Text = ogiR.Chart
@@ -518,8 +518,8 @@ Partial Public Class frmSimsaAdd
         txtJungno.Text = ogiR.Jungno
         txtSaupkiho.Text = ogiR.Saupkiho
 
-        If Trim(strHana411) <> "" Then
-            txtSaupkihoMyung.Text = SaupkihoNameSeek(myCon, strHana411, "")
+        If Trim(strSaupkiho) <> "" Then
+            txtSaupkihoMyung.Text = SaupkihoNameSeek(myCon, strSaupkiho, "")
         End If
 
         txtJongbl.Text = ogiR.Jongbl
