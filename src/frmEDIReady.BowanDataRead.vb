@@ -23,8 +23,8 @@ Partial Public Class frmEDIReady
     ''' </summary>
     Public Sub BowanDataRead()
         If deR.dbChasu = "" Then Return
-        Dim ia As SheetView = sprMyungdan.Sheets(0)
-        ia.ClearRange(0, 0, ia.RowCount, ia.ColumnCount, True)
+        Dim myungdanSheet As SheetView = sprMyungdan.Sheets(0)
+        myungdanSheet.ClearRange(0, 0, myungdanSheet.RowCount, myungdanSheet.ColumnCount, True)
         Dim str As String = "gi" & deR.dbGFile
         ' Checking that the table exists first turns a missing round into a message instead of a
         ' failed SELECT.
@@ -63,7 +63,7 @@ Partial Public Class frmEDIReady
         cBar.Visible = True
         cBar.IsRunning = True
         cBar.Maximum = 100
-        ia.RowCount = rsCount
+        myungdanSheet.RowCount = rsCount
 
         Dim sCount As Long = 0
         For Each dR As DataRow In dtS.Rows
@@ -83,55 +83,55 @@ Partial Public Class frmEDIReady
             Dim nChung As Double = dR.Item("gi_chung")
             Dim sAckGubun As String = Trim(dR.Item("gi_ackgubun") & "")
             Dim sInymd As String = Trim(dR.Item("gi_inymd") & "")
-            ia.Cells(sCount, ia.Columns("차트번호").Index).Text = sChartNo
-            ia.Cells(sCount, ia.Columns("유형").Index).Text = sYuhyung
-            ia.Cells(sCount, ia.Columns("성명").Index).Text = sSuName
-            ia.Cells(sCount, ia.Columns("총진료비").Index).Text = Format(Val(nChong), "#,0")
-            ia.Cells(sCount, ia.Columns("본인부담").Index).Text = Format(Val(nBon), "#,0")
-            ia.Cells(sCount, ia.Columns("청구액").Index).Text = Format(Val(nChung), "#,0")
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("차트번호").Index).Text = sChartNo
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("유형").Index).Text = sYuhyung
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("성명").Index).Text = sSuName
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("총진료비").Index).Text = Format(Val(nChong), "#,0")
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("본인부담").Index).Text = Format(Val(nBon), "#,0")
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("청구액").Index).Text = Format(Val(nChung), "#,0")
             ' Codes outside 1–5 leave the rate cell blank, since the grid was cleared above.
             If Trim(sAckGubun) = "1" Then
-                ia.Cells(sCount, ia.Columns("율/액").Index).Text = "20%특례"
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("율/액").Index).Text = "20%특례"
             ElseIf Trim(sAckGubun) = "2" Then
-                ia.Cells(sCount, ia.Columns("율/액").Index).Text = "정 율"
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("율/액").Index).Text = "정 율"
             ElseIf Trim(sAckGubun) = "3" Then
-                ia.Cells(sCount, ia.Columns("율/액").Index).Text = "정 액"
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("율/액").Index).Text = "정 액"
             ElseIf Trim(sAckGubun) = "4" Then
-                ia.Cells(sCount, ia.Columns("율/액").Index).Text = "노 인"
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("율/액").Index).Text = "노 인"
             ElseIf Trim(sAckGubun) = "5" Then
-                ia.Cells(sCount, ia.Columns("율/액").Index).Text = "10%특례"
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("율/액").Index).Text = "10%특례"
             End If
             ' A serial above zero is padded to five digits, so 42 becomes "00042". Zero, negative
             ' or non-numeric values show blank.
             If IsNumeric(Trim(dR.Item("gi_beforeilyun") & "")) Then
                 If dR.Item("gi_beforeilyun") > 0 Then
                     Dim sMyungil As String = Format(Val(Trim(dR.Item("gi_beforeilyun") & "")), "00000")
-                    ia.Cells(sCount, ia.Columns("명일련").Index).Text = sMyungil
+                    myungdanSheet.Cells(sCount, myungdanSheet.Columns("명일련").Index).Text = sMyungil
                 Else
-                    ia.Cells(sCount, ia.Columns("명일련").Index).Text = ""
+                    myungdanSheet.Cells(sCount, myungdanSheet.Columns("명일련").Index).Text = ""
                 End If
             Else
-                ia.Cells(sCount, ia.Columns("명일련").Index).Text = ""
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("명일련").Index).Text = ""
             End If
 
             ' A numeric gi_etc3 takes precedence over gi_jupsuno as the receipt number.
             If IsNumeric(Trim(dR.Item("gi_etc3") & "")) Then
-                ia.Cells(sCount, ia.Columns("접수번호").Index).Text = Trim(dR.Item("gi_etc3") & "")
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("접수번호").Index).Text = Trim(dR.Item("gi_etc3") & "")
             Else
-                ia.Cells(sCount, ia.Columns("접수번호").Index).Text = Trim(dR.Item("gi_jupsuno") & "")
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("접수번호").Index).Text = Trim(dR.Item("gi_jupsuno") & "")
             End If
 
             If IsDBNull(dR.Item("edmyung")) Then
-                ia.Cells(sCount, ia.Columns("보완사유").Index).Text = Trim(dR.Item("gi_sayu") & "")
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("보완사유").Index).Text = Trim(dR.Item("gi_sayu") & "")
             Else
                 ' This "code name" text matches the drop-down item format, so a loaded reason
                 ' lines up with its list entry.
-                ia.Cells(sCount, ia.Columns("보완사유").Index).Text = Trim(dR.Item("gi_sayu") & "") & " " & Trim(dR.Item("edmyung") & "")
+                myungdanSheet.Cells(sCount, myungdanSheet.Columns("보완사유").Index).Text = Trim(dR.Item("gi_sayu") & "") & " " & Trim(dR.Item("edmyung") & "")
             End If
 
-            ia.Cells(sCount, ia.Columns("Dup").Index).Text = dR.Item("gi_dup")
-            ia.Cells(sCount, ia.Columns("Ack").Index).Text = sAckGubun
-            ia.Cells(sCount, ia.Columns("진료일자").Index).Text = sInymd
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("Dup").Index).Text = dR.Item("gi_dup")
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("Ack").Index).Text = sAckGubun
+            myungdanSheet.Cells(sCount, myungdanSheet.Columns("진료일자").Index).Text = sInymd
             ' sCount is zero-based, so with 10 rows the last update reads 90%.
             cBar.ProgressText = CLng(sCount / rsCount * 100) & "%"
 
@@ -139,7 +139,7 @@ Partial Public Class frmEDIReady
         Next
         dtS = Nothing
         cBar.Visible = False
-        ia = Nothing
+        myungdanSheet = Nothing
 
         ' Column 7 starts the Enter cycle 7 → 8 → 9 → next row's 7.
         sprMyungdan.Sheets(0).SetActiveCell(0, 7)
