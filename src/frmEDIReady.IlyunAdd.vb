@@ -15,8 +15,8 @@ Partial Public Class frmEDIReady
         cBar.IsRunning = True
         cBar.Visible = True
 
-        Dim Spt3 As DataTable
-        Dim Spx As DataRow
+        Dim giDt As DataTable
+        Dim giRow As DataRow
         Dim myString As String
         '수정 : 2009.05.18
         '==============================================
@@ -49,12 +49,12 @@ Partial Public Class frmEDIReady
             myString = myString & vbCrLf & " ORDER BY gi_sutak ASC, gi_saupkiho ASC, gi_jy ASC, gi_chart ASC, gi_yuhyung ASC, gi_ackgubun ASC, gi_dup ASC "
         End If
         '수정 : 2009.05.18 (요양기관 정렬 오류 끝화)
-        Spt3 = My_SELECT(myCon, myString, deR.dbGDbName)
+        giDt = My_SELECT(myCon, myString, deR.dbGDbName)
 
-        If Spt3.Rows.Count = 0 Then
+        If giDt.Rows.Count = 0 Then
             cBar.IsRunning = False
             cBar.Visible = False
-            Spt3 = Nothing
+            giDt = Nothing
             Return False
         End If
 
@@ -62,12 +62,12 @@ Partial Public Class frmEDIReady
         Dim nPos As Integer
 
         '프로그래스바 를 초기화합니다
-        Dim MaxBar As Long = Spt3.Rows.Count
+        Dim MaxBar As Long = giDt.Rows.Count
         lblinfo.Text = "명세서 일련번호 생성 "
 
 
         I = 0
-        For Each Spx In Spt3.Rows
+        For Each giRow In giDt.Rows
             '수정 : 2009.05.18
             '=======================================================
             I = I + 1
@@ -80,24 +80,24 @@ Partial Public Class frmEDIReady
                 Select Case deR.dbGubun.ToUpper
                     Case "S", "F"
                         If Trim(deR.dbWeibgu) = "1" Then
-                            MB001Add(Trim(Spx("gi_chart") & ""), Yuhyung, Trim(Spx("gi_ackgubun") & ""), Trim(Spx("gi_inymd") & ""), Spx("gi_dup"), Trim(Spx("gi_yulaek") & ""), Trim(Spx("gi_sutak") & ""), Trim(Spx("gi_chymd") & ""))
+                            MB001Add(Trim(giRow("gi_chart") & ""), Yuhyung, Trim(giRow("gi_ackgubun") & ""), Trim(giRow("gi_inymd") & ""), giRow("gi_dup"), Trim(giRow("gi_yulaek") & ""), Trim(giRow("gi_sutak") & ""), Trim(giRow("gi_chymd") & ""))
                         End If
                     Case Else
                         If UCase(WKSREC(deR.dbSaup).kSetup10) <> "M" And Trim(deR.dbWeibgu) = "2" And Trim(Yuhyung) = "04" And deR.dbGubun.ToUpper = "B" And Trim(deR.dbYm) >= "200511" And Trim(deR.dbYm) < "201512" Then
                             '<--- 수정 2019.12.16
-                            ChamgoAdd(Trim(Spx("gi_chart") & ""), Yuhyung, Trim(Spx("gi_ackgubun") & ""), Trim(Spx("gi_inymd") & ""), Spx("gi_dup"), Trim(Spx("gi_yulaek") & ""), Trim(Spx("gi_sutak") & ""))
+                            ChamgoAdd(Trim(giRow("gi_chart") & ""), Yuhyung, Trim(giRow("gi_ackgubun") & ""), Trim(giRow("gi_inymd") & ""), giRow("gi_dup"), Trim(giRow("gi_yulaek") & ""), Trim(giRow("gi_sutak") & ""))
                             '--->
                         End If
 
 
                         If deR.dbGubun.ToUpper = "B" And Trim(deR.dbYm) >= "200901" Then
-                            MT025Add(Trim(Spx("gi_chart") & ""), Yuhyung, Trim(Spx("gi_ackgubun") & ""), Trim(Spx("gi_inymd") & ""), Spx("gi_dup"), Trim(Spx("gi_yulaek") & ""), Trim(Spx("gi_sutak") & ""))
+                            MT025Add(Trim(giRow("gi_chart") & ""), Yuhyung, Trim(giRow("gi_ackgubun") & ""), Trim(giRow("gi_inymd") & ""), giRow("gi_dup"), Trim(giRow("gi_yulaek") & ""), Trim(giRow("gi_sutak") & ""))
 
                             '급성기 환자 추가
                             If Trim(deR.dbWeibgu) = "2" And Trim(deR.dbYm) >= "202001" Then
-                                If Not MT062Add(Trim(Spx("gi_chart") & ""), Yuhyung, Trim(Spx("gi_ackgubun") & ""), Trim(Spx("gi_inymd") & ""), Spx("gi_dup"), Trim(Spx("gi_yulaek") & ""), Trim(Spx("gi_sutak") & "")) Then
+                                If Not MT062Add(Trim(giRow("gi_chart") & ""), Yuhyung, Trim(giRow("gi_ackgubun") & ""), Trim(giRow("gi_inymd") & ""), giRow("gi_dup"), Trim(giRow("gi_yulaek") & ""), Trim(giRow("gi_sutak") & "")) Then
                                     cBar.Visible = False
-                                    Spt3 = Nothing
+                                    giDt = Nothing
                                     Return False
                                 End If
                             End If
@@ -108,14 +108,14 @@ Partial Public Class frmEDIReady
             'gi_ilyun 레코드 수정
             myString = " UPDATE gi" & deR.dbGFile & " SET "
             myString = myString & vbCrLf & " gi_ilyun = '" & Format(Val(I), "00000") & "' "
-            myString = myString & vbCrLf & " WHERE gi_week = '" & Spx("gi_week") & "' "
-            myString = myString & vbCrLf & " AND gi_saup = '" & Spx("gi_saup") & "' "
-            myString = myString & vbCrLf & " AND gi_weibgu = '" & Spx("gi_weibgu") & "' "
-            myString = myString & vbCrLf & " AND gi_chart = '" & Spx("gi_chart") & "' "
-            myString = myString & vbCrLf & " AND gi_yuhyung = '" & Spx("gi_yuhyung") & "' "
-            myString = myString & vbCrLf & " AND gi_ackgubun = '" & Spx("gi_ackgubun") & "' "
-            myString = myString & vbCrLf & " AND gi_inymd = '" & Spx("gi_inymd") & "' "
-            myString = myString & vbCrLf & " AND gi_dup = " & Spx("gi_dup") & " "
+            myString = myString & vbCrLf & " WHERE gi_week = '" & giRow("gi_week") & "' "
+            myString = myString & vbCrLf & " AND gi_saup = '" & giRow("gi_saup") & "' "
+            myString = myString & vbCrLf & " AND gi_weibgu = '" & giRow("gi_weibgu") & "' "
+            myString = myString & vbCrLf & " AND gi_chart = '" & giRow("gi_chart") & "' "
+            myString = myString & vbCrLf & " AND gi_yuhyung = '" & giRow("gi_yuhyung") & "' "
+            myString = myString & vbCrLf & " AND gi_ackgubun = '" & giRow("gi_ackgubun") & "' "
+            myString = myString & vbCrLf & " AND gi_inymd = '" & giRow("gi_inymd") & "' "
+            myString = myString & vbCrLf & " AND gi_dup = " & giRow("gi_dup") & " "
             My_EXECUTE(myCon, myString, deR.dbGDbName)
 
             cBar.ProgressText = CLng((I / MaxBar) * 100) & "%"
@@ -123,7 +123,7 @@ Partial Public Class frmEDIReady
 
         cBar.Visible = False
 
-        Spt3 = Nothing
+        giDt = Nothing
         Return True
 
     End Function
@@ -134,8 +134,8 @@ Partial Public Class frmEDIReady
         cBar.Visible = True
 
 
-        Dim Spt3 As DataTable
-        Dim Spx As DataRow
+        Dim giDt As DataTable
+        Dim giRow As DataRow
         Dim myString As String
         '수정 : 2009.05.18
         '==============================================
@@ -159,12 +159,12 @@ Partial Public Class frmEDIReady
         Else
             myString = myString & vbCrLf & " ORDER BY gi_jy ASC, gi_chart ASC, gi_yuhyung ASC, gi_ackgubun ASC, gi_dup ASC "
         End If
-        Spt3 = My_SELECT(myCon, myString, deR.dbGDbName)
+        giDt = My_SELECT(myCon, myString, deR.dbGDbName)
 
-        If Spt3.Rows.Count = 0 Then
+        If giDt.Rows.Count = 0 Then
             cBar.IsRunning = False
             cBar.Visible = False
-            Spt3 = Nothing
+            giDt = Nothing
             Return False
         End If
 
@@ -172,12 +172,12 @@ Partial Public Class frmEDIReady
         Dim nPos As Integer
 
         '프로그래스바 를 초기화합니다
-        Dim MaxBar As Long = Spt3.Rows.Count
+        Dim MaxBar As Long = giDt.Rows.Count
         lblinfo.Text = "명세서 일련번호 생성 "
 
 
         I = 0
-        For Each Spx In Spt3.Rows
+        For Each giRow In giDt.Rows
             Application.DoEvents()
 
             '수정 : 2009.05.18
@@ -187,23 +187,23 @@ Partial Public Class frmEDIReady
             If I = 1 Then
                 If UCase(WKSREC(deR.dbSaup).kSetup10) <> "M" And Trim(deR.dbWeibgu) = "2" And Trim(Yuhyung) = "04" And UCase(deR.dbGubun) = "B" And Trim(deR.dbYm) >= "200511" Then
                     '<--- 수정 2019.12.16
-                    MT008Add(Spx)
+                    MT008Add(giRow)
                     '--->
                 End If
 
                 If UCase(WKSREC(deR.dbSaup).kSetup10) <> "M" And Trim(deR.dbWeibgu) = "2" And Trim(Yuhyung) = "04" And UCase(deR.dbGubun) = "B" And Trim(deR.dbYm) >= "201607" Then '<---2016.06.17 수정
-                    If Not MT050Add(Spx) Then
+                    If Not MT050Add(giRow) Then
                         cBar.Visible = False
-                        Spt3 = Nothing
+                        giDt = Nothing
                         Return False
                     End If
                 End If
 
                 If WSREC.HanLocalYn And Trim(deR.dbYm) >= "201904" And (UCase(deR.dbGubun) = "B" Or
                     UCase(deR.dbGubun) = "J") And deR.dbChunaExist Then
-                    If Not MT055Add(Spx) Then
+                    If Not MT055Add(giRow) Then
                         cBar.Visible = False
-                        Spt3 = Nothing
+                        giDt = Nothing
                         Return False
                     End If
                 End If
@@ -211,9 +211,9 @@ Partial Public Class frmEDIReady
                 '2021년 1월 1일부터 MJ005 추가
                 If Trim(deR.dbYm) >= "202101" _
                             And UCase(deR.dbGubun) = "J" Then
-                    If Not MJ005Add(Spx, "8") Then
+                    If Not MJ005Add(giRow, "8") Then
                         cBar.Visible = False
-                        Spt3 = Nothing
+                        giDt = Nothing
                         Return False
                     End If
                 End If
@@ -222,14 +222,14 @@ Partial Public Class frmEDIReady
             'gi_ilyun 레코드 수정
             myString = " UPDATE gi" & deR.dbGFile & " SET "
             myString = myString & vbCrLf & " gi_ilyun = '" & Format(Val(I), "00000") & "' "
-            myString = myString & vbCrLf & " WHERE gi_week = '" & Spx("gi_week") & "' "
-            myString = myString & vbCrLf & " AND gi_saup = '" & Spx("gi_saup") & "' "
-            myString = myString & vbCrLf & " AND gi_weibgu = '" & Spx("gi_weibgu") & "' "
-            myString = myString & vbCrLf & " AND gi_chart = '" & Spx("gi_chart") & "' "
-            myString = myString & vbCrLf & " AND gi_yuhyung = '" & Spx("gi_yuhyung") & "' "
-            myString = myString & vbCrLf & " AND gi_ackgubun = '" & Spx("gi_ackgubun") & "' "
-            myString = myString & vbCrLf & " AND gi_inymd = '" & Spx("gi_inymd") & "' "
-            myString = myString & vbCrLf & " AND gi_dup = " & Spx("gi_dup") & " "
+            myString = myString & vbCrLf & " WHERE gi_week = '" & giRow("gi_week") & "' "
+            myString = myString & vbCrLf & " AND gi_saup = '" & giRow("gi_saup") & "' "
+            myString = myString & vbCrLf & " AND gi_weibgu = '" & giRow("gi_weibgu") & "' "
+            myString = myString & vbCrLf & " AND gi_chart = '" & giRow("gi_chart") & "' "
+            myString = myString & vbCrLf & " AND gi_yuhyung = '" & giRow("gi_yuhyung") & "' "
+            myString = myString & vbCrLf & " AND gi_ackgubun = '" & giRow("gi_ackgubun") & "' "
+            myString = myString & vbCrLf & " AND gi_inymd = '" & giRow("gi_inymd") & "' "
+            myString = myString & vbCrLf & " AND gi_dup = " & giRow("gi_dup") & " "
             My_EXECUTE(myCon, myString, deR.dbGDbName)
 
             cBar.ProgressText = CLng((I / MaxBar) * 100) & "%"
@@ -237,7 +237,7 @@ Partial Public Class frmEDIReady
 
         cBar.Visible = False
 
-        Spt3 = Nothing
+        giDt = Nothing
         Return True
 
     End Function
