@@ -22,7 +22,7 @@ Partial Public Class frmEDIReady
             dbWeek = "0"
         End If
 
-        Dim xD As Integer = gcMaxDupSeek(Chart, yuhyung, ackGubun, Inymd, giDup)
+        Dim maxDup As Integer = gcMaxDupSeek(Chart, yuhyung, ackGubun, Inymd, giDup)
 
         Dim SqlStr As String = " DELETE FROM gc" & deR.dbGFile & " "
         SqlStr += " WHERE gc_week = '" & deR.dbWeek & "' "
@@ -76,13 +76,13 @@ Partial Public Class frmEDIReady
             ymd = deR.dbYm & "01"
         End If
 
-        xD += 1
+        maxDup += 1
 
         SqlStr = " REPLACE INTO gc" & deR.dbGFile & " "
         SqlStr += " ( gc_week, gc_section, gc_saup, gc_weibgu, gc_chart, gc_yuhyung, gc_ackgubun, gc_inymd, gc_gidup, gc_dup, gc_spgubun, gc_spcode, gc_gndup, gc_ymd, gc_chamgo, gc_yulaek, gc_sutak, "
         SqlStr += " gc_etc1, gc_etc2, gc_etc3, gc_etc4, gc_etc5 ) "
         SqlStr += " VALUES ( "
-        SqlStr += " '" & deR.dbWeek & "', '0', '" & deR.dbSaup & "', '" & deR.dbWeibgu & "', '" & Chart & "', '" & yuhyung & "', '" & ackGubun & "', '" & Inymd & "', " & giDup & ", " & xD & ", '1', "
+        SqlStr += " '" & deR.dbWeek & "', '0', '" & deR.dbSaup & "', '" & deR.dbWeibgu & "', '" & Chart & "', '" & yuhyung & "', '" & ackGubun & "', '" & Inymd & "', " & giDup & ", " & maxDup & ", '1', "
         SqlStr += " 'MT062', 0, '" & ymd & "', '" & gunsu & "', '" & Yulaek & "', '" & Sutak & "', '', '', '', '', '' ) "
 
         My_EXECUTE(myCon, SqlStr, deR.dbGDbName)
