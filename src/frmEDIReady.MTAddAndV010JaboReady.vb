@@ -334,7 +334,7 @@ Partial Public Class frmEDIReady
         ediEnding = False
         Dim sSql As String
         Dim od As DataTable
-        Dim S As String
+        Dim ChungNo As String
 
         '-------------------------------------------------------------------
 
@@ -374,8 +374,8 @@ Partial Public Class frmEDIReady
 
             If IlyunAdd("07", Saupkiho) Then
                 ErrLog2("ChungNoSave", False)
-                S = ChungNoSave("07", Saupkiho, Nothing)
-                ErrLog2("ChungNoSave==" & S, False)
+                ChungNo = ChungNoSave("07", Saupkiho, Nothing)
+                ErrLog2("ChungNoSave==" & ChungNo, False)
 
                 Dim GunsuChk As String = GunsuCheck("07", Saupkiho)
                 If Strings.Left(GunsuChk, 1) = "N" Then
@@ -385,12 +385,12 @@ Partial Public Class frmEDIReady
                 End If
 
                 '----------------------------------------------------------------------
-                If Not V010JaboMaking(CInt(S), Yoyangkiho, Saupkiho) Then
+                If Not V010JaboMaking(CInt(ChungNo), Yoyangkiho, Saupkiho) Then
                     od = Nothing
                     Exit Sub
                 End If
                 ediEnding = True
-                S = _frmChungGu.ChungNoRead
+                ChungNo = _frmChungGu.ChungNoRead
             End If
 
         Next
