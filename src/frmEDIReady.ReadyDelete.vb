@@ -125,8 +125,8 @@ Partial Public Class frmEDIReady
         ' at the start of each of that table's column names (gi_, gs_, ge_, gc_, gn_, gt_, gy_).
         Dim G_InfoTxtName As String = "gi" & dbGFile
         Dim G_SutakTxtName As String = "gs" & dbGFile
-        Dim G_String1 As String = "ge" & dbGFile
-        Dim G_String2 As String = "gc" & dbGFile
+        Dim G_BaTxtName As String = "ge" & dbGFile
+        Dim G_CodeTxtName As String = "gc" & dbGFile
         Dim G_NejureName As String = "gn" & dbGFile
         Dim G_ToyakTxtName As String = "gt" & dbGFile
         Dim G_GumsaekTxtName As String = "gy" & dbGFile
@@ -523,7 +523,7 @@ Partial Public Class frmEDIReady
         My_EXECUTE(myCon, SQL, dbGDbName)
 
         '-[2.7.2]-----CODE의 해당하는 레코드를 DELETE------------------------------------
-        SQL = " DELETE FROM " & G_String2 & " "
+        SQL = " DELETE FROM " & G_CodeTxtName & " "
         ' The detail tables name the dup column gidup rather than dup, but it holds the same
         ' DupGunsu value.
         SQL = SQL & vbCrLf & " WHERE gc_week = '" & dbWeek & "' "
@@ -537,7 +537,7 @@ Partial Public Class frmEDIReady
         My_EXECUTE(myCon, SQL, dbGDbName)
 
         '-[2.7.3]-----BA의 해당하는 레코드를 DELETE------------------------------------
-        SQL = " DELETE FROM " & G_String1 & " "
+        SQL = " DELETE FROM " & G_BaTxtName & " "
         SQL = SQL & vbCrLf & " WHERE ge_week = '" & dbWeek & "' "
         SQL = SQL & vbCrLf & " AND ge_saup = '" & dbSaup & "' "
         SQL = SQL & vbCrLf & " AND ge_weibgu = '" & dbWeibgu & "' "
