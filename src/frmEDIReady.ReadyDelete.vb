@@ -21,10 +21,10 @@ Partial Public Class frmEDIReady
     ''' </summary>
     Private Sub btnReadyDel_Click(sender As Object, e As EventArgs) Handles btnReadyDel.Click
         Dim vRowIndex As Long,
-            NameHan As String,
+            Chart As String,
             Chk As String,
-            YulYung As String,
-            NameEng As String,
+            Yuhyung As String,
+            Suname As String,
             AckGubun As String,
             InYmd As String,
             i As Long,
@@ -36,7 +36,7 @@ Partial Public Class frmEDIReady
             UseYul As String,
             Sex As String,
             Jusin As String,
-            Hospital As String,
+            Sutak As String,
             YoyangGubun As String,
             AuthNo As String = ""
 
@@ -93,9 +93,9 @@ Partial Public Class frmEDIReady
 
         With sprMyungdan.Sheets(0)
             vRowIndex = .ActiveRowIndex
-            NameHan = Trim(.Cells(vRowIndex, .Columns("차트번호").Index).Value)     '차트
-            YulYung = Trim(.Cells(vRowIndex, .Columns("유형").Index).Value)     '유형구분
-            NameEng = Trim(.Cells(vRowIndex, .Columns("성명").Index).Value)     '성명
+            Chart = Trim(.Cells(vRowIndex, .Columns("차트번호").Index).Value)     '차트
+            Yuhyung = Trim(.Cells(vRowIndex, .Columns("유형").Index).Value)     '유형구분
+            Suname = Trim(.Cells(vRowIndex, .Columns("성명").Index).Value)     '성명
             ' An empty or non-numeric Dup cell is treated as dup 1. That value must match gi_dup
             ' and the gidup columns, or nothing is found or deleted.
             If IsNumeric(.Cells(vRowIndex, .Columns("Dup").Index).Value) Then
@@ -112,12 +112,12 @@ Partial Public Class frmEDIReady
 
         ' If any key part is blank, the sub exits silently before the confirmation prompt, so
         ' nothing is queried or changed.
-        If Trim(NameHan) = "" Or Trim(YulYung) = "" Or Trim(AckGubun) = "" Then
+        If Trim(Chart) = "" Or Trim(Yuhyung) = "" Or Trim(AckGubun) = "" Then
             Exit Sub
         End If
 
         ' Only an explicit No cancels.
-        If Msg(NameHan & "번 " & NameEng & "님의  검색자료를 삭제하시겠습니까?", MessageBoxButtons.YesNo, 1, WSREC.HosName) = DialogResult.No Then
+        If Msg(Chart & "번 " & Suname & "님의  검색자료를 삭제하시겠습니까?", MessageBoxButtons.YesNo, 1, WSREC.HosName) = DialogResult.No Then
             Exit Sub
         End If
 
@@ -133,8 +133,8 @@ Partial Public Class frmEDIReady
 
         ' Grid values are escaped because they are placed inside quoted SQL literals below. The
         ' same escaped values are reused by the SELECT and every DELETE.
-        Dim qChart As String = MySqlHelper.EscapeString(NameHan)
-        Dim qYuhyung As String = MySqlHelper.EscapeString(YulYung)
+        Dim qChart As String = MySqlHelper.EscapeString(Chart)
+        Dim qYuhyung As String = MySqlHelper.EscapeString(Yuhyung)
         Dim qAck As String = MySqlHelper.EscapeString(AckGubun)
         Dim qInYmd As String = MySqlHelper.EscapeString(InYmd)
 
@@ -161,7 +161,7 @@ Partial Public Class frmEDIReady
 
         ' When no info row matches, the user is told and nothing is updated or deleted.
         If MyTable.Rows.Count = 0 Then
-            Call Msg(NameHan & "번 " & NameEng & "님의  검색자료가 없습니다.", MessageBoxButtons.OK, 1, "")
+            Call Msg(Chart & "번 " & Suname & "님의  검색자료가 없습니다.", MessageBoxButtons.OK, 1, "")
             MyTable = Nothing
             Exit Sub
         End If
@@ -171,11 +171,11 @@ Partial Public Class frmEDIReady
 
         ' Only the first matching info row supplies the sutak, saupkiho and amounts. Appending ""
         ' turns a DBNull column into an empty string before Trim.
-        Hospital = MySqlHelper.EscapeString(Trim(strQuery(0).Item("gi_sutak") & ""))
+        Sutak = MySqlHelper.EscapeString(Trim(strQuery(0).Item("gi_sutak") & ""))
 
         '-[2.2]---------------------------------------------------------
 
-        If Trim(YulYung) < "05" Then
+        If Trim(Yuhyung) < "05" Then
             ' This is a string comparison, not numeric. "01" to "04" sort below "05" and use
             ' saupkiho "0". A one-character type such as "5" sorts above "05" and takes
             ' gi_saupkiho.
@@ -349,7 +349,7 @@ Partial Public Class frmEDIReady
                 SQL = SQL & vbCrLf & " WHERE gt_week = '" & dbWeek & "' "
                 SQL = SQL & vbCrLf & " AND gt_saup = '" & dbSaup & "' "
                 SQL = SQL & vbCrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
-                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Hospital & "' "
+                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Sutak & "' "
                 SQL = SQL & vbCrLf & " AND gt_saupkiho = '" & vSaupkiho & "' "
 
                 My_EXECUTE(myCon, SQL, dbGDbName)
@@ -387,7 +387,7 @@ Partial Public Class frmEDIReady
                 SQL = SQL & vbCrLf & " WHERE gt_week = '" & dbWeek & "' "
                 SQL = SQL & vbCrLf & " AND gt_saup = '" & dbSaup & "' "
                 SQL = SQL & vbCrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
-                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Hospital & "' "
+                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Sutak & "' "
                 SQL = SQL & vbCrLf & " AND gt_saupkiho = '" & vSaupkiho & "' "
 
                 My_EXECUTE(myCon, SQL, dbGDbName)
@@ -424,7 +424,7 @@ Partial Public Class frmEDIReady
                 SQL = SQL & vbCrLf & " WHERE gt_week = '" & dbWeek & "' "
                 SQL = SQL & vbCrLf & " AND gt_saup = '" & dbSaup & "' "
                 SQL = SQL & vbCrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
-                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Hospital & "' "
+                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Sutak & "' "
                 SQL = SQL & vbCrLf & " AND gt_saupkiho = '" & vSaupkiho & "' "
 
                 My_EXECUTE(myCon, SQL, dbGDbName)
@@ -461,7 +461,7 @@ Partial Public Class frmEDIReady
                 SQL = SQL & vbCrLf & " WHERE gt_week = '" & dbWeek & "' "
                 SQL = SQL & vbCrLf & " AND gt_saup = '" & dbSaup & "' "
                 SQL = SQL & vbCrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
-                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Hospital & "' "
+                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Sutak & "' "
                 SQL = SQL & vbCrLf & " AND gt_saupkiho = '" & vSaupkiho & "' "
 
                 My_EXECUTE(myCon, SQL, dbGDbName)
@@ -499,7 +499,7 @@ Partial Public Class frmEDIReady
                 SQL = SQL & vbCrLf & " WHERE gt_week = '" & dbWeek & "' "
                 SQL = SQL & vbCrLf & " AND gt_saup = '" & dbSaup & "' "
                 SQL = SQL & vbCrLf & " AND gt_weibgu = '" & dbWeibgu & "' "
-                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Hospital & "' "
+                SQL = SQL & vbCrLf & " AND gt_sutak = '" & Sutak & "' "
                 SQL = SQL & vbCrLf & " AND gt_saupkiho = '" & vSaupkiho & "' "
 
                 My_EXECUTE(myCon, SQL, dbGDbName)
