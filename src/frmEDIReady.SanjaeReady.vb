@@ -21,8 +21,8 @@ Partial Public Class frmEDIReady
         '.Description = 산재매체 EDI 생성
         '******************************************************************************
 
-        Dim iClass$
-        iClass = "08"
+        Dim Yuhyung$
+        Yuhyung = "08"
 
 
         ' If IlyunAdd returns False, no claim number is issued and no file is produced.
@@ -60,8 +60,8 @@ Partial Public Class frmEDIReady
         Dim M020_4_StreamWriter As StreamWriter
 
         '청구번호를 부여 받는다(%$^&@)
-        Dim COLR As cspCalculateStructure.clsCalculateStructure.chasuRecord
-        Dim NewChungNo As String = ChungNoSave(iClass, Chasu, COLR)
+        Dim chasuR As cspCalculateStructure.clsCalculateStructure.chasuRecord
+        Dim NewChungNo As String = ChungNoSave(Yuhyung, Chasu, chasuR)
         Call ErrLog2("ChungNoSave==" & NewChungNo, False)
 
         lblinfo.Text = "산재 EDI 준비작업"
