@@ -61,26 +61,26 @@ Partial Public Class frmEDIReady
         If IlyunAdd("08", "") = False Then Exit Sub
 
         Call ErrLog2("ChungNoSave", False)
-        Dim errGoCode As String : errGoCode = "08"
-        Dim errGoSeq As String : errGoSeq = ""
-        Dim iljungNo As String
+        Dim Yuhyung As String : Yuhyung = "08"
+        Dim saupKiho As String : saupKiho = ""
+        Dim NewChungNo As String
         Dim chasuRec As cspCalculateStructure.clsCalculateStructure.chasuRecord
         ' The number returned here becomes the numeric tail of chungNo.
-        iljungNo = ChungNoSave(errGoCode, errGoSeq, chasuRec)
-        Call ErrLog2("ChungNoSave==" & iljungNo, False)
+        NewChungNo = ChungNoSave(Yuhyung, saupKiho, chasuRec)
+        Call ErrLog2("ChungNoSave==" & NewChungNo, False)
 
         Me.lblinfo.Text = "산재 EDI 준비작업(" & WSREC.Setup77 & ")"
 
         ' chungNo is always 10 characters: for "S", six-character dbYm plus a 4-digit number
-        ' (iljungNo "7" gives dbYm & "0007"); for "F", dbYm plus "A" plus 3 digits (dbYm &
-        ' "A007"). This holds only while iljungNo is at most 9999 ("S") or 999 ("F"). A
-        ' non-numeric iljungNo becomes 0 through Val. Any other dbGubun stops here, before any
+        ' (NewChungNo "7" gives dbYm & "0007"); for "F", dbYm plus "A" plus 3 digits (dbYm &
+        ' "A007"). This holds only while NewChungNo is at most 9999 ("S") or 999 ("F"). A
+        ' non-numeric NewChungNo becomes 0 through Val. Any other dbGubun stops here, before any
         ' file is opened.
         Select Case deR.dbGubun.ToUpper
             Case "S"
-                chungNo = Trim(deR.dbYm) & VB.Format(Val(iljungNo), "0000")
+                chungNo = Trim(deR.dbYm) & VB.Format(Val(NewChungNo), "0000")
             Case "F"
-                chungNo = Trim(deR.dbYm) & "A" & VB.Format(Val(iljungNo), "000")
+                chungNo = Trim(deR.dbYm) & "A" & VB.Format(Val(NewChungNo), "000")
             Case Else
                 Exit Sub
         End Select
