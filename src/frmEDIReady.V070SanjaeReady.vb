@@ -54,7 +54,7 @@ Partial Public Class frmEDIReady
         Dim kwamok As String : Dim p As Integer : Dim saveOkay As Boolean
         Dim owenNo As String : Dim tmp As String
         Dim ciLen As Integer : Dim ResultCode As String : Dim baseRow() As DataRow
-        Dim seriNO As String : Dim gsRow As DataRow : Dim tmpIlyun As String
+        Dim seriNO As String : Dim gsRow As DataRow : Dim lineString As String
 
         ' When IlyunAdd fails, the method stops before the claim number is saved or any file is
         ' written.
@@ -121,7 +121,7 @@ Partial Public Class frmEDIReady
 
         baseRow = mTable.Select()
 
-        tmpIlyun = ""
+        lineString = ""
         i = 1
         ' Presets six slots, 1 to 6, because the header always writes all six. RSet pads to the
         ' left with spaces, so Gensu starts as five spaces and "0". Index 0 is never written.
@@ -134,11 +134,11 @@ Partial Public Class frmEDIReady
         Loop
 
         dr.Version = "070"
-        tmpIlyun = HLeft(dr.Version, 3, False)
+        lineString = HLeft(dr.Version, 3, False)
         dr.MVersion = "070"
-        tmpIlyun = tmpIlyun & HLeft(dr.MVersion, 3, False)
+        lineString = lineString & HLeft(dr.MVersion, 3, False)
         dr.ChungguNO = Trim(chungNo)
-        tmpIlyun = tmpIlyun & HLeft(dr.ChungguNO, 10, False)
+        lineString = lineString & HLeft(dr.ChungguNO, 10, False)
 
         Select Case deR.dbGubun.ToUpper
             Case "S"
@@ -147,11 +147,11 @@ Partial Public Class frmEDIReady
                 dr.Seosikno = "M120"
         End Select
 
-        tmpIlyun = tmpIlyun & HLeft(dr.Seosikno, 4, False)
+        lineString = lineString & HLeft(dr.Seosikno, 4, False)
         dr.Yoyangkiho = Yoyangkiho
-        tmpIlyun = tmpIlyun & HLeft(dr.Yoyangkiho, 7, False)
+        lineString = lineString & HLeft(dr.Yoyangkiho, 7, False)
         dr.SusinSite = "2"
-        tmpIlyun = tmpIlyun & HLeft(dr.SusinSite, 1, False)
+        lineString = lineString & HLeft(dr.SusinSite, 1, False)
 
         Select Case deR.dbGubun.ToUpper
             Case "S"
@@ -160,13 +160,13 @@ Partial Public Class frmEDIReady
                 dr.sjGubun = "2"
         End Select
 
-        tmpIlyun = tmpIlyun & HLeft(dr.sjGubun, 1, False)
+        lineString = lineString & HLeft(dr.sjGubun, 1, False)
         dr.Chunggu = deR.dbChunggu
-        tmpIlyun = tmpIlyun & HLeft(dr.Chunggu, 1, False)
+        lineString = lineString & HLeft(dr.Chunggu, 1, False)
         dr.Jinym = Trim(deR.dbYm)
-        tmpIlyun = tmpIlyun & HLeft(dr.Jinym, 6, False)
+        lineString = lineString & HLeft(dr.Jinym, 6, False)
         dr.Chungymd = Trim(deR.dbCymd)
-        tmpIlyun = tmpIlyun & HLeft(dr.Chungymd, 8, False)
+        lineString = lineString & HLeft(dr.Chungymd, 8, False)
 
         ' Only slot 1 (dbWeibgu "1") or slot 2 (any other value) receives the totals. The other
         ' four slots keep the zero values set above.
@@ -187,33 +187,33 @@ Partial Public Class frmEDIReady
         ' to 1966.
         i = 1
         Do While i <= 6
-            tmpIlyun = tmpIlyun & HLeft(dr.M0101SF(i).HyungTae, 1, False)
-            tmpIlyun = tmpIlyun & HLeft(dr.M0101SF(i).Gensu, 6, False)
-            tmpIlyun = tmpIlyun & HLeft(dr.M0101SF(i).Chung, 12, False)
+            lineString = lineString & HLeft(dr.M0101SF(i).HyungTae, 1, False)
+            lineString = lineString & HLeft(dr.M0101SF(i).Gensu, 6, False)
+            lineString = lineString & HLeft(dr.M0101SF(i).Chung, 12, False)
             i = i + 1
         Loop
 
         dr.Gensu = baseRow(0).Item("gtcnt")
-        tmpIlyun = tmpIlyun & HLeft(dr.Gensu, 6, False)
+        lineString = lineString & HLeft(dr.Gensu, 6, False)
         dr.Chung = baseRow(0).Item("gtChung")
-        tmpIlyun = tmpIlyun & HLeft(dr.Chung, 12, False)
+        lineString = lineString & HLeft(dr.Chung, 12, False)
         dr.Chungname = WKSREC(deR.dbSaup).Daepyo
-        tmpIlyun = tmpIlyun & HLeft(dr.Chungname, 20, False)
+        lineString = lineString & HLeft(dr.Chungname, 20, False)
         dr.Damdang = WKSREC(deR.dbSaup).ChungName
-        tmpIlyun = tmpIlyun & HLeft(dr.Damdang, 20, False)
+        lineString = lineString & HLeft(dr.Damdang, 20, False)
 
         ' The 1750-wide remark field is written even when dbChamgo is Nothing, so the header keeps
         ' its layout.
         If deR.dbChamgo Is Nothing Then
             dr.Chamgo = ""
-            tmpIlyun = tmpIlyun & HLeft(vbNullChar, 1750, False)
+            lineString = lineString & HLeft(vbNullChar, 1750, False)
         Else
             dr.Chamgo = deR.dbChamgo
-            tmpIlyun = tmpIlyun & HLeft(dr.Chamgo, 1750, False)
+            lineString = lineString & HLeft(dr.Chamgo, 1750, False)
         End If
 
         mTable = Nothing
-        sw.WriteLine(tmpIlyun)
+        sw.WriteLine(lineString)
         sw.Close()
 
         ' M010.2 is created and truncated even when careilsu has no rows for this month. In that
@@ -236,12 +236,12 @@ Partial Public Class frmEDIReady
                 Exit Sub
             End If
 
-            tmpIlyun = ""
+            lineString = ""
 
             ex.Initialize()
 
             ex.ChungguNO = Trim(chungNo)
-            tmpIlyun = tmpIlyun & HLeft(ex.ChungguNO, 10, False)
+            lineString = lineString & HLeft(ex.ChungguNO, 10, False)
 
             ReDim Preserve ex.M0102SF(9)
 
@@ -272,22 +272,22 @@ Partial Public Class frmEDIReady
             ' 10-character chungNo: 244 in all. Slots with no row keep their Initialize values.
             i = 1
             Do While i <= 9
-                tmpIlyun = tmpIlyun & HLeft(ex.M0102SF(i).gTerm, 16, False)
-                tmpIlyun = tmpIlyun & HLeft(ex.M0102SF(i).gGrade, 1, False)
-                tmpIlyun = tmpIlyun & HLeft(ex.M0102SF(i).gRate, 1, False)
-                tmpIlyun = tmpIlyun & HLeft(ex.M0102SF(i).gBeds, 4, False)
-                tmpIlyun = tmpIlyun & HLeft(ex.M0102SF(i).gPersons, 4, False)
+                lineString = lineString & HLeft(ex.M0102SF(i).gTerm, 16, False)
+                lineString = lineString & HLeft(ex.M0102SF(i).gGrade, 1, False)
+                lineString = lineString & HLeft(ex.M0102SF(i).gRate, 1, False)
+                lineString = lineString & HLeft(ex.M0102SF(i).gBeds, 4, False)
+                lineString = lineString & HLeft(ex.M0102SF(i).gPersons, 4, False)
                 i = i + 1
             Loop
 
-            sw.WriteLine(tmpIlyun)
+            sw.WriteLine(lineString)
 
         End If
 
         mTable = Nothing
         sw.Close()
 
-        tmpIlyun = ""
+        lineString = ""
 
         ddQuery = " SELECT *, " & Decryptsql("gi_jumin", "gijumin") & " FROM gi" & deR.dbGFile & ""
         ddQuery = ddQuery & vbCrLf & " WHERE gi_saup = '" & deR.dbSaup & "' "
@@ -473,11 +473,11 @@ Partial Public Class frmEDIReady
             mTable = Nothing
 
             ResultCode = Trim(giRow("gi_etc20") & "")
-            tmpIlyun = ""
+            lineString = ""
             gi.ChungguNO = Trim(chungNo)
-            tmpIlyun = HLeft(gi.ChungguNO, 10, False)
+            lineString = HLeft(gi.ChungguNO, 10, False)
             gi.Ilyun = VB.Format(Val(giRow("gi_ilyun")), "00000")
-            tmpIlyun = tmpIlyun & HLeft(gi.Ilyun, 5, False)
+            lineString = lineString & HLeft(gi.Ilyun, 5, False)
 
             Select Case UCase(deR.dbGubun)
                 Case "S"
@@ -486,9 +486,9 @@ Partial Public Class frmEDIReady
                     gi.Seosikno = "M321"
             End Select
 
-            tmpIlyun = tmpIlyun & HLeft(gi.Seosikno, 4, False)
+            lineString = lineString & HLeft(gi.Seosikno, 4, False)
             gi.Yoyangkiho = Yoyangkiho
-            tmpIlyun = tmpIlyun & HLeft(gi.Yoyangkiho, 7, False)
+            lineString = lineString & HLeft(gi.Yoyangkiho, 7, False)
 
             Select Case UCase(deR.dbGubun)
                 Case "S"
@@ -497,7 +497,7 @@ Partial Public Class frmEDIReady
                     gi.sjGubun = "2"
             End Select
 
-            tmpIlyun = tmpIlyun & HLeft(gi.sjGubun, 1, False)
+            lineString = lineString & HLeft(gi.sjGubun, 1, False)
             gi.Chunggu = deR.dbChunggu
 
 
@@ -522,41 +522,41 @@ Partial Public Class frmEDIReady
                     gi.Sayu = ""
             End Select
 
-            tmpIlyun = tmpIlyun & HLeft(gi.Chunggu, 1, False)
-            tmpIlyun = tmpIlyun & HLeft(gi.Jupsuno, 15, False)
-            tmpIlyun = tmpIlyun & HLeft(gi.Myungilyun, 5, False)
-            tmpIlyun = tmpIlyun & HLeft(gi.Sayu, 4, False)
+            lineString = lineString & HLeft(gi.Chunggu, 1, False)
+            lineString = lineString & HLeft(gi.Jupsuno, 15, False)
+            lineString = lineString & HLeft(gi.Myungilyun, 5, False)
+            lineString = lineString & HLeft(gi.Sayu, 4, False)
             gi.Suname = Trim(giRow("gi_suname") & "")
-            tmpIlyun = tmpIlyun & HLeft(gi.Suname, 20, False)
+            lineString = lineString & HLeft(gi.Suname, 20, False)
             ' Dashes are removed so the value fits the 13-wide field.
             gi.Jumin = Replace(DecryptValue(Trim(giRow("gijumin") & ""), Trim(giRow("gi_enctype") & "")), "-", "")
 
-            tmpIlyun = tmpIlyun & HLeft(gi.Jumin, 13, False)
+            lineString = lineString & HLeft(gi.Jumin, 13, False)
             gi.Sagoymd = Trim(giRow("gi_gongjeno") & "")
-            tmpIlyun = tmpIlyun & HLeft(gi.Sagoymd, 8, False)
+            lineString = lineString & HLeft(gi.Sagoymd, 8, False)
             gi.Upchemyung = Trim(giRow("gi_simsachasu") & "")
-            tmpIlyun = tmpIlyun & HLeft(gi.Upchemyung, 35, False)
+            lineString = lineString & HLeft(gi.Upchemyung, 35, False)
             ' Join uses no separator, so the codes run together in a 20-wide field. For example,
             ' "01" and "05" give "0105".
             gi.Kwamok = Join(kwamokArr, "")
-            tmpIlyun = tmpIlyun & HLeft(gi.Kwamok, 20, False)
+            lineString = lineString & HLeft(gi.Kwamok, 20, False)
             gi.Gaesiil = Trim(giRow("gi_ibymd") & "")
-            tmpIlyun = tmpIlyun & HLeft(gi.Gaesiil, 8, False)
+            lineString = lineString & HLeft(gi.Gaesiil, 8, False)
             gi.JinryoGigan = Trim(giRow("gi_chymd") & "") & Trim(giRow("gi_teymd") & "")
-            tmpIlyun = tmpIlyun & HLeft(gi.JinryoGigan, 16, False)
+            lineString = lineString & HLeft(gi.JinryoGigan, 16, False)
             gi.Ilsu = VB.Format(Val(giRow("gi_ilsu")), "000")
-            tmpIlyun = tmpIlyun & HLeft(gi.Ilsu, 3, False)
+            lineString = lineString & HLeft(gi.Ilsu, 3, False)
             gi.ToyakIlsu = VB.Format(Val(giRow("gi_kigan")), "000")
-            tmpIlyun = tmpIlyun & HLeft(gi.ToyakIlsu, 3, False)
+            lineString = lineString & HLeft(gi.ToyakIlsu, 3, False)
             gi.Naewonil = Trim(giRow("gi_naewonil") & "")
             ' Every "9" in gi_naewonil is written as "1". Other characters pass unchanged.
             gi.Naewonil = Replace(gi.Naewonil, "9", "1")
-            tmpIlyun = tmpIlyun & HLeft(gi.Naewonil, 31, False)
+            lineString = lineString & HLeft(gi.Naewonil, 31, False)
             ' The ICU period is always written blank, and the ICU day count always as "0".
             gi.ICUGigan = ""
-            tmpIlyun = tmpIlyun & HLeft(gi.ICUGigan, 16, False)
+            lineString = lineString & HLeft(gi.ICUGigan, 16, False)
             gi.ICUIlsu = "0"
-            tmpIlyun = tmpIlyun & HLeft(gi.ICUIlsu, 3, False)
+            lineString = lineString & HLeft(gi.ICUIlsu, 3, False)
 
             ' gi_etc2 values "1" to "7" map to even codes when dbWeibgu is "1" and to odd codes
             ' otherwise. For example, "3" gives "10" or "11".
@@ -613,39 +613,39 @@ Partial Public Class frmEDIReady
                 End Select
             End If
 
-            tmpIlyun = tmpIlyun & HLeft(gi.JinryoGu, 2, False)
+            lineString = lineString & HLeft(gi.JinryoGu, 2, False)
             ' sangArr(1) always exists here because a patient with no diagnosis rows stops the run
             ' above.
             gi.Kyulkwa = sangArr(1).Result
-            tmpIlyun = tmpIlyun & HLeft(gi.Kyulkwa, 1, False)
+            lineString = lineString & HLeft(gi.Kyulkwa, 1, False)
             gi.gRange = Trim(giRow("gi_etc13") & "")
-            tmpIlyun = tmpIlyun & HLeft(gi.gRange, 2, False)
+            lineString = lineString & HLeft(gi.gRange, 2, False)
             gi.Hap1 = giRow("gi_1hap")
-            tmpIlyun = tmpIlyun & HLeft(gi.Hap1, 10, False)
+            lineString = lineString & HLeft(gi.Hap1, 10, False)
             gi.Hap2 = giRow("gi_2hap")
-            tmpIlyun = tmpIlyun & HLeft(gi.Hap2, 10, False)
+            lineString = lineString & HLeft(gi.Hap2, 10, False)
             gi.Chung = giRow("gi_chung")
-            tmpIlyun = tmpIlyun & HLeft(gi.Chung, 10, False)
+            lineString = lineString & HLeft(gi.Chung, 10, False)
             gi.gasanYul = giRow("gi_gasanyul")
-            tmpIlyun = tmpIlyun & HLeft(gi.gasanYul, 3, False)
+            lineString = lineString & HLeft(gi.gasanYul, 3, False)
 
-            sw01.WriteLine(tmpIlyun)
+            sw01.WriteLine(lineString)
 
             ' One 22-character line (10+5+1+6) per kept diagnosis, in the same order as sangArr.
             i = 1
             Do While i <= UBound(sangArr)
 
-                tmpIlyun = ""
+                lineString = ""
                 gs.ChungguNO = Trim(chungNo)
-                tmpIlyun = HLeft(gs.ChungguNO, 10, False)
+                lineString = HLeft(gs.ChungguNO, 10, False)
                 gs.Ilyun = VB.Format(Val(giRow("gi_ilyun")), "00000")
-                tmpIlyun = tmpIlyun & HLeft(gs.Ilyun, 5, False)
+                lineString = lineString & HLeft(gs.Ilyun, 5, False)
                 gs.skGubun = sangArr(i).skGubun
-                tmpIlyun = tmpIlyun & HLeft(gs.skGubun, 1, False)
+                lineString = lineString & HLeft(gs.skGubun, 1, False)
                 gs.skCode = Trim(sangArr(i).skCode)
-                tmpIlyun = tmpIlyun & HLeft(gs.skCode, 6, False)
+                lineString = lineString & HLeft(gs.skCode, 6, False)
 
-                sw02.WriteLine(tmpIlyun)
+                sw02.WriteLine(lineString)
 
                 i = i + 1
 
@@ -679,56 +679,56 @@ Partial Public Class frmEDIReady
                         Exit Sub
                     End If
 
-                    tmpIlyun = ""
+                    lineString = ""
                     gn.ChungguNO = Trim(chungNo)
-                    tmpIlyun = HLeft(gn.ChungguNO, 10, False)
+                    lineString = HLeft(gn.ChungguNO, 10, False)
                     gn.Ilyun = VB.Format(Val(giRow("gi_ilyun")), "00000")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Ilyun, 5, False)
+                    lineString = lineString & HLeft(gn.Ilyun, 5, False)
                     ' The written codes come from gn_ehcode and gn_emcode. The ordering uses
                     ' gn_hcode and gn_mcode.
                     gn.hCode = Trim(gnRow.Item("gn_ehcode") & "")
                     gn.mCode = Trim(gnRow.Item("gn_emcode") & "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.hCode, 2, False)
-                    tmpIlyun = tmpIlyun & HLeft(gn.mCode, 2, False)
+                    lineString = lineString & HLeft(gn.hCode, 2, False)
+                    lineString = lineString & HLeft(gn.mCode, 2, False)
                     gn.LineNO = VB.Format(Val(gnRow.Item("gn_dup")), "0000")
-                    tmpIlyun = tmpIlyun & HLeft(gn.LineNO, 4, False)
+                    lineString = lineString & HLeft(gn.LineNO, 4, False)
                     gn.Yakgu = Trim(gnRow.Item("gn_yakgu") & "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Yakgu, 1, False)
+                    lineString = lineString & HLeft(gn.Yakgu, 1, False)
                     gn.yCode = Trim(gnRow.Item("gn_ycode") & "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.yCode, 9, False)
+                    lineString = lineString & HLeft(gn.yCode, 9, False)
                     gn.Myung = GetStr(HLeft(Trim(gnRow.Item("gn_myung") & ""), 70, False), 0)
-                    tmpIlyun = tmpIlyun & HLeft(gn.Myung, 70, False)
+                    lineString = lineString & HLeft(gn.Myung, 70, False)
                     gn.Gigan = Trim(gnRow.Item("gn_symd") & "") & Trim(gnRow.Item("gn_eymd") & "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Gigan, 16, False)
+                    lineString = lineString & HLeft(gn.Gigan, 16, False)
                     gn.Gasan = Trim(gnRow.Item("gn_gasangu") & "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Gasan, 1, False)
+                    lineString = lineString & HLeft(gn.Gasan, 1, False)
                     ' Formatting and then dropping the dot leaves two implied decimals. For
                     ' example, 1234.5 gives "00001234.50" and then "0000123450", which is 10
                     ' characters.
                     gn.Danga = Replace(VB.Format(Val(gnRow.Item("gn_danga")), "00000000.00"), ".", "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Danga, 10, False)
+                    lineString = lineString & HLeft(gn.Danga, 10, False)
                     ' 1.5 gives "00001.50" and then "0000150", which is 7 characters.
                     gn.Ilto = Replace(VB.Format(Val(gnRow.Item("gn_ilto")), "00000.00"), ".", "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Ilto, 7, False)
+                    lineString = lineString & HLeft(gn.Ilto, 7, False)
                     ' The "000" format has no decimal point, so fractions are rounded away. For
                     ' example, 2.6 gives "003".
                     gn.Chongto = Replace(VB.Format(Val(gnRow.Item("gn_chongto")), "000"), ".", "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Chongto, 3, False)
+                    lineString = lineString & HLeft(gn.Chongto, 3, False)
                     ' Val is not applied here. A numeric 15000 gives "0000015000".
                     gn.Kumak = Replace(VB.Format(gnRow.Item("gn_kumak"), "0000000000"), ".", "")
-                    tmpIlyun = tmpIlyun & HLeft(gn.Kumak, 10, False)
+                    lineString = lineString & HLeft(gn.Kumak, 10, False)
                     ' The four 8-wide fields are always blank. With them, each M020.3 line's
                     ' widths sum to 182.
                     gn.DRT = ""
-                    tmpIlyun = tmpIlyun & HLeft(gn.DRT, 8, False)
+                    lineString = lineString & HLeft(gn.DRT, 8, False)
                     gn.DLT = ""
-                    tmpIlyun = tmpIlyun & HLeft(gn.DLT, 8, False)
+                    lineString = lineString & HLeft(gn.DLT, 8, False)
                     gn.DRB = ""
-                    tmpIlyun = tmpIlyun & HLeft(gn.DRB, 8, False)
+                    lineString = lineString & HLeft(gn.DRB, 8, False)
                     gn.DLB = ""
-                    tmpIlyun = tmpIlyun & HLeft(gn.DLB, 8, False)
+                    lineString = lineString & HLeft(gn.DLB, 8, False)
 
-                    sw03.WriteLine(tmpIlyun)
+                    sw03.WriteLine(lineString)
 
                 Next
 
@@ -764,34 +764,34 @@ Partial Public Class frmEDIReady
                     End If
 
 
-                    tmpIlyun = ""
+                    lineString = ""
                     ge.ChungguNO = Trim(chungNo)
-                    tmpIlyun = HLeft(ge.ChungguNO, 10, False)
+                    lineString = HLeft(ge.ChungguNO, 10, False)
                     ge.Ilyun = VB.Format(Val(giRow("gi_ilyun")), "00000")
-                    tmpIlyun = tmpIlyun & HLeft(ge.Ilyun, 5, False)
+                    lineString = lineString & HLeft(ge.Ilyun, 5, False)
                     ' Eight date characters plus the 5-digit number fill 13. For example, gyobu 12
                     ' gives ge_ymd & "00012".
                     ge.Gyobu = Trim(geRow.Item("ge_ymd") & "") & VB.Format(Val(geRow.Item("ge_gyobu") & ""), "00000")
-                    tmpIlyun = tmpIlyun & HLeft(ge.Gyobu, 13, False)
+                    lineString = lineString & HLeft(ge.Gyobu, 13, False)
                     ge.Ilsu = VB.Format(Val(geRow.Item("ge_ilsu")), "000")
-                    tmpIlyun = tmpIlyun & HLeft(ge.Ilsu, 3, False)
+                    lineString = lineString & HLeft(ge.Ilsu, 3, False)
                     ge.LineNO = VB.Format(Val(geRow.Item("ge_dup")), "0000")
-                    tmpIlyun = tmpIlyun & HLeft(ge.LineNO, 4, False)
+                    lineString = lineString & HLeft(ge.LineNO, 4, False)
                     ge.Yakgu = Trim(geRow.Item("ge_yakgu") & "")
-                    tmpIlyun = tmpIlyun & HLeft(ge.Yakgu, 1, False)
+                    lineString = lineString & HLeft(ge.Yakgu, 1, False)
                     ge.yCode = Trim(geRow.Item("ge_ycode") & "")
-                    tmpIlyun = tmpIlyun & HLeft(ge.yCode, 9, False)
+                    lineString = lineString & HLeft(ge.yCode, 9, False)
                     ge.Myung = GetStr(HLeft(Trim(geRow.Item("ge_ysmyung") & ""), 70, False), 0)
-                    tmpIlyun = tmpIlyun & HLeft(ge.Myung, 70, False)
+                    lineString = lineString & HLeft(ge.Myung, 70, False)
                     ' Same implied two decimals as in M020.3. For example, 0.5 gives "0000050".
                     ge.hToyak = Replace(VB.Format(Val(geRow.Item("ge_ilto")), "00000.00"), ".", "")
-                    tmpIlyun = tmpIlyun & HLeft(ge.hToyak, 7, False)
+                    lineString = lineString & HLeft(ge.hToyak, 7, False)
                     ge.Haesu = VB.Format(Val(geRow.Item("ge_haesu")), "00")
-                    tmpIlyun = tmpIlyun & HLeft(ge.Haesu, 2, False)
+                    lineString = lineString & HLeft(ge.Haesu, 2, False)
                     ge.Chongto = VB.Format(Val(geRow.Item("ge_chongto")), "000")
-                    tmpIlyun = tmpIlyun & HLeft(ge.Chongto, 3, False)
+                    lineString = lineString & HLeft(ge.Chongto, 3, False)
 
-                    sw04.WriteLine(tmpIlyun)
+                    sw04.WriteLine(lineString)
                 Next
 
             End If
@@ -822,13 +822,13 @@ Partial Public Class frmEDIReady
                         Exit Sub
                     End If
 
-                    tmpIlyun = ""
+                    lineString = ""
                     gc.ChungguNO = Trim(chungNo)
-                    tmpIlyun = HLeft(gc.ChungguNO, 10, False)
+                    lineString = HLeft(gc.ChungguNO, 10, False)
                     gc.Ilyun = VB.Format(Val(giRow("gi_ilyun")), "00000")
-                    tmpIlyun = tmpIlyun & HLeft(gc.Ilyun, 5, False)
+                    lineString = lineString & HLeft(gc.Ilyun, 5, False)
                     gc.spGubun = Trim(gcRow.Item("gc_spgubun") & "")
-                    tmpIlyun = tmpIlyun & HLeft(gc.spGubun, 1, False)
+                    lineString = lineString & HLeft(gc.spGubun, 1, False)
                     gc.Gyobu = ""
 
                     ' Gyobu is carried only for spGubun "3" or "4", and the line number only for
@@ -837,22 +837,22 @@ Partial Public Class frmEDIReady
                         gc.Gyobu = Trim(gcRow.Item("gc_etc1") & "")
                     End If
 
-                    tmpIlyun = tmpIlyun & HLeft(gc.Gyobu, 13, False)
+                    lineString = lineString & HLeft(gc.Gyobu, 13, False)
                     gc.LineNO = "0000"
 
                     If Trim(gc.spGubun) = "2" Or Trim(gc.spGubun) = "3" Then
                         gc.LineNO = VB.Format(Val(gcRow.Item("gc_gndup")), "0000")
                     End If
 
-                    tmpIlyun = tmpIlyun & HLeft(gc.LineNO, 4, False)
+                    lineString = lineString & HLeft(gc.LineNO, 4, False)
                     gc.spCode = Trim(gcRow.Item("gc_spcode") & "")
-                    tmpIlyun = tmpIlyun & HLeft(gc.spCode, 5, False)
+                    lineString = lineString & HLeft(gc.spCode, 5, False)
                     ' Line breaks become spaces so each remark stays on one line of M020.5.
                     gc.Chamgo = GetStr(HLeft(Replace(Trim(gcRow.Item("gc_chamgo") & ""), vbCrLf, " "), 700, False), 0)
 
-                    tmpIlyun = tmpIlyun & HLeft(gc.Chamgo, 700, False)
+                    lineString = lineString & HLeft(gc.Chamgo, 700, False)
 
-                    sw05.WriteLine(tmpIlyun)
+                    sw05.WriteLine(lineString)
 
                 Next
 
