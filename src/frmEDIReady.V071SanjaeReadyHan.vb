@@ -54,17 +54,17 @@ Partial Public Class frmEDIReady
 
         If IlyunAdd_Han("08", "") = True Then
             ErrLog2("ChungNoSave", False)
-            Dim cBuf As String = ChungNoSave("08", "", chasuR)
-            ErrLog2("ChungNoSave==" + cBuf, False)
+            Dim ChungNo As String = ChungNoSave("08", "", chasuR)
+            ErrLog2("ChungNoSave==" + ChungNo, False)
             lblinfo.Text = "한방산재 EDI 준비작업(" & wsRec.Setup77 & ")"
 
             Dim SaveVer As String
 
             Select Case UCase(deR.dbGubun)
                 Case "S"
-                    sBuffer = Trim(deR.dbYm) & Format(Val(cBuf), "0000")
+                    sBuffer = Trim(deR.dbYm) & Format(Val(ChungNo), "0000")
                 Case "F"
-                    sBuffer = Trim(deR.dbYm) & "A" & Format(Val(cBuf), "000")
+                    sBuffer = Trim(deR.dbYm) & "A" & Format(Val(ChungNo), "000")
                 Case Else
                     Exit Sub
             End Select
