@@ -52,8 +52,8 @@ Partial Public Class frmEDIReady
 
             If IlyunAdd_Han("07", tmpKiho) = True Then
                 ErrLog2("ChungNoSave", False)
-                Dim data As New clsCalculateStructure.chasuRecord
-                chaSu = ChungNoSave("07", tmpKiho, data)
+                Dim chasuR As New clsCalculateStructure.chasuRecord
+                chaSu = ChungNoSave("07", tmpKiho, chasuR)
                 ErrLog2("ChungNoSave==" & chaSu, False)
 
                 jaboGetGunsu = GunsuCheck("07", tmpKiho)
