@@ -43,7 +43,7 @@ Partial Public Class frmEDIReady
         Dim C086() As SangV086
         Dim jcnt As Integer
 
-        Dim ChasuNO As clsCalculateStructure.chasuRecord
+        Dim chasuR As clsCalculateStructure.chasuRecord
 
         Dim ChungNO As String
         Dim GCheck As String
@@ -79,7 +79,7 @@ Partial Public Class frmEDIReady
         ' Val drops any padding, and the "0000" format makes four digits. For example, 12 becomes
         ' "0012", so the six-character year-month plus this fills the 10-character ChungguNO used
         ' in every record.
-        ChungNO = ChungNoSave("07", "", ChasuNO)
+        ChungNO = ChungNoSave("07", "", chasuR)
         ErrLog2("ChungNoSave==" & ChungNO, False)
 
         '--------------------------------------------------------------
