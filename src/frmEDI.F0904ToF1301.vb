@@ -311,113 +311,113 @@ Partial Public Class frmEDI
     End Sub
 
     Private Sub F1301Save(LineRec As String)
-        Dim Tymd As String = ""
+        Dim sVersion As String = ""
         Dim JupsuNo As String = ""
-        Dim Siknyeon As String = ""
-        Dim versionNo As String = ""
-        Dim yoyangSayu As String = ""
-        Dim yoyangGigwan As String = ""
-        Dim yoyangByungwon As String = ""
-        Dim MillyunSayu As String = ""
-        Dim gwamokName As String = ""
-        Dim Person As String = ""
+        Dim Tymd As String = ""
+        Dim jChasu As String = ""
+        Dim Seosik As String = ""
+        Dim yoyangKiho As String = ""
+        Dim yoyangName As String = ""
+        Dim jiwonCode As String = ""
+        Dim ChungguNo As String = ""
+        Dim bojongGubun As String = ""
         Dim sSQL As String = ""
 
-        Dim Baljubunho As String = ""
-        Dim Chungulyunho As String = ""
-        Dim seolchiDate As String = ""
-        Dim gaggongsa As String = ""
-        Dim sDounggidongui As String = ""
-        Dim versionno1 As String = ""
-        Dim Gigoyak As String = ""
-        Dim sChungguNo As String = ""
-        Dim sDeocunumber As String = ""
+        Dim Eymd As String = ""
+        Dim simsaChasu As String = ""
+        Dim docuNumber As String = ""
+        Dim damdangBuseo As String = ""
+        Dim damdangJa As String = ""
+        Dim chIlyun As String = ""
+        Dim damdangTel As String = ""
+        Dim Chamgo As String = ""
+        Dim tongboja As String = ""
 
         ' The first three characters are this record's version code, and the layout below is
         ' chosen by it.
-        Tymd = Trim(HLeft(LineRec, 3, False))
+        sVersion = Trim(HLeft(LineRec, 3, False))
 
         ' These fields exist only in some layouts. They are reset so layouts without them store
         ' empty strings.
-        Baljubunho = ""
-        seolchiDate = ""
-        gaggongsa = ""
-        sDounggidongui = ""
-        Gigoyak = ""
-        sDeocunumber = ""
+        Eymd = ""
+        docuNumber = ""
+        damdangBuseo = ""
+        damdangJa = ""
+        damdangTel = ""
+        tongboja = ""
 
-        Select Case Trim(Tymd)
+        Select Case Trim(sVersion)
             ' The string comparison sends every three-digit code from "081" up to this layout.
-            ' Codes below "065" match no branch, so only Tymd is set and a row of empty fields is
+            ' Codes below "065" match no branch, so only sVersion is set and a row of empty fields is
             ' still written.
             Case Is >= "081"
-                versionNo = Trim(HMid(LineRec, 4, 8, False))
-                Siknyeon = Trim(HMid(LineRec, 12, 8, False))
-                yoyangSayu = Trim(HMid(LineRec, 20, 4, False))
+                jChasu = Trim(HMid(LineRec, 4, 8, False))
+                Tymd = Trim(HMid(LineRec, 12, 8, False))
+                Seosik = Trim(HMid(LineRec, 20, 4, False))
                 JupsuNo = Trim(HMid(LineRec, 24, 7, False))                '접수번호
-                versionno1 = Trim(HMid(LineRec, 31, 3, False))
-                yoyangGigwan = Trim(HMid(LineRec, 34, 8, False))
-                yoyangByungwon = Trim(HMid(LineRec, 42, 50, False))
-                MillyunSayu = Trim(HMid(LineRec, 92, 2, False))
-                Chungulyunho = Trim(HMid(LineRec, 94, 8, False))
-                gwamokName = Trim(HMid(LineRec, 102, 10, False))
-                Person = Trim(HMid(LineRec, 112, 1, False))
-                sDeocunumber = Trim(HMid(LineRec, 113, 35, False))
-                sChungguNo = Trim(HMid(LineRec, 148, 350, False))
+                chIlyun = Trim(HMid(LineRec, 31, 3, False))
+                yoyangKiho = Trim(HMid(LineRec, 34, 8, False))
+                yoyangName = Trim(HMid(LineRec, 42, 50, False))
+                jiwonCode = Trim(HMid(LineRec, 92, 2, False))
+                simsaChasu = Trim(HMid(LineRec, 94, 8, False))
+                ChungguNo = Trim(HMid(LineRec, 102, 10, False))
+                bojongGubun = Trim(HMid(LineRec, 112, 1, False))
+                tongboja = Trim(HMid(LineRec, 113, 35, False))
+                Chamgo = Trim(HMid(LineRec, 148, 350, False))
 
             Case "066", "067", "068"
-                versionNo = Trim(HMid(LineRec, 4, 8, False))
-                Siknyeon = Trim(HMid(LineRec, 12, 8, False))
-                yoyangSayu = Trim(HMid(LineRec, 20, 4, False))
+                jChasu = Trim(HMid(LineRec, 4, 8, False))
+                Tymd = Trim(HMid(LineRec, 12, 8, False))
+                Seosik = Trim(HMid(LineRec, 20, 4, False))
                 JupsuNo = Trim(HMid(LineRec, 24, 7, False))                '접수번호
-                versionno1 = Trim(HMid(LineRec, 31, 3, False))
+                chIlyun = Trim(HMid(LineRec, 31, 3, False))
                 ' The 066 to 068 layouts have an 8-character field at 34, which pushes the later
                 ' fields 8 columns right of the 081 layout.
-                Baljubunho = Trim(HMid(LineRec, 34, 8, False))
-                yoyangGigwan = Trim(HMid(LineRec, 42, 8, False))
-                yoyangByungwon = Trim(HMid(LineRec, 50, 50, False))
-                MillyunSayu = Trim(HMid(LineRec, 100, 2, False))
-                Chungulyunho = Trim(HMid(LineRec, 102, 8, False))
-                gwamokName = Trim(HMid(LineRec, 110, 10, False))
-                Person = Trim(HMid(LineRec, 120, 1, False))
-                seolchiDate = Trim(HMid(LineRec, 121, 60, False))
-                gaggongsa = Trim(HMid(LineRec, 181, 35, False))
-                sDounggidongui = Trim(HMid(LineRec, 216, 35, False))
-                Gigoyak = Trim(HMid(LineRec, 251, 20, False))
-                sChungguNo = Trim(HMid(LineRec, 271, 350, False))
+                Eymd = Trim(HMid(LineRec, 34, 8, False))
+                yoyangKiho = Trim(HMid(LineRec, 42, 8, False))
+                yoyangName = Trim(HMid(LineRec, 50, 50, False))
+                jiwonCode = Trim(HMid(LineRec, 100, 2, False))
+                simsaChasu = Trim(HMid(LineRec, 102, 8, False))
+                ChungguNo = Trim(HMid(LineRec, 110, 10, False))
+                bojongGubun = Trim(HMid(LineRec, 120, 1, False))
+                docuNumber = Trim(HMid(LineRec, 121, 60, False))
+                damdangBuseo = Trim(HMid(LineRec, 181, 35, False))
+                damdangJa = Trim(HMid(LineRec, 216, 35, False))
+                damdangTel = Trim(HMid(LineRec, 251, 20, False))
+                Chamgo = Trim(HMid(LineRec, 271, 350, False))
 
             Case "065"
-                versionNo = Trim(HMid(LineRec, 4, 8, False))
-                Siknyeon = Trim(HMid(LineRec, 12, 8, False))
-                yoyangSayu = Trim(HMid(LineRec, 20, 4, False))
+                jChasu = Trim(HMid(LineRec, 4, 8, False))
+                Tymd = Trim(HMid(LineRec, 12, 8, False))
+                Seosik = Trim(HMid(LineRec, 20, 4, False))
                 JupsuNo = Trim(HMid(LineRec, 24, 7, False))              '접수번호
-                versionno1 = Trim(HMid(LineRec, 31, 3, False))
-                Baljubunho = Trim(HMid(LineRec, 34, 8, False))
-                yoyangGigwan = Trim(HMid(LineRec, 42, 8, False))
-                yoyangByungwon = Trim(HMid(LineRec, 50, 50, False))
-                MillyunSayu = Trim(HMid(LineRec, 100, 2, False))
-                Chungulyunho = Trim(HMid(LineRec, 102, 8, False))
+                chIlyun = Trim(HMid(LineRec, 31, 3, False))
+                Eymd = Trim(HMid(LineRec, 34, 8, False))
+                yoyangKiho = Trim(HMid(LineRec, 42, 8, False))
+                yoyangName = Trim(HMid(LineRec, 50, 50, False))
+                jiwonCode = Trim(HMid(LineRec, 100, 2, False))
+                simsaChasu = Trim(HMid(LineRec, 102, 8, False))
                 ' 065 differs from 066 to 068 only here, where this field is 12 wide instead of
                 ' 10. Every later offset is therefore two greater.
-                gwamokName = Trim(HMid(LineRec, 110, 12, False))
-                Person = Trim(HMid(LineRec, 122, 1, False))
-                seolchiDate = Trim(HMid(LineRec, 123, 60, False))
-                gaggongsa = Trim(HMid(LineRec, 183, 35, False))
-                sDounggidongui = Trim(HMid(LineRec, 218, 35, False))
-                Gigoyak = Trim(HMid(LineRec, 253, 20, False))
-                sChungguNo = Trim(HMid(LineRec, 273, 350, False))
+                ChungguNo = Trim(HMid(LineRec, 110, 12, False))
+                bojongGubun = Trim(HMid(LineRec, 122, 1, False))
+                docuNumber = Trim(HMid(LineRec, 123, 60, False))
+                damdangBuseo = Trim(HMid(LineRec, 183, 35, False))
+                damdangJa = Trim(HMid(LineRec, 218, 35, False))
+                damdangTel = Trim(HMid(LineRec, 253, 20, False))
+                Chamgo = Trim(HMid(LineRec, 273, 350, False))
         End Select
 
         ' The result is stored as a quoted text value.
-        sChungguNo = GetStr(sChungguNo, 0)
+        Chamgo = GetStr(Chamgo, 0)
 
         sSQL = " REPLACE INTO f1301 "
         sSQL = sSQL & " ( f1301_jchasu, f1301_tymd, f1301_seosik, f1301_jupsuno, f1301_chilyun, f1301_version, f1301_eymd, f1301_yoyangkiho, f1301_yoyangname, f1301_jiwoncode, f1301_simsachasu, "
         sSQL = sSQL & " f1301_chungguno, f1301_bojonggubun, f1301_docunumber, f1301_damdangbuseo, f1301_damdangja, f1301_damdangtel, f1301_chamgo, f1301_tongboja )  "
         sSQL = sSQL & " VALUES ( "
-        sSQL = sSQL & " '" & SqlText(versionNo) & "', '" & SqlText(Siknyeon) & "', '" & SqlText(yoyangSayu) & "', '" & SqlText(JupsuNo) & "', '" & SqlText(versionno1) & "', '" & SqlText(Tymd) & "', '" & SqlText(Baljubunho) & "', '" & SqlText(yoyangGigwan) & "', '" & SqlText(yoyangByungwon) & "', "
-        sSQL = sSQL & " '" & SqlText(MillyunSayu) & "', '" & SqlText(Chungulyunho) & "', '" & SqlText(gwamokName) & "', '" & SqlText(Person) & "', '" & SqlText(seolchiDate) & "', '" & SqlText(gaggongsa) & "', '" & SqlText(sDounggidongui) & "', '" & SqlText(Gigoyak) & "', "
-        sSQL = sSQL & " '" & SqlText(sChungguNo) & "', '" & SqlText(sDeocunumber) & "' ) "
+        sSQL = sSQL & " '" & SqlText(jChasu) & "', '" & SqlText(Tymd) & "', '" & SqlText(Seosik) & "', '" & SqlText(JupsuNo) & "', '" & SqlText(chIlyun) & "', '" & SqlText(sVersion) & "', '" & SqlText(Eymd) & "', '" & SqlText(yoyangKiho) & "', '" & SqlText(yoyangName) & "', "
+        sSQL = sSQL & " '" & SqlText(jiwonCode) & "', '" & SqlText(simsaChasu) & "', '" & SqlText(ChungguNo) & "', '" & SqlText(bojongGubun) & "', '" & SqlText(docuNumber) & "', '" & SqlText(damdangBuseo) & "', '" & SqlText(damdangJa) & "', '" & SqlText(damdangTel) & "', "
+        sSQL = sSQL & " '" & SqlText(Chamgo) & "', '" & SqlText(tongboja) & "' ) "
 
         My_EXECUTE(myCon, sSQL, WSREC.DBDir)
     End Sub
