@@ -33,9 +33,9 @@ Partial Public Class frmEDI
         '접수할 화일이 존재시 화일을 연다
         Dim strFileName As String
         Dim nFileNum As Integer
-        Dim temp1301 As modEDIResult.I0301
-        Dim temp03012 As modEDIResult.I0302
-        Dim temp1303 As modEDIResult.I0303
+        Dim udtI0301 As modEDIResult.I0301
+        Dim udtI0302 As modEDIResult.I0302
+        Dim udtI0303 As modEDIResult.I0303
         Dim FileData As String
 
         Dim I0301Sinno As String = ""
@@ -57,7 +57,7 @@ Partial Public Class frmEDI
             Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             Do While rf.Peek() > -1
                 FileData = rf.ReadLine
-                With temp1301
+                With udtI0301
                     ' Field positions are 1-based and contiguous: each start is the previous start
                     ' plus its width, for example 10+4=14 and 14+7=21. Moving one field shifts
                     ' every field after it.
@@ -134,7 +134,7 @@ Partial Public Class frmEDI
             Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             Do While rf.Peek() > -1
                 FileData = rf.ReadLine
-                With temp03012
+                With udtI0302
                     .JupsuNO = HLeft(FileData, 8, False)
                     .SimsaChasu = HMid(FileData, 9, 1, False)
                     .mIlyun = HMid(FileData, 10, 5, False)
@@ -168,7 +168,7 @@ Partial Public Class frmEDI
             Using rf As New System.IO.StreamReader(strFileName, System.Text.Encoding.GetEncoding("ks_c_5601-1987"))
             While rf.Peek() > -1
                 FileData = rf.ReadLine
-                With temp1303
+                With udtI0303
                     .JupsuNO = HLeft(FileData, 8, False)
                     .SimsaChasu = HMid(FileData, 9, 1, False)
                     .mIlyun = HMid(FileData, 10, 5, False)
