@@ -486,8 +486,8 @@ Partial Public Class frmEDI
             ' The dot makes fileDir the database and the rest the table name, built from the batch
             ' row plus the period. For example, fileDir "abc12", sde "1", gubun "2", chasu "3" and
             ' uym "123456" give abc12.gi123123456.
-            Dim TaleguiFileName As String = fileDir + ".gi" + sdeGubun + Gubun + WSChasu + uym
-            SqlCmd = " UPDATE " & TaleguiFileName & " SET "
+            Dim giTable As String = fileDir + ".gi" + sdeGubun + Gubun + WSChasu + uym
+            SqlCmd = " UPDATE " & giTable & " SET "
             SqlCmd += " gi_beforeilyun = '" & EscapeSql(Ilyun) & "', "
             SqlCmd += " gi_jupsuno = '" & EscapeSql(acNumber) & "', "
             SqlCmd += " gi_sayu = '" & EscapeSql(Sayu) & "' "
