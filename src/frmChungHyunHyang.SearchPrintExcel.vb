@@ -252,7 +252,7 @@ Partial Public Class frmChungHyunHyang
         ' dbGFile suffix.
         Call baseLoad()
 
-        Dim point1 As Boolean = False
+        Dim dataFound As Boolean = False
         ivR.Initialize()
         With ivR
             .Seosik = "G101"
@@ -274,14 +274,14 @@ Partial Public Class frmChungHyunHyang
             .Pymd = Format(Now(), "yyyyMMdd")
             .hosDaepyo = WKSREC(deR.dbSaup).Daepyo
 
-            If Me.dataLoad(deR.dbSYuhyung) Then point1 = True
+            If Me.dataLoad(deR.dbSYuhyung) Then dataFound = True
             ' The end type is loaded only when it differs from the start type, so one type is
             ' never counted twice. The search succeeds if either load finds data.
             If Trim(deR.dbSYuhyung) <> Trim(deR.dbEYuhyung) Then
-                If Me.dataLoad(deR.dbEYuhyung) Then point1 = True
+                If Me.dataLoad(deR.dbEYuhyung) Then dataFound = True
             End If
 
-            jogunSet = point1
+            jogunSet = dataFound
         End With
 
     End Function
