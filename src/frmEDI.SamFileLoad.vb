@@ -19,7 +19,7 @@ Partial Public Class frmEDI
     ''' been passed on and the file has been deleted.
     ''' </summary>
     Private Function samFileLoad(ByVal samFile As String, ByVal sForm As String) As Boolean
-        Dim liGood As Integer
+        Dim linesRead As Integer
         Dim ss As StreamReader
         Dim sdata As String = ""
         Dim idx As Long
@@ -51,7 +51,7 @@ Partial Public Class frmEDI
             sdata = ""
             sdata = ss.ReadLine
 
-            liGood = liGood + 1
+            linesRead = linesRead + 1
 
             ' An unmatched sForm saves nothing, but the line is still counted and the file is
             ' still deleted.
@@ -203,7 +203,7 @@ Partial Public Class frmEDI
 
             End Select
 
-            Bar.Value = CLng((liGood / numLines) * 100)
+            Bar.Value = CLng((linesRead / numLines) * 100)
             Bar.Text = Bar.Value & "%"
 
         End While
