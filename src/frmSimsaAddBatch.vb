@@ -261,11 +261,8 @@ Public Class frmSimsaAddBatch
 
             ' 금액 is 일투 × 총투 × 단가 before rounding. For example, 2 × 5 × 120 = 1,200.
             Dim kumak As Double = ilto * chongto * myDanga
-            Dim Rnd1 As Short = 0
-            Dim Rnd2 As Boolean = False
-            Dim Rnd3 As String = ""
 
-            Dim dKumak As Double = cspModCommon.modCommon.RoundD(kumak, Rnd1, Rnd2, Rnd3)
+            Dim dKumak As Double = cspModCommon.modCommon.RoundD(kumak, 0, False, "")
 
             Dim sCha As Double = 0
             sanHanga = 0
