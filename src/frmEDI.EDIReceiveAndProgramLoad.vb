@@ -353,10 +353,10 @@ Partial Public Class frmEDI
 
             Case 5404
                 Call SamFileRead()
-                Dim frm5403 As frmEDICARDecision = New frmEDICARDecision With {
+                Dim frm5404 As frmEDICARDecision = New frmEDICARDecision With {
                     .Seosik = "N150"
                 }
-                frm5403.Show()
+                frm5404.Show()
 
             Case 6001
                 Dim frmF As frmSimsaList = New frmSimsaList()
