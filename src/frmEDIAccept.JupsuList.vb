@@ -228,9 +228,9 @@ Partial Public Class frmEDIAccept
         Dim SQL As String = ""
         Dim DT As DataTable
         Dim Gubun As String
-        Dim JupsuNO As String
+        Dim JinYm As String
         Dim ChungguNO As String
-        Dim JupsuNO2 As String
+        Dim JupNO As String
         Dim Chunggu As String
         Dim Bojonggubun As String
         Dim Jupgubun As String
@@ -272,12 +272,12 @@ Partial Public Class frmEDIAccept
             Dim Idx As Long = 0
             For Each row As DataRow In DT.Rows
                 Gubun = Trim(row.Item("f0102_gubun") & "")
-                JupsuNO2 = Trim(row.Item("f0102_jupnum") & "")
+                JupNO = Trim(row.Item("f0102_jupnum") & "")
                 ChungguNO = Trim(row.Item("f0102_chnum") & "")
-                JupsuNO = Trim(row.Item("f0102_ym") & "")
+                JinYm = Trim(row.Item("f0102_ym") & "")
                 ' If no treatment month is stored, the claim number's first six characters are
                 ' used, which is the same prefix the claim-date filter compares.
-                If Trim(JupsuNO) = "" Then JupsuNO = Strings.Left(ChungguNO, 6)
+                If Trim(JinYm) = "" Then JinYm = Strings.Left(ChungguNO, 6)
                 Chunggu = Trim(row.Item("f0102_chunggu") & "")
                 ' An empty claim type is treated as "0" before lookup.
                 If Trim(Chunggu) = "" Then Chunggu = "0"
@@ -293,11 +293,11 @@ Partial Public Class frmEDIAccept
                 YoyangNO = Trim(row.Item("f0102_yoyangnum") & "")
                 ' These are declared with an initializer inside the loop, so each row starts empty
                 ' instead of keeping the previous row's values.
-                Dim Sayu As String = ""
-                Dim Bigo As String = ""
-                Dim Yuhyung As String = ""
-                Dim WeiGu As String = ""
-                Call ChasuSeek(ChungguNO, Sayu, Bigo, Yuhyung, WeiGu, YoyangNO, "", "", "")
+                Dim Saup As String = ""
+                Dim Weibgu As String = ""
+                Dim Hanbang As String = ""
+                Dim dbWeek As String = ""
+                Call ChasuSeek(ChungguNO, Saup, Weibgu, Hanbang, dbWeek, YoyangNO, "", "", "")
                 ' Only gubun "7AT", in any case, counts as a receipt. Every other value shows as a
                 ' return, in line with the print query.
                 If VB.UCase(Gubun) = "7AT" Then
@@ -308,14 +308,14 @@ Partial Public Class frmEDIAccept
                     .Cells(Idx, 0).ForeColor = Color.Red
                 End If
                 ' The receipt number is zero-padded to seven digits.
-                .Cells(Idx, 1).Text = Format(Val(Trim(JupsuNO2)), "0000000")
+                .Cells(Idx, 1).Text = Format(Val(Trim(JupNO)), "0000000")
                 .Cells(Idx, 2).Text = Trim(ChungguNO)
-                .Cells(Idx, 3).Text = Format(Val(JupsuNO), "0000-00")
-                .Cells(Idx, 4).Text = dbWeekSeek(WeiGu)
+                .Cells(Idx, 3).Text = Format(Val(JinYm), "0000-00")
+                .Cells(Idx, 4).Text = dbWeekSeek(dbWeek)
                 .Cells(Idx, 5).Text = ChungguSeek(Chunggu)
                 .Cells(Idx, 6).Text = YuhyungSeek(Bojonggubun)
-                .Cells(Idx, 7).Text = Format(Val(Trim(Sayu)), "00")
-                .Cells(Idx, 8).Text = WeibguSeek(Bigo, Yuhyung)
+                .Cells(Idx, 7).Text = Format(Val(Trim(Saup)), "00")
+                .Cells(Idx, 8).Text = WeibguSeek(Weibgu, Hanbang)
                 .Cells(Idx, 9).Text = JupsuGubunSeek(Jupgubun, False)
                 .Cells(Idx, 10).Text = Dtrim(Junsong)
                 .Cells(Idx, 11).Text = SinGubunSeek(Singubun)
