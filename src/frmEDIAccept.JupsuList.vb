@@ -88,7 +88,7 @@ Partial Public Class frmEDIAccept
         Dim Saup As String = ""
         Dim Week As String = ""
         Dim WeiGu As String = ""
-        Dim PolicyNo As String = ""
+        Dim YoyangNO As String = ""
         Dim Chamgo As String = ""
         Dim IlyunCD As String = ""
         Dim Sayu As String = ""
@@ -117,7 +117,7 @@ Partial Public Class frmEDIAccept
             SutakKiho = Trim(.Cells(e.Row, 12).Text)
             GunSu = Trim(.Cells(e.Row, 13).Text)
             Chung = Trim(.Cells(e.Row, 14).Text)
-            PolicyNo = Trim(.Cells(e.Row, 15).Text)
+            YoyangNO = Trim(.Cells(e.Row, 15).Text)
         End With
 
         ' A row with no receipt date or no send type shows nothing. The panel stays cleared from
@@ -134,7 +134,7 @@ Partial Public Class frmEDIAccept
         End If
         DT = Nothing
 
-        lblYoyangKiho.Text = Trim(PolicyNo)
+        lblYoyangKiho.Text = Trim(YoyangNO)
         lblJupsuYmd.Text = Dtrim(Junsong)
         ' Code "0" gets the same meaning as in the print query's CASE.
         If Trim(SingBn) = "0" Then lblSinGubun.Text = "EDI 접수시 변환오류반송" Else lblSinGubun.Text = "요양급여비용청구"
