@@ -81,9 +81,9 @@ Partial Public Class frmEDISutakSimsa
             ' Column 10 holds the amount formatted with "#,###", so zero shows as an empty cell.
             ' An empty or non-numeric cell is stored as 0.
             Dim TObonmin As Single = CSng(If(IsNumeric(.Cells(.ActiveRowIndex, 10).Value), CDec(.Cells(.ActiveRowIndex, 10).Value), 0D))
-            Dim Jungunmber As String = Replace(Trim(.Cells(.ActiveRowIndex, 17).Value), "-", "")
+            Dim jGyobu As String = Replace(Trim(.Cells(.ActiveRowIndex, 17).Value), "-", "")
             ' For example, 1234567890123 becomes "교부번호(12345678-90123) - " followed by the name.
-            Dim Sayu As String = "교부번호(" & Format(myVal(Jungunmber), "00000000-00000") & ") - " & YHteacode
+            Dim Sayu As String = "교부번호(" & Format(myVal(jGyobu), "00000000-00000") & ") - " & YHteacode
             ' Pads the serial for storage. For example, "12" becomes "00012".
             mIlyun = Format(myVal(mIlyun), "00000")
 
@@ -97,7 +97,7 @@ Partial Public Class frmEDISutakSimsa
                               " op_sayu, op_chumbu, op_balymd, op_user, op_bunryu, op_saup, op_etc1, " & _
                               " op_etc2, op_etc3 ) "
                 .SQL = .SQL & " VALUES ( "
-                .SQL = .SQL & " '" & SqlLiteral(Chasu) & "', '" & SqlLiteral(jupsuNO) & "', '" & SqlLiteral(mcNumber) & "', '" & SqlLiteral(simsaChasu) & "', '" & SqlLiteral(TYmd) & "', '" & SqlLiteral(mIlyun) & "', '" & SqlLiteral(Jungunmber) & "', " & _
+                .SQL = .SQL & " '" & SqlLiteral(Chasu) & "', '" & SqlLiteral(jupsuNO) & "', '" & SqlLiteral(mcNumber) & "', '" & SqlLiteral(simsaChasu) & "', '" & SqlLiteral(TYmd) & "', '" & SqlLiteral(mIlyun) & "', '" & SqlLiteral(jGyobu) & "', " & _
                               " '" & SqlLiteral(Julnum) & "', '" & SqlLiteral(YoyangKiho) & "', '', '" & SqlLiteral(suName) & "', '" & SqlLiteral(weibgu) & "' , " & TObonmin & ", 0, " & _
                               " '" & SqlLiteral(Sayu) & "', '', '', '', '', '" & SqlLiteral(SaupNO) & "', '', " & _
                               " '', '' ) "
