@@ -135,8 +135,8 @@ Partial Public Class frmEDISutakSimsa
         Dim wkDamdangJa As String = ""
         Dim wkDamdangTel As String = ""
         Dim wkChamgo As String = ""
-        Dim SaupNo As String = ""
-        Dim SousaYY As String = ""
+        Dim ChungguNO As String = ""
+        Dim Hanbang As String = ""
         Dim Saup As String = ""
         Dim Weibgu As String = ""
         Dim chasu As String = ""
@@ -197,7 +197,7 @@ Partial Public Class frmEDISutakSimsa
 
         ' The ChasuSeek lookup runs only when f0901_chungguno is not blank.
         If Trim(wkChungguNO) <> "" Then
-            SaupNo = wkChungguNO
+            ChungguNO = wkChungguNO
             Dim wkEtc1 As String = ""
             Dim wkEtc2 As String = ""
             Dim wkEtc3 As String = ""
@@ -205,7 +205,7 @@ Partial Public Class frmEDISutakSimsa
 
             ' When ChasuSeek returns False, lblSaup, lblWeibgu and lblChasu keep the empty text
             ' set by Clear.
-            If ChasuSeek(SaupNo, Saup, Weibgu, SousaYY, wkEtc1, wkEtc2, chasu, wkEtc3, wkEtc4) = True Then
+            If ChasuSeek(ChungguNO, Saup, Weibgu, Hanbang, wkEtc1, wkEtc2, chasu, wkEtc3, wkEtc4) = True Then
                 lblSaup.Text = Saup
                 ' Only "1" shows inpatient; any other value, including blank, shows outpatient.
                 If Trim(Weibgu) = "1" Then
