@@ -38,7 +38,7 @@ Partial Public Class frmChungMyungdan
         Dim Ar_Neu As String
         Dim chChanging As Boolean
         Dim strData As String
-        Dim motherRe As modChunggu.chungRecord = Nothing
+        Dim chungR As modChunggu.chungRecord = Nothing
         Dim DRS() As DataRow
         Dim BunRows As DataRow
 
@@ -200,7 +200,7 @@ Partial Public Class frmChungMyungdan
                     End If
                     ' The row Tag is used as a chungRecord, so SpreadDisplay must have set it for
                     ' every row.
-                    motherRe = .Rows(inC).Tag
+                    chungR = .Rows(inC).Tag
 
                     ' For codes H and C/E/F, the value is looked up through nMsgDisSeek with class
                     ' "1" or "3". Any other code is copied from the cell as it stands.
@@ -208,30 +208,30 @@ Partial Public Class frmChungMyungdan
 
                         Case "H"
                             Ar_Red = "1"
-                            Ar_Jumin = motherRe.Jumin
-                            Ar_startYmd = Replace(motherRe.Startymd, "-", "")
-                            Ar_Name = motherRe.Suname
-                            motherRe.Gongsang = modChunggu.nMsgDisSeek(Ar_Red, Ar_Jumin, Ar_startYmd, Ar_Name, "", "")
+                            Ar_Jumin = chungR.Jumin
+                            Ar_startYmd = Replace(chungR.Startymd, "-", "")
+                            Ar_Name = chungR.Suname
+                            chungR.Gongsang = modChunggu.nMsgDisSeek(Ar_Red, Ar_Jumin, Ar_startYmd, Ar_Name, "", "")
 
                         Case "C", "E", "F"
                             Ar_Red = "3"
-                            Ar_Jumin = motherRe.Jumin
-                            Ar_startYmd = Replace(motherRe.Startymd, "-", "")
-                            Ar_Name = motherRe.Suname
-                            motherRe.Gongsang = modChunggu.nMsgDisSeek(Ar_Red, Ar_Jumin, Ar_startYmd, Ar_Name, "", "")
+                            Ar_Jumin = chungR.Jumin
+                            Ar_startYmd = Replace(chungR.Startymd, "-", "")
+                            Ar_Name = chungR.Suname
+                            chungR.Gongsang = modChunggu.nMsgDisSeek(Ar_Red, Ar_Jumin, Ar_startYmd, Ar_Name, "", "")
 
                         Case Else
-                            motherRe.Gongsang = Trim(.Cells(inC, .Columns("공상1").Index).Value)
+                            chungR.Gongsang = Trim(.Cells(inC, .Columns("공상1").Index).Value)
                     End Select
 
                     ' A "0" is treated as no value, so it matches an insurer value that is blank.
-                    If Trim(motherRe.Gongsang) = "0" Then motherRe.Gongsang = ""
+                    If Trim(chungR.Gongsang) = "0" Then chungR.Gongsang = ""
                     ' 세부내역일 경우 서버에 입력값 조회하여 비교하기
                     If careSeek = True Then
                         ' 실급여 입력 값이면... 2018.01.17
                         chChanging = False
                         ' Only types 04 and 05 send requests to the insurer.
-                        Ar_Neu = Trim(motherRe.Yuhyung)
+                        Ar_Neu = Trim(chungR.Yuhyung)
 
                         If Ar_Neu = "04" Or Ar_Neu = "05" Then
                             ' The end-date check uses today, or the stay's end date if that is
@@ -241,19 +241,19 @@ Partial Public Class frmChungMyungdan
                             ' for today.
                             strData = Format(Now.Date, "yyyyMMdd")
 
-                            If Trim(motherRe.Endymd) <> "" Then
-                                If Trim(motherRe.Endymd) < Trim(strData) Then _
-                                        strData = motherRe.Endymd
+                            If Trim(chungR.Endymd) <> "" Then
+                                If Trim(chungR.Endymd) < Trim(strData) Then _
+                                        strData = chungR.Endymd
                             End If
 
                             ' This is the eligibility request for the stay start date. On failure
                             ' the row is flagged and the remaining comparisons are skipped.
-                            If (_frmChungGu.careRequest(crObject, sSaup, motherRe.Jumin, motherRe.Suname,
-                                            Replace(motherRe.Startymd, "-", ""), motherRe.Jinchal,
-                                            motherRe.motherJumin, motherRe.motherName)) Then
-                                motherRe.scrR = _frmChungGu.careRead(sSaup, motherRe.Chart, motherRe.Jinchal,
-                                                         Replace(motherRe.Startymd, "-", ""), motherRe.Jumin,
-                                                         motherRe.Suname)
+                            If (_frmChungGu.careRequest(crObject, sSaup, chungR.Jumin, chungR.Suname,
+                                            Replace(chungR.Startymd, "-", ""), chungR.Jinchal,
+                                            chungR.motherJumin, chungR.motherName)) Then
+                                chungR.scrR = _frmChungGu.careRead(sSaup, chungR.Chart, chungR.Jinchal,
+                                                         Replace(chungR.Startymd, "-", ""), chungR.Jumin,
+                                                         chungR.Suname)
                             Else
                                 chChanging = True
                                 GoTo exNext
@@ -261,102 +261,102 @@ Partial Public Class frmChungMyungdan
 
 
                             ' This is the eligibility request for the end date chosen above.
-                            If (_frmChungGu.careRequest(crObject, sSaup, motherRe.Jumin, motherRe.Suname,
-                                            Replace(strData, "-", ""), motherRe.Jinchal, motherRe.motherJumin,
-                                            motherRe.motherName)) Then
-                                motherRe.ecrR = _frmChungGu.careRead(sSaup, motherRe.Chart, motherRe.Jinchal,
-                                                         Replace(strData, "-", ""), motherRe.Jumin, motherRe.Suname)
+                            If (_frmChungGu.careRequest(crObject, sSaup, chungR.Jumin, chungR.Suname,
+                                            Replace(strData, "-", ""), chungR.Jinchal, chungR.motherJumin,
+                                            chungR.motherName)) Then
+                                chungR.ecrR = _frmChungGu.careRead(sSaup, chungR.Chart, chungR.Jinchal,
+                                                         Replace(strData, "-", ""), chungR.Jumin, chungR.Suname)
                             Else
                                 chChanging = True
                                 GoTo exNext
                             End If
                         End If
 
-                        .Cells(inC, .Columns("취득일자2").Index).Text = modCommon.Dtrim(motherRe.scrR.Chymd)
-                        .Cells(inC, .Columns("취득일자2").Index).Tag = motherRe.scrR.disRegPrsonText
-                        .Cells(inC, .Columns("유형2").Index).Text = Trim(motherRe.scrR.Yuhyung)
+                        .Cells(inC, .Columns("취득일자2").Index).Text = modCommon.Dtrim(chungR.scrR.Chymd)
+                        .Cells(inC, .Columns("취득일자2").Index).Tag = chungR.scrR.disRegPrsonText
+                        .Cells(inC, .Columns("유형2").Index).Text = Trim(chungR.scrR.Yuhyung)
 
                         ' This block compares the hospital's record with the insurer's state at
                         ' the stay start. The block at the "3" columns compares the insurer's
                         ' start state with its end state.
-                        If Trim(motherRe.Yuhyung) <> Trim(motherRe.scrR.Yuhyung) Then
+                        If Trim(chungR.Yuhyung) <> Trim(chungR.scrR.Yuhyung) Then
                             changingSpread(inC, .Columns("유형2").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("종별2").Index).Text = modCommon.CodeMyungSeek("종별", motherRe.scrR.Jongbl, False, "", False)
+                        .Cells(inC, .Columns("종별2").Index).Text = modCommon.CodeMyungSeek("종별", chungR.scrR.Jongbl, False, "", False)
 
-                        If Trim(motherRe.Jongbl) <> Trim(motherRe.scrR.Jongbl) Then
+                        If Trim(chungR.Jongbl) <> Trim(chungR.scrR.Jongbl) Then
                             changingSpread(inC, .Columns("종별2").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("사업기호2").Index).Text = Trim(motherRe.scrR.Saupkiho)
+                        .Cells(inC, .Columns("사업기호2").Index).Text = Trim(chungR.scrR.Saupkiho)
 
-                        If Trim(motherRe.Saupkiho) <> Trim(motherRe.scrR.Saupkiho) Then
+                        If Trim(chungR.Saupkiho) <> Trim(chungR.scrR.Saupkiho) Then
                             changingSpread(inC, .Columns("사업기호2").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("공상2").Index).Text = Trim(motherRe.scrR.Gongsang) & " " &
-                                                                    modCommon.CodeMyungSeek("공상", motherRe.scrR.Gongsang, False, "", False)
+                        .Cells(inC, .Columns("공상2").Index).Text = Trim(chungR.scrR.Gongsang) & " " &
+                                                                    modCommon.CodeMyungSeek("공상", chungR.scrR.Gongsang, False, "", False)
 
-                        If Trim(motherRe.Gongsang) <> Trim(motherRe.scrR.Gongsang) Then
+                        If Trim(chungR.Gongsang) <> Trim(chungR.scrR.Gongsang) Then
                             changingSpread(inC, .Columns("공상2").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("자격시작일2").Index).Text = modCommon.Dtrim(motherRe.scrR.Symd)
-                        .Cells(inC, .Columns("자격종료일2").Index).Text = modCommon.Dtrim(motherRe.scrR.Eymd)
-                        .Cells(inC, .Columns("급여제한일2").Index).Text = modCommon.Dtrim(motherRe.scrR.Resymd)
-                        .Cells(inC, .Columns("급여제한구분2").Index).Text = Trim(motherRe.scrR.resGubun) & " " &
+                        .Cells(inC, .Columns("자격시작일2").Index).Text = modCommon.Dtrim(chungR.scrR.Symd)
+                        .Cells(inC, .Columns("자격종료일2").Index).Text = modCommon.Dtrim(chungR.scrR.Eymd)
+                        .Cells(inC, .Columns("급여제한일2").Index).Text = modCommon.Dtrim(chungR.scrR.Resymd)
+                        .Cells(inC, .Columns("급여제한구분2").Index).Text = Trim(chungR.scrR.resGubun) & " " &
                                                                             clsCalcModule.getResGubunName(
-                                                                                motherRe.scrR.resGubun)
+                                                                                chungR.scrR.resGubun)
 
-                        .Cells(inC, .Columns("취득일자3").Index).Text = modCommon.Dtrim(motherRe.ecrR.Chymd)
-                        .Cells(inC, .Columns("취득일자3").Index).Tag = motherRe.ecrR.disRegPrsonText
-                        .Cells(inC, .Columns("유형3").Index).Text = Trim(motherRe.ecrR.Yuhyung)
+                        .Cells(inC, .Columns("취득일자3").Index).Text = modCommon.Dtrim(chungR.ecrR.Chymd)
+                        .Cells(inC, .Columns("취득일자3").Index).Tag = chungR.ecrR.disRegPrsonText
+                        .Cells(inC, .Columns("유형3").Index).Text = Trim(chungR.ecrR.Yuhyung)
 
-                        If Trim(motherRe.scrR.Yuhyung) <> Trim(motherRe.ecrR.Yuhyung) Then
+                        If Trim(chungR.scrR.Yuhyung) <> Trim(chungR.ecrR.Yuhyung) Then
                             changingSpread(inC, .Columns("유형3").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("종별3").Index).Text = modCommon.CodeMyungSeek("종별", motherRe.ecrR.Jongbl, False, "", False)
+                        .Cells(inC, .Columns("종별3").Index).Text = modCommon.CodeMyungSeek("종별", chungR.ecrR.Jongbl, False, "", False)
 
-                        If Trim(motherRe.scrR.Jongbl) <> Trim(motherRe.ecrR.Jongbl) Then
+                        If Trim(chungR.scrR.Jongbl) <> Trim(chungR.ecrR.Jongbl) Then
                             changingSpread(inC, .Columns("종별3").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("사업기호3").Index).Text = Trim(motherRe.ecrR.Saupkiho)
+                        .Cells(inC, .Columns("사업기호3").Index).Text = Trim(chungR.ecrR.Saupkiho)
 
-                        If Trim(motherRe.scrR.Saupkiho) <> Trim(motherRe.ecrR.Saupkiho) Then
+                        If Trim(chungR.scrR.Saupkiho) <> Trim(chungR.ecrR.Saupkiho) Then
                             changingSpread(inC, .Columns("사업기호3").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("공상3").Index).Text = Trim(motherRe.ecrR.Gongsang) & " " &
-                                                                    modCommon.CodeMyungSeek("공상", motherRe.ecrR.Gongsang, False, "", False)
+                        .Cells(inC, .Columns("공상3").Index).Text = Trim(chungR.ecrR.Gongsang) & " " &
+                                                                    modCommon.CodeMyungSeek("공상", chungR.ecrR.Gongsang, False, "", False)
 
-                        If Trim(motherRe.scrR.Gongsang) <> Trim(motherRe.ecrR.Gongsang) Then
+                        If Trim(chungR.scrR.Gongsang) <> Trim(chungR.ecrR.Gongsang) Then
                             changingSpread(inC, .Columns("공상3").Index)
                             chChanging = True
                         End If
 
-                        .Cells(inC, .Columns("자격시작일3").Index).Text = modCommon.Dtrim(motherRe.ecrR.Symd)
-                        .Cells(inC, .Columns("자격종료일3").Index).Text = modCommon.Dtrim(motherRe.ecrR.Eymd)
-                        .Cells(inC, .Columns("급여제한일3").Index).Text = modCommon.Dtrim(motherRe.ecrR.Resymd)
+                        .Cells(inC, .Columns("자격시작일3").Index).Text = modCommon.Dtrim(chungR.ecrR.Symd)
+                        .Cells(inC, .Columns("자격종료일3").Index).Text = modCommon.Dtrim(chungR.ecrR.Eymd)
+                        .Cells(inC, .Columns("급여제한일3").Index).Text = modCommon.Dtrim(chungR.ecrR.Resymd)
 
-                        If Trim(motherRe.scrR.Resymd) <> Trim(motherRe.ecrR.Resymd) Then
+                        If Trim(chungR.scrR.Resymd) <> Trim(chungR.ecrR.Resymd) Then
                             changingSpread(inC, .Columns("급여제한일3").Index)
                             chChanging = True
                         End If
 
                         .Cells(inC, .Columns("급여제한구분3").Index).Text =
-                            Trim(motherRe.ecrR.resGubun) & " " & clsCalcModule.getResGubunName(motherRe.ecrR.resGubun)
+                            Trim(chungR.ecrR.resGubun) & " " & clsCalcModule.getResGubunName(chungR.ecrR.resGubun)
 
-                        If Trim(motherRe.scrR.resGubun) <> Trim(motherRe.ecrR.resGubun) Then
+                        If Trim(chungR.scrR.resGubun) <> Trim(chungR.ecrR.resGubun) Then
                             changingSpread(inC, .Columns("급여제한구분3").Index)
                             chChanging = True
                         End If
@@ -380,8 +380,8 @@ exNext:
 
                         ' The button turns salmon when the registration text differs between the
                         ' start and end checks.
-                        btnC.ButtonColor = If(Trim(motherRe.scrR.disRegPrsonText) <>
-                                              Trim(motherRe.ecrR.disRegPrsonText), Color.LightSalmon, Color.White)
+                        btnC.ButtonColor = If(Trim(chungR.scrR.disRegPrsonText) <>
+                                              Trim(chungR.ecrR.disRegPrsonText), Color.LightSalmon, Color.White)
 
                         .Cells(inC, .Columns("세부내역").Index).CellType = btnC
                     Else
