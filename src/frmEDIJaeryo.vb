@@ -1065,17 +1065,17 @@ Public Class frmEDIJaeryo
     ''' cell as 1. Example: 10000 for 4 gives 2500.
     ''' </summary>
     Private Sub DangaGaesan(ByVal Row As Integer)
-        Dim Inung As Integer
+        Dim InCnt As Integer
         Dim inKumak As Double = 0
 
         With sprLineList.Sheets(0)
             If IsNumeric(.Cells(Row, 10).Value) Then
-                Inung = .Cells(Row, 10).Value
+                InCnt = .Cells(Row, 10).Value
             Else
-                Inung = 1
+                InCnt = 1
             End If
-            If Inung < 1 Then
-                Inung = 1
+            If InCnt < 1 Then
+                InCnt = 1
                 .Cells(Row, 10).Value = 1
             End If
 
@@ -1083,7 +1083,7 @@ Public Class frmEDIJaeryo
                 ' CInt turns the price into a whole number before the division.
                 inKumak = CInt(.Cells(Row, 11).Value)
             End If
-            Dim gDanga As Double = inKumak / Inung
+            Dim gDanga As Double = inKumak / InCnt
             .Cells(Row, 12).Value = RoundD(gDanga, 0, True, "")
         End With
 
