@@ -159,10 +159,10 @@ Partial Public Class frmDetail2
     Private Sub sprYs_CellDoubleClick(sender As Object, e As CellClickEventArgs) Handles sprYs.CellDoubleClick
         If e.ColumnHeader = True Then Exit Sub
 
-        Dim GuanCode As String
-        Dim Guan As String
-        Dim DuDay As String
-        Dim DuNo As String
+        Dim ysCode As String
+        Dim yCode As String
+        Dim Myung As String
+        Dim Yakgu As String
         Dim sheetIndex As Integer
 
         If deR.dbYuhyung = "08" Then
@@ -175,14 +175,14 @@ Partial Public Class frmDetail2
 
         ' These cells are read by fixed position (1, 2, 21, 22), not by column name, so moving a
         ' column breaks this lookup.
-        Guan = ysSheet.Cells(e.Row, 1).Text
+        yCode = ysSheet.Cells(e.Row, 1).Text
 
         ' Rows labelled "교부번호:" or "점검번호:", and blank rows, carry no history and are skipped.
-        If (Trim(Guan) = "교부번호:" Or Trim(Guan) = "점검번호:" Or Trim(Guan) = "") Then GoTo SubExit
+        If (Trim(yCode) = "교부번호:" Or Trim(yCode) = "점검번호:" Or Trim(yCode) = "") Then GoTo SubExit
 
-        DuDay = ysSheet.Cells(e.Row, 2).Text
-        GuanCode = ysSheet.Cells(e.Row, 21).Text
-        DuNo = ysSheet.Cells(e.Row, 22).Text
+        Myung = ysSheet.Cells(e.Row, 2).Text
+        ysCode = ysSheet.Cells(e.Row, 21).Text
+        Yakgu = ysSheet.Cells(e.Row, 22).Text
 
         ysSheet = Nothing
 
@@ -194,7 +194,7 @@ Partial Public Class frmDetail2
 
             ' The history dialog opens only when GyQuery returns True. It appears at the mouse
             ' position.
-            If oFrm.GyQuery(Guan, DuDay, DuNo, GuanCode) Then
+            If oFrm.GyQuery(yCode, Myung, Yakgu, ysCode) Then
                 .ShowDialog()
             End If
         End With
