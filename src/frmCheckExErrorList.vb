@@ -26,7 +26,7 @@ Public Class frmCheckExErrorList
         Dim exR As New modChunggu.exErrorListRecord
         Dim RecCount As Integer = 0
         Dim cwSheet As SheetView = sprExList.ActiveSheet
-        Dim Spc As String
+        Dim sql As String
 
         ' Old rows are cleared first so a reload never mixes with the previous list.
         If cwSheet.RowCount > 0 Then
@@ -36,9 +36,9 @@ Public Class frmCheckExErrorList
         cwSheet = Nothing
 
         Try
-            Spc = " SELECT * FROM exerrorlist "
-            Spc = Spc & " WHERE eel_dc <> '1' "
-            Dim DT As DataTable = modCommon.My_SELECT(modCommon.myCon, Spc, modCommon.WSREC.DBDir)
+            sql = " SELECT * FROM exerrorlist "
+            sql = sql & " WHERE eel_dc <> '1' "
+            Dim DT As DataTable = modCommon.My_SELECT(modCommon.myCon, sql, modCommon.WSREC.DBDir)
 
             ' With no rows the grid stays empty and False is returned. listLoad ignores the result
             ' either way.
