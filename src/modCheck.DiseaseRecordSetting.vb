@@ -10,7 +10,7 @@ Partial Module modCheck
     'diseaseRecord 설정
     '==========================================================================================================================
     Private Function diseaseRecordSetting(ByRef dsR() As diseaseRecord, ByRef jsR() As jsRecord, swR As swRecord, Weibgu As String, Ymd As String, itR As ittRecord) As Boolean
-        Dim longHam As Boolean = False
+        Dim isChadungKiho As Boolean = False
 
         Dim tempR As diseaseRecord
 
@@ -165,11 +165,11 @@ NextStep:
                         If UCase(swR.testWorkStatus) = "FIRST" And Trim(tempR.specialCode) = "" Then
                             tempR.specialCode = "F029"
                         End If
-                        longHam = 본인부담차등특정기호여부(tempR.specialCode)
+                        isChadungKiho = 본인부담차등특정기호여부(tempR.specialCode)
                         ' FIRST keeps only codes the check accepts, and LAST drops those same
                         ' codes.
-                        If (UCase(swR.testWorkStatus) = "FIRST" And Not longHam) _
-                            Or (UCase(swR.testWorkStatus) = "LAST" And longHam) _
+                        If (UCase(swR.testWorkStatus) = "FIRST" And Not isChadungKiho) _
+                            Or (UCase(swR.testWorkStatus) = "LAST" And isChadungKiho) _
                             Then
                             Continue For
                         End If
