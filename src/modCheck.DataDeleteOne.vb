@@ -17,7 +17,7 @@ Partial Module modCheck
         Dim dataTable As DataTable
         Dim giData As cspCalculateStructure.clsCalculateStructure.giRecord
 
-        Dim itKko As Integer = 0
+        Dim Cnt As Integer = 0
 
         sql = " SELECT *, " & Decryptsql("gi_jumin", "gijumin") & " FROM gi" & dbGFile & " "
         sql = sql & " WHERE gi_week = '" & dbWeek & "' "
@@ -92,7 +92,7 @@ Partial Module modCheck
         For Each row As DataRow In dataTable.Rows
 
             giData = giReadFromRs(row)
-            itKko = 1
+            Cnt = 1
 
             If Trim(giData.Yuhyung) < "05" Then giData.Saupkiho = "0"
 
@@ -101,7 +101,7 @@ Partial Module modCheck
                     sql = " UPDATE gt" & dbGFile & " SET "
                     sql = sql & " gt_noontoyak = gt_noontoyak - " & giData.Kigan & ", "
                     sql = sql & " gt_noonilsu = gt_noonilsu - " & giData.Ilsu & ", "
-                    sql = sql & " gt_nooncnt = gt_nooncnt - " & itKko & ", "
+                    sql = sql & " gt_nooncnt = gt_nooncnt - " & Cnt & ", "
                     sql = sql & " gt_noonchong = gt_noonchong - " & giData.Chong & ", "
                     sql = sql & " gt_noonbon = gt_noonbon - " & giData.Bon & ", "
                     sql = sql & " gt_noonchung = gt_noonchung - " & giData.Chung & ", "
@@ -133,7 +133,7 @@ Partial Module modCheck
                     sql = " UPDATE gt" & dbGFile & " SET "
                     sql = sql & " gt_aektoyak = gt_aektoyak - " & giData.Kigan & ", "
                     sql = sql & " gt_aekilsu = gt_aekilsu - " & giData.Ilsu & ", "
-                    sql = sql & " gt_aekcnt = gt_aekcnt - " & itKko & ", "
+                    sql = sql & " gt_aekcnt = gt_aekcnt - " & Cnt & ", "
                     sql = sql & " gt_aekchong = gt_aekchong - " & giData.Chong & ", "
                     sql = sql & " gt_aekbon = gt_aekbon - " & giData.Bon & ", "
                     sql = sql & " gt_aekchung = gt_aekchung - " & giData.Chung & ", "
@@ -165,7 +165,7 @@ Partial Module modCheck
                     sql = " UPDATE gt" & dbGFile & " SET"
                     sql = sql & " gt_oldtoyak = gt_oldtoyak - " & giData.Kigan & ", "
                     sql = sql & " gt_oldilsu = gt_oldilsu - " & giData.Ilsu & ", "
-                    sql = sql & " gt_oldcnt = gt_oldcnt - " & itKko & ", "
+                    sql = sql & " gt_oldcnt = gt_oldcnt - " & Cnt & ", "
                     sql = sql & " gt_oldchong = gt_oldchong - " & giData.Chong & ", "
                     sql = sql & " gt_oldbon = gt_oldbon - " & giData.Bon & ", "
                     sql = sql & " gt_oldchung = gt_oldchung - " & giData.Chung & ", "
@@ -197,7 +197,7 @@ Partial Module modCheck
                     sql = " UPDATE gt" & dbGFile & " SET"
                     sql = sql & " gt_santoyak = gt_santoyak - " & giData.Kigan & ", "
                     sql = sql & " gt_sanilsu = gt_sanilsu - " & giData.Ilsu & ", "
-                    sql = sql & " gt_sancnt = gt_sancnt - " & itKko & ", "
+                    sql = sql & " gt_sancnt = gt_sancnt - " & Cnt & ", "
                     sql = sql & " gt_sanchong = gt_sanchong - " & giData.Chong & ", "
                     sql = sql & " gt_sanbon = gt_sanbon - " & giData.Bon & ", "
                     sql = sql & " gt_sanchung = gt_sanchung - " & giData.Chung & ", "
@@ -229,7 +229,7 @@ Partial Module modCheck
                     sql = " UPDATE gt" & dbGFile & " SET"
                     sql = sql & " gt_yultoyak = gt_yultoyak - " & giData.Kigan & ", "
                     sql = sql & " gt_yulilsu = gt_yulilsu - " & giData.Ilsu & ", "
-                    sql = sql & " gt_yulcnt = gt_yulcnt - " & itKko & ", "
+                    sql = sql & " gt_yulcnt = gt_yulcnt - " & Cnt & ", "
                     sql = sql & " gt_yulchong = gt_yulchong - " & giData.Chong & ", "
                     sql = sql & " gt_yulbon = gt_yulbon - " & giData.Bon & ", "
                     sql = sql & " gt_yulchung = gt_yulchung - " & giData.Chung & ", "
