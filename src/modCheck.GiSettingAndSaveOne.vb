@@ -818,14 +818,14 @@ Partial Module modCheck
             If Not ((UCase(WSREC.Setup242) = "Y" And Trim(giSaveVariable.giR.Chymd) >= Trim(WSREC.Setup162)) Or (UCase(WSREC.Setup242) = "P" And Trim(giSaveVariable.giR.Chymd) >= Trim(WSREC.Setup162) And Trim(giSaveVariable.ccR.itR.It14) = "9")) _
                         And Not (UCase(WKSREC(giSaveVariable.giR.Saup).kSetup4) = "Y" And Trim(giSaveVariable.giR.Chymd) >= "20200101") _
                         And UCase(giSaveVariable.iR.Sw30) <> "S" And UCase(giSaveVariable.iR.itVCode) <> "Z002" And UCase(giSaveVariable.iR.itVCode) <> "Z005" And UCase(giSaveVariable.iR.itVCode) <> "Z007" And UCase(giSaveVariable.iR.itVCode) <> "Z009" Then
-                Dim CJ As String
-                CJ = ""
+                Dim errorCode As String
+                errorCode = ""
                 ' Bon is checked without ibwonRoomBonKumak and chunaBonKumak and restored only
                 ' after LimitCheck passes. On failure the function exits with the error code
-                ' LimitCheck left in CJ.
+                ' LimitCheck left in errorCode.
                 giSaveVariable.giR.Bon = giSaveVariable.giR.Bon - giSaveVariable.iR.totR.ibwonRoomBonKumak - giSaveVariable.iR.totR.chunaBonKumak
-                If Not LimitCheck(odeR, giSaveVariable.giR, giSaveVariable.iR.kbysR, giSaveVariable.ccR.itR.It4, CJ, giSaveVariable.ccR.itR.It14, giSaveVariable.ccR.itR.It15, giSaveVariable.ccR.itR.chAuto) Then
-                    errorRecordInsert(odeR.elR, odeR.eclR, "A", CJ, odeR.eclR(myVal(CJ)).errorName, If(giSaveVariable.giR.Weibgu = "1", giSaveVariable.giR.Chymd, giSaveVariable.giR.Inymd))
+                If Not LimitCheck(odeR, giSaveVariable.giR, giSaveVariable.iR.kbysR, giSaveVariable.ccR.itR.It4, errorCode, giSaveVariable.ccR.itR.It14, giSaveVariable.ccR.itR.It15, giSaveVariable.ccR.itR.chAuto) Then
+                    errorRecordInsert(odeR.elR, odeR.eclR, "A", errorCode, odeR.eclR(myVal(errorCode)).errorName, If(giSaveVariable.giR.Weibgu = "1", giSaveVariable.giR.Chymd, giSaveVariable.giR.Inymd))
                     Exit Function
                 Else
                     giSaveVariable.giR.Bon = giSaveVariable.giR.Bon + giSaveVariable.iR.totR.ibwonRoomBonKumak + giSaveVariable.iR.totR.chunaBonKumak
