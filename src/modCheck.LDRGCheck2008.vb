@@ -30,7 +30,7 @@ Partial Module modCheck
             ibmd1 = ""
             LndomiYmd = ""
 
-            Dim SearchYmd As String = "0"
+            Dim ldrgClass As String = "0"
 
             errorCodes = ""
 
@@ -49,14 +49,14 @@ Partial Module modCheck
                 errorCodes = clsCalculate.errorCodeMerge(errorCodes, "98")
                 Chk = False
             Else
-                SearchYmd = Trim(ccR.itR.It6)
+                ldrgClass = Trim(ccR.itR.It6)
 
                 ' For tHanbang, a Jaboyn of "4" forces the group-code path whatever It6 holds.
                 If tHanbang And Trim(ccR.itR.Jaboyn) = "4" Then
-                    SearchYmd = "1"
+                    ldrgClass = "1"
                 End If
 
-                Select Case Trim(SearchYmd)
+                Select Case Trim(ldrgClass)
                     Case "1", "2"
                         ccR.cclR.ldrgYmd = Trim(ccR.itR.Teymd)
 

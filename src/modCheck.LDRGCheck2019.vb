@@ -13,7 +13,7 @@ Partial Module modCheck
         Dim jsrYmd As String
         Dim previsitYmd As String
         Dim spyGubun As String
-        Dim Spyymd As String
+        Dim ldrgClass As String
         Dim Spytext As String
         Dim specifyYmd As String
 
@@ -21,7 +21,7 @@ Partial Module modCheck
 
         sw = ""
         previsitYmd = ""
-        Spyymd = "0"
+        ldrgClass = "0"
         Spytext = ""
         specifyYmd = ""
         errorCodes = ""
@@ -38,12 +38,12 @@ Partial Module modCheck
             errorCodes = clsCalculate.errorCodeMerge(errorCodes, "98")
             Return False
         End If
-        Spyymd = Trim(ccR.itR.It6)      '2020,06 진정치료 =0,경증=1,중등증2,중증3
+        ldrgClass = Trim(ccR.itR.It6)      '2020,06 진정치료 =0,경증=1,중등증2,중증3
         '2020,10 한방 경증 =1
-        If (tHanbang = True) And (Trim(ccR.itR.Jaboyn) = "4") Then Spyymd = "1"
+        If (tHanbang = True) And (Trim(ccR.itR.Jaboyn) = "4") Then ldrgClass = "1"
         ' Only classes "1" to "3" are handled. Any other value reaches klResult, which is never
         ' assigned, so the function returns False with no error code.
-        Select Case Trim(Spyymd)
+        Select Case Trim(ldrgClass)
             Case "1", "2"
                 ccR.cclR.ldrgYmd = Trim(ccR.itR.Teymd)   '겉 ldrg 일자
                 ' Falls back to Eymd when Teymd is blank.
