@@ -212,9 +212,9 @@ Partial Public Class frmEDISutakJungsan
             lblJChasu.Text = fR.JChasu
             lblYeonNO.Text = fR.YeonNO
 
-            Dim LoSJaGubun As String = Trim(.Item("f0701_bogubun") & "")
+            Dim boGubun As String = Trim(.Item("f0701_bogubun") & "")
             ' Codes other than 4, 5 and 9 leave the label blank, as Clear set it.
-            Select Case LoSJaGubun
+            Select Case boGubun
                 Case "4"
                     lblBoGubun.Text = "보험"
                 Case "5"
