@@ -118,7 +118,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim Milyun As String
         Dim YOYflds As String
         Dim OGubun As String = ""
-        Dim OSMunjin As String
+        Dim SQL As String
         Dim Knum As String
         Dim Kgubun As String
         Dim Sokc As Single
@@ -186,17 +186,17 @@ Partial Public Class frmEDIBohoSimsa
 
             ' With MySQL REPLACE, a row that collides on the table's primary or unique key is
             ' deleted and this one inserted, instead of raising an error.
-            OSMunjin = " REPLACE INTO op "
-            OSMunjin = OSMunjin & " ( op_num, op_jupnum, op_mcnum, op_schasu, op_tymd, op_milyun, op_gyobu, op_julnum, op_yoyangno, op_jinpart, op_suname, op_weibgu, op_kumak1, "
-            OSMunjin = OSMunjin & " op_kumak2, op_sayu, op_chumbu, op_balymd, op_user, op_bunryu, op_saup, op_etc1, op_etc2, op_etc3 ) "
-            OSMunjin = OSMunjin & " VALUES ( "
+            SQL = " REPLACE INTO op "
+            SQL = SQL & " ( op_num, op_jupnum, op_mcnum, op_schasu, op_tymd, op_milyun, op_gyobu, op_julnum, op_yoyangno, op_jinpart, op_suname, op_weibgu, op_kumak1, "
+            SQL = SQL & " op_kumak2, op_sayu, op_chumbu, op_balymd, op_user, op_bunryu, op_saup, op_etc1, op_etc2, op_etc3 ) "
+            SQL = SQL & " VALUES ( "
             ' There are 23 values in column-list order. Knum goes to op_gyobu, the padded line to
             ' op_julnum, Remark to op_sayu and YBuni to op_etc1.
-            OSMunjin = OSMunjin & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', "
-            OSMunjin = OSMunjin & " '" & SqlText(Milyun) & "', '" & SqlText(Knum) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', "
-            OSMunjin = OSMunjin & " '" & SqlText(Kgubun) & "' , " & Sokc & ", " & Boha & ", '" & SqlText(Remark) & "', '', '', '', '', "
-            OSMunjin = OSMunjin & " '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
-            My_EXECUTE(myCon, OSMunjin, "")
+            SQL = SQL & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', "
+            SQL = SQL & " '" & SqlText(Milyun) & "', '" & SqlText(Knum) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', "
+            SQL = SQL & " '" & SqlText(Kgubun) & "' , " & Sokc & ", " & Boha & ", '" & SqlText(Remark) & "', '', '', '', '', "
+            SQL = SQL & " '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
+            My_EXECUTE(myCon, SQL, "")
         End With
 
     End Sub
@@ -208,7 +208,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim Tymd As String
         Dim Milyun As String
         Dim OSNum As String
-        Dim OSMunjin As String
+        Dim SQL As String
         Dim Bunryu As String
 
         ' Only a result of 2 from Msg skips the delete.
@@ -226,15 +226,15 @@ Partial Public Class frmEDIBohoSimsa
                 OSNum = Format(Val(.Cells(.ActiveRowIndex, 1).Text), "000")
             End With
 
-            OSMunjin = " DELETE FROM op "
-            OSMunjin = OSMunjin & " WHERE op_jupnum = '" & SqlText(JupNum) & "' "
-            OSMunjin = OSMunjin & " AND op_mcnum = '" & SqlText(McNum) & "' "
-            OSMunjin = OSMunjin & " AND op_schasu = '" & SqlText(SChasu) & "' "
-            OSMunjin = OSMunjin & " AND op_tymd = '" & SqlText(Tymd) & "' "
-            OSMunjin = OSMunjin & " AND op_milyun  = '" & SqlText(Format(Val(Milyun), "00000")) & "' "
-            OSMunjin = OSMunjin & " AND op_gyobu = '" & SqlText(Bunryu) & "' "
-            OSMunjin = OSMunjin & " AND op_julnum = '" & SqlText(OSNum) & "' "
-            My_EXECUTE(myCon, OSMunjin, "")
+            SQL = " DELETE FROM op "
+            SQL = SQL & " WHERE op_jupnum = '" & SqlText(JupNum) & "' "
+            SQL = SQL & " AND op_mcnum = '" & SqlText(McNum) & "' "
+            SQL = SQL & " AND op_schasu = '" & SqlText(SChasu) & "' "
+            SQL = SQL & " AND op_tymd = '" & SqlText(Tymd) & "' "
+            SQL = SQL & " AND op_milyun  = '" & SqlText(Format(Val(Milyun), "00000")) & "' "
+            SQL = SQL & " AND op_gyobu = '" & SqlText(Bunryu) & "' "
+            SQL = SQL & " AND op_julnum = '" & SqlText(OSNum) & "' "
+            My_EXECUTE(myCon, SQL, "")
 
         End If
     End Sub
@@ -248,7 +248,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim Milyun As String
         Dim YOYflds As String
         Dim OGubun As String = ""
-        Dim OSMunjin As String
+        Dim SQL As String
         Dim Kgubun As String
         Dim CellGubun As String
         ' Nothing gives a Single zero, so an amount left unset is stored as 0.
@@ -320,16 +320,16 @@ Partial Public Class frmEDIBohoSimsa
             Milyun = Format(Val(Milyun), "00000")
             OGubun = Format(Val(OGubun), "000")
 
-            OSMunjin = " REPLACE INTO op "
-            OSMunjin = OSMunjin & " ( op_num, op_jupnum, op_mcnum, op_schasu, op_tymd, op_milyun, op_gyobu, op_julnum, op_yoyangno, op_jinpart, op_suname, op_weibgu, op_kumak1, "
-            OSMunjin = OSMunjin & " op_kumak2, op_sayu, op_chumbu, op_balymd, op_user, op_bunryu, op_saup, op_etc1, op_etc2, op_etc3 ) "
-            OSMunjin = OSMunjin & " VALUES ( "
-            OSMunjin = OSMunjin & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', '" & SqlText(Milyun) & "', "
+            SQL = " REPLACE INTO op "
+            SQL = SQL & " ( op_num, op_jupnum, op_mcnum, op_schasu, op_tymd, op_milyun, op_gyobu, op_julnum, op_yoyangno, op_jinpart, op_suname, op_weibgu, op_kumak1, "
+            SQL = SQL & " op_kumak2, op_sayu, op_chumbu, op_balymd, op_user, op_bunryu, op_saup, op_etc1, op_etc2, op_etc3 ) "
+            SQL = SQL & " VALUES ( "
+            SQL = SQL & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', '" & SqlText(Milyun) & "', "
             ' Remark is still empty here, so op_gyobu is stored empty. btnCancel relies on that to
             ' find claim-line rows.
-            OSMunjin = OSMunjin & " '" & SqlText(Remark) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', '" & SqlText(Kgubun) & "', "
-            OSMunjin = OSMunjin & " " & Sokc & ", " & Boha & ", '" & SqlText(Sayu) & "', '', '', '', '', '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
-            My_EXECUTE(myCon, OSMunjin, "")
+            SQL = SQL & " '" & SqlText(Remark) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', '" & SqlText(Kgubun) & "', "
+            SQL = SQL & " " & Sokc & ", " & Boha & ", '" & SqlText(Sayu) & "', '', '', '', '', '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
+            My_EXECUTE(myCon, SQL, "")
 
             ' Marks the line as having an objection. btnCancel resets this to False.
             .Cells(.ActiveRowIndex, 21).Value = True
