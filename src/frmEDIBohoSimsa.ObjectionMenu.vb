@@ -209,7 +209,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim Milyun As String
         Dim OSNum As String
         Dim SQL As String
-        Dim Bunryu As String
+        Dim Knum As String
 
         ' Only a result of 2 from Msg skips the delete.
         If CStr(Msg("원외처방이의신청을 취소하시겠습니까?", MessageBoxButtons.OKCancel, 1, "")) <> 2 Then
@@ -222,7 +222,7 @@ Partial Public Class frmEDIBohoSimsa
             With sprF.Sheets(2)
                 ' Column 0 holds the issue number that btnOutAdd stored as op_gyobu. Only the
                 ' "000"-padded line number is matched, the form btnOutAdd writes.
-                Bunryu = Trim(.Cells(.ActiveRowIndex, 0).Text)
+                Knum = Trim(.Cells(.ActiveRowIndex, 0).Text)
                 OSNum = Format(Val(.Cells(.ActiveRowIndex, 1).Text), "000")
             End With
 
@@ -232,7 +232,7 @@ Partial Public Class frmEDIBohoSimsa
             SQL = SQL & " AND op_schasu = '" & SqlText(SChasu) & "' "
             SQL = SQL & " AND op_tymd = '" & SqlText(Tymd) & "' "
             SQL = SQL & " AND op_milyun  = '" & SqlText(Format(Val(Milyun), "00000")) & "' "
-            SQL = SQL & " AND op_gyobu = '" & SqlText(Bunryu) & "' "
+            SQL = SQL & " AND op_gyobu = '" & SqlText(Knum) & "' "
             SQL = SQL & " AND op_julnum = '" & SqlText(OSNum) & "' "
             My_EXECUTE(myCon, SQL, "")
 
