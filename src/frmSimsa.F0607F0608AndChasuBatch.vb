@@ -418,11 +418,11 @@ nextBun:
         ' characters become gi_saup, and a name containing "igdata" (case-sensitive) gives weibgu
         ' "1", otherwise "2".
         Dim Sde As String = If(UCase(Microsoft.VisualBasic.Left(gdbName, 1)) = "H", "H", "Y")
-        Dim Gjs As String = Microsoft.VisualBasic.Right(gdbName, 2)
+        Dim SaupCode As String = Microsoft.VisualBasic.Right(gdbName, 2)
         Dim WeibguCode As String = If(InStr(gdbName, "igdata") > 0, "1", "2")
 
         Sql = " SELECT DISTINCT gi_week, gi_yuhyung, gi_chunggu FROM " & giTbl & " "
-        Sql &= " WHERE gi_saup = '" & EscapeSqlLiteral(Gjs) & "' "
+        Sql &= " WHERE gi_saup = '" & EscapeSqlLiteral(SaupCode) & "' "
         Sql &= " And gi_weibgu = '" & EscapeSqlLiteral(WeibguCode) & "' "
         Sql &= " ORDER BY gi_week, gi_yuhyung, gi_chunggu"
 
@@ -456,7 +456,7 @@ nextBun:
             ' of them is inserted.
             If Trim(preChK) <> Trim(cChK) Then
 
-                chasuListTableInsert(Sde, Gjs, ymd, WeibguCode, myYear, myChasu, myGubun, YuhyungCode, WeekCode,
+                chasuListTableInsert(Sde, SaupCode, ymd, WeibguCode, myYear, myChasu, myGubun, YuhyungCode, WeekCode,
                                      ChungguCode, "", "", HospID, "", ShallExist, exExist)
 
 
