@@ -285,7 +285,7 @@ Partial Public Class frmSimsa
     Private Function HanbangHyulCodeSeek(ByVal Hyul As String) As String
         Dim dt As DataTable = Nothing
         Dim gnn() As String
-        Dim hName As String = ""
+        Dim sSql As String = ""
         Dim jName As String = ""
         HanbangHyulCodeSeek = ""
         If Hyul = "" Then Exit Function
@@ -293,9 +293,9 @@ Partial Public Class frmSimsa
         gnn = Split(Hyul, "/")
 
         For i As Integer = 0 To UBound(gnn)
-            hName = " SELECT hy_myung FROM hhy "
-            hName = hName & " WHERE hy_code = '" & SqlEsc(gnn(i)) & "' "
-            dt = My_SELECT(myCon, hName, "")
+            sSql = " SELECT hy_myung FROM hhy "
+            sSql = sSql & " WHERE hy_code = '" & SqlEsc(gnn(i)) & "' "
+            dt = My_SELECT(myCon, sSql, "")
             If dt.Rows.Count > 0 Then
                 gnn(i) = Trim(dt.Rows(0)("hy_myung"))
             End If
