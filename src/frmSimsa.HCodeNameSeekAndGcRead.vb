@@ -284,23 +284,23 @@ Partial Public Class frmSimsa
     ''' </summary>
     Private Function HanbangHyulCodeSeek(ByVal Hyul As String) As String
         Dim dt As DataTable = Nothing
-        Dim gnn() As String
+        Dim hyulParts() As String
         Dim sSql As String = ""
         Dim jName As String = ""
         HanbangHyulCodeSeek = ""
         If Hyul = "" Then Exit Function
-        ReDim Preserve gnn(0)
-        gnn = Split(Hyul, "/")
+        ReDim Preserve hyulParts(0)
+        hyulParts = Split(Hyul, "/")
 
-        For i As Integer = 0 To UBound(gnn)
+        For i As Integer = 0 To UBound(hyulParts)
             sSql = " SELECT hy_myung FROM hhy "
-            sSql = sSql & " WHERE hy_code = '" & SqlEsc(gnn(i)) & "' "
+            sSql = sSql & " WHERE hy_code = '" & SqlEsc(hyulParts(i)) & "' "
             dt = My_SELECT(myCon, sSql, "")
             If dt.Rows.Count > 0 Then
-                gnn(i) = Trim(dt.Rows(0)("hy_myung"))
+                hyulParts(i) = Trim(dt.Rows(0)("hy_myung"))
             End If
             dt = Nothing
-            jName = jName & "/" & gnn(i)
+            jName = jName & "/" & hyulParts(i)
         Next
         ' Removes the leading "/" added by the first join.
         jName = Mid(jName, 2)
