@@ -29,8 +29,7 @@ Partial Public Class frmSimsa
 
             Tbl = My_SELECT(myCon, Sql, deR.dbGDbName)
             If Tbl.Rows.Count > 0 Then
-                Dim Reg As DataTable = Tbl
-                For Each irow As DataRow In Reg.Rows
+                For Each irow As DataRow In Tbl.Rows
                     NewonQuery(Trim(irow("gi_naewonil") & ""))
                     ' NewonYmd is filled from index 1, and slot 0 is never used, so a UBound of 0
                     ' means there are no days to update.
