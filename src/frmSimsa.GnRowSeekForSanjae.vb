@@ -227,8 +227,7 @@ Partial Public Class frmSimsa
     ''' </summary>
     Private Function get정액수가색적용안함() As Boolean
         Try
-            Dim MPro = New My.MySettings()
-            Return MPro.Simsa_정액수가색적용안함
+            Return New My.MySettings().Simsa_정액수가색적용안함
         Catch ex As Exception
             Return False
         End Try
