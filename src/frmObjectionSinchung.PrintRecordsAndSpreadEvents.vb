@@ -320,7 +320,7 @@ Partial Public Class frmObjectionSinchung
 
         ' KeyCode 13 is Enter. This branch repeats BtnType_Click, so changes to one must be made
         ' in the other.
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Return Then
             If TxtType.Text = "" Then
                 Call DataQuery("") ' 자료 조회 
                 Exit Sub
