@@ -116,7 +116,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim SChasu As String
         Dim Tymd As String
         Dim Milyun As String
-        Dim YOYflds As String
+        Dim YoyangNo As String
         Dim OGubun As String = ""
         Dim SQL As String
         Dim Knum As String
@@ -139,7 +139,7 @@ Partial Public Class frmEDIBohoSimsa
         SChasu = lblSChasu.Text
         Tymd = Replace(lblTYmd.Text, "-", "")
         Milyun = lblMiLyun.Text
-        YOYflds = lblYoyangNum.Text
+        YoyangNo = lblYoyangNum.Text
         Dim aWhere As clsVarSetup.KwaSuRec = WKSREC(WSaup)
 
 
@@ -193,7 +193,7 @@ Partial Public Class frmEDIBohoSimsa
             ' There are 23 values in column-list order. Knum goes to op_gyobu, the padded line to
             ' op_julnum, Remark to op_sayu and YBuni to op_etc1.
             SQL = SQL & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', "
-            SQL = SQL & " '" & SqlText(Milyun) & "', '" & SqlText(Knum) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', "
+            SQL = SQL & " '" & SqlText(Milyun) & "', '" & SqlText(Knum) & "', '" & SqlText(OGubun) & "', '" & SqlText(YoyangNo) & "', '', '" & SqlText(Suname) & "', "
             SQL = SQL & " '" & SqlText(Kgubun) & "' , " & Sokc & ", " & Boha & ", '" & SqlText(Remark) & "', '', '', '', '', "
             SQL = SQL & " '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
             My_EXECUTE(myCon, SQL, "")
@@ -246,7 +246,7 @@ Partial Public Class frmEDIBohoSimsa
         Dim SChasu As String
         Dim Tymd As String
         Dim Milyun As String
-        Dim YOYflds As String
+        Dim YoyangNo As String
         Dim OGubun As String = ""
         Dim SQL As String
         Dim Kgubun As String
@@ -272,7 +272,7 @@ Partial Public Class frmEDIBohoSimsa
         SChasu = lblSChasu.Text
         Tymd = Replace(lblTYmd.Text, "-", "")
         Milyun = lblMiLyun.Text
-        YOYflds = lblYoyangNum.Text
+        YoyangNo = lblYoyangNum.Text
         Dim aWhere As clsVarSetup.KwaSuRec = WKSREC(WSaup)
 
         Kgubun = lblJinYuhyung.Text
@@ -327,7 +327,7 @@ Partial Public Class frmEDIBohoSimsa
             SQL = SQL & " '" & SqlText(MaxNum) & "', '" & SqlText(JupNum) & "', '" & SqlText(McNum) & "', '" & SqlText(SChasu) & "', '" & SqlText(Tymd) & "', '" & SqlText(Milyun) & "', "
             ' Remark is still empty here, so op_gyobu is stored empty. btnCancel relies on that to
             ' find claim-line rows.
-            SQL = SQL & " '" & SqlText(Remark) & "', '" & SqlText(OGubun) & "', '" & SqlText(YOYflds) & "', '', '" & SqlText(Suname) & "', '" & SqlText(Kgubun) & "', "
+            SQL = SQL & " '" & SqlText(Remark) & "', '" & SqlText(OGubun) & "', '" & SqlText(YoyangNo) & "', '', '" & SqlText(Suname) & "', '" & SqlText(Kgubun) & "', "
             SQL = SQL & " " & Sokc & ", " & Boha & ", '" & SqlText(Sayu) & "', '', '', '', '', '" & SqlText(WSaup) & "', '" & SqlText(YBuni) & "', '', '' ) "
             My_EXECUTE(myCon, SQL, "")
 
