@@ -50,33 +50,33 @@ Partial Public Class frmEDIBohoSimsa
         Dim r As DataRow
 
         Dim wkSayu As String, Bsayu As String, BSebu As String
-        Dim janggi As String, julNum As String, tDate As String
+        Dim TbName As String, julNum As String, tDate As String
 
         Dim CheckX As FarPoint.Win.Spread.CellType.CheckBoxCellType
-        Dim iGubun As String
-        Dim iHo As String
+        Dim Weibgu As String
+        Dim dbGubun As String
         Dim gWeek As String
         Dim getBason As String
-        Dim infoHo As String
+        Dim Saup As String
         Dim OpOk As Boolean
 
         Dim newCol As String, newBon As String, newEdi As String
         Dim lastds As DataTable
 
-        Dim yoyang As String
+        Dim Hanbang As String
 
         wkSayu = ""
         Bsayu = ""
         BSebu = ""
         getBason = ""
-        janggi = ""
+        TbName = ""
         julNum = ""
         tDate = ""
-        infoHo = ""
-        iGubun = ""
-        iHo = ""
+        Saup = ""
+        Weibgu = ""
+        dbGubun = ""
         gWeek = ""
-        yoyang = ""
+        Hanbang = ""
         newCol = ""
         newBon = ""
         newEdi = ""
@@ -153,7 +153,7 @@ Partial Public Class frmEDIBohoSimsa
                 '확인사항
                 .Cells(rowCnt, 20).Text = Trim(r("f0603_bigo") & "")        '확인사항
 
-                janggi = ""
+                TbName = ""
                 'select 여부
                 CheckX = New FarPoint.Win.Spread.CellType.CheckBoxCellType
                 .Cells(rowCnt, 21).CellType = CheckX
@@ -173,15 +173,15 @@ Partial Public Class frmEDIBohoSimsa
                     cNum = Chilyun
                 End If
 
-                If ChasuChk(cNum, janggi, infoHo, iGubun, iHo, gWeek, yoyang, "", "", "") Then
+                If ChasuChk(cNum, TbName, Saup, Weibgu, dbGubun, gWeek, Hanbang, "", "", "") Then
 
                     '건보 결과 찾아야.....
-                    newCol = EDIResultDBNmsetting(iGubun, infoHo, yoyang)
-                    ' Both table names drop the first two characters of janggi and share the rest,
+                    newCol = EDIResultDBNmsetting(Weibgu, Saup, Hanbang)
+                    ' Both table names drop the first two characters of TbName and share the rest,
                     ' so the gi and gn tables always pair up. For example, "AB1234" gives gi1234
                     ' and gn1234.
-                    newBon = "gi" + Mid(janggi, 3)
-                    newEdi = "gn" + Mid(janggi, 3)
+                    newBon = "gi" + Mid(TbName, 3)
+                    newEdi = "gn" + Mid(TbName, 3)
 
                     ' Both tables are checked in the gumsaek schema under newCol before the join
                     ' below refers to them.
@@ -196,8 +196,8 @@ Partial Public Class frmEDIBohoSimsa
                     strQuery += vbCrLf + "  ON  gi_week = gn_week  AND gi_saup = gn_saup AND gi_weibgu = gn_weibgu AND gi_chart = gn_chart  "
                     strQuery += vbCrLf + " AND gi_yuhyung = gn_yuhyung AND gi_inymd = gn_inymd AND gi_ackgubun = gn_ackgubun AND gi_dup = gn_gidup "
                     strQuery += vbCrLf + " WHERE gi_week = '" & EscapeSqlValue(gWeek) & "' "
-                    strQuery += vbCrLf + " AND gi_saup  = '" & EscapeSqlValue(infoHo) & "' "
-                    strQuery += vbCrLf + " AND gi_weibgu  = '" & EscapeSqlValue(iGubun) & "' "
+                    strQuery += vbCrLf + " AND gi_saup  = '" & EscapeSqlValue(Saup) & "' "
+                    strQuery += vbCrLf + " AND gi_weibgu  = '" & EscapeSqlValue(Weibgu) & "' "
                     strQuery += vbCrLf + " AND gn_dup = " & julNum & " "
                     ' The serial number is padded to five digits. For example, "42" becomes
                     ' "00042", and a non-numeric value becomes "00000".
