@@ -73,9 +73,9 @@ Partial Public Class frmEDIBohoSimsa
         Dim gi_Table As String = ""
         Dim gi_Saup As String = ""
         Dim gi_WeibGu As String = ""
-        Dim gyobu_Table As String = ""
-        Dim Jongsa As String = ""
-        Dim gi_Week As String = ""
+        Dim dbGubun As String = ""
+        Dim dbWeek As String = ""
+        Dim Hanbang As String = ""
         Dim inDBNm As String = ""
 
         WK_SQL = " SELECT * FROM f0607 "
@@ -117,19 +117,19 @@ Partial Public Class frmEDIBohoSimsa
                 .Cells(Row, 15).Text = Trim(dtRow("f0607_bigo") & "")
 
                 Dim T_cnum As String = Trim(dtRow("f0607_cnum") & "")
-                Dim gn_Table As String = ""
-                Dim gyobu_Code As String = ""
-                Dim Chart As String = ""
+                Dim Ym As String = ""
+                Dim Sde As String = ""
+                Dim dbChasu As String = ""
 
                 ' Only lines for which ChasuChk returns True get the adjusted columns; Row moves on
                 ' for every line.
-                If ChasuChk(T_cnum, gi_Table, gi_Saup, gi_WeibGu, gyobu_Table, Jongsa, gi_Week, gn_Table, gyobu_Code, Chart) = True Then
+                If ChasuChk(T_cnum, gi_Table, gi_Saup, gi_WeibGu, dbGubun, dbWeek, Hanbang, Ym, Sde, dbChasu) = True Then
 
                     ' Any failure in the lookup for one claimed line is swallowed, and Row still
                     ' advances.
                     Try
 
-                        inDBNm = EDIResultDBNmsetting(gi_WeibGu, gi_Saup, gi_Week)
+                        inDBNm = EDIResultDBNmsetting(gi_WeibGu, gi_Saup, Hanbang)
 
                         ' Mid from position 3 drops the first two characters, so a table name
                         ' "ab201" becomes "gi201" and "gn201".
@@ -143,7 +143,7 @@ Partial Public Class frmEDIBohoSimsa
                                     vbCrLf & " FROM " & gi_TableNm & " left outer join " & gn_TableNm & " " &
                                     vbCrLf & "  ON  gi_week = gn_week  AND gi_saup = gn_saup AND gi_weibgu = gn_weibgu AND gi_chart = gn_chart  " &
                                     vbCrLf & " AND gi_yuhyung = gn_yuhyung AND gi_inymd = gn_inymd AND gi_ackgubun = gn_ackgubun AND gi_dup = gn_gidup " &
-                                    vbCrLf & " WHERE gi_week = '" & SqlText(Jongsa) & "' " &
+                                    vbCrLf & " WHERE gi_week = '" & SqlText(dbWeek) & "' " &
                                     vbCrLf & " AND gi_saup  = '" & SqlText(gi_Saup) & "' " &
                                     vbCrLf & " AND gi_weibgu  = '" & SqlText(gi_WeibGu) & "' " &
                                     vbCrLf & " AND gn_dup = " & Trim(dtRow("f0607_julnum") & "") & " " &
