@@ -6,17 +6,17 @@ Partial Public Class frmEDIBohoSimsa
 
     Private Sub F03CellDoubleClick(e As FarPoint.Win.Spread.CellClickEventArgs)
 
-        Dim strNaewonilsu As String = ""
+        Dim dbGubun As String = ""
         Dim strMilyun As String = ""
-        Dim strSaup As String = ""
+        Dim Sde As String = ""
 
-        Dim strChasu As String = ""
-        Dim strChasuNo As String = ""
-        Dim strChasuSeq As String = ""
-        Dim strSnum As String = ""
-        Dim strAcNumber As String = ""
-        Dim strMcNumber As String = ""
-        Dim strChilyun As String = ""
+        Dim TbName As String = ""
+        Dim Saup As String = ""
+        Dim Hanbang As String = ""
+        Dim Ym As String = ""
+        Dim Weibgu As String = ""
+        Dim Chasu As String = ""
+        Dim dbWeek As String = ""
 
         Dim deR As DBEntri = New DBEntri
 
@@ -35,8 +35,8 @@ Partial Public Class frmEDIBohoSimsa
         ' ChasuChk is called with the raw claim number kept in lblChungNo.Tag by F0601Load, not
         ' with the displayed Text. So F0601Load must run before any double-click can find the
         ' round.
-        If ChasuChk(Trim(lblChungNo.Tag), strChasu, strChasuNo, strAcNumber, strNaewonilsu, strChilyun, strChasuSeq, strSnum, strSaup, strMcNumber) = True Then
-            If Trim(strAcNumber) = "" Or Trim(strMcNumber) = "" Or Trim(strMilyun) = "" Then
+        If ChasuChk(Trim(lblChungNo.Tag), TbName, Saup, Weibgu, dbGubun, dbWeek, Hanbang, Ym, Sde, Chasu) = True Then
+            If Trim(Weibgu) = "" Or Trim(Chasu) = "" Or Trim(strMilyun) = "" Then
                 Msg("자료를 확인하세요.!!!", MessageBoxButtons.OK, 1, "")
                 Exit Sub
             End If
@@ -48,7 +48,7 @@ Partial Public Class frmEDIBohoSimsa
 
                 ' The same condition object is built for both grids. Only the line number and Ymd
                 ' passed to the list form differ.
-                resultJogunSet(deR, strSaup, strNaewonilsu, strMcNumber, strSnum, strChilyun, strChasuNo, strAcNumber, "05", strChasuSeq)
+                resultJogunSet(deR, Sde, dbGubun, Chasu, Ym, dbWeek, Saup, Weibgu, "05", Hanbang)
 
                 ' Cancelling stops the grid's own double-click action, so the click only opens the
                 ' line list.
@@ -69,17 +69,17 @@ Partial Public Class frmEDIBohoSimsa
 
     Private Sub F06CellDoubleClick(e As FarPoint.Win.Spread.CellClickEventArgs)
 
-        Dim strNaewonilsu As String = ""
+        Dim dbGubun As String = ""
         Dim strMilyun As String = ""
-        Dim strSaup As String = ""
+        Dim Sde As String = ""
 
-        Dim strChasu As String = ""
-        Dim strChasuNo As String = ""
-        Dim strChasuSeq As String = ""
-        Dim strSnum As String = ""
-        Dim strAcNumber As String = ""
-        Dim strMcNumber As String = ""
-        Dim strChilyun As String = ""
+        Dim TbName As String = ""
+        Dim Saup As String = ""
+        Dim Hanbang As String = ""
+        Dim Ym As String = ""
+        Dim Weibgu As String = ""
+        Dim Chasu As String = ""
+        Dim dbWeek As String = ""
         Dim strYymm As String = ""
 
         Dim deR As DBEntri = New DBEntri
@@ -91,8 +91,8 @@ Partial Public Class frmEDIBohoSimsa
 
         strMilyun = Val(lblMiLyun.Text)
 
-        If ChasuChk(Trim(lblChungNo.Tag), strChasu, strChasuNo, strAcNumber, strNaewonilsu, strChilyun, strChasuSeq, strSnum, strSaup, strMcNumber) = True Then
-            If Trim(strAcNumber) = "" Or Trim(strMcNumber) = "" Or Trim(strMilyun) = "" Then
+        If ChasuChk(Trim(lblChungNo.Tag), TbName, Saup, Weibgu, dbGubun, dbWeek, Hanbang, Ym, Sde, Chasu) = True Then
+            If Trim(Weibgu) = "" Or Trim(Chasu) = "" Or Trim(strMilyun) = "" Then
                 Msg("자료를 확인하세요.!!!", MessageBoxButtons.OK, 1, "")
                 Exit Sub
             End If
@@ -105,7 +105,7 @@ Partial Public Class frmEDIBohoSimsa
 
             If Trim(strLIneNo) <> "" Then
 
-                resultJogunSet(deR, strSaup, strNaewonilsu, strMcNumber, strSnum, strChilyun, strChasuNo, strAcNumber, "05", strChasuSeq)
+                resultJogunSet(deR, Sde, dbGubun, Chasu, Ym, dbWeek, Saup, Weibgu, "05", Hanbang)
 
                 e.Cancel = True
                 Dim frm As New frmEDILineList
