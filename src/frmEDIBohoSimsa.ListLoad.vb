@@ -150,36 +150,36 @@ Partial Public Class frmEDIBohoSimsa
 
     Private Sub simsaShow()
         Dim ChasuInfo As String
-        Dim ChasuYm As String = ""
-        Dim ChasuchungNO As String = ""
-        Dim ChasuGubun As String = ""
-        Dim ChasuSaupInfo As String = ""
-        Dim resChasuInfo As String = ""
+        Dim TbName As String = ""
+        Dim Weibgu As String = ""
+        Dim Ym As String = ""
+        Dim dbGubun As String = ""
+        Dim Chilyun As String = ""
         Dim AcNum As String
-        Dim AcChasu As String
+        Dim Milyun As String
         Dim Saup As String
         Dim sCnum As String = ""
-        Dim restymd As String = ""
-        Dim simsaSaupInfo As String = ""
-        Dim sresLeftChasuCnt As String = ""
-        Dim sReChasu As String = ""
+        Dim Hanbang As String = ""
+        Dim dbWeek As String = ""
+        Dim Sde As String = ""
+        Dim Chasu As String = ""
         Dim sOpChasu As String = ""
         Dim sOpGubun As String = ""
         Dim sOpNo As String = ""
         Dim sOpAc As String = ""
         Dim sOpMc As String = ""
         AcNum = lblJupNum.Text
-        AcChasu = Val(lblMiLyun.Text)
+        Milyun = Val(lblMiLyun.Text)
         If Trim(AcNum) = "" Or Trim(lblMiLyun.Text) = "" Then
             Exit Sub
         End If
 
         '접수번호로 심사결과 조회
-        ChNumQuery(AcNum, resChasuInfo)
+        ChNumQuery(AcNum, Chilyun)
 
         ' An empty result means the claim has results but no receipt, so the review screen is not
         ' opened.
-        If Trim(resChasuInfo) = "" Then
+        If Trim(Chilyun) = "" Then
             Msg("심사결과는 존재하나 접수증이 없습니다.!!" & vbCrLf & vbCrLf & "접수증을 수신하세요.!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
@@ -192,16 +192,16 @@ Partial Public Class frmEDIBohoSimsa
         End If
 
         '심사연도,심사여부,사업자,합계오류를 가져온다
-        If ChasuChk(resChasuInfo, ChasuYm, Saup, ChasuchungNO,
-                    ChasuSaupInfo, simsaSaupInfo, restymd, ChasuGubun,
-                    sresLeftChasuCnt, sReChasu) = False Then Exit Sub
+        If ChasuChk(Chilyun, TbName, Saup, Weibgu,
+                    dbGubun, dbWeek, Hanbang, Ym,
+                    Sde, Chasu) = False Then Exit Sub
 
-        If Trim(ChasuchungNO) = "" Or Trim(sReChasu) = "" Or Trim(AcChasu) = "" Then
+        If Trim(Weibgu) = "" Or Trim(Chasu) = "" Or Trim(Milyun) = "" Then
             Msg("자료를 확인하세요.!!!", MessageBoxButtons.OK, 1, "")
             Exit Sub
         End If
 
-        _frmChungGu.SimsaFormLoad("05", ChasuchungNO, sReChasu, AcChasu, ChasuGubun, sresLeftChasuCnt, ChasuSaupInfo, Saup, simsaSaupInfo)
+        _frmChungGu.SimsaFormLoad("05", Weibgu, Chasu, Milyun, Ym, Sde, dbGubun, Saup, dbWeek)
 
     End Sub
 
