@@ -109,18 +109,18 @@ Partial Public Class frmSimsa
         Dim bSayuse As CellType.CheckBoxCellType
         Dim DBName As String = ""
 
-        Dim gubn As String = ""
+        Dim Weibgu As String = ""
         Dim julNum As String = ""
         Dim srow As Integer
 
         Dim mySayu As String = "", mySayu2 As String = ""
         Dim SebuGubun As String = "", sGubun As String = ""
 
-        Dim gumsaekChasu As String = ""
+        Dim gWeek As String = ""
         Dim gyName As String = "", gnName As String = ""
-        Dim gyoCode As String = "", gnoCode As String = ""
+        Dim dbGubun As String = "", Hanbang As String = ""
 
-        Dim mb As String = "", ms As String = "", mg As String = ""
+        Dim TbName As String = "", Saup As String = "", mg As String = ""
 
         sSql = " SELECT * FROM f0603 "
         sSql = sSql & vbCrLf & " WHERE f0603_schasu = '" & SqlText(Chasu) & "' "
@@ -195,7 +195,7 @@ Partial Public Class frmSimsa
 
                 .Cells(srow, 20).Text = Trim(Row("f0603_bigo") & "")    '비고
 
-                mb = ""
+                TbName = ""
 
                 bSayuse = New CellType.CheckBoxCellType
                 .Cells(srow, 21).CellType = bSayuse
@@ -207,15 +207,15 @@ Partial Public Class frmSimsa
                     .Cells(srow, 21).Value = False
                 End If
 
-                If ChasuChk(cNum, mb, ms, gubn, gyoCode, gumsaekChasu, gnoCode, "", "", "") Then
+                If ChasuChk(cNum, TbName, Saup, Weibgu, dbGubun, gWeek, Hanbang, "", "", "") Then
 
                     ' DBName picks the database that the gi/gn query below runs in.
-                    DBName = EDIResultDBNmsetting(gubn, ms, gnoCode)
+                    DBName = EDIResultDBNmsetting(Weibgu, Saup, Hanbang)
 
-                    ' Mid(mb, 3) drops the first two characters, so both table names share the
-                    ' rest of mb. For example, "xy123" gives "gi123" and "gn123".
-                    gyName = "gi" & Mid(mb, 3)
-                    gnName = "gn" & Mid(mb, 3)
+                    ' Mid(TbName, 3) drops the first two characters, so both table names share the
+                    ' rest of TbName. For example, "xy123" gives "gi123" and "gn123".
+                    gyName = "gi" & Mid(TbName, 3)
+                    gnName = "gn" & Mid(TbName, 3)
 
                     TableExist(myCon, "gumsaek", DBName, gyName, True)
                     TableExist(myCon, "gumsaek", DBName, gnName, True)
@@ -225,9 +225,9 @@ Partial Public Class frmSimsa
                     sSql = sSql & vbCrLf & " FROM " & gyName & " left outer join " & gnName & " "
                     sSql = sSql & vbCrLf & "  ON  gi_week = gn_week  AND gi_saup = gn_saup AND gi_weibgu = gn_weibgu AND gi_chart = gn_chart  "
                     sSql = sSql & vbCrLf & " AND gi_yuhyung = gn_yuhyung AND gi_inymd = gn_inymd AND gi_ackgubun = gn_ackgubun AND gi_dup = gn_gidup "
-                    sSql = sSql & vbCrLf & " WHERE gi_week = '" & SqlText(gumsaekChasu) & "' "
-                    sSql = sSql & vbCrLf & " AND gi_saup  = '" & SqlText(ms) & "' "
-                    sSql = sSql & vbCrLf & " AND gi_weibgu  = '" & SqlText(gubn) & "' "
+                    sSql = sSql & vbCrLf & " WHERE gi_week = '" & SqlText(gWeek) & "' "
+                    sSql = sSql & vbCrLf & " AND gi_saup  = '" & SqlText(Saup) & "' "
+                    sSql = sSql & vbCrLf & " AND gi_weibgu  = '" & SqlText(Weibgu) & "' "
                     ' This condition on the joined table sits in WHERE, so gi rows without a
                     ' matching gn row are dropped and the left outer join returns only matched
                     ' pairs.
