@@ -54,9 +54,9 @@ Partial Public Class frmSimsa
 
         Dim Row As Integer
 
-        Dim TypeGb As String = "", GDbName As String = "", YukGb As String = "", YName As String = "", WeekGb As String = "", YDbName As String = ""
+        Dim TbName As String = "", Saup As String = "", Weibgu As String = "", dbGubun As String = "", WeekGb As String = "", Hanbang As String = ""
 
-        Dim YuhCode As String = ""
+        Dim DBName As String = ""
 
         Row = 0
         With sprResultList.Sheets(1)
@@ -79,22 +79,22 @@ Partial Public Class frmSimsa
 
                 Dim cNums As String = Trim(dRow("f0607_cnum") & "")
 
-                Dim cChart As String = ""
-                Dim cJubsuNum As String = ""
-                Dim cIdNum As String = ""
+                Dim Ym As String = ""
+                Dim Sde As String = ""
+                Dim dbChasu As String = ""
 
-                If ChasuChk(cNums, TypeGb, GDbName, YukGb, YName, WeekGb, YDbName, cChart, cJubsuNum, cIdNum) = False Then
+                If ChasuChk(cNums, TbName, Saup, Weibgu, dbGubun, WeekGb, Hanbang, Ym, Sde, dbChasu) = False Then
                     GoTo nextBun
                 End If
 
                 Try
 
-                    YuhCode = EDIResultDBNmsetting(YukGb, GDbName, YDbName)
+                    DBName = EDIResultDBNmsetting(Weibgu, Saup, Hanbang)
 
-                    ' The detail tables share the suffix of TypeGb from its third character on.
+                    ' The detail tables share the suffix of TbName from its third character on.
                     ' For example, "ab1234" gives gi1234 and gn1234.
-                    gTable = "gi" & Mid(TypeGb, 3)
-                    gTbl = "gn" & Mid(TypeGb, 3)
+                    gTable = "gi" & Mid(TbName, 3)
+                    gTbl = "gn" & Mid(TbName, 3)
 
                     Sql0 = " SELECT gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup,  "
                     Sql0 &= vbCrLf & "    gn_ycode, gn_myung, gn_ilto, gn_chongto, gn_toyak, gn_kumak, gn_danga, gn_mdanga, gn_drugmargin "
@@ -104,15 +104,15 @@ Partial Public Class frmSimsa
                     Sql0 &= vbCrLf & " AND gi_yuhyung = gn_yuhyung AND gi_inymd = gn_inymd AND gi_ackgubun = gn_ackgubun AND gi_dup = gn_gidup "
 
                     Sql0 &= vbCrLf & " WHERE gi_week = '" & EscapeSqlLiteral(WeekGb) & "' "
-                    Sql0 &= vbCrLf & " AND gi_saup  = '" & EscapeSqlLiteral(GDbName) & "' "
-                    Sql0 &= vbCrLf & " AND gi_weibgu  = '" & EscapeSqlLiteral(YukGb) & "' "
+                    Sql0 &= vbCrLf & " AND gi_saup  = '" & EscapeSqlLiteral(Saup) & "' "
+                    Sql0 &= vbCrLf & " AND gi_weibgu  = '" & EscapeSqlLiteral(Weibgu) & "' "
                     Sql0 &= vbCrLf & " AND gn_dup = '" & EscapeSqlLiteral(Trim(dRow("f0607_julnum") & "")) & "' "
                     ' gi_ilyun is always compared as 5 zero-padded digits, so "12" becomes
                     ' '00012'.
                     Sql0 &= vbCrLf & " AND gi_ilyun = '" & Format(Val(mIlyun), "00000") & "' "
 
                     Sql0 &= vbCrLf & " AND gi_yuhyung = '05' "
-                    SRg = My_SELECT(myCon, Sql0, YuhCode)
+                    SRg = My_SELECT(myCon, Sql0, DBName)
 
                     If SRg.Rows.Count = 0 Then
                         GoTo nextBun
