@@ -19,9 +19,9 @@ Partial Public Class frmSimsa
         Dim sRslt As DataTable
 
         Dim DBCode As String = ""
-        Dim weekNum As String = "" : Dim saupNum As String = "" : Dim Weibgu As String = "" : Dim sWeibgu As String = ""
-        Dim ackgb As String = ""
-        Dim Dup As String = ""
+        Dim TbName As String = "" : Dim saupNum As String = "" : Dim Weibgu As String = "" : Dim Hanbang As String = ""
+        Dim gWeek As String = ""
+        Dim dbGubun As String = ""
         Dim genTable As String = "" : Dim genSebu As String = ""
         Dim RsltSayu As String = "" : Dim BsayuCode As String = ""
 
@@ -119,16 +119,16 @@ Partial Public Class frmSimsa
                 ' lines.
                 .Cells(YakRowidx, 20).Text = Replace(Trim(sRslt1Row("f0203_bigo") & ""), ".", "." & vbCrLf)
 
-                ' Only weekNum is cleared per row; the other outputs keep values from earlier rows
+                ' Only TbName is cleared per row; the other outputs keep values from earlier rows
                 ' unless ChasuChk overwrites them.
-                weekNum = ""
-                If modEDIResult.ChasuChk(cNum, weekNum, saupNum, Weibgu, Dup, ackgb, sWeibgu) Then
+                TbName = ""
+                If modEDIResult.ChasuChk(cNum, TbName, saupNum, Weibgu, dbGubun, gWeek, Hanbang) Then
 
-                    DBCode = modEDIResult.EDIResultDBNmsetting(Weibgu, saupNum, sWeibgu)
-                    ' Mid from position 3 drops the first two characters of weekNum, e.g. "AB123"
-                    ' gives "gi123"; an empty weekNum gives just "gi".
-                    genTable = "gi" & Mid(weekNum, 3)
-                    genSebu = "gn" & Mid(weekNum, 3)
+                    DBCode = modEDIResult.EDIResultDBNmsetting(Weibgu, saupNum, Hanbang)
+                    ' Mid from position 3 drops the first two characters of TbName, e.g. "AB123"
+                    ' gives "gi123"; an empty TbName gives just "gi".
+                    genTable = "gi" & Mid(TbName, 3)
+                    genSebu = "gn" & Mid(TbName, 3)
                     TableExist(myCon, "gumsaek", DBCode, genTable, True)
                     TableExist(myCon, "gumsaek", DBCode, genSebu, True)
 
@@ -140,7 +140,7 @@ Partial Public Class frmSimsa
                     strSQL = strSQL & vbCrLf & "  ON  gi_week = gn_week " & " AND gi_saup = gn_saup AND gi_weibgu = gn_weibgu AND gi_chart = gn_chart  "
                     strSQL = strSQL & vbCrLf & " AND gi_yuhyung = gn_yuhyung AND gi_inymd = gn_inymd AND gi_ackgubun = gn_ackgubun AND gi_dup = gn_gidup "
 
-                    strSQL = strSQL & vbCrLf & " WHERE gi_week = '" & MySqlHelper.EscapeString(ackgb & "") & "' "
+                    strSQL = strSQL & vbCrLf & " WHERE gi_week = '" & MySqlHelper.EscapeString(gWeek & "") & "' "
                     strSQL = strSQL & vbCrLf & " AND gi_saup  = '" & MySqlHelper.EscapeString(saupNum & "") & "' "
                     strSQL = strSQL & vbCrLf & " AND gi_weibgu  = '" & MySqlHelper.EscapeString(Weibgu & "") & "' "
                     ' Detail lines are tied to the result by gn_dup equal to the result's line
@@ -319,14 +319,14 @@ Partial Public Class frmSimsa
         Dim sRslt1 As DataTable
         Dim sRslt As DataTable
 
-        Dim str_GenName As String = ""
+        Dim Hanbang As String = ""
 
         Dim DBCode As String = ""
-        Dim weekNum As String = "" : Dim saupNum As String = "" : Dim Weibgu As String = ""
-        Dim ackgb As String = ""
+        Dim dbGubun As String = "" : Dim saupNum As String = "" : Dim Weibgu As String = ""
+        Dim gWeek As String = ""
         Dim rowCNum As String
         Dim genTable As String = "" : Dim genSebu As String = ""
-        Dim sayuSebu As String = ""
+        Dim TbName As String = ""
 
         strSQL = " SELECT * FROM f0208  "
         strSQL = strSQL & vbCrLf & " WHERE f0208_schasu = '" & MySqlHelper.EscapeString(Chasu & "") & "' "
@@ -374,13 +374,12 @@ Partial Public Class frmSimsa
 
                 rowCNum = Trim(sRslt1Row.Item("f0208_cnum") & "")
 
-                ' sayuSebu sits in the argument position where F0203Load passes weekNum, so the
-                ' table suffix below comes from it, and weekNum here takes the position of Dup.
-                If modEDIResult.ChasuChk(rowCNum, sayuSebu, saupNum, Weibgu, weekNum, ackgb, str_GenName) Then
+                ' As in F0203Load, the table suffix below comes from TbName.
+                If modEDIResult.ChasuChk(rowCNum, TbName, saupNum, Weibgu, dbGubun, gWeek, Hanbang) Then
 
-                    DBCode = modEDIResult.EDIResultDBNmsetting(Weibgu, saupNum, str_GenName)
-                    genTable = "gi" & Mid(sayuSebu, 3)
-                    genSebu = "gn" & Mid(sayuSebu, 3)
+                    DBCode = modEDIResult.EDIResultDBNmsetting(Weibgu, saupNum, Hanbang)
+                    genTable = "gi" & Mid(TbName, 3)
+                    genSebu = "gn" & Mid(TbName, 3)
 
                     strSQL = " SELECT gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup,  "
 
@@ -391,7 +390,7 @@ Partial Public Class frmSimsa
                     strSQL = strSQL & vbCrLf & "  ON  gi_week = gn_week " & " AND gi_saup = gn_saup AND gi_weibgu = gn_weibgu AND gi_chart = gn_chart  "
                     strSQL = strSQL & vbCrLf & " AND gi_yuhyung = gn_yuhyung AND gi_inymd = gn_inymd AND gi_ackgubun = gn_ackgubun AND gi_dup = gn_gidup "
 
-                    strSQL = strSQL & vbCrLf & " WHERE gi_week = '" & MySqlHelper.EscapeString(ackgb & "") & "' "
+                    strSQL = strSQL & vbCrLf & " WHERE gi_week = '" & MySqlHelper.EscapeString(gWeek & "") & "' "
                     strSQL = strSQL & vbCrLf & " AND gi_saup  = '" & MySqlHelper.EscapeString(saupNum & "") & "' "
                     strSQL = strSQL & vbCrLf & " AND gi_weibgu  = '" & MySqlHelper.EscapeString(Weibgu & "") & "' "
                     strSQL = strSQL & vbCrLf & " AND gn_dup = " & Trim(sRslt1Row("f0208_julnum") & "") & " "
