@@ -229,7 +229,7 @@ Partial Public Class frmEDIBohumJungsan
         Dim Jiwoncode As String = Trim(dt.Rows(0)("f0401_jiwoncode") & "")
         Dim SimsaChasu As String = Trim(dt.Rows(0)("f0401_simsachasu") & "")
         Dim Mcnumber As String = Trim(dt.Rows(0)("f0401_mcnumber") & "")
-        Dim Amt63 As String = Trim(dt.Rows(0)("f0401_chungdanwi") & "")
+        Dim sChungDanwi As String = Trim(dt.Rows(0)("f0401_chungdanwi") & "")
         Dim Bojonggubun As String = Trim(dt.Rows(0)("f0401_bojonggubun") & "")
         Dim chungguNO As String = Trim(dt.Rows(0)("f0401_chungguno") & "")
 
@@ -250,7 +250,7 @@ Partial Public Class frmEDIBohumJungsan
         lblJupsuNO.Text = Trim(jupsuNO)
         lblChilyun.Text = Trim(Chilyun)
         lblTYmd.Text = Dtrim(Tymd)
-        lblChungDanwi.Text = dbWeekSeek(Amt63)
+        lblChungDanwi.Text = dbWeekSeek(sChungDanwi)
         lblJChasu.Text = Trim(jChasu)
         lblYeonNO.Text = Trim(YeonNO)        '연번
     End Sub
