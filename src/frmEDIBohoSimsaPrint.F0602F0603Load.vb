@@ -162,7 +162,7 @@ Partial Public Class frmEDIBohoSimsaPrint
         Dim dt1 As DataTable = Nothing
         Dim sOneSub As String = ""
         Dim sChungguNO As String = ""
-        Dim sMilyun As String = ""
+        Dim sMcnum As String = ""
         Dim sDupNum As String = ""
         Dim sCheckDup As String = ""
         Dim sAssmd As String = ""
@@ -175,8 +175,8 @@ Partial Public Class frmEDIBohoSimsaPrint
         Dim sPChasu As String = ""
         Dim sPusiCode As String = ""
         Dim sGubun As String = ""
-        Dim sSaupkiho As String = ""
-        Dim sWeibgu As String = ""
+        Dim sChilyun As String = ""
+        Dim sMilyun As String = ""
         Dim sWeek As String = ""
         Dim sDBName As String = ""
         Dim sGHERP As String = ""
@@ -226,10 +226,10 @@ Partial Public Class frmEDIBohoSimsaPrint
             For Each dataRow As DataRow In dt.Rows
                 ii = ii + 1
 
-                sMilyun = Trim(dataRow("f0603_mcnum") & "")
-                sSaupkiho = Trim(dataRow("f0603_chilyun") & "")
+                sMcnum = Trim(dataRow("f0603_mcnum") & "")
+                sChilyun = Trim(dataRow("f0603_chilyun") & "")
                 sChungguNO = Trim(dataRow("f0603_cnum") & "")
-                sWeibgu = Trim(dataRow("f0603_milyun") & "")
+                sMilyun = Trim(dataRow("f0603_milyun") & "")
                 sDupNum = dataRow("f0603_julnum")
                 sPusiCode = Trim(dataRow("f0603_ycode") & "")
                 sSayu = Trim(dataRow("f0603_sayu") & "")
@@ -245,13 +245,13 @@ Partial Public Class frmEDIBohoSimsaPrint
                 ' The key includes batch and number, which stay the same for the whole call, so
                 ' rows are grouped only by the other four fields. Columns 0 to 4 are written only
                 ' on the first row of each group; later rows of the same group leave them blank.
-                sCheckDup = sChasu & acNumber & sMilyun & sSaupkiho & sChungguNO & sWeibgu   '//  중복체크
+                sCheckDup = sChasu & acNumber & sMcnum & sChilyun & sChungguNO & sMilyun   '//  중복체크
                 If Trim(sOneSub) <> Trim(sCheckDup) Then
                     .Cells(nNextLine, 0).Value = Trim(acNumber)
-                    .Cells(nNextLine, 1).Value = Trim(sMilyun)
-                    .Cells(nNextLine, 2).Value = Trim(sSaupkiho)
+                    .Cells(nNextLine, 1).Value = Trim(sMcnum)
+                    .Cells(nNextLine, 2).Value = Trim(sChilyun)
                     .Cells(nNextLine, 3).Value = Trim(sName)
-                    .Cells(nNextLine, 4).Value = Trim(sWeibgu)
+                    .Cells(nNextLine, 4).Value = Trim(sMilyun)
                     sOneSub = Trim(sCheckDup)
                 End If
 
@@ -304,7 +304,7 @@ Partial Public Class frmEDIBohoSimsaPrint
                             SQL = SQL & ControlChars.CrLf & " AND gi_weibgu = '" & EscapeSqlText(sHosp_weib) & "' "
                             ' The value is padded to five digits, so "42" becomes "00042". A
                             ' non-numeric value is read by Val as 0 and becomes "00000".
-                            SQL = SQL & ControlChars.CrLf & " AND gi_ilyun = '" & Format(Val(sWeibgu), "00000") & "' "
+                            SQL = SQL & ControlChars.CrLf & " AND gi_ilyun = '" & Format(Val(sMilyun), "00000") & "' "
                             SQL = SQL & ControlChars.CrLf & " AND gi_yuhyung = '05' "
                             SQL = SQL & ControlChars.CrLf & " AND gn_dup =" & sDupNum & " "
 
