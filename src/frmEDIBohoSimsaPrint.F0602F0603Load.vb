@@ -160,7 +160,7 @@ Partial Public Class frmEDIBohoSimsaPrint
         Dim SQL As String = ""
         Dim dt As DataTable = Nothing
         Dim dt1 As DataTable = Nothing
-        Dim sOneSub As String = ""
+        Dim sPrevCheckDup As String = ""
         Dim sChungguNO As String = ""
         Dim sMcnum As String = ""
         Dim sDupNum As String = ""
@@ -179,10 +179,10 @@ Partial Public Class frmEDIBohoSimsaPrint
         Dim sMilyun As String = ""
         Dim sWeek As String = ""
         Dim sDBName As String = ""
-        Dim sGHERP As String = ""
-        Dim sGNHERP As String = ""
+        Dim gnTable As String = ""
+        Dim giTable As String = ""
         Dim sName As String = ""
-        Dim sGaeASP As String = ""
+        Dim sHanbang As String = ""
         Dim sHosp_saup As String = ""
         Dim sHosp_weib As String = ""
 
@@ -246,13 +246,13 @@ Partial Public Class frmEDIBohoSimsaPrint
                 ' rows are grouped only by the other four fields. Columns 0 to 4 are written only
                 ' on the first row of each group; later rows of the same group leave them blank.
                 sCheckDup = sChasu & acNumber & sMcnum & sChilyun & sChungguNO & sMilyun   '//  중복체크
-                If Trim(sOneSub) <> Trim(sCheckDup) Then
+                If Trim(sPrevCheckDup) <> Trim(sCheckDup) Then
                     .Cells(nNextLine, 0).Value = Trim(acNumber)
                     .Cells(nNextLine, 1).Value = Trim(sMcnum)
                     .Cells(nNextLine, 2).Value = Trim(sChilyun)
                     .Cells(nNextLine, 3).Value = Trim(sName)
                     .Cells(nNextLine, 4).Value = Trim(sMilyun)
-                    sOneSub = Trim(sCheckDup)
+                    sPrevCheckDup = Trim(sCheckDup)
                 End If
 
                 .Cells(nNextLine, 5).Value = sDupNum
@@ -277,20 +277,20 @@ Partial Public Class frmEDIBohoSimsaPrint
                     Dim sOut1 As String = ""
                     Dim sOut2 As String = ""
                     Dim sOut3 As String = ""
-                    If ChasuChk(sChkNO, sPChasu, sHosp_saup, sHosp_weib, sGubun, sWeek, sGaeASP, sOut1, sOut2, sOut3) Then
-                        ' sGNHERP gets the gi table name and sGHERP the gn table name. Both use
+                    If ChasuChk(sChkNO, sPChasu, sHosp_saup, sHosp_weib, sGubun, sWeek, sHanbang, sOut1, sOut2, sOut3) Then
+                        ' giTable gets the gi table name and gnTable the gn table name. Both use
                         ' the suffix from the third character of sPChasu, so "AB0007" gives gi0007
                         ' and gn0007.
-                        sGNHERP = "gi" & Mid(sPChasu, 3)
-                        sGHERP = "gn" & Mid(sPChasu, 3)
+                        giTable = "gi" & Mid(sPChasu, 3)
+                        gnTable = "gn" & Mid(sPChasu, 3)
                         ' This database name is passed to the lookup query below.
-                        sDBName = GetDBName(sHosp_weib, sHosp_saup, sGaeASP)
+                        sDBName = GetDBName(sHosp_weib, sHosp_saup, sHanbang)
 
                         ' Any error in this lookup leaves columns 10 and 11 empty, and the loop
                         ' goes on with the next item.
                         Try
                             SQL = " SELECT gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gn_ycode, gn_myung, gn_kumak "
-                            SQL = SQL & ControlChars.CrLf & " FROM " & sGNHERP & ", " & sGHERP & " "
+                            SQL = SQL & ControlChars.CrLf & " FROM " & giTable & ", " & gnTable & " "
                             SQL = SQL & ControlChars.CrLf & " WHERE gi_week = gn_week"
                             SQL = SQL & ControlChars.CrLf & " AND gi_saup = gn_saup"
                             SQL = SQL & ControlChars.CrLf & " AND gi_weibgu = gn_weibgu"
