@@ -398,16 +398,16 @@ Public Class frmEDIWDRGList
   End Sub
 
   Private Sub makeDir()
-    Dim ff As String
+    Dim wdrgDir As String
 
-    ff = BasePath & "\wdrg"
-    If Not System.IO.Directory.Exists(ff) Then
-      System.IO.Directory.CreateDirectory(ff)
+    wdrgDir = BasePath & "\wdrg"
+    If Not System.IO.Directory.Exists(wdrgDir) Then
+      System.IO.Directory.CreateDirectory(wdrgDir)
     End If
 
-    ff = BasePath & "\wdrg\" & deR.dbYm
-    If Not System.IO.Directory.Exists(ff) Then
-      System.IO.Directory.CreateDirectory(ff)
+    wdrgDir = BasePath & "\wdrg\" & deR.dbYm
+    If Not System.IO.Directory.Exists(wdrgDir) Then
+      System.IO.Directory.CreateDirectory(wdrgDir)
     End If
 
   End Sub
@@ -476,12 +476,12 @@ Public Class frmEDIWDRGList
     chasu = Trim(lblChasu.Text)
     ym = Trim(lblYm.Text)
 
-    Dim ff As New FarPoint.Win.Spread.FpSpread
-    Dim gg As New FarPoint.Win.Spread.SheetView
-    gg = sprList.Sheets(0)
-    ff.Sheets.Add(gg)
+    Dim printSpread As New FarPoint.Win.Spread.FpSpread
+    Dim listSheet As New FarPoint.Win.Spread.SheetView
+    listSheet = sprList.Sheets(0)
+    printSpread.Sheets.Add(listSheet)
 
-    With ff.Sheets(0).PrintInfo
+    With printSpread.Sheets(0).PrintInfo
       .ShowColumnHeader = FarPoint.Win.Spread.PrintHeader.Show
       .ShowRowHeader = FarPoint.Win.Spread.PrintHeader.Show
       .ShowColor = True
@@ -509,7 +509,7 @@ Public Class frmEDIWDRGList
     End With
 
 
-    ff.SafePrint(ff, 0)
+    printSpread.SafePrint(printSpread, 0)
 
   End Sub
 
