@@ -73,8 +73,8 @@ Public Class frmEDICARDecision
         Exit Sub
     End Sub
     Private Sub btnprinterset_Click(sender As Object, e As EventArgs) Handles btnPrinterSet.Click
-        Dim dig As New Windows.Forms.PrintDialog
-        dig.ShowDialog()
+        Dim printDlg As New Windows.Forms.PrintDialog
+        printDlg.ShowDialog()
     End Sub
     Private Sub frmEDICARDecision_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SpreadSetCursor(Me)
