@@ -1154,7 +1154,7 @@ Public Module modChunggu
         Dim SqlStr As String
         Dim nPart As String
         Dim nCode As String
-        Dim mkDbl As Double
+        Dim gasanYul As Double
 
         ' The rate code is a prefix chosen from kSetup10 and CityYn, plus a suffix chosen from
         ' Yuhyung. Example: kSetup10 "m", CityYn True and Yuhyung "05" give "ZZZ92007".
@@ -1192,17 +1192,17 @@ Public Module modChunggu
             ' Type "07" reads jk_jbdanga and all other types read jk_bodanga. A non-numeric or
             ' NULL value gives 0, the same result as no row.
             If Trim(Yuhyung) = "07" Then
-                mkDbl = 0
+                gasanYul = 0
                 If IsNumeric(jkR.Rows(0).Item("jk_jbdanga")) = True Then
-                    mkDbl = Val(Trim(jkR.Rows(0).Item("jk_jbdanga")))
+                    gasanYul = Val(Trim(jkR.Rows(0).Item("jk_jbdanga")))
                 End If
             Else
-                mkDbl = 0
+                gasanYul = 0
                 If IsNumeric(jkR.Rows(0).Item("jk_bodanga")) = True Then
-                    mkDbl = Val(Trim(jkR.Rows(0).Item("jk_bodanga")))
+                    gasanYul = Val(Trim(jkR.Rows(0).Item("jk_bodanga")))
                 End If
             End If
-            GasanyulRead = mkDbl
+            GasanyulRead = gasanYul
         End If
 
         jkR = Nothing
