@@ -11,7 +11,7 @@ Partial Public Class frmSimsaAdd
     Private Sub dpCodeSetting(ByVal Row As Integer, ByVal dpGubun As String, ByVal dpCode As String, ByVal Sutak As String, ByVal dpYoyangKiho As String, ByVal dpGasanyul As Integer, ByVal sprCode As FpSpread)
         With sprCode.Sheets(0)
             Dim Tcode As String = Trim(CStr(.Cells(Row, .Columns("코드").Index).Value))
-            Dim dipTong As Double = myVal(.Cells(Row, .Columns("일투").Index).Value)
+            Dim ilto As Double = myVal(.Cells(Row, .Columns("일투").Index).Value)
             Dim gCode As String = Trim(.Cells(Row, .Columns("가산구분").Index).Value)
             Dim yakChang As String = Trim(.Cells(Row, .Columns("약수가항코드").Index).Value) '2023.04.
             Dim yakMok As String = Trim(.Cells(Row, .Columns("약수가목코드").Index).Value) '2023.04.
@@ -22,12 +22,12 @@ Partial Public Class frmSimsaAdd
             '2024.08. 추가함
             Dim orDanga As Double = dpDangaSeek(Tcode, jinDate, codeGubun, gCode, dpYoyangKiho, myDanga, dpGubun, dpCode)
 
-            Dim newIltu As Double = dipTong
+            Dim newIltu As Double = ilto
             ' The dose is raised only while 가산구분 is still "2"; L, T, K and P then reset it to "1",
             ' so running this again on the same row does not raise it twice. Example: 일투 3 with
             ' dpGasanyul 50 becomes 4.5.
             If Trim(Sutak) <> "" And Trim(gCode) = "2" Then
-                newIltu = dipTong * (1 + (dpGasanyul / 100))
+                newIltu = ilto * (1 + (dpGasanyul / 100))
             End If
 
             .Cells(Row, .Columns("일투").Index).Value = newIltu

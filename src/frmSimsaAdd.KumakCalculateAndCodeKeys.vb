@@ -450,17 +450,17 @@ Partial Public Class frmSimsaAdd
         Dim sDt As New DataTable, SQL As String
         Dim nDate As String = ""
         Dim nName As String = ""
-        Dim WebName As String = ""
+        Dim ysTable As String = ""
 
-        WebName = "ys"
+        ysTable = "ys"
 
         If tHanbang = True Then
-            WebName = "hys"
+            ysTable = "hys"
         End If
 
         SQL = ""
         SQL = SQL & vbLf & "SELECT ys_jungji, ys_etc7"
-        SQL = SQL & vbLf & "FROM " + WebName + ""
+        SQL = SQL & vbLf & "FROM " + ysTable + ""
         SQL = SQL & vbLf & "WHERE ys_code = '" & Replace(Replace(ysCode, "\", "\\"), "'", "''") & "'"
 
         sDt = modCommon.My_SELECT(modCommon.myCon, SQL, modCommon.WSREC.DBDir)

@@ -231,7 +231,7 @@ Partial Public Class frmSimsaAdd
         Dim ysCode As String = ""
 
         Dim lngGasanYul As Integer
-        Dim strSqlore As String = ""
+        Dim dpYoyangKiho As String = ""
         Dim strGasanGubun As String
 
         Dim mIpwonYmd As String
@@ -260,16 +260,16 @@ Partial Public Class frmSimsaAdd
                         If .IsSelected(lngRow, .Columns("코드").Index) Then
                             If Trim(.Cells(lngRow, .Columns("코드").Index).Value) <> "" Then
                                 strGasanGubun = Trim(.Cells(lngRow, .Columns("가산구분").Index).Value)
-                                lngGasanYul = dpGasanyulSeek(dpGubun, ysCode, mIpwonYmd, scR.giR.Yuhyung, strSqlore)
-                                Call dpCodeSetting(lngRow, dpGubun, ysCode, Sutak, strSqlore, lngGasanYul, sprCode)
+                                lngGasanYul = dpGasanyulSeek(dpGubun, ysCode, mIpwonYmd, scR.giR.Yuhyung, dpYoyangKiho)
+                                Call dpCodeSetting(lngRow, dpGubun, ysCode, Sutak, dpYoyangKiho, lngGasanYul, sprCode)
                             End If
                         End If
                     Next
                 Else
                     If Trim(.Cells(sRow, .Columns("코드").Index).Value) = "" Then Exit Sub
                     strGasanGubun = Trim(.Cells(sRow, .Columns("가산구분").Index).Value)
-                    lngGasanYul = dpGasanyulSeek(dpGubun, ysCode, mIpwonYmd, scR.giR.Yuhyung, strSqlore)
-                    Call dpCodeSetting(sRow, dpGubun, ysCode, Sutak, strSqlore, lngGasanYul, sprCode)
+                    lngGasanYul = dpGasanyulSeek(dpGubun, ysCode, mIpwonYmd, scR.giR.Yuhyung, dpYoyangKiho)
+                    Call dpCodeSetting(sRow, dpGubun, ysCode, Sutak, dpYoyangKiho, lngGasanYul, sprCode)
                 End If
             End With
         End If
