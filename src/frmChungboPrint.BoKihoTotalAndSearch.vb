@@ -67,7 +67,7 @@ Partial Public Class frmChungboPrint
         Dim sum_Schong As Double
 
         Dim bo_DAT As DataTable = Nothing
-        Dim SBOX As String = ""
+        Dim boSql As String = ""
 
         ' Clears the sheet before querying, so an empty result leaves the sheet blank rather than
         ' showing the previous search.
@@ -214,13 +214,13 @@ Partial Public Class frmChungboPrint
             With gi
                 If Trim(gigi_jungno) <> "" Then
                     Try
-                        SBOX = " SELECT bo_myung FROM bo  "
-                        SBOX = SBOX & " WHERE bo_kiho = '" & SqlEscape(gigi_jungno) & "' "
+                        boSql = " SELECT bo_myung FROM bo  "
+                        boSql = boSql & " WHERE bo_kiho = '" & SqlEscape(gigi_jungno) & "' "
                         ' Runs one lookup per group, against the WSREC.DBDir database rather than
                         ' deR.dbGDbName.
-                        bo_DAT = modCommon.My_SELECT(myCon, SBOX, WSREC.DBDir)
+                        bo_DAT = modCommon.My_SELECT(myCon, boSql, WSREC.DBDir)
                     Catch ex As Exception
-                        modCommon.ErrLog2(SBOX, False)
+                        modCommon.ErrLog2(boSql, False)
                     End Try
 
                     If bo_DAT IsNot Nothing AndAlso bo_DAT.Rows.Count > 0 Then
