@@ -477,9 +477,7 @@ Public Class frmEDIWDRGList
     ym = Trim(lblYm.Text)
 
     Dim printSpread As New FarPoint.Win.Spread.FpSpread
-    Dim listSheet As New FarPoint.Win.Spread.SheetView
-    listSheet = sprList.Sheets(0)
-    printSpread.Sheets.Add(listSheet)
+    printSpread.Sheets.Add(sprList.Sheets(0))
 
     With printSpread.Sheets(0).PrintInfo
       .ShowColumnHeader = FarPoint.Win.Spread.PrintHeader.Show
