@@ -273,8 +273,7 @@ Partial Public Class frmSimsaAdd
         Dim ilto As Double = 0
         ' The 일투 column shows Ilto × Haesu after RoundD, e.g. 0.5 × 3 = 1.5. The 일회투약 column keeps
         ' the raw Ilto.
-        Dim itemp As Double = geR.Ilto * geR.Haesu
-        ilto = RoundD(itemp, 4, False, "")
+        ilto = RoundD(geR.Ilto * geR.Haesu, 4, False, "")
 
         With sprGyobu.Sheets(0)
             iRow = .GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
