@@ -336,12 +336,12 @@ Partial Public Class frmSimsaTotal
         Dim ChasuNew As Boolean, strSql As String, ChungNo As String = ""
         Dim Sde As String = "", Saupname As String = "", Gubunname As String = ""
         Dim Yuhyung As String = "", kwamok As String = ""
-        Dim SimsaChasu As String = "", BoninIhj As String = "", bonbu As String = "", bonbuSaup As String = ""
+        Dim SimsaChasu As String = "", Ym As String = "", bonbu As String = "", bonbuSaup As String = ""
         Dim vDate As String = "", gasanji As String = ""
-        Dim OldWoi As String = "", hanbang As String = ""
+        Dim OldWoi As String = ""
         Dim Weibgu As String = "", gubun As String = "", xClaimType As String = ""
         Dim dGasanyul As Double, vWonGubun As String = ""
-        Dim Bul As String = "", Sanzung As String = ""
+        Dim Hanbang As String = "", dbWeek As String = ""
         Dim xWondo As String = ""
 
         Dim SqlErr As Boolean
@@ -360,29 +360,29 @@ Partial Public Class frmSimsaTotal
                     SimsaChasu = Trim(.Cells(i, .Columns("접수번호").Index).Text)
                     Sde = Trim(.Cells(i, .Columns("sde").Index).Text)
                     Gubunname = Trim(.Cells(i, .Columns("청구유형구분").Index).Text)
-                    hanbang = Trim(.Cells(i, .Columns("외/입").Index).Tag)
+                    Weibgu = Trim(.Cells(i, .Columns("외/입").Index).Tag)
                     ' The Saup argument is replaced by each ticked row's 사업 cell.
                     Saup = Trim(.Cells(i, .Columns("사업").Index).Value)
-                    Bul = Trim(.Cells(i, .Columns("한방").Index).Text)
+                    Hanbang = Trim(.Cells(i, .Columns("한방").Index).Text)
                     ' The treatment month loses its dashes. For example, "2010-03" becomes
                     ' "201003".
-                    BoninIhj = Replace(.Cells(i, .Columns("진료월").Index).Text, "-", "")
-                    Sanzung = Trim(.Cells(i, .Columns("청구단위").Index).Tag)
+                    Ym = Replace(.Cells(i, .Columns("진료월").Index).Text, "-", "")
+                    dbWeek = Trim(.Cells(i, .Columns("청구단위").Index).Tag)
 
                     Dim SelectNo As String
 
-                    SelectNo = Sde & Gubunname & ChungNo & BoninIhj
+                    SelectNo = Sde & Gubunname & ChungNo & Ym
                     If xClaimType = "4" Then
                         ' Appending "31" makes an eight-character date in the treatment month. For
                         ' example, "201003" becomes "20100331".
-                        dGasanyul = GasanyulRead(Saup, BoninIhj & "31", "04")
-                        tmp04Add(SimsaChasu, Saup, hanbang, Gubunname, SelectNo, BoninIhj, Sanzung, dGasanyul, Bul)
+                        dGasanyul = GasanyulRead(Saup, Ym & "31", "04")
+                        tmp04Add(SimsaChasu, Saup, Weibgu, Gubunname, SelectNo, Ym, dbWeek, dGasanyul, Hanbang)
                     ElseIf xClaimType = "5" Then
-                        dGasanyul = GasanyulRead(Saup, BoninIhj & "31", "05")
-                        tmp05Add(SimsaChasu, Saup, hanbang, Gubunname, SelectNo, BoninIhj, Sanzung, dGasanyul, Bul)
+                        dGasanyul = GasanyulRead(Saup, Ym & "31", "05")
+                        tmp05Add(SimsaChasu, Saup, Weibgu, Gubunname, SelectNo, Ym, dbWeek, dGasanyul, Hanbang)
                     Else
-                        dGasanyul = GasanyulRead(Saup, BoninIhj & "31", "07")
-                        tmp07Add(xWondo, SimsaChasu, Saup, hanbang, Gubunname, SelectNo, BoninIhj, Sanzung, dGasanyul, Bul)
+                        dGasanyul = GasanyulRead(Saup, Ym & "31", "07")
+                        tmp07Add(xWondo, SimsaChasu, Saup, Weibgu, Gubunname, SelectNo, Ym, dbWeek, dGasanyul, Hanbang)
                     End If
                 End If
             Next i
