@@ -29,8 +29,8 @@ Partial Public Class frmEDIBohumSimsaPrint
         Dim GiTbl As String
         Dim ChasuTbl As String
         Dim IpYmd As String
-        Dim HID As String
-        Dim JID As String
+        Dim JinYuhyung As String
+        Dim Suname As String
         Dim Sayu As String
         Dim SebuSayu As String
         Dim ReCode As String
@@ -77,8 +77,8 @@ Partial Public Class frmEDIBohumSimsaPrint
                 Milyun = Trim(myRow("f0203_milyun") & "")
                 Dup = myRow("f0203_julnum")
 
-                HID = myRow("f0202_jinyuhyung")
-                JID = myRow("f0202_suname")
+                JinYuhyung = myRow("f0202_jinyuhyung")
+                Suname = myRow("f0202_suname")
 
                 If Trim(oldJupsu) <> Trim(Jupsu) Or Trim(oldChilyun) <> Trim(Chilyun) Or
                    Trim(OldMilyun) <> Trim(Milyun) Or Trim(OldMcNum) <> Trim(McNum) Then
@@ -87,7 +87,7 @@ Partial Public Class frmEDIBohumSimsaPrint
                     .Cells(Record, 0).Value = Jupsu
                     .Cells(Record, 1).Value = McNum
                     .Cells(Record, 2).Value = Chilyun
-                    .Cells(Record, 3).Value = JID
+                    .Cells(Record, 3).Value = Suname
                     .Cells(Record, 4).Value = Milyun
                 End If
 
