@@ -184,7 +184,7 @@ Partial Public Class frmSimsaList
 
         Dim Milyun As String
         Dim nLineNo As Long
-        Dim Gan As Double, Kumak As Double
+        Dim Jojung As Double, Kumak As Double
         Dim sSayu As String, sSayuMyung As String
         Dim Ibymd As String, Chymd As String
         Dim Jinchal As String
@@ -316,14 +316,14 @@ Partial Public Class frmSimsaList
                         SlTableInsert(DbSrs)
 
                         ' Appending "" turns a DBNull column into an empty string before Trim$.
-                        Dim Np As String = "" : Np = Trim$(Dr01.Item("n0202_mcnumber") & "")
-                        Dim Ip As String = "" : Ip = Trim$(Dr01.Item("n0202_cilyun") & "")
+                        Dim McNum As String = "" : McNum = Trim$(Dr01.Item("n0202_mcnumber") & "")
+                        Dim Chilyun As String = "" : Chilyun = Trim$(Dr01.Item("n0202_cilyun") & "")
 
                         sSql = " SELECT n0203_lineno, n0203_sayu, n0203_jokumak FROM n0203 "
                         sSql += " WHERE n0203_acnumber = '" & SqlText(acNumber) & "' "
                         If jaboKiho IsNot Nothing AndAlso Trim$(jaboKiho) <> "99" AndAlso Trim$(jaboKiho) <> "" Then sSql += " AND n0203_jabokiho = '" & SqlText(jaboKiho) & "' "
-                        sSql += " AND n0203_mcnumber = '" & SqlText(Np) & "' "
-                        sSql += " AND n0203_cilyun = '" & SqlText(Ip) & "' "
+                        sSql += " AND n0203_mcnumber = '" & SqlText(McNum) & "' "
+                        sSql += " AND n0203_cilyun = '" & SqlText(Chilyun) & "' "
                         sSql += " AND n0203_milyun = '" & SqlText(Milyun) & "' "
                         sSql += " ORDER BY n0203_lineno ASC "
                         Dt03 = My_SELECT(myCon, sSql, "")
@@ -331,7 +331,7 @@ Partial Public Class frmSimsaList
                             For Each Dr03 In Dt03.Rows
                                 nLineNo = CLng(Dr03.Item("n0203_lineno"))
 
-                                Gan = CDbl(Dr03.Item("n0203_jokumak"))
+                                Jojung = CDbl(Dr03.Item("n0203_jokumak"))
 
                                 sSayu = UCase(Trim$(Dr03.Item("n0203_sayu")))
                                 Dim isExcept As Boolean = False
@@ -355,15 +355,15 @@ Partial Public Class frmSimsaList
                                 sSql += " AND gn_dup = " & nLineNo & " "
                                 Dt02 = My_SELECT(myCon, sSql, giDir)
                                 If Dt02.Rows.Count > 0 Then
-                                    Kumak = Gan
+                                    Kumak = Jojung
                                     If Trim$(Dt02.Rows(0).Item("gn_gasangu") & "") = "2" Then
                                         ' With gn_gasangu "2" the surcharge rate is added on top,
-                                        ' e.g. Gan 10000 and gasanYul 20 give 10000 + 2000 =
-                                        ' 12000; other lines keep Kumak equal to Gan.
-                                        Kumak = Kumak + RoundD(Gan * (gasanYul / 100), 0, True, "")
+                                        ' e.g. Jojung 10000 and gasanYul 20 give 10000 + 2000 =
+                                        ' 12000; other lines keep Kumak equal to Jojung.
+                                        Kumak = Kumak + RoundD(Jojung * (gasanYul / 100), 0, True, "")
                                     End If
 
-                                    SrTableInsert(DbSrs, Dt02, nLineNo, Gan, sSayu, Kumak, sSayuMyung)
+                                    SrTableInsert(DbSrs, Dt02, nLineNo, Jojung, sSayu, Kumak, sSayuMyung)
                                 End If
                                 Dt02 = Nothing
                             Next
