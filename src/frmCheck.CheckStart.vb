@@ -362,7 +362,7 @@ loopEnd:
 
         Dim chasu As String = ""
         Dim ldate As String = ""
-        Dim howon As String = ""
+        Dim Yuhyung As String = ""
         Dim w__symd As String = ""
         Dim w__eymd As String = ""
 
@@ -373,7 +373,7 @@ loopEnd:
                 ldate = Trim(CStr(.Cells(e.Row, .Columns("접수번호").Index).Value))
                 w__symd = Replace(Trim(CStr(.Cells(e.Row, .Columns("시작일자").Index).Value)), "-", "")
                 w__eymd = Replace(Trim(CStr(.Cells(e.Row, .Columns("종료일자").Index).Value)), "-", "")
-                howon = Strings.Left(CStr(.Cells(e.Row, .Columns("yuhyung").Index).Value), 2)
+                Yuhyung = Strings.Left(CStr(.Cells(e.Row, .Columns("yuhyung").Index).Value), 2)
                 ldate = Strings.Left(CStr(.Cells(e.Row, .Columns("week").Index).Value), 1)
 
                 With _frmChungGu
@@ -389,7 +389,7 @@ loopEnd:
                 End With
 
                 If _frmChungGu.Jogun(deR) = False Then Exit Sub
-                Call giListLoad(howon)
+                Call giListLoad(Yuhyung)
 
             End With
         End If
