@@ -192,24 +192,24 @@ Partial Public Class frmEDIBohumSimsa
     End Sub
 
     Private Sub simsaShow()
-        Dim mHType As String = ""
-        Dim mHQty As String = ""
-        Dim mTmdQty As String
-        Dim mInDate As String = ""
+        Dim Weibgu As String = ""
+        Dim TbName As String = ""
+        Dim mIlyun As String
+        Dim Chasu As String = ""
         Dim mChNum As String = ""
-        Dim mstring As String, mSaup As String
-        Dim mTakchung As String = ""
-        Dim sJubyong As String = ""
-        Dim sYukJi As String = ""
-        Dim sTae As String = ""
-        Dim sHa As String = ""
+        Dim jupNum As String, mSaup As String
+        Dim Ym As String = ""
+        Dim dbGubun As String = ""
+        Dim dbWeek As String = ""
+        Dim Hanbang As String = ""
+        Dim Sde As String = ""
 
         With Me
-            mstring = .lblJupNum.Text
-            ' Val keeps only the leading number; a blank count stays blank.
-            mTmdQty = If(Trim(.lblMiLyun.Text) = "", "", CStr(Val(.lblMiLyun.Text)))
-            If Trim(mstring) = "" Or Trim(mTmdQty) = "" Then Exit Sub
-            ChNumQuery(mstring, mChNum)
+            jupNum = .lblJupNum.Text
+            ' Val keeps only the leading number; a blank serial number stays blank.
+            mIlyun = If(Trim(.lblMiLyun.Text) = "", "", CStr(Val(.lblMiLyun.Text)))
+            If Trim(jupNum) = "" Or Trim(mIlyun) = "" Then Exit Sub
+            ChNumQuery(jupNum, mChNum)
             ' Review results can exist without a receipt. The claim number comes from the receipt,
             ' so nothing opens until the receipt is received.
             If Trim(mChNum) = "" Then
@@ -225,18 +225,18 @@ Partial Public Class frmEDIBohumSimsa
                 Exit Sub
             End If
 
-            If ChasuChk(mChNum, mHQty, mSaup, mHType, sJubyong, sYukJi, sTae, mTakchung, sHa, mInDate) = False Then
+            If ChasuChk(mChNum, TbName, mSaup, Weibgu, dbGubun, dbWeek, Hanbang, Ym, Sde, Chasu) = False Then
                 Exit Sub
             End If
 
-            ' SimsaFormLoad needs the claim type, admission date and count. Any blank one stops
+            ' SimsaFormLoad needs the inpatient/outpatient kind, round and serial number. Any blank one stops
             ' here.
-            If Trim(mHType) = "" Or Trim(mInDate) = "" Or Trim(mTmdQty) = "" Then
+            If Trim(Weibgu) = "" Or Trim(Chasu) = "" Or Trim(mIlyun) = "" Then
                 modCommon.Msg("자료를 확인하세요.!!!", MessageBoxButtons.OK, 1, "")
                 Exit Sub
             End If
             '명세서 심사결과 출력
-            _frmChungGu.SimsaFormLoad("04", mHType, mInDate, mTmdQty, mTakchung, sHa, sJubyong, mSaup, sYukJi)
+            _frmChungGu.SimsaFormLoad("04", Weibgu, Chasu, mIlyun, Ym, Sde, dbGubun, mSaup, dbWeek)
         End With
     End Sub
 
