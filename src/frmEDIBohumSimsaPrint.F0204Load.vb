@@ -156,27 +156,27 @@ Partial Public Class frmEDIBohumSimsaPrint
 
     Private Sub btnSearch_Click(sender As Object, e As EventArgs) Handles btnSearch.Click
 
-        Dim frq As frmEDIReceiveSeek = New frmEDIReceiveSeek()
-        If frq.DataLoad("f0201") = True Then
-            frq.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
-            frq.ShowDialog()
+        Dim frmSeek As frmEDIReceiveSeek = New frmEDIReceiveSeek()
+        If frmSeek.DataLoad("f0201") = True Then
+            frmSeek.StartPosition = System.Windows.Forms.FormStartPosition.CenterParent
+            frmSeek.ShowDialog()
             ' A blank number means no batch was picked, so the fields and the printout stay as
             ' they were.
-            If Trim(frq.EvNum) <> "" Then
+            If Trim(frmSeek.EvNum) <> "" Then
                 ' F0204Load reads its keys from these text boxes, so they must be set before any
                 ' load runs.
-                lblSChasu.Text = frq.EvNum
-                lblTYmd.Text = Dtrim(frq.EvYmd)
-                lblJupsuNum.Text = frq.EvJupNO
-                F0201Load(frq.EvNum, frq.EvJupNO)
+                lblSChasu.Text = frmSeek.EvNum
+                lblTYmd.Text = Dtrim(frmSeek.EvYmd)
+                lblJupsuNum.Text = frmSeek.EvJupNO
+                F0201Load(frmSeek.EvNum, frmSeek.EvJupNO)
                 ' The printout is prepared only after the load, so it takes the newly loaded data.
                 PrintSection()
 
             End If
-            frq.EvNum = ""
-            frq = Nothing
+            frmSeek.EvNum = ""
+            frmSeek = Nothing
         Else
-            frq.Dispose()
+            frmSeek.Dispose()
         End If
 
     End Sub
