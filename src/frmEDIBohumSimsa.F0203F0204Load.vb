@@ -28,8 +28,8 @@ Partial Public Class frmEDIBohumSimsa
     Private Function F0203Load(ByVal Chasu As String, ByVal jupNum As String, ByVal mcNum As String, ByVal Chilyun As String, ByVal mIlyun As String, ByVal cNum As String) As Boolean
         Dim Sql As String
 
-        Dim OkijeokNum As String = ""
-        Dim Hcode As String = ""
+        Dim dbWeek As String = ""
+        Dim Saup As String = ""
         Dim jYmd As String = ""
         Dim Hname As String = ""
 
@@ -38,10 +38,10 @@ Partial Public Class frmEDIBohumSimsa
         Dim myTable2 As DataTable
         Dim TableName As String
         Dim julNum As String = ""
-        Dim noin As String = ""
-        Dim noinAge As String = ""
-        Dim outDate As String = ""
-        Dim TmpStr As String = ""
+        Dim dbGubun As String = ""
+        Dim Hanbang As String = ""
+        Dim Weibgu As String = ""
+        Dim TbName As String = ""
         Dim Sayu As String = ""
         Dim SebuSayu As String = ""
         Dim bSayu As String = ""
@@ -129,7 +129,7 @@ Partial Public Class frmEDIBohumSimsa
                 ' Each period in the note starts a new line in the cell.
                 .Cells(i, 20).Text = Replace(Trim(dr("f0203_bigo") & ""), ".", "." & vbCrLf)
 
-                TmpStr = ""
+                TbName = ""
                 ' Column 21 is a check box that is ticked when OpChk returns True for this line.
                 If OpChk(jupNum, mcNum, Chasu, jYmd, mIlyun, julNum, "") = True Then
                     .Cells(i, 21).Value = True
@@ -148,13 +148,13 @@ Partial Public Class frmEDIBohumSimsa
                 lblChungNo.Text = Mid(cNum, 7, 4)
                 lblChungNo.Tag = cNum
                 '명세서 테이블 등 Error 때문에 Chasu
-                If ChasuChk(cNum, TmpStr, Hcode, outDate, noin, OkijeokNum, noinAge, "", "", "") = True Then
+                If ChasuChk(cNum, TbName, Saup, Weibgu, dbGubun, dbWeek, Hanbang, "", "", "") = True Then
 
-                    Hname = EDIResultDBNmsetting(outDate, Hcode, noinAge)
-                    ' Both table names drop the first two characters of TmpStr, so "ab123" gives
+                    Hname = EDIResultDBNmsetting(Weibgu, Saup, Hanbang)
+                    ' Both table names drop the first two characters of TbName, so "ab123" gives
                     ' gi123 and gn123.
-                    TableName = "gi" & Mid(TmpStr, 3)
-                    Dim TableName2 As String = "gn" & Mid(TmpStr, 3)
+                    TableName = "gi" & Mid(TbName, 3)
+                    Dim TableName2 As String = "gn" & Mid(TbName, 3)
 
                     TableExist(myCon, "gumsaek", Hname, TableName, True)
                     TableExist(myCon, "gumsaek", Hname, TableName2, True)
@@ -166,9 +166,9 @@ Partial Public Class frmEDIBohumSimsa
                     Sql += vbCrLf & " FROM " & SqlName(TableName) & " left outer join " & SqlName(TableName2) & " "
                     Sql += vbCrLf & "  ON  gi_week = gn_week  AND gi_saup = gn_saup AND gi_weibgu = gn_weibgu AND gi_chart = gn_chart  "
                     Sql += vbCrLf & " AND gi_yuhyung = gn_yuhyung AND gi_inymd = gn_inymd AND gi_ackgubun = gn_ackgubun AND gi_dup = gn_gidup "
-                    Sql += vbCrLf & " WHERE gi_week = '" & SqlText(OkijeokNum) & "' "
-                    Sql += vbCrLf & " AND gi_saup  = '" & SqlText(Hcode) & "' "
-                    Sql += vbCrLf & " AND gi_weibgu  = '" & SqlText(outDate) & "' "
+                    Sql += vbCrLf & " WHERE gi_week = '" & SqlText(dbWeek) & "' "
+                    Sql += vbCrLf & " AND gi_saup  = '" & SqlText(Saup) & "' "
+                    Sql += vbCrLf & " AND gi_weibgu  = '" & SqlText(Weibgu) & "' "
                     Sql += vbCrLf & " AND gn_dup = '" & SqlText(julNum) & "' "
                     ' The serial is padded to five digits, so "12" is compared as "00012".
                     Sql += vbCrLf & " AND gi_ilyun = '" & Format(Val(mIlyun), "00000") & "' "
