@@ -17,8 +17,8 @@ Partial Public Class frmEDIBohumSimsaPrint
         Dim Chasu As String
         Dim Saup As String
         Dim Weibgu As String
-        Dim YohongHo As String
-        Dim YYMM As String
+        Dim dbGubun As String
+        Dim dbWeek As String
         Dim Jupsu As String
         Dim McNum As String
         Dim Chilyun As String
@@ -28,7 +28,7 @@ Partial Public Class frmEDIBohumSimsaPrint
         Dim GnTbl As String
         Dim GiTbl As String
         Dim ChasuTbl As String
-        Dim IpYmd As String
+        Dim Hanbang As String
         Dim JinYuhyung As String
         Dim Suname As String
         Dim Sayu As String
@@ -139,11 +139,11 @@ Partial Public Class frmEDIBohumSimsaPrint
                 End If
 
                 '심사차수,보험구분,
-                If ChasuChk(OldCNum, ChasuTbl, Saup, Weibgu, YohongHo, YYMM, IpYmd, "", "", "") Then
+                If ChasuChk(OldCNum, ChasuTbl, Saup, Weibgu, dbGubun, dbWeek, Hanbang, "", "", "") Then
 
                     GiTbl = "gi" + Mid(ChasuTbl, 3)
                     GnTbl = "gn" + Mid(ChasuTbl, 3)
-                    GiGn = GetDBName(Weibgu, Saup, IpYmd)
+                    GiGn = GetDBName(Weibgu, Saup, Hanbang)
 
                     Try
                         strsql = " SELECT gi_saup, gi_weibgu, gi_chart, gi_yuhyung, gi_ackgubun, gi_inymd, gi_dup, gn_ycode, gn_myung, gn_kumak "
@@ -158,7 +158,7 @@ Partial Public Class frmEDIBohumSimsaPrint
                         strsql += vbCrLf + " AND gi_ackgubun = gn_ackgubun"
                         strsql += vbCrLf + " AND gi_dup = gn_gidup "
 
-                        strsql += vbCrLf + " AND gi_week = '" & YYMM & "' "
+                        strsql += vbCrLf + " AND gi_week = '" & dbWeek & "' "
                         strsql += vbCrLf + " AND gi_saup = '" & Saup & "' "
                         strsql += vbCrLf + " AND gi_weibgu = '" & Weibgu & "' "
                         strsql += vbCrLf + " AND gi_ilyun = '" & Format(Val(Milyun), "00000") & "' "
