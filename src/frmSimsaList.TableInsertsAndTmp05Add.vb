@@ -338,11 +338,11 @@ Partial Public Class frmSimsaList
             Call SlTableInsert(mySimsa)
 
             Dim wMcnum As String = Trim(drA.Item("f0602_mcnum") & "")
-            Dim cnil As String = Trim(drA.Item("f0602_chilyun") & "")
+            Dim wChilyun As String = Trim(drA.Item("f0602_chilyun") & "")
 
             SQL = " SELECT f0603_julnum, f0603_gubun, f0603_sayu, f0603_jokumak FROM f0603 "
             SQL = SQL & " WHERE f0603_jupnum = '" & SqlText(JupNo) & "' "
-            SQL = SQL & " AND f0603_chilyun = '" & SqlText(cnil) & "' "
+            SQL = SQL & " AND f0603_chilyun = '" & SqlText(wChilyun) & "' "
             SQL = SQL & " AND f0603_milyun = '" & SqlText(wMilyun) & "' "
             SQL = SQL & " AND f0603_mcnum = '" & SqlText(wMcnum) & "' "
             ' Lines come in julnum order, and julnum is matched against gn_dup to find the item.
