@@ -442,8 +442,7 @@ Partial Public Class frmSimsaTotal
                 ' Each item is rewritten in place in the caller's array. Chars 1-2 and 3-4 become
                 ' "xx년 yy월". CmbKtChangeYmd reverses this by taking chars 1-2 and 5-6.
                 For i As Integer = 0 To Item.Length - 1
-                    Dim mArray As String = Microsoft.VisualBasic.Left(Item(i), 2) & "년 " & Mid(Item(i), 3, 2) & "월"
-                    Item(i) = mArray
+                    Item(i) = Microsoft.VisualBasic.Left(Item(i), 2) & "년 " & Mid(Item(i), 3, 2) & "월"
                 Next
                 Me.TongGraph1.cmbGubunItemAdd(Item)
         End Select
