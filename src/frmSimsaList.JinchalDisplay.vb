@@ -19,10 +19,10 @@ Partial Public Class frmSimsaList
         Dim sSql As String
         Dim slRecCnt, Recnu, sRecNu As Long
 
-        Dim sCode21 As String = ""
+        Dim oldChart As String = ""
         Dim sCodeKijun As String = ""
         Dim sCodeYudo As String = ""
-        Dim sSick As String = ""
+        Dim oldYuhyung As String = ""
 
         Dim msDanga As Double
         Dim mdbKumak As Double
@@ -176,8 +176,8 @@ Partial Public Class frmSimsaList
                         ' Clearing these makes the fee category and patient columns show again on
                         ' the first row of a new clinic.
                         sCodeYudo = ""
-                        sCode21 = ""
-                        sSick = ""
+                        oldChart = ""
+                        oldYuhyung = ""
                     ElseIf Not Trim(sCodeKijun) = Trim(slrow("sl_jinchal")) Or lngGubun = -1 Then
                         lngGubun += 1
                         ReDim Preserve arrGubun(lngGubun)
@@ -222,8 +222,8 @@ Partial Public Class frmSimsaList
                     ReDim Preserve arrMyung(lngMyung)
                     arrMyung(lngMyung) = .Cells(sRecNu, 1).Value?.ToString()
                     sCodeYudo = Trim(slrow("sr_hcode"))
-                    sCode21 = ""
-                    sSick = ""
+                    oldChart = ""
+                    oldYuhyung = ""
                 End If
 
                 If chkDup.CheckState = CheckState.Checked Then
@@ -235,12 +235,12 @@ Partial Public Class frmSimsaList
                 Else
                     ' Within a fee category, the patient is shown once for each chart and yuhyung
                     ' pair.
-                    If Not Trim(sCode21) = Trim(slrow("sl_chart")) Or Not Trim(sSick) = Trim(slrow("sl_yuhyung")) Then
+                    If Not Trim(oldChart) = Trim(slrow("sl_chart")) Or Not Trim(oldYuhyung) = Trim(slrow("sl_yuhyung")) Then
                         .Cells(sRecNu, 2).Value = Trim(slrow("sl_chart"))
                         .Cells(sRecNu, 3).Value = Trim(slrow("sl_yuhyung"))
                         .Cells(sRecNu, 4).Value = Trim(slrow("sl_suname"))
-                        sCode21 = Trim(slrow("sl_chart"))
-                        sSick = Trim(slrow("sl_yuhyung"))
+                        oldChart = Trim(slrow("sl_chart"))
+                        oldYuhyung = Trim(slrow("sl_yuhyung"))
                         depChart = Trim(slrow("sl_chart"))
                         depSuname = Trim(slrow("sl_suname"))
                     End If
