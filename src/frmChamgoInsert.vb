@@ -870,7 +870,7 @@ Public Class frmChamgoInsert
             End If
         End If
 
-        jcR.Chamgo = SqlStr(Trim(txtChamgo.Text), 0)
+        jcR.Chamgo = SqlStr(Trim(spChamgo), 0)
 
         jcR.Username = cUsrR.ID
         jcR.Dup = jcMaxDupSeek(jcTable, deR.dbJDbName, jcR.Saup, jcR.Weibgu, jcR.Chart, jcR.Yuhyung, jcR.Jinchal,

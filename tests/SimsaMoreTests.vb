@@ -355,7 +355,7 @@ Public Class SimsaMoreTests
                     Try
                         Dim cmb = Ctl(Of ComboBox)(ci, "cmbChamgo")
                         cmb.SelectedIndex = cmb.Items.Cast(Of Object)().ToList().FindIndex(Function(x) CStr(x).StartsWith("T9301"))
-                        Ctl(Of Control)(ci, "txtChamgo").Text = "타 병원 검사 결과 참고"
+                        Ctl(Of Control)(ci, "txtChamgo").Text = "타 병원_검사 결과 참고"
                         Handler(ci, "cmdAdd_Click", Nothing, EventArgs.Empty)
                     Finally
                         ci.Close()
