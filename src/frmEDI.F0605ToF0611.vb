@@ -135,7 +135,7 @@ Partial Public Class frmEDI
                 McNO = Trim(HMid(LineRec, 16, 5)) '목차번호 (5)
                 Milyun = Trim(HMid(LineRec, 21, 5)) '밀대유무 (5)
                 Gubun = Trim(HMid(LineRec, 26, 13)) '구분 (13) 주파수
-                Julnum = Trim(HMid(LineRec, 39, 4)) '절취번호 (4)
+                Julnum = Trim(HMid(LineRec, 39, 3)) '절취번호 (3)
                 Johaesu = Trim(HMid(LineRec, 42, 2)) '조해수 (2)
                 Sayu = Trim(HMid(LineRec, 44, 10)) '사용연료 (10)
                 BigoEtc = Trim(HMid(LineRec, 54, 350)) '비고 (350)

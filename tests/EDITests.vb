@@ -194,6 +194,26 @@ Public Class EDITests
         CloseAll(main)
         Cleanup()
     End Sub
+    ''' <summary>An F0606 cut record of a review of a version before 060: its 3-digit cut number stands apart from the count that follows.</summary>
+    <Fact>
+    Public Sub Old_review_cut_record_keeps_its_cut_number()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"f0606"})
+        WriteSam("F060.1", Rec("059", 3, "2026A002", 8, "F060", 4, Ymd, 8, "12345678", 8, "01", 2, "EDITEST", 20))
+        ' Batch(8) receipt(7) index(5) serial(5) gubun(13) cut number(3) count(2) reason(10) remark
+        WriteSam("F060.6", Rec("2026A002", 8, "8800003", 7, "00001", 5, "00001", 5, "", 13, "123", 3, "45", 2, "0000000100", 10, "비고", 10))
+        Dim main = OpenMain()
+        Try
+            Using New MessageCloser
+                EDIMenu(main, 3403)
+                Dim cut = Rows("SELECT f0606_julnum, f0606_sayu FROM f0606 WHERE f0606_jupnum = '8800003'")
+                Assert.Equal("123|45", String.Join("|", cut.Rows(0).ItemArray))
+            End Using
+        Finally
+            CloseAll(main)
+            My_EXECUTE(myCon, "DELETE FROM f0606 WHERE f0606_jupnum = '8800003'", WSREC.DBDir)
+            Cleanup()
+        End Try
+    End Sub
     ''' <summary>Car-insurance N010 receipt (version 011): into n0101..n0103, receipt number into the batch, shown on the car-insurance receipt screen.</summary>
     <Fact>
     Public Sub Car_insurance_receipt_N010_is_read_into_n010_tables()
