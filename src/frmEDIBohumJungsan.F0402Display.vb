@@ -252,9 +252,7 @@ Partial Public Class frmEDIBohumJungsan
             .Cells(4, 3).Text = Format(JJinKumak, "#,###")
             .Cells(5, 3).Text = Format(JChaChung, "#,###")
 
-            ' This runs after the JChaChung write above to the same cell (5, 3). The cell ends up
-            ' showing chaChaek, so swapping the two lines changes what is displayed.
-            .Cells(5, 3).Text = Format(chaChaek, "#,###")
+            .Cells(6, 3).Text = Format(chaChaek, "#,###")
         End With
 
         ' Column 1 holds the s-prefixed amounts and column 3 the j-prefixed ones. Rows 0 to 25

@@ -520,7 +520,7 @@ Partial Class frmEDIBohumJungsan
         Me.sprList.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprList_Sheet1})
         Me.sprChadung_Sheet1.SheetName = "Sheet1"
         Me.sprChadung_Sheet1.ColumnCount = 4
-        Me.sprChadung_Sheet1.RowCount = 6
+        Me.sprChadung_Sheet1.RowCount = 7
         Me.sprChadung_Sheet1.Columns(0).Label = "심사항목"
         Me.sprChadung_Sheet1.Columns(0).Width = 110.0!
         Me.sprChadung_Sheet1.Columns(1).Label = "심사"
@@ -541,6 +541,7 @@ Partial Class frmEDIBohumJungsan
         Me.sprChadung_Sheet1.Cells(4, 2).Value = "진찰료"
         Me.sprChadung_Sheet1.Cells(5, 0).Value = "차등청구액"
         Me.sprChadung_Sheet1.Cells(5, 2).Value = "차등청구액"
+        Me.sprChadung_Sheet1.Cells(6, 2).Value = "차등차액"
         Me.sprChadung.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.sprChadung_Sheet1})
         Me.sprF0402_Sheet1.SheetName = "Sheet1"
         Me.sprF0402_Sheet1.ColumnCount = 4

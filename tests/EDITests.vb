@@ -368,6 +368,27 @@ Public Class EDITests
             CloseAll(main)
         End Try
     End Sub
+    ''' <summary>The settlement screen (3601): a settlement row double-clicked shows its differential claim and, apart from it, the difference.</summary>
+    <Fact>
+    Public Sub Settlement_shows_the_differential_claim_and_the_difference()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"f0402"})
+        My_EXECUTE(myCon, $"INSERT INTO f0402 (f0402_jchasu, f0402_tymd, f0402_jupsuno, f0402_chilyun, f0402_yeonno, f0402_schachung, f0402_jchachung, f0402_chachaek) VALUES ('1', '{Ymd}', '8800004', '001', '00001', 3000, 2000, 1000)", WSREC.DBDir)
+        Dim main = OpenMain()
+        Try
+            Using New MessageCloser
+                EDIMenu(main, 3601)
+                Dim f = Opened("frmEDIBohumJungsan")
+                Dim list = Ctl(Of FpSpread)(f, "sprJungsanList")
+                Dim row = Enumerable.Range(0, list.Sheets(0).RowCount).Single(Function(r) list.Sheets(0).Cells(r, 1).Text = "8800004")
+                Handler(f, "sprJungsanList_CellDoubleClick", list, Click(list.Sheets(0), row, 1))
+                Dim cha = Ctl(Of FpSpread)(f, "sprChadung").Sheets(0)
+                Assert.Equal("2,000|1,000", cha.Cells(5, 3).Text & "|" & cha.Cells(6, 3).Text)
+            End Using
+        Finally
+            CloseAll(main)
+            My_EXECUTE(myCon, "DELETE FROM f0402 WHERE f0402_jupsuno = '8800004'", WSREC.DBDir)
+        End Try
+    End Sub
     ''' <summary>A result screen's print button opens its print screen.</summary>
     <Theory>
     <InlineData(3405, "frmEDISutakSimsa", "frmEDISutakSimsaPrint")>
