@@ -389,7 +389,7 @@ Partial Public Class frmSimsaTotal
         End With
     End Sub
     Private Function ChasuRead(JupNo As String, Saup As String, ChungNO As Integer, ByRef Sde As String, ByRef dbGubun As String, ByRef Chasu As String,
-                               Ym As String, Weibgu As String, Sym As String, Eym As String, sChasu As String, eChasu As String, Optional Hanbang As String = "") As Boolean
+                               Ym As String, ByRef Weibgu As String, Sym As String, Eym As String, sChasu As String, eChasu As String, Optional ByRef Hanbang As String = "") As Boolean
         Dim rs As DataTable
         Dim GasanyulGubun As String = ""
         Dim strSql As String
