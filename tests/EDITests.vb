@@ -194,6 +194,26 @@ Public Class EDITests
         CloseAll(main)
         Cleanup()
     End Sub
+    ''' <summary>An F0606 cut record of a review of a version before 060: its 3-digit cut number stands apart from the count that follows.</summary>
+    <Fact>
+    Public Sub Old_review_cut_record_keeps_its_cut_number()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"f0606"})
+        WriteSam("F060.1", Rec("059", 3, "2026A002", 8, "F060", 4, Ymd, 8, "12345678", 8, "01", 2, "EDITEST", 20))
+        ' Batch(8) receipt(7) index(5) serial(5) gubun(13) cut number(3) count(2) reason(10) remark
+        WriteSam("F060.6", Rec("2026A002", 8, "8800003", 7, "00001", 5, "00001", 5, "", 13, "123", 3, "45", 2, "0000000100", 10, "비고", 10))
+        Dim main = OpenMain()
+        Try
+            Using New MessageCloser
+                EDIMenu(main, 3403)
+                Dim cut = Rows("SELECT f0606_julnum, f0606_sayu FROM f0606 WHERE f0606_jupnum = '8800003'")
+                Assert.Equal("123|45", String.Join("|", cut.Rows(0).ItemArray))
+            End Using
+        Finally
+            CloseAll(main)
+            My_EXECUTE(myCon, "DELETE FROM f0606 WHERE f0606_jupnum = '8800003'", WSREC.DBDir)
+            Cleanup()
+        End Try
+    End Sub
     ''' <summary>Car-insurance N010 receipt (version 011): into n0101..n0103, receipt number into the batch, shown on the car-insurance receipt screen.</summary>
     <Fact>
     Public Sub Car_insurance_receipt_N010_is_read_into_n010_tables()
@@ -346,6 +366,27 @@ Public Class EDITests
         Finally
             RemoveHandler Application.ThreadException, onError
             CloseAll(main)
+        End Try
+    End Sub
+    ''' <summary>The settlement screen (3601): a settlement row double-clicked shows its differential claim and, apart from it, the difference.</summary>
+    <Fact>
+    Public Sub Settlement_shows_the_differential_claim_and_the_difference()
+        TableCreate(myCon, "", WSREC.DBDir, New String() {"f0402"})
+        My_EXECUTE(myCon, $"INSERT INTO f0402 (f0402_jchasu, f0402_tymd, f0402_jupsuno, f0402_chilyun, f0402_yeonno, f0402_schachung, f0402_jchachung, f0402_chachaek) VALUES ('1', '{Ymd}', '8800004', '001', '00001', 3000, 2000, 1000)", WSREC.DBDir)
+        Dim main = OpenMain()
+        Try
+            Using New MessageCloser
+                EDIMenu(main, 3601)
+                Dim f = Opened("frmEDIBohumJungsan")
+                Dim list = Ctl(Of FpSpread)(f, "sprJungsanList")
+                Dim row = Enumerable.Range(0, list.Sheets(0).RowCount).Single(Function(r) list.Sheets(0).Cells(r, 1).Text = "8800004")
+                Handler(f, "sprJungsanList_CellDoubleClick", list, Click(list.Sheets(0), row, 1))
+                Dim cha = Ctl(Of FpSpread)(f, "sprChadung").Sheets(0)
+                Assert.Equal("2,000|1,000", cha.Cells(5, 3).Text & "|" & cha.Cells(6, 3).Text)
+            End Using
+        Finally
+            CloseAll(main)
+            My_EXECUTE(myCon, "DELETE FROM f0402 WHERE f0402_jupsuno = '8800004'", WSREC.DBDir)
         End Try
     End Sub
     ''' <summary>A result screen's print button opens its print screen.</summary>
