@@ -350,6 +350,8 @@ Public Class ListTests
         Sql("UPDATE jy202611 SET jy_mcauto = 0, jy_danga = 1500, jy_jumsu = 0, jy_ilto = 1, jy_haesu = 1, jy_chongto = 1, jy_htoyak = 0, jy_gyobu = 0,
              jy_kumak = 1500, jy_rilto = 0, jy_milto = 0, jy_lilto = 0, jy_dilto = 0, jy_bilto = 0, jy_orderchongto = 1, jy_oilto = 1, jy_ohaesu = 1,
              jy_ochongto = 1 WHERE jy_chart IN ('00007601', '00007602')", "jinryo01")
+        ' A user name with an apostrophe is copied as it is.
+        Sql("UPDATE jy202611 SET jy_username = 'O''Neil' WHERE jy_chart = '00007601' AND jy_dup = 2", "jinryo01")
         Dim main = OpenMain()
         ' The main window's all-types choice (전체, its last entry): 04 and 05 are both listed.
         Dim yuh = Ctl(Of ComboBox)(main, "cmbYuhyung") : yuh.SelectedIndex = yuh.Items.Count - 1
@@ -368,8 +370,9 @@ Public Class ListTests
             Dim moved = My_SELECT(myCon, "SELECT jr_chart, jr_ymd, jr_chong FROM cjr202611 WHERE jr_chart LIKE '000076%' ORDER BY jr_ymd", "jinryo01")
             Assert.Equal({"20261103", "20261110"}, moved.Rows.Cast(Of DataRow).Select(Function(r) r("jr_ymd").ToString()))
             Assert.Equal(15000L, CLng(moved.Rows(0)("jr_chong")))
-            Dim codes = My_SELECT(myCon, "SELECT jy_yscode FROM cjy202611 WHERE jy_chart LIKE '000076%' ORDER BY jy_dup", "jinryo01")
+            Dim codes = My_SELECT(myCon, "SELECT jy_yscode, jy_username FROM cjy202611 WHERE jy_chart LIKE '000076%' ORDER BY jy_dup", "jinryo01")
             Assert.Equal({"AA154", "643301"}, codes.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            Assert.Equal("O'Neil", codes.Rows(1)("jy_username").ToString())
             f.Close()
             ' An end date picked by hand keeps its time of day: the list is the same.
             Ctl(Of DateTimePicker)(main, "dtpEymd").Value = New Date(2026, 11, 30, 15, 30, 0)
