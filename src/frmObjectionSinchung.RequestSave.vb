@@ -67,11 +67,11 @@ Partial Public Class frmObjectionSinchung
             End If
 
             ' The document number is padded to eight digits, so 123 becomes "00000123". Text that
-            ' Val cannot read becomes "00000000".
+            ' Val cannot read becomes "00000000"; a blank cell is refused below.
             PrtR.txtNum = Format(Val(.Cells(txtNum.Row.Index, txtNum.Column.Index).value), "00000000")
 
             '문서번호
-            If PrtR.txtNum = "" Then
+            If Trim(CStr(.Cells(txtNum.Row.Index, txtNum.Column.Index).value)) = "" Then
                 Call Msg("문서번호를 입력하세요.!!!", MessageBoxButtons.OK, 1, "")
                 RequestSave = False
                 Exit Function
@@ -91,6 +91,8 @@ Partial Public Class frmObjectionSinchung
             Else
                 SQL = "DELETE FROM resimsa WHERE op_num = '" & PrtR.txtNum & "' "
             End If
+            ' The delete and the row writes are one unit: a line refused below rolls the delete back.
+            Call My_EXECUTE(myCon, "START TRANSACTION", WSREC.DBDir)
             Call My_EXECUTE(myCon, SQL, WSREC.DBDir)
 
             '기호
@@ -133,6 +135,7 @@ Partial Public Class frmObjectionSinchung
                 If Not IsNothing(.Cells(i, OpColumn.순번).value) And IsNumeric(.Cells(i, OpColumn.순번).value) = True Then
                     PrtR.sCellDup(i - stRow) = CInt(.Cells(i, OpColumn.순번).value)
                 Else
+                    Call My_EXECUTE(myCon, "ROLLBACK", WSREC.DBDir)
                     Call Msg("순번은 숫자로 순서대로 입력하세요.!!!", MessageBoxButtons.OK, 1, "")
                     RequestSave = False
                     Exit Function
@@ -152,6 +155,7 @@ Partial Public Class frmObjectionSinchung
                 End If
                 'I항금액
                 If (Not IsNumeric(.Cells(i, OpColumn.I항금액).value()) And Trim(CStr(.Cells(i, OpColumn.I항금액).value())) <> "") Then
+                    Call My_EXECUTE(myCon, "ROLLBACK", WSREC.DBDir)
                     Call Msg("금액은 숫자로 입력해주세요.", MessageBoxButtons.OK, 1, "")
                     RequestSave = False
                     Exit Function
@@ -161,6 +165,7 @@ Partial Public Class frmObjectionSinchung
                 End If
                 'II항금액
                 If (Not IsNumeric(.Cells(i, OpColumn.II항금액).value()) And Trim(CStr(.Cells(i, OpColumn.II항금액).value())) <> "") Then
+                    Call My_EXECUTE(myCon, "ROLLBACK", WSREC.DBDir)
                     Call Msg("금액은 숫자로 입력해주세요.", MessageBoxButtons.OK, 1, "")
                     RequestSave = False
                     Exit Function
@@ -207,6 +212,7 @@ Partial Public Class frmObjectionSinchung
             Next
         End With
 
+        Call My_EXECUTE(myCon, "COMMIT", WSREC.DBDir)
         Return True
     End Function
 
@@ -315,7 +321,7 @@ Partial Public Class frmObjectionSinchung
             End If
             '문서번호
             PrtR.txtNum = Format(Val(getValueFromCellTag(sv, "문서번호")), "00000000")
-            If Trim(PrtR.txtNum) = "" Then
+            If Trim(getValueFromCellTag(sv, "문서번호")) = "" Then
                 Call Msg("문서번호를 입력하세요.!!!", MessageBoxButtons.OK, 1, "")
                 RequestSaveSimsa = False
                 Exit Function

@@ -385,6 +385,22 @@ Public Class ObjectionTests
             ' ... with the site's 명칭 and 기호 again (the re-review sheet's clear empties them).
             Assert.Equal({"테스트의원", "12345678"}, {cell("명칭").Text, cell("기호").Text})
 
+            ' A save refused at a later line's non-numeric amount keeps the saved request as it was.
+            If table = "op" Then
+                cell("문서번호").Value = num
+                fill()
+                Dim r = cell("순번").Row.Index + 2
+                s.Cells(r, 2).Value = "김철수" : s.Cells(r + 1, 0).Value = 2 : s.Cells(r + 1, 7).Value = "abc" : s.Cells(r + 2, 0).Value = "-"
+                Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnSave").PerformClick()
+                Assert.Equal("홍길동", My_SELECT(myCon, $"SELECT op_suname FROM op WHERE op_num = '{num}'", WSREC.DBDir).Rows(0)(0))
+            End If
+            ' A blank 문서번호 is refused: nothing is saved under 00000000.
+            My_EXECUTE(myCon, $"DELETE FROM {table} WHERE op_num = '00000000'", WSREC.DBDir)
+            cell("문서번호").Value = ""
+            fill()
+            Ctl(Of DevComponents.DotNetBar.ButtonX)(f, "BtnSave").PerformClick()
+            Assert.Equal(0, My_SELECT(myCon, $"SELECT * FROM {table} WHERE op_num = '00000000'", WSREC.DBDir).Rows.Count)
+
             ' 출력 saves the request again and prints it (cspDrawPrint) with its text on the page.
             cell("문서번호").Value = num
             fill()
