@@ -15,7 +15,9 @@ Partial Public Class frmEDIAccept
     Private Sub btnPrinter_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnPrinter.Click
         ' Opens a printer choice dialog each time the button is clicked.
         Dim PrintDialog1 As New PrintDialog
-        PrintDialog1.ShowDialog()
+        If PrintDialog1.ShowDialog() = DialogResult.OK Then
+            sprPrint.Sheets(0).PrintInfo.Printer = PrintDialog1.PrinterSettings.PrinterName
+        End If
     End Sub
 
     Private Sub btnPrint_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles btnPrint.Click
