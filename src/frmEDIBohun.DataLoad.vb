@@ -39,8 +39,11 @@ Partial Public Class frmEDIBohun
 
     Private Sub cmdPrinter_Click(sender As Object, e As EventArgs) Handles cmdPrinter.Click
         Dim PRIT As New PrintDialog
-        PRIT.ShowDialog()
-
+        If PRIT.ShowDialog() = DialogResult.OK Then
+            For Each sh As SheetView In sprList.Sheets
+                sh.PrintInfo.Printer = PRIT.PrinterSettings.PrinterName
+            Next
+        End If
     End Sub
 
     Private Sub spreadSet(Yoyangkiho As String)

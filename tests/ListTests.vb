@@ -177,6 +177,11 @@ Public Class ListTests
             Assert.Equal("무공수훈자", sh.Cells(0, sh.Columns("대상구분").Index).Text)
             Assert.Equal("40,000", sh.Cells(0, sh.Columns("총진료비").Index).Text)
             Assert.Equal("3,000", sh.Cells(0, sh.Columns("보훈병원청구액").Index).Text)
+            ' 설정: the printer chosen in the dialog is the one the list prints to.
+            Using New DialogWatcher(Of Form)(Sub(d) If d.Text = "Print" Then d.AcceptButton.PerformClick())
+                Click(f, "cmdPrinter")
+            End Using
+            Assert.Equal("PDF", sh.PrintInfo.Printer)
 
             Dim file = BasePath & "\bohunlist\202611\보훈감면환자리스트" & WKSREC("01").Yoyangno & "0121.xls"
             If IO.File.Exists(file) Then IO.File.Delete(file)
