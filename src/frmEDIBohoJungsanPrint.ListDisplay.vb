@@ -83,8 +83,13 @@ Partial Public Class frmEDIBohoJungsanPrint
     End Sub
 
     Private Sub btnPrinter_Click(sender As System.Object, e As System.EventArgs) Handles btnPrinter.Click
-        Dim Pdlg As New PrintDialog
-        Pdlg.ShowDialog()
+        Using Pdlg As New PrintDialog
+            If Pdlg.ShowDialog() = DialogResult.OK Then
+                For Each sh As FarPoint.Win.Spread.SheetView In sprJungsan.Sheets
+                    sh.PrintInfo.Printer = Pdlg.PrinterSettings.PrinterName
+                Next
+            End If
+        End Using
     End Sub
 
 
