@@ -449,7 +449,11 @@ Partial Public Class frmEDIBohoSimsaPrint
 
         Dim printDlg As New System.Windows.Forms.PrintDialog()
 
-        printDlg.ShowDialog()
+        If printDlg.ShowDialog() = DialogResult.OK Then
+            For Each sh As FarPoint.Win.Spread.SheetView In sprF.Sheets
+                sh.PrintInfo.Printer = printDlg.PrinterSettings.PrinterName
+            Next
+        End If
     End Sub
 
     Private Sub btnExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExcel.Click

@@ -75,7 +75,11 @@ Partial Public Class frmEDIBohumJungsanPrint
         Dim PD As PrintDialog
 
         PD = New PrintDialog
-        PD.ShowDialog()
+        If PD.ShowDialog() = DialogResult.OK Then
+            For Each sh As FarPoint.Win.Spread.SheetView In sprJungsan.Sheets
+                sh.PrintInfo.Printer = PD.PrinterSettings.PrinterName
+            Next
+        End If
     End Sub
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click

@@ -199,7 +199,11 @@ Partial Public Class frmEDIBohumSimsaPrint
     Private Sub btnPrinter_Click(sender As Object, e As EventArgs) Handles btnPrinter.Click
         Dim dlgPrint As New PrintDialog
 
-        dlgPrint.ShowDialog()
+        If dlgPrint.ShowDialog() = DialogResult.OK Then
+            For Each sh As FarPoint.Win.Spread.SheetView In sprF.Sheets
+                sh.PrintInfo.Printer = dlgPrint.PrinterSettings.PrinterName
+            Next
+        End If
     End Sub
 
     ''' <summary>

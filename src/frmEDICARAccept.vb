@@ -33,8 +33,9 @@ Public Class frmEDICARAccept
 
     Private Sub btnPrinter_Click(sender As Object, e As EventArgs) Handles btnPrinter.Click
         Dim Printer As New PrintDialog
-        Printer.ShowDialog()
-
+        If Printer.ShowDialog() = DialogResult.OK Then
+            sprPrint.Sheets(0).PrintInfo.Printer = Printer.PrinterSettings.PrinterName
+        End If
     End Sub
 
 

@@ -10,6 +10,8 @@ Public Class frmEDICARDecision
     Public Seosik As String
     Public SeosikName As String
     Dim formLoad As Boolean = False
+    ' Printer chosen under 설정, handed to the print screen.
+    Dim prName As String = ""
 
     Private Sub button_Click(sender As Object, e As EventArgs) Handles btnCancel.Click, btnPrint.Click
         ' The sender is matched by its Name, late-bound.
@@ -64,6 +66,7 @@ Public Class frmEDICARDecision
             frmEP.acNumber = AcNumber
             frmEP.ChungguNO = sChunggu
             frmEP.cIlyun = cIlyun
+            frmEP.prName = prName
             frmEP.StartPosition = FormStartPosition.CenterParent
             ' Every property is assigned before firstSetting runs and before Show.
             frmEP.Mainform = Me
@@ -74,7 +77,7 @@ Public Class frmEDICARDecision
     End Sub
     Private Sub btnprinterset_Click(sender As Object, e As EventArgs) Handles btnPrinterSet.Click
         Dim printDlg As New Windows.Forms.PrintDialog
-        printDlg.ShowDialog()
+        If printDlg.ShowDialog() = DialogResult.OK Then prName = printDlg.PrinterSettings.PrinterName
     End Sub
     Private Sub frmEDICARDecision_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         SpreadSetCursor(Me)

@@ -20,6 +20,8 @@ Public Class frmEDICARDecisionPrint
     Friend jsNumber As String
     Friend cIlyun As String
     Friend ChungguNO As String
+    ' Printer chosen under 설정 (here or on the decision screen); empty prints to the default.
+    Friend prName As String = ""
 
     Friend Mainform As Object
 
@@ -232,6 +234,7 @@ Public Class frmEDICARDecisionPrint
         sprPrint.Sheets.Add(sheetPrint)
 
         Dim printSet As PrintInfo = sprPrint.Sheets(0).PrintInfo
+        printSet.Printer = prName
         printSet.Orientation = PrintOrientation.Landscape
         printSet.ShowGrid = True
         printSet.ShowColumnHeader = PrintHeader.Show
@@ -257,10 +260,10 @@ Public Class frmEDICARDecisionPrint
         sprPrint.SafePrint(sprPrint, 0)
     End Sub
 
-    Private Sub printerSet()
+    Private Sub printerSet() Handles btnPrinter.Click
         Dim PrintDialog As New PrintDialog
 
-        PrintDialog.ShowDialog()
+        If PrintDialog.ShowDialog() = DialogResult.OK Then prName = PrintDialog.PrinterSettings.PrinterName
     End Sub
 
     Private Sub btnExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnExit.Click

@@ -348,7 +348,11 @@ Public Class frmEDILDRGSubmit
 
     Private Sub btnPrtSet_Click(sender As Object, e As EventArgs) Handles btnPrtSet.Click
         Dim pDialog As New PrintDialog
-        pDialog.ShowDialog()
+        If pDialog.ShowDialog() = DialogResult.OK Then
+            For Each sh As FarPoint.Win.Spread.SheetView In sprIbList.Sheets
+                sh.PrintInfo.Printer = pDialog.PrinterSettings.PrinterName
+            Next
+        End If
     End Sub
 
     Private Sub buttonEnabled(Enabled As Boolean)

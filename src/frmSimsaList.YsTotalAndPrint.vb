@@ -169,9 +169,12 @@ Partial Public Class frmSimsaList
         SimL.saupMyung = ""
     End Sub
 
+    ' Printer chosen under 설정; empty prints to the default.
+    Private prName As String = ""
+
     Private Sub btnSetup_Click(sender As Object, e As EventArgs) Handles btnSetup.Click
         Dim print As New PrintDialog()
-        print.ShowDialog()
+        If print.ShowDialog() = DialogResult.OK Then prName = print.PrinterSettings.PrinterName
     End Sub
 
     Private Sub btnExit_Click(sender As Object, e As EventArgs) Handles btnExit.Click
@@ -424,6 +427,7 @@ Partial Public Class frmSimsaList
             ' The footer text is also placed in Header. The business unit, print date, period and
             ' page number therefore all print at the top of each page.
             .Header = Header & Footer
+            .Printer = prName
         End With
 
         sp_Print.SafePrint(sp_Print, 0)
