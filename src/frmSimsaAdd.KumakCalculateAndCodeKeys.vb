@@ -231,7 +231,8 @@ Partial Public Class frmSimsaAdd
             '결과에 삽입
             .Cells(Row, .Columns("일회투약").Index).Value = tDanga '일회투약
             .Cells(Row, .Columns("금액").Index).Value = Format(nkumak, "#,###")
-            .Cells(Row, .Columns("상한차액").Index).Value = Format(sangganga, "#,###")
+            ' 상한차액 is the margin (상한가 - 단가) × 일투 × 총투.
+            .Cells(Row, .Columns("상한차액").Index).Value = Format(If(sangganga > 0, modCommon.RoundD((sangganga - nDanga) * ilhoi * jinchong, 0, False, ""), 0), "#,###")
             ' The amount goes to 금액1 when 가산구분 is "1" and to 금액2 otherwise. The other column gets
             ' 0.
             If Trim(gasanGu) = "1" Then

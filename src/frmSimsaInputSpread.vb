@@ -78,7 +78,8 @@ Partial Public Class frmSimsaInputSpread
         ' A zero amount formats as an empty string under "#,###". On the way back,
         ' spreadToStructureGn reads that empty string as 0.
         mySelectedSheet.Cells(Row, mySelectedSheet.Columns("금액").Index).Value = Format(DblKumak, "#,###")
-        mySelectedSheet.Cells(Row, mySelectedSheet.Columns("상한차액").Index).Value = Format(DblMDanga, "#,###")
+        ' 상한차액 is the margin (상한가 - 단가) × daily dose × total, none without a 상한가.
+        mySelectedSheet.Cells(Row, mySelectedSheet.Columns("상한차액").Index).Value = Format(If(DblMDanga > 0, RoundD(((DblMDanga - DblDanga) * DblIlto * IntChongto), 0, False, ""), 0), "#,###")
         ' Exactly one of 금액1 and 금액2 carries the amount and the other is 0, so together they add
         ' up to 금액.
         If Trim(strGasan) = "1" Then '가산코드일때 금액1에 금액을 넣는다.

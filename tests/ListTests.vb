@@ -457,6 +457,28 @@ Public Class ListTests
     End Sub
 
     <Fact>
+    Public Sub SimsaAdd_recalculated_drug_line_keeps_its_upper_limit_margin()
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            ' A drug bought at 500 under its upper-limit price 600, 3 days: the margin is (600 - 500) x 3 = 300.
+            Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_yakgu, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_mdanga, gn_drugmargin, gn_ymd, gn_symd, gn_haesu)
+                  SELECT gi_week, '01', '2', gi_chart, '04', '0', '20261005', 1, 2, 'T643301', '약', '03', 'T643301', '3', 500, 1, 3, 1500, 600, 300, '20261005', '20261005', 1 FROM gieb1202610 WHERE gi_chart = '7802'", "gdisk01")
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 1, 1, 0, 0, MouseButtons.Left, False, False))
+            Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
+            Dim r = Enumerable.Range(0, code.RowCount).First(Function(i) code.Cells(i, code.Columns("코드").Index).Text.Trim() = "T643301")
+            ' Leaving the 일투 cell recalculates the line.
+            Handler(f, "sprCode_LeaveCell", New LeaveCellEventArgs(code, r, code.Columns("일투").Index, r, code.Columns("D").Index))
+            Ctl(Of Control)(f, "txtIlyun").Text = "7802"
+            Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
+            Click(f, "cmdCheck")
+            Assert.Equal(300.0, CDbl(My_SELECT(myCon, "SELECT gn_drugmargin FROM gnebA202610 WHERE gn_yscode = 'T643301'", "gdisk01").Rows(0)(0)))
+        End Using
+        CloseSimsa(main)
+    End Sub
+
+    <Fact>
     Public Sub SimsaAdd_saves_all_drug_management_patients_with_the_AL010_fee()
         Dim codes = "('AL010', 'T643301')"
         Sql($"DELETE FROM ys WHERE ys_code IN {codes}")
