@@ -648,6 +648,7 @@ Partial Public Class frmSimsaInputSpread
         Dim mySelectedSheet As FarPoint.Win.Spread.SheetView
         mySelectedSheet = sprCode.Sheets(0)
         Dim ActiveRow As Integer = mySelectedSheet.ActiveRowIndex
+        Call deleteCodeOne(ActiveRow)
         mySelectedSheet = Nothing
     End Sub
 

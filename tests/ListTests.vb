@@ -721,6 +721,10 @@ Public Class ListTests
             ' The code chosen in the code search (code, name, type, tab-separated)
             f.YakCodeString = "AL010" & vbTab & "마약류관리료" & vbTab & "0"
             f.Read_YakCode()
+            ' The menu's 삭제 takes the line off the list; choosing the code again puts it back.
+            Handler(Ctl(Of frmSimsaInputSpread)(f, "frmSimsaInputSpread"), "mnuDelete_Click", EventArgs.Empty)
+            Assert.Equal(0, Ctl(Of FpSpread)(f, "sprCode").Sheets(0).NonEmptyRowCount)
+            f.Read_YakCode()
             Click(f, "cmdAdd")
             Assert.True(f.codeAdded)
             Dim gn = My_SELECT(myCon, "SELECT gn_dup, gn_kumak FROM gneb1202610 WHERE gn_chart = '7801' AND gn_yscode = 'AL010'", "gdisk01")
