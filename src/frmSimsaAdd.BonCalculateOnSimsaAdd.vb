@@ -739,12 +739,7 @@ Partial Public Class frmSimsaAdd
                                                 End If
 
                                                 If Trim(scR.giR.Jongbl) = "7" Then
-                                                    If .npInjKumak > 0 Then
-                                                        ' Here jangKumak is set only when npInjKumak is
-                                                        ' positive, as KiYs(69)% of the whole bonKumak. 823
-                                                        ' in the other branch does not require npInjKumak.
-                                                        .jangKumak = (.bonKumak) * (scR.kbysR.KiYs(69) / 100)
-                                                    End If
+                                                    .jangKumak = (.bonKumak) * (scR.kbysR.KiYs(69) / 100)
                                                 End If
 
                                             Else '요양종별 3,4,
