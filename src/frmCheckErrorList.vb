@@ -82,8 +82,9 @@ Public Class frmCheckErrorList
         Dim Col As Integer
         Dim Row As Integer
 
-        ' The grid is cleared first, so an empty result leaves an empty grid.
+        ' The grid and its count are cleared first, so an empty result leaves an empty grid.
         sprError.ActiveSheet.RowCount = 0
+        txtErrorCount.Text = "0"
 
         Try
             SQL = " SELECT * FROM " & deR.errorTable & " "
@@ -196,6 +197,7 @@ Public Class frmCheckErrorList
 
             Return (True)
         Catch ex As Exception
+            ErrLog2(ex.Message, True)
             Return (False)
         End Try
 

@@ -185,6 +185,7 @@ Public Class CheckScreensTests
                           Assert.Empty(Lines("test", "err_errorcode", $"FROM {ErrorTable()} WHERE err_chart = '{Chart}'"))
                           Assert.Equal({"20260705|18000"}, Lines("gdisk01", "gi_inymd, gi_chongkumak", $"FROM gieb1{Ym} WHERE gi_chart = '{Chart}'"))
                           Assert.False(Enumerable.Range(0, sh.RowCount).Any(Function(r) sh.Cells(r, 0).Text = Chart))
+                          Assert.Equal(sh.RowCount, CInt(myVal(Ctl(Of TextBox)(f, "txtErrorCount").Text)))
                           ' Materials check list: only err_index B lines; changed to the confirmed code (C) the list is empty
                           My_EXECUTE(myCon, $"INSERT INTO {ErrorTable()} (err_index, err_saup, err_weibgu, err_chart, err_yuhyung, err_errorcode, err_errorname, err_ymd, err_jy, err_yscode, err_ycode) " &
                                             $" VALUES ('B', '01', '2', '{Chart}', '04', '150', '재료 확인', '{Ym}05', '1', 'M0001', 'M0001')", "test")
@@ -196,6 +197,10 @@ Public Class CheckScreensTests
                           Ctl(Of DevComponents.DotNetBar.Controls.CheckBoxX)(b, "optWhakin").Checked = True
                           Invoke(b, "optJaeryo_Click", b, EventArgs.Empty)
                           Assert.False(Enumerable.Range(0, bs.RowCount).Any(Function(r) bs.Cells(r, 0).Text = Chart))
+                          ' A run never checked on this computer has no error table: the failure is reported.
+                          Ctl(Of TextBox)(main, "txtChasu").Text = "9"
+                          Invoke(chk, "cmdError_Click", chk, EventArgs.Empty)
+                          Assert.Contains(MessageCloser.Texts, Function(t) t.Contains("012eb9"))
                       End Sub)
         Finally
             ClearPatient()
