@@ -171,9 +171,10 @@ Partial Public Class frmChungboPrint
                 Currow = .GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
 
                 '/ insert jungno 
+                ' The group label goes in column 5, as in KihoPrintShow; column 9 holds gi_bon.
                 If StrChkJungno <> DrR("gi_jungno") Then
                     If Not String.IsNullOrEmpty(DrR("gi_jungno")) Then
-                        .Cells(Currow, 9).Value = DrR("gi_jungno")
+                        .Cells(Currow, 5).Value = DrR("gi_jungno")
                     End If
                 End If
 
@@ -331,7 +332,7 @@ Partial Public Class frmChungboPrint
             If OldJungNo > 0 Then
                 Call HapgaePrint(StrChkJungno, StrChkJungno)
                 Call ChongGaePrint()
-                .Cells(Currow, 9).Value = StrChkJungno
+                .Cells(Currow, 5).Value = StrChkJungno
             End If
 
             Call HapgaePrint("", "") '/ 최종 세대합산을 위해서 

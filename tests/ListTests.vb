@@ -256,6 +256,9 @@ Public Class ListTests
             Dim sh = Ctl(Of FpSpread)(f, "sprPrint").Sheets(0)
             Assert.Equal({"7312", "", "7311", "7313", "", ""}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, 0).Text))
             Assert.Equal("40,000", sh.Cells(4, 8).Text)
+            ' Each group's benefit number is its label in column 5; gi_bon (0) keeps column 9, on the subtotal too.
+            Assert.Equal({"A", "", "B", "", "B", ""}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, 5).Text))
+            Assert.Equal({"0", "0"}, {sh.Cells(2, 9).Text, sh.Cells(4, 9).Text})
             f.Close()
         End Using
         main.Close()
