@@ -104,31 +104,31 @@ Partial Public Class frmChungboPrint
 
 
             For Each row As DataRow In dt.Rows
-                PrintKumak.ChongKumak1 = row(0)
-                PrintKumak.BoninKumak1 = row(1)
-                PrintKumak.ChungKumak1 = row(2)
+                PrintKumak.ChongKumak1 = myVal(row(0))
+                PrintKumak.BoninKumak1 = myVal(row(1))
+                PrintKumak.ChungKumak1 = myVal(row(2))
 
-                If Not String.IsNullOrEmpty(row(3)) Then
+                If Not String.IsNullOrEmpty(row(3) & "") Then
                     PrintKumak.Jangkikum = row(3)
                 End If
-                If Not String.IsNullOrEmpty(row(4)) Then
+                If Not String.IsNullOrEmpty(row(4) & "") Then
                     PrintKumak.ChachungKumak = row(4)
                 End If
-                If Not String.IsNullOrEmpty(row(5)) Then
+                If Not String.IsNullOrEmpty(row(5) & "") Then
                     PrintKumak.Newonilsu = row(5)
                 End If
-                If Not String.IsNullOrEmpty(row(5)) And Not String.IsNullOrEmpty(row(6)) Then
+                If Not String.IsNullOrEmpty(row(5) & "") And Not String.IsNullOrEmpty(row(6) & "") Then
                     ' This is the difference between the summed gi_kigan and gi_ilsu, e.g. 30 - 10
                     ' = 20.
                     PrintKumak.Tuakilsu = CLng(row(6)) - CLng(row(5))
                 End If
-                If Not String.IsNullOrEmpty(row(7)) Then
+                If Not String.IsNullOrEmpty(row(7) & "") Then
                     PrintKumak.ChongSu1 = row(7)
                 End If
-                If Not String.IsNullOrEmpty(row(8)) Then
+                If Not String.IsNullOrEmpty(row(8) & "") Then
                     PrintKumak.DrugmarginKumak = row(8)
                 End If
-                If Not String.IsNullOrEmpty(row(9)) Then
+                If Not String.IsNullOrEmpty(row(9) & "") Then
                     PrintKumak.SchongKumak = row(9)
                 End If
 
