@@ -177,6 +177,11 @@ Public Class ListTests
             Assert.Equal("무공수훈자", sh.Cells(0, sh.Columns("대상구분").Index).Text)
             Assert.Equal("40,000", sh.Cells(0, sh.Columns("총진료비").Index).Text)
             Assert.Equal("3,000", sh.Cells(0, sh.Columns("보훈병원청구액").Index).Text)
+            ' 설정: the printer chosen in the dialog is the one the list prints to.
+            Using New DialogWatcher(Of Form)(Sub(d) If d.Text = "Print" Then d.AcceptButton.PerformClick())
+                Click(f, "cmdPrinter")
+            End Using
+            Assert.Equal("PDF", sh.PrintInfo.Printer)
 
             Dim file = BasePath & "\bohunlist\202611\보훈감면환자리스트" & WKSREC("01").Yoyangno & "0121.xls"
             If IO.File.Exists(file) Then IO.File.Delete(file)
@@ -256,6 +261,9 @@ Public Class ListTests
             Dim sh = Ctl(Of FpSpread)(f, "sprPrint").Sheets(0)
             Assert.Equal({"7312", "", "7311", "7313", "", ""}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, 0).Text))
             Assert.Equal("40,000", sh.Cells(4, 8).Text)
+            ' Each group's benefit number is its label in column 5; gi_bon (0) keeps column 9, on the subtotal too.
+            Assert.Equal({"A", "", "B", "", "B", ""}, Enumerable.Range(0, sh.RowCount).Select(Function(r) sh.Cells(r, 5).Text))
+            Assert.Equal({"0", "0"}, {sh.Cells(2, 9).Text, sh.Cells(4, 9).Text})
             f.Close()
         End Using
         main.Close()
@@ -350,6 +358,8 @@ Public Class ListTests
         Sql("UPDATE jy202611 SET jy_mcauto = 0, jy_danga = 1500, jy_jumsu = 0, jy_ilto = 1, jy_haesu = 1, jy_chongto = 1, jy_htoyak = 0, jy_gyobu = 0,
              jy_kumak = 1500, jy_rilto = 0, jy_milto = 0, jy_lilto = 0, jy_dilto = 0, jy_bilto = 0, jy_orderchongto = 1, jy_oilto = 1, jy_ohaesu = 1,
              jy_ochongto = 1 WHERE jy_chart IN ('00007601', '00007602')", "jinryo01")
+        ' A user name with an apostrophe is copied as it is.
+        Sql("UPDATE jy202611 SET jy_username = 'O''Neil' WHERE jy_chart = '00007601' AND jy_dup = 2", "jinryo01")
         Dim main = OpenMain()
         ' The main window's all-types choice (전체, its last entry): 04 and 05 are both listed.
         Dim yuh = Ctl(Of ComboBox)(main, "cmbYuhyung") : yuh.SelectedIndex = yuh.Items.Count - 1
@@ -368,8 +378,9 @@ Public Class ListTests
             Dim moved = My_SELECT(myCon, "SELECT jr_chart, jr_ymd, jr_chong FROM cjr202611 WHERE jr_chart LIKE '000076%' ORDER BY jr_ymd", "jinryo01")
             Assert.Equal({"20261103", "20261110"}, moved.Rows.Cast(Of DataRow).Select(Function(r) r("jr_ymd").ToString()))
             Assert.Equal(15000L, CLng(moved.Rows(0)("jr_chong")))
-            Dim codes = My_SELECT(myCon, "SELECT jy_yscode FROM cjy202611 WHERE jy_chart LIKE '000076%' ORDER BY jy_dup", "jinryo01")
+            Dim codes = My_SELECT(myCon, "SELECT jy_yscode, jy_username FROM cjy202611 WHERE jy_chart LIKE '000076%' ORDER BY jy_dup", "jinryo01")
             Assert.Equal({"AA154", "643301"}, codes.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString()))
+            Assert.Equal("O'Neil", codes.Rows(1)("jy_username").ToString())
             f.Close()
             ' An end date picked by hand keeps its time of day: the list is the same.
             Ctl(Of DateTimePicker)(main, "dtpEymd").Value = New Date(2026, 11, 30, 15, 30, 0)
@@ -452,6 +463,28 @@ Public Class ListTests
             ' The saved statement shows in the additional claim list.
             Dim added = Ctl(Of FpSpread)(f, "sprListOfAdd").Sheets(0)
             Assert.Equal("7802", added.Cells(0, added.Columns("차트번호").Index).Text)
+        End Using
+        CloseSimsa(main)
+    End Sub
+
+    <Fact>
+    Public Sub SimsaAdd_recalculated_drug_line_keeps_its_upper_limit_margin()
+        Dim main = OpenMain(month:=10)
+        Using New MessageCloser
+            Dim f = OpenSimsaAdd(main)
+            ' A drug bought at 500 under its upper-limit price 600, 3 days: the margin is (600 - 500) x 3 = 300.
+            Sql($"INSERT INTO gneb1202610 (gn_week, gn_saup, gn_weibgu, gn_chart, gn_yuhyung, gn_ackgubun, gn_inymd, gn_gidup, gn_dup, gn_yscode, gn_myung, gn_hcode, gn_ycode, gn_yakgu, gn_danga, gn_ilto, gn_chongto, gn_kumak, gn_mdanga, gn_drugmargin, gn_ymd, gn_symd, gn_haesu)
+                  SELECT gi_week, '01', '2', gi_chart, '04', '0', '20261005', 1, 2, 'T643301', '약', '03', 'T643301', '3', 500, 1, 3, 1500, 600, 300, '20261005', '20261005', 1 FROM gieb1202610 WHERE gi_chart = '7802'", "gdisk01")
+            Dim base = Ctl(Of FpSpread)(f, "sprListOfBase").Sheets(0)
+            Handler(f, "sprListOfBase_CellDoubleClick", New CellClickEventArgs(base, 1, 1, 0, 0, MouseButtons.Left, False, False))
+            Dim code = Ctl(Of FpSpread)(f, "sprCode").Sheets(0)
+            Dim r = Enumerable.Range(0, code.RowCount).First(Function(i) code.Cells(i, code.Columns("코드").Index).Text.Trim() = "T643301")
+            ' Leaving the 일투 cell recalculates the line.
+            Handler(f, "sprCode_LeaveCell", New LeaveCellEventArgs(code, r, code.Columns("일투").Index, r, code.Columns("D").Index))
+            Ctl(Of Control)(f, "txtIlyun").Text = "7802"
+            Ctl(Of Control)(f, "txtJupsuno").Text = "2610001"
+            Click(f, "cmdCheck")
+            Assert.Equal(300.0, CDbl(My_SELECT(myCon, "SELECT gn_drugmargin FROM gnebA202610 WHERE gn_yscode = 'T643301'", "gdisk01").Rows(0)(0)))
         End Using
         CloseSimsa(main)
     End Sub
@@ -698,6 +731,10 @@ Public Class ListTests
             Application.DoEvents()
             ' The code chosen in the code search (code, name, type, tab-separated)
             f.YakCodeString = "AL010" & vbTab & "마약류관리료" & vbTab & "0"
+            f.Read_YakCode()
+            ' The menu's 삭제 takes the line off the list; choosing the code again puts it back.
+            Handler(Ctl(Of frmSimsaInputSpread)(f, "frmSimsaInputSpread"), "mnuDelete_Click", EventArgs.Empty)
+            Assert.Equal(0, Ctl(Of FpSpread)(f, "sprCode").Sheets(0).NonEmptyRowCount)
             f.Read_YakCode()
             Click(f, "cmdAdd")
             Assert.True(f.codeAdded)
