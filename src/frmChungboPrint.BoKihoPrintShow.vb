@@ -171,7 +171,7 @@ Partial Public Class frmChungboPrint
                 Currow = .GetLastNonEmptyRow(NonEmptyItemFlag.Data) + 1
 
                 '/ insert jungno 
-                ' The group label goes in column 5, as in KihoPrintShow; column 9 holds gi_bon.
+                ' The group label goes in column 5, as in KihoPrintShow.
                 If StrChkJungno <> DrR("gi_jungno") Then
                     If Not String.IsNullOrEmpty(DrR("gi_jungno")) Then
                         .Cells(Currow, 5).Value = DrR("gi_jungno")
